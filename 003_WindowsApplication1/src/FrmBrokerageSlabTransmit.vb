@@ -118,6 +118,8 @@ Public Class FrmBrokerageSlabTransmit
                     grVwTransmit.OptionsView.ShowAutoFilterRow = True
                     Dim lstraccount As String = LdtContract.Rows.Count.ToString
                     lblTotalRecords.Text = msgTotalRecords & lstraccount
+                    mncount = 0
+                    lblRecordsTransmitted.Text = msgRecordsTransmitted
                 Else
                     ' mFlagClick is empty until a transmit and again after Clear. Only a
                     ' user-started load that finds no records shows MsgCaption29, and it returns
@@ -155,6 +157,7 @@ Public Class FrmBrokerageSlabTransmit
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim lstrGetxmlBroker As String
+        Dim lstrFailReply As String = ""
         Dim lstrGetxmlContract As String = ""
         Dim lstrtranscode As String
         Dim brokcode As String
@@ -268,6 +271,7 @@ Public Class FrmBrokerageSlabTransmit
                                     ' The request goes out here, once per ticked row. Rows already
                                     ' sent stay sent if a later row throws.
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -313,6 +317,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -361,6 +366,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -413,6 +419,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CUSERNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -420,13 +427,13 @@ Public Class FrmBrokerageSlabTransmit
                         ' values from its first row only. Action 3, with an empty type, supplies
                         ' the cheque lines that are sent as CCHQDATA.
                         Case "Centralised"
-                            ' These six values are declared once for the whole loop and are only
-                            ' assigned when the slab lookup returns rows. A ticked row without
-                            ' slab data is therefore sent with the previous ticked row's values,
-                            ' or with 0 and empty text for the first row.
-                            Dim Numb1 As Integer = 0
-                            Dim Numb2 As Integer = 0
-                            Dim Numb3 As Integer = 0
+                            ' These six values are declared once for the whole loop, reset for
+                            ' each ticked row, and only assigned when the slab lookup returns
+                            ' rows. A ticked row without slab data is therefore sent with 0 and
+                            ' empty text.
+                            Dim Numb1 As Double = 0
+                            Dim Numb2 As Double = 0
+                            Dim Numb3 As Double = 0
                             Dim CBROKTDT As String = ""
                             Dim CBROKSCODE As String = ""
                             Dim CBROKSTAAD As String = ""
@@ -441,15 +448,19 @@ Public Class FrmBrokerageSlabTransmit
                                     lstrGetxmlContract = clsmasterotherdllis.getBrokerageSlabTransmit(gstrSendUserId, 2, lecytevo.EditValue, brokcode, lstrFirmNo, "", gstrSessionId)
                                     LdtAdmin = GetDataFromXMLString(lstrGetxmlContract, gstrUserName, gstrxmlpath, gArrCompanyCode(0), _
                                                                                lstrtranscode, gstrSessionId)
+                                    Numb1 = 0
+                                    Numb2 = 0
+                                    Numb3 = 0
+                                    CBROKTDT = ""
+                                    CBROKSCODE = ""
+                                    CBROKSTAAD = ""
                                     If Not LdtAdmin Is Nothing Then
                                         If LdtAdmin.Rows.Count > 0 Then
-                                            ' The text is converted to Integer implicitly, so
-                                            ' "2.6" becomes 3. An empty or non-numeric value
-                                            ' throws, and the Catch below stops the loop after the
-                                            ' earlier rows were already sent.
-                                            Numb1 = LdtAdmin.Rows(0).Item("NSLABLOA").ToString.Trim
-                                            Numb2 = LdtAdmin.Rows(0).Item("NSLABMIN").ToString.Trim
-                                            Numb3 = LdtAdmin.Rows(0).Item("NSLABMON").ToString.Trim
+                                            ' Val reads the leading number of the text, so
+                                            ' "2.6" stays 2.6 and an empty value gives 0.
+                                            Numb1 = Val(LdtAdmin.Rows(0).Item("NSLABLOA").ToString.Trim)
+                                            Numb2 = Val(LdtAdmin.Rows(0).Item("NSLABMIN").ToString.Trim)
+                                            Numb3 = Val(LdtAdmin.Rows(0).Item("NSLABMON").ToString.Trim)
                                             CBROKTDT = LdtAdmin.Rows(0).Item("CBROKTDT").ToString.Trim
                                             CBROKSCODE = LdtAdmin.Rows(0).Item("CBROKSCODE").ToString.Trim
                                             CBROKSTAAD = LdtAdmin.Rows(0).Item("CBROKSTAAD").ToString.Trim
@@ -494,6 +505,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -533,6 +545,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -572,6 +585,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -611,6 +625,7 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
@@ -630,14 +645,14 @@ Public Class FrmBrokerageSlabTransmit
                                     If Not LdtAdmin Is Nothing Then
                                         If LdtAdmin.Rows.Count > 0 Then
                                             For J = 0 To LdtAdmin.Rows.Count - 1
-                                                ' Substring keeps the first ten characters of the
+                                                ' Left keeps the first ten characters of the
                                                 ' date text, so a value like dd/MM/yyyy HH:mm:ss is
                                                 ' sent as dd/MM/yyyy. A value shorter than ten
-                                                ' characters, such as an empty one, throws and stops
-                                                ' the remaining rows.
+                                                ' characters, such as an empty one, is sent as it
+                                                ' is.
                                                 TxtCMMFMgr += LdtAdmin.Rows(J).Item("cBroS_BR_REF").ToString.Trim & "," & LdtAdmin.Rows(J).Item("CBRDIVNAME").ToString.Trim & "," & _
                                                 LdtAdmin.Rows(J).Item("CBRDESC").ToString.Trim & "," & LdtAdmin.Rows(J).Item("BrokBranch").ToString.Trim & "," & _
-                                                LdtAdmin.Rows(J).Item("CBRADDRESS").ToString.Trim & "," & LdtAdmin.Rows(J).Item("DBROKEFFDT").ToString.Substring(0, 10) & "," & _
+                                                LdtAdmin.Rows(J).Item("CBRADDRESS").ToString.Trim & "," & Microsoft.VisualBasic.Left(LdtAdmin.Rows(J).Item("DBROKEFFDT").ToString, 10) & "," & _
                                                 LdtAdmin.Rows(J).Item("NBRMINBROK").ToString.Trim & "," & LdtAdmin.Rows(J).Item("CSTATUS").ToString.Trim & LSet5Delimiter
                                             Next
                                         End If
@@ -655,15 +670,17 @@ Public Class FrmBrokerageSlabTransmit
                                     lArraylist.Add("Action.Customdata:CMNUNAME=" & gstrUserName)
 
                                     lstrGetxmlBroker = getUXMLString("Slx", lArraylist, gstrUserName, gstrxmlpath, gArrCompanyCode(0), 1)
+                                    If Not lstrGetxmlBroker.StartsWith("**") AndAlso lstrFailReply = "" Then lstrFailReply = lstrGetxmlBroker
 
                                 End If
                             Next
                     End Select
 
-                    ' Only the reply from the last row sent reaches this check, because every send
-                    ' in the loops above overwrites lstrGetxmlBroker. A reply starting with "**"
-                    ' counts as success. Any other reply is shown from its third character on, and
-                    ' the follow-up refresh is skipped.
+                    ' The first reply from the loops above that did not start with "**" takes the
+                    ' place of the last reply, so a failure on any row reaches this check. A reply
+                    ' starting with "**" counts as success. Any other reply is shown from its third
+                    ' character on, and the follow-up refresh is skipped.
+                    If lstrFailReply <> "" Then lstrGetxmlBroker = lstrFailReply
                     If lstrGetxmlBroker.Substring(0, 2) <> "**" Then
                         XtraMessageBox.Show(lstrGetxmlBroker.Substring(2), MsgTitle & Me.Text, MessageBoxButtons.OK)
                         Exit Sub
@@ -679,6 +696,9 @@ Public Class FrmBrokerageSlabTransmit
             End Select
         Catch ex As Exception
             ShowErrorMessage(ex, Me)
+        Finally
+            cmdExcel.Enabled = True
+            cmdExit.Enabled = True
         End Try
 
     End Sub
