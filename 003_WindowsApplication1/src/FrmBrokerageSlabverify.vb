@@ -192,6 +192,7 @@ Public Class FrmBrokerageSlabverify
                     If errormsg = "" Then
                         Dim results As DialogResult = XtraMessageBox.Show("No records found.", GS_DS_MSG_TITLE & Me.Text)
                         grConVerifyBrokerage.DataSource = Nothing
+                        WaitForm.Instance.ShowProgress = False
                         Exit Sub
 
                     Else
@@ -344,14 +345,14 @@ Public Class FrmBrokerageSlabverify
 
                     For l_nincrement As Long = 0 To grVwVerifyBrokerage.RowCount - 1
                         .SetRowCellValue(l_nincrement, "NVERIFY", 0)
-                        .SetRowCellValue(l_nincrement, "CCLCODE", "")
+                        If lecytevo.EditValue <> "Client Scrip Brokerage" Then .SetRowCellValue(l_nincrement, "CCLCODE", "")
                     Next
 
                 Else
                     For m_nincrement As Long = 0 To grVwVerifyBrokerage.RowCount - 1
 
                         .SetRowCellValue(m_nincrement, "NVERIFY", 1)
-                        .SetRowCellValue(m_nincrement, "CCLCODE", "Selected for Verify")
+                        If lecytevo.EditValue <> "Client Scrip Brokerage" Then .SetRowCellValue(m_nincrement, "CCLCODE", "Selected for Verify")
                         mncount = mncount + 1
 
                     Next
@@ -409,12 +410,12 @@ Public Class FrmBrokerageSlabverify
                 If selectedrow >= 0 Then
                     If .GetRowCellValue(selectedrow, "NVERIFY") = 1 Then
                         .SetRowCellValue(selectedrow, "NVERIFY", 0)
-                        .SetRowCellValue(selectedrow, "CCLCODE", "")
+                        If lecytevo.EditValue <> "Client Scrip Brokerage" Then .SetRowCellValue(selectedrow, "CCLCODE", "")
                         .SetRowCellValue(selectedrow, "NREJECT", 0)
                         mncount = mncount - 1
                     Else
                         .SetRowCellValue(selectedrow, "NVERIFY", 1)
-                        .SetRowCellValue(selectedrow, "CCLCODE", "Selected for Verify")
+                        If lecytevo.EditValue <> "Client Scrip Brokerage" Then .SetRowCellValue(selectedrow, "CCLCODE", "Selected for Verify")
                         .SetRowCellValue(selectedrow, "NREJECT", 0)
                         mncount = mncount + 1
                     End If
