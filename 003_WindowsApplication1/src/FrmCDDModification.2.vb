@@ -160,7 +160,7 @@ Public Class FrmCDDModification
     End Function
 
     Public Function frmsave()
-        Dim filename As String = "cdd_modification_" & Now.ToString("ddyyyyhhss") & ".csv"
+        Dim filename As String = "cdd_modification_" & Now.ToString("ddMMyyyyHHmmssfff") & ".csv"
         Dim str As String = String.Empty
         Dim sw As New StreamWriter(gcLocalOutPutFolder & "/" & filename, False, System.Text.Encoding.Default)
         For v As Integer = 0 To GrVwMain.RowCount - 1
@@ -314,7 +314,7 @@ Public Class FrmCDDModification
         lcSql = "select Max(tblclacccategory.nrisklevel) as  nrisklevel  from tblclcdddetails  , tblclacccategory  "
         ' Highest risk level now recorded for the entered PAN. The two listed PAN values are
         ' excluded from this check.
-        lcSql = lcSql + " where tblclcdddetails.crisktype = tblclacccategory.ccategorycode  and cpannumber = '" & cTxtPANNo.Text.Replace("'", "''") & "' and cpannumber not in ('MERGER2010','TAX EXEMPT')  order by nrisklevel desc"
+        lcSql = lcSql + " where tblclcdddetails.crisktype = tblclacccategory.ccategorycode  and cpannumber = '" & cTxtPANNo.Text.Trim.Replace("'", "''") & "' and cpannumber not in ('MERGER2010','TAX EXEMPT')  order by nrisklevel desc"
 
         loDatatable = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcResult)
 
