@@ -128,7 +128,7 @@ Public Class FrmCDDModification
         Dim filename_CScsv As String = page & Now.ToString("yyyyMMdd_HHmmss") & ".csv"
 
         Dim linefile As String = String.Empty
-        Dim streamfile_Makercsv As New System.IO.StreamWriter(ldCommon.strFilePath & "\" & filename_CScsv, False, System.Text.Encoding.Default)
+        Using streamfile_Makercsv As New System.IO.StreamWriter(ldCommon.strFilePath & "\" & filename_CScsv, False, System.Text.Encoding.Default)
         For imasterdt As Integer = 0 To Me.GrVwMain.RowCount - 1
             If Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("xSelect")) = "1" Then
                 linefile = Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("SourceCode")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("xFieldName")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("PanNo")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("Occupation")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("Addr1")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("Addr2")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("Addr3")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("Addr4")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("Pin")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("CraBranch")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("AddressType")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("PermanentAddres")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("PEPFlag")) & "," & Me.GrVwMain.GetRowCellValue(imasterdt, Me.GrVwMain.Columns("RiskType")) & ","
@@ -137,7 +137,7 @@ Public Class FrmCDDModification
             End If
         Next
         streamfile_Makercsv.WriteLine("")
-        streamfile_Makercsv.Close()
+        End Using
         If ldCommon.LD_FileExists(ldCommon.strFilePath, filename_CScsv) Then
             If XtraMessageBox.Show("CDD file has been saved. Do you want to mail it to maker not for master updation.", "CONFIRMATION" + Me.Text, Windows.Forms.MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 arrstrTransaction = New ArrayList
