@@ -207,7 +207,7 @@ Partial Class FrmCDSLBranchMaster
         Me.ctxtEmailId.Properties.EditFormat.FormatString = "g"
         Me.ctxtEmailId.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
         Me.ctxtEmailId.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.None
-        Me.ctxtEmailId.Properties.Mask.EditMask = "\w{0,20}@\w{2,20}.\w{2,3}"
+        Me.ctxtEmailId.Properties.Mask.EditMask = "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*"
         Me.ctxtEmailId.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtEmailId.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtEmailId.Properties.MaxLength = 40
