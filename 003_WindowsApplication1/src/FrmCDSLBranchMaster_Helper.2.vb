@@ -102,9 +102,10 @@ Public Class FrmCDSLBranchMaster_Helper
         lcProcName = moFrm.GetProperValue("", "Zensatro.sp_CDSLBranch", "ZENSATRO.sp_NSDLBranch")
 
         lcRetVal = LD_ExecProcedure(lcProcName, loPrc_Ops, gcUserId, gcUserPass, gcDataString(0), 1)
-        ' This exact reply is replaced with a DP-id wording, and the function still returns True.
+        ' This exact reply is replaced with a DP-id wording, and the function returns False.
         If lcRetVal.Equals("01ERRORFirm cannot be left blank") Then
             lcReturnMsg = " Dp id cannot be blank."
+            Return False
         Else
             ' A "99" prefix means success. The message is the text after the first "~" if there is
             ' one, otherwise everything after the two-digit code. For example, "99~Saved" and
