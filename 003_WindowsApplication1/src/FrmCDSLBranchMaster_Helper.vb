@@ -90,7 +90,7 @@ Public Class FrmCDSLBranchMaster_Helper
         If cResult.Equals("0000") Then
             lcReturnMsg = "Returned Value less than 4 Digit."
         Else
-            If cResult.Substring(0, 2) = "0000" Then
+            If cResult.StartsWith("0000") Then
                 If cResult.Contains("#######") Then
                     ' The message is only the trimmed text between the first and second
                     ' marker. Any later segments are dropped, and the split ignores case.
