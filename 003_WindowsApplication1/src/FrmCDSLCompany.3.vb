@@ -30,6 +30,9 @@ Partial Public Class FrmCDSLCompany
     Public Overrides Sub FocusRowChanged(e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim FirmFocusedROw As DataRow
         FirmFocusedROw = grVWAllData.GetFocusedDataRow()
+        If FirmFocusedROw Is Nothing Then
+            Exit Sub
+        End If
         ' The focused row's company id is used to position the form on that record.
         Dim FirmID As String = FirmFocusedROw.Item(pcGridColdpComp).ToString()
         FindIndex(String.Format(pcGridColdpComp + "={0}", FirmID), Nothing, True, True)
@@ -101,6 +104,8 @@ Partial Public Class FrmCDSLCompany
 
             'if data source is not different after browse
             If .pcBrowRetString Is Nothing Then
+                RemoveHandler .grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
                 Exit Sub
             End If
 
@@ -113,6 +118,7 @@ Partial Public Class FrmCDSLCompany
                 FindIndex("" + pcGridColdpComp + "='" + lcarr(0) + "'", Nothing, True, False)
             End If
             RemoveHandler .grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+            .Dispose()
         End With
     End Sub
     Public Sub OnFind()
