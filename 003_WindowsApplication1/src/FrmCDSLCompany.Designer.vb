@@ -214,7 +214,7 @@ Partial Class FrmCDSLCompany
 		Me.dteRegistrationDate.Location = New System.Drawing.Point(182, 200)
 		Me.dteRegistrationDate.Margin = New System.Windows.Forms.Padding(2)
 		Me.dteRegistrationDate.Name = EncodedText.Decode(4824535)
-		Me.dteRegistrationDate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Up)})
+		Me.dteRegistrationDate.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
 		Me.dteRegistrationDate.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
 		Me.dteRegistrationDate.Properties.DisplayFormat.FormatString = EncodedText.Decode(1238486)
 		Me.dteRegistrationDate.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
