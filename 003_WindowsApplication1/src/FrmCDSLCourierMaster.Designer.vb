@@ -246,7 +246,7 @@ Partial Class FrmCDSLCourierMaster
         Me.ctxtEmailId.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Custom
         Me.ctxtEmailId.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.None
         Me.ctxtEmailId.Properties.Mask.EditMask = "^[0-9]{3}-[0-9]{12}-[0-9]{1,2}$"
-        Me.ctxtEmailId.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
+        Me.ctxtEmailId.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.None
         Me.ctxtEmailId.Properties.Mask.UseMaskAsDisplayFormat = True
         Me.ctxtEmailId.Properties.MaxLength = 80
         Me.ctxtEmailId.Size = New System.Drawing.Size(161, 18)
