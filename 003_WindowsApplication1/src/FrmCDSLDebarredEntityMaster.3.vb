@@ -58,7 +58,7 @@ Partial Public Class FrmCDSLDebarredEntityMaster
         chkCboEditFirmNo.Text = lcFirmNo
 
 
-        chkCboEditFirmNo.Text = ldbTbl.Rows(0).Item("DebarredEntFirmNo").ToString
+        chkCboEditFirmNo.Text = ldbTbl.Rows(LnStr).Item("DebarredEntFirmNo").ToString
 
 
         cTxtPanNo.Text = ldbTbl.Rows(LnStr).Item("DebarredEntPanNo").ToString
@@ -113,9 +113,9 @@ Partial Public Class FrmCDSLDebarredEntityMaster
     Public Sub frmBrowse()
         Dim preFrmSelect As String
         If GetCurrentDpName() = "CDSL" Then
-            preFrmSelect = mNSDLMasterdetails.getNSDLDebarredEntityMaster(ConnectionType.oCommonConString, 2, "", ConnectionType.oCommonConEncrypt)
-        Else
             preFrmSelect = mCDSLMasterdetails.getCDSLDebarredEntityMaster(ConnectionType.oCommonConString, 2, "", ConnectionType.oCommonConEncrypt)
+        Else
+            preFrmSelect = mNSDLMasterdetails.getNSDLDebarredEntityMaster(ConnectionType.oCommonConString, 2, "", ConnectionType.oCommonConEncrypt)
         End If
 
         Dim lObjFrmBrow As New FrmCommonBrowse
@@ -254,9 +254,9 @@ Partial Public Class FrmCDSLDebarredEntityMaster
         Dim lcHHDelimteredSql() As String
 
         If GetCurrentDpName() = "CDSL" Then
-            lcHHSql = mNSDLMasterdetails.getNSDLDebarredEntityMaster(ConnectionType.oCommonConString, 4, "", ConnectionType.oCommonConEncrypt)
-        Else
             lcHHSql = mCDSLMasterdetails.getCDSLDebarredEntityMaster(ConnectionType.oCommonConString, 4, "", ConnectionType.oCommonConEncrypt)
+        Else
+            lcHHSql = mNSDLMasterdetails.getNSDLDebarredEntityMaster(ConnectionType.oCommonConString, 4, "", ConnectionType.oCommonConEncrypt)
         End If
 
 
@@ -283,7 +283,7 @@ Partial Public Class FrmCDSLDebarredEntityMaster
         Dim lrsltSearch As DialogResult = lObjFrmSearch.ShowDialog
         Dim lAryGrp() As String
         lAryGrp = Split(lObjFrmSearch.pcSearchRetString, cComDelimeter)
-        If lAryGrp.Count > 0 Then
+        If lObjFrmSearch.pcSearchRetString <> "" AndAlso lAryGrp.Count > 0 Then
             Dim lcFindExpr As String = String.Format("DebarredEntNo = '{0}'", lAryGrp(0))
             FindIndex(lcFindExpr, Nothing, True, False)
         End If
