@@ -81,15 +81,15 @@ Partial Public Class FrmCDSLDebarredEntityMaster
                     msResult = CStr(ExecuteFunction(csFuncCDSLDebarredMasterSave, msFields, SOraConnectionString, SOraDbType, SOraProcName(0), 1))
                 End With
             End If
-            ' View mode is set before the result is checked, so the form leaves edit mode even
-            ' when the save fails. From then on every Validating handler skips its checks.
-            mCucat = csViewMode
+            ' View mode is set only after a successful save, so the form stays in edit mode
+            ' when the save fails and the Validating handlers keep running their checks.
             ' The first two characters of the result are a status code and the rest is the
             ' message. The message is shown on both success and failure.
             If msResult.Substring(0, 2) <> csSuccess Then
                 CcmMsgBox(msResult.Substring(2), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
             Else
                 CcmMsgBox(msResult.Substring(2), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                mCucat = csViewMode
                 ' On success, all toolbar buttons are enabled, editing is locked, and the saved
                 ' record is reloaded by entity name.
                 mnuBarAutomate.moLDToolBar.LD_EnableDisableToolBar(mnuBarAutomate.brMainMenu, csAllButton)
