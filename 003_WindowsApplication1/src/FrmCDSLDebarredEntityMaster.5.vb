@@ -71,7 +71,7 @@ Public Class FrmCDSLDebarredEntityMaster
         Dim drCCMCode As String = dr("EntityName").ToString
         ' The record is matched by name, which cTxtEntityName_Validating keeps unique when a name
         ' is entered.
-        FindIndex(String.Format("EntityName='{0}'", drCCMCode), Nothing, True, True)
+        FindIndex(String.Format("EntityName='{0}'", drCCMCode.Replace("'", "''")), Nothing, True, True)
     End Sub
 
     Public Overrides Function GetDisplayQuery(Optional ByVal lnQuerySeq As Integer = 2) As String
@@ -143,7 +143,7 @@ Public Class FrmCDSLDebarredEntityMaster
         chkCboEditFirmNo.EditValue = sstr
         chkCboEditFirmNo.Text = " "
         chkCboEditFirmNo.Text = sstr
-        chkCboEditFirmNo.Text = moTable.Rows(0)("Dp Id").ToString
+        chkCboEditFirmNo.Text = moTable.Rows(LnStr)("Dp Id").ToString
         cTxtPanNo.Text = moTable.Rows(LnStr)("PanNumber").ToString
         cTxtAddress1.Text = moTable.Rows(LnStr)("Address1").ToString
         cTxtAddress2.Text = moTable.Rows(LnStr)("Address2").ToString
@@ -156,7 +156,7 @@ Public Class FrmCDSLDebarredEntityMaster
         ' must both be filled.
         DtStartDate.DateTime = CDate(moTable.Rows(LnStr)("StartDate").ToString)
         DtEndDate.DateTime = CDate(moTable.Rows(LnStr)("EndDate").ToString)
-        FillAndSetDpDetails(CStr(moTable.Rows(0)("FirmNumber")))
+        FillAndSetDpDetails(CStr(moTable.Rows(LnStr)("FirmNumber")))
         SetSelect(moTable, grVwFirmDetails)
         grVwFirmDetails.RefreshData()
         FocusProperRow_GrvAlldata("EntityName", cTxtEntityName.Text, pFirmNo, Nothing, Nothing)  ''Details grid Focus !
