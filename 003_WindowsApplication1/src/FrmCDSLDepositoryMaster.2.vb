@@ -113,7 +113,8 @@ Public Class FrmCDSLDepositoryMaster
             mcQuery = mcQuery & " where tblnsdldpmaster.cdpid='" & Replace(moDataTable.Rows(LnStr).Item("DPId").ToString(), "'", "''") & "'"
         End If
         Dim moCdslTable As DataTable = GetDataTable(mcQuery)
-        ' Expects the detail query to return at least one row for the selected ID.
+        ' Returns early if the detail query finds no row for the selected ID.
+        If moCdslTable Is Nothing OrElse moCdslTable.Rows.Count = 0 Then Exit Sub
         cTxtDPID.Text = moCdslTable.Rows(0)("DPID").ToString()
         cTxtDPName.Text = moCdslTable.Rows(0)("Dp Name").ToString()
         cTxtAddress1.Text = moCdslTable.Rows(0)("Address1").ToString
@@ -162,7 +163,10 @@ Public Class FrmCDSLDepositoryMaster
                 Dim lcCheckData As DataTable = New DataTable
                 lcCheckData = LD_DataTable(lcCheckSql, gcUserId, gcUserPass, gcDataString(0), lcldSqlErr)
 
-                If lcCheckData.Rows.Count > 0 Then
+                If lcCheckData Is Nothing OrElse Not lcldSqlErr.StartsWith("99") Then
+                    moCcmTooltip.ShowToolTip(cTxtDPID, lcldSqlErr, SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
+                    cTxtDPID.Focus()
+                ElseIf lcCheckData.Rows.Count > 0 Then
                     moCcmTooltip.ShowToolTip(cTxtDPID, "Dp Id Already exist ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                     cTxtDPID.Focus()
                 End If
