@@ -36,7 +36,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
 
 
         ' dpId is aliased cDisp because the lookup after the browse matches on cDisp.
-        cqry = "select dpId cDisp,dpName,Category,Address1,Address2,Address3,Address4,Pincode,PhoneNo,Fax from MSDepository Order By DpId"
+        cqry = "select dpId cDisp,dpName,Category,Address1,Address2,Address3,Address4,Pincode,PhoneNo,Fax from MSDepository" & getLink() & " Order By DpId"
         Dim countercode As New FrmCommonBrowse
         With countercode
             .pcBrowFormCap = "Browes Depository Master"
@@ -49,6 +49,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         Dim values() As String
         ' The browse returns tab-separated fields, and the first one is the dpId.
         values = Split(countercode.pcBrowRetString, Chr(9))
+        countercode.Dispose()
 
         Dim cfindone As String
         If values.Count > 0 Then
@@ -60,7 +61,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         Dim cqry As String = ""
 
 
-        cqry = "select dpId,dpName from MSDepository Order By DpId"
+        cqry = "select dpId,dpName from MSDepository" & getLink() & " Order By DpId"
         Dim mAddress2 As New frmCommonSearch
         With mAddress2
             .pcSearchFormCap = ""
@@ -71,6 +72,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         Dim values() As String
         ' The search result uses Chr(26) as its field separator, not a tab.
         values = Split(mAddress2.pcSearchRetString, Chr(26))
+        mAddress2.Dispose()
         If values.Count > 0 Then
             FrmDepository.FindIndex(String.Format("cDisp='{0}'", values(0)), Nothing, True, False)
         End If
