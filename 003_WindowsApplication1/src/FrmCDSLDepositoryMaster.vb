@@ -9,6 +9,8 @@ Public Class FrmCDSLDepositoryMaster
     Implements IZensatroOperation, IOperationRole
     Dim moAddressData_cl As TORVEDOR.clsCDSLMasterdetails = New TORVEDOR.clsCDSLMasterdetails
     Dim moAddressData_Helper As ClsCDSLDepositoryMaster_Helper = Nothing
+    Dim mbSaveFailed As Boolean = False
+    Dim mcLoadedDPId As String = ""
     ''' <summary>
     ''' InitializeComponent must run first because InitForm uses the menu bar and loads data into
     ''' the controls.
@@ -45,12 +47,14 @@ Public Class FrmCDSLDepositoryMaster
     End Sub
 
     Private Sub frmSave() Implements IZensatroOperation.frmSave
-        ' Yes saves and resets the form, No resets it without saving, and Cancel leaves the entry
-        ' in progress untouched.
+        ' Yes saves and, if the save succeeds, resets the form, No resets it without saving, and
+        ' Cancel leaves the entry in progress untouched.
         If (mnuBarAutomate.msgBoxResult = DialogResult.Yes) Then
             SaveToDataBase()
-            Me.CommonAfterOperation(Nothing)
-            mnuBarAutomate.DNFillDisplay.Enabled = True
+            If Not mbSaveFailed Then
+                Me.CommonAfterOperation(Nothing)
+                mnuBarAutomate.DNFillDisplay.Enabled = True
+            End If
         ElseIf (mnuBarAutomate.msgBoxResult = DialogResult.No) Then
             Me.CommonAfterOperation(Nothing)
         ElseIf (mnuBarAutomate.msgBoxResult = DialogResult.Cancel) Then
@@ -135,6 +139,7 @@ Public Class FrmCDSLDepositoryMaster
         lcerror = CStr(ExecuteServiceMethod("InsertCDSLDepositorymasterDetail", larrupdatearray, gcServiceUser, gcServicePassword, gcServiceUrls(0), 1L))
         ' The reply's first two characters are a status code compared with conSuccess, and the
         ' rest is the message, which is shown on both paths.
+        mbSaveFailed = (lcerror.Substring(0, 2) <> conSuccess)
         If lcerror.Substring(0, 2) <> conSuccess Then
             CommonShowError(lcerror.Substring(2))
         Else
@@ -179,6 +184,7 @@ Public Class FrmCDSLDepositoryMaster
         End If
         Dim lcDataTable As DataTable = GetDatatable(Lcquery, gcCDSLDB)
         cTxtDPID.Text = lcDataTable.Rows(0).Item("CDSLDepositoryMaster_DPId").ToString
+        mcLoadedDPId = cTxtDPID.Text
         ' DPName, Mobile No and FAX No are column aliases, so they must match the names the query
         ' returns.
         cTxtDPName.Text = lcDataTable.Rows(0).Item("DPName").ToString
@@ -208,10 +214,9 @@ Public Class FrmCDSLDepositoryMaster
 
     Public Overrides Sub FocusRowChanged(e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim lcSelectRow = grVWAllData.GetFocusedRow()
-        ' The ID column is filtered with the focused row's DP ID, so the lookup only finds a row
-        ' when both columns hold the same value.
+        ' The DP ID column is filtered with the focused row's DP ID.
         Dim lcProfileNo As String = lcSelectRow.Item("CDSLDepositoryMaster_DPId").ToString
-        Dim lcStr1 = String.Format("CDSLDepositoryMaster_ID like '{0}'", lcProfileNo)
+        Dim lcStr1 = String.Format("CDSLDepositoryMaster_DPId like '{0}'", lcProfileNo)
         FindIndex(lcStr1, Nothing, True, True)
     End Sub
 
@@ -229,7 +234,8 @@ Public Class FrmCDSLDepositoryMaster
                 lcDataTable = GetDataTableFromService(lcQuery, gcServiceUser, gcServicePassword, gcServiceUrls(0), lcerr, gcCDSLDB)
                 ' With Option Compare Text this comparison ignores case. Unlike the blank case, a
                 ' duplicate does not set e.Cancel; focus is only moved back to the field.
-                If lcDataTable.Rows.Count > 0 AndAlso cTxtDPID.Text.ToString = lcDataTable.Rows(conFirstRow).Item("CDSLDepositoryMaster_DPId").ToString Then
+                If lcDataTable.Rows.Count > 0 AndAlso cTxtDPID.Text.ToString = lcDataTable.Rows(conFirstRow).Item("CDSLDepositoryMaster_DPId").ToString _
+                    AndAlso Not (mCucat = conEdit AndAlso cTxtDPID.Text = mcLoadedDPId) Then
                     moCcmTooltip.ShowToolTip(cTxtDPID, ("Dp Id already exists"), System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                     cTxtDPID.Focus()
                 End If
