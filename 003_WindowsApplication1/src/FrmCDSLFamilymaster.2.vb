@@ -417,6 +417,7 @@ Public Class FrmCDSLFamilymaster
             .ShowDialog(Me)
             ' Nothing means the dialog closed without a choice.
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             Else
 
@@ -434,6 +435,7 @@ Public Class FrmCDSLFamilymaster
         End If
 
         RemoveHandler browseForm.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        browseForm.Dispose()
         browseForm = Nothing
     End Sub
 
@@ -468,6 +470,7 @@ Public Class FrmCDSLFamilymaster
             End If
         End With
         RemoveHandler SearchForm.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        SearchForm.Dispose()
         SearchForm = Nothing
     End Sub
 
