@@ -43,7 +43,7 @@ Public Class FrmCDSLFamilymaster_Helper
         Dim lcValues As Object
         Call ProcAddstatement(arlInputs)
         lcValues = CallCDSLProcCalling(GetTranType, arlInputs, gblFnGenRead, gblUserCode, gblPKVals(0), 1)
-        If lcValues.Substring(0, 2) = "0000" Then
+        If lcValues.StartsWith("0000") Then
             ' Drops the first two characters of the reply and keeps the rest as the message.
             lcReturnMsg = lcValues.Substring(2, lcValues.Length - 2)
         Else
