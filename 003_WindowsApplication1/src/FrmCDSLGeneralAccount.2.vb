@@ -202,7 +202,7 @@ Public Class FrmCDSLGeneralAccount
         dr = grVWAllData.GetFocusedDataRow()
         lcAccCode = dr("AccountCode").ToString
         lcFirmNo = dr("FirmNumber").ToString
-        FindIndex(String.Format("AccountCode ='{0}'", lcAccCode), lcFirmNo, True, True)
+        FindIndex(String.Format("AccountCode ='{0}'", lcAccCode.Replace("'", "''")), lcFirmNo, True, True)
 
     End Sub
 
@@ -236,7 +236,7 @@ Public Class FrmCDSLGeneralAccount
 
         Dim lcFirmNo As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         Dim AccCode As String = ctxtAccountCode.Text
-        FindIndex(String.Format("AccountCode ='{0}'", AccCode), lcFirmNo, False, True)
+        FindIndex(String.Format("AccountCode ='{0}'", AccCode.Replace("'", "''")), lcFirmNo, False, True)
 
     End Sub
 
@@ -298,7 +298,11 @@ Public Class FrmCDSLGeneralAccount
             .mbmultivalue = True
             AddHandler fmCommonBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             .ShowDialog(Me)
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                RemoveHandler fmCommonBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
+                Exit Sub
+            End If
         End With
         pcbrowsplit = Split(fmCommonBrowse.pcBrowRetString, ",")
         If pcbrowsplit.Count > 0 Then
@@ -306,11 +310,12 @@ Public Class FrmCDSLGeneralAccount
             ' string.
             lcFirmNo = fmCommonBrowse.grvwBrowse.GetRowCellValue(fmCommonBrowse.grvwBrowse.FocusedRowHandle, "FirmNumber")
             lcAccCode = fmCommonBrowse.grvwBrowse.GetRowCellValue(fmCommonBrowse.grvwBrowse.FocusedRowHandle, "AccountCode")
-            lcFilter = " AccountCode = '" & lcAccCode & "'"
+            lcFilter = " AccountCode = '" & Convert.ToString(lcAccCode).Replace("'", "''") & "'"
 
             FindIndex(lcFilter, lcFirmNo, True, False)
         End If
         RemoveHandler fmCommonBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        fmCommonBrowse.Dispose()
         fmCommonBrowse = Nothing
     End Sub
 
@@ -338,10 +343,11 @@ Public Class FrmCDSLGeneralAccount
         ' firm number.
         pcsplit = Split(fmCommonSearch.pcSearchRetString, "¥")
         If pcsplit.Count > 1 Then
-            lcInput = " AccountCode = '" & pcsplit(2) & "'"
+            lcInput = " AccountCode = '" & pcsplit(2).Replace("'", "''") & "'"
             FindIndex(lcInput, pcsplit(4), True, False)
         End If
         RemoveHandler fmCommonSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        fmCommonSearch.Dispose()
         fmCommonSearch = Nothing
     End Sub
 
