@@ -168,10 +168,10 @@ Partial Public Class FrmCDSLGeneralAccount
 
     ''' <summary>
     ''' The parameter is Object and bound at run time, so every control passed in must expose
-    ''' SelectedText.
+    ''' Text.
     ''' </summary>
     Private Function ValidateActiveControl(ByVal pActivecontrol As Object, ByVal pcMsgstring As String) As Boolean
-        If pActivecontrol.SelectedText.Trim.Equals(String.Empty) Then
+        If CStr(pActivecontrol.Text).Trim.Equals(String.Empty) Then
             moCcmTooltip.ShowToolTip(pActivecontrol, pcMsgstring, SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         End If
@@ -313,7 +313,10 @@ Partial Public Class FrmCDSLGeneralAccount
             AddHandler .grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             .ShowDialog(Me)
 
-            If .pcBrowRetString Is Nothing Then Return
+            If .pcBrowRetString Is Nothing Then
+                .Dispose()
+                Return
+            End If
 
         End With
 
@@ -328,6 +331,7 @@ Partial Public Class FrmCDSLGeneralAccount
         End If
 
         RemoveHandler llfrmcomBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        llfrmcomBrowse.Dispose()
         llfrmcomBrowse = Nothing
 
     End Sub
@@ -362,6 +366,7 @@ Partial Public Class FrmCDSLGeneralAccount
             FindIndex(lcCondition, lcArrstring(4), True, False)
         End If
         RemoveHandler lcFindfrm.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        lcFindfrm.Dispose()
         lcFindfrm = Nothing
     End Sub
 
