@@ -48,7 +48,7 @@ Public Class FrmCDSLGeneralAccount_Helper
         ' A success reply must hold at least two Chr(15)-separated fields. With fewer, reading
         ' index 1 below throws IndexOutOfRangeException.
         larrString = Split(larrResult, Chr(15))
-        If larrResult.Substring(0, 2) = "0000" Then
+        If larrResult.StartsWith("0000") Then
             larrString = Split(larrResult, Chr(15))
             lcReturnMsg = larrString(1).Trim
         Else
