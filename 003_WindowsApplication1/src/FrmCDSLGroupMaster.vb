@@ -183,7 +183,7 @@ Public Class FrmCDSLGroupMaster
         Dim _Result = LDDataAddEditLogic(strDbAction.RqCheckdupe, loColFldDta, gcTableName, gcPrimaryKey, gaEditMode(0), 1)
         Dim SpliMsg() As String
         SpliMsg = Split(_Result, Constants.vbTab)
-        If _Result.Substring(0, 2) = "True" Then
+        If _Result.StartsWith("True", StringComparison.OrdinalIgnoreCase) Then
             SpliMsg = Split(_Result, Constants.vbTab)
             msg = SpliMsg(1).Trim
         Else
@@ -342,6 +342,8 @@ Public Class FrmCDSLGroupMaster
             AddHandler lcBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             .ShowDialog(Me)
             If .pcBrowRetString Is Nothing Then
+                RemoveHandler lcBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                lcBrowse.Dispose()
                 Exit Sub
             End If
         End With
@@ -355,6 +357,7 @@ Public Class FrmCDSLGroupMaster
         End If
 
         RemoveHandler lcBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        lcBrowse.Dispose()
         lcBrowse = Nothing
     End Sub
 #End Region
@@ -394,6 +397,7 @@ Public Class FrmCDSLGroupMaster
         End If
 
         RemoveHandler frmSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmSearch.Dispose()
         frmSearch = Nothing
     End Sub
 
