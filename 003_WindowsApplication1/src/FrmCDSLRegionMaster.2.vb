@@ -505,8 +505,10 @@ Public Class FrmCDSLRegionMaster
     Private Sub OnDelete()
         Dim substring As String = String.Empty
 
-        If CallProcedure(substring) Then CommonAfterOperation(grVwFirmDetails)  'Call CommonAfterOperation only when only sp is success.
-        If Not substring.Equals(String.Empty) Then ZensatroShowMessage(substring, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+        If CallProcedure(substring) Then
+            CommonAfterOperation(grVwFirmDetails)  'Call CommonAfterOperation only when only sp is success.
+            If Not substring.Equals(String.Empty) Then ZensatroShowMessage(substring, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+        End If
 
     End Sub
 
