@@ -535,7 +535,7 @@ Partial Class FrmCDSLRegionMaster
         '
         Me.SimpleLabelItem2.AllowHotTrack = False
         Me.SimpleLabelItem2.CustomizationFormText = "Zone"
-        Me.SimpleLabelItem2.Location = New System.Drawing.Point(0, 44)
+        Me.SimpleLabelItem2.Location = New System.Drawing.Point(0, 22)
         Me.SimpleLabelItem2.Name = "SimpleLabelItem2"
         Me.SimpleLabelItem2.Size = New System.Drawing.Size(113, 22)
         Me.SimpleLabelItem2.Text = "Zonal Code"
@@ -557,7 +557,7 @@ Partial Class FrmCDSLRegionMaster
         '
         Me.SimpleLabelItem4.AllowHotTrack = False
         Me.SimpleLabelItem4.CustomizationFormText = "Region Code"
-        Me.SimpleLabelItem4.Location = New System.Drawing.Point(0, 22)
+        Me.SimpleLabelItem4.Location = New System.Drawing.Point(0, 44)
         Me.SimpleLabelItem4.Name = "SimpleLabelItem4"
         Me.SimpleLabelItem4.Size = New System.Drawing.Size(113, 22)
         Me.SimpleLabelItem4.Text = "Region Code"
