@@ -265,7 +265,7 @@ Public Class FrmCDSLRegionMaster
     Private Sub GRVwFirmDetails_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles grVwFirmDetails.RowClick
         ' Negative handles are not data rows, so they are ignored.
         If e.RowHandle < 0 Then Exit Sub
-        If grVwFirmDetails.GetRowCellValue(e.RowHandle, "AllowView").Equals("System.DBNull") Then Exit Sub 'Issue Numbr(3842, 3820)
+        If IsDBNull(grVwFirmDetails.GetRowCellValue(e.RowHandle, "AllowView")) Then Exit Sub 'Issue Numbr(3842, 3820)
         If mCucat = GD_SelectAll Or mCucat = "17" Then Exit Sub  'Issue Numbr(3842, 3820)
         Dim LNREGCD As String
         Dim StrNewId As Object
