@@ -499,11 +499,11 @@ Partial Class FrmCDSLRemissierMaster
         'SimpleLabelItem5
         '
         Me.SimpleLabelItem5.AllowHotTrack = False
-        Me.SimpleLabelItem5.CustomizationFormText = "Branch Code  "
+        Me.SimpleLabelItem5.CustomizationFormText = "Address  "
         Me.SimpleLabelItem5.Location = New System.Drawing.Point(0, 0)
         Me.SimpleLabelItem5.Name = "SimpleLabelItem1"
         Me.SimpleLabelItem5.Size = New System.Drawing.Size(121, 24)
-        Me.SimpleLabelItem5.Text = "Branch Code  "
+        Me.SimpleLabelItem5.Text = "Address  "
         Me.SimpleLabelItem5.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
         Me.SimpleLabelItem5.TextSize = New System.Drawing.Size(56, 16)
         '
