@@ -485,6 +485,8 @@ Public Class FrmCDSLRemissierMaster
             Dim lcResult = .ShowDialog()
 
             If .pcBrowRetString Is Nothing Then
+                RemoveHandler lcBrowse.grconBrowse.DataSourceChanged, AddressOf BrowseFilter
+                lcBrowse.Dispose()
                 Exit Sub
             End If
         End With
@@ -498,6 +500,7 @@ Public Class FrmCDSLRemissierMaster
             FindIndex(tempvar, firmNo, True, False)
         End If
         RemoveHandler lcBrowse.grconBrowse.DataSourceChanged, AddressOf BrowseFilter
+        lcBrowse.Dispose()
         lcBrowse = Nothing
 
     End Sub
