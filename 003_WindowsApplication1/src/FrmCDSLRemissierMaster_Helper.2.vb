@@ -138,6 +138,7 @@ Public Class FrmCDSLRemissierMaster_Helper
                 RemoveHandler .grconBrowse.DataSourceChanged, AddressOf CObj(moFrm).grConFirmDetails_DataSourceChanged
 
             End If
+            .Dispose()
 
         End With
 
@@ -160,7 +161,7 @@ Public Class FrmCDSLRemissierMaster_Helper
             .OrderBy = moFrm.GetOrderBy()
             ' Entries read caption§column and are separated by ¥. The branch entries evaluate to
             ' empty strings for NSDL, whose find query has no branch table.
-            .SearchFiledsList = "LD-DP ID§tblcompany." & moFrm.GetProperValue("", "ndpid", "Cdpid,cbranchcode,cbranchname") & "¥" & _
+            .SearchFiledsList = "LD-DP ID§tblcompany." & moFrm.GetProperValue("", "ndpid", "Cdpid") & "¥" & _
                                 moFrm.GetProperValue("", "LD-Branch Code§tblbrmast.cbranchcode¥", "") & _
                                 moFrm.GetProperValue("", "LD-Branch Name§tblbrmast.cbranchname¥", "") & _
                                 "LD-Remissier Code§tblremimast.cremissiercode¥" & _
@@ -200,6 +201,7 @@ Public Class FrmCDSLRemissierMaster_Helper
             End If
 
             RemoveHandler .grConSearch.DataSourceChanged, AddressOf CObj(moFrm).grConFirmDetails_DataSourceChanged
+            .Dispose()
 
         End With
 
