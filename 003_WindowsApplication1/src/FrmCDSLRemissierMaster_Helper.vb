@@ -101,7 +101,7 @@ Public Class FrmCDSLRemissierMaster_Helper
             .ShowDialog(mFrmRemissierMast)
 
             ' A cancelled browse leaves no return string, so nothing is located.
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then lobrowse.Dispose() : Exit Sub
         End With
 
         larrbrows = Split(lobrowse.pcBrowRetString, mcDelimeter)
@@ -114,6 +114,7 @@ Public Class FrmCDSLRemissierMaster_Helper
             mFrmRemissierMast.FindIndex(lcwhereexpr, larrbrowserRow, True, False)
         End If
         RemoveHandler lobrowse.grconBrowse.DataSourceChanged, AddressOf mFrmRemissierMast.AuBrowse_consignorsource
+        lobrowse.Dispose()
         lobrowse = Nothing
 
     End Sub
@@ -153,11 +154,12 @@ Public Class FrmCDSLRemissierMaster_Helper
             mFrmRemissierMast.FindIndex(lcWhereExprFind, lctpcode, True, False)
         End If
         RemoveHandler loSearch.grConSearch.DataSourceChanged, AddressOf mFrmRemissierMast.AuBrowse_consignorsource
+        loSearch.Dispose()
         loSearch = Nothing
     End Sub
     Public Sub AssignForCodeExists()
         mFrmRemissierMast.moCodeExistStruct.CodeColumnName = mcCodeExistColumn
-        mFrmRemissierMast.moCodeExistStruct.TableName = IIf(mFrmRemissierMast.GetDBLinkName = "", mcVIEWFIRM & mFrmRemissierMast.GetDBLinkName & mcVIEWFIRMTail, mcVIEWFIRMFLD & mFrmRemissierMast.GetDBLinkName)
+        mFrmRemissierMast.moCodeExistStruct.TableName = IIf(mFrmRemissierMast.GetDBLinkName = "", mcVIEWFIRM & mFrmRemissierMast.GetDBLinkName & mcVIEWFIRMTail, mcVIEWFIRMFLD & mFrmRemissierMast.GetDBLinkName & mcVIEWFIRMDBLinkTail)
         mFrmRemissierMast.moCodeExistStruct.NameShown = mcPartyTypeName
     End Sub
     Private Function GetProcedureName_Helper() As String
