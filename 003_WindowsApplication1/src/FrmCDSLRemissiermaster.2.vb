@@ -244,7 +244,7 @@ Public Class FrmCDSLRemissierMaster
         Dim dr As DataRow = grVWAllData.GetFocusedDataRow
         Dim lcRemissierSubCode As String = dr("RemissierCode").ToString
         Dim lcFirmNumber As String = dr("FirmNumber").ToString
-        FindIndex(String.Format("RemissierCode ='{0}'", lcRemissierSubCode), lcFirmNumber, True, True)
+        FindIndex(String.Format("RemissierCode ='{0}'", lcRemissierSubCode.Replace("'", "''")), lcFirmNumber, True, True)
     End Sub
 
 
@@ -269,7 +269,7 @@ Public Class FrmCDSLRemissierMaster
         If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim lcFirmNo As Object = (grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber"))
         Dim lcRemissierCode As String = ctxtRemissierCode.Text
-        FindIndex(String.Format("RemissierCode ='{0}'", lcRemissierCode), lcFirmNo, False, True)
+        FindIndex(String.Format("RemissierCode ='{0}'", lcRemissierCode.Replace("'", "''")), lcFirmNo, False, True)
     End Sub
 
     Private Sub chkCboEditDPID_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles chkCboEditFirmNo.Closed
