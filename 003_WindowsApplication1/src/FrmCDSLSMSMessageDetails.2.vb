@@ -92,6 +92,7 @@ Public Class FrmCDSLSMSMessageDetails
     ''' </summary>
     Public Sub RefreshData()
         If XtraMessageBox.Show("Do You want to Refresh ?", "Refresh SMS Details", MessageBoxButtons.YesNoCancel) = Windows.Forms.DialogResult.Yes Then
+            mcuAct = ""
             dnFillDisplay.Enabled = True
             moldCommonfunction.LD_EnableChange(Me, False)
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
@@ -146,6 +147,7 @@ Public Class FrmCDSLSMSMessageDetails
         If frmBrowse.pcBrowRetString <> "" Then
             DisplayRecords(SMSCode(0))
         End If
+        frmBrowse.Dispose()
     End Sub
 
     ''' <summary>
@@ -155,6 +157,7 @@ Public Class FrmCDSLSMSMessageDetails
     Private Sub FrmCDSLSMSMessageDetails_FrmEdit() Handles Me.FrmEdit
         If Checkrole("CDSLSMSMessageDetailsEdit", " ") Then
             mcuAct = "U"
+            mncount = dnFillDisplay.Position
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Edit")
             dnFillDisplay.Enabled = False
             For Each lbar As Object In Me.LDBarManager.Items
@@ -211,6 +214,7 @@ Public Class FrmCDSLSMSMessageDetails
         If frmSearch.pcSearchRetString <> "" Then
             DisplayRecords(frmSearch.pcSearchRetString)
         End If
+        frmSearch.Dispose()
     End Sub
 
     Private Sub FrmCDSLSMSMessageDetails_FrmSave() Handles Me.FrmSave
@@ -220,6 +224,8 @@ Public Class FrmCDSLSMSMessageDetails
         ' Yes and No. Yes saves; No goes to RefreshData, which asks again before leaving edit
         ' mode.
         If iResult = 6 Then
+            Dim cSMSCode As String = cTxtSMSCode.Text
+            Dim cSMSMessage As String = MeMessage.Text
             ' When ticked, the NSDL procedure runs first. If it fails, the sub exits and the CDSL
             ' save below never runs. If it succeeds, the CDSL save still follows.
             If ChkSaveInNSDL.CheckState = Windows.Forms.CheckState.Checked Then
@@ -262,8 +268,8 @@ Public Class FrmCDSLSMSMessageDetails
             ReturnParameters.Add("oresult¥O¥C¥")
             ReturnParameters.Add("infirmnumber¥I¥N¥" & gnFirmnumber.ToString.Trim)
             ReturnParameters.Add("imuact¥I¥C¥" & mcuAct)
-            ReturnParameters.Add("INSMSOUTPUTTYPE¥I¥N¥" & cTxtSMSCode.Text.Trim)
-            ReturnParameters.Add("ICSMSMESSAGE¥I¥C¥" & MeMessage.Text.Trim)
+            ReturnParameters.Add("INSMSOUTPUTTYPE¥I¥N¥" & cSMSCode.Trim)
+            ReturnParameters.Add("ICSMSMESSAGE¥I¥C¥" & cSMSMessage.Trim)
             Dim cerror1 As String = ""
             cerror1 = ModDataCall.LD_ExecProcedure("ZENSATRO.SP_CDSLSMSMessageDetails", ReturnParameters, gcUserId, gcUserPass, gcDataString(0), 1)
             If cerror1.Substring(0, 2) <> "OK" Then
@@ -285,6 +291,7 @@ Public Class FrmCDSLSMSMessageDetails
                 ElseIf mcuAct = "I" Then
                     DisplayRecords(Me.cTxtSMSCode.Text)
                 End If
+                mcuAct = ""
             End If
         ElseIf iResult = 7 Then
             RefreshData()
