@@ -78,6 +78,8 @@ Public Class FrmCDSLSMSMessageDetails
             ' the editors are disabled.
             MeMessage.Enabled = True
             MeMessage.Properties.ReadOnly = True
+            mcNewOrDuplicate = ""
+            DisplayRecords(cTxtSMSCode.Text)
         End If
     End Sub
 
@@ -125,6 +127,7 @@ Public Class FrmCDSLSMSMessageDetails
         If frmBrowse.pcBrowRetString <> "" Then
             DisplayRecords(mcarrayRetString(0))
         End If
+        frmBrowse.Dispose()
     End Sub
 
     Private Sub EditRecord() Handles Me.Editing
@@ -134,6 +137,7 @@ Public Class FrmCDSLSMSMessageDetails
             ' Save sends this value as NewOrDuplicate and also uses it to decide which record to
             ' show again afterwards.
             mcNewOrDuplicate = "Duplicate"
+            gnRowPosi = dnFillDisplay.Position
             lodToolBar.LD_EnableDisableToolBar(LDBarManager, "ToolStripButtonEdit")
             dnFillDisplay.Enabled = False
             ' Exit is disabled so the form cannot be closed in the middle of an edit.
@@ -196,6 +200,7 @@ Public Class FrmCDSLSMSMessageDetails
         If frmSearch.pcSearchRetString <> "" Then
             DisplayRecords(frmSearch.pcSearchRetString)
         End If
+        frmSearch.Dispose()
     End Sub
 
 
@@ -270,6 +275,7 @@ Public Class FrmCDSLSMSMessageDetails
                 ElseIf mcNewOrDuplicate = "Edit" Then
                     DisplayRecords(cTxtSMSCode.Text)
                 End If
+                mcNewOrDuplicate = ""
             End If
         ElseIf lcYesNo = Windows.Forms.DialogResult.No Then
             RefreshData()
