@@ -290,9 +290,10 @@ Public Class FrmCDSLSmsProvider
                     Dim lcFindFilter As String = " SmsProvider = '" & lcCodes(0) & "'"
                     FindIndex(lcFindFilter, Nothing, True, False)
                 End If
-                RemoveHandler lFrm.grconBrowse.DataSourceChanged, AddressOf Me.grConFirmDetails_DataSourceChanged
-                lFrm = Nothing
             End If
+            RemoveHandler lFrm.grconBrowse.DataSourceChanged, AddressOf Me.grConFirmDetails_DataSourceChanged
+            lFrm.Dispose()
+            lFrm = Nothing
         End With
     End Sub
 
@@ -334,6 +335,7 @@ Public Class FrmCDSLSmsProvider
 
 
         RemoveHandler lFrmSearch.grConSearch.DataSourceChanged, AddressOf Me.grConFirmDetails_DataSourceChanged
+        lFrmSearch.Dispose()
         lFrmSearch = Nothing
     End Sub
 
