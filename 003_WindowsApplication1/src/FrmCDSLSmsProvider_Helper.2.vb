@@ -85,7 +85,7 @@ Public Class FrmCDSLSmsProvider_Helper
                     "      ctextcaption as ""MessageCaption"",  " & _
                     "      cflashsmscaption as ""FlashCaption"",  " & _
                     "      cflashsms as ""IsFlashSms""  " & _
-                    " from tblsmsprovider@ " & moFrmCDSLSmsProvider.GetProperValue("", "cmcdsllink ", "cmnsdllink ")
+                    " from tblsmsprovider@" & moFrmCDSLSmsProvider.GetProperValue("", "cmcdsllink ", "cmnsdllink ")
         End If
 
     End Function
