@@ -412,7 +412,11 @@ Public Class FrmCDSLSubFamily
             ' The handler is attached before ShowDialog so it sees the browse grid being filled.
             AddHandler cBSelform.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             Dim result As DialogResult = .ShowDialog(Me)
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                RemoveHandler cBSelform.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
+                Exit Sub
+            End If
         End With
 
         Dim pos() As String
@@ -426,6 +430,7 @@ Public Class FrmCDSLSubFamily
             FindIndex(lcCode, firm_no, True, False)
         End If
         RemoveHandler cBSelform.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        cBSelform.Dispose()
         cBSelform = Nothing
     End Sub
 
@@ -475,6 +480,8 @@ Public Class FrmCDSLSubFamily
         ' Reuses the save call; mCucat makes it a delete.
         If OkToSave(pcMsg) Then
             CommonAfterOperation(grVwFirmDetails)
+        Else
+            Exit Sub
         End If
 
         ' Nothing is shown when OkToSave set no message.
