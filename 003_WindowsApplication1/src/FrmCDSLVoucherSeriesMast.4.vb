@@ -223,7 +223,7 @@ Partial Public Class FrmCDSLVoucherSeriesMast
     End Sub
 
     Private Sub leBank_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles leBank.MouseWheel
-        If leBranch.IsPopupOpen Then
+        If leBank.IsPopupOpen Then
             Exit Sub
         End If
 
@@ -308,6 +308,8 @@ Partial Public Class FrmCDSLVoucherSeriesMast
         loBrowse.ShowDialog(Me)
         ' A Nothing return string means the dialog closed without a choice.
         If loBrowse.pcBrowRetString Is Nothing Then
+            RemoveHandler loBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+            loBrowse.Dispose()
             Exit Sub
         End If
         lcRetArr = Split(loBrowse.pcBrowRetString, "", -1, CompareMethod.Text)
@@ -321,6 +323,7 @@ Partial Public Class FrmCDSLVoucherSeriesMast
             FindIndex(lcSrcStr, CStr(loId), True, False)
         End If
         RemoveHandler loBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        loBrowse.Dispose()
         loBrowse = Nothing
     End Sub
     Private Sub FrmCDSLVoucherSeriesMast_deletecase()
@@ -401,6 +404,7 @@ Partial Public Class FrmCDSLVoucherSeriesMast
             FindIndex(lcSrcStr, lcRetArr(5), True, False)
         End If
         RemoveHandler loSearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        loSearch.Dispose()
         loSearch = Nothing
     End Sub
 
