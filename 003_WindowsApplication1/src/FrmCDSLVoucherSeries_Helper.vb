@@ -99,9 +99,9 @@ Public Class FrmCDSLVoucherSeries_Helper
             .Add(ConstSeriesFormatType & mFrmCDSLVoucherMaster.cboSeriesType.Text)
             .Add(ConstSeriesDate & lcSeriesDate())
             .Add(ConstLastSeriesNo & lcLastSeriesNo)
-            .Add(ConstBankCode & mFrmCDSLVoucherMaster.leBranch.EditValue)
+            .Add(ConstBankCode & lcDisplayBank)
             .Add(ConstCorrelateVoucher & mFrmCDSLVoucherMaster.chkCorrelateVoucher.EditValue)
-            .Add(lcConstBrCode & lcDisplayBank)
+            .Add(lcConstBrCode & mFrmCDSLVoucherMaster.leBranch.EditValue)
             .Add(ConstCropWater & gCropWaterIdentify)
             ' The CDSL depository gets the series tag a second time, under ConstFieldSeriesTag.
             If mFrmCDSLVoucherMaster.CurrentDp.Equals(CCMDPBase.Depository.CDSL) Then
