@@ -322,6 +322,8 @@ Public Class FrmCDSLZonalmaster
             Dim ldrOK As DialogResult = .ShowDialog(Me)
 
             If .pcBrowRetString Is Nothing Then
+                RemoveHandler frmBrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
                 Return
             End If
         End With
@@ -336,6 +338,7 @@ Public Class FrmCDSLZonalmaster
             FindIndex(lcZONAL_CODE, CStr(lcCodAndCnt), True, False)
         End If
         RemoveHandler frmBrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmBrow.Dispose()
         frmBrow = Nothing
     End Sub
 
@@ -372,6 +375,7 @@ Public Class FrmCDSLZonalmaster
             FindIndex(lcZONAL_CODE, larrCodeCnt(6), True, False)
         End If
         RemoveHandler FindForm.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        FindForm.Dispose()
         FindForm = Nothing
     End Sub
 
