@@ -17,9 +17,9 @@ Public Class FrmCDSLZonalmaster_Helper
              "DPCZMa.AddLine1," & "DPCZMa.AddLine2," & "DPCZMa.AddLine3," &
              "DPCZMa.State," & "DPCZMa.City,DPCZMa.Pin_Code," &
              "DPCZMa.CUCat" & " FROM " &
-             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName()) &
+             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ") &
              " INNER JOIN " &
-             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_Common_Parameter1" & moFrmCDSLZonalmaster.GetDBLinkName() & " Cmt ON ", "CDSL_Common_Parameter1@" & moFrmCDSLZonalmaster.GetDBLinkName()) &
+             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_Common_Parameter1" & moFrmCDSLZonalmaster.GetDBLinkName() & " Cmt ON ", "CDSL_Common_Parameter1@" & moFrmCDSLZonalmaster.GetDBLinkName() & " Cmt ON ") &
              "DPCZMa.State=Cmt.CPRL_CD " & " WHERE 1=1 "
         Else
             Return _
@@ -28,9 +28,9 @@ Public Class FrmCDSLZonalmaster_Helper
              "DPCZMa.AddLine1," & "DPCZMa.AddLine2," & "Cmt.Lookup_Text" & " AS " & "ZoneState," & "DPCZMa.AddLine3," &
              "DPCZMa.State," & "DPCZMa.City,DPCZMa.Pin_Code," &
              "DPCZMa.CUCat" & " FROM " &
-             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName()) &
+             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ") &
              " INNER JOIN " &
-             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_Common_Parameter1" & moFrmCDSLZonalmaster.GetDBLinkName() & " Cmt ON ", "CDSL_Common_Parameter1@" & moFrmCDSLZonalmaster.GetDBLinkName()) &
+             IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_Common_Parameter1" & moFrmCDSLZonalmaster.GetDBLinkName() & " Cmt ON ", "CDSL_Common_Parameter1@" & moFrmCDSLZonalmaster.GetDBLinkName() & " Cmt ON ") &
              "DPCZMa.State=Cmt.CPRL_CD " & " WHERE 1=1 "
         End If
     End Function
@@ -86,7 +86,7 @@ Public Class FrmCDSLZonalmaster_Helper
     Public Sub FillDNFillDisplay_Helper()
         moFrmCDSLZonalmaster.FillDNFillDisplay(
          "SELECT Firm.Firm_No|| ' -' ||Firm.Firm_Name FROM " &
-         IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName()) &
+         IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ") &
          "," & "Mst_Firms Firm" & " WHERE 1=1 " & " AND DPCZMa.FirmNo=Firm.Firm_No" &
          " ORDER BY Firm.Firm_no",
          New String() {"Y"},
