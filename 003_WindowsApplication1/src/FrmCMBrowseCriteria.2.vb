@@ -93,7 +93,7 @@ Public Class FrmCMBrowseCriteria
             lcSqlString = lcSqlString & "3, 'CDSL AND TRADING CLIENT',4, 'NSDL CLIENT',5, 'NSDL AND TRADING CLIENT',6, 'CDSL AND NSDL CLIENT', 'TRADING,CDSL,NSDL CLIENT') "
             lcSqlString = lcSqlString & "AS """ & "A/C Descri." & """" & ",TBLCLMAST.NCOMMONCLIENTNUMBER AS " & """" & "ZENSATRO No." & """" & ", "
             lcSqlString = lcSqlString & "TBLLDCLDETAILS.COWNCODE AS " & """" & "LD Client CODE" & """" & ", TBLLDCLDETAILS.CTERMINALID AS " & """" & "LD Terminal ID" & """" & ", TBLCLMAST.NACCOUNTTYPE as """ & "A/cType" & """, "
-            lcSqlString = lcSqlString & "tblldcldetails.cfirmnumber as """ & "LDFirm" & """,to_date(tblclmast.daccountopendon,'dd/MM/yy') as """ & "A/c Date" & """ "
+            lcSqlString = lcSqlString & "tblldcldetails.cfirmnumber as """ & "LDFirm" & """,trunc(tblclmast.daccountopendon) as """ & "A/c Date" & """ "
             ' A ninth column is added only in this case. pcColWidth below still lists eight
             ' widths.
             If gCompanyinfo(16) = "0011" Then
@@ -123,6 +123,8 @@ Public Class FrmCMBrowseCriteria
             ' reported here and leaves this form open.
             GeneralExceptionHandler(ex, Me.Text)
             Exit Sub
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub setGrid()
