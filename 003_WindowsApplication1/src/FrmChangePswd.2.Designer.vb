@@ -54,7 +54,7 @@ Partial Class FrmChangePswd
         Me.ctxtOldPassword.Properties.Appearance.Options.UseFont = True
         Me.ctxtOldPassword.Properties.AutoHeight = False
         Me.ctxtOldPassword.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
-        Me.ctxtOldPassword.Properties.MaxLength = 10
+        Me.ctxtOldPassword.Properties.MaxLength = 30
         Me.ctxtOldPassword.Properties.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.ctxtOldPassword.Size = New System.Drawing.Size(262, 23)
         Me.ctxtOldPassword.StyleController = Me.stccTextController
