@@ -51,6 +51,9 @@ Public Class FrmChangePswd
             ' before any other check runs.
             If generalmodule.pPasswordExpired = False Then
                 ltmpDtRedr = clsconnect.LD_Connect(generalmodule.gcUserId, ctxtOldPassword.Text, generalmodule.gcDataString(0), lcErrStr)
+                If clsconnect.gConnectionOpen IsNot Nothing AndAlso clsconnect.gConnectionOpen.State = ConnectionState.Open Then
+                    clsconnect.gConnectionOpen.Close()
+                End If
 
                 ' Any value other than "99" is treated as error text and shown to the user.
                 If lcErrStr <> "99" Then
@@ -73,10 +76,9 @@ Public Class FrmChangePswd
 
             End If
 
-            ' Option Compare Text makes this comparison case-insensitive and both sides are
-            ' trimmed, so a confirmation of "ABC" matches a new password of "abc " even though
-            ' Changepassword sends the new box's text exactly as typed.
-            If ctxtConfirmPassword.Text.Trim <> ctxtNewPassword.Text.Trim Then
+            ' Option Compare Text makes this comparison ignore case, as the logons do. Neither side
+            ' is trimmed, since Changepassword sends the new box's text exactly as typed.
+            If ctxtConfirmPassword.Text <> ctxtNewPassword.Text Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Confirm Password does not Match New Password", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ctxtConfirmPassword.Focus()
                 Exit Sub
@@ -100,9 +102,9 @@ Public Class FrmChangePswd
 
 
                 connectobj.LD_Connect(gcUserId, pnewpsw, gcDataString(0), lcErrStr)
-                ' The session password is replaced only if the old password typed matches it,
-                ' ignoring case.
-                If UCase(poldpsw) = UCase(gcUserPass) Then
+                ' The session password is replaced only if the change succeeded and the old
+                ' password typed matches it, ignoring case.
+                If mbchanged = True AndAlso UCase(poldpsw) = UCase(gcUserPass) Then
                     gcUserPass = pnewpsw
                 End If
 
@@ -227,6 +229,7 @@ Public Class FrmChangePswd
     Private Sub Changepassword()
         ' --- password rules are validated in clsValidate.validatepassword
         Dim lcerror As String = ""
+        mbchanged = False
 
         Dim arParms As New ArrayList
         Try
@@ -269,6 +272,7 @@ Public Class FrmChangePswd
         End If
         Dim logvalidate2 As New clsValidate
         If Not logvalidate2.validatepassword(gcUserId, ctxtNewPassword.Text.Trim, IIf(mbvalidatepass = True, "Y", "N"), Nothing) Then
+            e.Cancel = True
             ctxtNewPassword.Focus()
             Exit Sub
         End If
