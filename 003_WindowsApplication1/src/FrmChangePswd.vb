@@ -35,6 +35,7 @@ Inherits DevExpress.XtraEditors.XtraForm
                 username = CryptingEngine.Encrypt(gUsername)
                 userpassword = CryptingEngine.Encrypt(ctxtOldPassword.Text)
                 gmCursorSelect = connection.LD_Connect(username, userpassword, gConnKeys(0), txerrmSg, "")
+                If connection.gConnectionOpen.State = ConnectionState.Open Then connection.gConnectionOpen.Close()
                 If txerrmSg <> "00" Then
                     Dim result As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(txerrmSg, Me.Text)
                     Me.ctxtOldPassword.Text = String.Empty
@@ -49,9 +50,9 @@ Inherits DevExpress.XtraEditors.XtraForm
                 Exit Sub
             End If
 
-            ' Option Compare Text makes this comparison ignore case, and both sides are trimmed,
-            ' so "Abc " matches "abc".
-            If ctxtConfirmPassword.Text.Trim <> ctxtNewPassword.Text.Trim Then
+            ' Option Compare Text makes this comparison ignore case, as the logons do. Surrounding
+            ' spaces count, because the new password is sent as typed.
+            If ctxtConfirmPassword.Text <> ctxtNewPassword.Text Then
                 Dim result As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("The new password and confirmation did not match.", " Exiting the System" & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.ctxtConfirmPassword.Focus()
                 Exit Sub
@@ -78,8 +79,8 @@ Inherits DevExpress.XtraEditors.XtraForm
                                                 , gConnKeys(0), txerrmSg, "")
 
                 ' set the Global Variables for later use.
-                If UCase(gOldPasswd) = UCase(gPassword) Then
-                    gPassword = gNewPasswd
+                If change AndAlso ctxtOldPassword.Text = gPassword Then
+                    gPassword = ctxtNewPassword.Text
                 End If
 
                 connTest.gConnectionOpen.Close()
@@ -243,11 +244,11 @@ Inherits DevExpress.XtraEditors.XtraForm
             End If
         End If
         Dim lvalidatepassword As New clsValidate
-        ' The mode is "LDComplexValidation" for forced changes and "ON" otherwise. A failure only
-        ' returns focus here and does not cancel the event.
+        ' The mode is "LDComplexValidation" for forced changes and "ON" otherwise. A failure
+        ' returns focus here and cancels the event.
         If lvalidatepassword.validatepassword(gUsername, ctxtNewPassword.Text.Trim, IIf(mbvalidatepass = True, "LDComplexValidation", "ON"), Nothing) = False Then
             Me.ctxtNewPassword.Focus()
-
+            e.Cancel = True
         End If
     End Sub
 
