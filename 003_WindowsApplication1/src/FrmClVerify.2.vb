@@ -9,7 +9,7 @@ Public Class FrmClVerify
     Private mcClientCode As String
     Public Property pClientCode() As String
         Get
-            pCalledFromClienttransmit = mcClientCode
+            Return mcClientCode
         End Get
         Set(ByVal Value As String)
             mcClientCode = Value
@@ -62,7 +62,6 @@ Public Class FrmClVerify
             lcQuery += "  and tblldcldetails.cfirmnumber = tblldclchqprdet.cfirmnumber(+)"
             lcQuery += "  and tblclmast.naccounttype in (1,3,5,7)"
             lcQuery += "  and tblcmcldocimages.cexporttype='N'"
-            lcQuery += " and tblclmast.naccounttype = '1'"
             ' Quotes are doubled so the code cannot end the literal; both sides are trimmed so
             ' padded codes still match.
             lcQuery = lcQuery & " and trim(tblclmast.cclientcode) = '" & mcClientCode.Trim.Replace("'", "''") & "'"
@@ -87,7 +86,6 @@ Public Class FrmClVerify
             lcQuery += "   where tblclmast.ncommonclientnumber = tblcmcldocimages.ncommonclientnumber"
             lcQuery += "   and tblclmast.naccounttype in (2,4,6)"
             lcQuery += "  and tblcmcldocimages.cexporttype='N'"
-            lcQuery += " and tblclmast.naccounttype = '1'"
             lcQuery = lcQuery & " and trim(tblclmast.cclientcode) = '" & mcClientCode.Trim.Replace("'", "''") & "'"
             If gLoginType = LoginType.Branch Then lcQuery += Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
 
