@@ -49,7 +49,7 @@ Partial Public Class FrmClientFeesModification
                     grVwNSDLFeesDetails.UpdateCurrentRow()
                 End If
 
-                If grVwNSDLFeesDetails.GetRowCellValue(grVwNSDLFeesDetails.FocusedRowHandle, "Del") = True Then
+                If grVwNSDLFeesDetails.GetRowCellValue(grVwNSDLFeesDetails.FocusedRowHandle, "Delete") = True Then
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Do u want to Delete ? ", "ZENSATRO - Client Fees Modification", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                         grVwNSDLFeesDetails.DeleteRow(grVwNSDLFeesDetails.FocusedRowHandle)
                     End If
@@ -74,20 +74,20 @@ Partial Public Class FrmClientFeesModification
             Dim objGridView As DevExpress.XtraGrid.Views.Grid.GridView = grVwCDSLFeesDetails
             lnRowHandle = grVwCDSLFeesDetails.FocusedRowHandle
             With objGridView
-                If IsDBNull(.GetRowCellValue(lnRowHandle, "CFEESMAINCODE")) = False Then
-                    If IsDBNull(.GetRowCellValue(lnRowHandle, "DFROMDATE")) = True Then
+                If IsDBNull(.GetRowCellValue(lnRowHandle, "Fees Code")) = False Then
+                    If IsDBNull(.GetRowCellValue(lnRowHandle, "From Date")) = True Then
                         ' A from date left blank follows the previous row's to date by one day,
                         ' unless the previous row is already open-ended.
-                        If .GetRowCellValue(lnRowHandle - 1, "DTODATE").ToString < "31/12/2999" Then
+                        If .GetRowCellValue(lnRowHandle - 1, "To Date").ToString < "31/12/2999" Then
                             .OptionsBehavior.Editable = True
-                            ldaDate = .GetRowCellValue(lnRowHandle - 1, "DTODATE")
+                            ldaDate = .GetRowCellValue(lnRowHandle - 1, "To Date")
                             ldaDate = ldaDate.AddDays(1)
-                            .SetRowCellValue(lnRowHandle, "DFROMDATE", ldaDate.ToString.Substring(0, 10))
+                            .SetRowCellValue(lnRowHandle, "From Date", ldaDate.ToString.Substring(0, 10))
                         End If
                     End If
                     ' A blank to date becomes the open-ended 31/12/2999.
-                    If IsDBNull(.GetRowCellValue(lnRowHandle, "DTODATE")) = True Then
-                        .SetRowCellValue(lnRowHandle, "DTODATE", "31/12/2999")
+                    If IsDBNull(.GetRowCellValue(lnRowHandle, "To Date")) = True Then
+                        .SetRowCellValue(lnRowHandle, "To Date", "31/12/2999")
                     End If
                     ' Closing and validating the editor posts the values just set before focus
                     ' moves on.
@@ -131,7 +131,7 @@ Partial Public Class FrmClientFeesModification
                         grVwCDSLFeesDetails.UpdateCurrentRow()
                     End If
 
-                    If grVwCDSLFeesDetails.GetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "Del") = True Then
+                    If grVwCDSLFeesDetails.GetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "Delete") = True Then
                         If DevExpress.XtraEditors.XtraMessageBox.Show("Do u want to Delete ? ", "ZENSATRO -Client Fees Modification", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                             grVwCDSLFeesDetails.DeleteRow(grVwCDSLFeesDetails.FocusedRowHandle)
                         End If
@@ -407,15 +407,15 @@ Partial Public Class FrmClientFeesModification
                 ' The first row, handle 0, cannot be deleted through the check box.
                 If .FocusedRowHandle = 0 Then Exit Sub
                 If .FocusedColumn.FieldName = "Delete" Then
-                    If repochknsdlfeedel.ValueChecked = 1 Then
+                    If CType(sender, CheckEdit).Checked Then
                         If XtraMessageBox.Show("Do you want to delete this fees Record", "ZENSATRO", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                             .DeleteRow(.FocusedRowHandle)
                             .RefreshData()
                             'if last row deleted the its to date should be 31-12-2999
                             .SetRowCellValue(.RowCount - 1, "DTODATE", "31/12/2999")
                         Else
-                            .SetRowCellValue(.FocusedRowHandle, "DEL", 0)
                             .CloseEditor()
+                            .SetRowCellValue(.FocusedRowHandle, "Delete", 0)
                             .ValidateEditor()
                         End If
                     End If
@@ -435,15 +435,15 @@ Partial Public Class FrmClientFeesModification
                 ' The first row, handle 0, cannot be deleted through the check box.
                 If .FocusedRowHandle = 0 Then Exit Sub
                 If .FocusedColumn.FieldName = "Delete" Then
-                    If repochkcdslfeedel.ValueChecked = 1 Then
+                    If CType(sender, CheckEdit).Checked Then
                         If XtraMessageBox.Show("Do you want to delete this fees Record", "ZENSATRO", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                             .DeleteRow(.FocusedRowHandle)
                             .RefreshData()
                             'if last row deleted then its to date should be 31-12-2999
                             .SetRowCellValue(.RowCount - 1, "To Date", "31/12/2999")
                         Else
-                            .SetRowCellValue(.FocusedRowHandle, "DEL", 0)
                             .CloseEditor()
+                            .SetRowCellValue(.FocusedRowHandle, "Delete", 0)
                             .ValidateEditor()
                         End If
                     End If
