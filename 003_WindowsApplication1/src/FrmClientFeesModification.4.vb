@@ -29,12 +29,13 @@ Partial Public Class FrmClientFeesModification
             ' Only status values with the 2 bit set (2, 3, 6 and 7) enable keys on the CDSL grid.
             ' The NSDL grid uses the 4 bit instead, so 6 and 7 enable both grids.
             If CdslStatus = 2 Or CdslStatus = 3 Or CdslStatus = 6 Or CdslStatus = 7 Then
-                Dim StartDateValue As DateTime = grVwCDSLFeesDetails.GetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "startdate")
+                Dim StartDateValue As DateTime
                 If (grVwCDSLFeesDetails.RowCount > 0) Then
                     If grVwCDSLFeesDetails.GetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "startdate").ToString = "" Then
                         mToolTipCtrl.ShowToolTip("TooltipBlank", grVwCDSLFeesDetails, grVwCDSLFeesDetails.FocusedRowHandle, grVwCDSLFeesDetails.Columns("startdate"), SystemIcons.Exclamation.ToBitmap)
                         Return
                     End If
+                    StartDateValue = grVwCDSLFeesDetails.GetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "startdate")
 
                     ' A new period is appended only from the last row, so Enter on an earlier row
                     ' never inserts a row in the middle.
@@ -44,7 +45,7 @@ Partial Public Class FrmClientFeesModification
                         ' rows, because the last-row check above depends on row order.
                         grVwCDSLFeesDetails.FocusedColumn.OptionsColumn.AllowSort = DefaultBoolean.False
                         grVwCDSLFeesDetails.SetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "startdate", DateAdd("d", 1, StartDateValue).ToString(""))
-                        grVwCDSLFeesDetails.SetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "startdate", "01-Jan-1900")
+                        grVwCDSLFeesDetails.SetRowCellValue(grVwCDSLFeesDetails.FocusedRowHandle, "nsdllastbilled", "01-Jan-1900")
 
                         ' This commits the appended row to the data source before the status check
                         ' below reads the focused row.
@@ -82,15 +83,14 @@ Partial Public Class FrmClientFeesModification
                     If IsDBNull(.GetRowCellValue(pcarryOver, "activity")) Then
                         ' The row before the focused one supplies the previous period's last
                         ' billed date.
-                        If (.GetRowCellValue(pcarryOver - 1, "nsdllastbilled").ToString < "01-Jan-1900") Then
+                        If pcarryOver > 0 AndAlso CDate(.GetRowCellValue(pcarryOver - 1, "nsdllastbilled")) > New Date(1900, 1, 1) Then
                             .OptionsBehavior.Editable = True
                             stDate = .GetRowCellValue(pcarryOver - 1, "nsdllastbilled")
                             ' The next period starts the day after the previous last billed date.
                             ' For example, 31-Mar-2024 gives 01-Apr-2024.
                             stDate = stDate.AddDays(1)
-                            ' The date is formatted with the current culture, so which 10
-                            ' characters are kept depends on that culture's date format.
-                            .SetRowCellValue(pcarryOver, "activity", stDate.ToString.Substring(0, 10))
+                            ' Only the date part is kept, with no time of day.
+                            .SetRowCellValue(pcarryOver, "activity", stDate.Date)
                         End If
 
                     End If
