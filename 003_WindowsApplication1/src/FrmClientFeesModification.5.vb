@@ -176,7 +176,7 @@ Partial Public Class FrmClientFeesModification
                 End If
 
                 If .FocusedColumn.FieldName = "delonremove" Then
-                    If repochknsdlfeedel.ValueChecked = 1 Then
+                    If CType(sender, CheckEdit).Checked Then
                         If DevExpress.XtraEditors.XtraMessageBox.Show("Removing this will also remove mapped connected account at level 4. Do you want to continue?", "<-- Check for mapped account -->", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                             .DeleteRow(.FocusedRowHandle)
                             .RefreshData()
@@ -208,7 +208,7 @@ Partial Public Class FrmClientFeesModification
                 End If
 
                 If .FocusedColumn.FieldName = "delonremove" Then
-                    If repochkcdslfeedel.ValueChecked = 1 Then
+                    If CType(sender, CheckEdit).Checked Then
                         If DevExpress.XtraEditors.XtraMessageBox.Show("Removing this will also remove mapped connected account at level 4. Do you want to continue?", "<-- Check for mapped account -->", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                             .DeleteRow(.FocusedRowHandle)
                             .RefreshData()
@@ -290,7 +290,7 @@ Partial Public Class FrmClientFeesModification
             End If
 
 
-            dtFeesCode.Dispose()
+            If Not dtFeesCode Is Nothing Then dtFeesCode.Dispose()
             dtFeesCode = Nothing
 
 
