@@ -96,7 +96,7 @@ Partial Public Class FrmClientIntimation
                 SetToolstip()
             End If
         Catch ex As Exception
-            HandleExceptions(Me, Nothing)
+            HandleExceptions(ex, Me)
         End Try
     End Sub
 
@@ -134,7 +134,7 @@ Partial Public Class FrmClientIntimation
                 End With
             End If
         Catch ex As Exception
-
+            HandleExceptions(ex, Me)
         End Try
     End Sub
     Private Sub lefirm_HandleCreated(sender As Object, e As System.EventArgs) Handles lefirm.HandleCreated
