@@ -83,20 +83,19 @@ Partial Public Class FrmClientIntimation
                 .FileName = output
                 .CheckFileExists = False
                 .CheckPathExists = True
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
             End With
             If frmMenu.Cmdlg.FileName = "" Then
                 Exit Sub
             Else
                 outputdir = frmMenu.Cmdlg.FileName
-                ' Removes as many trailing characters as the suggested name has, and uses the rest
-                ' as the folder prefix for every letter, so a chosen name of a different length
-                ' shifts this prefix.
-                strfilepath = Mid(outputdir, 1, Len(outputdir) - Len(output))
+                ' Removes the chosen file name from the end of the path, and uses the rest
+                ' as the folder prefix for every letter.
+                strfilepath = Mid(outputdir, 1, Len(outputdir) - Len(System.IO.Path.GetFileName(outputdir)))
                 ' The chosen file holds the text log rather than a PDF; deleting it first makes
                 ' each run start a new log even though the writer appends.
                 If File.Exists(outputdir) Then File.Delete(outputdir)
-                Dim objstreamwriter = New StreamWriter(outputdir, True)
+                Using objstreamwriter As New StreamWriter(outputdir, True)
                 Dim document As iTextSharp.text.Document = New iTextSharp.text.Document()
                 Dim PdfWrite As PdfWriter = PdfWriter.GetInstance(document, New FileStream(strfilepath & "\temp.pdf", FileMode.Create))
                 document.Open()
@@ -146,7 +145,10 @@ Partial Public Class FrmClientIntimation
                         End If
                     End If
                 Next
+                PdfWrite.PageEmpty = False
+                document.Close()
                 objstreamwriter.Close()
+                End Using
 
 
             End If
