@@ -53,7 +53,7 @@ Partial Public Class FrmClientIntimation
             ' Each ticked row rebuilds the whole array from the underlying table, so the result is
             ' every code whose Select is true, whether or not the row is visible. With nothing
             ' ticked, the array stays empty.
-            If grvwclient.GetRowCellValue(cnt, "Select") = 1 Then
+            If CBool(grvwclient.GetRowCellValue(cnt, "Select")) = True Then
                 dtclient = TryCast(grvwclient.DataSource, DataView).ToTable
                 objAddresses = (From x In dtclient.Rows
                                 Where CBool(x.Item("Select")) = True
@@ -89,7 +89,7 @@ Partial Public Class FrmClientIntimation
             Dim result As DialogResult = XtraMessageBox.Show("Kindly select client to print letters", Text)
             Exit Sub
         End If
-        Dim objMailDetails As MailMessage = New MailMessage
+        Using objMailDetails As MailMessage = New MailMessage
 
         Logger.WriteLog(LogCategory.Debug, "CHECKPONT 1")
         Logger.WriteLog(LogCategory.Debug, "Detail done till Check point 1")
@@ -134,14 +134,22 @@ Partial Public Class FrmClientIntimation
                     objMailDetails.IsBodyHtml = True
                     objMailDetails.BodyEncoding = System.Text.Encoding.UTF8
                     objMailDetails.Body = _mailbody
-                    Dim smtpClient As SmtpClient = New SmtpClient()
-                    smtpClient.Credentials = New System.Net.NetworkCredential(gstrSmtpUserId, gstrSmtpPassword)
-                    smtpClient.Host = gstrSmtpHost
-                    smtpClient.Port = gnSmtpPort
-                    smtpClient.EnableSsl = gblnSmtpEnableSsl
-                    ' Send throws on an SMTP failure. The record below runs only after Send
-                    ' returns, so an unsent client is never recorded.
-                    smtpClient.Send(objMailDetails)
+                    Using smtpClient As SmtpClient = New SmtpClient()
+                        smtpClient.Credentials = New System.Net.NetworkCredential(gstrSmtpUserId, gstrSmtpPassword)
+                        smtpClient.Host = gstrSmtpHost
+                        smtpClient.Port = gnSmtpPort
+                        smtpClient.EnableSsl = gblnSmtpEnableSsl
+                        ' Send throws on an SMTP failure. The record below runs only after Send
+                        ' returns, so an unsent client is never recorded.
+                        Try
+                            smtpClient.Send(objMailDetails)
+                        Catch ex As SmtpException
+                            Logger.WriteLog(LogCategory.Debug, "SMTP send error: " & ex.Message)
+                            ErrorClientcount = ErrorClientcount + 1
+                            objMailDetails.To.Clear()
+                            Continue For
+                        End Try
+                    End Using
                     mailsent = True
                     nm = nm + 1
                     ' The same MailMessage is reused for every client. Without this, each later
@@ -207,12 +215,13 @@ Partial Public Class FrmClientIntimation
                     objMailDetails.Subject = _mailsubject
                     objMailDetails.Body = _mailbody
                     objMailDetails.IsBodyHtml = True
-                    Dim smtpClient As SmtpClient = New SmtpClient()
-                    smtpClient.Credentials = New System.Net.NetworkCredential(gstrSmtpUserId, gstrSmtpPassword)
-                    smtpClient.Host = gstrSmtpHost
-                    smtpClient.Port = gnSmtpPort
-                    smtpClient.EnableSsl = gblnSmtpEnableSsl
-                    smtpClient.Send(objMailDetails)
+                    Using smtpClient As SmtpClient = New SmtpClient()
+                        smtpClient.Credentials = New System.Net.NetworkCredential(gstrSmtpUserId, gstrSmtpPassword)
+                        smtpClient.Host = gstrSmtpHost
+                        smtpClient.Port = gnSmtpPort
+                        smtpClient.EnableSsl = gblnSmtpEnableSsl
+                        smtpClient.Send(objMailDetails)
+                    End Using
                     mailsent = True
                     nm = nm + 1
                     objMailDetails.To.Clear()
@@ -242,9 +251,12 @@ Partial Public Class FrmClientIntimation
                     Exit For
                 End If
             Next
-            v.Clear()
-            v.Length()
+            If v IsNot Nothing Then
+                v.Clear()
+                v.Length()
+            End If
         End If
+        End Using
         ' nm counts mails actually sent. The grid filter is cleared only when at least one went
         ' out.
         If nm <> 0 Then
