@@ -126,7 +126,7 @@ Partial Public Class FrmClientIntimation
                     If SMSMessage <> "" Then
                         strMessage = funtransformmsgfinal(SMSMessage, ceventnumber)
                         AddressMessage = ""
-                        AddressMessage = ObjClientMaster.getClientintimation(CurrentUserID, 7, "", mncommonclientnumber, "", SMSMessage, gblCompanyCode, ceventnumber, gblDBType)
+                        AddressMessage = ObjClientMaster.getClientintimation(CurrentUserID, 7, "", mncommonclientnumber, "", strMessage, gblCompanyCode, ceventnumber, gblDBType)
                         ReplaceMessage = LDb.Execute(AddressMessage, gblDBType)
 
                     End If
@@ -208,7 +208,7 @@ Partial Public Class FrmClientIntimation
                     If SMSMessage <> "" Then
                         strMessage = funtransformmsgfinal(SMSMessage, ceventnumber)
                         AddressMessage = ""
-                        AddressMessage = ObjClientMaster.getClientintimation(CurrentUserID, 7, "", mncommonclientnumber, "", SMSMessage, gblCompanyCode, ceventnumber, gblDBType)
+                        AddressMessage = ObjClientMaster.getClientintimation(CurrentUserID, 7, "", mncommonclientnumber, "", strMessage, gblCompanyCode, ceventnumber, gblDBType)
                         ReplaceMessage = LDb.Execute(AddressMessage, gblDBType)
                     End If
 
