@@ -98,7 +98,7 @@ Partial Public Class FrmClientIntimation
             Else
                 If dtNonSelectclient.Rows.Count > 0 Then
                     For x As Integer = 0 To dtNonSelectclient.Rows.Count - 1
-                        phoneno = CStr(dtNonSelectclient.Rows(x).Item("CONTACT1"))
+                        phoneno = dtNonSelectclient.Rows(x).Item("CONTACT1").ToString
                         clientName = dtNonSelectclient.Rows(x).Item("CLIENT_NAME").ToString.Trim
                         consumerName = dtNonSelectclient.Rows(x).Item("CONSUMER_NAME").ToString.Trim
                         str = objserver.getClientintimation(lngUserCode, 6, "", "", "", "", "", "", strConnString)
@@ -122,10 +122,13 @@ Partial Public Class FrmClientIntimation
                             ' The WhatsApp app path is read from the "WhatsApp" appSettings key.
                             Dim socialAppPath As String = ConfigurationManager.AppSettings("WhatsApp")
                             SendWhatsAppMessage(phoneno, msg, socialAppPath, "")
+                            cnt += 1
                         End If
 
                     Next
-                    Dim dResult As DialogResult = XtraMessageBox.Show("SMS Successfully sent", Me.Text)
+                    If cnt > 0 Then
+                        Dim dResult As DialogResult = XtraMessageBox.Show("SMS Successfully sent", Me.Text)
+                    End If
                 End If
             End If
 
@@ -136,10 +139,10 @@ Partial Public Class FrmClientIntimation
 
                 If dtNonSelectclient.Rows.Count > 0 Then
                     For x As Integer = 0 To dtNonSelectclient.Rows.Count - 1
-                        phoneno = CStr(dtNonSelectclient.Rows(x).Item("CONTACT1"))
+                        phoneno = dtNonSelectclient.Rows(x).Item("CONTACT1").ToString
                         clientName = dtNonSelectclient.Rows(x).Item("CLIENT_NAME").ToString.Trim
                         ' Template 8 is sent as stored, with no placeholders filled in. Its
-                        ' success message appears after each send rather than once.
+                        ' success message appears once, after all sends.
                         str = objserver.getClientintimation(lngUserCode, 8, "", "", "", "", "", "", strConnString)
                         dtClientInfo = SQLquery(str, strConnString)
                         msg = dtClientInfo.Rows(0).Item("SMS_TEMPLATE").ToString
@@ -158,10 +161,13 @@ Partial Public Class FrmClientIntimation
 
                             Dim socialAppPath As String = ConfigurationManager.AppSettings("WhatsApp")
                             SendWhatsAppMessage(phoneno, msg, socialAppPath, "")
-                            Dim dResult As DialogResult = XtraMessageBox.Show("SMS Successfully sent", Me.Text)
+                            cnt += 1
                         End If
 
                     Next
+                    If cnt > 0 Then
+                        Dim dResult As DialogResult = XtraMessageBox.Show("SMS Successfully sent", Me.Text)
+                    End If
                 End If
 
             End If
