@@ -290,7 +290,7 @@ Partial Public Class FrmClientMaster_New
                 loData = Nothing
 
                 lsQuery = String.Empty
-                lsQuery += "SELECT OJM_BNK_MCR_CODE, OJM_BNK_MCR_CODE || ' / ' || OJM_BNK_NAME AS BANKNM "
+                lsQuery += "SELECT OJM_BNK_MCR_CODE, OJM_BNK_MCR_CODE || ' / ' || MAX(OJM_BNK_NAME) AS BANKNM "
                 lsQuery += " FROM ONLINE_CCM_JVMASTER "
                 ' Grouping gives one row per MICR code in the lookup.
                 lsQuery += " GROUP BY OJM_BNK_MCR_CODE "
@@ -707,7 +707,7 @@ Partial Public Class FrmClientMaster_New
                 End With
 
                 lsQuery = String.Empty
-                lsQuery += "SELECT OJM_BNK_MCR_CODE, OJM_BNK_MCR_CODE || ' / ' || OJM_BNK_NAME AS BANKNM "
+                lsQuery += "SELECT OJM_BNK_MCR_CODE, OJM_BNK_MCR_CODE || ' / ' || MAX(OJM_BNK_NAME) AS BANKNM "
                 lsQuery += " FROM ONLINE_CCM_JVMASTER "
                 lsQuery += " GROUP BY OJM_BNK_MCR_CODE "
                 If glDCF = 1 Then
