@@ -56,7 +56,7 @@ Partial Public Class FrmClientMaster_New
     Private Sub repolensdlNMGUARCORRFLAG_CheckStateChanged(sender As Object, e As System.EventArgs) Handles repolensdlNMGUARCORRFLAG.CheckStateChanged
         Try
             Dim lnRow As Integer = 0
-            lnRow = loUsrNSDLDetails.mnFocusrownsdlholder
+            lnRow = loUsrNSDLDetails.mnNSDLFocusrownomguar
             Dim loName As Object = loUsrNSDLDetails.grvwnsdlnmguardian.GetRowCellValue(lnRow, "")
             Dim loValue As Object = loUsrNSDLDetails.grvwnsdlnmguardian.GetRowCellValue(lnRow, "")
             If loValue.ToString.Trim = "" Then
