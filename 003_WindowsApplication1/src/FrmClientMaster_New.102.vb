@@ -152,9 +152,6 @@ Partial Public Class FrmClientMaster_New
                                 XtraMessageBox.Show("PAN No Already Created for this nominee Under different Client ID. Please Change the Details.", "Warning")
                                 Exit Sub
                             End If
-                        Else
-                            Dim myResult = XtraMessageBox.Show("PAN No Already Created for this nominee Under different Client ID. Please Change the Details.", "Warning")
-                            Exit Sub
                         End If
                     End If
                 Else
@@ -211,9 +208,6 @@ Partial Public Class FrmClientMaster_New
                                 Dim myResult = XtraMessageBox.Show("PAN No Already Created for this nominee Under different Client ID. Please Change the Details.", "Warning")
                                 Exit Sub
                             End If
-                        Else
-                            XtraMessageBox.Show("PAN No Already Created for this nominee Under different Client ID. Please Change the Details.", "Warning")
-                            Exit Sub
                         End If
                     End If
 
