@@ -251,11 +251,11 @@ Partial Public Class FrmClientMaster_New
                         lsCurrent = String.Empty
                         ldstTemp = Nothing
 
-                        ' This lookup filters on liffundid; the other plan lookups in this method
-                        ' filter on lifcurrencyid.
+                        ' Like the other plan lookups in this method, this lookup filters on
+                        ' lifcurrencyid.
                         lsCurrent = "select liffundid,lifinvestorid,lifstartdate,lifnextduedate,paymentmode "
                         lsCurrent += "from livedata.clientsipparam "
-                        lsCurrent += "where liffundid = '" + Replace(loUsrSpecDetails.grvwcdd.GetRowCellValue(liRowCount, "cbosubnav").ToString, "'", "''") + "';"
+                        lsCurrent += "where lifcurrencyid = '" + Replace(loUsrSpecDetails.grvwcdd.GetRowCellValue(liRowCount, "cbosubnav").ToString, "'", "''") + "';"
 
                         If GlobalVariables.DbMode = 1 Then
                             GlobalVariables.RandomToken = Rnd()
