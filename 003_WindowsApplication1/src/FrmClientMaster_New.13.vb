@@ -187,7 +187,7 @@ Partial Public Class FrmClientMaster_New
 
             CLmastTbl = GetDataTable(strsql, strDbConnection, strDbSchema, strQueryTimeOut(0), strResult, strSqlEncryptFlag)
 
-            loUsrSpecDetails.grConcddother.DataSource = CLmastTbl.DefaultView
+            loUsrSpecDetails.grConcddother.DataSource = If(CLmastTbl Is Nothing, Nothing, CLmastTbl.DefaultView)
 
             If Not CLmastTbl Is Nothing Then
                 If CLmastTbl.Rows.Count > 0 Then
