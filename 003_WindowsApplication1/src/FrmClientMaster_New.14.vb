@@ -30,7 +30,7 @@ Partial Public Class FrmClientMaster_New
                 lcstate = Trim(loUsrGenInfo.leGenpermstate.EditValue)
                 ' The KRA value is set only when the state name matches a display text in the
                 ' lookup.
-                If Not IsDBNull(loUsrKRADetails.lefhkrapfrstate.Properties.GetKeyValueByDisplayText(lcstate)) Then
+                If Not IsDBNull(loUsrKRADetails.lefhkrapfrstate.Properties.GetKeyValueByDisplayText(lcstate)) AndAlso loUsrKRADetails.lefhkrapfrstate.Properties.GetKeyValueByDisplayText(lcstate) IsNot Nothing Then
                     Dim lcstatecode As Integer
                     lcstatecode = loUsrKRADetails.lefhkrapfrstate.Properties.GetKeyValueByDisplayText(lcstate)
                     ' The key is read as an Integer and then padded to three digits, so 7 becomes
@@ -41,7 +41,7 @@ Partial Public Class FrmClientMaster_New
             Case "State of Correspondence"
                 Dim lcstate As String
                 lcstate = Trim(loUsrGenInfo.leGencorrestate.EditValue)
-                If Not IsDBNull(loUsrKRADetails.lefhkracorraddressstate.Properties.GetKeyValueByDisplayText(lcstate)) Then
+                If Not IsDBNull(loUsrKRADetails.lefhkracorraddressstate.Properties.GetKeyValueByDisplayText(lcstate)) AndAlso loUsrKRADetails.lefhkracorraddressstate.Properties.GetKeyValueByDisplayText(lcstate) IsNot Nothing Then
                     Dim lcstatecode As Integer
                     lcstatecode = loUsrKRADetails.lefhkracorraddressstate.Properties.GetKeyValueByDisplayText(lcstate)
                     loUsrKRADetails.lefhkracorraddressstate.EditValue = lcstatecode.ToString.PadLeft(3, "0")
@@ -84,7 +84,7 @@ Partial Public Class FrmClientMaster_New
             ' HandleCreated can fire again if the handle is recreated. Loading only while
             ' DataSource is empty keeps the columns from being added twice.
             If leAcType.Properties.DataSource Is Nothing Then
-                lccompcode = lccompcode & "SELECT Xn_code,xn_name FROM T_EXCHANGE " & ControlChars.NewLine
+                lccompcode = lccompcode & "SELECT Xn_code AS Code,xn_name AS Name FROM T_EXCHANGE " & ControlChars.NewLine
 
                 ' In test mode the query gets a random debug tag and is logged as plain text
                 ' first. Only after that is it encrypted with the "GenInfo" key.
@@ -125,7 +125,7 @@ Partial Public Class FrmClientMaster_New
             End If
             If e.KeyCode = Keys.F2 Then
 
-                Dim loCmnSearch As New frmCommonSearch
+                Using loCmnSearch As New frmCommonSearch
                 ' pcDbName is checked first. When both names match, only the DP search runs.
                 If pcDbName = "Genericdemat" Then
                     Dim lcSearchRet() As String
@@ -220,6 +220,7 @@ Partial Public Class FrmClientMaster_New
                         ctxtClientCode.Text = lcSearchRet(0).ToString.Trim
                     End With
                 End If
+                End Using
 
             ElseIf e.KeyCode = Keys.Space Then
                 ' Space is never typed into the client code.
@@ -228,6 +229,8 @@ Partial Public Class FrmClientMaster_New
         Catch ex As Exception
             HandleError(ex, Nothing)
 
+        Finally
+            frmSearchObj.Dispose()
         End Try
     End Sub
 
