@@ -142,7 +142,7 @@ Partial Public Class FrmClientMaster_New
 
                         ' In query mode with record mode "PA", the account type lookup keeps its
                         ' current value.
-                        If ctlAction <> "query" And lcrecordmode <> "PA" Then
+                        If Not (ctlAction = "query" And lcrecordmode = "PA") Then
                             leAcType.EditValue = TABCLIENTTYPid
                             leAcType.Text = TABCLIENTTYPdesc.Trim()
                         End If
@@ -426,11 +426,11 @@ Partial Public Class FrmClientMaster_New
             ldtupd = Nothing
 
 
-            loUsrFATCADet.leFatcaUccCategory.Dispose()
+            TryCast(loUsrFATCADet.leFatcaUccCategory.Properties.DataSource, IDisposable)?.Dispose()
             loUsrFATCADet.leFatcaUccCategory.Properties.DataSource = Nothing
-            loUsrFATCADet.leFatcaSHUccCategory.Dispose()
+            TryCast(loUsrFATCADet.leFatcaSHUccCategory.Properties.DataSource, IDisposable)?.Dispose()
             loUsrFATCADet.leFatcaSHUccCategory.Properties.DataSource = Nothing
-            loUsrFATCADet.leFatcaTHUccCategory.Dispose()
+            TryCast(loUsrFATCADet.leFatcaTHUccCategory.Properties.DataSource, IDisposable)?.Dispose()
             loUsrFATCADet.leFatcaTHUccCategory.Properties.DataSource = Nothing
 
             ' Detaching the multi-firm control here means the later Controls.Count = 0 checks
