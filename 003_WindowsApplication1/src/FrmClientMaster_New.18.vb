@@ -31,7 +31,7 @@ Partial Public Class FrmClientMaster_New
             lsQuery = lsQuery & "IPV_FLAG,ACT_HOLDER_TYPE_FLAG,ACT_HOLDER_TYPE,ACT_TYPE_CENTRAL_KYC,Father_Spouse_Name_Entity,Father_Spouse_Name_Prefix_Entity,CKyc_Id_Entity, "
             lsQuery = lsQuery & "KRA_Entity_Type,Country_of_Incorp_Entity,Country_of_Residence_Entity,Identification_Type_Entity,Tax_id_no_Entity, "
             lsQuery = lsQuery & "TIN_Issuing_Country_Entity,Permenant_Add_Type_Entity,Corres_Add_Type_Entity,Risk_Category_Entity,KRA_Entry_date,DOB_Arr,"
-            lsQuery = lsQuery & "Data_From,Point_to_delete,Indi_Foll_info,aadhar_arr from ca_kra where CLIENT_CODE='" & mnpcommonclientnumber & "' and KRA_STATUS='Y'"
+            lsQuery = lsQuery & "Data_From,Point_to_delete,Indi_Foll_info,aadhar_arr,CorP_THV_Name_Entity,CorP_THV_Disignation_Entity,IPV_Person_Name,IPV_Designation,IPV_Org,KRA_ENTITY_LEIVALIDITY,KRA_ENTITY_IPVDATE from ca_kra where CLIENT_CODE='" & mnpcommonclientnumber & "' and KRA_STATUS='Y'"
 
             If gsEncryptFlag = 1 Then
                 gsRandomKey = CStr(Rnd())
@@ -94,7 +94,7 @@ Partial Public Class FrmClientMaster_New
                     loUsrKRADetails.lefhkradocsubmproof.EditValue = lodt.Rows(0).Item("UPDATE_TYPE").ToString().Trim()
                     loUsrKRADetails.lefhkradocsubmproof.Text = lodt.Rows(0).Item("ENTITY_EMAIL").ToString().Trim()
                     loUsrKRADetails.lefhkraMaritalstatus.EditValue = lodt.Rows(0).Item("ENT_PLR_HOLDING").ToString().Trim()
-                    loUsrKRADetails.lefhkraMaritalstatus.Text = lodt.Rows(0).Item("ENTPANHOLDER").ToString().Trim()
+                    loUsrKRADetails.lefhkraMaritalstatus.Text = lodt.Rows(0).Item("KRA_ENTPANHOLDER").ToString().Trim()
                     If loUsrGenInfo.ctxtGenpermcountry.Text.Trim.ToUpper = "INDIA" And Not loUsrGenInfo.chkInstitutionClient.Checked Then
                         loUsrKRADetails.lefhkranationality.EditValue = "91"
                         loUsrKRADetails.lefhkranationality.Text = "INDIAN"
@@ -275,7 +275,7 @@ Partial Public Class FrmClientMaster_New
             lsQuery = lsQuery & "EMP_CODE_ARR,KYC_DECLARATION_DT_ARR,APPLICATION_NO,KRA_KYC_AGENCY_ARR,CKYC_NO,FATHER_MOTHER_ADDHAR_VID,"
             lsQuery = lsQuery & "kra_add_1_ack_name,kra_add_1_pan_no,kra_add_2_ack_name,kra_add_2_pan_no,KRA_IS1_FIRST_NAME,KRA_IS1_MID_NAME,"
             lsQuery = lsQuery & "Last_name,REL_to_PAN_arr,IS1_KRA_VERIFI_ID,KRA_IS1_KRA_VERIFI_STATUS,KRA_IS1_KRA_RECORD_UPDATED_DATE,"
-            lsQuery = lsQuery & "KRA_IS1_KRA_RECORD_UPDATED_REASON,KRA_IS1_KRA_CUSTOMER_UPDATE,KRA_IS1_KRA_MODIFY_FNT FROM CA_KRA WHERE "
+            lsQuery = lsQuery & "KRA_IS1_KRA_RECORD_UPDATED_REASON,KRA_IS1_KRA_CUSTOMER_UPDATE,KRA_IS1_KRA_MODIFY_FNT,AADHAR_NO,KRA_NETWORTH_AS_ON,REGN_NUMBER,CorP_THV_Disignation_Entity FROM CA_KRA WHERE "
             lsQuery = lsQuery & "CLIENT_CODE='" & mnpcommonclientnumber & "' and KRA_STATUS='Y' and KRA_IS1_DOC_STATUS = 'Y'  "
 
             If gsEncryptFlag = 1 Then
@@ -468,7 +468,7 @@ Partial Public Class FrmClientMaster_New
             lsQuery = lsQuery & "EMP_CODE_ARR,KYC_DECLARATION_DT_ARR,APPLICATION_NO,KRA_KYC_AGENCY_ARR,CKYC_NO,FATHER_MOTHER_ADDHAR_VID,"
             lsQuery = lsQuery & "kra_add_1_ack_name,kra_add_1_pan_no,kra_add_2_ack_name,kra_add_2_pan_no,KRA_IS2_FIRST_NAME,KRA_IS2_MID_NAME,"
             lsQuery = lsQuery & "Last_name,REL_to_PAN_arr,IS2_KRA_VERIFI_ID,KRA_IS2_KRA_VERIFI_STATUS,KRA_IS2_KRA_RECORD_UPDATED_DATE,"
-            lsQuery = lsQuery & "KRA_IS2_KRA_RECORD_UPDATED_REASON,KRA_IS2_KRA_CUSTOMER_UPDATE,KRA_IS2_KRA_MODIFY_FNT FROM CA_KRA WHERE "
+            lsQuery = lsQuery & "KRA_IS2_KRA_RECORD_UPDATED_REASON,KRA_IS2_KRA_CUSTOMER_UPDATE,KRA_IS2_KRA_MODIFY_FNT,AADHAR_NO,KRA_NETWORTH_AS_ON,REGN_NUMBER,CorP_THV_Disignation_Entity FROM CA_KRA WHERE "
             lsQuery = lsQuery & "CLIENT_CODE='" & mnpcommonclientnumber & "' and KRA_STATUS='Y' and KRA_IS2_DOC_STATUS = 'Y'   "
 
             If gsEncryptFlag = 1 Then
@@ -486,13 +486,13 @@ Partial Public Class FrmClientMaster_New
                     loUsrKRADetails.ntxtthkranetworth.Text = lodt.Rows(0).Item("KRA_NETWORTH_AS_ON").ToString().Trim()
                     loUsrKRADetails.ctxtthkraregno.Text = lodt.Rows(0).Item("REGN_NUMBER").ToString().Trim()
                     loUsrKRADetails.ctxtthkraotheroccupation.Text = lodt.Rows(0).Item("CorP_THV_Disignation_Entity").ToString().Trim()
-                    loUsrKRADetails.ctxtthkrafathername.Text = lodt.Rows(0).Item("KRA_IS1_FATHER").ToString().Trim()
-                    loUsrKRADetails.ctxtthkraisdno.Text = IIf(lodt.Rows(0).Item("KRA_IS1_OFFTEL").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS1_OFFTEL").ToString().Trim())
-                    loUsrKRADetails.ctxtthkrastdno.Text = IIf(lodt.Rows(0).Item("KRA_IS1_STDNO").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS1_STDNO").ToString().Trim())
-                    loUsrKRADetails.ctxtthkraresidence.Text = IIf(lodt.Rows(0).Item("KRA_IS1_STD_OFFICE").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS1_STD_OFFICE").ToString().Trim())
-                    loUsrKRADetails.ctxtthkramobile.Text = IIf(lodt.Rows(0).Item("KRA_IS1_FAX").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS1_FAX").ToString().Trim())
-                    loUsrKRADetails.ctxtthkraofficeno.Text = IIf(lodt.Rows(0).Item("KRA_IS1_FAX").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS1_FAX").ToString().Trim())
-                    loUsrKRADetails.ctxtthkrafaxno.Text = IIf(lodt.Rows(0).Item("KRA_IS1_FAX").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS1_FAX").ToString().Trim())
+                    loUsrKRADetails.ctxtthkrafathername.Text = lodt.Rows(0).Item("KRA_IS2_FATHER").ToString().Trim()
+                    loUsrKRADetails.ctxtthkraisdno.Text = IIf(lodt.Rows(0).Item("KRA_IS2_OFFTEL").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS2_OFFTEL").ToString().Trim())
+                    loUsrKRADetails.ctxtthkrastdno.Text = IIf(lodt.Rows(0).Item("KRA_IS2_STDNO").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS2_STDNO").ToString().Trim())
+                    loUsrKRADetails.ctxtthkraresidence.Text = IIf(lodt.Rows(0).Item("KRA_IS2_STD_OFFICE").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS2_STD_OFFICE").ToString().Trim())
+                    loUsrKRADetails.ctxtthkramobile.Text = IIf(lodt.Rows(0).Item("KRA_IS2_FAX").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS2_FAX").ToString().Trim())
+                    loUsrKRADetails.ctxtthkraofficeno.Text = IIf(lodt.Rows(0).Item("KRA_IS2_FAX").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS2_FAX").ToString().Trim())
+                    loUsrKRADetails.ctxtthkrafaxno.Text = IIf(lodt.Rows(0).Item("KRA_IS2_FAX").ToString().Trim() = "0", "", lodt.Rows(0).Item("KRA_IS2_FAX").ToString().Trim())
                     loUsrKRADetails.ctxtthkraIPVPersonname.Text = lodt.Rows(0).Item("IPV_Person_Name").ToString().Trim()
                     loUsrKRADetails.ctxtthkraIPVDesignation.Text = lodt.Rows(0).Item("IPV_Designation").ToString().Trim()
                     loUsrKRADetails.ctxtthkraIPVOrgname.Text = lodt.Rows(0).Item("IPV_Org").ToString().Trim()
