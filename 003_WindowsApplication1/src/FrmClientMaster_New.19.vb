@@ -76,6 +76,10 @@ Private Sub LoadKRADetails()
             ' loGenbsDt is a form-level field. Both queries assign it and dispose it here, so
             ' nothing else should hold on to it after this method.
             loGenbsDt = gObjGenF.FillDataTable(sqlQuery, gLoggedServer, gblFinYear, gblConnParams(0), lsError, gbls.AllowSensitiveDataEncryption)
+            If Not String.IsNullOrEmpty(lsError) Then
+                XtraMessageBox.Show(lsError)
+                lsError = ""
+            End If
             If loGenbsDt IsNot Nothing Then
                 ' Only the first row is read; any further rows are ignored.
                 If loGenbsDt.Rows.Count > 0 Then
@@ -181,6 +185,9 @@ Private Sub LoadKRADetails()
             ' The result must expose the same column names as the first query, because the block
             ' below reads them with the same string-table keys.
             loGenbsDt = gObjGenF.FillDataTable(sqlQuery, gLoggedServer, gblFinYear, gblConnParams(0), lsError, gbls.AllowSensitiveDataEncryption)
+            If Not String.IsNullOrEmpty(lsError) Then
+                XtraMessageBox.Show(lsError)
+            End If
             If loGenbsDt IsNot Nothing Then
                 If loGenbsDt.Rows.Count > 0 Then
                     ' This block repeats the first one, with ckgur controls replacing ckpoa
@@ -237,7 +244,7 @@ Private Sub LoadKRADetails()
                 loGenbsDt.Dispose()
             End If
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
