@@ -67,6 +67,8 @@ Partial Public Class FrmClientMaster_New
 
                         If Val(dttable.Rows(0)("ProspectClientSpecDet_BankCity").ToString()) = 0 Then
                             loUsrSpecDetails.ctxtBankCity.Text = ""
+                        Else
+                            loUsrSpecDetails.ctxtBankCity.Text = dttable.Rows(0)("ProspectClientSpecDet_BankCity").ToString()
                         End If
 
                         loUsrSpecDetails.ccboAccountCategory.Text = IIf(dttable.Rows(0)("ProspectClientSpecDet_AccountCategory").ToString().Trim() = "", "Cash", dttable.Rows(0)("ProspectClientSpecDet_AccountCategory").ToString())
@@ -168,17 +170,17 @@ Partial Public Class FrmClientMaster_New
                         loUsrSpecDetails.chkutiSOHbyemail.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiSOHByEmail").ToString() = "Y", CheckState.Checked, CheckState.Unchecked)
                         loUsrSpecDetails.chkutiBillingbyemail.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiBillingByEmail").ToString() = "Y", CheckState.Checked, CheckState.Unchecked)
 
-                        loUsrSpecDetails.chkutiIPO.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiIPO") = 1, CheckState.Checked, CheckState.Unchecked)
-                        loUsrSpecDetails.chkutiGOI.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiGOI") = 1, CheckState.Checked, CheckState.Unchecked)
-                        loUsrSpecDetails.chkutiFD.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiFD") = 1, CheckState.Checked, CheckState.Unchecked)
-                        loUsrSpecDetails.chkutiMF.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiMF") = 1, CheckState.Checked, CheckState.Unchecked)
-                        loUsrSpecDetails.chkutiNCD.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiNCD") = 1, CheckState.Checked, CheckState.Unchecked)
-                        loUsrSpecDetails.chkutiOFS.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiOFS") = 1, CheckState.Checked, CheckState.Unchecked)
-                        loUsrSpecDetails.chkutiinfrabonds.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_utiInfraBonds") = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiIPO.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiIPO").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiGOI.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiGOI").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiFD.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiFD").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiMF.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiMF").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiNCD.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiNCD").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiOFS.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiOFS").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chkutiinfrabonds.CheckState = IIf(Val(dttable.Rows(0).Item("ProspectClientSpecDet_utiInfraBonds").ToString()) = 1, CheckState.Checked, CheckState.Unchecked)
 
                         loUsrSpecDetails.leOccupation.EditValue = dttable.Rows(0).Item("ProspectClientSpecDet_Occupation").ToString().Trim()
                         loUsrSpecDetails.leOccupation.Text = dttable.Rows(0).Item("ProspectClientSpecDet_Occupation").ToString().Trim()
-                        loUsrSpecDetails.chksuspentionflag.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_SuspentionFlag") = "Y", CheckState.Checked, CheckState.Unchecked)
+                        loUsrSpecDetails.chksuspentionflag.CheckState = IIf(dttable.Rows(0).Item("ProspectClientSpecDet_SuspentionFlag").ToString() = "Y", CheckState.Checked, CheckState.Unchecked)
                         loUsrSpecDetails.lesuspentionreason.Properties.DataSource = Nothing
 
                         loUsrSpecDetails.lesuspentionreason.EditValue = dttable.Rows(0).Item("ProspectClientSpecDet_SuspentionReason").ToString()
@@ -243,7 +245,7 @@ Partial Public Class FrmClientMaster_New
                         loUsrSpecDetails.ctxtutimothername.Text = dttable.Rows(0).Item("ProspectClientGenDet_MotherName").ToString()
 
                         loUsrSpecDetails.leldauthotypesc.EditValue = dttable.Rows(0).Item("ProspectClientSpecDet_LDAuthotypeSC").ToString().Trim()
-                        loUsrSpecDetails.Text = dttable.Rows(0).Item("ProspectClientSpecDet_LDAuthotypeSC").ToString()
+                        loUsrSpecDetails.leldauthotypesc.Text = dttable.Rows(0).Item("ProspectClientSpecDet_LDAuthotypeSC").ToString()
 
                         '------------------------------------------------------
                         If loUsrSpecDetails.ctxtAgentcode.Text <> "" Then
@@ -1384,9 +1386,9 @@ Partial Public Class FrmClientMaster_New
                             loUsrStockHolding.chkMultipleCheck.Checked = True
                         Else
 
-                            loUsrStockHolding.acopeningcharges = CLng(loUsrStockHolding.GrVwBankChgDet.GetRowCellValue(0, "ChequeAmount"))
-                            loUsrStockHolding.totalmarginamount = CLng(loUsrStockHolding.GrVwBankChgDet.GetRowCellValue(1, "ChequeAmount"))
-                            loUsrStockHolding.stampdutycharges = CLng(loUsrStockHolding.GrVwBankChgDet.GetRowCellValue(3, "ChequeAmount"))
+                            loUsrStockHolding.acopeningcharges = CLng(Val(Convert.ToString(loUsrStockHolding.GrVwBankChgDet.GetRowCellValue(0, "ChequeAmount"))))
+                            loUsrStockHolding.totalmarginamount = CLng(Val(Convert.ToString(loUsrStockHolding.GrVwBankChgDet.GetRowCellValue(1, "ChequeAmount"))))
+                            loUsrStockHolding.stampdutycharges = CLng(Val(Convert.ToString(loUsrStockHolding.GrVwBankChgDet.GetRowCellValue(3, "ChequeAmount"))))
 
                             loUsrStockHolding.chkMultipleCheck.Checked = False
 
@@ -1613,7 +1615,7 @@ Partial Public Class FrmClientMaster_New
 
                 If dttable.Rows.Count > 0 Then
 
-                    loUsrSpecDetails.grConUtiBankDetails.DataSource = dttable.DefaultView
+                    loUsrJVDetails.grVwVelnedexBankDetails.GridControl.DataSource = dttable.DefaultView
                     dttable.Dispose()
 
                 Else
