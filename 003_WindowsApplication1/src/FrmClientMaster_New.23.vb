@@ -69,7 +69,7 @@ Partial Public Class FrmClientMaster_New
 
             If clsMain.arrUserRights(16).ToString = "Admin" Then
                 MNPShowDummyBNClients.Visibility = BarItemVisibility.Always
-                MNPShowDummyBNClients.Visibility = CType(-1, BarItemVisibility)
+                MNPShowDummyBNClients.Visibility = BarItemVisibility.Always
                 MNPShowDummyBNClients.Caption = lcassigndummyrecord
 
             End If
@@ -77,7 +77,7 @@ Partial Public Class FrmClientMaster_New
             If clsMain.arrUserRights(16).ToString = "Edit" Then
 
                 mnuAdditem.Visibility = BarItemVisibility.Always
-                mnuAdditem.Visibility = CType(-1, BarItemVisibility)
+                mnuAdditem.Visibility = BarItemVisibility.Always
 
                 If pstrMenu = lcclientm Or pstrMenu = lclastinsratecalDate Then
                     mnuAdditem.Caption = CustomerMaster.Caption
