@@ -25,7 +25,7 @@ Partial Public Class FrmClientMaster_New : Inherits DevExpress.XtraEditors.XtraF
                     repoleldnomprefix.Name = "repoleldnomprefix"
                     loUsrLDDetails.grvwldnominee.Columns("acct_tt_cd").ColumnEdit = repoleldnomprefix
                 ElseIf i_Parameter = "Guardian" Then
-                    repoleldnomprefix.Name = "repoleldguarprefix"
+                    repoleldguarprefix.Name = "repoleldguarprefix"
                     loUsrLDDetails.grvwldnmguardian.Columns("acct_tt_cd").ColumnEdit = repoleldguarprefix
                 End If
             Case "NOMNAME"
@@ -454,7 +454,7 @@ Partial Public Class FrmClientMaster_New : Inherits DevExpress.XtraEditors.XtraF
                         .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                         .NullText = ""
                     End With
-                    loUsrLDDetails.grvwldnmguardian.Columns("state").ColumnEdit = repolenomguarState
+                    loUsrLDDetails.grvwldnmguardian.Columns("state").ColumnEdit = repoleldguarstate
                 End If
             Case "NOMCITY"
                 If i_Parameter = "Nominee" Then
