@@ -46,7 +46,7 @@ Partial Public Class FrmClientMaster_New
             ' Testing B2.cs_status here drops rows with no matching settlement_status, so that
             ' left join behaves as an inner join.
             vlstrsql = vlstrsql & vbCrLf & " Where  B1.participant_boid='" & "' and B2.cs_status='Active'"
-            vlstrsql = vlstrsql & cnAnd & cnAdminDb & "B1.bo_id = '" & mnpcommonclientnumber & cnCTS
+            vlstrsql = vlstrsql & cnAnd & cnAdminDb & "B1.bo_id = '" & Replace(mnpcommonclientnumber, "'", "''") & cnCTS
             vlstrsql = vlstrsql & cnOrderBy & "B1.BO_ID"
             If AccessCdslDpId = "12010502" Then
                 sRandomFunctionval = Rnd()
@@ -68,8 +68,8 @@ Partial Public Class FrmClientMaster_New
                 Else
                     loUsrCDSLDetails.grconcdslnominee.DataSource = Nothing
                 End If
+                dt.Dispose()
             End If
-            dt.Dispose()
 
             setCDSLGrids("GVNConCdslNominee")
 
