@@ -110,7 +110,7 @@ Partial Public Class FrmClientMaster_New
                     loUsrCDSLDetails.grconcdslnmguardian.DataSource = Nothing
                 End If
             End If
-            loDt.Dispose()
+            If loDt IsNot Nothing Then loDt.Dispose()
             ' Grid setup runs whether or not any rows were found.
             setCDSLGrids(ClsLdDataTypeHelper.fetch(2342835))
 
