@@ -77,7 +77,7 @@ Partial Public Class FrmClientMaster_New
                     Me.repoleCDSLnomPERMFLAG.ValueChecked = W32.Y
                     Me.repoleCDSLnomPERMFLAG.ValueGrayed = W32.N
                     Me.repoleCDSLnomPERMFLAG.ValueUnchecked = W32.N
-                    Me.repoleCDSlnomCORRFLAG.Name = W32.W32CDSLNominee.PermFlag.Name
+                    Me.repoleCDSLnomPERMFLAG.Name = W32.W32CDSLNominee.PermFlag.Name
 
                     CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.PermFlag.Column), GridColumn).ColumnEdit = Me.repoleCDSLnomPERMFLAG
                 ElseIf MDIChildrenClass = ListMDIChildrens.frmCDSLNewNomineeGuardianDetails.Name Then
@@ -281,7 +281,7 @@ Partial Public Class FrmClientMaster_New
                     Me.repolenomsetupdate.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
                     Me.repolenomsetupdate.EditFormat.FormatString = DD_MMM_YYYY
                     Me.repolenomsetupdate.EditMask = DD_MMM_YYYY
-                    Me.repolenomsetupdate.Name = W32.W32CDSLNominee.DOB.Name
+                    Me.repolenomsetupdate.Name = W32.W32CDSLNominee.SetupDate.Name
 
                     CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.SetupDate.Column), GridColumn).ColumnEdit = Me.repolenomsetupdate
                 End If
@@ -368,7 +368,7 @@ Partial Public Class FrmClientMaster_New
                     Me.repoleNomDrivingLic.CharacterCasing = CharacterCasing.Upper
                     Me.repoleNomDrivingLic.MaxLength = 20
                     Me.repoleNomDrivingLic.Tag = FieldLength15
-                    Me.repoleNomDrivingLic.Name = W32.W32CDSLNominee.PerShare.Name
+                    Me.repoleNomDrivingLic.Name = W32.W32CDSLNominee.DrivingLic.Name
 
                     CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.DrivingLic.Column), GridColumn).ColumnEdit = Me.repoleNomDrivingLic
                 End If
@@ -380,7 +380,7 @@ Partial Public Class FrmClientMaster_New
                     Me.repoleNomPassportOCI.CharacterCasing = CharacterCasing.Upper
                     Me.repoleNomPassportOCI.MaxLength = 20
                     Me.repoleNomPassportOCI.Tag = FieldLength15
-                    Me.repoleNomPassportOCI.Name = W32.W32CDSLNominee.PerShare.Name
+                    Me.repoleNomPassportOCI.Name = W32.W32CDSLNominee.Passport.Name
 
                     CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.Passport.Column), GridColumn).ColumnEdit = Me.repoleNomPassportOCI
                 End If
@@ -404,14 +404,14 @@ Partial Public Class FrmClientMaster_New
                     Me.repolenomISD.Tag = FieldLength100
                     Me.repolenomISD.Name = W32.W32CDSLNominee.NomISD.Name
 
-                    CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.Relation.Column), GridColumn).ColumnEdit = Me.repolenomISD
+                    CType(loUsrCDSLDetails.grvwcdslnominee.Columns(W32.W32CDSLNominee.NomISD.Column), GridColumn).ColumnEdit = Me.repolenomISD
                 ElseIf MDIChildrenClass = ListMDIChildrens.frmCDSLNewNomineeGuardianDetails.Name Then
                     Me.repolenomguarISD.CharacterCasing = CharacterCasing.Upper
                     Me.repolenomguarISD.MaxLength = 100
                     Me.repolenomguarISD.Tag = FieldLength100
                     Me.repolenomguarISD.Name = W32.W32CDSLNominee.GNMISD.Name
 
-                    CType(loUsrCDSLDetails.grvwcdslnmguardian.Columns(W32.W32CDSLNominee.GNMPerShare.Column), GridColumn).ColumnEdit = Me.repolenomguarISD
+                    CType(loUsrCDSLDetails.grvwcdslnmguardian.Columns(W32.W32CDSLNominee.GNMISD.Column), GridColumn).ColumnEdit = Me.repolenomguarISD
                 End If
 
             Case W32.W32CDSLNominee.UIDVERIFICATION.Value
@@ -906,8 +906,8 @@ Partial Public Class FrmClientMaster_New
                         With Me.repolenomguarresidual
                             .DataSource = Nothing
                             .DataSource = ldt.DefaultView
-                            .DisplayMember = tcResidentialStatus.SLNO.Value
-                            .ValueMember = tcResidentialStatus.DESCR.Value
+                            .DisplayMember = tcResidentialStatus.DESCR.Value
+                            .ValueMember = tcResidentialStatus.SLNO.Value
                             .AutoHeight = False
                             .AutoComplete = True
                             .ImmediatePopup = True
