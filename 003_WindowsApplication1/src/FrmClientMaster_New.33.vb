@@ -315,7 +315,7 @@ Partial Public Class FrmClientMaster_New
                     repolensdlNompershare.MaxLength = 3
                     repolensdlNompershare.Tag = APPENDFLGPHONE
                     repolensdlNompershare.Name = CLNT_NOMI_PERSHARE_NSDL_ED
-                    CType(loUsrNSDLDetails.grvwnsdlclnomineedt, GridView).Columns(NOMINEE_PER_SHARE).ColumnEdit = repolenomPerShare
+                    CType(loUsrNSDLDetails.grvwnsdlclnomineedt, GridView).Columns(NOMINEE_PER_SHARE).ColumnEdit = repolensdlNompershare
                 End If
 
             Case CLNT_NOMI_DRVLIC_ED
