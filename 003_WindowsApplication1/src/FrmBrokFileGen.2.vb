@@ -151,11 +151,13 @@ Public Class FrmBrokFileGen
                 ' BrokReduDeli020509.Csv.
                 Dim StrFilename As String = "BrokReduDeli" + TimeOfDay.ToString("hhmmss") + ".Csv"
                 Dim StrFilenameJob As String = "BrokReduJob" + TimeOfDay.ToString("hhmmss") + ".Csv"
-                ' This dialog is always shown, even when no delivery file will be written.
-                ' Cancelling it exits before any file is written or any row is marked.
-                SaveFileDialog1.FileName = StrFilename
-                If (SaveFileDialog1.ShowDialog() = DialogResult.Cancel) Then
-                    Exit Sub
+                ' This dialog is shown only when a delivery file will be written. Cancelling it
+                ' exits before any file is written or any row is marked.
+                If IsFileProposed Then
+                    SaveFileDialog1.FileName = StrFilename
+                    If (SaveFileDialog1.ShowDialog() = DialogResult.Cancel) Then
+                        Exit Sub
+                    End If
                 End If
                 ' Each client gets one line for each segment code: four BSE lines from FirstTitle,
                 ' then four NSE lines from SecondTitle. That is eight lines for each client in
