@@ -221,6 +221,8 @@ Public Class FrmBrokerageSlabverify
                         .FocusedRowHandle = -999997
                     End With
                     lblText1.Text = "Total Records  : " & grVwVerifyBrokerage.RowCount
+                    mncount = 0
+                    lblText2.Text = "Records Verified : "
                     ' Exit stays disabled until a save completes or the form is cleared with
                     ' Escape, which keeps the user on the form while rows are loaded.
                     cmdSave.Enabled = True
@@ -240,9 +242,10 @@ Public Class FrmBrokerageSlabverify
                     End If
                 End If
             End If
-            WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            WaitForm.Instance("Loading...", Nothing) = False
         End Try
     End Sub
 
