@@ -179,6 +179,8 @@ Public Class FrmBrokerageSlabverify
                         .FocusedRowHandle = -999997
                     End With
                     lblText1.Text = "Total Records :- " & (grVwVerifyBrokerage.RowCount())
+                    Me.mncount = 0
+                    lblText2.Text = "Records Verified :- "
                     cmdSave.Enabled = True
                     cmdRefresh.Enabled = False
                     ' While a list is loaded only Save stays enabled. Together with AllowClose,
