@@ -205,6 +205,7 @@ Public Class FrmBrokerageSlabverify
             End If
             WaitForm.Instance.ShowProgress = False
         Catch ex As Exception
+            WaitForm.Instance.ShowProgress = False
             HandleException(ex, Me)
         End Try
     End Sub
