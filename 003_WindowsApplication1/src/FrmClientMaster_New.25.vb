@@ -216,12 +216,12 @@ Partial Public Class FrmClientMaster_New : Inherits DevExpress.XtraEditors.XtraF
                 If i_Parameter = "Nominee" Then
                     repoleldnomtel3.MaxLength = 17
                     repoleldnomtel3.Tag = "PER_TEL"
-                    repoleldnomtel3.Name = "repoleldnomtel2"
+                    repoleldnomtel3.Name = "repoleldnomtel3"
                     loUsrLDDetails.grvwldnominee.Columns("tel_off").ColumnEdit = repoleldnomtel3
                 ElseIf i_Parameter = "Guardian" Then
                     repoleldguartel3.MaxLength = 17
                     repoleldguartel3.Tag = "PER_TEL"
-                    repoleldguartel3.Name = "repoleldguartel2"
+                    repoleldguartel3.Name = "repoleldguartel3"
                     loUsrLDDetails.grvwldnmguardian.Columns("tel_off").ColumnEdit = repoleldguartel3
                 End If
             ' Uses the same repolenomPhone item as NOMTELyy, so a settings change made in either
@@ -311,12 +311,12 @@ Partial Public Class FrmClientMaster_New : Inherits DevExpress.XtraEditors.XtraF
             Case "NOMREL"
                 If i_Parameter = "Nominee" Then
                     repoleldnomrelid.MaxLength = 15
-                    repoleldnomrelid.Name = "repolenomFax"
+                    repoleldnomrelid.Name = "repoleldnomrelid"
                     loUsrLDDetails.grvwldnominee.Columns("relation_type").ColumnEdit = repoleldnomrelid
                 ElseIf i_Parameter = "Guardian" Then
                     repoleldguarrelid.MaxLength = 15
                     repoleldguarrelid.Tag = "PER_TEL"
-                    repoleldguarrelid.Name = "repolenomguarFax"
+                    repoleldguarrelid.Name = "repoleldguarrelid"
                     loUsrLDDetails.grvwldnmguardian.Columns("relation_type").ColumnEdit = repoleldguarrelid
                 End If
             Case "LDNOMDOB"
@@ -412,10 +412,10 @@ Partial Public Class FrmClientMaster_New : Inherits DevExpress.XtraEditors.XtraF
                     loUsrLDDetails.grvwldnominee.Columns("Pincode").ColumnEdit = repolenomPin
                 ElseIf i_Parameter = "Guardian" Then
                     repolenomguarPin.CharacterCasing = CharacterCasing.Upper
-                    repolenomguarPin.AccessibleName = "repoleldguarstate"
+                    repolenomguarPin.AccessibleName = "repoleldguarPin"
                     repolenomguarPin.MaxLength = 6
                     repolenomguarPin.Tag = "numeric"
-                    repolenomguarPin.Name = "repoleldguarstate"
+                    repolenomguarPin.Name = "repoleldguarPin"
                     loUsrLDDetails.grvwldnmguardian.Columns("Pincode").ColumnEdit = repolenomguarPin
                 End If
             Case "NOMSTATE"
