@@ -540,6 +540,9 @@ Public Class ReportsTests
             ' Print previews the rows through RptCyteVoAudit; Excel (not customized) shows them in the spreadsheet window.
             Assert.Contains(ShownRows(Sub() Run(screen, "cmdPrint_Click", screen, EventArgs.Empty)), Function(l) l.Contains("C0001") AndAlso l.Contains("CB01"))
             Assert.Contains(ShownRows(Sub() Run(screen, "cmdExcel_Click", screen, EventArgs.Empty)), Function(l) l.Contains("C0001") AndAlso l.Contains("EQUITY"))
+            ' The delivery brokerage report lists that type's settings only: the client has none, which it says.
+            CType(Member(screen, "ccboReportType"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 1
+            Assert.Equal({"Criteria Problem"}, LoginTests.Answering(Sub() Run(screen, "cmdRefresh_Click", screen, EventArgs.Empty)))
         End Using
     End Sub
 
