@@ -190,11 +190,15 @@ Public Class ClientBrokerageTests
             Dim row = grid.LocateByValue("CTERMINALID", "UCC2402")
             Assert.True(row >= 0)
             Assert.Equal("Passed", grid.GetRowCellValue(row, "STATUS"))
+            ' The client's next request, still pending, waits for its own file.
+            ReportsTests.Execute("insert into tblstockbrokcldetails (drequestdate, ncommonclientnumber, cstatusflag, cjobbingproposedbrokcode) values (current_date, 2402, ' ', 'JOB001')")
             ' The passed request reduces only the jobbing brokerage: one file, saved under the name typed.
             OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "cmdGenerate").PerformClick(), file:=file)
             Assert.Contains("UCC2402,JOB002,BSE,", IO.File.ReadAllText(file))
-            Assert.Equal("Y", OtherMastersTests.Rows("select cfilegenerated from tblstockbrokcldetails where ncommonclientnumber = 2402").Rows(0)(0))
+            Assert.Equal("Y", OtherMastersTests.Rows("select cfilegenerated from tblstockbrokcldetails where ncommonclientnumber = 2402 and cstatusflag = 'Y'").Rows(0)(0))
+            Assert.True(IsDBNull(OtherMastersTests.Rows("select cfilegenerated from tblstockbrokcldetails where ncommonclientnumber = 2402 and cstatusflag = ' '").Rows(0)(0)))
         Finally
+            ReportsTests.Execute("delete from tblstockbrokcldetails where ncommonclientnumber = 2402 and cstatusflag = ' '")
             IO.File.Delete(file)
             Close(screen)
         End Try
