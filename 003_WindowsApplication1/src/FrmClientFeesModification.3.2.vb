@@ -82,7 +82,7 @@ Partial Public Class FrmClientFeesModification
                             .OptionsBehavior.Editable = True
                             ldaDate = .GetRowCellValue(lnRowHandle - 1, "To Date")
                             ldaDate = ldaDate.AddDays(1)
-                            .SetRowCellValue(lnRowHandle, "From Date", ldaDate.ToString.Substring(0, 10))
+                            .SetRowCellValue(lnRowHandle, "From Date", ldaDate.Date)
                         End If
                     End If
                     ' A blank to date becomes the open-ended 31/12/2999.
