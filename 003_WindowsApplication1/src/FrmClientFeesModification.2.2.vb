@@ -427,13 +427,13 @@ Partial Public Class FrmClientFeesModification
                     If IsDBNull(.GetRowCellValue(lnCurrentRow, "DFROMDATE")) = True Then
 
                         ' When the previous row has a to-date, the new row starts the day after
-                        ' it, e.g. a to-date of 31/03 gives a from-date of 01/04. Substring(0, 10)
-                        ' keeps only the date part of the DateTime text.
+                        ' it, e.g. a to-date of 31/03 gives a from-date of 01/04, with no time of
+                        ' day.
                         If (.GetRowCellValue(lnCurrentRow - 1, "DTODATE")).ToString < "31/12/2999" Then
                             .OptionsBehavior.Editable = True
                             lcDate = .GetRowCellValue(lnCurrentRow - 1, "DTODATE")
                             lcDate = lcDate.AddDays(1)
-                            .SetRowCellValue(lnCurrentRow, "DFROMDATE", lcDate.ToString().Substring(0, 10))
+                            .SetRowCellValue(lnCurrentRow, "DFROMDATE", lcDate.Date)
                         End If
                     End If
                     If IsDBNull(.GetRowCellValue(lnCurrentRow, "DTODATE")) = True Then
