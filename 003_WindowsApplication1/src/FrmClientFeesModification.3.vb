@@ -234,9 +234,8 @@ Partial Public Class FrmClientFeesModification
                             .OptionsBehavior.Editable = True
                             Time = .GetRowCellValue(RowHandle - 1, "ToDate")
                             Time = Time.AddDays(1)
-                            ' The first ten characters of the date string are kept, so the result
-                            ' follows the current culture's short date format.
-                            .SetRowCellValue(RowHandle, "FromDate", Time.ToString.Substring(0, 10))
+                            ' Only the date part is kept, with no time of day.
+                            .SetRowCellValue(RowHandle, "FromDate", Time.Date)
                         End If
                     End If
                     ' A missing ToDate defaults to the open-ended end date.
