@@ -78,7 +78,7 @@ Partial Public Class FrmClientFeesModification
                     If IsDBNull(.GetRowCellValue(lnRowHandle, "From Date")) = True Then
                         ' A from date left blank follows the previous row's to date by one day,
                         ' unless the previous row is already open-ended.
-                        If .GetRowCellValue(lnRowHandle - 1, "To Date").ToString < "31/12/2999" Then
+                        If lnRowHandle > 0 AndAlso .GetRowCellValue(lnRowHandle - 1, "To Date").ToString < "31/12/2999" Then
                             .OptionsBehavior.Editable = True
                             ldaDate = .GetRowCellValue(lnRowHandle - 1, "To Date")
                             ldaDate = ldaDate.AddDays(1)
