@@ -429,7 +429,7 @@ Partial Public Class FrmClientFeesModification
                         ' When the previous row has a to-date, the new row starts the day after
                         ' it, e.g. a to-date of 31/03 gives a from-date of 01/04, with no time of
                         ' day.
-                        If (.GetRowCellValue(lnCurrentRow - 1, "DTODATE")).ToString < "31/12/2999" Then
+                        If lnCurrentRow > 0 AndAlso (.GetRowCellValue(lnCurrentRow - 1, "DTODATE")).ToString < "31/12/2999" Then
                             .OptionsBehavior.Editable = True
                             lcDate = .GetRowCellValue(lnCurrentRow - 1, "DTODATE")
                             lcDate = lcDate.AddDays(1)
