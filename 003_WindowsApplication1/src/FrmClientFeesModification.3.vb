@@ -227,10 +227,10 @@ Partial Public Class FrmClientFeesModification
             With grVwNSDLFeesDetails
                 If Not IsDBNull(.GetRowCellValue(RowHandle, "BillingFeeID")) Then
                     If IsDBNull(.GetRowCellValue(RowHandle, "FromDate")) Then
-                        ' Fills FromDate only when the previous row's ToDate text differs from the
-                        ' open-ended 31-Mar-2099 end. The new FromDate is the day after the
+                        ' Fills FromDate only when there is a previous row and its ToDate is before
+                        ' the open-ended 31-Mar-2099 end. The new FromDate is the day after the
                         ' previous ToDate, for example 31-Mar-2024 gives 01-Apr-2024.
-                        If (.GetRowCellValue(RowHandle - 1, "ToDate")).ToString < "31-Mar-2099" Then
+                        If RowHandle > 0 AndAlso CDate(.GetRowCellValue(RowHandle - 1, "ToDate")) < New Date(2099, 3, 31) Then
                             .OptionsBehavior.Editable = True
                             Time = .GetRowCellValue(RowHandle - 1, "ToDate")
                             Time = Time.AddDays(1)
