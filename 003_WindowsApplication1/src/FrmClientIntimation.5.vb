@@ -220,7 +220,14 @@ Partial Public Class FrmClientIntimation
                         smtpClient.Host = gstrSmtpHost
                         smtpClient.Port = gnSmtpPort
                         smtpClient.EnableSsl = gblnSmtpEnableSsl
-                        smtpClient.Send(objMailDetails)
+                        Try
+                            smtpClient.Send(objMailDetails)
+                        Catch ex As SmtpException
+                            Logger.WriteLog(LogCategory.Debug, "SMTP send error: " & ex.Message)
+                            ErrorClientcount = ErrorClientcount + 1
+                            objMailDetails.To.Clear()
+                            Continue For
+                        End Try
                     End Using
                     mailsent = True
                     nm = nm + 1
