@@ -13,7 +13,7 @@ Partial Public Class FrmClientIntimation
         Try
             funcheckview(grvwclient, Me, True, Nothing, Nothing, False, False, False)
         Catch ex As Exception
-            AppException(Me, Nothing)
+            AppException(ex, Me)
         End Try
     End Sub
 
