@@ -54,7 +54,7 @@ Partial Public Class FrmClientIntimation
                 chkcboclientstatus.ShowPopup()
             End If
         Catch ex As Exception
-            ErrorMessage(Me, Nothing)
+            ErrorMessage(ex, Me)
         End Try
     End Sub
 
