@@ -383,6 +383,30 @@ Public Class ClientBrokerageTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' In edit mode a CDSL fee period added after the last one (as Enter on it does) takes, as the user moves on in it, the
+    ''' day after the last period's end and the open end 31/12/2999; its delete box answered No is cleared and the period stays.
+    ''' </summary>
+    <Fact>
+    Public Sub ClientFeesNewPeriodFollowsTheLastAndStaysOnNo()
+        Dim shown As List(Of String) = Nothing
+        Dim screen = OpenFromMenu("mnuClientFeesMidification", shown)
+        Try
+            LoginTests.Answering(Sub() CType(screen, WindowsApplication1.FrmClientFeesModification).DisplayRecords("2401"))
+            OtherMastersTests.Click(screen, "Edit")
+            Dim cdsl = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grVwCDSLFeesDetails")
+            cdsl.AddNewRow()
+            cdsl.SetRowCellValue(1, "Fees Code", "CDSLSTAFF")
+            Assert.Empty(OtherMastersTests.Doing(Sub() OtherMastersTests.OnCell(cdsl, 1, "From Date", Nothing)))
+            Assert.Equal({New Date(2027, 4, 1), New Date(2999, 12, 31)}, {CDate(cdsl.GetRowCellValue(1, "From Date")), CDate(cdsl.GetRowCellValue(1, "To Date"))})
+            Assert.Equal({"Do you want to delete this fees Record"}, OtherMastersTests.Doing(Sub() OtherMastersTests.Tick(cdsl, 1, "Delete"), DialogResult.No))
+            Assert.Equal(2, cdsl.RowCount)
+            Assert.Equal(0D, CDec(cdsl.GetRowCellValue(1, "Delete")))
+        Finally
+            Close(screen)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the modified brokerage client verification lists the waiting clients through the service's host.</summary>
     <Fact>
     Public Sub ClientVerificationListsThroughTheServiceOnABranchLogin()
