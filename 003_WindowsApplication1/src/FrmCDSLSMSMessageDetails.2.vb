@@ -87,8 +87,8 @@ Public Class FrmCDSLSMSMessageDetails
     End Sub
 
     ''' <summary>
-    ''' RefreshData only puts the form back into read-only view; it does not requery. Escape also
-    ''' leads here.
+    ''' RefreshData puts the form back into read-only view and shows the stored record again.
+    ''' Escape also leads here.
     ''' </summary>
     Public Sub RefreshData()
         If XtraMessageBox.Show("Do You want to Refresh ?", "Refresh SMS Details", MessageBoxButtons.YesNoCancel) = Windows.Forms.DialogResult.Yes Then
@@ -98,6 +98,7 @@ Public Class FrmCDSLSMSMessageDetails
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
             MeMessage.Enabled = True
             MeMessage.Properties.ReadOnly = True
+            DisplayRecords(cTxtSMSCode.Text)
         End If
     End Sub
 
