@@ -287,6 +287,8 @@ Partial Public Class FrmCDSLZonalmaster
         AddHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
         frmBrowse.ShowDialog(Me)
         If frmBrowse.pcBrowRetString Is Nothing Then
+            RemoveHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+            frmBrowse.Dispose()
             Exit Sub
         End If
         ' The returned string follows pcBrowseInputString order, so element 1 is czocode.
@@ -297,6 +299,7 @@ Partial Public Class FrmCDSLZonalmaster
             FindIndex(lcbrowValue, lcbrowCol, True, False)
         End If
         RemoveHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmBrowse.Dispose()
         frmBrowse = Nothing
     End Sub
 
