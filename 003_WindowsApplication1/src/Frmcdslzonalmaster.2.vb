@@ -329,6 +329,7 @@ Partial Public Class FrmCDSLZonalmaster
             FindIndex(lcfindrowval, lcsearchfield(6), True, False)
         End If
         RemoveHandler frmsearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        frmsearch.Dispose()
         frmsearch = Nothing
     End Sub
 
