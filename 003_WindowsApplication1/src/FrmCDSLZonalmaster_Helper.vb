@@ -95,7 +95,7 @@ Public Class FrmCDSLZonalmaster_Helper
 
     Public Sub AssignForCodeExists()
         moFrmCDSLZonalmaster.moCodeExistStruct.CodeColumnName = "DPCZMa.ZoneCode"
-        moFrmCDSLZonalmaster.moCodeExistStruct.TableName = IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName())
+        moFrmCDSLZonalmaster.moCodeExistStruct.TableName = IIf(moFrmCDSLZonalmaster.GetDBLinkName() = "", "CDSL_DpmZoneMaster" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ", "CDSL_DpmZoneMaster@" & moFrmCDSLZonalmaster.GetDBLinkName() & " DPCZMa ")
         moFrmCDSLZonalmaster.moCodeExistStruct.NameShown = "Dpm Zone Code"
     End Sub
 
