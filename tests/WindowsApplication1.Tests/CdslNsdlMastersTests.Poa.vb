@@ -671,4 +671,26 @@ Partial Public Class CdslNsdlMastersTests
             PoaRows("update zensatro.tblsmstype set csmsmessage = " & If(IsDBNull(original), "null", "'" & CStr(original).Replace("'", "''") & "'") & " where nsmsoutputtype = '2'")
         End Try
     End Sub
+
+    ''' <summary>The CDSL SMS message details: an edit left with Escape (Yes to its question) shows the code's stored
+    ''' message again, and a click on another row of the grid shows that row's code.</summary>
+    <Fact>
+    Public Sub CdslSmsMessageDetailsCancelledEditShowsTheStoredMessage()
+        Dim menu = OtherMastersTests.LoggedInMenu()
+        Try
+            Dim shown As List(Of String) = Nothing
+            Dim screen = PoaOpened(menu, "mnuCDSLSMSMessageDetails", "FrmCDSLSMSMessageDetails", shown)
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = PoaMember(screen, "grVwMessageDetails")
+            grid.FocusedRowHandle = 1
+            Dim code = PoaMember(screen, "cTxtSMSCode").Text, stored = PoaMember(screen, "MeMessage").Text
+            PoaClick(screen, "Edit")
+            PoaMember(screen, "MeMessage").Text = "Dear <CLIENTNAME>, not kept"
+            PoaReplying("Yes", Sub() GetType(Control).GetMethod("OnKeyDown", PoaAny).Invoke(screen, {New KeyEventArgs(Keys.Escape)}))
+            Assert.Equal(stored, PoaMember(screen, "MeMessage").Text)
+            grid.FocusedRowHandle = 0
+            Assert.NotEqual(code, PoaMember(screen, "cTxtSMSCode").Text)
+        Finally
+            PoaLeave(menu, "mnuCDSLSMSMessageDetails")
+        End Try
+    End Sub
 End Class
