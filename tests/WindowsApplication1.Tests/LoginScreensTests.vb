@@ -21,7 +21,7 @@ Public Class LoginScreensTests
     ''' Opens Change Password from its menu item, types the old and the new password, presses Change, then Exit. The
     ''' menu is the program's own frmMenu (My.Forms), whose item the screen's Exit enables again.
     ''' </summary>
-    Private Shared Function ChangePassword(oldPassword As String, newPassword As String) As List(Of String)
+    Private Shared Function ChangePassword(oldPassword As String, newPassword As String, Optional confirm As String = Nothing) As List(Of String)
         Dim forms = GetType(WindowsApplication1.frmMenu).Assembly.GetType("WindowsApplication1.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
         Dim menu = CType(forms.GetType().GetProperty("frmMenu").GetValue(forms), WindowsApplication1.frmMenu)
         Return LoginTests.Answering(
@@ -34,7 +34,7 @@ Public Class LoginScreensTests
                 Dim find = Function(name As String) screen.Controls.Find(name, True).Single()
                 find("ctxtOldPassword").Text = oldPassword
                 find("ctxtNewPassword").Text = newPassword
-                find("ctxtConfirmPassword").Text = newPassword
+                find("ctxtConfirmPassword").Text = If(confirm, newPassword)
                 CType(find("cmdChange"), Button).PerformClick()
                 CType(find("cmdExit"), Button).PerformClick()
                 menu.Hide()
@@ -45,6 +45,9 @@ Public Class LoginScreensTests
     Public Sub ChangePasswordFromTheMenuChangesTheLoginsPassword()
         Assert.True(LogIn("Ccm12345"))
         Try
+            ' A confirmation that differs from the new password by a trailing space is refused: the password stays.
+            Assert.Equal({"ZENSATRO - Change Password"}, ChangePassword("Ccm12345", "Ccm@2026x", "Ccm@2026x "))
+            Assert.True(LogIn("Ccm12345"))
             Assert.Equal({"ZENSATRO - Change Password"}, ChangePassword("Ccm12345", "Ccm@2026x"))
             Assert.False(LogIn("Ccm12345"))
             Assert.True(LogIn("Ccm@2026x"))
