@@ -228,7 +228,7 @@ Public Class FrmCDDModification
             Me.LeRiskType.Focus()
             Exit Sub
         Else
-            strrowstatus = mycls.getCDDModification(ldCommon.strSchemaName, 6, Me.cTxtPANNo.Text, "", ldCommon.IsPurchaseModule)
+            strrowstatus = mycls.getCDDModification(ldCommon.strSchemaName, 6, Me.cTxtPANNo.Text.Trim, "", ldCommon.IsPurchaseModule)
             dtHeader = ldDatabase.LD_Select(strrowstatus, cnAdminDb, ldCommon.strProviderName, ldCommon.arrConnectionString(0), strUserName, ldCommon.IsPurchaseModule)
 
             If dtHeader.Rows.Count > 0 Then
