@@ -132,9 +132,9 @@ Public Class FrmCDSLDebarredEntityMaster
             End If
         End If
 
-        ' Only for this link is the record code kept, and it always comes from the first row.
+        ' Only for this link is the record code kept, from the row shown.
         If GetLink() = "cmnsdllink" Then
-            moDebarredCode = moTable.Rows(0)("Code").ToString
+            moDebarredCode = moTable.Rows(LnStr)("Code").ToString
         End If
 
         chkCboEditFirmNo.EditValue = ""
