@@ -137,7 +137,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
     ''' <summary>
     ''' No firm number is sent here, and the procedure name is fixed rather than chosen by link.
     ''' </summary>
-    Friend Sub OnSave()
+    Friend Function OnSave() As Boolean
 
         Dim lcSPvariableList As New ArrayList
         With lcSPvariableList
@@ -163,14 +163,14 @@ Public Class ClsCDSLDepositoryMaster_Helper
         ' shown either way.
         If lcStrResult.Substring(0, 2) <> "OK" Then
             ZensatroShowMessage(lcStrResult.Substring(2), , MessageBoxButtons.OK, MessageBoxIcon.Information, moDepMaster)
-            Exit Sub
+            Return lcStrResult.StartsWith("99")
         Else
             ZensatroShowMessage(lcStrResult.Substring(2), , MessageBoxButtons.OK, MessageBoxIcon.Information, moDepMaster)
-            Exit Sub
+            Return True
 
         End If
 
-    End Sub
+    End Function
 #End Region
 
 End Class

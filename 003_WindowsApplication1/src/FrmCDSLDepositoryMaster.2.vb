@@ -53,7 +53,7 @@ Public Class FrmCDSLDepositoryMaster
         ' Yes saves, resets the form and re-enables the navigator. No discards the changes. Cancel
         ' returns and leaves the form in edit mode.
         If (mnuBarAutomate.msgBoxResult = DialogResult.Yes) Then
-            moHelper.OnSave()
+            If Not moHelper.OnSave() Then Return
             CommonAfterOperation(Nothing)
             mnuBarAutomate.DNFillDisplay.Enabled = True
         ElseIf (mnuBarAutomate.msgBoxResult = DialogResult.No) Then
