@@ -13,6 +13,7 @@ Public Class FrmCDSLDepositoryMaster
 
 #Region "Form Variables declaration"
     Private moHelper As ClsCDSLDepositoryMaster_Helper = Nothing
+    Private mcShownDPId As String = ""
 #End Region
 
 #Region "Constructor"
@@ -116,6 +117,7 @@ Public Class FrmCDSLDepositoryMaster
         ' Returns early if the detail query finds no row for the selected ID.
         If moCdslTable Is Nothing OrElse moCdslTable.Rows.Count = 0 Then Exit Sub
         cTxtDPID.Text = moCdslTable.Rows(0)("DPID").ToString()
+        mcShownDPId = cTxtDPID.Text
         cTxtDPName.Text = moCdslTable.Rows(0)("Dp Name").ToString()
         cTxtAddress1.Text = moCdslTable.Rows(0)("Address1").ToString
         cTxtAddress2.Text = moCdslTable.Rows(0)("Address2").ToString
@@ -166,7 +168,7 @@ Public Class FrmCDSLDepositoryMaster
                 If lcCheckData Is Nothing OrElse Not lcldSqlErr.StartsWith("99") Then
                     moCcmTooltip.ShowToolTip(cTxtDPID, lcldSqlErr, SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                     cTxtDPID.Focus()
-                ElseIf lcCheckData.Rows.Count > 0 Then
+                ElseIf lcCheckData.Rows.Count > 0 AndAlso Not (mCucat = "U" AndAlso cTxtDPID.Text = mcShownDPId) Then
                     moCcmTooltip.ShowToolTip(cTxtDPID, "Dp Id Already exist ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                     cTxtDPID.Focus()
                 End If
