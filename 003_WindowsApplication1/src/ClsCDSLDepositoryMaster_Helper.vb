@@ -93,6 +93,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         ' Element 0 of the comma-split return is used as DPID, so DPID must stay the first select
         ' column.
         lcSplitvalue = Split(mSearchfrm.pcBrowRetString, ",")
+        mSearchfrm.Dispose()
         If lcSplitvalue.Count > 0 AndAlso lcSplitvalue(0) <> "" Then
             lcFindOnFieldList = String.Format("DPID='{0}'", lcSplitvalue(0))
             moDepMaster.FindIndex(lcFindOnFieldList, (Nothing), True, True)
