@@ -127,6 +127,7 @@ Public Class ClsCDSLDepositoryMaster_Helper
         End With
 
         lcSplitvalue = Split(mSearchfrm.pcSearchRetString, "¥")
+        mSearchfrm.Dispose()
         If lcSplitvalue.Count > 0 AndAlso lcSplitvalue(0) <> "" Then
             lcFindOnFieldList = String.Format("DPID='{0}'", lcSplitvalue(0))
             moDepMaster.FindIndex(lcFindOnFieldList, (Nothing), True, False)
