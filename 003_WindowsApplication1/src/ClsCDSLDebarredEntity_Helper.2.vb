@@ -170,7 +170,7 @@ Public Class ClsCDSLDebarredEntity_Helper
 
         ' An empty return string skips the lookup entirely.
         If mSearchfrm.pcBrowRetString <> "" Then
-            lcFindOnFieldList = String.Format("EntityName='{0}'", lcSplitvalue(1))
+            lcFindOnFieldList = String.Format("EntityName='{0}'", lcSplitvalue(1).Replace("'", "''"))
             moFrm.FindIndex(lcFindOnFieldList, (Nothing), True, True)
             lcSplitvalue = Nothing
         End If
@@ -201,7 +201,7 @@ Public Class ClsCDSLDebarredEntity_Helper
         ' Element 0 of the ¥-split return is taken as the entity name.
         lcSplitvalue = Split(mSearchfrm.pcSearchRetString, "¥")
         If mSearchfrm.pcSearchRetString <> "" AndAlso lcSplitvalue.Count > 0 Then
-            lcFindOnFieldList = String.Format("EntityName='{0}'", lcSplitvalue(0))
+            lcFindOnFieldList = String.Format("EntityName='{0}'", lcSplitvalue(0).Replace("'", "''"))
             moFrm.FindIndex(lcFindOnFieldList, (Nothing), True, False)
         End If
         mSearchfrm.Dispose()
