@@ -159,6 +159,7 @@ Partial Public Class FrmCDSLCompany
             ' The handler is detached after use so the discarded dialog no longer calls into this
             ' form.
             RemoveHandler .grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+            .Dispose()
         End With
     End Sub
 
