@@ -519,9 +519,9 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
-    ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm, finds it again with Browse and deletes
-    ''' it, in the depository's own table. Its region look-up lists TORVEDOR's hidden getCDSLBranchMaster (7 and 8), so the
-    ''' test gives it the firm's region as that list would.</summary>
+    ''' <summary>The branch master (CDSL and NSDL) adds a branch of a region of the firm (with its e-mail address), finds it
+    ''' again with Browse and deletes it, in the depository's own table. Its region look-up lists TORVEDOR's hidden
+    ''' getCDSLBranchMaster (7 and 8), so the test gives it the firm's region as that list would.</summary>
     <Theory>
     <InlineData("mnuCDSLBranch", "dpcdsl", "ndpid")>
     <InlineData("mnunsdlbranch", "dpnsdl", "cdpid")>
@@ -543,8 +543,14 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Type(screen, "ctxtAdd1", "SV Road")
             OtherMastersTests.Member(screen, "moLocCombo").TxtEditCity.Text = "Mumbai"
             OtherMastersTests.Type(screen, "ntxtPinCode", "400058")
+            ' An e-mail address with a dot before the at-sign and a two-part domain: the box lets the user leave it.
+            Dim email As DevExpress.XtraEditors.TextEdit = OtherMastersTests.Member(screen, "ctxtEmailId")
+            email.Text = "andheri.branch@example.co.in"
+            Dim leaving As New System.ComponentModel.CancelEventArgs()
+            GetType(Control).GetMethod("OnValidating", Any).Invoke(email.MaskBox, {leaving})
+            Assert.False(leaving.Cancel)
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
-            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1' and crocode = 'RB1' and cbranchcity = 'Mumbai' and nfirmnumber = 1"))
+            Assert.Equal(1L, Count("select count(*) from " & schema & ".tblbrmast where cbranchcode = 'BR1' and crocode = 'RB1' and cbranchcity = 'Mumbai' and nfirmnumber = 1 and cbranchemail = 'andheri.branch@example.co.in'"))
 
             ' The same code again: the screen's code check refuses it before the save reaches the procedure.
             Press(screen, "Add")
