@@ -209,8 +209,8 @@ Public Class CddCkycTests
     End Sub
 
     ''' <summary>
-    ''' CDD Modification's checks: Refresh without a PAN says so; a risk type of a lower level than the PAN holds asks
-    ''' first and, refused, leaves the rows as they are; with no row ticked a risk type is not applied.
+    ''' CDD Modification's checks: Refresh without a PAN says so; a risk type of a lower level than the PAN (typed with spaces
+    ''' around it) holds asks first and, refused, leaves the rows as they are; with no row ticked a risk type is not applied.
     ''' </summary>
     <Fact>
     Public Sub CddModificationChecksThePanTheTicksAndALowerRisk()
@@ -219,7 +219,8 @@ Public Class CddCkycTests
         Try
             Assert.Equal({"Pan No Cannot Be Blank"}, OtherMastersTests.Click(screen, "Refresh"))
             OtherMastersTests.Rows("update tblclcdddetails set crisktype = :a where ncommonclientnumber = :b", "CDDHIGH", 1554)
-            OtherMastersTests.Type(screen, "cTxtPANNo", "AAAPC1554D")
+            ' The PAN typed with a space around it, as Refresh and the risk check both take it.
+            OtherMastersTests.Type(screen, "cTxtPANNo", " AAAPC1554D ")
             OtherMastersTests.Click(screen, "Refresh")
             Dim grid = OtherMastersTests.Member(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "GrVwMain")
             Assert.Equal(1, grid.RowCount)
