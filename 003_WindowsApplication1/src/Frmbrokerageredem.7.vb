@@ -128,10 +128,11 @@ Public Class FrmBrokerageRedem
     ''' F2 opens the common search; F1 opens the help topic for this form.
     ''' </summary>
     Private Sub cTxtUccCode_KeyDown(sender As Object, e As KeyEventArgs) Handles cTxtUccCode.KeyDown
-        Dim laCtrl As New frmCommonSearch
+        Dim laCtrl As frmCommonSearch = Nothing
         Dim lcString As String()
         Try
             If e.KeyCode = Keys.F2 Then
+                laCtrl = New frmCommonSearch
                 ' pHelpon is set only while the search dialog is open, and is cleared as soon as
                 ' it closes.
                 pHelpon = "ClientBrok"
@@ -152,6 +153,8 @@ Public Class FrmBrokerageRedem
 
         Catch ex As Exception
             CatchOperations(ex, Nothing)
+        Finally
+            If laCtrl IsNot Nothing Then laCtrl.Dispose()
         End Try
     End Sub
 
