@@ -272,7 +272,9 @@ Public Class FrmBrokerageRedem
             ' Returns a DataSet with the tables tblPrevTurnover, tblCurrTurnover, tblHolding,
             ' tblLedgerbal and Chequebounce, keyed by own code and branch code.
             loallDataSet = loldschil.getLimitrequestdetails(moDataTableClient.Rows(0)("cowncode").ToString.Trim, moDataTableClient.Rows(0)("cbranchcode").ToString.Trim)
-            PanelControl1.Visible = PanelControl2.Visible = PanelControl3.Visible = PanelControl4.Visible
+            PanelControl3.Visible = PanelControl4.Visible
+            PanelControl2.Visible = PanelControl4.Visible
+            PanelControl1.Visible = PanelControl4.Visible
 
             ' Default used when no bounce row exists. Save parses this field as dd/MM/yyyy, so it
             ' must always hold a date in that shape.
