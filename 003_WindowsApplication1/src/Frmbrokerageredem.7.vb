@@ -697,6 +697,9 @@ Public Class FrmBrokerageRedem
                     XtraMessageBox.Show("No Email Id Found in Email Details Table" & Me.Text)
                     Exit Sub
                 End If
+            Else
+                ' LD_DataTable has already shown why the look-up failed.
+                Exit Sub
             End If
 
             ' Only the first row's address text is used. It may hold several addresses separated
