@@ -762,11 +762,11 @@ Public Class FrmBrokerageRedem
             If gcEmailbysmtp = "Y" Then
                 lnewMailMsg.From = New MailAddress(gcEmailfrom)
 
-                ' SMTP splits on ',' only, and each part must be a valid address or MailAddress
-                ' throws.
-                Dim lcvarTermId As String() = lcListString.Split(",")
+                ' SMTP splits on ',' and ';', and each part must be a valid address or
+                ' MailAddress throws.
+                Dim lcvarTermId As String() = lcListString.Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
                 For lj As Integer = 0 To lcvarTermId.Length - 1
-                    lnewMailMsg.[To].Add(New MailAddress(lcvarTermId(lj)))
+                    lnewMailMsg.[To].Add(New MailAddress(lcvarTermId(lj).Trim))
                 Next
                 If Not String.IsNullOrWhiteSpace(lcEmailCC) Then
                     lnewMailMsg.CC.Add(New MailAddress(lcEmailCC))
