@@ -774,7 +774,8 @@ Public Class FrmBrokerageRedem
 
 
                 lnewMailMsg.IsBodyHtml = True
-                Dim SmtpClient As New SmtpClient()
+                Using lnewMailMsg
+                Using SmtpClient As New SmtpClient()
                 ' Host, port and credentials all come from globals set outside this form.
                 SmtpClient.Credentials = New Net.NetworkCredential(gcemailuserid, gcemailpass)
                 SmtpClient.Host = gcEmailHost
@@ -782,6 +783,8 @@ Public Class FrmBrokerageRedem
                 SmtpClient.EnableSsl = False
                 SmtpClient.Send(lnewMailMsg)
                 lbMailSent = True
+                End Using
+                End Using
             Else
                 lcoutlookAttachment = lnewMsg.Attachments
 
