@@ -788,11 +788,11 @@ Public Class FrmBrokerageRedem
             Else
                 lcoutlookAttachment = lnewMsg.Attachments
 
-                ' Walks the list, splitting on ',' first and ';' otherwise. For "a@x,b@y": the
+                ' Walks the list, splitting at the nearer of ',' and ';'. For "a@x,b@y": the
                 ' comma is at 4, so Mid(1, 3) gives "a@x". li is set to 4 and Next moves it to 5.
                 ' No separator remains, so Mid(5) gives "b@y" and the loop ends.
                 For li = 1 To Len(lcListString)
-                    If InStr(li, lcListString, ",") > 0 Then
+                    If InStr(li, lcListString, ",") > 0 AndAlso (InStr(li, lcListString, ";") = 0 OrElse InStr(li, lcListString, ",") < InStr(li, lcListString, ";")) Then
                         lcString = Mid(lcListString, li, InStr(li, lcListString, ",") - li)
                         loRecipient = lnewMsg.Recipients.Add(lcString)
                         li = InStr(li, lcListString, ",")
