@@ -53,7 +53,7 @@ Public Class FrmBrokRedemConf
 
 
             oDataset = New DataTable
-            lcquery = " Select cdesignation from tbluserlevel Where cOperator = '" & gcUserId.Trim.ToUpper & "'"
+            lcquery = " Select cdesignation from tbluserlevel Where cOperator = '" & gcUserId.Trim.ToUpper.Replace("'", "''") & "'"
             oDataset = LD_DataTable(lcquery, gcUserId, gcUserPass, gcDataString(0), lcErrorMessg)
 
             If lcErrorMessg.Substring(0, 2) <> "99" Then
