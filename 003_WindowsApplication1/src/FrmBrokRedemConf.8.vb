@@ -444,11 +444,11 @@ Public Class FrmBrokRedemConf
 
     Private Sub grvwMain_RowStyle(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs) Handles grvwMain.RowStyle
 
-        If grvwMain.FocusedRowHandle >= 0 Then
+        If e.RowHandle >= 0 Then
             ' GetDataForPassing returns blanks in CAUTOREJECTED. It only becomes Y after
             ' grvwMain_SelectionChanged marks an overdue row in the grid. The flag read here is
-            ' the focused row's, not e.RowHandle's.
-            If grvwMain.GetRowCellValue(grvwMain.FocusedRowHandle, grvwMain.Columns("CAUTOREJECTED")) = "Y" Then
+            ' the painted row's (e.RowHandle).
+            If grvwMain.GetRowCellValue(e.RowHandle, grvwMain.Columns("CAUTOREJECTED")) = "Y" Then
                 Select Case e.RowHandle
                     Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 12, 13
                         e.Appearance.ForeColor = Color.Red
