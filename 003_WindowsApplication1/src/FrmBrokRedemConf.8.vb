@@ -495,7 +495,7 @@ Public Class FrmBrokRedemConf
                         End If
 
                         grvwMain.UnselectRow(grvwMain.FocusedRowHandle)
-
+                        Exit Sub
                     End If
 
                 End If
