@@ -500,10 +500,12 @@ Public Class FrmBrokRedemConf
 
                 End If
 
+            Else
+                Exit Sub
             End If
 
-            ' This deadline check runs for the focused row even if the stage check above just
-            ' unchecked it.
+            ' This deadline check runs only for a focused row that is ticked and passed the
+            ' stage check above.
             If mcDesigNation <> "BR" Then
                 ' A row already marked Y in the grid is not checked or mailed again.
                 If grvwMain.GetRowCellValue(grvwMain.FocusedRowHandle, grvwMain.Columns("CAUTOREJECTED")) <> "Y" Then
