@@ -819,6 +819,8 @@ Public Class FrmBrokRedemConf
             Dim lcErrorMessg As String = String.Empty
             rsChecking = LD_DataTable(lcquery, gcUserId, gcUserPass, gcDataString(0), lcErrorMessg)
 
+            ' A failed look-up gives Nothing, and LD_DataTable has shown its error.
+            If rsChecking Is Nothing Then Exit Sub
             ' No matching address means no mail. Callers still carry on to their next row.
             If Not rsChecking Is Nothing AndAlso rsChecking.Rows.Count = 0 Then
                 XtraMessageBox.Show("No Email Id Found in Email Details Table", Me.Text)
