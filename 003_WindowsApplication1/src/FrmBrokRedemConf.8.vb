@@ -848,7 +848,7 @@ Public Class FrmBrokRedemConf
 
             lcEmailCC = String.Empty
 
-            If rsChecking.Rows.Count > 0 Then
+            If rsChecking IsNot Nothing AndAlso rsChecking.Rows.Count > 0 Then
 
                 lcEmailCC = rsChecking.Rows(0).Item("cuseremail")
 
