@@ -945,7 +945,8 @@ Public Class FrmBrokRedemConf
                     objMail.CC.Add(New Net.Mail.MailAddress(lcEmailCC))
                 End If
 
-                Dim SmtpMail As New Net.Mail.SmtpClient()
+                Using objMail
+                Using SmtpMail As New Net.Mail.SmtpClient()
 
                 SmtpMail.Credentials = New System.Net.NetworkCredential(gcemailuserid, gcemailpass)
                 SmtpMail.Host = gcEmailHost
@@ -956,6 +957,8 @@ Public Class FrmBrokRedemConf
                 SmtpMail.Send(objMail)
 
                 lbemail = True
+                End Using
+                End Using
 
 
             Else
