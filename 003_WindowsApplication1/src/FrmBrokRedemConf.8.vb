@@ -970,7 +970,7 @@ Public Class FrmBrokRedemConf
                 ' "b@y".
                 For lncnt = 1 To Len(lcEmailTo)
 
-                    If InStr(lncnt, lcEmailTo, ",") > 0 Then
+                    If InStr(lncnt, lcEmailTo, ",") > 0 AndAlso (InStr(lncnt, lcEmailTo, ";") = 0 OrElse InStr(lncnt, lcEmailTo, ",") < InStr(lncnt, lcEmailTo, ";")) Then
 
                         lcEmailidfrom = Mid(lcEmailTo, lncnt, InStr(lncnt, lcEmailTo, ",") - lncnt)
 
