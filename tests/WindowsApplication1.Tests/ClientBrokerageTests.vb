@@ -122,6 +122,7 @@ Public Class ClientBrokerageTests
     ''' <summary>
     ''' Brokerage reduction passing: a click on a request's check box focuses its row, so the cut-off check runs for the
     ''' request ticked, not for the one focused before (UCC2406, ten days old, was auto-rejected though never ticked).
+    ''' Ticked, the overdue request is auto-rejected and painted so, the other requests not, though its row keeps the focus.
     ''' </summary>
     <Fact>
     Public Sub PassingChecksTheCutOffOfTheRequestTicked()
@@ -141,11 +142,25 @@ Public Class ClientBrokerageTests
             Assert.Equal("", OtherMastersTests.Rows("select coalesce(cautoreject, '') || coalesce(creject, '') from tblstockbrokcldetails where ncommonclientnumber = 2406").Rows(0)(0))
             Assert.Equal(ticked, grid.FocusedRowHandle)
             Assert.Equal({ticked}, grid.GetSelectedRows())
+            Dim unstyled = Painted(grid, ticked)
+            LoginTests.Answering(Sub() CddCkycTests.ClickRow(grid, overdue))
+            Assert.Equal({"Y", overdue}, {grid.GetRowCellValue(overdue, "CAUTOREJECTED"), grid.FocusedRowHandle})
+            Assert.NotEqual(unstyled, Painted(grid, overdue))
+            Assert.Equal(unstyled, Painted(grid, ticked))
         Finally
             Close(screen)
             OtherMastersTests.Rows(request, Today.AddDays(-1), 2406)
         End Try
     End Sub
+
+    ''' <summary>The fore colour that the grid's row style gives a row's terminal id cell as the grid formats it to paint it.</summary>
+    Private Shared Function Painted(grid As DevExpress.XtraGrid.Views.Grid.GridView, row As Integer) As System.Drawing.Color
+        Dim rows = grid.GridControl.Controls.OfType(Of DataGridView)().Single()
+        Dim column = rows.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag Is grid.Columns("CTERMINALID")).Index
+        Dim cell As New DataGridViewCellFormattingEventArgs(column, row, "", GetType(String), New DataGridViewCellStyle())
+        GetType(DataGridView).GetMethod("OnCellFormatting", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(rows, {cell})
+        Return cell.CellStyle.ForeColor
+    End Function
 
     ''' <summary>
     ''' Brokerage reduction passing by a branch head (the seeded user CBBRHEAD, designation BR): the request selected is
