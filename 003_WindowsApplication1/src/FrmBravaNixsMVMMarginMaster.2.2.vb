@@ -11,8 +11,8 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
     Private Sub cTxtMargin_Properties_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cTxtMargin.Validating
         Try
             ' Text is converted to a number for this comparison. Empty or non-numeric text throws
-            ' and is handled by CatchOperations without cancelling. Accepted values are above 0
-            ' and up to 100 inclusive.
+            ' and goes to the Catch, which cancels, so such text holds focus. Accepted
+            ' values are above 0 and up to 100 inclusive.
             If cTxtMargin.Text > 100 Then
                 moCCmtooltip.ShowToolTip(cTxtMargin, " MVM Margin cannot be Greater than 100", System.Drawing.SystemIcons.Exclamation.ToBitmap, ToolTipLocation.TopCenter, True)
                 e.Cancel = True
@@ -25,6 +25,7 @@ Partial Public Class FrmBravaNixsMVMMarginMaster
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+            e.Cancel = True
         End Try
     End Sub
 
