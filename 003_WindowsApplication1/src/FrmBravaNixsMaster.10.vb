@@ -78,9 +78,8 @@ Partial Public Class FrmBravaNixsMaster
     Private Sub cTxtContractMul_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cTxtContractMul.Validating
         '"Enter the contract Multiplier"
         Try
-            ' Only the exact texts "" and "0" are rejected. For example, "0.0" or "00" passes this
-            ' check.
-            If (cTxtContractMul.Text = "" Or cTxtContractMul.Text = "0") And Not (mStrCashderivativeSelected = CComboEditDirectOrDerivative.DirectCompany) Then
+            ' Empty text and any value of zero or less are rejected, "0.0" and "00" included.
+            If (cTxtContractMul.Text = "" Or Val(cTxtContractMul.Text) <= 0) And Not (mStrCashderivativeSelected = CComboEditDirectOrDerivative.DirectCompany) Then
                 cCCMToolTipCtrl.ShowToolTip(cTxtContractMul, Indiainfo.CC_CTxtContractMulInvalid, System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             End If
