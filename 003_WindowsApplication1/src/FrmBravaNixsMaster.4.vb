@@ -170,8 +170,8 @@ Partial Public Class FrmBravaNixsMaster
                     cmtBox.ShowToolTip(cTxtSearchCode, "Search Code should not be empty.", SystemIcons.Exclamation.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                     Exit Sub
                 End If
-                ' Only the exact texts "" and "0" are rejected, so "0.00" passes.
-                If cTxtContractMul.Text = "" Or cTxtContractMul.Text = "0" Then
+                ' Empty text and any value of zero or less are rejected, "0.00" included.
+                If cTxtContractMul.Text = "" Or Val(cTxtContractMul.Text) <= 0 Then
                     cmtBox.ShowToolTip(cTxtContractMul, "Contract Multiple Value should not be Zero.", SystemIcons.Exclamation.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                     Exit Sub
                 End If
