@@ -542,6 +542,10 @@ Public Class OtherMastersTests
             Dim firms = CType(Member(screen, "GrVwFirmNumber"), DevExpress.XtraGrid.Views.Grid.GridView)
             OnCell(firms, 0, "Select", Nothing, Keys.Space)
             OnCell(firms, 1, "Select", Nothing, Keys.Space, Keys.Space)
+            ' A multiplier of zero written with decimals is refused (a tooltip on its box) and nothing is saved.
+            Type(screen, "cTxtContractMul", "0.00")
+            Assert.Equal({"Do you want to save this Record ?"}, Click(screen, "Save"))
+            Type(screen, "cTxtContractMul", "50")
             Assert.Equal({"Do you want to save this Record ?", "Record Saved Successfully"}, Click(screen, "Save"))
             Dim stored = Rows("select firmnumber, multiplier, instrutyp, ccashsearchcode, expirydate, cshortname, code from company where oowncode = 'NIFTYFUT' and category = 'FUTOPT    '")
             Assert.Equal(1, stored.Rows.Count)
