@@ -131,7 +131,7 @@ Public Class FrmCDSLRemissierMaster_Helper
                     ' FindIndex as well, because a code alone can repeat across firms.
                     lcFirmNumber = .grvwBrowse.GetRowCellValue(.grvwBrowse.FocusedRowHandle, "FirmNumber")
                     lcvalue = .grvwBrowse.GetRowCellValue(.grvwBrowse.FocusedRowHandle, "RemissierCode")
-                    lcWhere = " RemissierCode = '" & lcvalue & "'"
+                    lcWhere = " RemissierCode = '" & Convert.ToString(lcvalue).Replace("'", "''") & "'"
                     moFrm.FindIndex(lcWhere, lcFirmNumber, True, False)
                 End If
 
@@ -195,7 +195,7 @@ Public Class FrmCDSLRemissierMaster_Helper
 
                 ' For a depository other than CDSL or NSDL, both values stay empty and the lookup
                 ' runs with an empty code.
-                lcWhere = " RemissierCode = '" & lcvalue & "'"
+                lcWhere = " RemissierCode = '" & lcvalue.Replace("'", "''") & "'"
                 moFrm.FindIndex(lcWhere, lcFirmNumber, True, False)
 
             End If
