@@ -217,7 +217,7 @@ Partial Public Class FrmCDSLGeneralAccount
 
     Public Overrides Sub FocusRowChanged(ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Dim ldr As DataRow = grVWAllData.GetFocusedDataRow
-        FindIndex(String.Format(CcmFieldNames.AccountNo & "='{0}'", ldr(CcmFieldNames.AccountNo).ToString), _
+        FindIndex(String.Format(CcmFieldNames.AccountNo & "='{0}'", ldr(CcmFieldNames.AccountNo).ToString.Replace("'", "''")), _
                     ldr("FirmNo").ToString, True, True)
 
     End Sub
@@ -258,7 +258,7 @@ Partial Public Class FrmCDSLGeneralAccount
         Dim lcFirmvalue As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNo")
         Dim lcAccountCode As String = ctxtAccountCode.Text
 
-        FindIndex(String.Format(CcmFieldNames.AccountNo & "='{0}'", lcAccountCode), CStr(lcFirmvalue), False, True)
+        FindIndex(String.Format(CcmFieldNames.AccountNo & "='{0}'", lcAccountCode.Replace("'", "''")), CStr(lcFirmvalue), False, True)
 
     End Sub
 
@@ -326,7 +326,7 @@ Partial Public Class FrmCDSLGeneralAccount
             ' returned string.
             Dim lcvalue As Object = llfrmcomBrowse.grvwBrowse.GetRowCellValue(llfrmcomBrowse.grvwBrowse.FocusedRowHandle, "FirmNo")
             Dim lcCode As Object = llfrmcomBrowse.grvwBrowse.GetRowCellValue(llfrmcomBrowse.grvwBrowse.FocusedRowHandle, CcmFieldNames.AccountNo)
-            Dim lcFindString As Object = CcmFieldNames.AccountNo & "='" & lcCode & "'"
+            Dim lcFindString As Object = CcmFieldNames.AccountNo & "='" & Convert.ToString(lcCode).Replace("'", "''") & "'"
             FindIndex(lcFindString, lcvalue, True, False)
         End If
 
@@ -362,7 +362,7 @@ Partial Public Class FrmCDSLGeneralAccount
         If lcArrstring.Count > 1 Then
             ' In the returned string, field 2 holds the account number and field 4 the firm
             ' number.
-            Dim lcCondition As String = CcmFieldNames.AccountNo & "='" & lcArrstring(2) & "'"
+            Dim lcCondition As String = CcmFieldNames.AccountNo & "='" & lcArrstring(2).Replace("'", "''") & "'"
             FindIndex(lcCondition, lcArrstring(4), True, False)
         End If
         RemoveHandler lcFindfrm.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
