@@ -270,7 +270,7 @@ Public Class FrmCDSLRemissierMaster
         ' Lookup uses both code and firm, because one remissier code returns one row per firm.
         lnRemcode = lcfocRwhanle.Item("Rmcode").ToString
         lnfirmNum = lcfocRwhanle.Item("FirmNo").ToString
-        FindIndex(String.Format("Rmcode='{0}'", lnRemcode), lnfirmNum, True, True)
+        FindIndex(String.Format("Rmcode='{0}'", lnRemcode.Replace("'", "''")), lnfirmNum, True, True)
     End Sub
 #End Region
 
@@ -407,7 +407,7 @@ Public Class FrmCDSLRemissierMaster
 
         firmnum = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNo")
         lcNewvalue = ctxtRemissierCode.Text
-        FindIndex(String.Format("Rmcode='{0}'", lcNewvalue), firmnum, False, True)
+        FindIndex(String.Format("Rmcode='{0}'", lcNewvalue.Replace("'", "''")), firmnum, False, True)
     End Sub
 
     Private Sub chkCboEditFirmNo_Closed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles chkCboEditFirmNo.Closed
@@ -496,7 +496,7 @@ Public Class FrmCDSLRemissierMaster
             ' The firm and code are read from the focused browse row, not from pcBrowRetString.
             firmNo = lcBrowse.grvwBrowse.GetRowCellValue(lcBrowse.grvwBrowse.FocusedRowHandle, "FirmNo")
             lcNewvalue = lcBrowse.grvwBrowse.GetRowCellValue(lcBrowse.grvwBrowse.FocusedRowHandle, "Rmcode")
-            tempvar = "Rmcode='" & lcNewvalue & "'"
+            tempvar = "Rmcode='" & Convert.ToString(lcNewvalue).Replace("'", "''") & "'"
             FindIndex(tempvar, firmNo, True, False)
         End If
         RemoveHandler lcBrowse.grconBrowse.DataSourceChanged, AddressOf BrowseFilter
@@ -542,7 +542,7 @@ Public Class FrmCDSLRemissierMaster
                 lcNewvalue = lsRetMatString(1)
                 lcFirmNumbr = lsRetMatString(3)
             End If
-            lnfirmNum = "Rmcode='" & lcNewvalue & "'"
+            lnfirmNum = "Rmcode='" & lcNewvalue.Replace("'", "''") & "'"
             FindIndex(lnfirmNum, lcFirmNumbr, True, False)
         End If
         RemoveHandler lcSearch.grConSearch.DataSourceChanged, AddressOf BrowseFilter
