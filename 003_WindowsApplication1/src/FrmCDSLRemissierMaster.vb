@@ -546,6 +546,7 @@ Public Class FrmCDSLRemissierMaster
             FindIndex(lnfirmNum, lcFirmNumbr, True, False)
         End If
         RemoveHandler lcSearch.grConSearch.DataSourceChanged, AddressOf BrowseFilter
+        lcSearch.Dispose()
         lcSearch = Nothing
 
     End Sub
