@@ -384,9 +384,9 @@ Public Class FrmCDSLRegionMaster
 
         If AssignValuetoFields(lcReturnValue) = True Then
             CommonAfterOperation(grVwFirmDetails)
-        End If
-        If Not lcReturnValue.Equals(String.Empty) Then
-            Dim lnTmp As DialogResult = ShowMessage(lcReturnValue, Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+            If Not lcReturnValue.Equals(String.Empty) Then
+                Dim lnTmp As DialogResult = ShowMessage(lcReturnValue, Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+            End If
         End If
 
     End Sub
