@@ -77,12 +77,12 @@ Partial Public Class CdslNsdlMastersTests
 
     ''' <summary>Clicks the screen's toolbar button of that name (its menu bar, mnuBarAutomate, as LD_ToolBar names each
     ''' button by its caption) and answers what it shows as OtherMastersTests.Doing does.</summary>
-    Friend Shared Function Press(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing) As List(Of String)
+    Friend Shared Function Press(screen As Form, button As String, Optional answer As DialogResult = DialogResult.Yes, Optional pick As String = Nothing, Optional first As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim bar = screen.GetType().GetProperty("mnuBarAutomate", Any).GetValue(screen)
         Dim manager As DevExpress.XtraBars.BarManager = bar.GetType().GetProperty("brMainMenu", Any).GetValue(bar)
         Dim item = manager.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = button)
         Assert.True(item.Enabled, button & " is disabled")
-        Return OtherMastersTests.Doing(Sub() item.PerformClick(), answer, pick)
+        Return OtherMastersTests.Doing(Sub() item.PerformClick(), answer, pick, first:=first)
     End Function
 
     ''' <summary>Opens the firm list and closes it, as the user does once the firms are ticked (its Closed fills the
@@ -141,9 +141,14 @@ Partial Public Class CdslNsdlMastersTests
             OtherMastersTests.Type(screen, "ctxtRegionName", "Mumbai Region")
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from dpcdsl.tblromast where crocode = 'RW1' and czocode = 'ZW' and nfirmnumber = 1"))
+            ' While the region has a branch its delete is refused, the procedure's reason shown once.
+            ReportsTests.Execute("insert into dpcdsl.tblbrmast (nfirmnumber, crocode, cbranchcode, cbranchname) values (1, 'RW1', 'BRW', 'West Branch')")
+            Assert.Single(Press(screen, "Delete"), Function(m) m.Contains("has branches"))
+            ReportsTests.Execute("delete from dpcdsl.tblbrmast where cbranchcode = 'BRW'")
             Assert.Contains("Record Deleted Successfully", Press(screen, "Delete"))
             Assert.Equal(0L, Count("select count(*) from dpcdsl.tblromast where crocode = 'RW1'"))
         Finally
+            ReportsTests.Execute("delete from dpcdsl.tblbrmast where cbranchcode = 'BRW'")
             OtherMastersTests.Leave(region)
         End Try
 
@@ -293,7 +298,7 @@ Partial Public Class CdslNsdlMastersTests
     End Sub
 
     ''' <summary>The CDSL remissier master (of the firm's branch) and the NSDL one add a remissier, find it again with
-    ''' Browse, rename it and delete it, in the depository's own table.</summary>
+    ''' Browse and with Find (by its DP id), rename it and delete it, in the depository's own table.</summary>
     <Theory>
     <InlineData("mnuCDSLRemissier", "FrmCDSLRemissierMaster", "dpcdsl", "ndpid")>
     <InlineData("mnuNSDLRemissier", "FrmNSDLRemissierMaster", "dpnsdl", "cdpid")>
@@ -313,8 +318,18 @@ Partial Public Class CdslNsdlMastersTests
             Assert.Contains("Record Saved Successfully", Press(screen, "Save"))
             Assert.Equal(1L, Count("select count(*) from " & schema & ".tblremimast where cremissiercode = 'RM1' and nfirmnumber = 1"))
 
+            Dim dp = CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0))
             OtherMastersTests.Type(screen, "ctxtRemissierName", "")
-            Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select " & dpId & " from " & schema & ".tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Press(screen, "Browse", pick:=dp)
+            Assert.Equal("Mehta Broking", OtherMastersTests.Member(screen, "ctxtRemissierName").Text)
+            OtherMastersTests.Type(screen, "ctxtRemissierName", "")
+            ' Find searches the DP id, its window's first field; one that names several columns can't be searched (its error
+            ' box would wait unanswered inside the search), so the window is closed unsearched.
+            Press(screen, "Find", pick:=dp, first:=Function(f)
+                                                       If f.GetType().Name <> "frmCommonSearch" OrElse Not CStr(CType(OtherMastersTests.Member(f, "leSearchFiled"), DevExpress.XtraEditors.LookUpEdit).GetColumnValue("FIELD")).Contains(",") Then Return False
+                                                       f.Close()
+                                                       Return True
+                                                   End Function)
             Assert.Equal("Mehta Broking", OtherMastersTests.Member(screen, "ctxtRemissierName").Text)
             Press(screen, "Edit")
             OtherMastersTests.Type(screen, "ctxtRemissierName", "Mehta Share Broking")
