@@ -116,7 +116,7 @@ Public Class frmutiExportNorkom
         Try
             If XtraMessageBox.Show("Do You Want To Close", "ZENSATRO -" & Me.Text, Windows.Forms.MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 IsExiting = True '-----This will be used in Form Close Event.
-                frmMenu.mnuFATCAdetailsExp.Enabled = True
+                frmMenu.mnuExpUtiNorkom.Enabled = True
                 Me.Close()
 
             End If
@@ -259,7 +259,7 @@ Public Class frmutiExportNorkom
                             .FileName = lcNorkomfile
                             .CheckFileExists = False
                             .CheckPathExists = True
-                            .ShowDialog()
+                            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                         End With
                         If frmMenu.Cmdlg.FileName = "" Then
                             Exit Sub
@@ -371,7 +371,7 @@ Public Class frmutiExportNorkom
                             .FileName = lcTawfile
                             .CheckFileExists = False
                             .CheckPathExists = True
-                            .ShowDialog()
+                            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                         End With
                         If frmMenu.Cmdlg.FileName = "" Then
                             Exit Sub
@@ -444,7 +444,7 @@ Public Class frmutiExportNorkom
                             .FileName = lcNorkomfile
                             .CheckFileExists = False
                             .CheckPathExists = True
-                            .ShowDialog()
+                            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                         End With
                         If frmMenu.Cmdlg.FileName = "" Then
                             Exit Sub
@@ -485,7 +485,7 @@ Public Class frmutiExportNorkom
                             .FileName = lcNorkomfile
                             .CheckFileExists = False
                             .CheckPathExists = True
-                            .ShowDialog()
+                            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
                         End With
 
                         If frmMenu.Cmdlg.FileName = "" Then
