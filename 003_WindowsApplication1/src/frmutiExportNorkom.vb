@@ -58,7 +58,7 @@ Partial Public Class frmutiExportNorkom
                 If XtraMessageBox.Show("Do you want to close?", "Norkom Export" + Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     Me.chkEditEntireDt.Enabled = True
                     Me.chkEditEntireDt.Checked = False
-                    chkmodifieddata.Checked = False
+                    chkmodifieddata.Checked = (Me.cmbOption.Text.Trim = "Norkom_Fircosoft" Or Me.cmbOption.Text.Trim = "Norkom_DQ")
                     Me.ddpStartDate.DateTime = Date.Today
                     Me.ddpEndDate.DateTime = Date.Today
                     Me.ddpStartDate.Enabled = True
@@ -115,7 +115,7 @@ Partial Public Class frmutiExportNorkom
             If XtraMessageBox.Show("Do you want to close Utility - Norkom Export form? ", "Utility - Norkom Export" + Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 ' Must be set before Close, or FormClosing cancels the close.
                 m_result = True
-                frmWipeMainWindow.mnuFATCAdetailsExp.Enabled = True
+                frmWipeMainWindow.mnuExpUtiNorkom.Enabled = True
                 Me.Close()
             End If
 
@@ -236,8 +236,8 @@ Partial Public Class frmutiExportNorkom
                         ' looks for exactly this name under v_lrptpath.
                         _lFileName = "ACK_PA_FATCA_" + Now.Date.AddDays(-1).ToString("yyyyMMdd") + ".csv"
                         With _lArr
-                            .Add(" ToDt=" + Me.ddpStartDate.DateTime.ToString("dd-MMM-yyyy 00:00:00"))
-                            .Add(" FDt= " + Me.ddpEndDate.DateTime.ToString("dd-MMM-yyyy 00:00:00"))
+                            .Add(" ToDt=" + Me.ddpEndDate.DateTime.ToString("dd-MMM-yyyy 00:00:00"))
+                            .Add(" FDt= " + Me.ddpStartDate.DateTime.ToString("dd-MMM-yyyy 00:00:00"))
                             .Add(" Desc_path=" + strExportPath)
                         End With
                         _lStr = fv_Repcall("FATCA_NorkomExp.rpt", _lArr, strConUser, strConDB, strConServer(0), 1)
