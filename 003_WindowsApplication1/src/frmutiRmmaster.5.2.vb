@@ -227,7 +227,7 @@ Partial Public Class FrmutiRmmaster
 
                 'check if joining date is less than current date
 
-                If CDate(dtxtJoiningDate.Text) < Date.Today Then
+                If mCucat = "I" AndAlso CDate(dtxtJoiningDate.Text) < Date.Today Then
                     Call XtraMessageBox.Show("Joining Date cannot be less than Today date", "ZENSATRO - " & Text, MessageBoxButtons.OK)
                     dtxtJoiningDate.Focus()
                     Exit Sub
@@ -252,7 +252,7 @@ Partial Public Class FrmutiRmmaster
 
                 ' This compares against the joining date's text as it is now. The check runs only
                 ' when leaving this field.
-                If CDate(dtxtRelievingdate.Text) < CDate(dtxtJoiningDate.Text) Then
+                If dtxtJoiningDate.Text.Trim <> "" AndAlso CDate(dtxtRelievingdate.Text) < CDate(dtxtJoiningDate.Text) Then
                     Call XtraMessageBox.Show("Relieving date cannot be less than Start date", "ZENSATRO - " & Text, MessageBoxButtons.OK)
                     dtxtRelievingdate.Focus()
                     Exit Sub
