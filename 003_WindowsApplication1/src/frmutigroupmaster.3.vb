@@ -157,10 +157,11 @@ Partial Public Class frmutigroupmaster
         Dim pcdata As String = ""
         Dim i As Integer = 0
         'Backup the Record before Action
+        Dim sw As StreamWriter = Nothing
         Try
             DF_SavFile1 = gc_Savfile_UserRight_Mst + Now.ToString("ddMMyyyHHmmss") + ".sav"
             ' Create the file, or overwrite if the file exists. 
-            Dim sw As StreamWriter = New StreamWriter(gc_SavFilePath & "\" & DF_SavFile1, False, System.Text.Encoding.Default)
+            sw = New StreamWriter(gc_SavFilePath & "\" & DF_SavFile1, False, System.Text.Encoding.Default)
             pcdata = ""
 
             ' Commit any open cell edit and drop column filters, because RowCount counts only the
@@ -239,6 +240,7 @@ Partial Public Class frmutigroupmaster
         Catch ex As Exception
             DefaultErrhand(ex, Me)
         Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
 
 
