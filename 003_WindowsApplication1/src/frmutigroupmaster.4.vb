@@ -85,6 +85,7 @@ Partial Public Class frmutigroupmaster
             grvwRoles.OptionsBehavior.Editable = False
             tlMenuRights.OptionsBehavior.Editable = False
         Catch ex As Exception
+            wf.Dispose()
             LDExceptionHandler(ex, Me)
         End Try
     End Sub
@@ -226,7 +227,7 @@ Partial Public Class frmutigroupmaster
             dts = GetDataTable(pcsql, dbConceptType)
             ' Any returned row at all checks the box. Zero rows clears it, so a previous state
             ' never carries over.
-            If dts.Rows.Count > 0 Then
+            If dts IsNot Nothing AndAlso dts.Rows.Count > 0 Then
                 chkUnmask.Checked = True
             Else
                 chkUnmask.Checked = False
