@@ -251,7 +251,7 @@ Partial Public Class frmutigroupmaster
             cMenuShowStatus = IIf(e.Node.Checked = True, 1, 0)
             ' The row is located before the filter below replaces any existing column filter. The
             ' result is negative when no row matches.
-            Dim rWith_ChileMenuID As Integer = grvwRoles.LocateByValue(2, grvwRoles.Columns(StringTable.Lookup(6468998)), pMenuId.ToString)
+            Dim rWith_ChileMenuID As Integer = grvwRoles.LocateByValue(0, grvwRoles.Columns(StringTable.Lookup(6468998)), pMenuId.ToString)
             grvwRoles.ClearColumnsFilter()
 
             Dim gcMenuId As DevExpress.XtraGrid.Columns.GridColumn = grvwRoles.Columns(StringTable.Lookup(6468998))
