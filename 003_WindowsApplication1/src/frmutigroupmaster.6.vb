@@ -53,13 +53,13 @@ Partial Public Class frmutigroupmaster
             If (m_gpFlag <> "") Then
                 Exit Sub
             End If
-            Dim menuID As Integer = Me.tlMenuRights.FocusedNode.Id
+            Dim menuID As Integer = Me.tlMenuRights.FocusedNode(CON_MENUID)
             Dim exist As Integer = Me.tlMenuRights.FocusedNode(CON_CEN)
             grvwRoles.ClearColumnsFilter()
             Dim col = grvwRoles.Columns(CON_MENUID)
             If (col IsNot Nothing) Then
-                ' The filter value is the focused node's CEN value, not menuID.
-                Dim filter = New DevExpress.XtraGrid.Columns.ColumnFilterInfo(CON_MENUID + " = " & exist)
+                ' The filter value is the focused node's menuID.
+                Dim filter = New DevExpress.XtraGrid.Columns.ColumnFilterInfo(CON_MENUID + " = " & menuID)
                 Dim ind = grvwRoles.ActiveFilter.Add(col, filter)
             End If
 
