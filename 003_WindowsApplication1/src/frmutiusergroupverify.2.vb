@@ -26,6 +26,8 @@ Public Class frmutiusergroupverify
     Dim moLdcommFunc As New LDcommonFunctions
     Dim mbFormClose As Boolean
     Dim mCucat As String
+    ' Set when Load's role check fails; Refresh then loads nothing, whichever way it is raised.
+    Dim mlNoRole As Boolean
     ''' <summary>
     ''' Must be "GROUP", "USER" or "PROFILE" before Load; Option Compare Text makes these tests
     ''' ignore case. Any other value leaves the query empty.
@@ -82,6 +84,7 @@ Public Class frmutiusergroupverify
         Dim lcSqlstring1 As String
 
         Try
+            If mlNoRole Then Exit Sub
 
             ' After a refresh Refresh is disabled and every other item, Save included, is enabled.
             For Each loitem In brMainMenu.Items
@@ -357,6 +360,12 @@ Public Class frmutiusergroupverify
                 Dim lcmessage As String = ""
                 ' A failed role check exits before the refresh, leaving an empty grid.
                 If Not Checkrole(lcReturnCaluse, lcmessage) Then
+                    mlNoRole = True
+                    For Each loitem In brMainMenu.Items
+                        If loitem.name = "Refresh" Then
+                            loitem.enabled = False
+                        End If
+                    Next
                     Exit Sub
                 End If
 
@@ -366,6 +375,12 @@ Public Class frmutiusergroupverify
                 Dim lcReturnCaluse As String = "USERLEVELVERIFY"
                 Dim lcmessage As String = ""
                 If Not Checkrole(lcReturnCaluse, lcmessage) Then
+                    mlNoRole = True
+                    For Each loitem In brMainMenu.Items
+                        If loitem.name = "Refresh" Then
+                            loitem.enabled = False
+                        End If
+                    Next
                     Exit Sub
                 End If
 
