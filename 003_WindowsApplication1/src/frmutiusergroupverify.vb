@@ -68,6 +68,7 @@ Public Class frmutiusergroupverify
     Private Sub cf_todefaults() Handles Me.Resettodefault
 
         Try
+            If pbproceed = False Then Exit Sub
 
             Dim cmd As Object
             ' After a reload every toolbar item is enabled except mnuDefault.
@@ -119,6 +120,7 @@ Public Class frmutiusergroupverify
         ' Commits the cell being edited, so a tick the operator has not yet left is counted in the
         ' checks and written to the file.
         Me.grvwClient.CloseEditor()
+        If pbproceed = False Then Exit Sub
         If Me.grvwClient.RowCount = 0 Then
             XtraMessageBox.Show(CCMMessageNoRecord, CCMTitleMessage & Me.Text, MessageBoxButtons.OK)
             Exit Sub
@@ -126,7 +128,7 @@ Public Class frmutiusergroupverify
         For j = 0 To Me.grvwClient.RowCount - 1
 
             ' Save goes ahead only if at least one row has either flag set to 1.
-            If Me.grvwClient.GetRowCellValue(j, "tvals00") = 1 Or Me.grvwClient.GetRowCellValue(j, "isactive") = 1 Then
+            If Val(Convert.ToString(Me.grvwClient.GetRowCellValue(j, "tvals00"))) = 1 Or Val(Convert.ToString(Me.grvwClient.GetRowCellValue(j, "isactive"))) = 1 Then
                 ins = True
                 Exit For
             End If
@@ -149,17 +151,20 @@ Public Class frmutiusergroupverify
         Dim exitstring As String
         exitstring = ""
         Dim xstr As String
-        For j = 0 To Me.grvwClient.RowCount - 1
-            exitstring = ""
-            ' Each line is the code, the Called by flag and the Active flag as 1 or 0, each
-            ' followed by a tab. The file ends with one empty line.
-            exitstring = exitstring & Me.grvwClient.GetRowCellValue(j, "tvalu00").ToString.Trim & Chr(9)
-            exitstring = exitstring & IIf(Me.grvwClient.GetRowCellValue(j, "tvals00") = 1, "1", "0") & Chr(9)
-            exitstring = exitstring & IIf(Me.grvwClient.GetRowCellValue(j, "isactive") = 1, "1", "0") & Chr(9)
-            w.WriteLine(exitstring)
-        Next
-        w.WriteLine("")
-        w.Close()
+        Try
+            For j = 0 To Me.grvwClient.RowCount - 1
+                exitstring = ""
+                ' Each line is the code, the Called by flag and the Active flag as 1 or 0, each
+                ' followed by a tab. The file ends with one empty line.
+                exitstring = exitstring & Convert.ToString(Me.grvwClient.GetRowCellValue(j, "tvalu00")).Trim & Chr(9)
+                exitstring = exitstring & IIf(Val(Convert.ToString(Me.grvwClient.GetRowCellValue(j, "tvals00"))) = 1, "1", "0") & Chr(9)
+                exitstring = exitstring & IIf(Val(Convert.ToString(Me.grvwClient.GetRowCellValue(j, "isactive"))) = 1, "1", "0") & Chr(9)
+                w.WriteLine(exitstring)
+            Next
+            w.WriteLine("")
+        Finally
+            w.Close()
+        End Try
         ' If this returns False the file stays on disk but nothing is submitted.
         If cfi_adjustfiles(pcreportpath, "\" & filename) = False Then
             Exit Sub
@@ -197,7 +202,7 @@ Public Class frmutiusergroupverify
                         ' The line number is read from six characters past the pattern match in
                         ' the trace and is used only when the match is not at the very start.
                         If Val(Regex.Match(ex.StackTrace, ccmSTACKREGEX, RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                            ln = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ccmSTACKREGEX, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                            ln = Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ccmSTACKREGEX, RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
                         End If
                     End If
                     Call cf_errorhandler(ln, ex.Message, MyBase.Name, System.Reflection.MethodBase.GetCurrentMethod().Name, gccompanycode)
@@ -324,6 +329,7 @@ Public Class frmutiusergroupverify
 
             End If
             ' Loads the grid when the form opens.
+            pbproceed = True
             RaiseEvent Resettodefault()
 
         Catch ex As Exception
@@ -365,6 +371,7 @@ Public Class frmutiusergroupverify
     ''' </summary>
     Private Sub Repchkedit_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Repchkedit.CheckedChanged
         If grvwClient.FocusedRowHandle < 0 Then Exit Sub
+        grvwClient.PostEditor()
         If grvwClient.FocusedColumn.FieldName = "isactive" Then
             If Val(grvwClient.GetRowCellValue(grvwClient.FocusedRowHandle, "isactive").ToString.Trim) = 0 Then
                 grvwClient.SetRowCellValue(grvwClient.FocusedRowHandle, "tvals00", 0)
