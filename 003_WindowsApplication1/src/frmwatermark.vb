@@ -49,6 +49,7 @@ Public Class frmwatermark
                     connstr = "Data Source=" & gstrORADB & ";User Id=" & gstrDBuser & ";Password=" & gstrDBpwd(0) & ";"
 
                     firstOraConnection = New Oracle.ManagedDataAccess.Client.OracleConnection(connstr)
+                    Try
                     firstOraConnection.Open()
                     Dim oraCmd As Oracle.ManagedDataAccess.Client.OracleCommand
                     Dim rowsaffected As Integer = 0
@@ -94,6 +95,9 @@ Public Class frmwatermark
                     Else
                         Dim msgerror As DialogResult = XtraMessageBox.Show("Error, no rows updated for Watermark image", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
+                    Finally
+                        firstOraConnection.Dispose()
+                    End Try
                 Case vbNo
                     Exit Sub
             End Select
@@ -108,8 +112,9 @@ Public Class frmwatermark
         Try
             If bCancel = False Then
                 e.Cancel = True
+            Else
+                frmMenu.mnuwatermark.Enabled = True
             End If
-            frmMenu.mnuwatermark.Enabled = True
         Catch ex As Exception
             ComException(ex, Me)
         End Try
