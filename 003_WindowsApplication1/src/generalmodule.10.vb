@@ -50,19 +50,19 @@ Partial Module generalmodule
     Public Sub LD_ReadOnly(ByVal e As Object, ByVal p_ReadOnly As Boolean)
         Try
             If e.GetType().FullName = "DevExpress.XtraEditors.TextEdit" Then
-                e.enabled = p_ReadOnly
+                e.enabled = Not p_ReadOnly
                 e.Properties.ReadOnly = p_ReadOnly
 
             ElseIf e.GetType().FullName = "DevExpress.XtraEditors.DateEdit" Then
-                e.enabled = p_ReadOnly
+                e.enabled = Not p_ReadOnly
                 e.Properties.ReadOnly = p_ReadOnly
 
             ElseIf e.GetType().FullName = "DevExpress.XtraEditors.CheckEdit" Then
-                e.enabled = p_ReadOnly
+                e.enabled = Not p_ReadOnly
                 e.Properties.ReadOnly = p_ReadOnly
 
             ElseIf e.GetType().FullName = "DevExpress.XtraEditors.ComboBoxEdit" Then
-                e.enabled = p_ReadOnly
+                e.enabled = Not p_ReadOnly
                 e.Properties.ReadOnly = p_ReadOnly
 
             ElseIf e.GetType().FullName = "DevExpress.XtraEditors.LookUpEdit" Then
