@@ -59,10 +59,10 @@ Partial Module generalmodule
                                         ' error text; a rule with other wording is not enforced
                                         ' here. Under Option Compare Text the match ignores case.
                                         If FrmClientMaster_New.loUsrGenInfo.DxValidationProvider1.GetValidationRule(leftrecord.control).ErrorText.ToString = "This value can not be left blank" Then
-                                            ' This tab reads EditValue, so an editor whose
-                                            ' EditValue is Nothing raises and passes through the
-                                            ' Catch. The other tabs read Text instead.
-                                            If leftrecord.control.editvalue.ToString.Trim = "" Then
+                                            ' This tab reads EditValue, and an editor whose
+                                            ' EditValue is Nothing counts as blank. The other
+                                            ' tabs read Text instead.
+                                            If leftrecord.control.editvalue Is Nothing OrElse leftrecord.control.editvalue.ToString.Trim = "" Then
                                                 ' The message uses the layout item's caption, and
                                                 ' focus then moves to the blank editor so the user
                                                 ' lands on it.
@@ -299,10 +299,9 @@ Partial Module generalmodule
                                 If leftrecord.control.name = lcFieldName Then
                                     Try
                                         ' Lookups are judged by EditValue and other editors by
-                                        ' Text. If EditValue is Nothing, ToString raises, the
-                                        ' empty Catch swallows it, and the field counts as filled.
+                                        ' Text. An EditValue of Nothing counts as blank.
                                         If leftrecord.control.GetType().Name = "LookUpEdit" Then
-                                            If leftrecord.control.editvalue.ToString.Trim = "" Then
+                                            If leftrecord.control.editvalue Is Nothing OrElse leftrecord.control.editvalue.ToString.Trim = "" Then
                                                 ' The caption comes from the CCONTROLCAPTION column,
                                                 ' not the layout item. Unlike the per-tab checks,
                                                 ' the blank control is not focused.
@@ -340,7 +339,7 @@ Partial Module generalmodule
                                 If leftrecord.control.name = lcFieldName Then
                                     Try
                                         If leftrecord.control.GetType().Name = "LookUpEdit" Then
-                                            If leftrecord.control.editvalue.ToString.Trim = "" Then
+                                            If leftrecord.control.editvalue Is Nothing OrElse leftrecord.control.editvalue.ToString.Trim = "" Then
                                                 DevExpress.XtraEditors.XtraMessageBox.Show(dsUserFieldInfo1.Rows(lnCntr).Item("CCONTROLCAPTION").ToString.Trim & " can not left blank ", "ZENSATRO: Setmandatory")
                                                 checkmandatory_New = False
                                                 Exit Function
@@ -375,7 +374,7 @@ Partial Module generalmodule
                                 If leftrecord.control.name = lcFieldName Then
                                     Try
                                         If leftrecord.control.GetType().Name = "LookUpEdit" Then
-                                            If leftrecord.control.editvalue.ToString.Trim = "" Then
+                                            If leftrecord.control.editvalue Is Nothing OrElse leftrecord.control.editvalue.ToString.Trim = "" Then
                                                 DevExpress.XtraEditors.XtraMessageBox.Show(dsUserFieldInfo1.Rows(lnCntr).Item("CCONTROLCAPTION").ToString.Trim & " can not left blank ", "ZENSATRO: Setmandatory")
                                                 checkmandatory_New = False
                                                 Exit Function
