@@ -30,11 +30,11 @@ Partial Module generalmodule
         Dim condValRuleNot As New DevExpress.XtraEditors.DXErrorProvider.ConditionValidationRule()
         Select Case lctabname
             Case "tabgeneralinfo"
-                ' Only LayoutControlGroups sitting directly in the tab's Controls are walked.
-                ' Items of groups nested inside them are not reached, because only
+                ' Only LayoutControls sitting directly in the tab's Controls are walked.
+                ' Their Items hold every layout item, nested groups included, and only
                 ' LayoutControlItem is handled below.
                 For Each loCnt In goFrmClientMaster_New.tabgeneralinfo.Controls
-                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControlGroup Then
+                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControl Then
                         ' items and control are late-bound on Object, so a renamed member fails at
                         ' run time here, outside the Try.
                         For Each loItem In loCnt.items
@@ -65,7 +65,7 @@ Partial Module generalmodule
             ' This key differs from the name of the container it walks, tablddetails.
             Case "tabldbasicdetailsI"
                 For Each loCnt In goFrmClientMaster_New.tablddetails.Controls
-                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControlGroup Then
+                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControl Then
                         For Each loItem In loCnt.items
                             If TypeOf loItem Is DevExpress.XtraLayout.LayoutControlItem Then
                                 If TypeOf loItem.control Is DevExpress.XtraEditors.TextEdit Or TypeOf loItem.control Is DevExpress.XtraEditors.DateEdit Or TypeOf loItem.control Is DevExpress.XtraEditors.LookUpEdit Then
@@ -89,7 +89,7 @@ Partial Module generalmodule
             ' leaves out LookUpEdit, while the other includes it.
             Case "tabcdslguardianandpoadetails"
                 For Each loCnt In goFrmClientMaster_New.tabcdsldetails.Controls
-                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControlGroup Then
+                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControl Then
                         For Each loItem In loCnt.items
                             If TypeOf loItem Is DevExpress.XtraLayout.LayoutControlItem Then
                                 If TypeOf loItem.control Is DevExpress.XtraEditors.TextEdit Or TypeOf loItem.control Is DevExpress.XtraEditors.DateEdit Or TypeOf loItem.control Is DevExpress.XtraEditors.LookUpEdit Then
@@ -111,7 +111,7 @@ Partial Module generalmodule
                 Next
             Case "tabcdslmandatoryinformation"
                 For Each loCnt In goFrmClientMaster_New.tabcdsldetails.Controls
-                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControlGroup Then
+                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControl Then
                         For Each loItem In loCnt.items
                             If TypeOf loItem Is DevExpress.XtraLayout.LayoutControlItem Then
                                 ' LookUpEdit also derives from TextEdit, so lookups take this
@@ -166,7 +166,7 @@ Partial Module generalmodule
                 Next
             Case "tabnsdlprimarydetails"
                 For Each loCnt In goFrmClientMaster_New.tabnsdldetails.Controls
-                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControlGroup Then
+                    If TypeOf loCnt Is DevExpress.XtraLayout.LayoutControl Then
                         For Each loItem In loCnt.items
                             If TypeOf loItem Is DevExpress.XtraLayout.LayoutControlItem Then
                                 ' LookUpEdit derives from TextEdit, so lookups take this branch
