@@ -74,7 +74,7 @@ Partial Module generalmodule
                     lcstr += "  where upper(trim(tblccmieother.coperator)) = '" & gcUserId.Trim().Replace("'", "''") & "'"
                     lcstr += "   and callowlogin = 'Y' and clogintype='FAMILY')) "
                 ElseIf gcusertype = "SUB-FAMILY" Then
-                    lcstr = " and tblclmast.ncommonclientnumber in (select ncommonclientnumber from tblldcldpbank where   nvl(trim(tblldcldetails.csubcode),'*') in (select trim(tblccmieother.cowncode) "
+                    lcstr = " and tblclmast.ncommonclientnumber in (select ncommonclientnumber from tblldcldetails where   nvl(trim(tblldcldetails.csubcode),'*') in (select trim(tblccmieother.cowncode) "
                     lcstr += "       from tblccmieother"
                     lcstr += "  where upper(trim(tblccmieother.coperator)) = '" & gcUserId.Trim().Replace("'", "''") & "'"
                     lcstr += "   and callowlogin = 'Y' and clogintype='SUB-FAMILY')) "
@@ -181,9 +181,10 @@ Partial Module generalmodule
         'Import Each Page Of the Pdf into the New One
         Dim curPDFPageText As String
         Dim myStringArr() As String
+        Dim oPdfReader As PdfReader = Nothing
         Try
             Dim cb As PdfContentByte = oPdfWriter.DirectContent 'Holds the PDF data
-            Dim oPdfReader As PdfReader = New PdfReader(sInFilePath) 'Reads in Source Pdf File
+            oPdfReader = New PdfReader(sInFilePath) 'Reads in Source Pdf File
 
             ' The counter is raised before use, so cnt runs from 1 to NumberOfPages, matching
             ' iTextSharp's 1-based page numbers.
@@ -211,19 +212,23 @@ Partial Module generalmodule
                 ' the source page.
                 oPdfDoc.SetPageSize(oPdfReader.GetPageSizeWithRotation((cnt))) 'Define the Page Size from Source Pdf
                 oPdfDoc.NewPage()
-                ' Pages rotated 90 or 270 degrees are placed with the matrix (0,-1,1,0) and
+                ' Pages rotated 90 degrees are placed with the matrix (0,-1,1,0) and
                 ' shifted up by the rotated page height so they land inside the new page. For
                 ' example, a 595x842 page with rotation 90 has a rotated size of 842x595, so the
-                ' offset is 595.
-                If RotateAngle = 90 Or RotateAngle = 270 Then
+                ' offset is 595. Pages rotated 270 degrees use (0,1,-1,0) shifted right by the
+                ' rotated page width.
+                If RotateAngle = 90 Then
                     cb.AddTemplate(oPdfPage, 0, -1, 1, 0, 0, oPdfReader.GetPageSizeWithRotation((cnt)).Height)
+                ElseIf RotateAngle = 270 Then
+                    cb.AddTemplate(oPdfPage, 0, 1, -1, 0, oPdfReader.GetPageSizeWithRotation((cnt)).Width, 0)
                 Else
                     cb.AddTemplate(oPdfPage, 1, 0, 0, 1, 0, 0) 'import the page from source pdf
                 End If
             Loop
-            oPdfReader.Close()
         Catch ex As Exception
             CatchOperations(ex, Nothing)
+        Finally
+            If oPdfReader IsNot Nothing Then oPdfReader.Close()
         End Try
     End Sub
     ''' <summary>
@@ -241,6 +246,7 @@ Partial Module generalmodule
             Dim Response As WebResponse = Request.GetResponse()
 
             Dim lastModString As String = Response.Headers.[Get]("Last-Modified")
+            Response.Close()
 
             Dim lastModified As Date
 
