@@ -244,10 +244,10 @@ Partial Module generalmodule
     End Structure
 
     Public Structure WTS_PROCESS_INFO
-        Public SessionID As Long
-        Public ProcessId As Long
-        Public pProcessName As Long
-        Public pUserSid As Long
+        Public SessionID As Integer
+        Public ProcessId As Integer
+        Public pProcessName As IntPtr
+        Public pUserSid As IntPtr
     End Structure
 
 End Module

@@ -114,7 +114,7 @@ Partial Module generalmodule
             Return mbCalledFromVerify
         End Get
         Set(ByVal value As Boolean)
-            mbCalledFromVerify = vNewValue
+            mbCalledFromVerify = value
         End Set
     End Property
     Public Property pCalledFromQuickSearch() As Boolean
@@ -292,8 +292,8 @@ Partial Module generalmodule
                     Osname = "Windows Xp"
                     gCOsName = "Windows Xp"
                 Case Else
-                    Osname = "Windows NT " + OsVersion.ToString
-                    gCOsName = "Windows NT " + OsVersion.ToString
+                    Osname = "Windows NT "
+                    gCOsName = "Windows NT "
             End Select
         Else
             'Determine and format the Windows version for 95, 98, and ME.
@@ -359,7 +359,7 @@ Partial Module generalmodule
             ' Each pass reads one element and then moves the address forward by one element's
             ' size.
             For p = 1 To pCount
-                CopyMemory(WTSPI.ToString, lWTSPIAddr, Len(WTSPI))
+                WTSPI = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(New IntPtr(lWTSPIAddr), GetType(WTS_PROCESS_INFO)), WTS_PROCESS_INFO)
                 If num = WTSPI.ProcessId Then
                     'set the return value to the session id and exit loop
                     TerminalServerSessionId = WTSPI.SessionID
@@ -368,7 +368,7 @@ Partial Module generalmodule
                     Exit For
                 End If
                 'bump the ptr to the next inc by the length of each element
-                lWTSPIAddr = lWTSPIAddr + Len(WTSPI)
+                lWTSPIAddr = lWTSPIAddr + System.Runtime.InteropServices.Marshal.SizeOf(GetType(WTS_PROCESS_INFO))
             Next
             'clean up
             WTSFreeMemory(pProcessInfo)
