@@ -76,10 +76,7 @@ Partial Module generalmodule
                     tnMaxColumns = 10
             End Select
 
-            oExcel = GetObject(, "Excel.Application")
-
-            ' GetObject with no path attaches to an Excel instance that is already running and
-            ' raises an error if there is none. The downloaded file is opened as delimited text,
+            ' The Excel instance started above is used. The downloaded file is opened as delimited text,
             ' with double quotes marking text fields.
             oExcel.Workbooks.OpenText(gcLocalOutPutFolder & "\" & lcLocalFile, , , , Excel.XlTextQualifier.xlTextQualifierDoubleQuote)
 
@@ -118,17 +115,17 @@ Partial Module generalmodule
             oExcel.Range(oExcel.Cells(12, 1), oExcel.Cells(12, tnMaxColumns)).Font.Size = 8
             oExcel.Range(oExcel.Cells(12, 1), oExcel.Cells(12, tnMaxColumns)).Font.Bold = True
 
-            ' This runs after the row 12 styling, so the pattern set there is cleared again. Rows
+            ' This stops at row 11, so the pattern set on row 12 stays. Rows
             ' 1 to 11 get a fill and a solid pattern further down.
-            oExcel.Range(oExcel.Cells(1, 1), oExcel.Cells(12, tnMaxColumns)).Interior.Pattern = Excel.Constants.xlNone
+            oExcel.Range(oExcel.Cells(1, 1), oExcel.Cells(11, tnMaxColumns)).Interior.Pattern = Excel.Constants.xlNone
 
             ' UsedRange counts rows from the first used row, so this equals the last row only when
             ' row 1 holds data.
             lnRows = oExcel.ActiveSheet.UsedRange.Rows.Count
 
-            oExcel.Range(oExcel.Cells(14, 1), oExcel.Cells(lnRows, tnMaxColumns)).Font.Name = "Arial"
-            oExcel.Range(oExcel.Cells(14, 1), oExcel.Cells(lnRows, tnMaxColumns)).Font.Size = 8
-            oExcel.Range(oExcel.Cells(14, 1), oExcel.Cells(lnRows, tnMaxColumns)).Font.Bold = False
+            oExcel.Range(oExcel.Cells(13, 1), oExcel.Cells(lnRows, tnMaxColumns)).Font.Name = "Arial"
+            oExcel.Range(oExcel.Cells(13, 1), oExcel.Cells(lnRows, tnMaxColumns)).Font.Size = 8
+            oExcel.Range(oExcel.Cells(13, 1), oExcel.Cells(lnRows, tnMaxColumns)).Font.Bold = False
             oExcel.Range(oExcel.Cells(13, 1), oExcel.Cells(lnRows, tnMaxColumns)).RowHeight = 12
             oExcel.Range(oExcel.Cells(12, 1), oExcel.Cells(lnRows, tnMaxColumns)).Columns.AutoFit()
             oExcel.Range(oExcel.Cells(12, 1), oExcel.Cells(12, tnMaxColumns)).BorderAround(1, Excel.XlBorderWeight.xlThin, Excel.XlColorIndex.xlColorIndexAutomatic)
@@ -139,9 +136,9 @@ Partial Module generalmodule
             If System.IO.File.Exists(gcLocalOutPutFolder & "\" & lcFilename & ".Xls") Then
                 System.IO.File.Delete(gcLocalOutPutFolder & "\" & lcFilename & ".Xls")
             End If
-            ' Selecting row 14 before freezing panes keeps rows 1 to 13 fixed on screen while
+            ' Selecting row 13 before freezing panes keeps rows 1 to 12 fixed on screen while
             ' scrolling.
-            oExcel.Range(oExcel.Cells(14, 1), oExcel.Cells(14, tnMaxColumns + 1)).EntireRow.Select()
+            oExcel.Range(oExcel.Cells(13, 1), oExcel.Cells(13, tnMaxColumns + 1)).EntireRow.Select()
             oExcel.ActiveWindow.FreezePanes = True
             ' xlWorkbookNormal writes the binary workbook format that matches the .Xls extension.
             oExcel.ActiveWorkbook.SaveAs(gcLocalOutPutFolder & "\" & lcFilename & ".Xls", Excel.XlFileFormat.xlWorkbookNormal)
@@ -154,11 +151,11 @@ Partial Module generalmodule
 
         Catch ex As Exception
             Dim lnErrLine As Integer
-            ' The text after the first ":line" in the stack trace, skipping 6 characters, is taken
+            ' The number after the first ":line" in the stack trace is taken
             ' as the line number. It stays 0 when the trace carries no line information.
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
 
@@ -217,7 +214,7 @@ Partial Module generalmodule
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
 
