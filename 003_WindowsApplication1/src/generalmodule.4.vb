@@ -52,7 +52,7 @@ Partial Module generalmodule
                 ' The web service performs this upload itself, so it receives the primary FTP
                 ' host, port, credentials and passive/keep-alive flags (as 1 or 0) in the query
                 ' string.
-                LcuposturlU2 = String.Format("?gcHostname={0}&gcFTPportnumber={1}&gcFTPUserID={2}&gcFTPUserpassword={3}&gbUsePassive={4}&gbkeepalive={5}&gcextrapath={6}", gcHostname, gcFTPportnumber, gcFTPUserID, gcFTPUserpassword, IIf(gbUsePassive, 1, 0), IIf(gbkeepalive, 1, 0), lcextrapathU2)
+                LcuposturlU2 = String.Format("?gcHostname={0}&gcFTPportnumber={1}&gcFTPUserID={2}&gcFTPUserpassword={3}&gbUsePassive={4}&gbkeepalive={5}&gcextrapath={6}", gcHostname, gcFTPportnumber, gcFTPUserID, Uri.EscapeDataString(gcFTPUserpassword), IIf(gbUsePassive, 1, 0), IIf(gbkeepalive, 1, 0), lcextrapathU2)
                 webclient1.UploadFile(ServiceEndpoint.CCMServiceFileUploadUri & LcuposturlU2, Path.Combine(filepath, filename))
 
                 llreturn = True
@@ -93,14 +93,21 @@ Partial Module generalmodule
                 ' The whole file is read into memory before sending.
                 buffer = File.ReadAllBytes(Trim(filepath) & "\" & Trim(filename))
                 echeck = 15
-                Dim lcstream As IO.Stream = Request.GetRequestStream
-                echeck = 16
-                lcstream.Write(buffer, 0, buffer.Length)
-                echeck = 17
-                lcstream.Close()
-                echeck = 18
-                lcstream.Dispose()
-                echeck = 19
+                Dim lcstream As IO.Stream = Nothing
+                Try
+                    lcstream = Request.GetRequestStream
+                    echeck = 16
+                    lcstream.Write(buffer, 0, buffer.Length)
+                    echeck = 17
+                    lcstream.Close()
+                    echeck = 18
+                    lcstream.Dispose()
+                    echeck = 19
+                Catch
+                    Request.Abort()
+                    If lcstream IsNot Nothing Then lcstream.Dispose()
+                    Throw
+                End Try
 
                 ' No server response is read, so True here means the bytes were written to the
                 ' request stream.
@@ -154,6 +161,7 @@ Partial Module generalmodule
                 End If
             Catch ex As Exception
                 CatchOperations(ex, Nothing)
+                Return New Tuple(Of Boolean, Integer)(False, 0)
             Finally
                 If objSFtpCurrent Is Nothing = False Then
                     objSFtpCurrent.Disconnect()
@@ -290,6 +298,8 @@ Partial Module generalmodule
             If Success <> True Then
 
                 ZensatroShowMessage("CreateSFTP " & objSFtp.LastErrorText, "ZENSATRO-SFTP Transfer", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                objSFtp.Disconnect()
+                objSFtp.Dispose()
                 Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
             End If
             ' The SFTP subsystem has to be initialized after authentication and before any file
@@ -297,6 +307,8 @@ Partial Module generalmodule
             Success = objSFtp.InitializeSftp()
             If (Success <> True) Then
                 ZensatroShowMessage("CopyFileusingSFTP " & objSFtp.LastErrorText, "ZENSATRO-SFTP Transfer", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                objSFtp.Disconnect()
+                objSFtp.Dispose()
                 Return New Tuple(Of Chilkat.SFtp, Boolean)(Nothing, False)
             End If
             Return New Tuple(Of Chilkat.SFtp, Boolean)(objSFtp, True)
