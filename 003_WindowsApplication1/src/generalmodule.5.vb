@@ -140,7 +140,7 @@ Partial Module generalmodule
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 vallnline = (Val(Regex.Match(ex.StackTrace, ":line").Index) > 0)
                 If vallnline Then
-                    lnline = CInt((ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)))
+                    lnline = CInt(Regex.Match(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6), "^\d+").Value)
                 End If
             End If
 
@@ -175,7 +175,7 @@ Partial Module generalmodule
 
         Try
             dirSearcher.PropertiesToLoad.Add(gcUserId)
-            Dim searchResults As DirectoryServices.SearchResultCollection = dirSearcher.FindAll
+            Using searchResults As DirectoryServices.SearchResultCollection = dirSearcher.FindAll
             For Each searchResult As DirectoryServices.SearchResult In searchResults
                 ' Entries with an empty cn are skipped. Hashtable.Add throws on a duplicate uid,
                 ' which ends the loop through the catch.
@@ -183,10 +183,14 @@ Partial Module generalmodule
                     goutput.Add(searchResult.GetDirectoryEntry.Properties("uid").Value, searchResult.GetDirectoryEntry.Properties("cn").Value)
                 End If
             Next
+            End Using
 
         Catch ex As Exception
             XtraMessageBox.Show("Error is " & ex.Message)
             Return goutput
+        Finally
+            dirSearcher.Dispose()
+            dirEntry.Dispose()
         End Try
         Return goutput
     End Function
