@@ -150,7 +150,7 @@ Partial Module generalmodule
 			Dim ErrSource As Boolean = System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line")
 			If ErrSource = True Then
 				If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-					lnerror = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+					lnerror = Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
 				End If
 			End If
 			Errormanager.DisplayError(lnerror, ex.Message, "General Module", "FormatExcelUnbound", gcUserId, Nothing)
@@ -228,7 +228,7 @@ Partial Module generalmodule
 			Dim lnerror As Integer
 			If ErrSource = True Then
 				If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-					lnerror = ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)
+					lnerror = Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
 				End If
 			End If
 			Errormanager.DisplayError(lnerror, ex.Message, "GeneralModule", "Splitdata", gcUserId, Nothing)
@@ -251,10 +251,13 @@ Partial Module generalmodule
 				lnResponseVal = ServiceEndpoint.CCMServiceClient.fngetwebresponse(lcurl)
 
 			Else
-				Dim client As New System.Net.WebClient()
-				Dim stream As IO.Stream = client.OpenRead(lcurl)
-				Dim reader As IO.StreamReader = New IO.StreamReader(stream)
-				lnResponseVal = reader.ReadLine()
+				Using client As New System.Net.WebClient()
+					Using stream As IO.Stream = client.OpenRead(lcurl)
+						Using reader As IO.StreamReader = New IO.StreamReader(stream)
+							lnResponseVal = reader.ReadLine()
+						End Using
+					End Using
+				End Using
 			End If
 			getwebresponse = lnResponseVal
 		Catch ex As Exception
