@@ -283,7 +283,7 @@ Partial Class rptInventory
         Me.XrLabel3.SizeF = New System.Drawing.SizeF(60.0!, 15.5!)
         Me.XrLabel3.StylePriority.UseBorderColor = False
         Me.XrLabel3.StylePriority.UseFont = False
-        Me.XrLabel3.Text = "Report No."
+        Me.XrLabel3.Text = "Run Date"
         '
         'XrPageInfo2
         '
@@ -885,7 +885,7 @@ Partial Class rptInventory
         'ntxtPageRunTime
         '
         Me.ntxtPageRunTime.Font = New DevExpress.Drawing.DXFont("Tahoma", 7.8!, DevExpress.Drawing.DXFontStyle.Regular, DevExpress.Drawing.DXGraphicsUnit.Point, New DevExpress.Drawing.DXFontAdditionalProperty() {New DevExpress.Drawing.DXFontAdditionalProperty("GdiCharSet", CType(0, Byte))})
-        Me.ntxtPageRunTime.Format = "{0:dd.MM.yyyy}"
+        Me.ntxtPageRunTime.Format = "{0:HH:mm:ss}"
         Me.ntxtPageRunTime.LocationFloat = New DevExpress.Utils.PointFloat(259.3331!, 14.66334!)
         Me.ntxtPageRunTime.Name = "ntxtPageRunTime"
         Me.ntxtPageRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
