@@ -159,7 +159,7 @@ Partial Public Class rptLDClosureLet
             ' line reads the colon-trimmed text.
             XrTableCell16.Text = XrTableCell16.Text.ToString.Trim(colon)
             XrTableCell16.Text = "Destination" & XrTableCell16.Text.ToString.Trim
-            label16.Text = "from"
+            label16.Text = "to"
         End If
     End Sub
 
@@ -170,7 +170,7 @@ Partial Public Class rptLDClosureLet
         Else
             XrTableCell17.Text = XrTableCell17.Text.ToString.Trim(colon)
             XrTableCell17.Text = "Destination" & XrTableCell17.Text.ToString.Trim
-            label17.Text = "from"
+            label17.Text = "to"
         End If
     End Sub
 End Class
