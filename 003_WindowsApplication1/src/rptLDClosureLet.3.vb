@@ -33,7 +33,7 @@ Partial Public Class rptLDClosureLet
             e.Cancel = True
 
         Else
-            XrTableCell19.Text = XrTableCell2.Text.ToString.Trim(":")
+            XrTableCell19.Text = XrTableCell19.Text.ToString.Trim(":")
             XrTableCell19.Text = ":" + XrTableCell19.Text.ToString.Trim
             label19.Text = "Mobile No"
 
