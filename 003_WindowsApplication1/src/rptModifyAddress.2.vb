@@ -133,11 +133,11 @@ Partial Public Class rptModifyAddress
             ' Trim(":") strips only leading and trailing colons, not spaces. A value made only of
             ' colons passes the blank test above but prints as an empty caption.
             CType(XrTableCell22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = CType(XrTableCell22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text.ToString.Trim(":")
-            ' Keeps only the first 10 characters after the colons are stripped, so the field must
-            ' hold at least 10 characters or Substring throws. Unlike the Place of Destination and
-            ' Recipient rows, this text is not trimmed again, so leading spaces count toward the
-            ' 10.
-            CType(XrTableCell22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = "ETA " + CType(XrTableCell22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text.ToString.Substring(0, 10)
+            ' Keeps at most the first 10 characters after the colons are stripped. Unlike the
+            ' Place of Destination and Recipient rows, this text is not trimmed again, so leading
+            ' spaces count toward the 10.
+            Dim strEta As String = CType(XrTableCell22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text.ToString
+            CType(XrTableCell22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = "ETA " + strEta.Substring(0, Math.Min(10, strEta.Length))
             ' This label is set to "Remarks" rather than blanked as in the plain rows, so it still
             ' prints beside the ETA text.
             CType(label22, DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = "Remarks"
