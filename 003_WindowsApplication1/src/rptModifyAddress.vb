@@ -13,7 +13,7 @@ Partial Public Class rptModifyAddress
         If XrTableCell2.Text.ToString.Trim = String.Empty Then
             e.Cancel = True
         Else
-            XrTableCell2.Text = "No. of Current Directors / Designated Partners: " & XrTableCell2.Text.ToString.Trim
+            If Not XrTableCell2.Text.ToString.Trim.StartsWith("No. of Current Directors / Designated Partners: ") Then XrTableCell2.Text = "No. of Current Directors / Designated Partners: " & XrTableCell2.Text.ToString.Trim
             label2.Text = "Current Directors/Designated Partners:"
         End If
     End Sub
@@ -25,7 +25,7 @@ Partial Public Class rptModifyAddress
         If XrTableCell1.Text.ToString.Trim = String.Empty Then
             e.Cancel = True
         Else
-            XrTableCell1.Text = "Branch code: " & XrTableCell1.Text.ToString.Trim
+            If Not XrTableCell1.Text.ToString.Trim.StartsWith("Branch code: ") Then XrTableCell1.Text = "Branch code: " & XrTableCell1.Text.ToString.Trim
             label1.Text = "Branch code:"
         End If
         ' These comparisons sit outside the If, so they run even when the branch row is cancelled.
