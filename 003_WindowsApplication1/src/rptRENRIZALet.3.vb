@@ -132,7 +132,7 @@ Partial Public Class rptRENRIZALet
         If XrTableCell19.Text.ToString.Trim = String.Empty Then
             e.Cancel = True
         Else
-            XrTableCell19.Text = XrTableCell2.Text.ToString.Trim(":"c)
+            XrTableCell19.Text = XrTableCell19.Text.ToString.Trim(":"c)
             XrTableCell19.Text = ": " & XrTableCell19.Text.ToString.Trim
             label19.Text = "                             "
         End If
