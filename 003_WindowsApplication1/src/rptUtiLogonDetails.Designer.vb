@@ -613,7 +613,7 @@ Partial Class rptUtiLogonDetails
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.ctxtPageState, Me.ctxtPageCityPinCode, Me.ctxtPageAddress123, Me.ctxtPageRunTime, Me.ntxtPagePageno, Me.ctxtPageHeader, Me.LogoPageHeader, Me.XrLabel15, Me.ctxtPageCompanyName, Me.dtxtPageRunDate, Me.ctxtPageRunDate, Me.ntxtPageRepNo, Me.ctxtPagePageNo, Me.ntxtPageRunTime, Me.XrPanel1})
         Me.PageHeader.HeightF = 177.6041!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'ctxtPageState
         '
