@@ -386,9 +386,11 @@ Partial Public Class UCMenuBar
             Exit Sub
         End If
 
+        Try
         If TypeOf moFrmParent Is IZensatroOperation Then
             TryCast(moFrmParent, IZensatroOperation).frmSave()
         End If
+        Finally
 
         ' ValidForSave and msgBoxResult hold the Yes/No answer only while frmSave runs. They are
         ' reset right after it.
@@ -397,6 +399,7 @@ Partial Public Class UCMenuBar
         msgBoxResult = System.Windows.Forms.DialogResult.None
 
         ShowLoading() = False
+        End Try
 
     End Sub
 
@@ -501,12 +504,15 @@ Partial Public Class UCMenuBar
             CObj(Me.ParentForm).mCucat = "D"
             ShowLoading("Deleting...") = True
 
+            Try
             If TypeOf moFrmParent Is IZensatroOperation Then
                 TryCast(moFrmParent, IZensatroOperation).frmDelete()
             End If
-            ' After a completed delete the state goes back to Unknown, so the next delete asks the
-            ' question again.
+            Finally
+            ' After the delete, whether or not it completes, the state goes back to Unknown, so the
+            ' next delete asks the question again.
             DelFirmType.moDeleteFirm = DelFirm.DeleteFirm.Unknown
+            End Try
 
         End If
         ' This also runs on the "DF" path, where no wait form was opened.
@@ -535,13 +541,16 @@ Partial Public Class UCMenuBar
 
         ShowLoading("Exporting...") = True
 
+        Try
         ExcelOperationFrmCore()
 
         If TypeOf moFrmParent Is IZensatroOperation Then
             TryCast(moFrmParent, IZensatroOperation).frmExcel()
         End If
 
+        Finally
         ShowLoading() = False
+        End Try
 
     End Sub
 
@@ -622,7 +631,7 @@ Partial Public Class UCMenuBar
 
         If (TypeOf ParentForm Is FrmLdBase AndAlso _grConFirm IsNot Nothing) Then
             lcMsg = " Do You Want To Delete this Record From All Firms ?   "
-        ElseIf (TypeOf ParentForm Is FrmCDSLBase Or TypeOf ParentForm Is FrmNSDLBase AndAlso _grConFirm IsNot Nothing) Then
+        ElseIf ((TypeOf ParentForm Is FrmCDSLBase Or TypeOf ParentForm Is FrmNSDLBase) AndAlso _grConFirm IsNot Nothing) Then
             lcMsg = " Do You Want To Delete this Record From All DP ID ?   "
         End If
 
