@@ -15,8 +15,8 @@ Public Class usrAcEkycBankandIncome
         Dim mmp As New Dictionary(Of String, String)
         mmp.Add("R", "Refer")
         mmp.Add("P", "Physical")
-        leipvflag.Properties.DisplayMember = "mmpval"
-        leipvflag.Properties.ValueMember = "mmpname"
+        leipvflag.Properties.DisplayMember = "Value"
+        leipvflag.Properties.ValueMember = "Key"
         leipvflag.Properties.DataSource = mmp
         ' Each lookup is queried only while it has no data source, so a repeated Load neither
         ' queries again nor adds duplicate columns.
