@@ -61,6 +61,8 @@ Partial Public Class usrAddressDetails
             End If
         Catch ex As Exception
             Errorlog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
 
     End Sub
@@ -183,7 +185,7 @@ Partial Public Class usrAddressDetails
         ' The postal code lookup stays off until mCucat has a value.
         If mCucat = "" Then Exit Sub
         Dim frm As New frmCommonSearch
-        If UCase(Trim(lecorrstate.EditValue.ToString)) <> ApplicationConstants.Yes AndAlso e.KeyCode = Keys.F2 Then
+        If UCase(Trim(Convert.ToString(lecorrstate.EditValue))) <> ApplicationConstants.Yes AndAlso e.KeyCode = Keys.F2 Then
             pcSearchQuery = SearchQueryConstants.GetZipCorr
             pcSearchParam01 = UCase(lecorrstate.Text)
             ' Postal codes are filtered by both the correspondence state and city.
