@@ -13,9 +13,9 @@ Partial Public Class usrAddressDetails
         Dim loFrm As frmCommonSearch
 
         If DocNO.mCucat = "" Then Exit Sub
-        loFrm = New frmCommonSearch
-        If UCase(Trim(lecorrstate.EditValue?.ToString)) = "" Then Exit Sub
+        If UCase(Trim(lepermstate.EditValue?.ToString)) = "" Then Exit Sub
         If e.KeyCode = Keys.F2 Then
+            loFrm = New frmCommonSearch
             gcFrmTyp = "COUNTRY"
             gcCriteriaToSeek = UCase(lepermstate.Text)
             gcCriteriaToSeek2 = UCase(ctxtPerCity.Text)
@@ -30,6 +30,7 @@ Partial Public Class usrAddressDetails
                 Dim laSearchRet() As String = Split(loFrm.pcSearchRetString, gccsvDelimiter1, -1, CompareMethod.Text)
                 ctxtPerPincode.Text = laSearchRet(0).ToString
             End If
+            loFrm.Dispose()
         End If
     End Sub
 
@@ -99,7 +100,7 @@ Partial Public Class usrAddressDetails
     Private Sub ctxtGstNumber_Validated(sender As Object, e As System.EventArgs) Handles ctxtGstNumber.Validated
         ' Only non-blank values are checked. Fewer than 15 characters is rejected, so 14 fails
         ' while 15 or more passes. The value is kept after the message.
-        If sender.EditValue.Trim <> "" Then
+        If sender.EditValue IsNot Nothing AndAlso sender.EditValue.Trim <> "" Then
             If sender.EditValue.Length < 15 Then
                 Dim gsterr = XtraMessageBox.Show("GST Number Should be 15 digit Number", gcAppHeading, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 sender.Focus()
