@@ -240,8 +240,8 @@ Public Class usrBankDetails
     End Sub
 
     ''' <summary>
-    ''' Returns True unless another client has a record with the same trimmed bank name and exact
-    ''' account number and the first returned row has status ACTIVE. Only that first row's status is
+    ''' Returns True unless the query fails or another client has a record with the same trimmed bank
+    ''' name and exact account number and the first returned row has status ACTIVE. Only that first row's status is
     ''' read, and any other lcoption returns True.
     ''' </summary>
     Function checkDuplicateRecord(ByVal lcoption As String, ByVal str1 As String, ByVal str2 As String) As Boolean
@@ -263,6 +263,11 @@ Public Class usrBankDetails
                 lcQuery = lcQuery & " trim(cbankname) ='" & Replace(str1, "'", "''") & "' and cbankaccountnumber = '" & Replace(str2, "'", "''") & "' and tblldclbankdetails.ncommonclientnumber <> '" & frmClmastModification.CurrentCommonClientNumber & "'"
 
                 loDatatTable = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
+                If loDatatTable Is Nothing Then
+                    XtraMessageBox.Show(lcErrStr, "ZENSATRO - Duplicate Entry")
+                    checkDuplicateRecord = False
+                    Exit Function
+                End If
                 liSno = loDatatTable.Rows.Count
                 If liSno > 0 Then
                     If loDatatTable.Rows(0)("CSTATUS").ToString.Trim.ToUpper = "ACTIVE" Then
@@ -303,7 +308,7 @@ Public Class usrBankDetails
                     ' Copies the bank code from the list loaded by SetRepoGridLookupEdit. Column 1
                     ' is CBANKCODE only because of that query's SELECT order, so reordering it
                     ' breaks this. With no match the code is left unchanged.
-                    rowfilter = moDatatTable.Select("CBANKNAME ='" + grvwldbankdetails.GetRowCellValue(liRHandle, "CBANKNAME") + "'")
+                    rowfilter = moDatatTable.Select("CBANKNAME ='" + Replace(Convert.ToString(grvwldbankdetails.GetRowCellValue(liRHandle, "CBANKNAME")), "'", "''") + "'")
                     If rowfilter.Length > 0 Then
 
                         grvwldbankdetails.SetRowCellValue(liRHandle, "CBANKCODE", rowfilter(0)(1).ToString())
