@@ -69,7 +69,7 @@ Public Class usrBankDetails
                             With Repoleldbankactype
                                 .DataSource = dtbank.DefaultView
                                 .DisplayMember = "ldaccdesc"
-                                .ValueMember = "ldbankactype"
+                                .ValueMember = "ldacctype"
                                 .AutoHeight = True
                                 .NullText = "Null"
                                 .CloseUpKey = New KeyShortcut(Keys.Space)
@@ -159,6 +159,7 @@ Public Class usrBankDetails
                 rowindex = grvwldbankdetails.FocusedRowHandle
                 grvwldbankdetails.SetRowCellValue(rowindex, "chldbanktype", objCommon.pcBrowRetString.ToString().Trim())
             End If
+            objCommon.Dispose()
             Return Nothing
 
         Catch ex As Exception
@@ -261,15 +262,14 @@ Public Class usrBankDetails
             End If
             Dim rowindex As Integer
             rowindex = grvwldbankdetails.FocusedRowHandle
-            ' Leaving cdestination commits the row and then treats RowCount - 1 as that row when
+            ' Leaving cdestination commits the row and then treats the focused row as that row when
             ' it marks chlbankDefaultmode as "N".
             If e.PrevFocusedColumn.FieldName = "cdestination" Then
 
                 If grvwldbankdetails.GetRowCellValue(rowindex, "ldbankcode").ToString().Trim() <> "" Then
                     sender.FindFilterText()
                     Dim lbUpdated As Boolean = grvwldbankdetails.UpdateCurrentRow()
-                    grvwldbankdetails.FocusedRowHandle = grvwldbankdetails.RowCount - 1
-                    rowindex = grvwldbankdetails.RowCount - 1
+                    rowindex = grvwldbankdetails.FocusedRowHandle
                     grvwldbankdetails.SetRowCellValue(rowindex, "chlbankDefaultmode", "N")
                 End If
 
