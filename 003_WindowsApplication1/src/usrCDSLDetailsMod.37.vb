@@ -62,8 +62,8 @@ Partial Public Class UsrCDSLDetailsMod
         If e.KeyCode = Keys.Enter Then
             ' Option Compare Text makes this FieldName match case-insensitive.
             If grvwcdslnominee.FocusedColumn.FieldName = Clp("CD_179") Then
-                ' Enter adds a row except when the focused handle equals RowCount.
-                If Not grvwcdslnominee.RowCount = grvwcdslnominee.FocusedRowHandle Then
+                ' Enter adds a row only when the last row is focused.
+                If grvwcdslnominee.FocusedRowHandle = grvwcdslnominee.RowCount - 1 Then
                     grvwcdslnominee.AddNewRow()
                     Dim lorwresult As Boolean = grvwcdslnominee.UpdateCurrentRow()
                     ' Focus moves to the last row so that FocusedRowHandle - 1 is the row just
@@ -142,20 +142,22 @@ Partial Public Class UsrCDSLDetailsMod
             ' Rows(0) needs at least one returned row. An empty result throws, and the Catch below
             ' passes the error to ExceptionError.
             If CDate(lsdt.Rows(0)(Clp("CD_183"))) > CDate(lsdt.Rows(0)(Clp("CD_184"))) Then
-                ' None of the branches sets e.Cancel. Instead, each returns the user by selecting
-                ' the info tab and focusing the date through Common.usrcdsl.loUsrCDSLDetails
-                ' rather than Me.
+                ' Each branch sets e.Cancel, selects the info tab and focuses the date on this
+                ' control.
                 Dim lsdreq As DialogResult = XtraMessageBox.Show(Clp("CD_185"), Clp("CD_186"))
+                e.Cancel = True
                 Common.usrcdsl.tbcontrol.SelectedTabPage = Common.usrcdsl.tbpagecdslinfo
-                Dim lobsuccess As Boolean = Common.usrcdsl.loUsrCDSLDetails.ddpcdslDemiseIntimationDate.Focus()
+                Dim lobsuccess As Boolean = Me.ddpcdslDemiseIntimationDate.Focus()
             ElseIf CDate(Me.ddpcdsldob.Text) >= CDate(Me.ddpcdslDemiseIntimationDate.Text) Then
                 Dim lsdreq As DialogResult = XtraMessageBox.Show(Clp("CD_187"), Clp("CD_186"))
+                e.Cancel = True
                 Common.usrcdsl.tbcontrol.SelectedTabPage = Common.usrcdsl.tbpagecdslinfo
-                Dim lobsuccess As Boolean = Common.usrcdsl.loUsrCDSLDetails.ddpcdslDemiseIntimationDate.Focus()
+                Dim lobsuccess As Boolean = Me.ddpcdslDemiseIntimationDate.Focus()
             ElseIf CDate(Me.ddpcdslaccountopeningdate.Text) >= CDate(Me.ddpcdslDemiseIntimationDate.Text) Then
                 XtraMessageBox.Show(Clp("CD_188"), Clp("CD_186"))
+                e.Cancel = True
                 Common.usrcdsl.tbcontrol.SelectedTabPage = Common.usrcdsl.tbpagecdslinfo
-                Dim lobsuccess As Boolean = Common.usrcdsl.loUsrCDSLDetails.ddpcdslDemiseIntimationDate.Focus()
+                Dim lobsuccess As Boolean = Me.ddpcdslDemiseIntimationDate.Focus()
             End If
         Catch ex As Exception
             ExceptionError(ex, Nothing)
