@@ -102,7 +102,6 @@ Partial Class usrCheckEntry
         'GridColumn2
         '
         Me.GridColumn2.Caption = "Amount"
-        Me.GridColumn2.ColumnEdit = Me.repotxtdesc
         Me.GridColumn2.FieldName = "NAMOUNT"
         Me.GridColumn2.Name = "GridColumn2"
         Me.GridColumn2.Visible = True
