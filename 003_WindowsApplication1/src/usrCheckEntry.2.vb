@@ -198,7 +198,7 @@ Public Class usrCheckEntry
                     grvwsslcheckentry.OptionsBehavior.Editable = True
 
                     With grvwsslcheckentry
-                        .Columns("CBANKCODE").ColumnEdit = repoleldsslbankname
+                        .Columns("CBANKNAME").ColumnEdit = repoleldsslbankname
                         .Columns("CBANKACCOUNTNUMBER").ColumnEdit = repoleldsslbankacnumber
                         .Columns("CBSERIESCODE").ColumnEdit = repoleldsslcbseries
                     End With
