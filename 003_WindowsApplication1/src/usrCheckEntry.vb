@@ -28,8 +28,8 @@ Public Class usrCheckEntry
                         If dt.Rows.Count > 0 Then
                             With repluparticulars
                                 .DataSource = executeSQLds(tsql, Nothing)
-                                .DisplayMember = "kocamount"
-                                .ValueMember = "kocamount"
+                                .DisplayMember = "bdname"
+                                .ValueMember = "bdproductcd"
                                 .ShowPopupShadow = False
                                 .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                                 .NullText = ""
@@ -79,8 +79,8 @@ Public Class usrCheckEntry
                         If dt.Rows.Count > 0 Then
                             With replookupCMISDP
                                 .DataSource = executeSQLds(tsql, Nothing)
-                                .DisplayMember = "Fmisdpidno"
-                                .ValueMember = "Fmisdpidno"
+                                .DisplayMember = "cmisdp_name"
+                                .ValueMember = "cmisdp_name"
                                 .ShowPopupShadow = False
                                 .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                                 .NullText = ""
