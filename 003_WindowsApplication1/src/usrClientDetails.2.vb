@@ -59,6 +59,7 @@ Public Class usrClientDetails
         Dim functionName As String = ""
         Try
             With leMaritalStatus
+                If .Properties.DataSource Is Nothing Then
                 .Properties.DataSource = frmClmastModification.dst.Tables("TBLMARITALSTATUS")
                 .Properties.ShowPopupShadow = False
                 .Properties.SearchMode = SearchMode.AutoComplete
@@ -72,6 +73,7 @@ Public Class usrClientDetails
                 ' The code is the stored EditValue. Only the description is shown in the list.
                 .Properties.Columns("CMARITALSTATUSCODE").Visible = False
                 .Properties.TextEditStyle = TextEditStyles.DisableTextEditor
+                End If
             End With
         Catch ex As Exception
             CatchOperations(ex, Nothing)
@@ -385,6 +387,7 @@ Public Class usrClientDetails
                         If CDate(dtstep.Rows(0)("DOB")) > CDate(dtstep.Rows(0)("SYSDATE")) Then
                             If gCompanyinfo(16) = "0035" Then
                                 DevExpress.XtraEditors.XtraMessageBox.Show("Trading Client can not be minor", "ZENSATRO - DOB validation")
+                                e.Cancel = True
                                 ddateofbirth.Focus()
                                 Exit Sub
                             End If
