@@ -69,8 +69,10 @@ Public Class usrClientDetails
                 .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
                 .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
 
-                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Mar_Sts", 20, "Code"))
-                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Mar_Dsp", 20, "Description"))
+                If .Properties.Columns.Count = 0 Then
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Mar_Sts", 20, "Code"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Mar_Dsp", 20, "Description"))
+                End If
 
                 .Properties.DisplayMember = "Mar_Dsp"
                 ' The Mar_Sts code is stored while Mar_Dsp is shown; hiding the code column leaves
@@ -143,8 +145,10 @@ Public Class usrClientDetails
                 .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
                 .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
 
-                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Nat_Sts", 20, "Code"))
-                .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Nat_Cnty", 20, "Description"))
+                If .Properties.Columns.Count = 0 Then
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Nat_Sts", 20, "Code"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Nat_Cnty", 20, "Description"))
+                End If
 
                 .Properties.DisplayMember = "Nat_Cnty"
                 ' The Nat_Sts code is stored while the country text is shown.
@@ -253,12 +257,13 @@ Public Class usrClientDetails
     End Sub
 
     ''' <summary>
-    ''' One handler serves the name fields and ctxtPanNumber, so PAN keystrokes pass the same
-    ''' character rule as names.
+    ''' One handler serves the name fields and ctxtPanNumber; PAN keystrokes also accept letters
+    ''' and digits, other keys pass the same character rule as names.
     ''' </summary>
     Private Sub ctxtMothersMaidenName_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ctxtMothersMaidenName.KeyPress, ctxtLastName.KeyPress, ctxtFirstName.KeyPress, ctxtFatherHusbandname.KeyPress, ctxtMiddleName.KeyPress, ctxtPanNumber.KeyPress
 
         Try
+            If sender Is ctxtPanNumber AndAlso Char.IsLetterOrDigit(e.KeyChar) Then Exit Sub
             Dim vfld As New clsValidate.CustomValidationRule
             Dim resultsmaj As Boolean = vfld.Validate(sender, e.KeyChar, sender.ToolTipText & " Allows only Characters", "[!a-zA-Z@\s\.\']", False)
             If resultsmaj = False Then
@@ -287,6 +292,7 @@ Public Class usrClientDetails
             ' characters; MaxLength in the designer also caps input at 10.
             If (Not sender.Text.ToString.Length = 10) Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Pan Number Is Invalid Kindly provide Proper Pan Number", Me.Text)
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             Else
@@ -296,6 +302,7 @@ Public Class usrClientDetails
                 If ctxtPanNumber.Text.IndexOf("*") < 0 Then
                     If Not LDcommonFunctions.LD_PANCheck(ctxtPanNumber.Text.Trim) Then
                         Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Pan Number Is Invalid Kindly provide Proper Pan Number", "Pan Number Issue")
+                        e.Cancel = True
                         sender.Focus()
                         Exit Sub
                     Else
@@ -306,11 +313,12 @@ Public Class usrClientDetails
                         ctxtPanNumber.Text = rootMdiForm.MaskText("PAN", ctxtPanNumber.Properties.AccessibleDescription)
                     End If
                 End If
-                ' From here the checks read sender.Text, which after masking holds the masked
-                ' value.
-                If (Not sender.Text.ToString = "") Then
+                ' From here the checks read the unmasked PAN, kept in AccessibleDescription once
+                ' the text is masked.
+                Dim strPan As String = If(ctxtPanNumber.Text.IndexOf("*") < 0, ctxtPanNumber.Text, ctxtPanNumber.Properties.AccessibleDescription)
+                If (Not strPan = "") Then
                     'check first 5 character n should be alphabet
-                    result = vfld.Validate(sender, sender.Text.ToString.Substring(0, 5), str4, "A", False)
+                    result = vfld.Validate(sender, strPan.Substring(0, 5), str4, "A", False)
                     If (Not result) Then
                         Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("first 5 character should be  Alphabet", "Pan Number Issue")
                         e.Cancel = True
@@ -318,7 +326,7 @@ Public Class usrClientDetails
                         Exit Sub
                     Else
                         'check next 4 character n shouldbe digit
-                        result = vfld.Validate(sender, sender.Text.ToString.Substring(5, 4), str3, "A", False)
+                        result = vfld.Validate(sender, strPan.Substring(5, 4), str3, "A", False)
                         If (Not result) Then
                             Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("5th to 9th Char is digit", "Pan Number Issue")
                             e.Cancel = True
@@ -326,7 +334,7 @@ Public Class usrClientDetails
                             Exit Sub
                         Else
                             'check next one character n should be alp
-                            result = vfld.Validate(sender, sender.Text.ToString.Substring(9, 1), str4, "A", False)
+                            result = vfld.Validate(sender, strPan.Substring(9, 1), str4, "A", False)
                             If (Not result) Then
                                 Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("10th Characters should be Alphabet ", "Pan Number Issue")
                                 e.Cancel = True
@@ -336,7 +344,7 @@ Public Class usrClientDetails
                                 ' Substring(3, 1) is the 4th character because indexes start at 0;
                                 ' for "AAAPA9999A" it is "P". Option Compare Text makes the Case
                                 ' match ignore letter case.
-                                Select Case sender.Text.ToString.Substring(3, 1)
+                                Select Case strPan.Substring(3, 1)
                                     Case "C", "F", "B", "T", "P", "J", "G", "L", "A", "H"
                                     Case Else
                                         Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("4th Charcters is incorrect", "Pan Number Issue")
