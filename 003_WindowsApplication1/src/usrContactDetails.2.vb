@@ -83,7 +83,7 @@ Public Class usrContactDetails
         ' A "*" marks text that is already masked. Running the steps again would store the mask as
         ' the raw value in AccessibleDescription.
         If sender.Text.IndexOf("*") < 0 Then
-            If sender.Properties.AccessibleDescription <> "" Then
+            If sender.Text <> "" Then
                 ObjLdCommon = New LDcommonFunctions
                 If ObjLdCommon.LD_EmailCheck(sender.Text, True).Equals(False) Then
                     sender.Focus()
@@ -112,6 +112,7 @@ Public Class usrContactDetails
             ' Substring calls below stay in range.
             If sender.text.trim.ToString.Length <> 10 Then
                 XtraMessageBox.Show("Please Enter Correct PAN", Me.Text)
+                e.Cancel = True
                 Exit Sub
             End If
 
@@ -171,6 +172,7 @@ Public Class usrContactDetails
         ' STD codes made only of zeros, from 1 to 4 digits, are refused.
         If ctxtStdCode.Text.ToString.Trim = "0" Or ctxtStdCode.Text.ToString.Trim = "00" Or ctxtStdCode.Text.ToString.Trim = "000" Or ctxtStdCode.Text.ToString.Trim = "0000" Then
             XtraMessageBox.Show("Invalid STD Code", "ZENSATRO - Validation")
+            e.Cancel = True
             ctxtStdCode.Focus()
             Exit Sub
         End If
