@@ -100,18 +100,20 @@ Partial Public Class usrContactDetails
             ' longer.
             If (sender.Text.Trim.ToString.Length = 10 = False) Then
                 XtraMessageBox.Show("Please Enter PAN of 10 Characters", Me.Text)
+                e.Cancel = True
             ElseIf (sender.Text.ToString <> "") Then
                 ' Three checks follow: characters 1-5, then 6-9, then 10. For "ABCDE1234F" they
                 ' read "ABCDE", "1234" and "F", and the category check below reads "D". Each
                 ' failure cancels validation so focus stays on the editor.
                 validateflag = CustomValidationRule.Validate(sender, sender.Text.ToString.Substring(0, 5), sErrMsg, clsValidate.CustomValidationRule.PatternString.AlphaNumeric, False)
+                If validateflag Then validateflag = sender.Text.ToString.Substring(0, 5).IndexOfAny("0123456789".ToCharArray()) < 0
                 If validateflag = False Then
                     Dim msg As DialogResult = XtraMessageBox.Show("First 5 Characters have to be Alphabet", "Validation")
                     e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 End If
-                validateflag = CustomValidationRule.Validate(sender, sender.Text.ToString.Substring(5, 4), sFirstCharErrMsg, clsValidate.CustomValidationRule.PatternString.AlphaNumeric, False)
+                validateflag = CustomValidationRule.Validate(sender, sender.Text.ToString.Substring(5, 4), sFirstCharErrMsg, clsValidate.CustomValidationRule.PatternString.Num, False)
                 If validateflag = False Then
                     Dim msg As DialogResult = XtraMessageBox.Show("Please Enter Valid PAN[Sixth To Ninth Char]", "Validation")
                     e.Cancel = True
