@@ -28,9 +28,11 @@ Public Class usrEkycClosure
                 Logger.WriteLog(LogCategory.Others, "usrEkycClosure >> MSeedvlaue" + strREKYCSQL)
             End If
             Dim dtClientList As DataTable = objQBLLL.ExecSqlGivesDT(strREKYCSQL, mcUid, mcFirm, mcPort(0), strReturnMessage, mcCrypto)
-            ' Rows(0) throws when no client row matches; with several matches only the first
+            ' The LD Code box stays blank when no client row matches; with several matches only the first
             ' LDCode is shown.
-            ctxtldcode.Text = dtClientList.Rows(0)("LDCode").ToString()
+            If dtClientList IsNot Nothing AndAlso dtClientList.Rows.Count > 0 Then
+                ctxtldcode.Text = dtClientList.Rows(0)("LDCode").ToString()
+            End If
         End If
 
 
