@@ -22,12 +22,13 @@ Public Class usrEkycDemat
 
     Public Sub oncustomdrawcell(gridview As DevExpress.XtraGrid.Views.Grid.GridView, e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs, Optional olddt As DataTable = Nothing, Optional newdt As DataTable = Nothing)
         Try
-            Dim vIndx As Integer = e.Column.VisibleIndex
+            Dim vIndx As Integer = e.Column.AbsoluteIndex
+            Dim dsRow As Integer = gridview.GetDataSourceRowIndex(e.RowHandle)
             ' Option Compare Text makes this "True" match case-insensitively.
             If gridview.GetRowCellValue(e.RowHandle, "change") = "True" Then
-                ' Cells are paired by visible column index and row handle, so both tables must
-                ' share the grid's column order and row order.
-                If newdt.Rows(e.RowHandle)(vIndx).ToString().Trim() <> olddt.Rows(e.RowHandle)(vIndx).ToString().Trim() Then
+                ' Cells are paired by the column's position in the grid's column collection and by
+                ' data source row index, so both tables must share that column order and row order.
+                If newdt.Rows(dsRow)(vIndx).ToString().Trim() <> olddt.Rows(dsRow)(vIndx).ToString().Trim() Then
                     Select Case e.Column.FieldName
 
                         Case Else
