@@ -20,7 +20,12 @@ Public Class usrEkycFatca
 
                 strquery += m_clsRekycdetails.getlookupvalues(7, clsCls.COUNTRY)
 
-                sender.properties.DataSource = CLSSQLCONNCLS.SQLOPERATION(strquery, clsCls.RETURNDT, clsCls.CONNSTRING, clsCls.CONNPARAMS(0), errmsg, clsCls.COUNTRY).DefaultView
+                Dim dtCountry As Object = CLSSQLCONNCLS.SQLOPERATION(strquery, clsCls.RETURNDT, clsCls.CONNSTRING, clsCls.CONNPARAMS(0), errmsg, clsCls.COUNTRY)
+                If errmsg <> "" Then
+                    XtraMessageBox.Show(errmsg)
+                    Exit Sub
+                End If
+                sender.properties.DataSource = dtCountry.DefaultView
                 sender.properties.EditValue = False
                 sender.properties.autosearchmode = SearchMode.AutoComplete
                 sender.properties.popupshowmode = ShowDropDown.Never
@@ -39,8 +44,9 @@ Public Class usrEkycFatca
 
             End If
         Catch ex As Exception
-            ' Errors are only logged, and the lookup keeps whatever was set before the failure.
+            ' Errors are logged and shown, and the lookup keeps whatever was set before the failure.
             clsCls.Logs(ex, Nothing)
+            XtraMessageBox.Show(If(errmsg <> "", errmsg, ex.Message))
         End Try
     End Sub
 
