@@ -91,7 +91,7 @@ Partial Class usrNomineeDetails
         If LeadMasterCUCAT.mCucat = "" Then
             Exit Sub
         End If
-        If sender.DateTime.ToString = "" Then
+        If ddpNomDOB.Text = "" Then
             ' Clearing the minor flag also disables the guardian section.
             chkIsMinor.Checked = False
             Exit Sub
