@@ -29,6 +29,9 @@ Partial Public Class usrNomineeDetails
 
             If sender.Text.Trim.ToString.Length <> 10 Then
                 Dim dlgResult = XtraMessageBox.Show("PAN Number should be of 10 Alpha-Numeric Characters(AAAPL1234C).", Me.Text)
+                ' An empty PAN may still be left.
+                If sender.Text.Trim <> "" Then e.Cancel = True
+                sender.Focus()
                 Exit Sub
             Else
                 If sender.Text.ToString <> "" Then
@@ -146,11 +149,13 @@ Partial Public Class usrNomineeDetails
 
         Catch ex As Exception
             ProcessError(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtNomCountry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtNomCountry.KeyDown, ctxtGuarCountry.KeyDown
+        Dim frm As New frmCommonSearch
         Try
-            Dim frm As New frmCommonSearch
             If mCucat = "" Then Exit Sub
             Dim cmbSearchSql As String
             Dim pcSeachDescString As String
@@ -169,6 +174,8 @@ Partial Public Class usrNomineeDetails
             End If
         Catch ex As Exception
             ProcessError(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
