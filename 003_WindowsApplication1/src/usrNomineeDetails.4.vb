@@ -45,6 +45,7 @@ Partial Public Class usrNomineeDetails
 
             End If
         End If
+        goFrmCommonSearch.Dispose()
     End Sub
 
     ''' <summary>
@@ -240,6 +241,7 @@ Partial Public Class usrNomineeDetails
 
             End If
         End If
+        goFrmCommonSearch.Dispose()
     End Sub
 
     ''' <summary>
@@ -323,7 +325,7 @@ Partial Public Class usrNomineeDetails
             If ddpGuarDOB.Text <> "" Then
 
                 lcSqlString = ""
-                lcSqlString = lcSqlString & "Select min_dt from kmpf where "
+                lcSqlString = lcSqlString & "Select min_dt, mk_dt from kmpf where "
                 lcSqlString = lcSqlString & " min_dt>'" & ddpGuarDOB.Text.Replace("'", "''") & "'"
 
                 ' lcWhere is passed empty, so the statement is used as built.
