@@ -17,6 +17,7 @@ Partial Public Class usrNomineeDetails
             If CV.LD_EmailCheck(sender.Text.ToString, True) = False Then
                 Dim dialogResult1 As DialogResult
                 dialogResult1 = DevExpress.XtraEditors.XtraMessageBox.Show("Email ID does Not look OK, Please reenter", "Input Error", MessageBoxButtons.OK)
+                e.Cancel = True
                 ctxtNomEmail.Focus()
                 CV = Nothing
                 Exit Sub
@@ -36,6 +37,7 @@ Partial Public Class usrNomineeDetails
 
                 If CV.LD_MobileCheck(sender.Text.ToString) = False Then
                     ' Focus returns to whichever box raised the event, with no message shown.
+                    e.Cancel = True
                     Dim dt = sender.Focus
                     CV = Nothing
                     Exit Sub
