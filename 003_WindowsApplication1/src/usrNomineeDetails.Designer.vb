@@ -311,7 +311,7 @@ Partial Class usrNomineeDetails
         Me.ddpGuarDOB.Properties.CalendarTimeProperties.EditFormat.FormatString = "DD-MM-YYYY"
         Me.ddpGuarDOB.Properties.CalendarTimeProperties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.ddpGuarDOB.Properties.CalendarTimeProperties.Mask.EditMask = "HH:mm:ss"
-        Me.ddpGuarDOB.Properties.Mask.EditMask = "HH:mm:ss"
+        Me.ddpGuarDOB.Properties.Mask.EditMask = "dd/MM/yyyy"
         Me.ddpGuarDOB.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.ddpGuarDOB.Size = New System.Drawing.Size(148, 20)
         Me.ddpGuarDOB.StyleController = Me.LayoutControl1
@@ -324,6 +324,7 @@ Partial Class usrNomineeDetails
         Me.ntxtGuarFaxNo.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ntxtGuarFaxNo.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ntxtGuarFaxNo.Properties.Mask.EditMask = "\d+"
+        Me.ntxtGuarFaxNo.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtGuarFaxNo.Properties.MaxLength = 15
         Me.ntxtGuarFaxNo.Properties.Tag = "Guarantor Fax No"
         Me.ntxtGuarFaxNo.Size = New System.Drawing.Size(134, 20)
@@ -348,6 +349,7 @@ Partial Class usrNomineeDetails
         Me.ntxtGuarMobNo.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ntxtGuarMobNo.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ntxtGuarMobNo.Properties.Mask.EditMask = "\d+"
+        Me.ntxtGuarMobNo.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtGuarMobNo.Properties.Tag = "Guarantor Fax No"
         Me.ntxtGuarMobNo.Size = New System.Drawing.Size(148, 20)
         Me.ntxtGuarMobNo.StyleController = Me.LayoutControl1
@@ -360,6 +362,7 @@ Partial Class usrNomineeDetails
         Me.ntxtGuarPinCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ntxtGuarPinCode.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ntxtGuarPinCode.Properties.Mask.EditMask = "\d+"
+        Me.ntxtGuarPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtGuarPinCode.Properties.MaxLength = 6
         Me.ntxtGuarPinCode.Properties.Tag = "Guarantor Fax No"
         Me.ntxtGuarPinCode.Size = New System.Drawing.Size(134, 20)
@@ -470,11 +473,11 @@ Partial Class usrNomineeDetails
         Me.ddpNomDOB.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.ddpNomDOB.Properties.CalendarTimeProperties.DisplayFormat.FormatString = "DD-MM-YYYY"
         Me.ddpNomDOB.Properties.CalendarTimeProperties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpNomDOB.Properties.DisplayFormat.FormatString = "HH:mm:ss"
+        Me.ddpNomDOB.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
         Me.ddpNomDOB.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpNomDOB.Properties.EditFormat.FormatString = "HH:mm:ss"
+        Me.ddpNomDOB.Properties.EditFormat.FormatString = "dd/MM/yyyy"
         Me.ddpNomDOB.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.ddpNomDOB.Properties.Mask.EditMask = "HH:mm:ss"
+        Me.ddpNomDOB.Properties.Mask.EditMask = "dd/MM/yyyy"
         Me.ddpNomDOB.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.ddpNomDOB.Size = New System.Drawing.Size(80, 20)
         Me.ddpNomDOB.StyleController = Me.LayoutControl1
@@ -487,6 +490,7 @@ Partial Class usrNomineeDetails
         Me.ntxtNomMobNo.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ntxtNomMobNo.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ntxtNomMobNo.Properties.Mask.EditMask = "\d+"
+        Me.ntxtNomMobNo.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtNomMobNo.Properties.MaxLength = 12
         Me.ntxtNomMobNo.Properties.Tag = "Guarantor Fax No"
         Me.ntxtNomMobNo.Size = New System.Drawing.Size(145, 20)
@@ -510,6 +514,7 @@ Partial Class usrNomineeDetails
         Me.cTxtNomineeFax.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.cTxtNomineeFax.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.cTxtNomineeFax.Properties.Mask.EditMask = "\d+"
+        Me.cTxtNomineeFax.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.cTxtNomineeFax.Properties.MaxLength = 15
         Me.cTxtNomineeFax.Properties.Tag = "Guarantor Fax No"
         Me.cTxtNomineeFax.Size = New System.Drawing.Size(149, 20)
@@ -523,6 +528,7 @@ Partial Class usrNomineeDetails
         Me.ntxtNomPinCode.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ntxtNomPinCode.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ntxtNomPinCode.Properties.Mask.EditMask = "\d+"
+        Me.ntxtNomPinCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtNomPinCode.Properties.MaxLength = 6
         Me.ntxtNomPinCode.Properties.Tag = "Guarantor Fax No"
         Me.ntxtNomPinCode.Size = New System.Drawing.Size(149, 20)
@@ -536,6 +542,7 @@ Partial Class usrNomineeDetails
         Me.ntxtNomResNo.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ntxtNomResNo.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         Me.ntxtNomResNo.Properties.Mask.EditMask = "\d+"
+        Me.ntxtNomResNo.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ntxtNomResNo.Properties.MaxLength = 15
         Me.ntxtNomResNo.Properties.Tag = "Guarantor Fax No"
         Me.ntxtNomResNo.Size = New System.Drawing.Size(145, 20)
@@ -869,7 +876,7 @@ Partial Class usrNomineeDetails
         Me.LayoutControlItem19.Name = "ctxtGuarName"
         Me.LayoutControlItem19.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
         Me.LayoutControlItem19.Size = New System.Drawing.Size(244, 24)
-        Me.LayoutControlItem19.Text = "Relationship with Applicant"
+        Me.LayoutControlItem19.Text = "Full Name *"
         Me.LayoutControlItem19.TextSize = New System.Drawing.Size(81, 14)
         '
         'LayoutControlItem22
