@@ -10,8 +10,8 @@ Public Class usrOtherDetails
     ''' </summary>
     Private Sub leldclientstatus_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles leldclientstatus.EditValueChanging
         If e.OldValue = "ACTIVE" And e.NewValue = "True" Then
-            Dim dlg As DialogResult = XtraMessageBox.Show("Are you sure you want to change the status?", "Confirmation!")
-            e.Cancel = True
+            Dim dlg As DialogResult = XtraMessageBox.Show("Are you sure you want to change the status?", "Confirmation!", MessageBoxButtons.YesNo)
+            e.Cancel = (dlg <> DialogResult.Yes)
         End If
     End Sub
 
@@ -117,11 +117,11 @@ Public Class usrOtherDetails
     End Sub
 
     Private Sub ctxtSchemecode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtSchemeCode.KeyDown
-        Dim mySearch As New frmCommonSearch
+        Dim mySearch As frmCommonSearch = Nothing
         Try
             ' Only F2 opens the search; other keys pass through untouched.
             If e.KeyCode = Keys.F2 Then
-                Dim frmCommonSearchNew As New frmCommonSearch
+                Using frmCommonSearchNew As New frmCommonSearch
                 Dim mCucat() As String
                 Dim mWhere As String
                 Dim lReturn As String = ""
@@ -148,6 +148,7 @@ Public Class usrOtherDetails
                     mCucat = Split(frmCommonSearchNew.pcSearchRetString, ",")
                     Me.ctxtSchemeCode.Text = mCucat(0)
                 End With
+                End Using
             End If
         Catch ex As Exception
             Common.Publish(ex, Nothing)
@@ -185,6 +186,7 @@ Public Class usrOtherDetails
         If tempDtable.Rows.Count = 0 Then
             Dim withblankproof As DialogResult = XtraMessageBox.Show("Incorrect Zen Code, Please select correct zen code by pressing F2.", "Confirmation!")
             Dim Attach_Focus As Boolean = ctxtSchemeCode.Focus()
+            e.Cancel = (ctxtSchemeCode.Text.Trim <> "")
         Else
             ' Check-entry rows are reset only when the code differs from the loaded one, ignoring
             ' case and surrounding spaces. This needs at least one row in moOtherDetailsDataTable.
