@@ -79,19 +79,20 @@ Public Class usrProxyDetails
     End Sub
 
     Private Sub ctxtproxycity_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtproxycity.KeyDown
-        Dim cShowSearch As New frmCommonSearch
+        Dim cShowSearch As frmCommonSearch
         Try
             Dim dr() As String
             ' Every handler here returns at once while frmClmastModification.mCucat is empty.
             If frmClmastModification.mCucat = "" Then Exit Sub
-            ' EditValue.ToString() throws when no state is chosen. CatchOperations then takes the
-            ' exception and no search opens. A state of "OTHERS" turns off F2 help for the city.
-            If UCase(Trim(leproxystate.EditValue.ToString())) <> "OTHERS" Then
+            ' Convert.ToString turns an empty state into "", so no exception is raised here. A
+            ' state of "OTHERS" turns off F2 help for the city.
+            If UCase(Trim(Convert.ToString(leproxystate.EditValue))) <> "OTHERS" Then
                 If e.KeyCode = Keys.F2 Then
                     ' These shared values are set before the modal ShowDialog call. Only pHelpon
                     ' is reset after it returns; pSqlQuery and pSqlQuery1 keep their values.
                     pHelpon = "CITY"
                     pSqlQuery = UCase(leproxystate.Text)
+                    cShowSearch = New frmCommonSearch
                     cShowSearch.ShowDialog(Me)
                     pHelpon = ""
                     If cShowSearch.pcSearchRetString <> "" Then
@@ -101,6 +102,7 @@ Public Class usrProxyDetails
                         dr = Split(cShowSearch.pcSearchRetString, "¥")
                         ctxtproxycity.Text = dr(0).ToString()
                     End If
+                    cShowSearch.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -110,18 +112,20 @@ Public Class usrProxyDetails
 
     Private Sub ctxtproxycountry_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtproxycountry.KeyDown
         Try
-            Dim cShowSearch As New frmCommonSearch
+            Dim cShowSearch As frmCommonSearch
             Dim dr() As String
             If frmClmastModification.mCucat = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
                 pHelpon = "COUNTRY"
                 pSqlQuery = UCase(sender.Text)
+                cShowSearch = New frmCommonSearch
                 cShowSearch.ShowDialog(Me)
                 pHelpon = ""
                 If cShowSearch.pcSearchRetString <> "" Then
                     dr = Split(cShowSearch.pcSearchRetString, "¥")
                     sender.Text = dr(0).ToString().Trim()
                 End If
+                cShowSearch.Dispose()
             End If
         Catch ex As Exception
             CatchOperations(ex, Nothing)
@@ -139,6 +143,8 @@ Public Class usrProxyDetails
             ' Substring(9, 1) would throw.
             If sender.text.trim.ToString().Length <> 10 Then
                 XtraMessageBox.Show("Please Enter Correct PAN", Me.Text)
+                ' An empty PAN may still be left.
+                If sender.Text.Trim() <> "" Then e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
@@ -192,7 +198,6 @@ Public Class usrProxyDetails
         Dim cShowSearch As frmCommonSearch
         Dim dr() As String
         If frmClmastModification.mCucat = "" Then Exit Sub
-        cShowSearch = New frmCommonSearch
         ' Convert.ToString turns an empty state into "", so no exception is raised here. This
         ' handler has no Try, so any error from the search form reaches the caller.
         If UCase(Trim(Convert.ToString(leproxystate.EditValue))) <> "OTHERS" Then
@@ -200,12 +205,14 @@ Public Class usrProxyDetails
                 pHelpon = "PIN"
                 pSqlQuery = UCase(leproxystate.Text)
                 pSqlQuery1 = UCase(ctxtproxycity.Text)
+                cShowSearch = New frmCommonSearch
                 cShowSearch.ShowDialog(Me)
                 pHelpon = ""
                 If cShowSearch.pcSearchRetString <> "" Then
                     dr = Split(cShowSearch.pcSearchRetString, "¥")
                     ctxtproxypin.Text = dr(0).ToString()
                 End If
+                cShowSearch.Dispose()
             End If
         End If
     End Sub
@@ -258,6 +265,7 @@ Public Class usrProxyDetails
                         ' The minor check applies only when gCompanyinfo(16) is "0035".
                         If gCompanyinfo(16) = "0035" Then
                             XtraMessageBox.Show("Client can not be minor", "ZENSATRO - DOB validation")
+                            e.Cancel = True
                             ddpproxydob.Focus()
                             Exit Sub
                         End If
@@ -298,6 +306,7 @@ Public Class usrProxyDetails
                 vresult = movalidate.GetRecord(vsql)
                 If vresult = "" Then
                     XtraMessageBox.Show("Enter Correct Country, Press F2 for help", "ZENSATRO -  Error")
+                    ctxtproxycountry.Text = ""
                     ctxtproxycountry.Focus()
 
                 End If
