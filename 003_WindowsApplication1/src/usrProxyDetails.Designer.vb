@@ -291,7 +291,7 @@ Partial Class usrProxyDetails
         Me.ctxtproxypan.Properties.Appearance.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!)
         Me.ctxtproxypan.Properties.Appearance.Options.UseFont = True
         Me.ctxtproxypan.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.ctxtproxypan.Properties.Mask.EditMask = "[aA-zZ]{5}[0-9]{4}[A-Z]{1}"
+        Me.ctxtproxypan.Properties.Mask.EditMask = "[a-zA-Z]{5}[0-9]{4}[A-Z]{1}"
         Me.ctxtproxypan.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.ctxtproxypan.Properties.MaxLength = 10
         Me.ctxtproxypan.Properties.Tag = "IsPan"
