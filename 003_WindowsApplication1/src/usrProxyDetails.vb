@@ -88,7 +88,7 @@ Public Class usrProxyDetails
     ''' ignored.
     ''' </summary>
     Private Sub ctxtproxycity_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtproxycity.KeyDown
-        Dim objsearch As New frmCommonSearch
+        Dim objsearch As frmCommonSearch
         Try
             If mCucat = "" Then Exit Sub
             If UCase(Trim(CStr(leproxystate.EditValue))) <> "" Then
@@ -97,6 +97,7 @@ Public Class usrProxyDetails
                     ' closes, so it is not left set for the next caller.
                     pubvar = "MSTBL010"
                     searchStr = UCase(leproxystate.Text)
+                    objsearch = New frmCommonSearch
                     objsearch.ShowDialog(Me)
                     pubvar = ""
                     If objsearch.pcSearchRetString <> "" Then
@@ -105,6 +106,7 @@ Public Class usrProxyDetails
                         Dim Fields() As String = Split(objsearch.pcSearchRetString, tildaseparator)
                         ctxtproxycity.Text = Fields(0).ToString
                     End If
+                    objsearch.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -220,18 +222,20 @@ Public Class usrProxyDetails
     ''' </summary>
     Private Sub ctxtproxypin_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtproxypin.KeyDown
         If mCucat = "" Then Exit Sub
-        Dim objsearch As New frmCommonSearch
+        Dim objsearch As frmCommonSearch
         If UCase(Trim(CStr(leproxystate.EditValue))) <> "" Then
             If e.KeyCode = Keys.F2 Then
                 pubvar = "MSTBL011"
                 searchStr = UCase(leproxystate.Text)
                 searchStr1 = UCase(ctxtproxycity.Text)
+                objsearch = New frmCommonSearch
                 objsearch.ShowDialog(Me)
                 pubvar = ""
                 If objsearch.pcSearchRetString <> "" Then
                     Dim Fields() As String = Split(objsearch.pcSearchRetString, tildaseparator)
                     ctxtproxypin.Text = Fields(0).ToString
                 End If
+                objsearch.Dispose()
             End If
         End If
     End Sub
@@ -251,7 +255,7 @@ Public Class usrProxyDetails
             If ddpproxydob.Text <> "" Then
                 SqlDOB = ""
                 ' Quotes in the typed date are doubled so they cannot end the SQL literal.
-                SqlDOB = SqlDOB & "SELECT FLOOR(MONTHS_BETWEEN('" & Replace(ddpproxydob.Text, "'", "''") & "', sysdate)/12) as AGE FROM DUAL"
+                SqlDOB = SqlDOB & "SELECT FLOOR(MONTHS_BETWEEN('" & Replace(ddpproxydob.Text, "'", "''") & "', sysdate)/12) as AGE, sysdate as SYS_DT FROM DUAL"
                 ds = getDataTable(SqlDOB, Oraconstr, gblDataTableName, gblCommandTypes(0), sMessage, Nothing)
                 If ds IsNot Nothing Then
                     If ds.Rows.Count > 0 Then
@@ -267,7 +271,8 @@ Public Class usrProxyDetails
                             Dim DOBmsg As DialogResult = XtraMessageBox.Show("You Date of Birth year is in Beta Version", "Warning")
                         End If
 
-                        If CDate(ds.Rows(0)("")) > CDate(ds.Rows(0)("SYS_DT")) Then
+                        ' 216 months after the birth date is the 18th birthday.
+                        If DateAdd(DateInterval.Month, 216, CDate(ddpproxydob.Text)) > CDate(ds.Rows(0)("SYS_DT")) Then
 
                             ' The minor warning appears only when gblValues(16) is "H"; it
                             ' refocuses the field but does not cancel.
