@@ -58,6 +58,7 @@ Partial Public Class usrRptComFilter
         Dim parrData() As String
         Dim I As Long
         Try
+            psFilCon = ""
             If pcResultData = "PRINT" Then Exit Sub
 
             If ctxtAcOther.Text.Trim = "" Then Exit Sub
@@ -227,6 +228,7 @@ Partial Public Class usrRptComFilter
         Dim parrData() As String
         Dim I As Long
         Try
+            psFilCom = ""
             If pcResultData = "PRINT" Then Exit Sub
 
             If ctxtClient.Text.Trim = "" Then Exit Sub
