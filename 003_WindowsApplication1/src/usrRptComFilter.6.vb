@@ -172,7 +172,7 @@ Partial Public Class usrRptComFilter
                     Me.Tabmain.SelectedTabPageIndex = 4
                 End If
             ElseIf grvwSearch.FocusedColumn.FieldName = Me.c1_sContactEmail Then
-                If grvwSearch.GetFocusedRowCellValue(Me.c1_sContactEmail).ToString.Trim <> "" Then
+                If grvwSearch.GetFocusedRowCellValue(Me.c1_sContactEmail).ToString.Trim = "" Then
                     Me.strComAddr = "Error"
                     Me.strErrMsg = sErrMsg_Empty
                     MsgBox(sErrMsg_EmpytEmail)
@@ -181,7 +181,7 @@ Partial Public Class usrRptComFilter
                     Me.Tabmain.SelectedTabPageIndex = 4
                 End If
             ElseIf grvwSearch.FocusedColumn.FieldName = Me.c1_iContactPhone Then
-                If grvwSearch.GetFocusedRowCellValue(Me.c1_iContactPhone).ToString.Trim <> "" Then
+                If grvwSearch.GetFocusedRowCellValue(Me.c1_iContactPhone).ToString.Trim = "" Then
                     Me.strComAddr = "Error"
                     Me.strErrMsg = sErrMsg_Empty
                     MsgBox(sErrMsg_EmptyPhone)
