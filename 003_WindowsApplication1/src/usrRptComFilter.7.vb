@@ -54,16 +54,20 @@ Partial Public Class usrRptComFilter
         Dim vlselectString As String
         Try
             SQCstrCD = ""
-            ' Blank text leaves early, so the tab marker keeps whatever state it had before.
+            SQCstrNM = ""
+            ' Blank text clears the tab marker and leaves early.
             If ctxtAcOther.Text.Trim() = "" Then
+                TabAcType.Image = Nothing
+                TabAcType.Refresh()
                 Exit Sub
             End If
             TabAcType.Image = Nothing
             Dim arr() As String
-            ' Consecutive separators give empty entries, and each empty entry is looked up like
-            ' any other code.
+            ' Consecutive separators give empty entries, and each empty entry is skipped rather
+            ' than looked up.
             arr = Split(ctxtAcOther.Text.Trim, LangCapDic(4386))
             For count As Long = 0 To arr.Count - 1
+                If arr(count).Trim() = "" Then Continue For
                 ' Doubling each single quote keeps a code that contains a quote inside the query's
                 ' string literal.
                 vlselectString = LangCapDic(3639985) & arr(count).Replace("'", "''") & LangCapDic(14452)
@@ -88,6 +92,8 @@ Partial Public Class usrRptComFilter
                     If SQCstrCDhasGRAD.Substring(0, 2) = LangCapDic(70285) Then
                         XtraMessageBox.Show(Me, LangCapDic(3640223) & arr(count), LangCapDic(186748), MessageBoxButtons.OK)
                         SQCstrNM = ""
+                        TabAcType.Image = Nothing
+                        TabAcType.Refresh()
                         ctxtAcOther.Focus()
 
                         Exit Sub
@@ -96,6 +102,9 @@ Partial Public Class usrRptComFilter
                     ' Any other status shows the service's own text from the fourth character on,
                     ' without refocusing.
                     dr = XtraMessageBox.Show(Me, SQCstrCDhasGRAD.Substring(3), LangCapDic(186748), MessageBoxButtons.OK)
+                    SQCstrNM = ""
+                    TabAcType.Image = Nothing
+                    TabAcType.Refresh()
 
                     Exit Sub
                 End If
@@ -103,15 +112,17 @@ Partial Public Class usrRptComFilter
                 If dtRptParam.Rows.Count = 0 Then
                     Dim dr As DialogResult
                     dr = XtraMessageBox.Show(Me, LangCapDic(3640223) & arr(count), LangCapDic(186748), MessageBoxButtons.OK)
-                    ' SQCstrNM is cleared only on a failed lookup; a successful run appends to
-                    ' whatever it already holds.
+                    ' SQCstrNM is cleared at the start and on a failed lookup; a successful run
+                    ' appends each code.
                     SQCstrNM = ""
+                    TabAcType.Image = Nothing
+                    TabAcType.Refresh()
                     ctxtAcOther.Focus()
                     Exit Sub
                 Else
                     SQCstrNM = SQCstrNM & LangCapDic(3640258) & arr(count) & LangCapDic(14452)
-                    ' The marker is set after each valid code, so a later failure exits with it
-                    ' still showing.
+                    ' The marker is set after each valid code; a later failure clears it
+                    ' again.
                     TabAcType.Image = My.Resources.LD_ADD_TAB
                 End If
             Next
