@@ -474,7 +474,7 @@ Partial Public Class usrRptComFilter
                         Case "00068" 'Dealer, Subdealer
                             lsFirmFilter = " and a.CLF67 IN (select CLF01 from MCLIENT01"
                             lsFirmFilter = lsFirmFilter & " where CLF107 ='" & Replace(CStr(Me.cmbParam_1.EditValue), "'", "''") & "'"
-                            lsFirmFilter = lsFirmFilter & " and a.CLCOMPANY='" & Replace(gsCompanyCode, "'", "''") & "')"
+                            lsFirmFilter = lsFirmFilter & " and CLCOMPANY='" & Replace(gsCompanyCode, "'", "''") & "')"
 
                             lsSql = lsSql & lsFirmFilter
 
