@@ -765,6 +765,7 @@ Partial Public Class usrRptComFilter
         dtList = Get_Table_FromDB_Encrypted_P(l_StrSql, gl_server, gl_database, gl_conninfo(0), errmsg, gl_con_cmd_type)
 
         If errmsg.Substring(0, 2) <> "" Then
+            WaitForm.Instance() = False
             XtraMessageBox.Show(Me, errmsg.Substring(3), "", MessageBoxButtons.OK)
             dtList = Nothing
         Else
