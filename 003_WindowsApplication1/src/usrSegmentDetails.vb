@@ -51,6 +51,7 @@ Public Class usrSegmentDetails
             ' characters.
             If sender.Text.ToString.Length <> 10 Then
                 Dim popup As DialogResult = XtraMessageBox.Show("PAN Length is invalid. Kindly check this.", Me.Text)
+                If sender.Text.ToString <> "" Then e.Cancel = True
                 sender.Focus()
                 Exit Sub
 
