@@ -71,7 +71,7 @@ Partial Public Class UsrCDSLDetails
                             resdt.Rows(0)("statusop_message_desc") = "Account in FRAUD Category"
                         End If
                         XtraMessageBox.Show("Account No Name Validation Failed-" & resdt.Rows(0)("statusop_message_desc"), msgTital, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ElseIf resdt.Columns.Contains("message") Then
+                    ElseIf resdt.Rows.Count > 0 AndAlso resdt.Columns.Contains("message") Then
                         If resdt.Rows(0)("message") = "NAME MISMATCH" Then
                             resdt.Rows(0)("message") = "Name Mismatch"
                         Else
