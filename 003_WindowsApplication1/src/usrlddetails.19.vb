@@ -59,10 +59,11 @@ Partial Public Class UsrLDDetails
                 Exit Sub
             End If
 
-            ' Setting e.Cancel keeps focus on the field but does not end this handler, so the
-            ' lookups and the copy below still run for an entry that failed validation.
+            ' Setting e.Cancel keeps focus on the field, and the handler then exits, so the
+            ' lookups and the copy below do not run for an entry that failed validation.
             If Not gClient.ValidateEntry(gsemptycheckdataentry, "", "", "", "") Then
                 e.Cancel = True
+                Exit Sub
             End If
 
             If gsrightone = gssave Then
