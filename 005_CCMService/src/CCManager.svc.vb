@@ -106,7 +106,7 @@ Partial Public Class DataService
             End If
             'Get thoi gian
             Dim time = Now
-            Dim transDate As String = time.ToString("yyyyMMddhh24miss")
+            Dim transDate As String = time.ToString("yyyyMMddHHmmss")
             Dim strResult As String = ""
             Dim dataSend As String = ""
             Dim hashString = sessionId
@@ -120,9 +120,10 @@ Partial Public Class DataService
 
             Dim sendData As String = ""
             sendData = transDate + "$" + hashString + "$" + strResult + "$"
-            Dim Client = New HttpClient()
+            Dim resultUpdate As String
+            Using Client = New HttpClient()
 
-            Dim Continst = New MultipartFormDataContent
+            Using Continst = New MultipartFormDataContent
 
             Client.DefaultRequestHeaders.Add("requestorOrg", "nldacms")
             Client.DefaultRequestHeaders.Add("singature", refNumber)
@@ -137,9 +138,12 @@ Partial Public Class DataService
             WriteErrorLog(LogCategory.INFO, "Sign send request nldacms:" & sendSign)
             WriteErrorLog(LogCategory.INFO, "Data send request nldacms:" & sendData)
 
-            Dim resposempss As HttpResponseMessage = Client.PostAsync(HTTPSendRequestUpdate, Continst).Result
+            Using resposempss As HttpResponseMessage = Client.PostAsync(HTTPSendRequestUpdate, Continst).Result
             Dim content = resposempss.Content
-            Dim resultUpdate As String = content.ReadAsStringAsync().Result
+            resultUpdate = content.ReadAsStringAsync().Result
+            End Using
+            End Using
+            End Using
             WriteErrorLog(LogCategory.INFO, "Result send request nldacms:" & resultUpdate)
 
             Dim dt_NLDACCMS As New DataTable
@@ -225,6 +229,8 @@ Partial Public Class DataService
                     Return New Tuple(Of Boolean, String)(False, messError)
 
                 End If
+            Else
+                Return New Tuple(Of Boolean, String)(False, "Update personal info failed: " & resultUpdate)
             End If
         Catch ex As Exception
             WriteErrorLog(LogCategory.ERR, Constants.NLDACMS_UPDATEPERSONALINFO & requestorOrg & Constants.EXCEPTION_STR & ex.Message & Constants.EX_STACK_TRACE & ex.StackTrace)
