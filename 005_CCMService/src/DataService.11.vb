@@ -131,9 +131,10 @@ Partial Public Class DataService
                     'create ZIP FILE, ZIP FILE is the filename without extension(.enc) please change only the extension
                     newFile = Path.ChangeExtension(ACUNewPath, ".zip")
 
-                    ' Create mode fails if the zip already exists. A rerun for the same file
-                    ' therefore returns False here until the old zip is removed. The entry is
+                    ' Create mode fails if the zip already exists, so a zip left by an earlier
+                    ' run for the same file is removed first. The entry is
                     ' stored under the bare file name, with no folder.
+                    If File.Exists(newFile) Then File.Delete(newFile)
                     Using archive As ZipArchive = System.IO.Compression.ZipFile.Open(newFile, ZipArchiveMode.Create)
                         archive.CreateEntryFromFile(ACUNewPath, Path.GetFileName(ACUNewPath))
                     End Using
@@ -168,12 +169,12 @@ Partial Public Class DataService
                 '1. send authorize transaction
                 '2. send file content
                 '3. end authorize transaction
-                Dim http As System.Net.WebClient = New System.Net.WebClient()
+                Using http As System.Net.WebClient = New System.Net.WebClient()
                 http.Headers.Add("Content-Type", ACU_CONTENT_TYPE)
                 http.Headers.Add("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
                 http.Headers.Add("x-gwco-subscription-key", ACU_SUBSCRIPTION_KEY)
                 http.Headers.Add("x-gwco-txn-type", ACU_TXN_TYPE)
-                http.Headers.Add("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
+                http.Headers.Set("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
                 writeLogR(LogCategory.Info, "Posting - " + Expfilename)
                 ' The base URL has its trailing slashes trimmed before the count is added. For
                 ' example, ".../files/" with 12 gives ".../files/12". All three calls post to
@@ -194,6 +195,7 @@ Partial Public Class DataService
                 ' must be present in every response parsed below.
                 Dim appCode As String = root.GetProperty("app_code").GetString()
                 Dim respOut As String = root.GetProperty("resp_out").GetString()
+                document.Dispose()
 
                 'there is no response_code here
                 writeLogR(LogCategory.Info, "ending Post")
@@ -207,12 +209,12 @@ Partial Public Class DataService
                     ' The authorize step sends an empty body and differs from the upload only
                     ' in its transaction type.
                     ACU_TXN_TYPE = "authorize"
-                    Dim http2 As System.Net.WebClient = New System.Net.WebClient()
+                    Using http2 As System.Net.WebClient = New System.Net.WebClient()
                     http2.Headers.Add("Content-Type", ACU_CONTENT_TYPE)
                     http2.Headers.Add("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
                     http2.Headers.Add("x-gwco-subscription-key", ACU_SUBSCRIPTION_KEY)
                     http2.Headers.Add("x-gwco-txn-type", ACU_TXN_TYPE)
-                    http2.Headers.Add("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
+                    http2.Headers.Set("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
                     writeLogR(LogCategory.Info, "Posting")
                     writeLogR(LogCategory.Info, "Filename" + strUrl)
                     Dim responseStr2 = http2.UploadString(strUrl, "POST", "")
@@ -239,11 +241,12 @@ Partial Public Class DataService
                             ' The token comes from data.session_token in the authorize
                             ' response and is sent as a header on the final call.
                             session_token = root.GetProperty("data").GetProperty("session_token").GetString()
+                            document.Dispose()
                             http3.Headers.Add("Content-Type", ACU_CONTENT_TYPE)
                             http3.Headers.Add("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
                             http3.Headers.Add("x-gwco-subscription-key", ACU_SUBSCRIPTION_KEY)
                             http3.Headers.Add("x-gwco-txn-type", ACU_TXN_TYPE)
-                            http3.Headers.Add("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
+                            http3.Headers.Set("x-gwco-created-auth-sc", ACU_HEADER_AUTH)
                             http3.Headers.Add("x-gwco-session-token", session_token)
 
                             writeLogR(LogCategory.Info, "Filename" + strUrl)
@@ -257,6 +260,7 @@ Partial Public Class DataService
                             Dim app_code3 As String = root.GetProperty("app_code").GetString()
                             Dim error_code3 As String = root.GetProperty("error_code").GetString()
                             Dim error_desc3 As String = root.GetProperty("error_desc").GetString()
+                            document.Dispose()
                             writeLogR(LogCategory.Info, "app_code - " + app_code3 + " " + error_code3)
                             writeLogR(LogCategory.Info, "response " + error_desc3)
 
@@ -298,18 +302,21 @@ Partial Public Class DataService
                         End Using
                     Else
                         'E-101 - ACU Rejected the file
+                        document.Dispose()
                         Return New Tuple(Of Boolean, String)(False, error_desc2)
                     End If
+                    End Using
 
                 Else
                     'E-100, ACU Rejected the transaction
                     Return New Tuple(Of Boolean, String)(False, respOut)
                 End If
+                End Using
             End If
         Catch ex As Exception
-            ' After logging, control reaches the end of the function, which then returns
-            ' Nothing. Callers must handle a Nothing result as well as a False tuple.
+            ' After logging, a False tuple is returned, as on the other error paths.
             writeLogR(LogCategory.Error_Level, "Call Callback Error " + ex.Message + ex.StackTrace)
+            Return New Tuple(Of Boolean, String)(False, "Error: " + MerchantServerPath)
         End Try
 
     End Function
