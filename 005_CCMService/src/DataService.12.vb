@@ -132,7 +132,7 @@ Partial Public Class DataService
             Next
 
             Dim lcRequestId As String = "REQ" + lcNumber
-            Dim lcTimeStamp As String = DateTime.Now.ToString("yyyy-MM-ddTHH:mm:ss.fffffff")
+            Dim lcTimeStamp As String = DateTime.UtcNow.ToString("yyyy-MM-ddTHH:mm:ss.fffffff")
             ' The first 20 characters run up to and including the decimal point, so the result
             ' always ends in ".000Z" and the fraction is dropped.
             lcTimeStamp = lcTimeStamp.Substring(0, 20) + "000Z"
@@ -147,7 +147,7 @@ Partial Public Class DataService
                 WriteLog(LogCategory.Debug, "ExecuteErtExportNew. Signing payload with certificate.")
                 lcCertFile = ConfigurationManager.AppSettings("CCM_CERT_PATH") + "ErtSign.pfx"
                 WriteLog(LogCategory.Debug, "ExecuteErtExportNew. Certificate file:" + lcCertFile)
-                Dim loCert As New X509Certificate2(lcCertFile, _gCertPassword, X509KeyStorageFlags.Exportable)
+                Using loCert As New X509Certificate2(lcCertFile, _gCertPassword, X509KeyStorageFlags.Exportable)
                 Dim loContent As New ContentInfo(lbData)
                 ' The signature is detached, so the encoded CMS does not carry the payload.
                 ' The payload is posted separately as lcJson.
@@ -156,6 +156,7 @@ Partial Public Class DataService
                 loSignedCms.ComputeSignature(loSigner, False)
                 lbData = loSignedCms.Encode()
                 lcSignature = Convert.ToBase64String(lbData)
+                End Using
             Catch ex As Exception
                 If ex.InnerException IsNot Nothing Then lcInnerError += ex.InnerException.Message.ToString()
                 WriteLog(LogCategory.Debug, "ExecuteErtExportNew. Signing failed with certificate:" + lcCertFile + " " + ex.Message + " " + lcInnerError)
@@ -217,7 +218,7 @@ Partial Public Class DataService
     End Function
 
     ''' <summary>
-    ''' Returns False only when an exception is thrown.
+    ''' Returns False when an exception is thrown or the archive is not written.
     ''' </summary>
     Public Function DoZip(filenameToZip As String, ByRef ZipFileName As String) As Boolean
 
@@ -234,11 +235,12 @@ Partial Public Class DataService
 
                 Dim bok As Boolean = zip1.WriteZipAndClose()
                 zip1.Dispose()
+                If Not ok OrElse Not bok Then Return False
             End Using
 
             Return True
         Catch ex As Exception
-
+            WriteLog(LogCategory.Error, "DoZip Error:" + ex.Message + " " + ex.StackTrace)
             Return False
 
         End Try
