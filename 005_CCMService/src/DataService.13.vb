@@ -358,6 +358,8 @@ Partial Public Class DataService
             gcconn.Close()
             LogDebugMessage(Common.LogCategory.EXCEPTION, "EXP>> DataService --> Downloadcdslresponse [- Exception - " & ex.Message & vbNewLine & ex.StackTrace)
             Return ex.Message
+        Finally
+            gcconn.Close()
         End Try
 
     End Function
