@@ -146,7 +146,7 @@ Partial Public Class DataService
                 Dim JsonData As DataTable
 
                 Dim currentTime As Date = Now
-                Dim firstcallformattedTime As String = currentTime.ToString("dd-MM-yyyy hh:mm:ss")
+                Dim firstcallformattedTime As String = currentTime.ToString("dd-MM-yyyy HH:mm:ss")
 
                 Dim StrEncrypt As String = "REQUEST_REFNO=" + LcAckNo + "&APP_STATUS=" + LcCDSLAppStatus + "&TRANSACTION_TIMESTAMP=" + firstcallformattedTime + "&FORMAT=JSON"
                 Logger.WriteLog(LogCategory.Application, StrEncrypt)
@@ -172,6 +172,16 @@ Partial Public Class DataService
                 responseBody = httpResponse.Content
                 responseContent = responseBody.ReadAsStringAsync().Result
 
+                Dim llApiSuccess As Boolean = httpResponse.IsSuccessStatusCode
+                Dim lcApiStatus As String = CInt(httpResponse.StatusCode).ToString()
+                httpResponse.Dispose()
+                content.Dispose()
+                httpClient.Dispose()
+
+                If Not llApiSuccess Then
+                    Throw New HttpRequestException("API status " & lcApiStatus & " : " & responseContent)
+                End If
+
                 apiResponseDt = DecryptString(responseContent, gcCdslApiKey)
 
                 Logger.WriteLog(LogCategory.Application, apiResponseDt)
@@ -191,6 +201,7 @@ Partial Public Class DataService
                         Catch ex As Exception
                             cn_oracle.Close()
                             Logger.WriteLog(LogCategory.Error, "Update failed : " & l_ano1 & " : Error : " & ex.Message & vbCrLf & ex.StackTrace)
+                            Throw
                         End Try
 
                     Else
@@ -204,6 +215,7 @@ Partial Public Class DataService
                             Catch ex As Exception
                                 cn_oracle.Close()
                                 Logger.WriteLog(LogCategory.Error, "Update failed : " & l_ano & " : Error : " & ex.Message & vbCrLf & ex.StackTrace)
+                                Throw
                             End Try
 
                         End If
