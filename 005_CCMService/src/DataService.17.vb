@@ -92,7 +92,7 @@ Partial Public Class DataService
                             Next
                             'Add the table name
                             dt.TableName = lctagname
-                            ds.Tables.Add(dt)
+                            If Not ds.Tables.Contains(lctagname) Then ds.Tables.Add(dt)
                     End Select
                 End If
             Next
