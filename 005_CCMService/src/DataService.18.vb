@@ -110,7 +110,7 @@ Partial Public Class DataService
                     End If
                     result = String.Empty
                     Dim strContent As String = File.ReadAllText(GetQueryTemplatePath(strMessage))
-                    result = "00||" & CallUrl(UrlApi, strToken, strContent, "SAU", "") & "00||"
+                    result = CallUrl(UrlApi, strToken, strContent, "SAU", "")
                     If result.Substring(0, 2) = "00" Then
                         Return New Tuple(Of DataTable, String)(Nothing, result.Substring(2))
                     End If
@@ -160,8 +160,7 @@ Partial Public Class DataService
                     result = String.Empty
                     Dim dtData As DataTable = New DataTable
                     If ulrCode = "getdata_template_view_new" Then
-                        Dim av As StreamReader = Nothing
-                        av = File.OpenText(GetQueryTemplatePath(strMessage))
+                        Using av As StreamReader = File.OpenText(GetQueryTemplatePath(strMessage))
                         Dim strLine As String = ""
                         Dim strLineKey As String = ""
                         Dim strBody As String = ""
@@ -175,7 +174,7 @@ Partial Public Class DataService
                                 Dim sepIndex As Integer = strLine.IndexOf("<sep>")
                                 strLineKey = strLine.Substring(0, sepIndex)
                                 strBody = "<line_body_start>" & strUsername & "<line_body_partner>" & strVal & "<line_body_password>" & strPasswordHash & "<line_body_query>" & strLine & "<line_body_end>"
-                                result = "00||" & CallUrl(UrlApiAuth, "", strBody, "getdata_template_view_new", "") & "00||"
+                                result = CallUrl(UrlApiAuth, "", strBody, "getdata_template_view_new", "")
                                 If result.Substring(0, 2) = "00" Then
                                     Return New Tuple(Of DataTable, String)(Nothing, result.Substring(2))
                                 End If
@@ -187,6 +186,7 @@ Partial Public Class DataService
                                 returnDt.Merge(dtData)
                             End If
                         End While
+                        End Using
                     Else
                         Dim strContent As String = File.ReadAllText(GetQueryTemplatePath(strMessage))
                         ' Only full Environment.NewLine pairs are removed. A lone line feed stays
@@ -202,8 +202,8 @@ Partial Public Class DataService
                         Dim strHeader As String = strVal & "||" & strUsername & "||" & strPasswordHash & "||" & strSignature
                         WriteLog(LogCategory.Warning, "header_call_url=========>" & strVal & "||" & strUsername)
                         result = "00||" & CallUrl(UrlApiAuth & APIUrlPath, "", strContent, "getdata_template_view", strHeader) & "00||"
-                        If result.Substring(0, 2) = "00" Then
-                            Return New Tuple(Of DataTable, String)(Nothing, result.Substring(2))
+                        If result.Substring(4, 2) = "00" Then
+                            Return New Tuple(Of DataTable, String)(Nothing, result.Substring(6, result.Length - 10))
                         End If
                         WriteLog(LogCategory.Warning, "result_call_url=========>" & result)
                         ' The row separator becomes "||" so the parser below reads it as another
@@ -230,7 +230,10 @@ Partial Public Class DataService
         Dim lstendT24 As String = "</tariff:ArrangementRel>"
         Dim listB4S As String = "<tariff:mainActivityId>"
         Dim listB4Send As String = "</tariff:mainActivityId>"
-        Dim dataString As String = jsonString.Replace("00||", "").Replace("00||", "")
+        Dim dataString As String = jsonString
+        If dataString.Length >= 8 AndAlso dataString.StartsWith("00||", StringComparison.Ordinal) AndAlso dataString.EndsWith("00||", StringComparison.Ordinal) Then
+            dataString = dataString.Substring(4, dataString.Length - 8)
+        End If
 
         Dim arrayArrangementRel() As String = Split(dataString, lstendT24, -1)
 
@@ -238,6 +241,7 @@ Partial Public Class DataService
         For Each rowarrangementRel As String In arrayArrangementRel
             Dim arrayCell() As String = Split(rowarrangementRel.Replace(listB4Send, "").Replace(listB4S, ""), "||", -1)
             For Each cell As String In arrayCell
+                If cell.Trim = String.Empty Then Continue For
                 Try
                     Dim sepIndex As Integer = cell.IndexOf("|")
                     ' The character just before "|" is dropped along with every "<". For
