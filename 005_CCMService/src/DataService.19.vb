@@ -30,6 +30,7 @@ Partial Public Class DataService
 #Region "360 Change Password"
     Public Function changeBSEPassword(p_userid As String, p_oldpassword As String, p_newpassword As String) As String Implements IDataService.changeBSEPassword
         Dim dt As New DataTable
+        Dim cn360 As Oracle.ManagedDataAccess.Client.OracleConnection = Nothing
         Try
             Dim ls_dbserverip As String = ConfigurationManager.AppSettings("DBServerIP")
             Dim ls_dbusername As String = ConfigurationManager.AppSettings("DBUsername")
@@ -39,7 +40,7 @@ Partial Public Class DataService
             gc_dbusername = Decrypt(ls_dbusername)
             gc_dbpassword = Decrypt(ls_dbpassword)
 
-            Dim cn360 As New Oracle.ManagedDataAccess.Client.OracleConnection
+            cn360 = New Oracle.ManagedDataAccess.Client.OracleConnection
             gc_dbconnectstring = "Data Source=" & gc_dbserverip & ";user id=" & gc_dbusername & ";password=" & gc_dbpassword & ";enlist=true;min pool size=2;max pool size=50;"
             cn360 = New Oracle.ManagedDataAccess.Client.OracleConnection(gc_dbconnectstring)
             cn360.Open()
@@ -89,7 +90,7 @@ Partial Public Class DataService
 
             Dim JsonData As String = String.Empty
             Dim dt1 As New DataTable
-            Dim paramToSend As String = "{ ""oldPassword"":""" & p_oldpassword & """ ,  ""newPassword"":""" & p_newpassword & """}"
+            Dim paramToSend As String = "{ ""oldPassword"":""" & EscapeJsonText(p_oldpassword) & """ ,  ""newPassword"":""" & EscapeJsonText(p_newpassword) & """}"
             Dim Checksum As String = SHA256Encode(paramToSend)
 
             Dim FinalKey As String = RSAEncrypt(API_Key, Checksum)
@@ -112,6 +113,7 @@ Partial Public Class DataService
                             Dim l_int As Integer = gcconnection.LD_ExecuteQuery_Async(ssql, cn360)
                         Catch ex As Exception
                             WriteLog(LogCategory.Error, "Upate portal binary:" & p_userid & " : " & ex.Message & ":" & ex.StackTrace)
+                            Return ex.Message
                         End Try
 
 
@@ -131,7 +133,28 @@ Partial Public Class DataService
             WriteLog(LogCategory.Error, "insert error:" & ex.Message & ":" & ex.StackTrace)
 
             Return ""
+        Finally
+            If cn360 IsNot Nothing Then cn360.Dispose()
         End Try
+    End Function
+
+    Private Shared Function EscapeJsonText(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            Select Case c
+                Case """"c
+                    sb.Append("\""")
+                Case "\"c
+                    sb.Append("\\")
+                Case Else
+                    If AscW(c) < 32 Then
+                        sb.Append("\u" & AscW(c).ToString("x4"))
+                    Else
+                        sb.Append(c)
+                    End If
+            End Select
+        Next
+        Return sb.ToString()
     End Function
 #End Region
 
@@ -163,12 +186,12 @@ Partial Public Class DataService
 
         If mcbroktype = "Form A" Then
             Dim yy As String = "Form A_Report_List"
-            fichier_log = yy + Now.ToString("_dd-MM-yyyy_HH-MM-SS") + ".txt"
+            fichier_log = yy + Now.ToString("_dd-MM-yyyy_HH-mm-ss") + ".txt"
 
         Else
             Dim yy As String = "Form A_non_by_ Directly_Debited"
 
-            fichier_log = yy + Now.ToString("_dd-MM-yyyy_HH-MM-SS") + ".txt"
+            fichier_log = yy + Now.ToString("_dd-MM-yyyy_HH-mm-ss") + ".txt"
 
         End If
         mcString = String.Empty
@@ -179,6 +202,7 @@ Partial Public Class DataService
         End If
 
         w_file = New StreamWriter(mcString, True)
+        Try
         mcfilename = Mid(mcString, 1, Len(mcString) - Len(fichier_log))
 
         If dt.Rows.Count > 0 Then
@@ -251,6 +275,9 @@ Partial Public Class DataService
 
 
         End If
+        Finally
+            w_file.Close()
+        End Try
 
     End Function
 
