@@ -5,6 +5,7 @@ Imports System.Configuration
 Imports System.Net.Mail
 Imports System.Net
 Imports System.IO
+Imports System.Text.RegularExpressions
 
 Partial Public Class DataService
     Implements IDataService
@@ -18,8 +19,8 @@ Partial Public Class DataService
     Public Function SendSMS(ByVal lccomclno As String, ByVal lctextMessage As String, ByVal lcuserid As String, ByVal lcphonenumber As String) As String
 
         ' The function returns "False" (Boolean False converted to String) when an exception is
-        ' caught or a log insert fails. On every other path it returns Nothing, including after a
-        ' successful send.
+        ' caught or a log insert fails. After a send through the gateway it returns the send
+        ' status text. On every other path it returns Nothing.
         Try
             Dim lcconnection As String = ""
             Dim lcinserlogquery As String = ""
@@ -245,8 +246,7 @@ Partial Public Class DataService
                 End Select
 
                 WriteLog(LogCategory.BLL, "serviceplan: " & serviceplan)
-                WriteLog(LogCategory.BLL, "jobJSON: " & jobJSON)
-                WriteLog(LogCategory.BLL, "res: " & jobJSON)
+                WriteLog(LogCategory.BLL, "jobJSON length: " & jobJSON.Length)
 
                 If serviceplan = 12 Then
                     ' The removal runs on the whole URL, escaped message included. Letters are not
@@ -257,7 +257,6 @@ Partial Public Class DataService
                 End If
 
                 WriteLog(LogCategory.BLL, "smsProviderUrl: ")
-                WriteLog(LogCategory.BLL, jobJSON)
 
                 Dim httpWebRequest2 As HttpWebRequest = CType(WebRequest.Create(jobJSON), HttpWebRequest)
                 ' GetResponse throws a WebException on an error HTTP status or a failed
@@ -267,6 +266,8 @@ Partial Public Class DataService
                 Dim streamReader As New StreamReader(httpWebResponse2.GetResponseStream())
 
                 response = streamReader.ReadToEnd()
+                streamReader.Close()
+                httpWebResponse2.Close()
 
                 WriteLog(LogCategory.BLL, "response")
                 WriteLog(LogCategory.BLL, "res: " & response)
@@ -401,9 +402,9 @@ Partial Public Class DataService
 
                         End If
                     Case 5, 10, 13
-                        ' This test is case-insensitive, so any reply containing "ok" in any case
-                        ' counts as sent.
-                        If response.ToUpper.Contains("OK") Then
+                        ' This test is case-insensitive, so any reply containing "ok" as a whole
+                        ' word in any case counts as sent.
+                        If Regex.IsMatch(response.ToUpper, "\bOK\b") Then
                             lcbresult = "SMS sent successfully"
                             statuscode = 0
                             msgid = 0
@@ -498,11 +499,12 @@ Partial Public Class DataService
                             lcbresult = "SMS sent successfully"
                             statuscode = 400
                         Else
-                            lcbresult = "SMS failed to send: " & response.Substring(0, 32)
-                            ' Reaching this branch needs a reply of at least 32 characters that
-                            ' also parses as an integer. A shorter or non-numeric reply throws,
-                            ' the outer Catch returns "False", and no SMSINFO row is written.
-                            statuscode = Convert.ToInt32(response)
+                            lcbresult = "SMS failed to send: " & response.Substring(0, Math.Min(32, response.Length))
+                            ' A reply that does not parse as an integer is recorded with
+                            ' statuscode 1.
+                            If Not Integer.TryParse(response, statuscode) Then
+                                statuscode = 1
+                            End If
 
                         End If
 
@@ -522,6 +524,7 @@ Partial Public Class DataService
                     ' called and may have accepted the message.
                     Return False
                 End Try
+                Return lcbresult
             Else
                 lrcount = 0
                 lcinserlogquery = "insert into SMSINFO(CRE_DTE,CLIENT_NO,PHONENUMBER,SERVICEPLAN,MESSAGE,MSGID,CRE_USER,SMSSTATUS,REQID) values(sysdate,'" + Replace(lccomclno, "'", "''") + "','" + Replace(lcphonenumber, "'", "''") + "','" + serviceplan + "','" + Replace(lctextMessage, "'", "''") + "','" & 1 & "','" + Replace(lcuserid, "'", "''") + "','unknown Status','" + lcsmsurl + "')"
