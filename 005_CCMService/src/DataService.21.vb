@@ -74,12 +74,16 @@ Partial Public Class DataService
             success = sSocket.AuthenticatePw(userName, passWord)
             If (success <> True) Then
                 LogInfomation(LogCategory.Info, "Host Address : " & sSocket.LastErrorText)
+                sSocket.Disconnect()
+                sSocket.Dispose()
                 Return New Tuple(Of SFtp, Boolean)(Nothing, False)
             End If
             ' After authenticating, the SFTP subsystem must be initialized:
             success = sSocket.InitializeSftp()
             If (success <> True) Then
                 LogInfomation(LogCategory.Info, "Host Address : " & sSocket.LastErrorText)
+                sSocket.Disconnect()
+                sSocket.Dispose()
                 Return New Tuple(Of SFtp, Boolean)(Nothing, False)
             End If
             Return New Tuple(Of SFtp, Boolean)(sSocket, True)
@@ -203,6 +207,8 @@ Partial Public Class DataService
         Catch ex As Exception
             LogInfomation(LogCategory.Info, "Exception in SQL=" & ex.Message & "__" & lcSql)
             Return Nothing
+        Finally
+            Dbus.Dispose()
         End Try
 
     End Function
@@ -233,6 +239,7 @@ Partial Public Class DataService
         Dim lfilePath As String
 
         If logFilePrefix = "" Then
+            Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "LOG\")
             lfilePath = AppDomain.CurrentDomain.BaseDirectory & "LOG\LOGINFO.txt"
         Else
             If Not Directory.Exists(AppDomain.CurrentDomain.BaseDirectory & "LogInfo\") Then
