@@ -6,8 +6,7 @@ Partial Public Class DataService
 
     Private Async Function PostRequestAsync(ByVal pcUserId As String, ByVal pnCode As Integer, ByVal pcRequest As String) As Task(Of String)
         Try
-            Dim lobjClient As New HttpClient()
-            Dim lobjContent As New MultipartFormDataContent()
+            Using lobjClient As New HttpClient(), lobjContent As New MultipartFormDataContent()
             lobjClient.Timeout = TimeSpan.FromMinutes(2)
             lobjClient.DefaultRequestHeaders.Add("", "")
             lobjClient.DefaultRequestHeaders.Add("", pcUserId)
@@ -21,9 +20,10 @@ Partial Public Class DataService
             WriteLog(LogCategory.Debug, "" & lstrResponse)
             Dim lstrResult As String = DecryptString(lstrResponse, secretKey)
             Return lstrResult
+            End Using
         Catch ex As Exception
             WriteLog(LogCategory.Exception, "" & ex.Message & "" & ex.StackTrace)
-            Return ex.Message
+            Throw
         End Try
     End Function
 
