@@ -73,6 +73,7 @@ Partial Public Class DataService
             Catch ex As Exception
                 LogOperation(LogCategory.Debug, "Error while getting template with failure reason" & ex.Message & ex.StackTrace)
                 LogOperation(LogCategory.Debug, "Error while getting template with failure reason" & lddttemp.Rows.Count)
+                Return False
             End Try
 
             'To replace the failure reason constant in the template
@@ -132,6 +133,7 @@ Partial Public Class DataService
                 lddttemp = datatable(lcsql)
                 If lddttemp.Rows.Count > 0 Then
                     gcmailrequest = lddttemp.Rows(0)(0).ToString()
+                    lcemailcc = gcmailrequest
                 End If
                 LogOperation(LogCategory.Debug, "CC Mail ID " + gcmailrequest)
 
@@ -140,7 +142,7 @@ Partial Public Class DataService
                     If lcarray(emailindex).ToUpper() <> "MAILSTR" Then
                         lcmailMSG.[To].Add(New MailAddress(lcarray(emailindex)))
                     Else
-                        lcSQLUPD = "insert into cfiles24_mail_history(ccm_com_cl_no,ccm_mail_to,ccm_mail_cc,ccm_mail_body,ccm_mail_status,ccm_created_by,ccm_failure_reason,ccm_mail_from,ccm_created_date,ccm_effective_from_date) values('" & lccomclno.Replace("'", "''") & "','" & lcarray(emailindex).Replace("'", "''") & "','','" & lcarray(emailindex).Replace("'", "''") & "'," & lifailureflag & ",'" & lcuserid.Replace("'", "''") & "','','" & gcmailrequest.Replace("'", "''") & "',sysdate,sysdate)"
+                        lcSQLUPD = "insert into cfiles24_mail_history(ccm_com_cl_no,ccm_mail_to,ccm_mail_cc,ccm_mail_body,ccm_mail_status,ccm_created_by,ccm_failure_reason,ccm_mail_from,ccm_created_date,ccm_effective_from_date) values('" & lccomclno.Replace("'", "''") & "','" & lcarray(emailindex).Replace("'", "''") & "','" & gcmailrequest.Replace("'", "''") & "','" & lcemailbody.Replace("'", "''") & "'," & lifailureflag & ",'" & lcuserid.Replace("'", "''") & "','','" & gcemailsource.Replace("'", "''") & "',sysdate,sysdate)"
                         lisuccess = 0
                         Try
                             lisuccess = gcconnection.LD_ExecuteQuery(lcSQLUPD)
@@ -152,7 +154,7 @@ Partial Public Class DataService
                 Next
 
                 If Not String.IsNullOrWhiteSpace(lcemailcc) Then
-                    lcmailMSG.CC.Add(New MailAddress(lcemailcc))
+                    lcmailMSG.CC.Add(lcemailcc)
                 End If
 
                 Try
@@ -168,6 +170,8 @@ Partial Public Class DataService
                     'To get attachment
                     lcsql = ""
                     lcsql = lcsql + "select ccm_javascript_call from cfiles24_ccm_com_generic_mailbody"
+                    lcsql = lcsql + " where nvl(ccm_mailbodyactiveflag,'N') = 'Y'"
+                    lcsql = lcsql + " and ccm_remarkscode = '" + lcsmstype.Replace("'", "''") + "'"
                     lddttemp = datatable(lcsql)
                     Dim lddtsize As DataTable
                     Dim gcMailServer As SmtpClient
@@ -235,10 +239,12 @@ Partial Public Class DataService
                             request.Credentials = New NetworkCredential(lcusername, lcpwd)
                             request.Method = WebRequestMethods.Ftp.ListDirectory
 
-                            Dim response As FtpWebResponse = request.GetResponse()
-                            Dim sr As New IO.StreamReader(response.GetResponseStream())
-                            Dim filename As String = sr.ReadToEnd()
-                            sr.Close()
+                            Dim filename As String
+                            Using response As FtpWebResponse = request.GetResponse()
+                                Dim sr As New IO.StreamReader(response.GetResponseStream())
+                                filename = Split(sr.ReadToEnd(), vbLf)(0).Trim()
+                                sr.Close()
+                            End Using
                             Dim ftppath As String = lcftpadd + "/" + filename
 
                             request = WebRequest.Create(ftppath)
@@ -292,6 +298,8 @@ Partial Public Class DataService
                 Catch generalsmtpex As Exception
                     lcfailreason = generalsmtpex.Message
                     lifailureflag = 1
+                Finally
+                    lcmailMSG.Dispose()
                 End Try
 
                 LogOperation(LogCategory.Debug, "Mail Sending status in Method sendemail" + CStr(lifailureflag) + " - " + lcfailreason)
@@ -316,6 +324,7 @@ Partial Public Class DataService
                     Return False
                 End Try
             End If
+            Return lcreturnflag
         Catch ex As Exception
             ServiceError.CatchOperations(ex, objAuthClient.RequestDetails)
             LogOperation(LogCategory.Debug, If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message))
