@@ -80,8 +80,8 @@ Partial Public Class DataService
         Dim key() As Byte = Convert.FromBase64String(aesKey)
         ' A missing colon throws here; any parts after the second are ignored.
         Dim parts() As String = data.Split(":"c)
-        Dim iv() As Byte = fromHex(parts(0))
-        Dim encryptedData() As Byte = fromHex(parts(1))
+        Dim iv() As Byte = Convert.FromBase64String(parts(0))
+        Dim encryptedData() As Byte = Convert.FromBase64String(parts(1))
 
         Using aesAlg As Aes = Aes.Create()
             aesAlg.Key = key
