@@ -71,10 +71,10 @@ Partial Public Class DataService
                 WriteLog(LogCategory.Information, "[184973]" & strsql)
                 strsql = CommonCryptoEngine.EncryptSql(strsql, "[185006]")
                 dta = GetDataTable_Auto(strsql, gcDataSource)
-                WriteLog(LogCategory.Information, "[186543]" & dta.Rows.Count)
-                WriteLog(LogCategory.Information, "[186584]" & Trim(dta.Rows(0)("[186617]")))
                 If Not dta Is Nothing Then
+                    WriteLog(LogCategory.Information, "[186543]" & dta.Rows.Count)
                     If dta.Rows.Count > 0 Then
+                        WriteLog(LogCategory.Information, "[186584]" & Trim(dta.Rows(0)("[186617]")))
                         lcTokenUrl = IIf(Trim(dta.Rows(0)("[186617]")) = "", "", Trim(dta.Rows(0)("[186617]")))
                     End If
                 End If
@@ -128,8 +128,11 @@ Partial Public Class DataService
                 lcEncTokenRequest = "[187201]" & EncryptAES(lcTokenRequest, lcEncryptionKey) & "[187201]"
                 WriteLog(LogCategory.Information, "[187204]" & lcEncTokenRequest)
                 wcToken.Encoding = Encoding.UTF8
-                lcEncTokenResponse = wcToken.UploadString(lcTokenUrl, lcEncTokenRequest)
-                wcToken.Dispose()
+                Try
+                    lcEncTokenResponse = wcToken.UploadString(lcTokenUrl, lcEncTokenRequest)
+                Finally
+                    wcToken.Dispose()
+                End Try
                 lcTokenResponse = DecryptAES(lcEncTokenResponse.Replace("[187201]", ""), lcEncryptionKey)
                 WriteLog(LogCategory.Information, "[187247]")
                 Dim dtToken As New DataTable()
@@ -293,6 +296,7 @@ Partial Public Class DataService
                         dtResult.Rows.Add(jsPanData("[188448]"), jsPanData("[188469]"), jsPanData("[188490]"), "")
                     Catch exPan As Exception
                         WriteLog(LogCategory.Information, "[189100]" & exPan.Message & exPan.StackTrace)
+                        Continue For
                     End Try
                 End If
 
@@ -445,6 +449,8 @@ Partial Public Class DataService
                         End If
                     Catch exParse As Exception
                         dtError = Nothing
+                        WriteLog(LogCategory.Information, exParse.Message & exParse.StackTrace)
+                        dtResult.Rows.Add(dtPan.Rows(0)("[188448]"), "", "", "")
                     End Try
                 End If
             Next
@@ -464,6 +470,7 @@ Partial Public Class DataService
                         Dim prmPan As OracleParameter = cmdBulk.Parameters.Add("[191867]", OracleDbType.Char, ParameterDirection.Input)
                         Dim prmName As OracleParameter = cmdBulk.Parameters.Add("[191884]", OracleDbType.Char, ParameterDirection.Input)
                         Dim lcResultString As String
+                        Try
                         For liRow As Integer = 0 To dtResult.Rows.Count - 1
                             lstStatus.Add(CStr(dtResult.Rows(liRow)("[188469]")))
                             lstPan.Add(CStr(dtResult.Rows(liRow)("[188448]")))
@@ -524,11 +531,18 @@ Partial Public Class DataService
                             trnBulk.Dispose()
                             trnBulk = Nothing
                         End If
+                        Catch exTrn As Exception
+                            If trnBulk IsNot Nothing Then trnBulk.Rollback()
+                            Throw
+                        Finally
+                            If trnBulk IsNot Nothing Then trnBulk.Dispose()
+                        End Try
                         lcResultString = ConvertDataTabletoString(dtResult)
                         Return lcResultString
                     End If
                 Catch exBulk As Exception
                     WriteLog(LogCategory.Information, "[193430]" & exBulk.Message & exBulk.StackTrace)
+                    Return Nothing
                 End Try
             Else
                 CalledFrom = "[190503]"
@@ -544,6 +558,7 @@ Partial Public Class DataService
                     Dim prmStatus As OracleParameter = cmdUpload.Parameters.Add("[191842]", OracleDbType.Char, ParameterDirection.Input)
                     Dim prmPan As OracleParameter = cmdUpload.Parameters.Add("[191867]", OracleDbType.Char, ParameterDirection.Input)
                     Dim prmRemark As OracleParameter = cmdUpload.Parameters.Add("[193437]", OracleDbType.Char, ParameterDirection.Input)
+                    Try
                     For liRow As Integer = 0 To dtResult.Rows.Count - 1
                         If dtResult.Rows(liRow)("[188521]") <> "[16192]" Then
                             lstStatus.Add(CStr(dtResult.Rows(liRow)("[188469]")))
@@ -638,18 +653,24 @@ Partial Public Class DataService
                                     WriteLog(LogCategory.Information, "[195156]" & lcFileNameOut)
                                     Dim bytFile As Byte() = CType(dtFiles.Rows(liFile)("[195187]"), Byte())
                                     Dim fsFile As New FileStream(lcLocalFile, FileMode.Create, FileAccess.ReadWrite)
-                                    fsFile.Write(bytFile, 0, bytFile.Length)
-                                    fsFile.Close()
+                                    Try
+                                        fsFile.Write(bytFile, 0, bytFile.Length)
+                                    Finally
+                                        fsFile.Close()
+                                    End Try
                                     fsFile = Nothing
-                                    Dim sftpSource As New SftpClient(gcSFTPHost.Substring(7), Convert.ToInt32(gcSFTPPort), gcSFTPUserId.Trim(), gcSFTPPassword.Trim())
-                                    sftpSource.Connect()
                                     Dim sftpKra As SftpClient
+                                    Dim sftpSource As New SftpClient(gcSFTPHost.Substring(7), Convert.ToInt32(gcSFTPPort), gcSFTPUserId.Trim(), gcSFTPPassword.Trim())
+                                    Try
+                                    sftpSource.Connect()
                                     If sftpSource.IsConnected Then
                                         Using fsSource As Stream = File.OpenRead(lcLocalFile)
                                             sftpSource.UploadFile(fsSource, Path.GetFileName(lcLocalFile))
                                         End Using
                                     End If
-                                    sftpSource.Dispose()
+                                    Finally
+                                        sftpSource.Dispose()
+                                    End Try
                                     WriteLog(LogCategory.Information, "[195116]" & lcLocalFile)
                                     WriteLog(LogCategory.Information, "[195220]" & lcRemoteFile)
                                     WriteLog(LogCategory.Information, "[195247]" & gcSFTPHOSTCVLKRA)
@@ -658,6 +679,7 @@ Partial Public Class DataService
                                     WriteLog(LogCategory.Information, "[195368]")
                                     WriteLog(LogCategory.Information, "[195401]")
                                     sftpKra = New SftpClient(gcSFTPHOSTCVLKRA, Convert.ToInt32(gcSFTPPortCVLKRA), gcSFTPUserIdUploadCVLKRA.Trim(), gcSFTPPswCVLKRA.Trim())
+                                    Try
                                     sftpKra.Connect()
                                     WriteLog(LogCategory.Information, "[195448]" & sftpKra.IsConnected)
                                     If sftpKra.IsConnected Then
@@ -692,7 +714,9 @@ Partial Public Class DataService
                                         liFileUpdated = gcconnection.LD_ExecuteQuery_Async(lcUploadSql, pConnection)
                                         WriteLog(LogCategory.Information, "[196179]")
                                     End If
-                                    sftpKra.Dispose()
+                                    Finally
+                                        sftpKra.Dispose()
+                                    End Try
                                     lcFolder = ""
                                 Next
                                 lbUploaded = True
@@ -704,6 +728,12 @@ Partial Public Class DataService
                             End Try
                         Loop Until lbUploaded OrElse Not liRetry < 6
                     End If
+                    Catch exTrn As Exception
+                        If trnUpload IsNot Nothing Then trnUpload.Rollback()
+                        Throw
+                    Finally
+                        If trnUpload IsNot Nothing Then trnUpload.Dispose()
+                    End Try
                 End If
                 dtFinal.Merge(dtResult)
                 lcFinalString = ConvertDataTabletoString(dtFinal)
