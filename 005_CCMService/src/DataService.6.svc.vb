@@ -78,7 +78,7 @@ Partial Public Class DataService
                 .Add("a_page=>" + CStr(iPage))
                 .Add("a_print_flag=>N")
                 .Add("a_sort=>1")
-                If BranchCode.Trim() = "" Then
+                If BranchCode.Trim() <> "" Then
                     If Not (BranchCode.Trim().Length < 6) Then
                         .Add("a_brn_code=>" + BranchCode.Substring(0, 6))
                     Else
@@ -175,6 +175,11 @@ Partial Public Class DataService
                 If UCase(sFromFile) <> UCase(sToFile) Then
                     WriteLog(LogCategory.Query, "GenerateArchiveFile() - File : " + sFromFile + " copy to " + sToFile)
                     Dim bIsCopy1 As Boolean = FtpDownloadExpFile(sFromFile, sToFile)
+                    If Not bIsCopy1 Then
+                        WriteLog(LogCategory.Normal, "GenerateArchiveFile() - FtpDownloadExpFile() - " + sFileName + " - Download Error")
+                        Return New Tuple(Of Boolean, String)(False,
+                                                             "GenerateArchiveFile() - FtpDownloadExpFile() - " + sFileName + " - Download Error")
+                    End If
 
                     Dim bIsFtpDeleteFileCCMS As Boolean = FTPDeleteFile(sFromFile)
                 End If
@@ -194,6 +199,10 @@ Partial Public Class DataService
                     If UCase(sIndexFromFile) <> UCase(sIndexToFile) Then
                         WriteLog(LogCategory.Query, "GenerateArchiveFile() - Index File : " + sIndexFromFile + " copy to " + sIndexToFile)
                         Dim bIsCopy2 As Boolean = FtpDownloadExpFile(sIndexFromFile, sIndexToFile)
+                        If Not bIsCopy2 Then
+                            Return New Tuple(Of Boolean, String)(False,
+                                                                 "GenerateArchiveFile() - FtpDownloadExpFile() Index - " + sIndexFileName + " - Download Error")
+                        End If
 
                         Dim bIsFtpDeleteIndexFile As Boolean = FTPDeleteFile(sIndexFromFile)
                     End If
@@ -208,9 +217,9 @@ Partial Public Class DataService
                 Dim sZipFilePath As String = ""
 
                 If ArchiveMode = "Y" Then
-                    ' This copy does not overwrite, so a ".bak" left over from an earlier run
-                    ' makes it throw. The throw is caught by the outer Catch.
-                    File.Copy(sToFile, sToFile + ".bak")
+                    ' This copy overwrites, so a ".bak" left over from an earlier run is
+                    ' replaced.
+                    File.Copy(sToFile, sToFile + ".bak", True)
 
                     If Not RunExtractApplication(sToFile) Then
                         WriteLog(LogCategory.Normal, "GenerateArchiveFile() - FtpDownloadExpFile() - " + sFileName + " - Extract Error")
@@ -218,9 +227,8 @@ Partial Public Class DataService
                                                              "GenerateArchiveFile() - FtpDownloadExpFile() - " + sFileName + " - Extract Error")
                     End If
 
-                    ' The extractor is started without waiting for it to exit, so this fixed 5
-                    ' second pause is the only thing that gives it time to write its output
-                    ' before the folder is listed.
+                    ' RunExtractApplication waits for the extractor to exit, and this fixed 5
+                    ' second pause follows before the folder is listed.
                     Thread.Sleep(5000)
 
                     Dim arrFiles() As String =
@@ -229,6 +237,8 @@ Partial Public Class DataService
                     WriteLog(LogCategory.Query, "GenerateArchiveFile() - GetFiles : " + ConfigurationManager.AppSettings("FilePath_ArchiveFile") + " copy to " + sFileName + " Count : " + CStr(arrFiles.Count()))
 
                     For Each sFile As String In arrFiles
+                        If String.Equals(Path.GetFileName(sFile), sFileName, StringComparison.OrdinalIgnoreCase) OrElse
+                           String.Equals(Path.GetFileName(sFile), sFileName + ".bak", StringComparison.OrdinalIgnoreCase) Then Continue For
                         sExtractFileName = Path.GetFileName(sFile)
                     Next
 
@@ -282,10 +292,10 @@ Partial Public Class DataService
                     Dim sTargetFile As String = sWorkingFilePath + "\" + sFileName + "\" + sFileName
 
                     File.Copy(sSourceFile, sTargetFile, True)
-                    File.Copy(ConfigurationManager.AppSettings("FilePath_ArchiveFile") + "\" + sIndexFileName, sTargetFile, True)
+                    File.Copy(ConfigurationManager.AppSettings("FilePath_ArchiveFile") + "\" + sIndexFileName, sWorkingFilePath + "\" + sFileName + "\" + sIndexFileName, True)
 
                     Dim oFileArchive As New Archive
-                    Dim bIsFileArchive As Boolean = oFileArchive.AddToArchive(sZipFilePath, sTargetFile, CompressionLevel.Optimal, True)
+                    Dim bIsFileArchive As Boolean = oFileArchive.AddToArchive(sZipFilePath, sSourceFolder, CompressionLevel.Optimal, False)
                 End If
 
                 oResult = CreateSSPrintWorkFile(sU_ID,
@@ -329,12 +339,14 @@ Partial Public Class DataService
                 Return False
             End If
 
-            Dim oProcess As New Process
-            oProcess.StartInfo.FileName = FilePath_7ZipApplication
-            ' The path is passed unquoted as the only argument, so a path containing spaces
-            ' reaches the tool as several arguments.
-            oProcess.StartInfo.Arguments = psFilePath
-            Dim bIsStart As Boolean = oProcess.Start()
+            Using oProcess As New Process
+                oProcess.StartInfo.FileName = FilePath_7ZipApplication
+                ' The path is passed quoted as the only argument, so a path containing spaces
+                ' reaches the tool as one argument.
+                oProcess.StartInfo.Arguments = """" + psFilePath + """"
+                Dim bIsStart As Boolean = oProcess.Start()
+                oProcess.WaitForExit()
+            End Using
 
             RunExtractApplication = True
         Catch ex As Exception
