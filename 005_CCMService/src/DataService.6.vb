@@ -11,6 +11,7 @@ Partial Public Class DataService
         ' Returns "No data A" or "PLEASE CHECK ITEM - NO DATA B" when a lookup finds nothing,
         ' "ERROR:" plus the ProcessAR message after processing, or "ERROR " plus the exception
         ' message on any failure.
+        Dim oraCon As OracleConnection = Nothing
         Try
             ' Only an exact match on e.msTED_Proc_Ccdc_aracc selects the ARACC value; any
             ' other tcModify, including Nothing, selects HISARACC.
@@ -36,7 +37,7 @@ Partial Public Class DataService
             systemurl = Decrypt(v_systemurl)
             systempassword = Decrypt(v_systempassword)
             systemdatabase = v_systemdatabase
-            Dim oraCon As New OracleConnection()
+            oraCon = New OracleConnection()
             ' Every query below opens its own access through this string via
             ' GetDataTable_Auto.
             strConnectionString = "User Id=" & systemurl _
@@ -177,7 +178,7 @@ Partial Public Class DataService
                 v_REBATESCHEMEID = dtb.Rows(0)("REBATESCHEMEID").ToString
                 v_REBATESCHEMETYPE = dtb.Rows(0)("REBATESCHEMETYPE").ToString
                 v_REBATEAPPLICABILITY = dtb.Rows(0)("REBATEAPPLICABILITY").ToString
-                v_REBATESCHEMEPRIORITY = dtb.Rows(0)("REBATEAPPLICABILITY").ToString
+                v_REBATESCHEMEPRIORITY = dtb.Rows(0)("REBATESCHEMEPRIORITY").ToString
                 v_AMTDISTRVAT = dtb.Rows(0)("AMTDISTRVAT").ToString.Trim
                 v_AMTDISTR = dtb.Rows(0)("AMTDISTR").ToString.Trim
                 v_AMOUNTREBATEVAT = dtb.Rows(0)("AMOUNTREBATEVAT").ToString.Trim
@@ -232,6 +233,10 @@ Partial Public Class DataService
             ' The exception path uses "ERROR " with a space, unlike the "ERROR:" prefix used
             ' for the normal return.
             Return "ERROR " & ex.Message
+        Finally
+            If oraCon IsNot Nothing Then
+                oraCon.Close()
+            End If
         End Try
 
     End Function
