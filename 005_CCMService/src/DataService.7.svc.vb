@@ -156,7 +156,7 @@ Partial Public Class DataService
                 .Add("" & lnintCount)
                 .Add("ASCII")
                 .Add("N")
-                If g_DepositoryParticipantAddress2.Trim() = "" Then
+                If g_DepositoryParticipantAddress2.Trim() <> "" Then
                     If Not (g_DepositoryParticipantAddress2.Trim().Length < 6) Then
                         .Add("" + g_DepositoryParticipantAddress2.Substring(0, 6))
                     Else
@@ -182,6 +182,7 @@ Partial Public Class DataService
             ' characters throws into the outer Catch.
             If p_Result.Substring(0, 2) <> _COMPARE_MATCH_S Then
                 WriteLog(LogCategory.UserRequest, m_ctx + " Error generating CDSL File: " + p_Result)
+                CloseConnection(ls_file_serial, l_db)
                 Return _COMPARE_MATCH_F + p_Result
             End If
 
@@ -204,6 +205,7 @@ Partial Public Class DataService
 
             If ls_temp_string = "NODATA" Then
                 WriteLog(LogCategory.UserRequest, m_ctx + " Error end procedure no CDSL File: ")
+                CloseConnection(ls_file_serial, l_db)
                 Return _COMPARE_MATCH_F + " Error end procedure no CDSL File: "
             End If
 
@@ -251,6 +253,7 @@ Partial Public Class DataService
             WriteLog(LogCategory.UserRequest, "")
             If Not CheckDownloadedFile(ls_local_file) Then
                 WriteLog(LogCategory.UserRequest, "" + lsSchId + "")
+                CloseConnection(ls_file_serial, l_db)
                 Return "" + lsSchId + ""
             End If
             WriteLog(LogCategory.UserRequest, "")
