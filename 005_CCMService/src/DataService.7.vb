@@ -19,6 +19,7 @@ Partial Public Class DataService
 
         oraConn = New OracleConnection(c0c120142cc89faf85fbfe8b14fd376f9)
         oraConn.Open()
+        Try
 
         Dim acctFlag As String = ""
         Dim acctReason As String = ""
@@ -190,7 +191,7 @@ Partial Public Class DataService
                                 inqFlag = IIf(inqCheck.Item1, "N", "Y")
                                 inqReason = IIf(inqCheck.Item1, "", inqCheck.Item2)
                                 inqRoute = inqCheck.Item3
-                                inqDate = Format(DateAndTime.Now, "YYMMDD")
+                                inqDate = Format(DateAndTime.Now, "yyMMdd")
                             End If
                         End If
                     End If
@@ -206,7 +207,7 @@ Partial Public Class DataService
                             inq2Flag = IIf(inq2Check.Item1, "N", "Y")
                             inq2Reason = IIf(inq2Check.Item1, "", inq2Check.Item2)
                             inq2Route = inq2Check.Item3
-                            inq2Date = Format(DateAndTime.Now, "YYMMDD")
+                            inq2Date = Format(DateAndTime.Now, "yyMMdd")
                         End If
                     End If
                 End If
@@ -231,7 +232,7 @@ Partial Public Class DataService
                         Else
                             cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c1d77c7472ce1447298a500c0d8aef308)
                             enqCheck = cc144cc5d3230474c466914fafa1bd6f0(oraConn, accountNo, txCode, aba, True, enqBsbNo)
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqCheck.ToString)
+                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqCheck?.ToString)
                             If enqCheck IsNot Nothing Then
                                 enqFlag = IIf(enqCheck.Item1, "N", "Y")
                                 enqReason = IIf(enqCheck.Item1, "", enqCheck.Item2)
@@ -248,7 +249,7 @@ Partial Public Class DataService
                         If enqBsbNo.Trim.Length = 16 Then
                             routeFound = False
                             qry = "Select c449 FROM CMSROUT2 where c109=" & txCode & " and " _
-                                & "(c702='" & EscapeSqlLiteral(enqBsbNo.Trim.Substring(0, 8)) & "' or c702 = '" & EscapeSqlLiteral(enqBsbNo.Trim.Substring(8, 8))
+                                & "(c702='" & EscapeSqlLiteral(enqBsbNo.Trim.Substring(0, 8)) & "' or c702 = '" & EscapeSqlLiteral(enqBsbNo.Trim.Substring(8, 8)) & "')"
                             RandomNum = Rnd()
                             qry = qry & " " & RandomNum
 
@@ -390,7 +391,7 @@ Partial Public Class DataService
                                 ' the check passed or failed.
                                 drReason = IIf(drCheck.Item1, drCheck.Item2, drCheck.Item2)
                                 drRoute = drCheck.Item3
-                                drDate = Format(DateAndTime.Now, "YYMMDD")
+                                drDate = Format(DateAndTime.Now, "yyMMdd")
                             End If
                         End If
                     End If
@@ -523,6 +524,10 @@ Partial Public Class DataService
         Else
 
         End If
+
+        Finally
+            oraConn.Close()
+        End Try
 
         Return result
 
