@@ -57,6 +57,7 @@ Partial Public Class DataService
             Dim request As HttpWebRequest = DirectCast(WebRequest.Create(lcUrl), HttpWebRequest)
             request.Method = "POST"
             request.ContentType = "application/json"
+            If wpwebProxy IsNot Nothing Then request.Proxy = wpwebProxy
 
             If tcoption = "BearerToken" Then
                 AddServiceLog(LogCategory.Information, "BearerToken - " + If(String.IsNullOrEmpty(Token), "", "****"))
@@ -102,7 +103,7 @@ Partial Public Class DataService
                 If tokens.Count > 0 Then
                     request.Headers.Add("Authorization", tokens(0))
                     request.Headers.Add("responsibilityKey", tokens(1))
-                    request.Headers.Add("applicationShortCode", tokens(1))
+                    request.Headers.Add("applicationShortCode", tokens(2))
                 Else
                     Throw New Exception(tcoption + "00000")
                 End If
@@ -114,7 +115,7 @@ Partial Public Class DataService
                     request.Headers.Add("AppKey", tokens(0))
                     request.Headers.Add("Username", tokens(1))
                     request.Headers.Add("Password", tokens(2))
-                    request.Headers.Add("Accept", tokens(3))
+                    request.Accept = tokens(3)
                     request.Headers.Add("Language", tokens(4))
                 Else
                     Throw New Exception(tcoption + "00000")
@@ -126,6 +127,7 @@ Partial Public Class DataService
             request.ContentLength = postByteArray.Length
             Dim requestStream As Stream = request.GetRequestStream()
             requestStream.Write(postByteArray, 0, postByteArray.Length)
+            requestStream.Close()
             Console.WriteLine("Sent")
 
             Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
@@ -133,6 +135,8 @@ Partial Public Class DataService
             Dim sr As New StreamReader(receiveStream)
             Console.WriteLine("Received")
             lcResponse = sr.ReadToEnd()
+            sr.Close()
+            response.Close()
             AddServiceLog(LogCategory.Information, "  in lcResponse" + lcResponse)
 
             AddServiceLog(LogCategory.Information, "Call Url End")
@@ -149,6 +153,8 @@ Partial Public Class DataService
                 Dim receiveStream As Stream = response.GetResponseStream()
                 Dim sr As New StreamReader(receiveStream)
                 lcResponse = sr.ReadToEnd()
+                sr.Close()
+                response.Close()
                 AddServiceLog(LogCategory.Error, "Call Url Error " + lcUrl + " = " + lcResponse + "****" + lcResponse)
                 Return lcResponse
             Catch ex1 As Exception
@@ -291,6 +297,7 @@ Partial Public Class DataService
         Dim info1 As New FileInfo(lcTargerFile)
 
         Dim ltftpdownload = FtpDownload(info1.Directory.FullName, info1.Name)
+        Return ltftpdownload
 
     End Function
 
