@@ -53,7 +53,7 @@ Partial Public Class DataService
 
                 ' Only this reply gets its display text replaced; any other failure shows the
                 ' reply minus its code.
-                If r.Trim = "No LD Submitted Detected" Then
+                If r.Substring(2).Trim = "No LD Submitted Detected" Then
                     Return New Tuple(Of Boolean, String)(False, "No OOA Submitted Detected")
                 Else
                     Return New Tuple(Of Boolean, String)(False, r.Substring(2))
