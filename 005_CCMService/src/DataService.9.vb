@@ -32,8 +32,8 @@ Partial Public Class DataService
                 ' If the trimmed user is shorter than four characters, Substring throws and the
                 ' outer handler returns False.
                 If Trim(user).Substring(0, 4) = "sftp" Then
+                    Dim sFtp As Chilkat.SFtp = Nothing
                     Try
-                        Dim sFtp As Chilkat.SFtp
                         Dim isSuccess As Tuple(Of Chilkat.SFtp, Boolean) = Me.CreateSFTP(user, CInt(docAddress), domain, pwd)
                         If Not isSuccess.Item2 Then
                             Return False
@@ -47,6 +47,11 @@ Partial Public Class DataService
                         Return sFtp.RemoveFile(sourceFile)
                     Catch ex As Exception
                         WriteLog(LogCategory.EXCEPTION, "Error deleting file. Exception: " + ex.Message)
+                    Finally
+                        If sFtp IsNot Nothing Then
+                            sFtp.Disconnect()
+                            sFtp.Dispose()
+                        End If
                     End Try
                 Else
                     Dim req As FtpWebRequest = CType(WebRequest.Create(sourceFile), FtpWebRequest)
