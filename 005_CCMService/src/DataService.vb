@@ -31,9 +31,10 @@ Public Partial Class DataService
 
     Public Function ExecuteProcedure(ByVal spName As String, ByVal paramList As ArrayList, ByVal pcalledFrom As Long, ByVal pConnString As String) As String Implements IDataService.ExecuteProcedure
         Try
-            Dim ldConn As New OracleConnection
+            Using ldConn As New OracleConnection
             Dim conObject = open_connection(ldConn, pConnString)
             Return AuthenticateClient.LoginRef.LoginConnection.LD_ExecProcedure(spName, paramList, pcalledFrom)
+            End Using
         Catch ex As Exception
             WriteLog(LogCategory.Err, ex.Message)
             Return Nothing
@@ -56,7 +57,7 @@ Public Partial Class DataService
         Dim pdirectory_user = GetUserName(Nothing)
         Try
 
-            Dim ldConn As New OracleConnection
+            Using ldConn As New OracleConnection
             Dim conObject = open_connection(ldConn, pConnString)
             ckbrowquery = Web.HttpContext.Current.Application.Get(CCMService.Data.vBackEndConnString)
 
@@ -77,6 +78,7 @@ Public Partial Class DataService
             Using zipped As New ZipFileOperation()
                 Return zipped.ProcedureTempToZip(spName, paramList, pcalledFrom, pTempTables, pdirectory_user.Item2, pdirectory_user.Item3, pcErrorMsg,
                                              AuthenticateClient.RequestDetails)
+            End Using
             End Using
 
 
@@ -119,7 +121,23 @@ Public Partial Class DataService
             Return mUnzipper.ZiptoUnzip(filename, filepath)
         End Using
     End Function
-    <MethodImpl(MethodImplOptions.NoOptimization Or MethodImplOptions.NoInlining)> Public Function Ftptransfer(ByVal pcHostname As String, ByVal pcFTPUserID As String, ByVal pcFTPUserpassword As String, ByVal pcFTPportnumber As String, ByVal filepath As String, ByVal filename As String) As Boolean Implements IDataService.Ftptransfer
+    ''' <summary>The operation of the service: its callers may send only a file of the upload folder (the service's own calls send from their working folders).</summary>
+    Public Function FtptransferUploadFolder(ByVal pcHostname As String, ByVal pcFTPUserID As String, ByVal pcFTPUserpassword As String, ByVal pcFTPportnumber As String, ByVal filepath As String, ByVal filename As String) As Boolean Implements IDataService.Ftptransfer
+        Try
+            Dim lcbasedir As String = Path.GetFullPath(ConfigurationManager.AppSettings(lcshcollsefrcode(76177))).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
+            Dim lcname As String = If(filename.ToString().Substring(0, 1) = lcshcollsefrcode(76319), filename.ToString().Substring(1), filename)
+            Dim lcfullpath As String = Path.GetFullPath(Trim(If(filepath.Trim = String.Empty, lcbasedir, filepath)) & lcshcollsefrcode(76319) & Trim(lcname))
+            If Not lcfullpath.StartsWith(lcbasedir, StringComparison.OrdinalIgnoreCase) Then
+                WriteLog(LogCategory.Err, "File not in upload folder: " & lcfullpath)
+                Return False
+            End If
+        Catch ex As Exception
+            WriteLog(LogCategory.Err, ex.Message)
+            Return False
+        End Try
+        Return Ftptransfer(pcHostname, pcFTPUserID, pcFTPUserpassword, pcFTPportnumber, filepath, filename)
+    End Function
+    <MethodImpl(MethodImplOptions.NoOptimization Or MethodImplOptions.NoInlining)> Public Function Ftptransfer(ByVal pcHostname As String, ByVal pcFTPUserID As String, ByVal pcFTPUserpassword As String, ByVal pcFTPportnumber As String, ByVal filepath As String, ByVal filename As String) As Boolean
 
         Dim lcflag As Boolean = False
         Dim pfilrequest As String = ""
@@ -177,7 +195,7 @@ Public Partial Class DataService
 
         Dim listDT As Entity.ZipFileDetail = GetDataTable(lcsql, pcErrorMsg)
         If pcErrorMsg.Substring(0, 2) <> lcshcollsefrcode(76431) Then
-            Dim lcMsgResult = MsgBox(pcErrorMsg.Substring(0, 2))
+            WriteLog(LogCategory.Err, pcErrorMsg)
             Return Nothing
         End If
         Dim lcds As DataTable = Nothing
@@ -217,7 +235,7 @@ Public Partial Class DataService
     Public Function fngetwebresponse(ByVal lcurl As String) As String Implements IDataService.fngetwebresponse
         Try
             Dim lcresval As String = ""
-            Dim lcclient As New System.Net.WebClient
+            Using lcclient As New System.Net.WebClient
             Dim lcstream As Stream
             WriteLog(LogCategory.Err, "Before Hit url:" & lcurl)
             Dim lcuri As Uri = Nothing
@@ -228,8 +246,10 @@ Public Partial Class DataService
             End If
             lcstream = lcclient.OpenRead(lcuri)
 
-            Dim lcsr As New StreamReader(lcstream)
+            Using lcsr As New StreamReader(lcstream)
             lcresval = lcsr.ReadLine()
+            End Using
+            End Using
             WriteLog(LogCategory.Err, "After Hit response:" & lcresval)
             Return lcresval
         Catch ex As Exception
