@@ -87,6 +87,7 @@ Partial Public Class DataService
                             Logger.WriteLog(LogCategory.Debug, "GetDataTable (to be encrypted) = " & lcSql)
                             lcSql = CommonCryptoEngine.EncryptSql(lcSql, "GetDataTable_Auto")
                             dtTemp = GetDataTable_Auto(lcSql, ReportingAndEngCon)
+                            lcProcSetup = String.Empty
                             If dtTemp IsNot Nothing AndAlso dtTemp.Rows.Count > 0 Then
                                 lcProcSetup = CStr(CheckForNull(Of String)(CallByName(dtTemp.Rows(0)(""), "", CallType.Get)))
                                 lcValue4 = CStr(CheckForNull(Of String)(dtTemp.Rows(0)("")))
