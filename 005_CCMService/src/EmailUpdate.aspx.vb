@@ -32,7 +32,13 @@ Public Class EmailUpdate
             Dim obj As Integer = 0
             Try
                 obj = dbConn.LD_ExecuteQuery(InvoicesQuery)
-                h4.InnerText = "Update Sucessfully"
+                If obj > 0 Then
+                    h4.InnerText = "Update Sucessfully"
+                ElseIf obj = 0 Then
+                    h4.InnerText = "No matching record found"
+                Else
+                    h4.InnerText = "Error Occured, Please try again"
+                End If
             Catch ex As Exception
                 h4.InnerText = "Error Occured, Please try again"
 
