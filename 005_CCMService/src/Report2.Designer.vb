@@ -118,6 +118,7 @@ Partial Class Report2
         '
         'Report2
         '
+        Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Me.Detail, Me.TopMargin, Me.BottomMargin, PageFooterBand1})
         Me.Version = "23.2"
         XrSummary1.FormatString = "{0:n2}"
         XrSummary1.IgnoreNullValues = True
