@@ -55,12 +55,17 @@ Partial Public Class RptKsBrokDet
                 If dtKsScheme.Rows.Count > 0 Then
                     ' Drops the con-turnover rows before the account type is read, so that row
                     ' type never decides isNSDL.
-                    dtKsScheme = (From row In dtKsScheme Where row(VariableDeclarations.kfTrxAccType).ToString().Trim() <> VariableDeclarations.ksAccTypeConTurnoverNode).CopyToDataTable
+                    Dim schemeRows() As DataRow = (From row In dtKsScheme Where row(VariableDeclarations.kfTrxAccType).ToString().Trim() <> VariableDeclarations.ksAccTypeConTurnoverNode).ToArray()
+                    If schemeRows.Length > 0 Then
+                        dtKsScheme = schemeRows.CopyToDataTable
+                    Else
+                        dtKsScheme = dtKsScheme.Clone()
+                    End If
                 End If
 
                 ' Only the first remaining row decides the account type, so isNSDL assumes every
                 ' scheme row shares it.
-                If dtKsScheme.Rows(0)(VariableDeclarations.kfTrxAccType).ToString().Trim() = VariableDeclarations.ksAccTypeKarvy Then
+                If dtKsScheme.Rows.Count > 0 AndAlso dtKsScheme.Rows(0)(VariableDeclarations.kfTrxAccType).ToString().Trim() = VariableDeclarations.ksAccTypeKarvy Then
                     isNSDL = True
                 Else
                     isNSDL = False
@@ -70,7 +75,11 @@ Partial Public Class RptKsBrokDet
                     ' From here on dtCommon holds only this client's rows with DP account type
                     ' 'C'; every split below works on that subset.
                     Dim rows() As DataRow = dtCommon.Select(VariableDeclarations.kfClient1 & " = '" & commonclientcode & "'" & " AND " & VariableDeclarations.kfDPAccType & " = 'C'")
-                    dtCommon = rows.CopyToDataTable
+                    If rows.Length > 0 Then
+                        dtCommon = rows.CopyToDataTable
+                    Else
+                        dtCommon = dtCommon.Clone()
+                    End If
                 End If
 
                 If Not dtConclient Is Nothing Then
@@ -131,6 +140,7 @@ Partial Public Class RptKsBrokDet
             End If
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
