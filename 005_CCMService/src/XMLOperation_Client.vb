@@ -33,7 +33,7 @@ Public Class XMLOperation_Client
             Return New Tuple(Of DataTable, Boolean)(ds, True)
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
             Return New Tuple(Of DataTable, Boolean)(Nothing, False)
         End Try
 
@@ -57,7 +57,7 @@ Public Class XMLOperation_Client
             End If
             Return New Tuple(Of DataSet, Boolean)(dsReturn, True)
         Catch ex As Exception
-            Dim result As MsgBoxResult = MsgBox(ex.Message)
+            Throw
             Return New Tuple(Of DataSet, Boolean)(Nothing, False)
         End Try
 
