@@ -42,7 +42,7 @@ Public Class emailsms
             Logger.WriteLog(LogCategory.Application, "Email  ::" & Email)
             Logger.WriteLog(LogCategory.Application, "Attachment  ::" & Attachment)
             Logger.WriteLog(LogCategory.Application, "Orgermap  ::" & Orgermap)
-            Logger.WriteLog(LogCategory.Application, "Receiptant  ::" & Message)
+            Logger.WriteLog(LogCategory.Application, "Receiptant  ::" & Receiptant)
             Logger.WriteLog(LogCategory.Application, "Message  ::" & Message)
 
             CommonMessage = Message.Replace(CHAR_ENTER, "<br/>")
