@@ -917,7 +917,7 @@ Public Class clsCDSLMasterdetails
                 End If
                 getCDSLRegionMaster += StringResources.ReadString(53024)
                 If tcfirm <> "" Then
-                    getCDSLRegionMaster += StringResources.ReadString(41360) & tcfirm
+                    getCDSLRegionMaster += StringResources.ReadString(41360) & tcfirm.Split(","c).Count().ToString()
                 End If
             Case 5
         End Select
