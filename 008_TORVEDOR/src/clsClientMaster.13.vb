@@ -87,7 +87,7 @@ Partial Public Class clsClientMaster
                     If tcclientcode <> "" Then
                         lcsql += $"  WHERE  TBLIMPORTLICENCEREGISTRATION.appid='{Replace(tcclientcode, "'", "''")}'"
                     End If
-                    If tcuser <> "" Then lcsql += $" AND USERMASTER.USERID='{Replace(tcuser, "'", "''")}'"
+                    If tcuser <> "" Then lcsql += If(tcclientcode <> "", " AND", " WHERE") + $" USERMASTER.USERID='{Replace(tcuser, "'", "''")}'"
                     lcsql += $" ORDER BY 1 "
 
                 Case 3
@@ -130,7 +130,7 @@ Partial Public Class clsClientMaster
                     lcsql += $" FROM import_arch_files"
                     lcsql += $""
 
-                    lcsql += $"UNION ALL"
+                    lcsql += $" UNION ALL"
                     lcsql += $" SELECT USER_FOLDER, acl_var, copyid, copyname,svrfilename"
                     lcsql += $" FROM import_arch_directory,LDCATTCOPYCONTR"
                     lcsql = lcsql + StringResources.ReadString(392995) + Replace(tcuser, "'", "''") + StringResources.ReadString(393028) + Replace(tcimportfile, "'", "''") + StringResources.ReadString(393069)
