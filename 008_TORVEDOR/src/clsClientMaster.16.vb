@@ -37,11 +37,11 @@ Partial Public Class clsClientMaster
                     lcsql += "m_sip_trans.schemecode ,m_sip_mf.isin, m_sip_trans.buysellflag,Last_Date(m_sip_trans.sipmonth) curmonth,"
                     lcsql += "nvl(m_sip_mf.monthlyamount/1000,0)*1000 as monthlyamount,m_sip_trans.instdate,picabbr ,orderno,m_sip_mf.clientcode as accountnumber,remark,m_sip_mf.sipid "
                     lcsql += "from m_sip_mf,m_sip_trans ,a_masters,a_shares "
-                    lcsql += "where  nvl(m_sip_mf.cessationdate,'31-Dec-3999')>sysdate and"
+                    lcsql += "where  nvl(m_sip_mf.cessationdate,'31-Dec-3999')>sysdate and "
                     lcsql += "m_sip_mf.buysell=m_sip_trans.buysellflag and  m_sip_mf.sipid=m_sip_trans.sipid "
                     lcsql += "and nvl(m_sip_trans.orderstatus,'X')='A' and  nvl(m_sip_trans.canceledflag,'X')='X' and "
                     lcsql += "nvl(m_sip_mf.schemecode,a_masters.schemecode)=a_masters.schemecode   and  m_sip_mf.clientcode=a_shares.accountnumber "
-                    lcsql = lcsql + "and m_sip_mf.clientcode='" + Replace(tcuserid, "'", "''")
+                    lcsql = lcsql + "and m_sip_mf.clientcode='" + Replace(tcuserid, "'", "''") + "'"
                 Case 6
                     lcsql = ""
                     lcsql += "SELECT  Max(a_intimations_log.activityname) as activityname, max(a_intimations_log.bulkeligible) as bulkeligible,max(a_intimations_log.bulkeligiblesms) as bulkeligiblesms,"
@@ -85,12 +85,12 @@ Partial Public Class clsClientMaster
             lcsql += "from ( Select trunc(sysdate-misdate) as totalcount, a_mis_client_summary.*, "
             lcsql += "Row_Number() OVER (PARTITION BY commnumber  ORDER BY misdate desc) AS rownumberid  from (select distinct"
             lcsql += " commnumber,max(misdate) as misdate,misdesc,sum(misamt) as amount from a_mis_client_summary where"
-            lcsql += " to_char(misdate,'dd-mm-yyyy')>='01-10-2021' and misdesc in('Sip ETF','SIP MF','Lumpsum ETF','Lumpsum MF') group by commnumber,misdesc order by misdate desc"
+            lcsql += " misdate>=to_date('01-10-2021','dd-mm-yyyy') and misdesc in('Sip ETF','SIP MF','Lumpsum ETF','Lumpsum MF') group by commnumber,misdesc order by misdate desc"
             lcsql += " ) a_mis_client_summary )b,a_clients a where a.commnumber=b.commnumber "
             lcsql += "and rownumberid = 1 and amount<>0 order by b.misdate desc"
-            lcsql = lcsql + ") where totalcount = " & tntotaldays & " or totalcount = " & tntotaldays & " "
-            lcsql = lcsql + "or firmnumber like '%" & Replace(tcfirmnumber, "'", "''") & "%'"
-            lcsql += " or "
+            lcsql = lcsql + ") where totalcount = " & tntotaldays & " and totalcount = " & tntotaldays & " "
+            lcsql = lcsql + "and firmnumber like '%" & Replace(tcfirmnumber, "'", "''") & "%'"
+            lcsql += " and "
             lcsql = lcsql + "clienttype like '%" & Replace(tcclientstatus, "'", "''") & "%'"
 
             If gcksinsql = ksinsql Then
