@@ -38,7 +38,6 @@ Partial Public Class clsClientMaster
             lcquery = lcquery & VbCrLf & "     AND   LDCGROCLIMAP.ISACTIVE = 'Y'      "
             lcquery = lcquery & VbCrLf & "    AND   LDCGROCLIMAP.IS_CLIENT IN ('Y', 'U')    "
             lcquery = lcquery & VbCrLf & "      AND LDCGROCLIMAP.GROCLIENT='" & Replace(tncommonclientnumber, "'", "''") & "' "
-            lcquery = lcquery & VbCrLf & " AND LDCGROCLIMAP.GROCLIENT='" & Replace(tncommonclientnumber, "'", "''")
             If GCKSINSQL = "GCKSINSQL" Then
                 randomnum = Rnd()
                 lcquery = lcquery & " and RANDOMVAL=" & randomnum
@@ -87,7 +86,7 @@ Partial Public Class clsClientMaster
                     lcquery = lcquery & VbCrLf & "     AND   LDCGROCLIMAP.ISACTIVE = 'Y'      "
                     lcquery = lcquery & VbCrLf & "    AND   LDCGROCLIMAP.IS_CLIENT IN ('Y', 'U')    "
                     If tncommonclientnumber <> "" Then
-                        lcquery = lcquery & " AND LDCGROCLIMAP.GROCLIENT='" & Replace(tncommonclientnumber, "'", "''")
+                        lcquery = lcquery & " AND LDCGROCLIMAP.GROCLIENT='" & Replace(tncommonclientnumber, "'", "''") & "' "
                     End If
                 Case 2
                     lcquery = ""
