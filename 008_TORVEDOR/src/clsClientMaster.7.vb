@@ -50,7 +50,7 @@ Partial Public Class clsClientMaster
                     lcStr += StringResources.ReadString(335599)
                     lcStr += StringResources.ReadString(335731)
                     lcStr += StringResources.ReadString(335810)
-                    lcStr += StringResources.ReadString(335891) & tncommonclientnumber
+                    lcStr += StringResources.ReadString(335891) & NumericClientNumber(tncommonclientnumber)
                     If loclsconnect.gnlogintype = 1 Then
                         lcStr += loclsconnect.Branchfilter(StringResources.ReadString(245798), StringResources.ReadString(245859))
                     End If
@@ -72,7 +72,7 @@ Partial Public Class clsClientMaster
                     lcStr += StringResources.ReadString(337059)
                     lcStr += StringResources.ReadString(337186)
                     lcStr += StringResources.ReadString(337271)
-                    lcStr += StringResources.ReadString(337396) & tncommonclientnumber
+                    lcStr += StringResources.ReadString(337396) & NumericClientNumber(tncommonclientnumber)
                 Case 4
                     lcStr += StringResources.ReadString(337497)
                     lcStr += StringResources.ReadString(337598)
@@ -167,7 +167,7 @@ Partial Public Class clsClientMaster
                     lcStr += StringResources.ReadString(346278)
                     lcStr += StringResources.ReadString(346456)
                     lcStr += StringResources.ReadString(346533)
-                    lcStr += StringResources.ReadString(346713) & tncommonclientnumber
+                    lcStr += StringResources.ReadString(346713) & NumericClientNumber(tncommonclientnumber)
                 Case 5
                     lcStr = ""
                     lcStr += StringResources.ReadString(346818)
@@ -176,7 +176,7 @@ Partial Public Class clsClientMaster
                     lcStr += StringResources.ReadString(347059)
                     lcStr += StringResources.ReadString(347138)
                     lcStr += StringResources.ReadString(347482)
-                    lcStr += StringResources.ReadString(347614) & tncommonclientnumber
+                    lcStr += StringResources.ReadString(347614) & NumericClientNumber(tncommonclientnumber)
                 Case 6
                     lcStr = ""
                     lcStr += StringResources.ReadString(347711)
@@ -228,5 +228,16 @@ Partial Public Class clsClientMaster
         Catch ex As Exception
             loclsconnect.catchoperation(ex)
         End Try
+    End Function
+
+    Private Function NumericClientNumber(ByVal tcValue As String) As String
+        If tcValue IsNot Nothing Then
+            For Each lcChar As Char In tcValue.Trim()
+                If lcChar < "0"c OrElse lcChar > "9"c Then
+                    Throw New ArgumentException("Client number must be numeric.")
+                End If
+            Next
+        End If
+        Return tcValue
     End Function
 End Class
