@@ -17,7 +17,7 @@ Partial Public Class clsClientMaster
                 Case 1
                     mlstrSQL = ""
                     mlstrSQL += " select LDFIRMMASTER.firmcode,"
-                    mlstrSQL = mlstrSQL + " firmdetails.firmname  from dto.ldffirmmaster,firmreg where ldffirmmaster.firmcode=firmreg.firmcode and ldffirmmaster.commonclientnumber=" + ToClientNumberList(tncommonclientnumber) + ")"
+                    mlstrSQL = mlstrSQL + " firmreg.firmname  from dto.ldffirmmaster,firmreg where ldffirmmaster.firmcode=firmreg.firmcode and ldffirmmaster.commonclientnumber in (" + ToClientNumberList(tncommonclientnumber) + ")"
                 Case 2
                     mlstrSQL = ""
                     mlstrSQL += " select clientlist.commonclientnumber, clientlist.clientname from dto.clientmasters,clientlist,firmclientlink"
@@ -28,15 +28,16 @@ Partial Public Class clsClientMaster
                 Case 3
                     mlstrSQL = ""
                     mlstrSQL += " select clients_bankdetails.BankCode Code, BANKS.BANKNAME from dto.clients_bankdetails"
-                    mlstrSQL = mlstrSQL + " left join banks on BANKS.BANKCODE=clients_bankdetails.bankcode and clients_bankdetails.commonclientnumber in (" + ToClientNumberList(tncommonclientnumber) + ")"
+                    mlstrSQL = mlstrSQL + " left join banks on BANKS.BANKCODE=clients_bankdetails.bankcode"
                     mlstrSQL = mlstrSQL + " join clients_adddetails on clients_adddetails.firmcode='" + Replace(tcFirmcode, "'", "''") + "'"
+                    mlstrSQL = mlstrSQL + " where clients_bankdetails.commonclientnumber in (" + ToClientNumberList(tncommonclientnumber) + ")"
                 Case 4
                     mlstrSQL += " select DPDP.dpid, DPDP.DPNAME, case when max(dpnopool.dpid) is null then 'N' else 'Y' end as pool, DPSCHEMEMASTER.SCHEME"
                     mlstrSQL += " from dto.DPDP"
                     mlstrSQL += " left join DPNOPOOL on DPNOPOOL.DPID = DPDP.DPID"
                     mlstrSQL += " left join dto.DPSCHEMEMASTER on DPSCHEMEMASTER.DPID = DPDP.DPID and DPSCHEMEMASTER.active_flag = 'Y'"
+                    mlstrSQL = mlstrSQL + " and DPSCHEMEMASTER.COMMONCLIENTNUMBER in (" + ToClientNumberList(tncommonclientnumber) + ")"
                     mlstrSQL += " group by DPDP.dpid, DPDP.DPNAME, DPSCHEMEMASTER.SCHEME order by DPDP.DPNAME"
-                    mlstrSQL = mlstrSQL + " and DPSCHEMEMASTER.COMMONCLIENTNUMBER = " + ToClientNumberList(tncommonclientnumber)
             End Select
             ' Only the exact string "1" turns on the marker. Any other value returns the plain
             ' SQL.
@@ -112,7 +113,7 @@ Partial Public Class clsClientMaster
                     mlstrSQL += " CLIENTS_BANKDETAILS.BANKCODE,"
                     mlstrSQL += " CLIENTS_BANKDETAILS.ACTIVE_FLAG,"
                     mlstrSQL += " CLIENTS_BANKDETAILS.BANKNAME"
-                    mlstrSQL += " FROM DTO.CLIENTS_BANKDETAILS WHERE 1=2"
+                    mlstrSQL += " FROM DTO.CLIENTS_BANKDETAILS, BANKS WHERE 1=2"
                 Case 4
                     mlstrSQL = ""
                     mlstrSQL = " SELECT LDFIRMMASTER.BANKCODE,"
@@ -123,7 +124,7 @@ Partial Public Class clsClientMaster
                     mlstrSQL += " LDFIRMMASTER.CLIENTSHORTNAME,"
                     mlstrSQL += " DPDP.DPNAME,"
                     mlstrSQL += " DPSCHEMEMASTER.SCHEME"
-                    mlstrSQL += " FROM DTO.LDFFIRMMASTER WHERE 1=2"
+                    mlstrSQL += " FROM DTO.LDFFIRMMASTER, DTO.DPDP, DTO.DPSCHEMEMASTER WHERE 1=2"
             End Select
             If gcksinsql = "1" Then
                 randomnum = Rnd()
