@@ -21,7 +21,7 @@ Partial Public Class clsClientMaster
                     If tcEmailMobileflag = "Email" Then
                         lcsql = lcsql & " left join cdhLSTDTL lcl on  lcl.creccode1 = case when lcm.cemail1 like '%@%' and lcm.cemail1 not in('!234@NOT.COM','de!@#copy.com','test@test.com','n/a@n/a.com') then lcm.cemail1 else lcm.cemail2 end "
                     Else
-                        lcsql = lcsql & " left join cdhLSTDTL lcl on lcl.cactm in lcm.cphres "
+                        lcsql = lcsql & " left join cdhLSTDTL lcl on lcl.cactm in (lcm.cphres) "
                     End If
                     lcsql = lcsql & StringResources.ReadString(235550)
                     lcsql = lcsql & StringResources.ReadString(235669)
