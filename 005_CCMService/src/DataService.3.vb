@@ -305,7 +305,7 @@ Partial Public Class DataService
                 LogOperation(LogCategory.Debug, "Mail Sending status in Method sendemail" + CStr(lifailureflag) + " - " + lcfailreason)
 
                 Try
-                    lcSQLUPD = "insert into cfiles24_mail_history(ccm_com_cl_no,ccm_mail_to,ccm_mail_cc,ccm_mail_body,ccm_mail_status,ccm_created_by,ccm_failure_reason,ccm_mail_from,ccm_created_date,ccm_effective_from_date) values('" & lccomclno.Replace("'", "''") & "','" & lcemailaddress.Replace("'", "''") & "','','" & lcemailbody.Replace("'", "''") & "'," & lifailureflag & ",'" & lcuserid.Replace("'", "''") & "','" & lcfailreason.Replace("'", "''") & "','" & gcmailrequest.Replace("'", "''") & "',sysdate,sysdate)"
+                    lcSQLUPD = "insert into cfiles24_mail_history(ccm_com_cl_no,ccm_mail_to,ccm_mail_cc,ccm_mail_body,ccm_mail_status,ccm_created_by,ccm_failure_reason,ccm_mail_from,ccm_created_date,ccm_effective_from_date) values('" & lccomclno.Replace("'", "''") & "','" & lcemailaddress.Replace("'", "''") & "','" & gcmailrequest.Replace("'", "''") & "','" & lcemailbody.Replace("'", "''") & "'," & lifailureflag & ",'" & lcuserid.Replace("'", "''") & "','" & lcfailreason.Replace("'", "''") & "','" & gcemailsource.Replace("'", "''") & "',sysdate,sysdate)"
                     LogOperation(LogCategory.Debug, "Mail history query" + lcSQLUPD)
                     lisuccess = 0
                     lisuccess = gcconnection.LD_ExecuteQuery(lcSQLUPD)
