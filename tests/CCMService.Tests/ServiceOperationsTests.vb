@@ -146,6 +146,25 @@ Partial Public Class DataServiceTests
     End Sub
 
     <Fact>
+    Public Sub MailPageCopiesTheCcOfTheRecipientsMailMasterRow()
+        ' The recipient's cfiles24_mail_master row names its CC address; the history row keeps it and the sender.
+        Dim loService As IDataService = moHost.Channel("CCMADMIN", "Ccm12345")
+        Dim lcMessage As String = ""
+        Assert.True(loService.CCMLogin(lcMessage), lcMessage)
+        Assert.Equal(1, loService.ExecuteQuery(CommonCryptoEngine.EncryptSql("INSERT INTO cfiles24_mail_master VALUES ('ccto@localhost', '', '127.0.0.1', 25, 'ccm@localhost', 'copy@localhost')¬1", "SQL_KEY_PLACEHOLDER"), BranchConnString))
+        Try
+            Dim lcSubject As String = "Copy" & Guid.NewGuid().ToString("N")
+            Page("emailsms.aspx?MODE=EMAIL&MOBILENO=1&SUBJECT=" & lcSubject & "&MESSAGE=" & lcSubject & "&EMAIL=ccto@localhost&MESSAGE_TYPE=GENERAL&DEVICE_NAME=MAILTEST")
+            Dim lcMail As String = Directory.GetFiles("/tmp/ccm/mail", "*.eml").Select(Function(f) File.ReadAllText(f)).Single(Function(m) m.Contains(lcSubject))
+            Assert.Contains("Cc: copy@localhost", lcMail)
+            Dim loHistory As DataRow = FirstRow("SELECT ccm_mail_cc, ccm_mail_from FROM cfiles24_mail_history WHERE ccm_mail_body = '" & lcSubject & "'")
+            Assert.Equal({"copy@localhost", "ccm@localhost"}, {loHistory(0).ToString(), loHistory(1).ToString()})
+        Finally
+            loService.ExecuteQuery(CommonCryptoEngine.EncryptSql("DELETE FROM cfiles24_mail_master WHERE ccm_mail_username = 'ccto@localhost'¬1", "SQL_KEY_PLACEHOLDER"), BranchConnString)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EkycMailPageMailsTheAcknowledgementOfTheUploadedRequests()
         ' The file named by SUBSCRIBER_NO generated request SR0001 (db/114); the acknowledgement goes to the card's address.
         Page("Ekycmail.aspx?SUBSCRIBER_NO=EKYC20261201.xml&EMAIL=customer@localhost")
