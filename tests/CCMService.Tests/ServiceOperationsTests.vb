@@ -181,6 +181,23 @@ Partial Public Class DataServiceTests
     End Sub
 
     <Fact>
+    Public Sub EmailUpdatePageReportsNoUpdateForAnUnknownSubscriber()
+        Assert.DoesNotContain("Update Sucessfully", Page("EmailUpdate.aspx?SubscriberNo=NOSUCH&Email=customer@localhost"))
+    End Sub
+
+    <Fact>
+    Public Sub XElementToDataSetReadsTwoRecordsOfTheTagIntoOneTable()
+        Dim loData As DataSet = DataService.XElementToDataSet(XElement.Parse("<list><rec><a>1</a></rec><rec><a>2</a></rec></list>"), "rec")
+        Assert.Equal(2, loData.Tables("rec").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ViewReplyParserKeepsAValueEndingInTwoZeros()
+        Dim loTable As DataTable = New DataService().JsonStringToDataTable_new("<amount>|100||<name>|A</tariff:ArrangementRel>")
+        Assert.Equal("100", loTable.Rows(0)("amount").ToString())
+    End Sub
+
+    <Fact>
     Public Sub PanCheckPostsItsSignedRequestToTheGivenEndpoint()
         ' The service signs with the certificate in its Essentials folder, opened with the password the client sends.
         Dim lcCertDir As String = Path.Combine(WebRoot, "Essentials")
