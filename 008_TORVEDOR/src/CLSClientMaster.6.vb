@@ -84,7 +84,7 @@ Partial Public Class clsClientMaster
                     strsql &= StringResources.ReadString(329838)
                     strsql &= StringResources.ReadString(329980)
                     strsql &= StringResources.ReadString(330073)
-                    strsql = strsql & StringResources.ReadString(330154) & tncommonclientnumber
+                    strsql = strsql & StringResources.ReadString(330154) & NumericClientNumber(tncommonclientnumber)
                 Case 3
                     strsql &= ""
                     strsql &= StringResources.ReadString(330255)
@@ -111,7 +111,7 @@ Partial Public Class clsClientMaster
                     strsql &= StringResources.ReadString(332468)
                     strsql &= StringResources.ReadString(332650)
                     strsql &= StringResources.ReadString(332759)
-                    strsql = strsql & StringResources.ReadString(332874) & tncommonclientnumber
+                    strsql = strsql & StringResources.ReadString(332874) & NumericClientNumber(tncommonclientnumber)
             End Select
             If loclsconnect.gnlogintype = 1 Then
                 strsql &= loclsconnect.Branchfilter(StringResources.ReadString(245798), StringResources.ReadString(245859))
