@@ -49,8 +49,8 @@ Public Class usrCheckEntry
                         If dt.Rows.Count > 0 Then
                             With repluparticularsFMISDP
                                 .DataSource = executeSQLds(tsql, Nothing)
-                                .DisplayMember = "KocReason"
-                                .ValueMember = "KocReason"
+                                .DisplayMember = "bdname"
+                                .ValueMember = "bdname"
                                 .ShowPopupShadow = False
                                 .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                                 .NullText = ""
