@@ -67,10 +67,9 @@ Partial Public Class rptLDClosureLet
             e.Cancel = True
         Else
             XrTableCell22.Text = XrTableCell22.Text.ToString.Trim(":")
-            ' Only the first 10 characters after the colons are kept, so the text must be at least
-            ' that long here. For example, a 16-character value prints as a colon and its first 10
-            ' characters.
-            XrTableCell22.Text = ":" + XrTableCell22.Text.ToString.Substring(0, 10)
+            ' At most the first 10 characters after the colons are kept. For example, a
+            ' 16-character value prints as a colon and its first 10 characters.
+            XrTableCell22.Text = ":" + XrTableCell22.Text.ToString.Substring(0, Math.Min(10, XrTableCell22.Text.ToString.Length))
             label22.Text = "Form Date"
 
         End If
