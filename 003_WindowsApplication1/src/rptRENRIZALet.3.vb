@@ -165,7 +165,7 @@ Partial Public Class rptRENRIZALet
             e.Cancel = True
         Else
             XrTableCell22.Text = XrTableCell22.Text.ToString.Trim(":"c)
-            XrTableCell22.Text = ": " & XrTableCell22.Text.ToString.Substring(0, 10)
+            XrTableCell22.Text = ": " & XrTableCell22.Text.ToString.Substring(0, Math.Min(10, XrTableCell22.Text.ToString.Length))
             label22.Text = "              "
         End If
     End Sub
