@@ -44,7 +44,7 @@ Partial Public Class rptModifyAddress
         If XrTableCell3.Text.ToString.Trim = String.Empty Then
             e.Cancel = True
         Else
-            XrTableCell3.Text = "Designation: " & XrTableCell3.Text.ToString.Trim
+            If Not XrTableCell3.Text.ToString.Trim.StartsWith("Designation: ") Then XrTableCell3.Text = "Designation: " & XrTableCell3.Text.ToString.Trim
             label3.Text = "Designation:"
         End If
     End Sub
@@ -55,7 +55,7 @@ Partial Public Class rptModifyAddress
         If XrTableCell4.Text.ToString.Trim = String.Empty Then
             e.Cancel = True
         Else
-            XrTableCell4.Text = "Designation: " & XrTableCell4.Text.ToString.Trim
+            If Not XrTableCell4.Text.ToString.Trim.StartsWith("Designation: ") Then XrTableCell4.Text = "Designation: " & XrTableCell4.Text.ToString.Trim
             label4.Text = "Designation:"
         End If
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class rptModifyAddress
         If XrTableCell5.Text.ToString.Trim = String.Empty Then
             e.Cancel = True
         Else
-            XrTableCell5.Text = "Designation: " & XrTableCell5.Text.ToString.Trim
+            If Not XrTableCell5.Text.ToString.Trim.StartsWith("Designation: ") Then XrTableCell5.Text = "Designation: " & XrTableCell5.Text.ToString.Trim
             label5.Text = "Designation:"
         End If
     End Sub
