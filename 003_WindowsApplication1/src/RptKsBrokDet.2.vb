@@ -58,12 +58,16 @@ Partial Public Class RptKsBrokDet
                         ' Under Option Compare Text this comparison ignores case, so "flag" rows
                         ' are dropped as well.
                         Dim re As IEnumerable(Of DataRow) = From row In dtClientData Where row("group") <> "FLAG" Select row
-                        dtClientData = re.CopyToDataTable()
+                        If re.Any() Then
+                            dtClientData = re.CopyToDataTable()
+                        Else
+                            dtClientData = dtClientData.Clone()
+                        End If
                     End If
 
                     ' Only the first remaining client row decides bFND, and only when column A
                     ' trims to exactly "*".
-                    If dtClientData.Rows(0)("A").ToString.Trim = "*" Then
+                    If dtClientData.Rows.Count > 0 AndAlso dtClientData.Rows(0)("A").ToString.Trim = "*" Then
                         bFND = True
                     Else
                         bFND = False
@@ -75,7 +79,12 @@ Partial Public Class RptKsBrokDet
                         ' filter, e.g. O'Neil becomes 'O''Neil'. This filter runs before the
                         ' dtflag splits below, so every section holds only the chosen client's
                         ' rows.
-                        dtBTxnData = dtBTxnData.Select("commonclientcode = '" & Replace(commonclientcode, "'", "''") & "'").CopyToDataTable()
+                        Dim clientRows() As DataRow = dtBTxnData.Select("commonclientcode = '" & Replace(commonclientcode, "'", "''") & "'")
+                        If clientRows.Length > 0 Then
+                            dtBTxnData = clientRows.CopyToDataTable()
+                        Else
+                            dtBTxnData = dtBTxnData.Clone()
+                        End If
                     End If
 
                     If dtBTxnSum IsNot Nothing Then
@@ -137,7 +146,7 @@ Partial Public Class RptKsBrokDet
                 End If
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
