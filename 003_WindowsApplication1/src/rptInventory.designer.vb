@@ -629,7 +629,7 @@ Partial Class rptInventory
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrPanel1, Me.ctxtPageRunDate, Me.dtxtPageRunDate, Me.ntxtPagePageno, Me.ntxtPageRunTime, Me.ctxtPagePageNo, Me.ctxtPageRunTime, Me.ntxtPageRepNo, Me.XrLabel7, Me.ctxtPageCompanyName, Me.ctxtPageHeader, Me.LogoPageHeader})
         Me.PageHeader.HeightF = 152.5!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader Or DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
         '
         'XrPanel1
         '
