@@ -288,7 +288,7 @@ Partial Class rptInventory
         'XrPageInfo2
         '
         Me.XrPageInfo2.Font = New DevExpress.Drawing.DXFont("Tahoma", 7.8!, DevExpress.Drawing.DXFontStyle.Regular, DevExpress.Drawing.DXGraphicsUnit.Point, New DevExpress.Drawing.DXFontAdditionalProperty() {New DevExpress.Drawing.DXFontAdditionalProperty("GdiCharSet", CType(0, Byte))})
-        Me.XrPageInfo2.Format = "{0:dd.MM.yyyy}"
+        Me.XrPageInfo2.Format = "{0:HH:mm:ss}"
         Me.XrPageInfo2.LocationFloat = New DevExpress.Utils.PointFloat(259.9999!, 13.66666!)
         Me.XrPageInfo2.Name = "XrPageInfo2"
         Me.XrPageInfo2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
