@@ -283,4 +283,21 @@ Partial Public Class DataServiceTests
         End Using
         Assert.Equal("Y", FirstRow("SELECT dis_flag FROM cdslond.beneficiary_account WHERE dept_code = 101")(0).ToString())
     End Sub
+
+    <Fact>
+    Public Sub KsBrokerageReportKeepsOnlyTheClientsRowsWhenEverySchemeRowIsConTurnover()
+        ' Every scheme row is a con-turnover row; the common rows are still narrowed to the client's 'C' rows.
+        Dim loDs As New DataSet()
+        Dim loScheme = loDs.Tables.Add("scheme")
+        loScheme.Columns.Add(VariableDeclarations.kfTrxAccType)
+        loScheme.Rows.Add(VariableDeclarations.ksAccTypeConTurnoverNode)
+        Dim loCommon = loDs.Tables.Add("common")
+        loCommon.Columns.Add(VariableDeclarations.kfClient1)
+        loCommon.Columns.Add(VariableDeclarations.kfDPAccType)
+        loCommon.Rows.Add("C0001", "C")
+        loCommon.Rows.Add("C0002", "C")
+        Dim loReport As New RptKsBrokDet("F001", "01/01/2026", "31/01/2026", "", "C0001", loDs)
+        Dim loKept = CType(GetType(RptKsBrokDet).GetField("dtCommon", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(loReport), DataTable)
+        Assert.Equal(1, loKept.Rows.Count)
+    End Sub
 End Class
