@@ -392,9 +392,9 @@ Partial Module generalmodule
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    ' ":line" is five characters, so adding 6 also skips the space after it.
+                    ' Only the digits after the first ":line" are taken, so later frames are not included.
                     ' lnLinenumber stays 0 when the trace carries no ":line" marker.
-                    lnLinenumber = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnLinenumber = CInt(Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
                 End If
             End If
             Errormanager.DisplayError(lnLinenumber, ex.Message, "General Module", "Get_Error_Data_Saved", gcUserId, Nothing)
