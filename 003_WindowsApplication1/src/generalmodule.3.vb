@@ -293,7 +293,7 @@ Partial Module generalmodule
             Dim lnErrLine As Integer
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrLine = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrLine = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
 
