@@ -278,7 +278,7 @@ Partial Module generalmodule
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 vallnline = (Val(Regex.Match(ex.StackTrace, ":line").Index) > 0)
                 If vallnline Then
-                    lnline = CInt((ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)))
+                    lnline = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
             DisplayError(lnline, ex.Message, "General Module", "ZENSATRO: Check Roles", gcUserId, Nothing)
@@ -326,7 +326,7 @@ Partial Module generalmodule
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 vallnline = (Val(Regex.Match(ex.StackTrace, ":line").Index) > 0)
                 If vallnline Then
-                    lnline = CInt((ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)))
+                    lnline = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
 
