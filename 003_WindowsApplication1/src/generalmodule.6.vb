@@ -44,7 +44,7 @@ Partial Module generalmodule
             Dim lnErrno As Integer = 0
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnErrno = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnErrno = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
             Errormanager.DisplayError(lnErrno, ex.Message, "General Module", "DisableGridFeatures", gcUserId, Nothing)
@@ -437,7 +437,7 @@ Partial Module generalmodule
 
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnerrno = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    lnerrno = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
 
