@@ -247,9 +247,8 @@ Partial Module generalmodule
             Dim lnlinenumber As Integer = Nothing
             If Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    ' Takes the text after ":line " (6 characters) and converts it to the line
-                    ' number.
-                    lnlinenumber = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line").Index + 6)
+                    ' Takes the digits after the first ":line " as the line number.
+                    lnlinenumber = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)").Groups(1).Value))
                 End If
             End If
             Errormanager.DisplayError(lnlinenumber, ex.Message, "General Module", "SetGridFeatures", gcUserId)
