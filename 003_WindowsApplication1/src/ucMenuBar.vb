@@ -512,6 +512,7 @@ Partial Public Class UCMenuBar
             ' After the delete, whether or not it completes, the state goes back to Unknown, so the
             ' next delete asks the question again.
             DelFirmType.moDeleteFirm = DelFirm.DeleteFirm.Unknown
+            ShowLoading() = False
             End Try
 
         End If
