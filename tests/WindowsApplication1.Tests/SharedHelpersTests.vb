@@ -163,4 +163,14 @@ Public Class SharedHelpersTests
             IO.Directory.Delete(folder, True)
         End Try
     End Sub
+
+    ''' <summary>LD_ReadOnly with False, as the clmast modification's Punch stage calls it: the text editor is
+    ''' left enabled and editable, not disabled.</summary>
+    <Fact>
+    Public Sub ReadOnlyFalseLeavesATextEditorEnabled()
+        Dim edit As New DevExpress.XtraEditors.TextEdit()
+        Program.GetType("WindowsApplication1.generalmodule").GetMethod("LD_ReadOnly").Invoke(Nothing, {edit, False})
+        Assert.True(edit.Enabled)
+        Assert.False(edit.Properties.ReadOnly)
+    End Sub
 End Class
