@@ -89,9 +89,9 @@ Partial Public Class frmUploadDocuments
                 Return llUploadImage
 
             Else
-                ' The port goes into the URL only when gcFTPportnumber is set and not "0".
+                ' The port goes into the URL only when the chosen port is set and not "0".
                 ' Otherwise the ftp scheme's default port applies.
-                If gcFTPportnumber.Trim = "" Or gcFTPportnumber = "0" Then
+                If lcPortNo.Trim = "" Or lcPortNo = "0" Then
                     If Not pFtpExtraPath Is Nothing Then
                         lcFtpAddress = IIf(lcHostName.ToUpper.Contains("FTP:"),
                             String.Format("{0}/{1}/{2}", lcHostName, lcFtpPath, loFile.Name),
