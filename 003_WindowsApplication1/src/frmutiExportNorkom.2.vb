@@ -61,7 +61,7 @@ Public Class frmutiExportNorkom
                     ' when the box is already unchecked.
                     chkEditEntireDt.Enabled = True
                     chkEditEntireDt.Checked = False
-                    chkmodifieddata.Checked = False
+                    chkmodifieddata.Checked = (cmbOption.Text.Trim() = "Taw" Or cmbOption.Text.Trim() = "Suspension")
                     ddpStartDate.DateTime = Date.Today
                     ddpEndDate.DateTime = Date.Today
                     ddpStartDate.Enabled = True
@@ -306,9 +306,8 @@ Public Class frmutiExportNorkom
                             .Add("icFiledirectory¥I¥C¥" & gcOutputfolder)
                             .Add("icStartdate¥I¥C¥" & ddpStartDate.Text)
                             .Add("icEnddate¥I¥C¥" & ddpEndDate.Text)
-                            ' cmbOption_EditValueChanged checks and locks this box for Taw, so
-                            ' this is normally 1. The Escape reset clears it, and the box stays
-                            ' locked.
+                            ' cmbOption_EditValueChanged checks and locks this box for Taw, and
+                            ' the Escape reset keeps it checked, so this is 1.
                             .Add("inModified¥I¥C¥" & IIf(chkmodifieddata.Checked, 1, 0))
                             .Add("icLoginName¥I¥C¥" & gcUserId)
                             ' The batch number goes to the procedure unpadded, while the file
