@@ -388,6 +388,27 @@ Public Class FileImportTests
         End Try
     End Sub
 
+    ''' <summary>UTI files export: Cancel in the window that asks where to save the file fetches no file.</summary>
+    <Fact>
+    Public Sub UtiExportCancelledInTheSaveWindowFetchesNoFile()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuExpUtiNorkom", "frmutiExportNorkom", shown)
+        Dim cancel = Function(f As Form)
+                         If Not f.GetType().FullName.EndsWith("CommonDialog+DialogForm") Then Return False
+                         f.Close()
+                         Return True
+                     End Function
+        Try
+            Field(Of DevExpress.XtraEditors.ComboBoxEdit)(opened.Screen, "cmbOption").EditValue = "Closure"
+            Using New AdminUtilitiesTests.FtpReceiver()
+                shown = OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(opened.Screen, "cmdExport").PerformClick(), first:=cancel)
+            End Using
+            Assert.Equal({"Do You Want To Export"}, shown)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' FATCA details export: Refresh lists the firm's unexported clients with FATCA details; Export sends the ticked
     ''' clients' list by FTP, Sp_Fatcafileldccm writes their FATCA declaration into the export file and marks them

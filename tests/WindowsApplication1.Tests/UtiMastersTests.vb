@@ -467,6 +467,20 @@ Public Class UtiMastersTests
         End Try
     End Sub
 
+    ''' <summary>An RM being added whose relieving date is left before any joining date is typed: no check, no crash.</summary>
+    <Fact>
+    Public Sub RmMasterTakesARelievingDateBeforeTheJoiningDate()
+        Dim opened = Masters.Opened("mnuUTIRMMaster", "FrmutiRmmaster")
+        Try
+            Masters.Click(opened.Screen, "Add")
+            Dim relieving = CType(Masters.Member(opened.Screen, "dtxtRelievingdate"), DevExpress.XtraEditors.BaseEdit)
+            relieving.EditValue = New Date(2026, 3, 31)
+            Assert.Empty(Masters.Doing(Sub() GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(relieving, {EventArgs.Empty})))
+        Finally
+            Masters.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>User Level Setting, User Group Master and the three approvals open from their menu items and close on Exit.</summary>
     <Theory>
     <InlineData("mnuUtiuserlevel", "frmUtiUserMenuRole")>
