@@ -109,7 +109,7 @@ Partial Public Class UsrCDSLDetailsMod
         ElseIf e.KeyCode = Keys.Enter Then
             ' Same numbering rule as the nominee grid, using the CD_180 column.
             If grvwcdslnmguardian.FocusedColumn.FieldName = Clp("CD_180") Then
-                If Not grvwcdslnmguardian.RowCount = grvwcdslnmguardian.FocusedRowHandle Then
+                If grvwcdslnmguardian.FocusedRowHandle = grvwcdslnmguardian.RowCount - 1 Then
                     grvwcdslnmguardian.AddNewRow()
                     Dim lorwresult As Boolean = grvwcdslnmguardian.UpdateCurrentRow()
                     grvwcdslnmguardian.FocusedRowHandle = grvwcdslnmguardian.RowCount - 1
@@ -191,7 +191,7 @@ Partial Public Class UsrCDSLDetailsMod
         ElseIf e.KeyCode = Keys.Enter Then
             ' Same numbering rule as the nominee grid, using the CD_189 column.
             If grvwcdslholderdt.FocusedColumn.FieldName = Clp("CD_189") Then
-                If Not grvwcdslholderdt.RowCount = grvwcdslholderdt.FocusedRowHandle Then
+                If grvwcdslholderdt.FocusedRowHandle = grvwcdslholderdt.RowCount - 1 Then
                     grvwcdslholderdt.AddNewRow()
                     Dim lorwresult As Boolean = grvwcdslholderdt.UpdateCurrentRow()
                     grvwcdslholderdt.FocusedRowHandle = grvwcdslholderdt.RowCount - 1
