@@ -94,6 +94,8 @@ Partial Public Class usrAddressDetails
             End If
         Catch ex As Exception
             Errorlog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
 
     End Sub
@@ -117,6 +119,7 @@ Partial Public Class usrAddressDetails
                     sender.Text = arrSplit(0).ToString.Trim
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             Errorlog(ex, Nothing)
         End Try
@@ -198,6 +201,7 @@ Partial Public Class usrAddressDetails
                 ctxtCorrPincode.Text = arrSplit(0).ToString
             End If
         End If
+        frm.Dispose()
 
     End Sub
 
