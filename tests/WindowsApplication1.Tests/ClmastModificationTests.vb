@@ -315,4 +315,20 @@ Partial Public Class ClmastModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>Leaving the contact panel's STD code box with a code of zeros shows the message and keeps the user in the box.</summary>
+    <Fact>
+    Public Sub AnStdCodeOfZerosKeepsTheUserInTheBox()
+        Dim opened = OtherMastersTests.Opened("mnuclmastmodification", "frmClmastModification")
+        Try
+            Dim contact = opened.Screen.GetType().GetField("loUsrcontactDetails").GetValue(opened.Screen)
+            Dim std = CType(contact.GetType().GetProperty("ctxtStdCode", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(contact), DevExpress.XtraEditors.TextEdit)
+            std.Text = "000"
+            Dim leaving As New System.ComponentModel.CancelEventArgs()
+            Assert.Equal({"Invalid STD Code"}, OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(std, {leaving})))
+            Assert.True(leaving.Cancel)
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
