@@ -331,4 +331,17 @@ Partial Public Class ClmastModificationTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>The nominee tab's birth date shows as the date, in the stored dd/MM/yyyy form, and its pin code box
+    ''' takes digits only.</summary>
+    <Fact>
+    Public Sub NomineeBirthDateShowsTheDateAndPinCodeTakesDigitsOnly()
+        Using nominee As New WindowsApplication1.usrNomineeDetails()
+            Dim part = Function(name As String) nominee.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(nominee)
+            Dim birth = CType(part("ddpNomDOB"), DevExpress.XtraEditors.DateEdit)
+            birth.DateTime = New Date(2000, 5, 12)
+            Assert.Equal(New Date(2000, 5, 12).ToString("dd/MM/yyyy"), birth.Text)
+            Assert.False(CType(part("ntxtNomPinCode"), DevExpress.XtraEditors.TextEdit).Properties.Mask.Accepts("4000A1", True))
+        End Using
+    End Sub
 End Class
