@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Linq
 Imports Oracle.ManagedDataAccess.Client
 Imports CCMService.Common
 Imports Resources
@@ -260,7 +259,7 @@ Partial Public Class clsClientMaster
                     tcqry = tcqry & StringResources.ReadString(307031)
                     tcqry = tcqry & StringResources.ReadString(307156)
                     tcqry = tcqry & StringResources.ReadString(307306)
-                    tcqry = tcqry & StringResources.ReadString(307442) & CheckedLdClientNumber(tncommonclientnumber)
+                    tcqry = tcqry & StringResources.ReadString(307442) & NumericClientNumber(tncommonclientnumber)
                 Case 2
                     tcqry = tcqry & StringResources.ReadString(307541)
                     tcqry = tcqry & StringResources.ReadString(307616)
@@ -308,7 +307,7 @@ Partial Public Class clsClientMaster
                     tcqry = tcqry & StringResources.ReadString(312096)
                     tcqry = tcqry & StringResources.ReadString(299095)
                     tcqry = tcqry & StringResources.ReadString(302639)
-                    tcqry = tcqry & StringResources.ReadString(307442) & CheckedLdClientNumber(tncommonclientnumber)
+                    tcqry = tcqry & StringResources.ReadString(307442) & NumericClientNumber(tncommonclientnumber)
             End Select
             If gcksinsql = StringResources.ReadString(2143) Then
                 randomnum = CStr(Rnd())
@@ -322,12 +321,5 @@ Partial Public Class clsClientMaster
         Catch myerror As Exception
             loclsconnect.catchoperation(myerror)
         End Try
-    End Function
-
-    Private Shared Function CheckedLdClientNumber(ByVal tcvalue As String) As String
-        If Not String.IsNullOrEmpty(tcvalue) AndAlso Not tcvalue.Trim().All(Function(c) c >= "0"c AndAlso c <= "9"c) Then
-            Throw New ArgumentException("Client number must contain digits only.")
-        End If
-        Return tcvalue
     End Function
 End Class
