@@ -34,7 +34,6 @@ Public Class XMLOperation_Client
 
         Catch ex As Exception
             Throw
-            Return New Tuple(Of DataTable, Boolean)(Nothing, False)
         End Try
 
     End Function
@@ -58,7 +57,6 @@ Public Class XMLOperation_Client
             Return New Tuple(Of DataSet, Boolean)(dsReturn, True)
         Catch ex As Exception
             Throw
-            Return New Tuple(Of DataSet, Boolean)(Nothing, False)
         End Try
 
     End Function
