@@ -79,6 +79,17 @@ Public Class frmutiusergroupverify
         End If
 
     End Sub
+    ''' <summary>
+    ''' After a failed role check: Refresh is disabled and loads nothing, whichever way it is raised.
+    ''' </summary>
+    Private Sub RefuseRefresh()
+        mlNoRole = True
+        For Each loitem In brMainMenu.Items
+            If loitem.name = "Refresh" Then
+                loitem.enabled = False
+            End If
+        Next
+    End Sub
     Private Sub frmutiusergroupverify_frmRefresh() Handles Me.frmRefresh
         Dim lcSqlstring As String
         Dim lcSqlstring1 As String
@@ -360,12 +371,7 @@ Public Class frmutiusergroupverify
                 Dim lcmessage As String = ""
                 ' A failed role check exits before the refresh, leaving an empty grid.
                 If Not Checkrole(lcReturnCaluse, lcmessage) Then
-                    mlNoRole = True
-                    For Each loitem In brMainMenu.Items
-                        If loitem.name = "Refresh" Then
-                            loitem.enabled = False
-                        End If
-                    Next
+                    RefuseRefresh()
                     Exit Sub
                 End If
 
@@ -375,12 +381,7 @@ Public Class frmutiusergroupverify
                 Dim lcReturnCaluse As String = "USERLEVELVERIFY"
                 Dim lcmessage As String = ""
                 If Not Checkrole(lcReturnCaluse, lcmessage) Then
-                    mlNoRole = True
-                    For Each loitem In brMainMenu.Items
-                        If loitem.name = "Refresh" Then
-                            loitem.enabled = False
-                        End If
-                    Next
+                    RefuseRefresh()
                     Exit Sub
                 End If
 
