@@ -19,17 +19,17 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "            on tblccmclmast.ncommonclientnumber =tblccmldcldetails.ncommonclientnumber"
                     lcsql = lcsql & "            left outer join tblldclcostinfo"
                     lcsql = lcsql & "            on tblccmclmast.ncommonclientnumber =tblldclcostinfo.ncommonclientnumber"
-                    lcsql = lcsql & "      where tblccmcldetails.cpannumber <>  '" & tcPannumber.PadRight(10, " ") & "'"
-                    lcsql = lcsql & "        and tblccmclmast.cclientcode  <>  '" & tcClientcode.PadRight(10, " ") & "'"
+                    lcsql = lcsql & "      where tblccmcldetails.cpannumber <>  '" & tcPannumber.PadRight(10, " ").Replace("'", "''") & "'"
+                    lcsql = lcsql & "        and tblccmclmast.cclientcode  <>  '" & tcClientcode.PadRight(10, " ").Replace("'", "''") & "'"
                     If (tcEmailMobileflag = "E") Then
-                        lcsql = lcsql & "     and upper(tblccmcldetails.cemailaddress) ='" & tcEmailMobiledata.Trim.ToUpper & "'"
+                        lcsql = lcsql & "     and upper(tblccmcldetails.cemailaddress) ='" & tcEmailMobiledata.Trim.ToUpper.Replace("'", "''") & "'"
                         If Not tcEmailMobilefamily.ToString = "" Then
-                            lcsql = lcsql & "     and tblccmldcldetails.Cemailfamily='" & tcEmailMobilefamily & "'"
+                            lcsql = lcsql & "     and tblccmldcldetails.Cemailfamily='" & tcEmailMobilefamily.Replace("'", "''") & "'"
                         End If
                     Else
-                        lcsql = lcsql & "     and upper(tblccmcldetails.cmobilenumber) ='" & tcEmailMobiledata.Trim.ToUpper & "'"
+                        lcsql = lcsql & "     and upper(tblccmcldetails.cmobilenumber) ='" & tcEmailMobiledata.Trim.ToUpper.Replace("'", "''") & "'"
                         If Not tcEmailMobilefamily.ToString = "" Then
-                            lcsql = lcsql & "     and tblccmldcldetails.cmobilefamily='" & tcEmailMobilefamily & "'"
+                            lcsql = lcsql & "     and tblccmldcldetails.cmobilefamily='" & tcEmailMobilefamily.Replace("'", "''") & "'"
                         End If
                     End If
 
@@ -253,13 +253,13 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "                   tblccmclmast.ncommonclientnumber,   "
                     lcsql = lcsql & "                   tblccmclmast.cclientname ,   "
                     lcsql = lcsql & "                   decode(tblccmclmast.cclientstatus,   "
-                    lcsql = lcsql & "                          'a',   "
+                    lcsql = lcsql & "                          'A',   "
                     lcsql = lcsql & "                          'active',   "
-                    lcsql = lcsql & "                          'v',   "
+                    lcsql = lcsql & "                          'V',   "
                     lcsql = lcsql & "                          'verified',   "
-                    lcsql = lcsql & "                          'd',   "
+                    lcsql = lcsql & "                          'D',   "
                     lcsql = lcsql & "                          'dummy',   "
-                    lcsql = lcsql & "                          'i',   "
+                    lcsql = lcsql & "                          'I',   "
                     lcsql = lcsql & "                          'in-active',   "
                     lcsql = lcsql & "                          'transmitted') as cclientstatus ,   "
                     lcsql = lcsql & "                   tblccmaccounttype.caccountdesc ,   "
@@ -349,11 +349,11 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "    inner join tblccmcldetails  "
                     lcsql = lcsql & "       on tblccmclmast.ncommonclientnumber =  "
                     lcsql = lcsql & "          tblccmcldetails.ncommonclientnumber  "
-                    lcsql = lcsql & "    inner join tblccmkracldetails  "
+                    lcsql = lcsql & "    left outer join tblccmkracldetails  "
                     lcsql = lcsql & "       on tblccmclmast.ncommonclientnumber =  "
-                    lcsql = lcsql & "          tblccmkracldetails.ncommonclientnumber(+)  "
-                    lcsql = lcsql & "    where tblccmkracldetails.nholder(+) = 1  "
-                    lcsql = lcsql & "      and tblccmcldetails.ncommonclientnumber = " & tncommonclientnumber
+                    lcsql = lcsql & "          tblccmkracldetails.ncommonclientnumber  "
+                    lcsql = lcsql & "      and tblccmkracldetails.nholder = 1  "
+                    lcsql = lcsql & "    where tblccmcldetails.ncommonclientnumber = " & tncommonclientnumber
                     lcsql = lcsql & "      and tblccmclmast.cclientcode = '" & tcClientcode & "'  "
 
                     If loclsconnect.gnlogintype = 1 Then
@@ -901,6 +901,8 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "         dpcdsl.tblbankmaster.cdpbankname,"
                     lcsql = lcsql & "         dpcdsl.tblbankaccounttypelookup.cbankaccounttypedesc"
                     lcsql = lcsql & "    from tblcdslclbkdetails"
+                    lcsql = lcsql & "   inner join tblccmclmast"
+                    lcsql = lcsql & "      on tblcdslclbkdetails.ncommonclientnumber = tblccmclmast.ncommonclientnumber"
                     lcsql = lcsql & "   left outer join dpcdsl.tblcdslbankmaster@cmcdsllink tblbankmaster"
                     lcsql = lcsql & " on tblcdslclbkdetails.cdividendbankbranch = tblbankmaster.cdpbranch"
                     lcsql = lcsql & "   left outer join dpcdsl.tblcdslcurrencylookup@cmcdsllink tblcurrencylookup"
@@ -911,7 +913,7 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "   where tblcdslclbkdetails.ncommonclientnumber = " & tncommonclientnumber
 
             End Select
-            If loclsconnect.gnlogintype = 1 Then
+            If loclsconnect.gnlogintype = 1 AndAlso tnAngleselection <> 1 Then
                 lcsql = lcsql & loclsconnect.Branchfilter("tblccmclmast.Ccommonbranchcode", "CCOMMONBRANCHCODE")
             End If
             Return lcsql
@@ -984,7 +986,7 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "    from tblnsdlclbkdetails"
                     lcsql = lcsql & "   left outer join dpnsdl.tblnsbankaccounttypelookup@cmnsdllink"
                     lcsql = lcsql & "      on tblnsdlclbkdetails.naccounttype ="
-                    lcsql = lcsql & "         dpnsdl.tblnsbankaccounttypelookup.nbankaccounttype(+)"
+                    lcsql = lcsql & "         dpnsdl.tblnsbankaccounttypelookup.nbankaccounttype"
                     lcsql = lcsql & "   where tblnsdlclbkdetails.ncommonclientnumber = " & tncommonclientnumber
                 Case 4
 
@@ -1095,13 +1097,13 @@ Public Class clsClientMaster_new
             Select Case tnAngleselection
                 Case 1
                     lcsql = ""
-                    lcsql = lcsql & " select tblccmclmast.ncommonclientnumber,tblccmclmast.cclientcode"
+                    lcsql = lcsql & " select * from ( select tblccmclmast.ncommonclientnumber,tblccmclmast.cclientcode"
                     lcsql = lcsql & " from tblccmclmast where 1=1 "
                     If loclsconnect.gnlogintype = 1 Then
                         lcsql = lcsql & loclsconnect.Branchfilter("tblccmclmast.Ccommonbranchcode", "CCOMMONBRANCHCODE")
                     End If
-                    lcsql = lcsql & " and rownum=1 "
                     lcsql = lcsql & " order by tblccmclmast.cclientcode "
+                    lcsql = lcsql & " ) where rownum=1 "
 
             End Select
             Return lcsql
@@ -1452,11 +1454,11 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "         tblcdslclnominee.nsharepercent as nnomsharepercent, "
                     lcsql = lcsql & "         nvl(trim(tblcdslclnominee.cstatus), ' ') as cnomstatus, "
                     lcsql = lcsql & "         decode(tblcdslclnominee.cstatus, "
-                    lcsql = lcsql & "                's', "
+                    lcsql = lcsql & "                'S', "
                     lcsql = lcsql & "                'setup', "
-                    lcsql = lcsql & "                'm', "
+                    lcsql = lcsql & "                'M', "
                     lcsql = lcsql & "                'modify', "
-                    lcsql = lcsql & "                'd', "
+                    lcsql = lcsql & "                'D', "
                     lcsql = lcsql & "                'delete', "
                     lcsql = lcsql & "                ' ') as cnomstatusdesc, "
                     lcsql = lcsql & "         tblcdslclnominee.creasoncode as cnomreasoncode, "
@@ -1502,6 +1504,8 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "         dpcdsl.tblcustomerstatuslookup.ccustomerstatus as ccustomerstatus, "
                     lcsql = lcsql & "         dpcdsl.tblcustomersubstatuslookup.ccustomerstatus as ccustsubstatus "
                     lcsql = lcsql & "    from tblccmcdslcldetails "
+                    lcsql = lcsql & "    inner join tblccmclmast "
+                    lcsql = lcsql & "      on tblccmcdslcldetails.ncommonclientnumber = tblccmclmast.ncommonclientnumber "
                     lcsql = lcsql & "    left outer join tblcdslclnominee "
                     lcsql = lcsql & "      on tblccmcdslcldetails.ncommonclientnumber = "
                     lcsql = lcsql & "         tblcdslclnominee.ncommonclientnumber "
@@ -1565,7 +1569,7 @@ Public Class clsClientMaster_new
             Dim lcsql As String
             lcsql = String.Empty
             loclsconnect.WriteLog("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " Angle:" & tnAngleselection)
-            lcsql = "select CPANNUMBER from tbldebarredentity@cmldlink where CPANNUMBER = '" & tcPANNo & "'"
+            lcsql = "select CPANNUMBER from tbldebarredentity@cmldlink where CPANNUMBER = '" & tcPANNo.Replace("'", "''") & "'"
             Return lcsql
         Catch ex As Exception
             loclsconnect.catchoperation(ex)
@@ -1854,12 +1858,12 @@ Public Class clsClientMaster_new
             loclsconnect.WriteLog("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " Angle:" & tnAngleselection)
             Select Case tnAngleselection
                 Case 1
-                    lcsql = " select cclientcode as ""ClientCode"" from tblimportlog group by cclientcode "
+                    lcsql = " select cclientcode as ""ClientCode"" from tblimportlog "
 
                     If Not String.IsNullOrEmpty(tcclientcode) Then
                         lcsql = lcsql & " where cclientcode = '" & tcclientcode & "' "
                     End If
-                    lcsql = lcsql & " group by cuser "
+                    lcsql = lcsql & " group by cclientcode "
                 Case 2
                     lcsql = " select cfilename as ""FileName"" from tblimportlog "
                     lcsql = lcsql & " where 1=1 "
@@ -1894,22 +1898,22 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "      from tblimportlog "
                     lcsql = lcsql & " where  1 = 1 "
                     If tcfromdt <> "" And tctodate <> "" Then
-                        lcsql = lcsql & " and trunc(ddate) between to_date('" & tcfromdt & "','dd/MM/yyyy') and to_date('" & tctodate & "','dd/MM/yyyy') "
+                        lcsql = lcsql & " and trunc(ddate) between to_date('" & tcfromdt.Replace("'", "''") & "','dd/MM/yyyy') and to_date('" & tctodate.Replace("'", "''") & "','dd/MM/yyyy') "
                     End If
                     If Not String.IsNullOrEmpty(tcclientcode) Then
-                        lcsql = lcsql & " and  cclientcode = '" & tcclientcode & "' "
+                        lcsql = lcsql & " and  cclientcode = '" & tcclientcode.Replace("'", "''") & "' "
                     End If
                     If tcholder <> "All Holder" Then
-                        lcsql = lcsql & " and  nholder = " & tcholder
+                        lcsql = lcsql & " and  nholder = '" & tcholder.Replace("'", "''") & "'"
                     End If
                     If tcuser <> "" Then
-                        lcsql = lcsql & " and  cuser = '" & tcuser & "' "
+                        lcsql = lcsql & " and  cuser = '" & tcuser.Replace("'", "''") & "' "
                     End If
                     If tcimportfile <> "" Then
-                        lcsql = lcsql & " and  Cfilename = '" & tcimportfile & "' "
+                        lcsql = lcsql & " and  Cfilename = '" & tcimportfile.Replace("'", "''") & "' "
                     End If
                     If tcindex <> 1 Then
-                        lcsql = lcsql & " and  cimportstatus = '" & tcstatus & "' "
+                        lcsql = lcsql & " and  cimportstatus = '" & tcstatus.Replace("'", "''") & "' "
                     End If
                 Case 5
                     lcsql = " "
@@ -1918,7 +1922,7 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & " and ntransactionid ="
                     lcsql = lcsql & " (select max(ntransactionid)"
                     lcsql = lcsql & " from tblimportlog"
-                    lcsql = lcsql & " where cuser = 'ZENSATRO' " & " and cfilename = '" & tcimportfile & "' and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy'))"
+                    lcsql = lcsql & " where cuser = '" & tcuserid & "' " & " and cfilename = '" & tcimportfile & "' and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy'))"
                     lcsql = lcsql & " and cmessage_type = 'Informational'" & " and cuser = '" & tcuserid & "' and cfilename = '" & tcimportfile & "'"
                     If tcuser = "R" Then
                         lcsql = lcsql & " and cimportstatus='R' "
