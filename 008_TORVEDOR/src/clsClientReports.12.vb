@@ -9,6 +9,8 @@ Partial Public Class clsClientReports
         Dim lcQueryStr As String = ""
         Dim lcUdsstr As String = ""
         Dim lnRptFlag As Boolean = False
+        p_cFromDate = Microsoft.VisualBasic.Strings.Replace(p_cFromDate, "'", "''")
+        p_cTodate = Microsoft.VisualBasic.Strings.Replace(p_cTodate, "'", "''")
         lcQueryStr = lcQueryStr & StringResources.ReadString(601376)
         lcQueryStr = lcQueryStr & StringResources.ReadString(601473)
         lcQueryStr = lcQueryStr & StringResources.ReadString(601665)
