@@ -11,6 +11,10 @@ Partial Public Class clsClientReports
         Dim lcCoudition As String = ""
         Dim lcFooterPresent As Boolean = False
         Dim lcfromdateCond As String = ""
+        If p_cFromDate IsNot Nothing Then p_cFromDate = p_cFromDate.Replace("'", "''")
+        If p_cTodate IsNot Nothing Then p_cTodate = p_cTodate.Replace("'", "''")
+        If p_cClientFrom IsNot Nothing Then p_cClientFrom = p_cClientFrom.Replace("'", "''")
+        If p_cClientTo IsNot Nothing Then p_cClientTo = p_cClientTo.Replace("'", "''")
 
         Select Case tnAngleselection
             Case 1
