@@ -75,7 +75,6 @@ Partial Public Class clsClientReports
                     lcReportqry = lcReportqry & StringResources.ReadString(630391)
                     lcReportqry = lcReportqry & StringResources.ReadString(630549)
                     lcReportqry = lcReportqry & StringResources.ReadString(630697)
-                    lcReportqry = lcReportqry & " Left Outer JOIN Class_Group_Master r on A.treasons_reason_code=r.group_code  and r.group_type ='DC' "
                     lcReportqry = lcReportqry & StringResources.ReadString(630814)
                     lcReportqry = lcReportqry & StringResources.ReadString(630952)
                     lcReportqry = lcReportqry & StringResources.ReadString(631106)
@@ -154,7 +153,6 @@ Partial Public Class clsClientReports
                     lcReportqry = lcReportqry & StringResources.ReadString(635314)
                     lcReportqry = lcReportqry & StringResources.ReadString(635468)
                     lcReportqry = lcReportqry & StringResources.ReadString(635630)
-                    lcReportqry = lcReportqry & " Left Outer Join city_master cm1 on e.permanant_city_code=cm1.city_code"
                     lcReportqry = lcReportqry & StringResources.ReadString(635717)
                     lcReportqry = lcReportqry & StringResources.ReadString(635863)
                     lcReportqry = lcReportqry & StringResources.ReadString(635976)
