@@ -9,6 +9,10 @@ Partial Public Class clsClientReports
         Dim lbUsePrimaryForSamplingSamplingFilter As Boolean = False
         Dim lcArrMinMaxValues As String()
         Dim tcSql As String = ""
+        p_cFromDate = Replace(p_cFromDate, "'", "''")
+        p_cTodate = Replace(p_cTodate, "'", "''")
+        p_cClientFrom = EscapeSqlLiteral(p_cClientFrom)
+        p_cClientTo = EscapeSqlLiteral(p_cClientTo)
         Select Case tnAngleselection
             Case 1
                 For lnInnerCount = 0 To 1
