@@ -37,7 +37,7 @@ Partial Public Class clsClientReports
                             ElseIf p_cClientSelection = "U" Then
                                 If p_cUdsstr.Trim <> "" Then
                                     lcUdscond = lcUdscond & IIf(p_cUdscond.Trim = "", " And (", IIf(p_cUdscond.Trim = "And", " And (", " Or "))
-                                    lcUdscond = lcUdscond + Chr(13) & p_cUdsstr.Trim
+                                    lcUdscond = lcUdscond + Chr(13) & p_cUdsstr.Trim & IIf(p_cUdscond.Trim = "" Or p_cUdscond.Trim = "And", ")", "")
                                 End If
                             End If
                         End If
@@ -84,7 +84,7 @@ Partial Public Class clsClientReports
                         lcStrsql += " Where CL.Ccode=cpcode"
                         lcStrsql += " And mlpmas_vw.mvmaindt = (SELECT MAX(mvmaindt)"
                         lcStrsql += " From Mlpmas_Vw"
-                        lcStrsql += " And CPCODE=CL.CCODE)) "
+                        lcStrsql += " Where CPCODE=CL.CCODE)) "
                         lcStrsql += " GROUP BY ccode,cacctid"
                         lcStrsql += " Order By cacctid;" + Chr(13)
                         lcStrsql += "Select '" + SqlLiteral(p_cFromDate) + "' As dfromDate,'" + SqlLiteral(p_cTodate) + "' As DateTo" + lcapi1_46(0)
@@ -116,12 +116,12 @@ Partial Public Class clsClientReports
                         lcStrsql += " Where CL.Ccode=cpcode"
                         lcStrsql += " And mlpmas_vw.mvmaindt = (SELECT MAX(mvmaindt)"
                         lcStrsql += " From Mlpmas_Vw"
-                        lcStrsql += " Group By"
+                        lcStrsql += " Where CPCODE=CL.CCODE)) "
                         lcStrsql += " GROUP BY ccode,cacctid"
                         lcStrsql += " Order By cacctid;" + Chr(13)
                         lcStrsql += "Select '" + SqlLiteral(p_cFromDate) + "' As dfromDate,'" + SqlLiteral(p_cTodate) + "' As DateTo" + lcapi1_46(0)
                         lcStrsql += " Group by CType;"
-                        lcStrsql += "Ccode From MCLIENT CL;"
+                        lcStrsql += "Select Ccode From MCLIENT CL;"
                     End If
                 Next
             Case 2
