@@ -39,13 +39,13 @@ Partial Public Class clsClientReports
                         If p_nEntireClient = 0 Then
                             If p_cClientSelection = StringResources.ReadString(582036) Then
                                 If p_cClientFrom.Trim() <> "" And p_cClientTo.Trim() <> "" Then
-                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582053) & p_cClientFrom & StringResources.ReadString(395119)
-                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582128) & p_cClientTo & StringResources.ReadString(582191)
+                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582053) & p_cClientFrom.Replace("'", "''") & StringResources.ReadString(395119)
+                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582128) & p_cClientTo.Replace("'", "''") & StringResources.ReadString(582191)
                                 End If
                             ElseIf p_cClientSelection = StringResources.ReadString(582200) Then
                                 If p_cClientFrom.Trim() <> "" And p_cClientTo.Trim() <> "" Then
-                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582209) & p_cClientFrom & StringResources.ReadString(395119)
-                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582282) & p_cClientTo & StringResources.ReadString(582191)
+                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582209) & p_cClientFrom.Replace("'", "''") & StringResources.ReadString(395119)
+                                    lcFilterstring = lcFilterstring & StringResources.ReadString(582282) & p_cClientTo.Replace("'", "''") & StringResources.ReadString(582191)
                                 End If
                             ElseIf p_cClientSelection = StringResources.ReadString(582345) Then
                                 If p_cUdsstr.Trim() <> "" Then
@@ -103,7 +103,7 @@ Partial Public Class clsClientReports
                         lcQuery1 += StringResources.ReadString(744272)
                         lcQuery1 += StringResources.ReadString(645043)
                         lcQuery1 += StringResources.ReadString(514112)
-                        lcQuery1 = lcQuery1 & StringResources.ReadString(747154) & p_cFromDate & StringResources.ReadString(745559) & p_cTodate & StringResources.ReadString(743226) & lcSQLStrings(0)
+                        lcQuery1 = lcQuery1 & StringResources.ReadString(747154) & p_cFromDate.Replace("'", "''") & StringResources.ReadString(745559) & p_cTodate.Replace("'", "''") & StringResources.ReadString(743226) & lcSQLStrings(0)
                         lcQuery1 += StringResources.ReadString(756393)
                         lcQuery1 += StringResources.ReadString(737537)
                         lcQuery1 += StringResources.ReadString(756629)
@@ -134,7 +134,7 @@ Partial Public Class clsClientReports
                         lcQuery1 += StringResources.ReadString(509462)
                         lcQuery1 += StringResources.ReadString(744272)
                         lcQuery1 += StringResources.ReadString(646278)
-                        lcQuery1 = lcQuery1 & StringResources.ReadString(747154) & p_cFromDate & StringResources.ReadString(745559) & p_cTodate & StringResources.ReadString(743226) & lcSQLStrings(1)
+                        lcQuery1 = lcQuery1 & StringResources.ReadString(747154) & p_cFromDate.Replace("'", "''") & StringResources.ReadString(745559) & p_cTodate.Replace("'", "''") & StringResources.ReadString(743226) & lcSQLStrings(1)
                         lcQuery1 += StringResources.ReadString(514112)
                         lcQuery1 += StringResources.ReadString(718174)
                     End If
