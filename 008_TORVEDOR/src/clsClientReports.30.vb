@@ -14,6 +14,9 @@ Partial Public Class clsClientReports
         Dim p_clientid As String = ""
         Dim [READONLY] As Boolean = False
         mainsql = ""
+        p_cFromDate = Replace(p_cFromDate, "'", "''")
+        p_cTodate = Replace(p_cTodate, "'", "''")
+        p_modifynoString = EscapeSqlLiteral(p_modifynoString)
 
         If p_cCondition = StringResources.ReadString(808491) Then
 
