@@ -354,54 +354,54 @@ Partial Public Class clsClientReports
         lsSql = lsSql & StringResources.ReadString(910557)
         lsSql = lsSql & StringResources.ReadString(698820)
         If chkdate.ToString() = StringResources.ReadString(615637) And lestatus = "" Then
-            lsSql = lsSql + StringResources.ReadString(910687) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-            lsSql = lsSql + StringResources.ReadString(910900) + ddptodate.ToString() + StringResources.ReadString(910869)
+            lsSql = lsSql + StringResources.ReadString(910687) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+            lsSql = lsSql + StringResources.ReadString(910900) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
         End If
         If lestatus <> "" Then
             If lestatus.ToString().Trim() = StringResources.ReadString(589487) Then
-                lsSql = lsSql + StringResources.ReadString(911082) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(911262) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911082) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911262) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(641672) Then
-                lsSql = lsSql + StringResources.ReadString(911442) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(911616) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911442) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911616) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(911790) Then
-                lsSql = lsSql + StringResources.ReadString(911793) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(911979) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911793) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911979) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(912165) Then
-                lsSql = lsSql + StringResources.ReadString(912168) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(912350) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912168) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912350) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(912532) Then
-                lsSql = lsSql + StringResources.ReadString(912535) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(912717) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912535) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912717) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(393328) Then
-                lsSql = lsSql + StringResources.ReadString(912899) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(913077) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912899) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913077) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(235203) Then
-                lsSql = lsSql + StringResources.ReadString(913255) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(913455) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913255) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913455) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(913655) Then
-                lsSql = lsSql + StringResources.ReadString(913658) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(913838) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913658) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913838) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
         End If
         If lenotstatus <> "" Then
             lsSql = lsSql + StringResources.ReadString(914018) + lenotstatus.ToString() + StringResources.ReadString(20273)
         End If
         If pcrnumber.ToString().Trim() <> "" Then
-            lsSql = lsSql + StringResources.ReadString(914097) + pcrnumber.ToString().Trim() + StringResources.ReadString(751)
+            lsSql = lsSql + StringResources.ReadString(914097) + EscapeSqlLiteral(pcrnumber.ToString().Trim()) + StringResources.ReadString(751)
         End If
         If actype <> "" Then
             lsSql += StringResources.ReadString(914178) + actype.ToString().Trim()
         End If
         If requesttype <> "" Then
-            lsSql = lsSql + StringResources.ReadString(914257) + requesttype.ToString() + StringResources.ReadString(751)
+            lsSql = lsSql + StringResources.ReadString(914257) + EscapeSqlLiteral(requesttype.ToString()) + StringResources.ReadString(751)
         End If
         lsSql = lsSql & StringResources.ReadString(914334)
         lsSql = lsSql & StringResources.ReadString(914405)
@@ -763,54 +763,54 @@ Partial Public Class clsClientReports
         lsSql = lsSql & StringResources.ReadString(933562)
         lsSql = lsSql & StringResources.ReadString(933683)
         If chkdate.ToString() = StringResources.ReadString(615637) And lestatus = "" Then
-            lsSql = lsSql + StringResources.ReadString(910687) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-            lsSql = lsSql + StringResources.ReadString(910900) + ddptodate.ToString() + StringResources.ReadString(910869)
+            lsSql = lsSql + StringResources.ReadString(910687) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+            lsSql = lsSql + StringResources.ReadString(910900) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
         End If
         If lestatus <> "" Then
             If lestatus.ToString().Trim() = StringResources.ReadString(589487) Then
-                lsSql = lsSql + StringResources.ReadString(911082) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(911262) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911082) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911262) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(641672) Then
-                lsSql = lsSql + StringResources.ReadString(911442) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(911616) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911442) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911616) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().ToString().Trim() = StringResources.ReadString(911790) Then
-                lsSql = lsSql + StringResources.ReadString(911793) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(911979) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911793) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(911979) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(912165) Then
-                lsSql = lsSql + StringResources.ReadString(912168) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(912350) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912168) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912350) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(912532) Then
-                lsSql = lsSql + StringResources.ReadString(912535) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(912717) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912535) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912717) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(393328) Then
-                lsSql = lsSql + StringResources.ReadString(912899) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(913077) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(912899) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913077) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(235203) Then
-                lsSql = lsSql + StringResources.ReadString(913255) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(913455) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913255) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913455) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
             If lestatus.ToString().Trim() = StringResources.ReadString(913655) Then
-                lsSql = lsSql + StringResources.ReadString(913658) + ddpfromdate.ToString() + StringResources.ReadString(910869)
-                lsSql = lsSql + StringResources.ReadString(913838) + ddptodate.ToString() + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913658) + EscapeSqlLiteral(ddpfromdate.ToString()) + StringResources.ReadString(910869)
+                lsSql = lsSql + StringResources.ReadString(913838) + EscapeSqlLiteral(ddptodate.ToString()) + StringResources.ReadString(910869)
             End If
         End If
         If lenotstatus <> "" Then
             lsSql = lsSql + StringResources.ReadString(914018) + lenotstatus.ToString() + StringResources.ReadString(20273)
         End If
         If pcrnumber.ToString().Trim() <> "" Then
-            lsSql = lsSql + StringResources.ReadString(933802) + pcrnumber.ToString().Trim() + StringResources.ReadString(751)
+            lsSql = lsSql + StringResources.ReadString(933802) + EscapeSqlLiteral(pcrnumber.ToString().Trim()) + StringResources.ReadString(751)
         End If
         If actype <> "" Then
             lsSql += StringResources.ReadString(914178) + actype.ToString()
         End If
         If requesttype <> "" Then
-            lsSql = lsSql + StringResources.ReadString(914257) + requesttype.ToString() + StringResources.ReadString(751)
+            lsSql = lsSql + StringResources.ReadString(914257) + EscapeSqlLiteral(requesttype.ToString()) + StringResources.ReadString(751)
         End If
         lsSql = lsSql & StringResources.ReadString(933893)
         lsSql = lsSql & StringResources.ReadString(933972)
