@@ -8,6 +8,7 @@ Partial Public Class clsClientReports
         Dim cVSQL As String = ""
         Dim VTable As DataTable
         VTable = New DataTable()
+        pcrnumber = Replace(pcrnumber, "'", "''")
         cVSQL = cVSQL + StringResources.ReadString(936926) + pcrnumber + StringResources.ReadString(939152) + pcrnumber + StringResources.ReadString(942388) + pcrnumber + StringResources.ReadString(944610)
 
         If gcKSINSQL = 1 Then
@@ -25,6 +26,8 @@ Partial Public Class clsClientReports
         Dim cVSQL As String = ""
         Dim cClients As String = ""
         Dim bCheck As Boolean = False
+        p_cFromDate = Replace(p_cFromDate, "'", "''")
+        p_cTodate = Replace(p_cTodate, "'", "''")
         cVSQL = ""
 
         If p_cCondition = StringResources.ReadString(944735) Then
