@@ -31,7 +31,7 @@ Partial Public Class clsClientReports
         rptconds(1) += p_cAddsql
 
         gcSPLSQL = ""
-        gcSPLSQL += "--Script for Trackers Revival in ClientReports "
+        gcSPLSQL += "--Script for Trackers Revival in ClientReports " + Environment.NewLine
         gcSPLSQL += "SET SERVEROUTPUT ON;" + Environment.NewLine
         gcSPLSQL += "DECLARE" + Environment.NewLine
         gcSPLSQL += "	 V_CDPID varchar2(50);" + Environment.NewLine
@@ -128,7 +128,7 @@ Partial Public Class clsClientReports
                 End If
             ElseIf (p_cClientSelection = "U") Then
                 If (p_cUdsstr.Trim <> "") Then
-                    p_cAddSql1 = p_cAddSql1 & IIf(p_cUdscond.Trim = "", " IS null ", IIf(p_cUdscond.Trim = " IS Null", " IS Not null", " In "))
+                    p_cAddSql1 = p_cAddSql1 & IIf(p_cUdscond.Trim = "", " IS null ", IIf(p_cUdscond.Trim = "IS Null", " IS Not null", " In "))
                     p_cAddSql1 = p_cAddSql1 + "(" + p_cUdsstr.Trim
                 End If
             End If
