@@ -47,7 +47,7 @@ Partial Public Class clsClientReports
                 lcQuery = lcQuery + " and A.fmemapprej in ('1','6') "
             End If
             ' Single quotes are doubled so each argument stays inside its SQL literal.
-            lcCommonQuery = lcCommonQuery + " and ( SUBSTR(FIRM.FILENO,1,2) = DECODE('" + Replace(tcFirm, "'", "''") + "', NULL, '00', SUBSTR(FIRM.FILENO,1,2))) "
+            lcCommonQuery = lcCommonQuery + " and ( SUBSTR(FIRM.FILENO,1,2) = DECODE('" + Replace(tcFirm, "'", "''") + "', NULL, '00', '" + Replace(tcFirm, "'", "''") + "')) "
             ' Both date bounds are inclusive.
             lcCommonQuery = lcCommonQuery + " and FIRM.SOFT_DATETIME >= '" + Replace(tcFromdate, "'", "''") + "'"
             lcCommonQuery = lcCommonQuery + " and FIRM.SOFT_DATETIME <= '" + Replace(tcTodate, "'", "''") + "' "
