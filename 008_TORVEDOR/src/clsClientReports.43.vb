@@ -14,6 +14,8 @@ Partial Public Class clsClientReports
        Optional ByVal gcKSINSQL As String = Nothing)
         Dim lcSql As String = ""
         lcSql = ""
+        tcFirm = Replace(tcFirm, "'", "''")
+        tcldcode = Replace(tcldcode, "'", "''")
         Select Case tnAngleselection
 
             Case 0
