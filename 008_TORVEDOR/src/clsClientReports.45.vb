@@ -9,6 +9,8 @@ Partial Public Class clsClientReports
     Public Function getKsSpecialBrokgroupDetailsAPI(loclsconnect As clsConnection, tnAngleselection As Integer, tcFirm As String, dateselection As Integer, tcFromdate As String, tcTodate As String, tcexchange As String, tcldcode As String, tccondition As String, Optional gcKSINSQL As String = Nothing)
         Dim SQL As String = ""
         SQL = ""
+        tcFirm = Replace(tcFirm, "'", "''")
+        tcldcode = Replace(tcldcode, "'", "''")
 
 
         Select Case tnAngleselection
