@@ -18,21 +18,22 @@ Partial Public Class clsClientReports
         ' Doubling single quotes keeps each value inside its quoted SQL literal.
         mnfirmnumber = Replace(mnfirmnumber, "'", "''")
         strscript = Replace(strscript, "'", "''")
+        datastring = Replace(datastring, "'", "''")
 
         ' Both cases build the same call; any other value leaves the statement empty.
         Select Case angleselection
             Case 1
                 outstring = "exec radmin.cfdb_zalberix_home.sp_return_xml_structure('" + mnfirmnumber + "', "
 
-                ' The database base64-decodes these arguments, so strscript must arrive
+                ' The database base64-decodes these arguments, so datastring and strscript must arrive
                 ' base64-encoded.
-                outstring = outstring + "UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + mnfirmnumber + "'))), UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + strscript + "'))))"
+                outstring = outstring + "UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + datastring + "'))), UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + strscript + "'))))"
 
                 outstring = outstring + ""
             Case 2
                 outstring = ""
                 outstring = "exec radmin.cfdb_zalberix_home.sp_return_xml_structure('" + mnfirmnumber + "', "
-                outstring = outstring + "UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + mnfirmnumber + "'))), UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + strscript + "'))))"
+                outstring = outstring + "UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + datastring + "'))), UTL_RAW.cast_to_varchar2(UTL_ENCODE.base64_decode(UTL_RAW.cast_to_raw('" + strscript + "'))))"
 
                 outstring = outstring + ""
         End Select
