@@ -179,6 +179,7 @@ Partial Public Class clsClientReports
 
                 ' maxlot_ keeps vtoc.regso unless regso is listed in tablenamemaxlot_ and the
                 ' trade date falls before maxlot_. In that case maxlot_ replaces it.
+                lcStr = lcStr & " ( "
                 lcStr = lcStr & " select maxlot_= case when vtoc.regso in (tablenamemaxlot_) then "
                 lcStr = lcStr & " case  when vtoc.tradedate<maxlot_ then maxlot_ else vtoc.regso end else vtoc.regso end "
                 lcStr = lcStr & " ,maintab.ldcode as ldcodeo ,maintab.ldname as ldnameo ,maintab.exchange,maintab.branch_cd,subbroker.subbrokerid,"
