@@ -10,6 +10,10 @@ Partial Public Class clsClientReports
 
         Dim lcsql As String = ""
         lcsql = ""
+        tcFirm = Replace(tcFirm, "'", "''")
+        tcFromdate = Replace(tcFromdate, "'", "''")
+        tcTodate = Replace(tcTodate, "'", "''")
+        tcldcode = Replace(tcldcode, "'", "''")
         Select Case tnAngleselection
             Case 0
                 lcsql = ""
