@@ -158,7 +158,6 @@ Partial Public Class clsClientReports
                         lcQuery = lcQuery & StringResources.ReadString(580402)
 
                     End If
-                End If
 
                 lcFilterstring = lcFilterstring & StringResources.ReadString(580538)
 
@@ -171,6 +170,7 @@ Partial Public Class clsClientReports
                 End If
 
                 lcQuery = lcQuery & StringResources.ReadString(580710)
+                End If
 
 
             Case 2
@@ -278,9 +278,9 @@ Partial Public Class clsClientReports
 
                 lcWhere = lcWhere & StringResources.ReadString(582854)
 
-                lcWhere = lcWhere & " dom_close_dt is not null and dom_close_dt <= '" & Replace(p_cFromDate, "'", "''") & "' "
+                lcWhere = lcWhere & " dom_close_dt is not null and dom_close_dt <= '" & Replace(p_cTodate, "'", "''") & "' "
 
-                lcWhere = lcWhere & " and dom_close_dt >= '" & Replace(p_cTodate, "'", "''") & StringResources.ReadString(213781)
+                lcWhere = lcWhere & " and dom_close_dt >= '" & Replace(p_cFromDate, "'", "''") & StringResources.ReadString(213781)
 
                 lcQuery = StringResources.ReadString(575867) & lcWhere & StringResources.ReadString(384080)
 
