@@ -22,13 +22,13 @@ Partial Class clsClientReports
 						If p_nEntireClient = 0 Then
 							If p_cClientSelection = StringResources.ReadString(582036) Then
 								If p_cClientFrom.Trim <> "" And p_cClientTo.Trim <> "" Then
-									lcFilter2 = lcFilter2 & StringResources.ReadString(582053) & p_cClientFrom & StringResources.ReadString(395119)
-									lcFilter2 = lcFilter2 & StringResources.ReadString(582128) & p_cClientTo & StringResources.ReadString(582191)
+									lcFilter2 = lcFilter2 & StringResources.ReadString(582053) & p_cClientFrom.Replace("'", "''") & StringResources.ReadString(395119)
+									lcFilter2 = lcFilter2 & StringResources.ReadString(582128) & p_cClientTo.Replace("'", "''") & StringResources.ReadString(582191)
 								End If
 							ElseIf p_cClientSelection = StringResources.ReadString(582200) Then
 								If p_cClientFrom.Trim <> "" And p_cClientTo.Trim <> "" Then
-									lcFilter2 = lcFilter2 & StringResources.ReadString(582209) & p_cClientFrom & StringResources.ReadString(395119)
-									lcFilter2 = lcFilter2 & StringResources.ReadString(582282) & p_cClientTo & StringResources.ReadString(582191)
+									lcFilter2 = lcFilter2 & StringResources.ReadString(582209) & p_cClientFrom.Replace("'", "''") & StringResources.ReadString(395119)
+									lcFilter2 = lcFilter2 & StringResources.ReadString(582282) & p_cClientTo.Replace("'", "''") & StringResources.ReadString(582191)
 								End If
 							ElseIf p_cClientSelection = StringResources.ReadString(582345) Then
 								If p_cUdsstr.Trim <> "" Then
