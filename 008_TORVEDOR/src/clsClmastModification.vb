@@ -34,14 +34,16 @@ Public Class clsClmastModification
         ' branname is 2. These locals record positions only. Reordering or removing an Add shifts
         ' every later index.
         Dim bankcode As Integer = colsingle.Add(Sqlstring)
-        ' Unlike the other fragments, this one gets a suffix and is encrypted on every call,
-        ' whatever gcksinsql holds.
+        ' Like the other fragments, this one gets a suffix and is encrypted only when
+        ' gcksinsql matches resource 2143.
         Sqlstring = StringResources.ReadString(155105)
-        strRandom = Rnd()
-        Sqlstring = Sqlstring & StringResources.ReadString(2146) & strRandom
-        Logger.WriteLog(LogCategory.SqlLayer, StringResources.ReadString(2151) & Sqlstring)
-        Sqlstring = CCMService.Common.CommonCryptoEngine.EncryptSql(Sqlstring, StringResources.ReadString(2184))
-        Logger.WriteLog(LogCategory.SqlLayer, StringResources.ReadString(2217) & Sqlstring)
+        If gcksinsql = StringResources.ReadString(2143) Then
+            strRandom = Rnd()
+            Sqlstring = Sqlstring & StringResources.ReadString(2146) & strRandom
+            Logger.WriteLog(LogCategory.SqlLayer, StringResources.ReadString(2151) & Sqlstring)
+            Sqlstring = CCMService.Common.CommonCryptoEngine.EncryptSql(Sqlstring, StringResources.ReadString(2184))
+            Logger.WriteLog(LogCategory.SqlLayer, StringResources.ReadString(2217) & Sqlstring)
+        End If
         Dim branch As Integer = colsingle.Add(Sqlstring)
         Sqlstring = StringResources.ReadString(155303)
         If gcksinsql = StringResources.ReadString(2143) Then
