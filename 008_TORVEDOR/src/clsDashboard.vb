@@ -1406,10 +1406,12 @@ Public Class clsDashboard
                 lcquery &= StringResources.ReadString(229974)
                 lcquery &= StringResources.ReadString(229656)
                 lcquery &= StringResources.ReadString(230075)
-                lcquery &= StringResources.ReadString(212834) & lcinnerquery & StringResources.ReadString(212911)
-                lcquery &= StringResources.ReadString(188010) & EscapeSqlValue(tcFromdate) & StringResources.ReadString(188047)
-                lcquery &= StringResources.ReadString(212834) & lcinnerquery & StringResources.ReadString(212980)
-                lcquery &= StringResources.ReadString(188010) & EscapeSqlValue(tcTodate) & StringResources.ReadString(188047)
+                If tnDateCriteria = 1 Then
+                    lcquery &= StringResources.ReadString(212834) & lcinnerquery & StringResources.ReadString(212911)
+                    lcquery &= StringResources.ReadString(188010) & EscapeSqlValue(tcFromdate) & StringResources.ReadString(188047)
+                    lcquery &= StringResources.ReadString(212834) & lcinnerquery & StringResources.ReadString(212980)
+                    lcquery &= StringResources.ReadString(188010) & EscapeSqlValue(tcTodate) & StringResources.ReadString(188047)
+                End If
                 lcquery &= StringResources.ReadString(230176)
                 lcquery &= StringResources.ReadString(230191)
                 lcquery &= StringResources.ReadString(228500)
