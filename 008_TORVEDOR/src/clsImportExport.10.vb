@@ -8,6 +8,8 @@ Partial Public Class clsImportExport
 #Region "getExport"
     Public Function getExport(ByVal loclsconnect As clsconnection, ByVal tnAngleselection As Integer, ByVal tcfromdate As String, ByVal tctodate As String, ByVal gcksinsql As String) As String
         Dim lcSql As String
+        If tcfromdate IsNot Nothing Then tcfromdate = tcfromdate.Replace("'", "''")
+        If tctodate IsNot Nothing Then tctodate = tctodate.Replace("'", "''")
         Try
             lcSql = String.Empty
             loclsconnect.WriteLog(StringResources.ReadString(235011) & System.Reflection.MethodBase.GetCurrentMethod().Name & StringResources.ReadString(235030) & tnAngleselection)
@@ -178,6 +180,8 @@ Partial Public Class clsImportExport
 #End Region
     Public Function getExportdpthirdparty(ByVal loclsconnect As clsconnection, ByVal tnAngleselection As Integer, ByVal tckycoption As String, ByVal tcfromdate As String, ByVal tctodate As String, ByVal gcksinsql As String) As String
         Dim lcSql As String
+        If tcfromdate IsNot Nothing Then tcfromdate = tcfromdate.Replace("'", "''")
+        If tctodate IsNot Nothing Then tctodate = tctodate.Replace("'", "''")
         Try
             lcSql = String.Empty
             loclsconnect.WriteLog(StringResources.ReadString(235011) & System.Reflection.MethodBase.GetCurrentMethod().Name & StringResources.ReadString(235030) & tnAngleselection)
