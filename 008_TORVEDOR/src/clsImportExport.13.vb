@@ -164,7 +164,7 @@ Partial Public Class clsImportExport
                         tcfinsql = tcfinsql & ",case when length(ckycnod)>1 and length(ckycno)=1 then '" & Expdoc_frmt_3 & "'"
                         tcfinsql = tcfinsql & " else '" & Expdoc_frmt & "'end as export_format "
                         tcfinsql = tcfinsql & " from comm_info where"
-                        tcfinsql = tcfinsql & " loption=1 "
+                        tcfinsql = tcfinsql & " loption=1 and "
                         tcfinsql = tcfinsql & "to_date(nvl(cast(nvl(Lefftdate,dupddate) as date),to_date('01-jan-1900')),'DD-MON-YYYY') "
                         tcfinsql = tcfinsql & "between '" & Replace(tcfromdate, "'", "''") & "' "
                         tcfinsql = tcfinsql & "and '" & Replace(tctodate, "'", "''") & "' "
