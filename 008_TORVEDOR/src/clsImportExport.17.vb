@@ -24,8 +24,8 @@ Partial Public Class clsImportExport
                             lcselectsql = lcselectsql & StringResources.ReadString(1705247)
                             lcselectsql = lcselectsql & StringResources.ReadString(1705350) & tcholder
                             lcselectsql = lcselectsql & StringResources.ReadString(1705411)
-                            lcselectsql = lcselectsql & StringResources.ReadString(1705530) & tcclientcode & StringResources.ReadString(751)
-                            lcselectsql = lcselectsql & StringResources.ReadString(1705595) & tcpannumber & StringResources.ReadString(751)
+                            lcselectsql = lcselectsql & StringResources.ReadString(1705530) & Replace(tcclientcode, "'", "''") & StringResources.ReadString(751)
+                            lcselectsql = lcselectsql & StringResources.ReadString(1705595) & Replace(tcpannumber, "'", "''") & StringResources.ReadString(751)
 
                         Else
 
