@@ -114,8 +114,8 @@ Partial Public Class clsImportExport
                         lcfatcaexport += StringResources.ReadString(1724204)
                         lcfatcaexport += StringResources.ReadString(1723834)
                         lcfatcaexport += StringResources.ReadString(1724305)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1724406) & tcreportype & StringResources.ReadString(751)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1724501) & tcentitytype & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1724406) & QuoteLiteralText(tcreportype) & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1724501) & QuoteLiteralText(tcentitytype) & StringResources.ReadString(751)
                         lcfatcaexport += StringResources.ReadString(234412)
                         lcfatcaexport += StringResources.ReadString(380385)
                         lcfatcaexport += StringResources.ReadString(1724584)
@@ -177,8 +177,8 @@ Partial Public Class clsImportExport
                         lcfatcaexport += StringResources.ReadString(1728806)
                         lcfatcaexport += StringResources.ReadString(1723834)
                         lcfatcaexport += StringResources.ReadString(1728901)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729016) & tcreportype & StringResources.ReadString(751)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729113) & tcentitytype & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729016) & QuoteLiteralText(tcreportype) & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729113) & QuoteLiteralText(tcentitytype) & StringResources.ReadString(751)
                         lcfatcaexport += StringResources.ReadString(1729198)
                         lcfatcaexport += StringResources.ReadString(1729275)
                         lcfatcaexport += StringResources.ReadString(1729374)
@@ -243,8 +243,8 @@ Partial Public Class clsImportExport
                         lcfatcaexport += StringResources.ReadString(1733919)
                         lcfatcaexport += StringResources.ReadString(1733737)
                         lcfatcaexport += StringResources.ReadString(1734016)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1734133) & tcreportype & StringResources.ReadString(751)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1734232) & tcentitytype & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1734133) & QuoteLiteralText(tcreportype) & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1734232) & QuoteLiteralText(tcentitytype) & StringResources.ReadString(751)
                         lcfatcaexport += StringResources.ReadString(1734319)
                         lcfatcaexport += StringResources.ReadString(1734398)
                         lcfatcaexport += StringResources.ReadString(1734499)
@@ -308,8 +308,8 @@ Partial Public Class clsImportExport
                         lcfatcaexport += StringResources.ReadString(1737165)
                         lcfatcaexport += StringResources.ReadString(1723834)
                         lcfatcaexport += StringResources.ReadString(1728901)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729016) & tcreportype & StringResources.ReadString(751)
-                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729113) & tcentitytype & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729016) & QuoteLiteralText(tcreportype) & StringResources.ReadString(751)
+                        lcfatcaexport = lcfatcaexport & StringResources.ReadString(1729113) & QuoteLiteralText(tcentitytype) & StringResources.ReadString(751)
                         lcfatcaexport += StringResources.ReadString(1729198)
                         lcfatcaexport += StringResources.ReadString(1737256)
                         lcfatcaexport += StringResources.ReadString(1737355)
@@ -317,10 +317,10 @@ Partial Public Class clsImportExport
                         lcfatcaexport += StringResources.ReadString(1737503)
                         If Not tcstartdt.Trim().Equals(String.Empty) Then
                             If tcstartdt = tcenddate Then
-                                lcfatcaexport = lcfatcaexport & StringResources.ReadString(1737637) & tcstartdt & StringResources.ReadString(392461)
+                                lcfatcaexport = lcfatcaexport & StringResources.ReadString(1737637) & QuoteLiteralText(tcstartdt) & StringResources.ReadString(392461)
                             Else
-                                lcfatcaexport = lcfatcaexport & StringResources.ReadString(1737813) & tcstartdt & StringResources.ReadString(392461)
-                                lcfatcaexport = lcfatcaexport & StringResources.ReadString(1737991) & tcenddate & StringResources.ReadString(392461)
+                                lcfatcaexport = lcfatcaexport & StringResources.ReadString(1737813) & QuoteLiteralText(tcstartdt) & StringResources.ReadString(392461)
+                                lcfatcaexport = lcfatcaexport & StringResources.ReadString(1737991) & QuoteLiteralText(tcenddate) & StringResources.ReadString(392461)
                             End If
                         End If
                         lcfatcaexport += StringResources.ReadString(1738169)
@@ -376,8 +376,8 @@ Partial Public Class clsImportExport
                         End If
 
                         If Not CBool(tcentiredate) Then
-                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1743074) & tcstartdt & StringResources.ReadString(213618)
-                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1743258) & tcenddate & StringResources.ReadString(213618)
+                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1743074) & QuoteLiteralText(tcstartdt) & StringResources.ReadString(213618)
+                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1743258) & QuoteLiteralText(tcenddate) & StringResources.ReadString(213618)
                         End If
 
                     Else
@@ -419,11 +419,11 @@ Partial Public Class clsImportExport
                                 If tcstartdt = tcenddate Then
                                     lcfatcaexport += StringResources.ReadString(1746450)
                                 Else
-                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1746672) & tcstartdt & StringResources.ReadString(392461)
-                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1746854) & tcenddate & StringResources.ReadString(392461)
+                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1746672) & QuoteLiteralText(tcstartdt) & StringResources.ReadString(392461)
+                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1746854) & QuoteLiteralText(tcenddate) & StringResources.ReadString(392461)
                                 End If
                             End If
-                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747036) & tcfirm & StringResources.ReadString(751)
+                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747036) & QuoteLiteralText(tcfirm) & StringResources.ReadString(751)
                             lcfatcaexport += StringResources.ReadString(1591699)
 
                         Else
@@ -462,13 +462,13 @@ Partial Public Class clsImportExport
                             End If
                             If Not tcstartdt.Trim().Equals(String.Empty) Then
                                 If tcstartdt = tcenddate Then
-                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747469) & tcstartdt & StringResources.ReadString(392461)
+                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747469) & QuoteLiteralText(tcstartdt) & StringResources.ReadString(392461)
                                 Else
-                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747645) & tcstartdt & StringResources.ReadString(392461)
-                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747823) & tcenddate & StringResources.ReadString(392461)
+                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747645) & QuoteLiteralText(tcstartdt) & StringResources.ReadString(392461)
+                                    lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747823) & QuoteLiteralText(tcenddate) & StringResources.ReadString(392461)
                                 End If
                             End If
-                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747036) & tcfirm & StringResources.ReadString(751)
+                            lcfatcaexport = lcfatcaexport & StringResources.ReadString(1747036) & QuoteLiteralText(tcfirm) & StringResources.ReadString(751)
                             lcfatcaexport += StringResources.ReadString(1591699)
 
                         End If
