@@ -16,9 +16,9 @@ Partial Public Class clsImportExport
                 Case 2
                     lcSqlStrexp = ""
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1767694)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1767821) & tcbankaccnumber & StringResources.ReadString(13870)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1767920) & tcchecqueno & StringResources.ReadString(13870)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768001) & tccommonno & StringResources.ReadString(13870)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1767821) & Replace(tcbankaccnumber, "'", "''") & StringResources.ReadString(13870)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1767920) & Replace(tcchecqueno, "'", "''") & StringResources.ReadString(13870)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768001) & Replace(tccommonno, "'", "''") & StringResources.ReadString(13870)
                 Case 3
                     lcSqlStrexp = StringResources.ReadString(1768096)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768183)
@@ -34,9 +34,9 @@ Partial Public Class clsImportExport
                 Case 5
 
                     lcSqlStrexp = ""
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1769786) & tccondition & StringResources.ReadString(13870)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1769873) & tccommonno & StringResources.ReadString(13870)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1769970) & tcchecqueno & StringResources.ReadString(751)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1769786) & Replace(tccondition, "'", "''") & StringResources.ReadString(13870)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1769873) & Replace(tccommonno, "'", "''") & StringResources.ReadString(13870)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1769970) & Replace(tcchecqueno, "'", "''") & StringResources.ReadString(751)
 
                 Case 6
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(834978)
@@ -198,7 +198,7 @@ Partial Public Class clsImportExport
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784233)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784310) & tcfirm & StringResources.ReadString(751)
                 Case 8
-                    lcSqlStrexp = StringResources.ReadString(1784391) & tcfirm & StringResources.ReadString(500105) & tcfinancialyear & StringResources.ReadString(500105) & tccondition & StringResources.ReadString(1784486)
+                    lcSqlStrexp = StringResources.ReadString(1784391) & Replace(tcfirm, "'", "''") & StringResources.ReadString(500105) & Replace(tcfinancialyear, "'", "''") & StringResources.ReadString(500105) & Replace(tccondition, "'", "''") & StringResources.ReadString(1784486)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784493)
                 Case 9
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784558)
