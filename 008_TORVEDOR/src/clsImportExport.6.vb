@@ -46,8 +46,8 @@ Partial Public Class clsImportExport
                     strquery = strquery & ""
                     If tcCompcode = "LORVOVAN" And tcKRAoption <> "T" Then
                         strquery = strquery & "," & vbCrLf
-                        strquery = strquery & "CASE WHEN trim(CLNT.BANKDPID)=dpmast.dpid THEN 'dpmast.bankdpftrcd' WHEN SECON.DPID='CDSL' THEN SECON.dpftrcd when secon.dpid='NSDL' then substr(secon.cltdpid,instr(secon.cltdpid,'-')+1) ELSE secon.dpftrcd END AS ""Client ITPAN""," & vbCrLf
-                        strquery = strquery & "CASE WHEN trim(CLNT.BANKDPID)=dpmast.dpid THEN'dpmast.ACCCAT' WHEN SECON.DPID='CDSL' THEN 'CDSL-'||SECON.CLTTYPE WHEN secon.dpid='NSDL' THEN 'NSDL-'||secon.clttype ELSE '' END AS ""KRA Record Type""" & vbCrLf
+                        strquery = strquery & "CASE WHEN trim(CLNT.BANKDPID)=dpmast.dpid THEN dpmast.bankdpftrcd WHEN SECON.DPID='CDSL' THEN SECON.dpftrcd when secon.dpid='NSDL' then substr(secon.cltdpid,instr(secon.cltdpid,'-')+1) ELSE secon.dpftrcd END AS ""Client ITPAN""," & vbCrLf
+                        strquery = strquery & "CASE WHEN trim(CLNT.BANKDPID)=dpmast.dpid THEN dpmast.ACCCAT WHEN SECON.DPID='CDSL' THEN 'CDSL-'||SECON.CLTTYPE WHEN secon.dpid='NSDL' THEN 'NSDL-'||secon.clttype ELSE '' END AS ""KRA Record Type""" & vbCrLf
                     End If
                     strquery = strquery & ""
                     strquery = strquery & ""
@@ -78,7 +78,7 @@ Partial Public Class clsImportExport
                         End If
                         If tcDateCriteria = "B" Then
                             strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcFromdate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Modified Date"""
-                            strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcTodate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""tcTodate"""
+                            strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcTodate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Modified End Date"""
                         ElseIf tcDateCriteria = "R" Then
                             strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcFromdate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Reject Start Date"""
                             strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcTodate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Reject End Date"""
