@@ -14,6 +14,9 @@ Partial Public Class clsImportExport
 
 
             Dim tmpstr As String = String.Empty
+            tcFromdate = Replace(tcFromdate, "'", "''")
+            tcTodate = Replace(tcTodate, "'", "''")
+            tcKRAappdt = Replace(tcKRAappdt, "'", "''")
             loclsconnect.WriteLog(StringResources.ReadString(235011) + System.Reflection.MethodBase.GetCurrentMethod().Name + StringResources.ReadString(235030) + CStr(tnAngleselection))
             Select Case tnAngleselection
                 Case 1 'CLIENT DETAILED
