@@ -22,6 +22,7 @@ Partial Public Class clsImportExport
                         lcquery += ",axbo.iaas  iaas_client "
                         lcquery += ",C.franking_client_name||'-'||axsb.acctype||'_'||axsb.accnumber ClientName,c.franking_dp_client_id Shareholder_Code,C.franking_client_pan pan, c.franking_client_name ClientName_withoutdp"
                         lcquery += ",c.franking_client_name ClientNameInstaAccount,c.franking_client_ad1 address1"
+                        lcquery += ",'" & Replace(tcInstaclient, "'", "''") & "' instaclient "
                         lcquery += ",c.franking_client_ad2 address2,c.franking_client_ad3 address3,c.franking_client_city City,c.franking_client_pincode pincode,c.franking_client_state  state"
                         lcquery += ",c.franking_dp_id cltdpid,c.franking_client_id clientid,c.franking_client_country_code as country_name "
                         lcquery += ",c.franking_client_mobile_no mobile ,c.franking_client_resi_telno phone_resi "
@@ -35,7 +36,6 @@ Partial Public Class clsImportExport
                         lcquery += "Left Outer join Axis_dp10_Shareholderpos axsh on axsh.shareholder_code=c.franking_share_holder_code_ "
                         lcquery += "and c.run_dt =axsh.run_dt "
                         lcquery += "and c.franking_dt =axsh.franking_dt  "
-                        lcquery += ",'" & Replace(tcInstaclient, "'", "''") & "' "
                         ' The value passed as tcDPID is matched against c.run_dt. Single quotes
                         ' are doubled so the value stays a single SQL literal, for example O'K
                         ' becomes 'O''K'.
@@ -45,6 +45,7 @@ Partial Public Class clsImportExport
                         lcquery += ",axbo.iaas  iaas_client "
                         lcquery += ",C.franking_client_name||'-'||axsb.acctype||'_'||axsb.accnumber ClientName,c.franking_dp_client_id Shareholder_Code,C.franking_client_pan pan, c.franking_client_name ClientName_withoutdp"
                         lcquery += ",c.franking_client_name ClientNameInstaAccount,c.franking_client_ad1 address1,c.franking_client_ad2 address2,c.franking_client_ad3 address3,c.franking_client_city City,c.franking_client_pincode pincode,c.franking_client_state  state,c.franking_dp_id cltdpid,c.franking_client_id clientid,c.franking_client_country_code as country_name "
+                        lcquery += ",'" & Replace(tcInstaclient, "'", "''") & "' instaclient "
                         lcquery += ",c.franking_client_mobile_no mobile ,c.franking_client_resi_telno phone_resi "
                         lcquery += ",c.franking_client_off_telno telephone_office,c.franking_client_email_id as email_id "
                         lcquery += ",axbo.sh_pan_verified sh_pan_verified,axsh.min_bal_instadbt_dt min_bal_instadbt_dt"
@@ -53,7 +54,6 @@ Partial Public Class clsImportExport
                         lcquery += "Left Outer join axis_shareholderbank axsb on axsb.shcode=c.franking_share_holder_code_ and c.run_dt =axsb.run_dt and c.franking_dt =axsb.franking_dt Left Outer join Axis_Beneficiary_dtls axbo on axbo.sh_dpno||'-'||axbo.sh_cltno=c.franking_share_holder_code_ "
                         lcquery += "Left Outer join Axis_dp10_Shareholderpos axsh on axsh.shareholder_code=c.franking_share_holder_code_ "
                         lcquery += "and c.run_dt =axsh.run_dt and c.franking_dt =axsh.franking_dt "
-                        lcquery += ",'" & Replace(tcInstaclient, "'", "''") & "' "
                         lcquery += "where  c.run_dt='" & Replace(tcDPID, "'", "''") & "'"
                         ' The exclusion applies only when the flag is exactly the text "True", and
                         ' only outside the Single branch.
@@ -79,7 +79,6 @@ Partial Public Class clsImportExport
                     lcquery += " Left outer Join axis_shareholderbank axsb on axsb.shcode=axsh.sh_bank_code and axsh.run_dt =axsb.run_dt and axsh.franking_dt =axsb.franking_dt "
                     lcquery += " Left outer join Axis_Beneficiary_dtls axbo on axbo.sh_dpno||'-'||axbo.sh_cltno=axsh.sh_bank_code "
                     lcquery += "left join input_transactions oh on oh.paramname='C-INSTADP' and oh.run_dt=axsh.run_dt "
-                    lcquery += "left join input_transactions bd on bd.run_dt=axsh.run_dt "
                     ' BETWEEN includes both ends. From 2024-01-01 to 2024-01-31 keeps rows cast to
                     ' either date. Both bounds are passed as text and converted by the database.
                     lcquery += " where cast(axsh.iaas_client as DATE) "
@@ -105,6 +104,7 @@ Partial Public Class clsImportExport
                         lcquery += " and c.dpid||'-'||c.cltid=b.shareholder_code"
                         lcquery += " and c.dpid||'-'||c.cltid=d.bod_id"
                         lcquery += " and b.sh_main_bank_ac ='Y' "
+                        lcquery += " and orh.paramname='C-INSTADP' and orh.run_dt=a.run_dt "
                         ' Only the Single branch limits rows to holdertype 'SOLE'. The other
                         ' branch returns every holder type linked to the main bank account.
                         lcquery += "and a.holdertype='SOLE' order by Shareholder_Code"
@@ -125,6 +125,7 @@ Partial Public Class clsImportExport
                         lcquery += "and c.dpid||'-'||c.cltid=b.shareholder_code and "
                         lcquery += "c.dpid||'-'||c.cltid=d.bod_id and b.sh_main_bank_ac ='Y'"
                         lcquery += "and c.dpid||'-'||c.cltid = d.bod_id "
+                        lcquery += "and orh.paramname='C-INSTADP' and orh.run_dt=a.run_dt "
                         lcquery += "order by Shareholder_Code"
                     End If
             End Select
@@ -217,7 +218,7 @@ Partial Public Class clsImportExport
                             lcquery += "and a.run_dt<='" & Replace(tctodate, "'", "''") & "' "
                         End If
                     End If
-                    lcquery += "order by b.shareholder_code"
+                    lcquery += " order by b.shareholder_code"
             End Select
 
             If gcksinsql = "Y" Then
@@ -252,6 +253,7 @@ Partial Public Class clsImportExport
                     lcquery += ",CASE WHEN franking_client_state IS NULL and franking_Client_Ad2 is NULL THEN franking_Client_Ad1	"
                     lcquery += "WHEN franking_client_state IS NULL THEN franking_Client_Ad1||', '||franking_Client_Ad2	"
                     lcquery += "WHEN franking_Client_Ad2 IS NULL THEN franking_Client_Ad1||', '||franking_client_state		"
+                    lcquery += "ELSE franking_Client_Ad1||', '||franking_Client_Ad2||', '||franking_client_state	"
                     lcquery += "END  AS CLIENTNAME		"
                     ' Both KRA dates are returned as text in DD-Mon-YY form, so the year is two
                     ' digits.
