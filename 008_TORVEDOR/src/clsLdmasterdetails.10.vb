@@ -19,7 +19,7 @@ Partial Public Class clsLdmasterdetails
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1886870)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1887064)
                     If tcBrokcode.Trim <> String.Empty Then
-                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887105) & tcBrokcode & StringResources.ReadString(751)
+                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887105) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(751)
                     End If
                 Else
                     c_sqlquery = StringResources.ReadString(1887150)
@@ -34,7 +34,7 @@ Partial Public Class clsLdmasterdetails
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1887735)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1887824)
                     If tcBrokcode.Trim <> String.Empty Then
-                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887877) & tcBrokcode & StringResources.ReadString(751)
+                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887877) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(751)
                     End If
                 End If
             Case 2
@@ -52,14 +52,14 @@ Partial Public Class clsLdmasterdetails
                     c_sqlquery = StringResources.ReadString(1888204)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1888376)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1888542)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888583) & tcFirm & StringResources.ReadString(13870)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888628) & tcBrokcode & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888583) & tcFirm.Replace("'", "''") & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888628) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(13870)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1888661)
                 Else
                     c_sqlquery = StringResources.ReadString(1888700)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1888844)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888897) & tcFirm & StringResources.ReadString(13870)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888940) & tcBrokcode & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888897) & tcFirm.Replace("'", "''") & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888940) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(13870)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1888971)
                 End If
             Case 3
@@ -110,7 +110,7 @@ Partial Public Class clsLdmasterdetails
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1891155)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1891365)
                     If tcBrokcode.Trim <> String.Empty Then
-                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887105) & tcBrokcode & StringResources.ReadString(751)
+                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887105) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(751)
                     End If
                 Else
                     c_sqlquery = StringResources.ReadString(1891424)
@@ -123,7 +123,7 @@ Partial Public Class clsLdmasterdetails
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1892011)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1892046)
                     If tcBrokcode.Trim <> String.Empty Then
-                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887105) & tcBrokcode & StringResources.ReadString(751)
+                        c_sqlquery = c_sqlquery + StringResources.ReadString(1887105) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(751)
                     End If
                 End If
             Case 2
@@ -138,14 +138,14 @@ Partial Public Class clsLdmasterdetails
                 ElseIf tcBrokslabverify = StringResources.ReadString(223294) Then
                     c_sqlquery = StringResources.ReadString(1892325)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1892485)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1892542) & tcFirm & StringResources.ReadString(13870)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1892589) & tcBrokcode & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1892542) & tcFirm.Replace("'", "''") & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1892589) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(13870)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1892626)
                 Else
                     c_sqlquery = StringResources.ReadString(1892669)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1892786)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888583) & tcFirm & StringResources.ReadString(13870)
-                    c_sqlquery = c_sqlquery + StringResources.ReadString(1892861) & tcBrokcode & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1888583) & tcFirm.Replace("'", "''") & StringResources.ReadString(13870)
+                    c_sqlquery = c_sqlquery + StringResources.ReadString(1892861) & tcBrokcode.Replace("'", "''") & StringResources.ReadString(13870)
                     c_sqlquery = c_sqlquery & StringResources.ReadString(1892896)
                 End If
             Case 3
