@@ -39,8 +39,8 @@ Partial Public Class clsLdmasterdetails
                     lcStrsql += StringResources.ReadString(1895691)
                     lcStrsql += StringResources.ReadString(1895851)
                     lcStrsql += StringResources.ReadString(1895999)
-                    If tcScripcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1896143) & tcScripcode & StringResources.ReadString(751)
-                    If tcClientcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1896188) & tcClientcode & StringResources.ReadString(751)
+                    If tcScripcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1896143) & tcScripcode.Replace("'", "''") & StringResources.ReadString(751)
+                    If tcClientcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1896188) & tcClientcode.Replace("'", "''") & StringResources.ReadString(751)
                 Else
                     lcStrsql = StringResources.ReadString(1894317)
                     lcStrsql += StringResources.ReadString(1896227)
@@ -85,16 +85,16 @@ Partial Public Class clsLdmasterdetails
                         lcStrsql += StringResources.ReadString(1897946)
                         lcStrsql += StringResources.ReadString(1898156)
                         lcStrsql += StringResources.ReadString(1898380)
-                        lcStrsql += StringResources.ReadString(1898570) & tcFirm & StringResources.ReadString(13870)
-                        lcStrsql += StringResources.ReadString(1898645) & tcScripcode & StringResources.ReadString(13870)
-                        lcStrsql += StringResources.ReadString(1898712) & tcClientcode & StringResources.ReadString(13870)
+                        lcStrsql += StringResources.ReadString(1898570) & tcFirm.Replace("'", "''") & StringResources.ReadString(13870)
+                        lcStrsql += StringResources.ReadString(1898645) & tcScripcode.Replace("'", "''") & StringResources.ReadString(13870)
+                        lcStrsql += StringResources.ReadString(1898712) & tcClientcode.Replace("'", "''") & StringResources.ReadString(13870)
                     Else
 
                         lcStrsql = StringResources.ReadString(1898775)
                         lcStrsql += StringResources.ReadString(1898898)
-                        lcStrsql += StringResources.ReadString(1888897) & tcFirm & StringResources.ReadString(13870)
-                        lcStrsql += StringResources.ReadString(1899050) & tcScripcode & StringResources.ReadString(13870)
-                        lcStrsql += StringResources.ReadString(1899085) & tcClientcode & StringResources.ReadString(751)
+                        lcStrsql += StringResources.ReadString(1888897) & tcFirm.Replace("'", "''") & StringResources.ReadString(13870)
+                        lcStrsql += StringResources.ReadString(1899050) & tcScripcode.Replace("'", "''") & StringResources.ReadString(13870)
+                        lcStrsql += StringResources.ReadString(1899085) & tcClientcode.Replace("'", "''") & StringResources.ReadString(751)
                     End If
 
                 End If
