@@ -32,6 +32,7 @@ Partial Public Class clsLdmasterdetails
                     ' filter. Doubling quotes keeps a code such as O'B inside the literal as
                     ' 'O''B'.
                     If tcBrokcode.Trim <> String.Empty Then lcsql = lcsql & " AND BLBR_BRCD='" & Replace(tcBrokcode, "'", "''") & "' "
+                    lcsql += vbCrLf & "group by BLBR_YEAR,BLBR_MON"
                 Else
                     lcsql = "SELECT BLBR_YEAR,BLBR_MON,"
                     lcsql += "BLBR_CUR_YEAR,BLBR_CURMON,"
@@ -46,6 +47,7 @@ Partial Public Class clsLdmasterdetails
                     lcsql += "(BLBR_CUR_YEAR BETWEEN '' AND '' )) "
                     lcsql += "AND BLBR_FIRM='' "
                     If tcBrokcode.Trim <> String.Empty Then lcsql = lcsql & " AND BLBR_BRCD='" & Replace(tcBrokcode, "'", "''") & "' "
+                    lcsql += vbCrLf & "group by BLBR_YEAR,BLBR_MON,BLBR_CUR_YEAR,BLBR_CURMON"
                 End If
             Case 2
                 ' With no broker, BLBB rows grouped by current year and month are combined with
@@ -86,13 +88,13 @@ Partial Public Class clsLdmasterdetails
                     lcsql = "SELECT BLBR_YEAR,BLBR_MON,BLBR_YEAR BLBR_CUR_YEAR,BLBR_MON BLBR_CURMON," & _
                             " sum( nvl(BLBR_BRK_AVCE,0))+sum( nvl(BLBR_BRK_AVCP,0))+sum( nvl(BLBR_BRK_AVOT,0)) BLBR_BRK_AVOT FROM BLBR " & _
                             "WHERE BLBR_YEAR BETWEEN ''" & _
-                            " AND '' "
+                            " AND '' " & vbCrLf & "group by BLBR_YEAR,BLBR_MON"
                 Else
                     lcsql = "SELECT BLBR_YEAR,BLBR_MON,BLBR_CUR_YEAR,BLBR_CURMON," & _
                             "sum( nvl(BLBR_BRK_AVCE,0))+sum( nvl(BLBR_BRK_AVCP,0))+sum( nvl(BLBR_BRK_AVOT,0)) BLBR_BRK_AVOT " & _
                             "FROM BLBR WHERE ((BLBR_YEAR BETWEEN '' " & _
                             "AND '') OR (BLBR_CUR_YEAR BETWEEN '' " & _
-                            "AND '' )) "
+                            "AND '' )) " & vbCrLf & "group by BLBR_YEAR,BLBR_MON,BLBR_CUR_YEAR,BLBR_CURMON"
                 End If
             Case 4
                 If tcBrokslabverify = "A" Then
@@ -154,6 +156,7 @@ Partial Public Class clsLdmasterdetails
                     lcsql += "AND '' "
                     lcsql += "AND BLBR_FIRM='' "
                     If tcBrokcode.Trim <> String.Empty Then lcsql = lcsql & " AND BLBR_BRCD='" & Replace(tcBrokcode, "'", "''") & "' "
+                    lcsql += vbCrLf & "group by BLBR_YEAR,BLBR_MON"
                 Else
                     lcsql = "SELECT BLBR_YEAR,BLBR_MON,"
                     lcsql += "BLBR_CUR_YEAR,BLBR_CURMON,"
@@ -168,6 +171,7 @@ Partial Public Class clsLdmasterdetails
                     lcsql += " ) "
                     lcsql += "AND BLBR_FIRM='' "
                     If tcBrokcode.Trim <> String.Empty Then lcsql = lcsql & " AND BLBR_BRCD='" & Replace(tcBrokcode, "'", "''") & "' "
+                    lcsql += vbCrLf & "group by BLBR_YEAR,BLBR_MON,BLBR_CUR_YEAR,BLBR_CURMON"
                 End If
             Case 2
                 If tcBrokcode.Trim = String.Empty Then
@@ -205,13 +209,13 @@ Partial Public Class clsLdmasterdetails
                             "sum( nvl(BLBR_BRK_AVCE,0)) BLBR_BRK_AVCE,sum( nvl(BLBR_BRK_AVCP,0)) BLBR_BRK_AVCP," & _
                             "sum( nvl(BLBR_BRK_AVOT,0)) BLBR_BRK_AVOT FROM BLBR" & _
                             " WHERE BLBR_YEAR BETWEEN ''" & _
-                            " AND ''"
+                            " AND ''" & vbCrLf & "group by BLBR_YEAR,BLBR_MON"
                 Else
                     lcsql = "SELECT BLBR_YEAR,BLBR_MON,BLBR_CUR_YEAR,BLBR_CURMON," & _
                             "sum( nvl(BLBR_BRK_AVCE,0))+sum( nvl(BLBR_BRK_AVCP,0))+sum( nvl(BLBR_BRK_AVOT,0)) BLBR_BRK_AVOT" & _
                             " FROM BLBR WHERE ((BLBR_YEAR BETWEEN ''" & _
                             " AND '') OR (BLBR_CUR_YEAR BETWEEN " & _
-                            "'' AND ''))"
+                            "'' AND ''))" & vbCrLf & "group by BLBR_YEAR,BLBR_MON,BLBR_CUR_YEAR,BLBR_CURMON"
                 End If
             Case 4
                 If tcBrokslabverify = "A" Then
