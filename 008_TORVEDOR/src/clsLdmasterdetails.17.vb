@@ -16,7 +16,7 @@ Partial Public Class clsLdmasterdetails
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " DRAMT,frname,deb_acname,firm,frbank,frbranch,tobank,tobranch,"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " credit AS AMOUNT,printdrauth,AQLINK As UNIQEID,DISHONAREA AS TERMINALCODE,GROUPTYPE AS SEGMENT,0 as formatno,SAVESTATUS AS SAVESTATUS,bankslipno,BANK_RECNO AS BANK_RECNO,DISHON_TRAN_RECNO AS DISHON_TRAN_RECNO,bs_deposit_ac,fr_acc"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " from ldfiic_lcms_view"
-                getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & "  where"
+                If tcClientcode.Trim <> String.Empty Then getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & "  where"
                 ' Single quotes are doubled so the value stays inside the SQL literal, e.g.
                 ' O'Brien becomes 'O''Brien'. Trim is called on tcClientcode, so passing Nothing
                 ' throws.
@@ -27,7 +27,7 @@ Partial Public Class clsLdmasterdetails
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " DRAMT,frname,deb_acname,firm,frbank,frbranch,tobank,tobranch,"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " credit AS AMOUNT,printdrauth,AQLINK As UNIQEID,DISHONAREA AS TERMINALCODE,GROUPTYPE AS SEGMENT,0 as formatno,SAVESTATUS AS SAVESTATUS,bankslipno,BANK_RECNO AS BANK_RECNO,DISHON_TRAN_RECNO AS DISHON_TRAN_RECNO,bs_deposit_ac,fr_acc"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " from ldfiic_lcms_view"
-                getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & "  where"
+                If tcClientcode.Trim <> String.Empty Then getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & "  where"
                 If tcClientcode.Trim <> String.Empty Then getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " client_code='" & Replace(tcClientcode, "'", "''") & "'"
 
 
@@ -42,7 +42,7 @@ Partial Public Class clsLdmasterdetails
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " firm='" & Replace(tcFirm, "'", "''") & "'"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " and client_code='" & Replace(tcClientcode, "'", "''") & "'"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " and GROUPTYPE='" & Replace(tcSegment, "'", "''") & "'"
-                getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " and 0='" & tnFormatNo
+                getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " and 0='" & tnFormatNo & "'"
 
 
             Case 4 'ForCheckStatuschange 
@@ -71,7 +71,7 @@ Partial Public Class clsLdmasterdetails
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " HAVING COUNT(FIRM)=" & tcFirm.Split(","c).Count().ToString()
 
             Case 7 'forrecheckentry 
-                getLdFiiIcXlsFieldMaster = "Select max(SLNO) as maxCno,client_code AS CLIENTCODE,INST_CONT_NO AS INSTRUMENTNUMBER,INST_TYPE AS INSTRUMENTTYPE,INSTDATE AS DATE1,INSTSRNO,"
+                getLdFiiIcXlsFieldMaster = "Select max(SLNO) over () as maxCno,client_code AS CLIENTCODE,INST_CONT_NO AS INSTRUMENTNUMBER,INST_TYPE AS INSTRUMENTTYPE,INSTDATE AS DATE1,INSTSRNO,"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " DRAMT,frname,deb_acname,firm,frbank,frbranch,tobank,tobranch,"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " credit AS AMOUNT,printdrauth,AQLINK As UNIQEID,DISHONAREA AS TERMINALCODE,GROUPTYPE AS SEGMENT,0 as formatno,SAVESTATUS AS SAVESTATUS,bankslipno,BANK_RECNO AS BANK_RECNO,DISHON_TRAN_RECNO AS DISHON_TRAN_RECNO,bs_deposit_ac,fr_acc"
                 getLdFiiIcXlsFieldMaster = getLdFiiIcXlsFieldMaster & " from ldfiic_lcms_view"
@@ -158,7 +158,7 @@ Partial Public Class clsLdmasterdetails
                 getLDGCTCLTerminalMast = getLDGCTCLTerminalMast & "From"
                 getLDGCTCLTerminalMast = getLDGCTCLTerminalMast & "  getCTCLTerminalmast_view"
                 getLDGCTCLTerminalMast = getLDGCTCLTerminalMast & " Where"
-                getLDGCTCLTerminalMast = getLDGCTCLTerminalMast & " firm='" & Replace(tcFirm, "'", "''")
+                getLDGCTCLTerminalMast = getLDGCTCLTerminalMast & " firm='" & Replace(tcFirm, "'", "''") & "'"
 
         End Select
 
