@@ -30,7 +30,7 @@ Partial Public Class clsLdmasterdetails
                 lccommand = lccommand & ReadString(1968648)
 
                 If Not tcNarrationcode.Trim = String.Empty Then
-                    lccommand = lccommand & ReadString(1968786) & tcNarrationcode & ReadString(751)
+                    lccommand = lccommand & ReadString(1968786) & tcNarrationcode.Replace("'", "''") & ReadString(751)
                 End If
 
 
@@ -72,8 +72,8 @@ Partial Public Class clsLdmasterdetails
                 lccommand = lccommand & ReadString(1970094)
 
                 If Not tcClientcode.Trim = String.Empty Then
-                    lccommand = lccommand & ReadString(1970217) & tcClientcode & ReadString(751)
-                    lccommand = lccommand & ReadString(1970302) & tnBookno
+                    lccommand = lccommand & ReadString(1970217) & tcClientcode.Replace("'", "''") & ReadString(751)
+                    lccommand = lccommand & ReadString(1970302) & Long.Parse(tnBookno.Trim).ToString()
                 End If
                 If IsNothing(tcFirm) = False AndAlso Not tcFirm.Trim = String.Empty Then
                     lccommand = lccommand & ReadString(1970385) & tcFirm & ReadString(13870)
@@ -83,8 +83,8 @@ Partial Public Class clsLdmasterdetails
             Case 2
                 lccommand = lccommand & ReadString(1970464)
                 lccommand = lccommand & ReadString(1970543)
-                lccommand = lccommand & ReadString(1970606) & tcFirm & ReadString(751)
-                lccommand = lccommand & ReadString(1970659) & tcClientcode & ReadString(13870)
+                lccommand = lccommand & ReadString(1970606) & tcFirm.Replace("'", "''") & ReadString(751)
+                lccommand = lccommand & ReadString(1970659) & tcClientcode.Replace("'", "''") & ReadString(13870)
 
             Case 3
                 lccommand = ReadString(1970708)
@@ -92,17 +92,17 @@ Partial Public Class clsLdmasterdetails
                 lccommand = lccommand & ReadString(1970856)
                 lccommand = lccommand & ReadString(1970923)
                 If Not tnBookno.Trim = String.Empty Then
-                    lccommand = lccommand & ReadString(1971002) & tnBookno
+                    lccommand = lccommand & ReadString(1971002) & Long.Parse(tnBookno.Trim).ToString()
                 End If
                 If Not tcFirm.Trim = String.Empty Then
-                    lccommand = lccommand & ReadString(1971089) & tcFirm & ReadString(384601) ' while entrying data,it agains edit the client code and pre-lien was selected the bookno is required despite of firm
+                    lccommand = lccommand & ReadString(1971089) & tcFirm.Replace("'", "''") & ReadString(384601) ' while entrying data,it agains edit the client code and pre-lien was selected the bookno is required despite of firm
                 End If
 
             Case 4
                 lccommand = ReadString(1845797)
                 lccommand = lccommand & ReadString(1971172)
-                lccommand = lccommand & ReadString(1971243) & tcClientcode & ReadString(751)
-                lccommand = lccommand & ReadString(1971326) & tnBookno
+                lccommand = lccommand & ReadString(1971243) & tcClientcode.Replace("'", "''") & ReadString(751)
+                lccommand = lccommand & ReadString(1971326) & Long.Parse(tnBookno.Trim).ToString()
 
             Case 5
                 lccommand = ReadString(1971403)
@@ -113,7 +113,7 @@ Partial Public Class clsLdmasterdetails
                 lccommand = lccommand & ReadString(1971733)
                 lccommand = lccommand & ReadString(1971810)
                 lccommand = lccommand & ReadString(1971927)
-                lccommand = lccommand & ReadString(1971992) & tcFirm & ReadString(20273)
+                lccommand = lccommand & ReadString(1971992) & tcFirm.Replace("'", "''") & ReadString(20273)
 
 
 
