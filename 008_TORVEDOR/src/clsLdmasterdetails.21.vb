@@ -253,7 +253,7 @@ Partial Public Class clsLdmasterdetails
                     lcquery = lcquery + " where client_Code='" + Replace(tcClientcode, "'", "''") + "'"
                 End If
                 If Not tcFirm = "" Then
-                    lcquery = lcquery + " and assl_firm = '" + Replace(tcFirm, "'", "''") + "'"
+                    lcquery = lcquery + If(tcClientcode = "", " where", " and") + " assl_firm = '" + Replace(tcFirm, "'", "''") + "'"
                 End If
             Case 5
                 lcquery += " select * "
