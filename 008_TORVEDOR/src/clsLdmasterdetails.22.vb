@@ -105,11 +105,12 @@ Partial Public Class clsLdmasterdetails
                     ' database compares it.
                     lcSelectstmt = lcSelectstmt & "WHERE RefID='" & tcReferencecode.Replace("'", "''") & "' "
                 End If
-                ' This filter starts with "and", so it is meant to follow the RefID clause above.
+                ' This filter starts with "and" after the RefID clause above, or with "WHERE" when
+                ' no RefID clause was added.
                 ' Both sides go through upper, so the unit matches regardless of case. Trim is
                 ' called, so tcFirm must not be Nothing.
                 If tcFirm.Trim <> String.Empty Then
-                    lcSelectstmt = lcSelectstmt & "and upper(operating_unit)=upper('" & tcFirm.Replace("'", "''") & "')"
+                    lcSelectstmt = lcSelectstmt & If(tcReferencecode.Trim <> String.Empty, "and ", "WHERE ") & "upper(operating_unit)=upper('" & tcFirm.Replace("'", "''") & "')"
                 End If
             Case 2
                 lcSelectstmt = StringResources.ReadString(1997307)
