@@ -23,7 +23,7 @@ Partial Public Class clsLdmasterdetails
                 lcSql = lcSql & StringResources.ReadString(2003980)
 
                 If tcRiskprofilecode.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2004063) & tcRiskprofilecode & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2004063) & EscapeSqlLiteral(tcRiskprofilecode) & StringResources.ReadString(751)
                 End If
                 If tcFirm IsNot Nothing Then
                     If tcFirm.Trim <> String.Empty Then
@@ -39,7 +39,7 @@ Partial Public Class clsLdmasterdetails
             Case 3
                 lcSql = StringResources.ReadString(2004489)
                 lcSql = lcSql & StringResources.ReadString(2004558)
-                lcSql = lcSql & StringResources.ReadString(2004619) & tcRiskprofilecode & StringResources.ReadString(751)
+                lcSql = lcSql & StringResources.ReadString(2004619) & EscapeSqlLiteral(tcRiskprofilecode) & StringResources.ReadString(751)
         End Select
         If gcksinsql = StringResources.ReadString(2143) Then
             RandomNum = CStr(Rnd())
@@ -75,10 +75,10 @@ Partial Public Class clsLdmasterdetails
                 lcSql = lcSql & StringResources.ReadString(2005902)
                 lcSql = lcSql & StringResources.ReadString(2004965)
                 If tcBooktype.Trim <> "" Then
-                    lcSql = lcSql & StringResources.ReadString(2005971) & tcBooktype & StringResources.ReadString(751)
-                    lcSql = lcSql & StringResources.ReadString(2006032) & tcSlipBook & StringResources.ReadString(751)
-                    lcSql = lcSql & StringResources.ReadString(2006091) & tcBookNo & StringResources.ReadString(751)
-                    lcSql = lcSql & StringResources.ReadString(2006152) & tcExchange & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2005971) & EscapeSqlLiteral(tcBooktype) & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2006032) & EscapeSqlLiteral(tcSlipBook) & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2006091) & EscapeSqlLiteral(tcBookNo) & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2006152) & EscapeSqlLiteral(tcExchange) & StringResources.ReadString(751)
                 End If
 
             Case 3
@@ -87,18 +87,18 @@ Partial Public Class clsLdmasterdetails
                 lcSql = lcSql & StringResources.ReadString(1983658)
                 lcSql = lcSql & StringResources.ReadString(2006298)
                 lcSql = lcSql & StringResources.ReadString(2006415)
-                lcSql = lcSql & StringResources.ReadString(2006542) & tcBooktype & StringResources.ReadString(751)
-                lcSql = lcSql & StringResources.ReadString(2006601) & tcSlipBook & StringResources.ReadString(751)
-                lcSql = lcSql & StringResources.ReadString(2006662) & tcBookNo & StringResources.ReadString(751)
-                lcSql = lcSql & StringResources.ReadString(2006725) & tcExchange & StringResources.ReadString(751)
+                lcSql = lcSql & StringResources.ReadString(2006542) & EscapeSqlLiteral(tcBooktype) & StringResources.ReadString(751)
+                lcSql = lcSql & StringResources.ReadString(2006601) & EscapeSqlLiteral(tcSlipBook) & StringResources.ReadString(751)
+                lcSql = lcSql & StringResources.ReadString(2006662) & EscapeSqlLiteral(tcBookNo) & StringResources.ReadString(751)
+                lcSql = lcSql & StringResources.ReadString(2006725) & EscapeSqlLiteral(tcExchange) & StringResources.ReadString(751)
                 If tcFirm.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2006784) & tcFirm & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2006784) & EscapeSqlLiteral(tcFirm) & StringResources.ReadString(751)
                 End If
 
             Case 4
                 lcSql = StringResources.ReadString(2006845)
                 If tcFirm.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2006960) & tcFirm & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2006960) & EscapeSqlLiteral(tcFirm) & StringResources.ReadString(751)
                 End If
         End Select
         If gcksinsql = StringResources.ReadString(2143) Then
@@ -136,7 +136,7 @@ Partial Public Class clsLdmasterdetails
                 lcSql = lcSql & StringResources.ReadString(2007307)
                 lcSql = lcSql & StringResources.ReadString(2007979)
                 If tcSubgroupcode.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2008032) & tcSubgroupcode & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2008032) & EscapeSqlLiteral(tcSubgroupcode) & StringResources.ReadString(751)
                 End If
             Case 3
                 lcSql = StringResources.ReadString(2008077)
@@ -147,10 +147,10 @@ Partial Public Class clsLdmasterdetails
                     lcSql = lcSql & StringResources.ReadString(1823990) & tcFirm & StringResources.ReadString(41541)
                 End If
                 If tcBranchcode.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2008355) & tcBranchcode & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2008355) & EscapeSqlLiteral(tcBranchcode) & StringResources.ReadString(751)
                 End If
                 If tcInterestAc.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2008386) & tcInterestAc & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2008386) & EscapeSqlLiteral(tcInterestAc) & StringResources.ReadString(751)
                 End If
                 lcSql = lcSql & StringResources.ReadString(1790163)
                 If tcFirm.Trim <> String.Empty Then
@@ -169,7 +169,7 @@ Partial Public Class clsLdmasterdetails
                     lcSql = lcSql & StringResources.ReadString(1823990) & tcFirm & StringResources.ReadString(41541)
                 End If
                 If tcBranchcode <> Nothing Then
-                    lcSql = lcSql & StringResources.ReadString(1823951) & tcBranchcode & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(1823951) & EscapeSqlLiteral(tcBranchcode) & StringResources.ReadString(751)
                 End If
 
                 lcSql = lcSql & StringResources.ReadString(2008825)
@@ -213,7 +213,7 @@ Partial Public Class clsLdmasterdetails
                 lcSql = lcSql & StringResources.ReadString(2010028)
                 lcSql = lcSql & StringResources.ReadString(2009420)
                 If tcTeamLeadercode.Trim <> String.Empty Then
-                    lcSql = lcSql & StringResources.ReadString(2010097) & tcTeamLeadercode & StringResources.ReadString(751)
+                    lcSql = lcSql & StringResources.ReadString(2010097) & EscapeSqlLiteral(tcTeamLeadercode) & StringResources.ReadString(751)
                 End If
             Case 3
                 lcSql = StringResources.ReadString(2010154)
