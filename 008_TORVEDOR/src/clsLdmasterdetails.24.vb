@@ -17,7 +17,7 @@ Partial Public Class clsLdmasterdetails
                         lcsql = lcsql + " WHERE member_code='" & Replace(tcFirm, "'", "''") & "'"
                     End If
                     If tcReplaceclientcode.Trim() <> String.Empty Then
-                        lcsql = lcsql + " AND replace_clientcode='" & Replace(tcReplaceclientcode, "'", "''") & "' "
+                        lcsql = lcsql + If(tcFirm <> "", " AND", " WHERE") + " replace_clientcode='" & Replace(tcReplaceclientcode, "'", "''") & "' "
                     End If
                 Case 2
                     lcsql = "SELECT FIRM_NAME,"
@@ -191,7 +191,7 @@ Partial Public Class clsLdmasterdetails
                     lcsql = lcsql + ("       CP.FAX1," &
                                      "       CP.FAX2")
                     lcsql = lcsql + "  FROM webx_CUSTODIAN_MASTER CP WITH (NOLOCK), webx_TERMINAL_CONTROL CC"
-                    lcsql = lcsql + " WHERE CC.terminal_code='" & Replace(tcTerminalCode, "'", "''") & "' "
+                    lcsql = lcsql + " WHERE CP.CP_CODE=CC.CP_CODE AND CC.terminal_code='" & Replace(tcTerminalCode, "'", "''") & "' "
                     If Firm IsNot Nothing Then
                         lcsql = lcsql + "   AND CC.Member_Code='" & Replace(Firm, "'", "''") & "' "
                     End If
