@@ -143,7 +143,7 @@ Partial Public Class clsLdmasterdetails
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2036905)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2036952)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(1767528) & tcfirm & StringResources.ReadString(13870)
-                    lcSqlstr = lcSqlstr & StringResources.ReadString(2036995) & tccondition & StringResources.ReadString(13870)
+                    lcSqlstr = lcSqlstr & StringResources.ReadString(2036995) & Replace(tccondition, "'", "''") & StringResources.ReadString(13870)
                 Case 18
                     lcSqlstr = ""
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037038)
