@@ -10,6 +10,8 @@ Partial Public Class clsLdmasterdetails
     Public Function getLdsetupAccount(ByVal loclsconnect As clsconnection, ByVal tnAngleselection As Integer, ByVal tccalledbyfirm As Boolean, ByVal tcfirm As String, ByVal tcvalue As String, Optional ByVal gcksinsql As String = "0") As String
         Try
             Dim tcrtnvalue As String = String.Empty
+            tcvalue = If(tcvalue, String.Empty).Replace("'", "''")
+            tcfirm = If(tcfirm, String.Empty).Replace("'", "''")
             loclsconnect.WriteLog(Resources.StringResources.ReadString(235011) & System.Reflection.MethodInfo.GetCurrentMethod.Name & Resources.StringResources.ReadString(235030) & tnAngleselection)
             Select Case tnAngleselection
                 Case 1
