@@ -26,10 +26,10 @@ Partial Public Class clsLdmasterdetails
                 lcFinalSQL += StringResources.ReadString(1809489)
                 lcFinalSQL += StringResources.ReadString(1809534)
                 If tcbankcode <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1809611) + tcbankcode + StringResources.ReadString(1809696)
+                    lcFinalSQL += StringResources.ReadString(1809611) + tcbankcode.Replace("'", "''") + StringResources.ReadString(1809696)
                 End If
                 If tcFirm <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1809727) + tcFirm + StringResources.ReadString(13870)
+                    lcFinalSQL += StringResources.ReadString(1809727) + tcFirm.Replace("'", "''") + StringResources.ReadString(13870)
                 End If
             Case 2
                 lcFinalSQL = StringResources.ReadString(1808604)
@@ -54,10 +54,10 @@ Partial Public Class clsLdmasterdetails
                 lcFinalSQL += StringResources.ReadString(1809489)
                 lcFinalSQL += StringResources.ReadString(1809534)
                 If tcbankcode <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1810424) + tcbankcode + StringResources.ReadString(1809696)
+                    lcFinalSQL += StringResources.ReadString(1810424) + tcbankcode.Replace("'", "''") + StringResources.ReadString(1809696)
                 End If
                 If tcFirm <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1809727) + tcFirm + StringResources.ReadString(13870)
+                    lcFinalSQL += StringResources.ReadString(1809727) + tcFirm.Replace("'", "''") + StringResources.ReadString(13870)
                 End If
                 lcFinalSQL += StringResources.ReadString(1810495)
 
@@ -94,7 +94,7 @@ Partial Public Class clsLdmasterdetails
                 lcFinalSQL += StringResources.ReadString(1809489)
                 lcFinalSQL += StringResources.ReadString(1809534)
                 If tcFirm <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1809727) + tcFirm + StringResources.ReadString(13870)
+                    lcFinalSQL += StringResources.ReadString(1809727) + tcFirm.Replace("'", "''") + StringResources.ReadString(13870)
                 End If
                 lcFinalSQL += StringResources.ReadString(1810495)
 
@@ -120,10 +120,10 @@ Partial Public Class clsLdmasterdetails
                 lcFinalSQL = StringResources.ReadString(1811227)
                 lcFinalSQL += StringResources.ReadString(1811346)
                 lcFinalSQL += StringResources.ReadString(1811435)
-                lcFinalSQL += StringResources.ReadString(1811597) + tcBencode + StringResources.ReadString(47088)
+                lcFinalSQL += StringResources.ReadString(1811597) + tcBencode.Replace("'", "''") + StringResources.ReadString(47088)
 
                 If tcFirm <> "" Then
-                    lcFinalSQL += StringResources.ReadString(1811656) + tcFirm + StringResources.ReadString(751)
+                    lcFinalSQL += StringResources.ReadString(1811656) + tcFirm.Replace("'", "''") + StringResources.ReadString(751)
                 End If
                 lcFinalSQL += StringResources.ReadString(1811707)
 
@@ -146,9 +146,9 @@ Partial Public Class clsLdmasterdetails
                 lcFinalSQL += StringResources.ReadString(1813098)
 
                 If tcFirm.Trim <> String.Empty And tcBencode.Trim <> String.Empty And tcBenID.Trim <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1813215) + tcFirm + StringResources.ReadString(751)
-                    lcFinalSQL += StringResources.ReadString(1813270) + tcBencode + StringResources.ReadString(751)
-                    lcFinalSQL += StringResources.ReadString(1813323) + tcBenID + StringResources.ReadString(751)
+                    lcFinalSQL += StringResources.ReadString(1813215) + tcFirm.Replace("'", "''") + StringResources.ReadString(751)
+                    lcFinalSQL += StringResources.ReadString(1813270) + tcBencode.Replace("'", "''") + StringResources.ReadString(751)
+                    lcFinalSQL += StringResources.ReadString(1813323) + tcBenID.Replace("'", "''") + StringResources.ReadString(751)
                 End If
 
                 lcFinalSQL += StringResources.ReadString(1813372)
@@ -172,13 +172,13 @@ Partial Public Class clsLdmasterdetails
             Case 6 'get single custmer master details
                 lcFinalSQL = StringResources.ReadString(1814200)
                 If tcFirm.Trim <> String.Empty Then
-                    lcFinalSQL = lcFinalSQL + StringResources.ReadString(1814358) + tcFirm + StringResources.ReadString(751)
+                    lcFinalSQL = lcFinalSQL + StringResources.ReadString(1814358) + tcFirm.Replace("'", "''") + StringResources.ReadString(751)
                 End If
                 If tcBencode.Trim <> String.Empty Then
-                    lcFinalSQL = lcFinalSQL + StringResources.ReadString(1814429) + tcBencode + StringResources.ReadString(751)
+                    lcFinalSQL = lcFinalSQL + StringResources.ReadString(1814429) + tcBencode.Replace("'", "''") + StringResources.ReadString(751)
                 End If
             Case 7
-                lcFinalSQL = StringResources.ReadString(1814462) + tcBenID + StringResources.ReadString(751)
+                lcFinalSQL = StringResources.ReadString(1814462) + tcBenID.Replace("'", "''") + StringResources.ReadString(751)
         End Select
 
         If gcksinsql = StringResources.ReadString(2143) Then
@@ -208,10 +208,10 @@ Partial Public Class clsLdmasterdetails
                 lcFinalSQL += StringResources.ReadString(1815170)
                 lcFinalSQL += StringResources.ReadString(1815223)
                 If tcCode <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1815294) + tcCode + StringResources.ReadString(751)
+                    lcFinalSQL += StringResources.ReadString(1815294) + tcCode.Replace("'", "''") + StringResources.ReadString(751)
                 End If
                 If tcBooktype <> String.Empty Then
-                    lcFinalSQL += StringResources.ReadString(1815325) + tcBooktype + StringResources.ReadString(13870)
+                    lcFinalSQL += StringResources.ReadString(1815325) + tcBooktype.Replace("'", "''") + StringResources.ReadString(13870)
                 End If
             Case 2
                 lcFinalSQL = StringResources.ReadString(1815358)
