@@ -127,8 +127,7 @@ Partial Public Class clsLdmasterdetails
             Case 7
                 getLDCustodian = ""
                 getLDCustodian = getLDCustodian + " SELECT distinct  TRIM(dc.userid)"
-                getLDCustodian = getLDCustodian + "  FROM ldfirmbrlimit dc where dc.ldexchange  = 'CTCLDummyExchange' and dc.ldcustodian = 'CTCLDummyCustodian' and dc.ldbranchcd "" like '" + Replace(tcFirm, "'", "''") + "'"
-                getLDCustodian = getLDCustodian + " If tcuser <> """" Then  and lp_custodn.userid = : tcuser "
+                getLDCustodian = getLDCustodian + "  FROM ldfirmbrlimit dc where dc.ldexchange  = 'CTCLDummyExchange' and dc.ldcustodian = 'CTCLDummyCustodian' and dc.ldbranchcd like '" + Replace(tcFirm, "'", "''") + "'"
         End Select
 
         If gcksinsql = "0" Then
