@@ -18,7 +18,7 @@ Partial Public Class clsLdmasterdetails
                         Resources.StringResources.ReadString(1847238) & _
                         Resources.StringResources.ReadString(1847319)
                 If tcDealercode.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1847364) & tcDealercode & Resources.StringResources.ReadString(751)
+                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1847364) & EscapeSqlLiteral(tcDealercode) & Resources.StringResources.ReadString(751)
                 End If
 
             Case 2
@@ -119,10 +119,10 @@ Partial Public Class clsLdmasterdetails
                     lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852242) & tcDealercode & Resources.StringResources.ReadString(13870)
                 End If
                 If tcFirm.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852313) & tcFirm & Resources.StringResources.ReadString(751)
+                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852313) & EscapeSqlLiteral(tcFirm) & Resources.StringResources.ReadString(751)
                 End If
                 If tcBranchcode.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852388) & tcBranchcode & Resources.StringResources.ReadString(751)
+                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852388) & EscapeSqlLiteral(tcBranchcode) & Resources.StringResources.ReadString(751)
                 End If
         End Select
 
@@ -165,9 +165,9 @@ Partial Public Class clsLdmasterdetails
                                                   Resources.StringResources.ReadString(1853794)
 
                 If Not tcClientcode = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1853938) & tcClientcode & Resources.StringResources.ReadString(751)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1853938) & EscapeSqlLiteral(tcClientcode) & Resources.StringResources.ReadString(751)
                 ElseIf Not tcPannumber = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1854013) & tcPannumber & Resources.StringResources.ReadString(751)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1854013) & EscapeSqlLiteral(tcPannumber) & Resources.StringResources.ReadString(751)
                 End If
             Case 2
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1854094)
@@ -219,13 +219,13 @@ Partial Public Class clsLdmasterdetails
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857400)
 
                 If Not tcEntityName = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857483) & tcEntityName & Resources.StringResources.ReadString(13870)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857483) & EscapeSqlLiteral(tcEntityName) & Resources.StringResources.ReadString(13870)
                 End If
                 If Not tcFirm = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857560) & tcFirm & Resources.StringResources.ReadString(13870)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857560) & EscapeSqlLiteral(tcFirm) & Resources.StringResources.ReadString(13870)
                 End If
                 If Not tcDebarredcode = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857633) & tcDebarredcode & Resources.StringResources.ReadString(13870)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1857633) & EscapeSqlLiteral(tcDebarredcode) & Resources.StringResources.ReadString(13870)
                 End If
 
             Case 5
@@ -253,7 +253,7 @@ Partial Public Class clsLdmasterdetails
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858706)
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858825)
 
-                lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858930) & tcPannumber & Resources.StringResources.ReadString(751)
+                lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858930) & EscapeSqlLiteral(tcPannumber) & Resources.StringResources.ReadString(751)
 
             Case 7
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1859007)
