@@ -27,7 +27,7 @@ Partial Public Class clsLdmasterdetails
                 lcfindsql = lcfindsql & " join ivmast on ivmast.ldcode=ldmaster.ldcode  "
                 lcfindsql = lcfindsql & " join bitrudetail on bitrudetail.lddpcode=ldmaster.depcode and bitrudetail.ldcode=ldmaster.ldcode "
 
-                lcfindsql = lcfindsql & " where codename like 'Deleted%')"
+                lcfindsql = lcfindsql & " where codename like 'Deleted%'"
                 ' Both filters are added only when the value is non-blank after Trim, but the
                 ' untrimmed value is what goes into the SQL. Trim throws on Nothing, so both
                 ' arguments must be set when selection 1 is used.
@@ -49,7 +49,7 @@ Partial Public Class clsLdmasterdetails
                     lcfindsql = lcfindsql & " and upper(depcode)='" & Replace(tcDPcode, "'", "''") & "'"
                 End If
                 If tcFirm.Trim <> String.Empty Then
-                    lcfindsql = lcfindsql & " and firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "'"
+                    lcfindsql = lcfindsql & " and firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "')"
                 End If
             Case 3
                 ' Counts rows that have no firm. All string arguments are ignored here.
@@ -62,10 +62,10 @@ Partial Public Class clsLdmasterdetails
                 ' depcode with ''.
                 lcfindsql = lcfindsql & " where upper(ldmaster.depcode)='" & Replace(tcInternalcode, "'", "''") & "'"
                 If tcFirm.Trim <> String.Empty Then
-                    lcfindsql = lcfindsql & " and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "'"
+                    lcfindsql = lcfindsql & " and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "')"
                 End If
             Case 5
-                lcfindsql = "select ldmaster.depcode from ldmaster  where ldmaster.depcode='" & Replace(tcDPcode, "'", "''") & "' and ldmaster.firm_code in (select firmname from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "'"
+                lcfindsql = "select ldmaster.depcode from ldmaster  where ldmaster.depcode='" & Replace(tcDPcode, "'", "''") & "' and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "')"
         End Select
 
         ' Only the exact text "1" adds the tag, logs and encrypts. The default "0", or any other
@@ -139,12 +139,12 @@ Partial Public Class clsLdmasterdetails
                 ' This test does not trim, so a firm of spaces still adds the filter. Nothing
                 ' compares equal to "" in VB, so it skips the filter without throwing.
                 If tcFirm <> "" Then
-                    lcfindsql = lcfindsql & " and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''")
+                    lcfindsql = lcfindsql & " and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "')"
                 End If
                 ' exchange_name is upper-cased in SQL but the argument is not, so the caller must
                 ' pass upper case. Trim throws on Nothing here.
                 If tcExchangecode.Trim <> String.Empty Then
-                    lcfindsql = lcfindsql & " and ldmaster.exchange_code in (select exch_code from exchmast where upper(exchange_name)='" & Replace(tcExchangecode, "'", "''") & "'"
+                    lcfindsql = lcfindsql & " and ldmaster.exchange_code in (select exch_code from exchmast where upper(exchange_name)='" & Replace(tcExchangecode, "'", "''") & "')"
                 End If
             Case 3
                 lcfindsql = "select instrument_pool.cert_no,ldmaster.depcode,ivmast.isin,codemaster.ldcode,codemaster.ldname,ldmaster.exchange_code,firmmast.firmname, "
@@ -165,7 +165,7 @@ Partial Public Class clsLdmasterdetails
                 lcfindsql &= "left join ivmast on  ivmast.ldcode=ldmaster.ldcode "
                 lcfindsql &= "where 1=1 and  instrument_pool.lddpcode=ldmaster.depcode and instrument_pool.ldcode=ldmaster.ldcode "
                 If tcFirm <> "" Then
-                    lcfindsql = lcfindsql & " and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "'"
+                    lcfindsql = lcfindsql & " and ldmaster.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "')"
                 End If
             Case 4
                 lcfindsql = "select instrument_pool.cert_no,ldmaster.depcode,ivmast.isin,codemaster.ldcode,codemaster.ldname,ldmaster.exchange_code,firmmast.firmname, "
@@ -190,7 +190,7 @@ Partial Public Class clsLdmasterdetails
                 lcfindsql = lcfindsql & "and ldmaster.exchange_code='" & Replace(tcCode, "'", "''") & "'"
             Case 5
                 ' A reduced column set with no filters. No string argument is used.
-                lcfindsql = "select ldmaster.depcode,ldmaster.ldcode,dptypemast.dpcode,codemast.asset_code,fintndmast.fintnd_c,ldmaster.comp_code from ldmaster "
+                lcfindsql = "select ldmaster.depcode,ldmaster.ldcode,dptypemast.dpcode,codemaster.asset_code,fintndmast.fintnd_c,ldmaster.comp_code from ldmaster "
                 lcfindsql &= "join instrument_pool on instrument_pool.depcode=ldmaster.depcode and instrument_pool.ldcode=ldmaster.ldcode "
                 lcfindsql &= "join codemaster on codemaster.ldcode = ldmaster.ldcode "
                 lcfindsql &= "join exchmast on exchmast.exch_code = codemaster.market_type  "
@@ -218,7 +218,7 @@ Partial Public Class clsLdmasterdetails
                 lcfindsql &= "left join ivmast on  ivmast.ldcode=ldmaster.ldcode "
                 lcfindsql &= "where 1=1 and instrument_pool.lddpcode=ldmaster.depcode and instrument_pool.ldcode=ldmaster.ldcode "
                 If tcFirm <> "" Then
-                    lcfindsql = lcfindsql & " and firmmast.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''")
+                    lcfindsql = lcfindsql & " and firmmast.firm_code in (select firm_code from firmmast where firmname='" & Replace(tcFirm, "'", "''") & "')"
                 End If
                 ' Always added after the optional firm filter, so the result is limited to settype
                 ' PI or PA whether or not a firm is given.
@@ -234,7 +234,7 @@ Partial Public Class clsLdmasterdetails
                 lcfindsql &= "left join firmmast on firmmast.firm_code = ldmaster.firm_code "
                 lcfindsql &= "left join exchmast on exchmast.exch_code = codemaster.market_type  "
                 lcfindsql &= "left join ivmast on  ivmast.ldcode=instrument_pool.ldcode "
-                lcfindsql = lcfindsql & " and instrument_pool.lddpcode = '" & Replace(tcCode, "'", "''") & "'"
+                lcfindsql = lcfindsql & " where instrument_pool.lddpcode = '" & Replace(tcCode, "'", "''") & "'"
             Case 8
                 ' tcFirm holds the depository code checked against ivmast.depcode, and tcCode
                 ' holds the ISIN. Both filters are always applied, so blank values match only
@@ -284,7 +284,7 @@ Partial Public Class clsLdmasterdetails
                 ' tcFirm is a depository code here, compared with ivmast.depcode. Nothing or ""
                 ' skips it.
                 If tcFirm <> "" Then
-                    lcfindsql = lcfindsql & " and ivmast.depcode ='" & Replace(tcFirm, "'", "''") & "')"
+                    lcfindsql = lcfindsql & " and ivmast.depcode ='" & Replace(tcFirm, "'", "''") & "'"
                 End If
                 ' Appended after the optional filter, so the order by clause always ends the
                 ' statement, ahead of any tag.
