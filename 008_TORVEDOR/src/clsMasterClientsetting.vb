@@ -10,7 +10,7 @@ Public Class clsMasterClientsetting
             Case 1
                 t_sql = String.Empty
                 t_sql &= StringResources.ReadString(2062643)
-                t_sql &= StringResources.ReadString(2062789) & tcfirm.Trim & StringResources.ReadString(13870)
+                t_sql &= StringResources.ReadString(2062789) & tcfirm.Trim.Replace("'", "''") & StringResources.ReadString(13870)
                 t_sql &= StringResources.ReadString(2062858)
             Case 2
                 t_sql = String.Empty
@@ -188,7 +188,7 @@ Public Class clsMasterClientsetting
                     t_sql &= StringResources.ReadString(2078538)
                     t_sql &= StringResources.ReadString(2078589) & tcformcode & StringResources.ReadString(751)
                 Case 5
-                    t_sql = StringResources.ReadString(2078664) & tcclientcode & StringResources.ReadString(751)
+                    t_sql = StringResources.ReadString(2078664) & tcclientcode.Replace("'", "''") & StringResources.ReadString(751)
                 Case 6
                     t_sql = StringResources.ReadString(2078838)
                     t_sql &= StringResources.ReadString(2078998)
@@ -333,7 +333,7 @@ Public Class clsMasterClientsetting
                     t_sql &= StringResources.ReadString(2090522)
                     t_sql &= StringResources.ReadString(2090682)
                     If tcserialno <> "" Then
-                        t_sql &= StringResources.ReadString(2090789) & tcserialno & StringResources.ReadString(13870)
+                        t_sql &= StringResources.ReadString(2090789) & tcserialno.Replace("'", "''") & StringResources.ReadString(13870)
                     End If
                 Case 3
                     t_sql = String.Empty
@@ -626,9 +626,9 @@ Public Class clsMasterClientsetting
                         t_sql &= StringResources.ReadString(2110606)
                         t_sql &= StringResources.ReadString(2110766)
                         t_sql &= StringResources.ReadString(2110916)
-                        t_sql &= StringResources.ReadString(2111074) & tcemailmobile.Trim.ToUpper & StringResources.ReadString(751)
-                        t_sql &= StringResources.ReadString(2111179) & tcpan & StringResources.ReadString(751)
-                        t_sql &= StringResources.ReadString(2111266) & tcclientcode & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2111074) & tcemailmobile.Trim.ToUpper.Replace("'", "''") & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2111179) & tcpan.Replace("'", "''") & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2111266) & tcclientcode.Replace("'", "''") & StringResources.ReadString(751)
                     ElseIf (tcacctype = StringResources.ReadString(2046410) Or tcacctype = StringResources.ReadString(2046413) Or tcacctype = StringResources.ReadString(2109507) Or tcacctype = StringResources.ReadString(2109510)) Then
                         t_sql = StringResources.ReadString(2111349)
                         t_sql &= StringResources.ReadString(2111543)
@@ -798,7 +798,7 @@ Public Class clsMasterClientsetting
                     t_sql &= StringResources.ReadString(2122092)
                     t_sql &= StringResources.ReadString(2122250)
                     t_sql &= StringResources.ReadString(2122410)
-                    t_sql &= StringResources.ReadString(2122540) & tcpan & StringResources.ReadString(2122579) & tccond & StringResources.ReadString(751)
+                    t_sql &= StringResources.ReadString(2122540) & tcpan.Replace("'", "''") & StringResources.ReadString(2122579) & tccond.Replace("'", "''") & StringResources.ReadString(751)
                 Case 14
                     t_sql = StringResources.ReadString(2122620) & tcpan & StringResources.ReadString(384601)
                 Case 15
@@ -891,8 +891,8 @@ Public Class clsMasterClientsetting
             Select Case tnAngleselection
                 Case 1
                     t_sql = String.Empty
-                    t_sql &= StringResources.ReadString(2129275) & tcInaccspecode & StringResources.ReadString(13870)
-                    If tccondition.Trim <> String.Empty Then t_sql &= StringResources.ReadString(2129415) & tccondition & StringResources.ReadString(751)
+                    t_sql &= StringResources.ReadString(2129275) & tcInaccspecode.Replace("'", "''") & StringResources.ReadString(13870)
+                    If tccondition.Trim <> String.Empty Then t_sql &= StringResources.ReadString(2129415) & tccondition.Replace("'", "''") & StringResources.ReadString(751)
                 Case 2
                     If CBool(tcmergevalue) Then
                         t_sql &= StringResources.ReadString(2129454) & tcInaccspecode & StringResources.ReadString(2116186)
@@ -986,17 +986,17 @@ Public Class clsMasterClientsetting
                     If tclogintype = tcvalue Then
                         t_sql &= tcfiletr
                         If tcdatefrom <> "" And tcdateto <> "" Then
-                            t_sql &= StringResources.ReadString(2133996) & tcdatefrom & StringResources.ReadString(751)
-                            t_sql &= StringResources.ReadString(2134035) & tcdateto & StringResources.ReadString(751)
+                            t_sql &= StringResources.ReadString(2133996) & tcdatefrom.Replace("'", "''") & StringResources.ReadString(751)
+                            t_sql &= StringResources.ReadString(2134035) & tcdateto.Replace("'", "''") & StringResources.ReadString(751)
                         End If
                     Else
                         t_sql &= StringResources.ReadString(2134074)
                         If tcdatefrom <> "" And tcdateto <> "" Then
-                            t_sql &= StringResources.ReadString(2134145) & tcdatefrom & StringResources.ReadString(751)
-                            t_sql &= StringResources.ReadString(2134186) & tcdateto & StringResources.ReadString(751)
+                            t_sql &= StringResources.ReadString(2134145) & tcdatefrom.Replace("'", "''") & StringResources.ReadString(751)
+                            t_sql &= StringResources.ReadString(2134186) & tcdateto.Replace("'", "''") & StringResources.ReadString(751)
                         End If
                     End If
-                    If tcprint = tcstate Then t_sql &= StringResources.ReadString(2134227) & tcreference & StringResources.ReadString(751)
+                    If tcprint = tcstate Then t_sql &= StringResources.ReadString(2134227) & tcreference.Replace("'", "''") & StringResources.ReadString(751)
                 Case 2
                     t_sql &= StringResources.ReadString(2134266)
                     t_sql &= StringResources.ReadString(2134333)
@@ -1089,7 +1089,7 @@ Public Class clsMasterClientsetting
                     t_sql &= StringResources.ReadString(2143610)
                     t_sql &= StringResources.ReadString(2127331)
                     If CBool(tclogintype) Then
-                        t_sql &= StringResources.ReadString(2143744) & tccondition & StringResources.ReadString(2143823) & tccondition & StringResources.ReadString(20273)
+                        t_sql &= StringResources.ReadString(2143744) & tccondition.Replace("'", "''") & StringResources.ReadString(2143823) & tccondition.Replace("'", "''") & StringResources.ReadString(20273)
                         t_sql &= StringResources.ReadString(1671050)
                     Else
                         t_sql &= StringResources.ReadString(2143902) & tcvalue & StringResources.ReadString(751)
@@ -1160,8 +1160,8 @@ Public Class clsMasterClientsetting
 
             Select Case tnAngleselection
                 Case 1
-                    t_sql = StringResources.ReadString(2147413) & tcinspecificcode & StringResources.ReadString(500105) & tcmobileno &
-                    StringResources.ReadString(500105) & tcbranchemail & StringResources.ReadString(500105) & tcemailbody &
+                    t_sql = StringResources.ReadString(2147413) & tcinspecificcode & StringResources.ReadString(500105) & tcmobileno.Replace("'", "''") &
+                    StringResources.ReadString(500105) & tcbranchemail.Replace("'", "''") & StringResources.ReadString(500105) & tcemailbody.Replace("'", "''") &
                     StringResources.ReadString(416266) & 0 & StringResources.ReadString(416276) & tcuserid & StringResources.ReadString(2147769)
                 Case 2
                     t_sql = StringResources.ReadString(2147413) & tcinspecificcode & StringResources.ReadString(500105) & tcmobileno &
