@@ -620,7 +620,7 @@ Public Class clsMasterLookup
                     If Not tcFirmcode Is Nothing Then
                         If tcFirmcode.Trim <> String.Empty Then
                             If tcFirmcode.IndexOf("*") >= 0 Then
-                                lcsql = lcsql & " Where FIRMCODE  Like '" & SqlText(tcFirmcode) & "'"
+                                lcsql = lcsql & " Where FIRMCODE  Like '" & SqlText(tcFirmcode).Replace("*", "%") & "'"
                             Else
                                 lcsql = lcsql & " Where FIRMCODE  = '" & SqlText(tcFirmcode) & "'"
                             End If
@@ -647,7 +647,7 @@ Public Class clsMasterLookup
                     ' guard as the nested If in selection 1.
                     If Not tcFirmcode Is Nothing AndAlso tcFirmcode.Trim <> String.Empty Then
                         If tcFirmcode.IndexOf("*") >= 0 Then
-                            lcsql = lcsql & " Where FIRMCODE  Like '" & SqlText(tcFirmcode) & "'"
+                            lcsql = lcsql & " Where FIRMCODE  Like '" & SqlText(tcFirmcode).Replace("*", "%") & "'"
                         Else
                             lcsql = lcsql & " Where FIRMCODE  = '" & SqlText(tcFirmcode) & "'"
                         End If
@@ -837,7 +837,7 @@ Public Class clsMasterLookup
                     lcsql = lcsql & " where INDDD_CODE = 'B'  or INDDD_CODE = 'C' Order by ACCOUNTDESCRIPTION "
 
                 Case 4
-                    lcsql = lcsql & " Select ACTYPCODE1 id,ACCOUNTDESCRIPTION lookvalue From {0}LDCOMPACCTYPMST"
+                    lcsql = lcsql & " Select ACCTYPCODE1 id,ACCOUNTDESCRIPTION lookvalue From {0}LDCOMPACCTYPMST"
 
                 Case 5
                     lcsql = "Select  accdesc,AccountDescription FROM {0}ACCOUNTS "
