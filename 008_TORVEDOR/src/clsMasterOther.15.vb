@@ -47,7 +47,7 @@ Partial Public Class clsMasterother
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2376552)
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2395116)
                     If tcvalue = StringResources.ReadString(223294) Then
-                        lcSqlStr = lcSqlStr + StringResources.ReadString(2395187) + tcdrecgivdate + StringResources.ReadString(751)
+                        lcSqlStr = lcSqlStr + StringResources.ReadString(2395187) + tcdrecgivdate.Replace("'", "''") + StringResources.ReadString(751)
                     End If
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2376857)
                 Case 3
@@ -110,12 +110,12 @@ Partial Public Class clsMasterother
                     lcSqlStr = ""
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2379516)
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2375748)
-                    lcSqlStr = lcSqlStr + StringResources.ReadString(2379611) + tccommonnumber + StringResources.ReadString(751)
+                    lcSqlStr = lcSqlStr + StringResources.ReadString(2379611) + tccommonnumber.Replace("'", "''") + StringResources.ReadString(751)
                 Case 7
                     lcSqlStr = ""
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2379694)
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2379850)
-                    lcSqlStr = lcSqlStr + StringResources.ReadString(2379917) + tccouriercode + StringResources.ReadString(751)
+                    lcSqlStr = lcSqlStr + StringResources.ReadString(2379917) + tccouriercode.Replace("'", "''") + StringResources.ReadString(751)
 
                 Case 8
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2380524)
