@@ -33,7 +33,7 @@ Partial Public Class clsMasterother
                 strBuffer += StringResources.ReadString(2324688)
                 strBuffer += StringResources.ReadString(2324844)
                 strBuffer += StringResources.ReadString(2324978)
-                strBuffer = strBuffer & StringResources.ReadString(2309196) & tcClientcode & StringResources.ReadString(13870)
+                strBuffer = strBuffer & StringResources.ReadString(2309196) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(13870)
             Case 3
                 strBuffer = ""
                 strBuffer += StringResources.ReadString(2325110)
@@ -311,7 +311,7 @@ Partial Public Class clsMasterother
             Case 27
                 strBuffer = ""
                 strBuffer += StringResources.ReadString(2350581)
-                strBuffer = strBuffer & StringResources.ReadString(2350731) & tcCity & StringResources.ReadString(751)
+                strBuffer = strBuffer & StringResources.ReadString(2350731) & EscapeSqlLiteral(tcCity) & StringResources.ReadString(751)
             Case 28
                 strBuffer = ""
                 strBuffer += StringResources.ReadString(2020414)
@@ -322,12 +322,12 @@ Partial Public Class clsMasterother
             Case 29
                 strBuffer = ""
                 strBuffer += StringResources.ReadString(2350875)
-                strBuffer = strBuffer & StringResources.ReadString(2351013) & tcCity & StringResources.ReadString(751)
-                strBuffer = strBuffer & StringResources.ReadString(2351112) & tcState & StringResources.ReadString(751)
+                strBuffer = strBuffer & StringResources.ReadString(2351013) & EscapeSqlLiteral(tcCity) & StringResources.ReadString(751)
+                strBuffer = strBuffer & StringResources.ReadString(2351112) & EscapeSqlLiteral(tcState) & StringResources.ReadString(751)
             Case 30
                 strBuffer = ""
                 strBuffer = StringResources.ReadString(2351209)
-                strBuffer = strBuffer & StringResources.ReadString(2351314) & tcState & StringResources.ReadString(2351365) & tcPin & StringResources.ReadString(751)
+                strBuffer = strBuffer & StringResources.ReadString(2351314) & EscapeSqlLiteral(tcState) & StringResources.ReadString(2351365) & EscapeSqlLiteral(tcPin) & StringResources.ReadString(751)
             Case 31
                 strBuffer = ""
                 strBuffer = StringResources.ReadString(2351406)
@@ -354,6 +354,11 @@ Partial Public Class clsMasterother
 
         Return strBuffer
 
+    End Function
+
+    Private Function EscapeSqlLiteral(ByVal value As String) As String
+        If value Is Nothing Then Return value
+        Return value.Replace("'", "''")
     End Function
 
 End Class
