@@ -11,6 +11,9 @@ Partial Public Class clsMasterother
                        tcUsername As String, tcUserCode As String, tcBranchCode As String, _
                        tnboLoginType As Integer, firm As String, Optional ByVal gcKSINSQL As String = Nothing) As String
         Dim lcquery As String = String.Empty
+        tcUsername = EscapeSqlLiteral(tcUsername)
+        tcUserCode = EscapeSqlLiteral(tcUserCode)
+        tcBranchCode = EscapeSqlLiteral(tcBranchCode)
         Select Case tnAngleselection
             Case 1
                 lcquery = ""
