@@ -14,9 +14,9 @@ Partial Public Class clsMasterother
                 lcSqlstring = lcSqlstring & StringResources.ReadString(1188138)
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2368340)
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2368514)
-                lcSqlstring = lcSqlstring & StringResources.ReadString(2368684) & tcClientCode & StringResources.ReadString(2368757)
-                lcSqlstring = lcSqlstring & StringResources.ReadString(2368768) & tcClientCode & StringResources.ReadString(2368845)
-                lcSqlstring = lcSqlstring & StringResources.ReadString(2368854) & tcClientCode & StringResources.ReadString(20273)
+                lcSqlstring = lcSqlstring & StringResources.ReadString(2368684) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(2368757)
+                lcSqlstring = lcSqlstring & StringResources.ReadString(2368768) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(2368845)
+                lcSqlstring = lcSqlstring & StringResources.ReadString(2368854) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(20273)
             Case 2
                 lcSqlstring = ""
                 lcSqlstring = StringResources.ReadString(2368941) & tcClientCode & StringResources.ReadString(751)
@@ -27,7 +27,7 @@ Partial Public Class clsMasterother
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2369558)
             Case 4
                 lcSqlstring = StringResources.ReadString(2369768)
-                lcSqlstring = lcSqlstring & StringResources.ReadString(2117703) & tcClientCode & StringResources.ReadString(2369837) & tcDoccumentClossed & StringResources.ReadString(751)
+                lcSqlstring = lcSqlstring & StringResources.ReadString(2117703) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(2369837) & EscapeSqlLiteral(tcDoccumentClossed) & StringResources.ReadString(751)
             Case 5
                 lcSqlstring = StringResources.ReadString(2369886) & tcClientCode.Trim() & StringResources.ReadString(751)
             Case 6
@@ -103,12 +103,12 @@ Partial Public Class clsMasterother
                 Else
                     lcSqlstring = lcSqlstring & StringResources.ReadString(2373085)
                     If tcDocumenttype.Trim <> String.Empty Then
-                        lcSqlstring = lcSqlstring & StringResources.ReadString(2373223) & tcDocumenttype & StringResources.ReadString(13870)
-                        lcSqlstring = lcSqlstring & StringResources.ReadString(2373290) & tcDocumentCode & StringResources.ReadString(13870)
+                        lcSqlstring = lcSqlstring & StringResources.ReadString(2373223) & EscapeSqlLiteral(tcDocumenttype) & StringResources.ReadString(13870)
+                        lcSqlstring = lcSqlstring & StringResources.ReadString(2373290) & EscapeSqlLiteral(tcDocumentCode) & StringResources.ReadString(13870)
                     End If
                 End If
             Case 5
-                lcSqlstring = StringResources.ReadString(2373363) & tcDocumenttype & StringResources.ReadString(2373585) & tcDocumentCode & StringResources.ReadString(13870)
+                lcSqlstring = StringResources.ReadString(2373363) & EscapeSqlLiteral(tcDocumenttype) & StringResources.ReadString(2373585) & EscapeSqlLiteral(tcDocumentCode) & StringResources.ReadString(13870)
             Case 6
                 lcSqlstring = ""
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2373664)
@@ -137,10 +137,10 @@ Partial Public Class clsMasterother
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2374043)
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2374247)
                 If tcProofid.Trim() <> String.Empty Then
-                    lcSqlstring = lcSqlstring & StringResources.ReadString(2374302) & tcProofid.Trim() & StringResources.ReadString(13870)
+                    lcSqlstring = lcSqlstring & StringResources.ReadString(2374302) & EscapeSqlLiteral(tcProofid.Trim()) & StringResources.ReadString(13870)
                 End If
                 If tcGroupcode.Trim() <> String.Empty Then
-                    lcSqlstring = lcSqlstring & StringResources.ReadString(2374375) & tcGroupcode & StringResources.ReadString(13870)
+                    lcSqlstring = lcSqlstring & StringResources.ReadString(2374375) & EscapeSqlLiteral(tcGroupcode) & StringResources.ReadString(13870)
                 End If
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2374438)
             Case 2
