@@ -42,7 +42,7 @@ Partial Public Class clsMasterother
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376552)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376677)
                 If Not CBool(tcvalue) Then
-                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376748) + tcdrecgivdate + StringResources.ReadString(751)
+                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376748) + tcdrecgivdate.Replace("'", "''") + StringResources.ReadString(751)
                 End If
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376857)
             Case 3
@@ -67,7 +67,7 @@ Partial Public Class clsMasterother
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376418)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2377600)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2377659)
-                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2377712) + tccondition + StringResources.ReadString(751)
+                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2377712) + tccondition.Replace("'", "''") + StringResources.ReadString(751)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2377787)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2377908)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2376677)
@@ -145,7 +145,7 @@ Partial Public Class clsMasterother
                 If CBool(tcvalue) Then
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382022)
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382113)
-                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382202) + tctransactionno + StringResources.ReadString(384080)
+                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382202) + tctransactionno.Replace("'", "''") + StringResources.ReadString(384080)
                 End If
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382321)
             Case 14
@@ -213,13 +213,13 @@ Partial Public Class clsMasterother
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2383790)
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2383964)
                     If (tcCommonbranchCode.Trim <> (String.Empty)) Then
-                        lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384106) + tcCommonbranchCode + StringResources.ReadString(13870)
+                        lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384106) + tcCommonbranchCode.Replace("'", "''") + StringResources.ReadString(13870)
                     End If
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384189)
                 Case 2
                     lcSqlStrings = ""
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384280)
-                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384488) + tcNSDLDPID + StringResources.ReadString(751)
+                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384488) + tcNSDLDPID.Replace("'", "''") + StringResources.ReadString(751)
                 Case 3
                     lcSqlStrings = ""
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2384571)
@@ -240,8 +240,8 @@ Partial Public Class clsMasterother
                     lcSqlStrings = ""
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2385751)
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2385836)
-                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2385959) + Firmnumber + StringResources.ReadString(53021)
-                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2386048) + tcCDSLBranch + StringResources.ReadString(253554)
+                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2385959) + Firmnumber.Replace("'", "''") + StringResources.ReadString(53021)
+                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2386048) + tcCDSLBranch.Replace("'", "''") + StringResources.ReadString(253554)
                 Case 7
                     lcSqlStrings = ""
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2386137)
