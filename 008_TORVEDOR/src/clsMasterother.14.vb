@@ -33,7 +33,7 @@ Partial Public Class clsMasterother
                     lcSQLText = lcSQLText & StringResources.ReadString(2387875)
                     lcSQLText = lcSQLText & StringResources.ReadString(2388017)
                     lcSQLText = lcSQLText & StringResources.ReadString(2388251)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2388457) & tcCompanyname & StringResources.ReadString(751)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2388457) & Strings.Replace(tcCompanyname, "'", "''") & StringResources.ReadString(751)
                 Case 3
                     lcSQLText = StringResources.ReadString(2388544)
             End Select
@@ -62,7 +62,7 @@ Partial Public Class clsMasterother
                     lcSQLText = lcSQLText & StringResources.ReadString(2389597)
                     lcSQLText = lcSQLText & StringResources.ReadString(2379850)
                     If tcCouriercode.Trim <> String.Empty Then
-                        lcSQLText = lcSQLText & StringResources.ReadString(2379917) & tcCouriercode & StringResources.ReadString(751)
+                        lcSQLText = lcSQLText & StringResources.ReadString(2379917) & Strings.Replace(tcCouriercode, "'", "''") & StringResources.ReadString(751)
                     End If
             End Select
             If gcKSINSQL = StringResources.ReadString(2143) Then
@@ -90,9 +90,9 @@ Partial Public Class clsMasterother
                     lcSQLText = lcSQLText & StringResources.ReadString(2390130)
                     lcSQLText = lcSQLText & StringResources.ReadString(2390253)
                     lcSQLText = lcSQLText & StringResources.ReadString(2390352)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2390391) & tcProgramselected & StringResources.ReadString(13870)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2390482) & tcUserName & StringResources.ReadString(13870)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2390547) & tcCompanyinfo & StringResources.ReadString(20273)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2390391) & Strings.Replace(tcProgramselected, "'", "''") & StringResources.ReadString(13870)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2390482) & Strings.Replace(tcUserName, "'", "''") & StringResources.ReadString(13870)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2390547) & Strings.Replace(tcCompanyinfo, "'", "''") & StringResources.ReadString(20273)
                     Select Case tcProgramselected
                         Case StringResources.ReadString(2390604)
                             lcSQLText = lcSQLText & StringResources.ReadString(2390609)
@@ -114,8 +114,8 @@ Partial Public Class clsMasterother
                     lcSQLText = lcSQLText & StringResources.ReadString(2391789)
                     lcSQLText = lcSQLText & StringResources.ReadString(2391910)
                     lcSQLText = lcSQLText & StringResources.ReadString(2392017)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2392078) & tcProgramselected & StringResources.ReadString(2392157) & tcUserName & StringResources.ReadString(253554)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2390547) & tcCompanyinfo & StringResources.ReadString(20273)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2392078) & Strings.Replace(tcProgramselected, "'", "''") & StringResources.ReadString(2392157) & Strings.Replace(tcUserName, "'", "''") & StringResources.ReadString(253554)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2390547) & Strings.Replace(tcCompanyinfo, "'", "''") & StringResources.ReadString(20273)
                     lcSQLText = lcSQLText & StringResources.ReadString(2392218)
             End Select
             If gcKSINSQL = StringResources.ReadString(2143) Then
@@ -141,14 +141,14 @@ Partial Public Class clsMasterother
                     lcSQLText = ""
                     lcSQLText = lcSQLText & StringResources.ReadString(2392410)
                     If tcDomainname.Trim <> String.Empty Then
-                        lcSQLText = lcSQLText & StringResources.ReadString(2392531) & tcDomainname & StringResources.ReadString(751)
+                        lcSQLText = lcSQLText & StringResources.ReadString(2392531) & Strings.Replace(tcDomainname, "'", "''") & StringResources.ReadString(751)
                     End If
                 Case 2
                     lcSQLText = StringResources.ReadString(53021)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2392576) & tcDomainname & StringResources.ReadString(1826257)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2392576) & Strings.Replace(tcDomainname, "'", "''") & StringResources.ReadString(1826257)
                 Case 3
                     lcSQLText = StringResources.ReadString(53021)
-                    lcSQLText = lcSQLText & StringResources.ReadString(2392669) & tcDomainname & StringResources.ReadString(751)
+                    lcSQLText = lcSQLText & StringResources.ReadString(2392669) & Strings.Replace(tcDomainname, "'", "''") & StringResources.ReadString(751)
             End Select
             If gcKSINSQL = StringResources.ReadString(2143) Then
                 RandomNum = CStr(Rnd())
@@ -186,11 +186,11 @@ Partial Public Class clsMasterother
                     lcSQLText = lcSQLText & StringResources.ReadString(2394282)
                     lcSQLText = lcSQLText & StringResources.ReadString(2394470)
                     If tcIntroducerCode.Trim <> String.Empty Then
-                        lcSQLText = lcSQLText & StringResources.ReadString(2394551) & tcIntroducerCode & StringResources.ReadString(13870)
+                        lcSQLText = lcSQLText & StringResources.ReadString(2394551) & Strings.Replace(tcIntroducerCode, "'", "''") & StringResources.ReadString(13870)
                     End If
                     If tcIntroducerPan.Trim <> String.Empty Then
-                        lcSQLText = lcSQLText & StringResources.ReadString(2394640) & tcIntroducerPan & StringResources.ReadString(13870)
-                        lcSQLText = lcSQLText & StringResources.ReadString(2394717) & tcIntroducerCode & StringResources.ReadString(13870)
+                        lcSQLText = lcSQLText & StringResources.ReadString(2394640) & Strings.Replace(tcIntroducerPan, "'", "''") & StringResources.ReadString(13870)
+                        lcSQLText = lcSQLText & StringResources.ReadString(2394717) & Strings.Replace(tcIntroducerCode, "'", "''") & StringResources.ReadString(13870)
                     End If
             End Select
             If gcKSINSQL = StringResources.ReadString(2143) Then
