@@ -101,7 +101,7 @@ Partial Public Class clsMasterother
                     lcsql &= " ,PS_PACK_TYPE,loadps.CLIEN_CLI_ID,loadps.CLIEN_CLI_DESCRIPTION,   loadps.CLIEN_CLI_STATUS,financing_method,sale_channel ,STYLSER_SER_STATUS    "
                     lcsql &= " from loadps "
                     lcsql &= " WHERE  "
-                    lcsql &= " and STYLSER_SER_STATUS<>2  "
+                    lcsql &= " STYLSER_SER_STATUS<>2  "
                     lcsql &= " order by STYLSER_SER_ID "
                 Case 4
                     lcsql = ""
@@ -109,7 +109,7 @@ Partial Public Class clsMasterother
                     lcsql &= " ,PS_PACK_TYPE,loadps.CLIEN_CLI_ID,loadps.CLIEN_CLI_DESCRIPTION,   loadps.CLIEN_CLI_STATUS,financing_method,sale_channel ,STYLSER_SER_STATUS    "
                     lcsql &= " from loadps "
                     lcsql &= " WHERE  "
-                    lcsql &= " and TOPROD_TOP_STATUS<>'2' "
+                    lcsql &= " TOPROD_TOP_STATUS<>'2' "
                 Case 5
                     lcsql = ""
                     lcsql &= "  select  DISTINCT    HOPROD_HOP_ID,HOPROD_HOP_DESCRIPTION,HOPROD_HOP_STATUS "
