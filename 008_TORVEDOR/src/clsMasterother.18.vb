@@ -165,7 +165,7 @@ Partial Public Class clsMasterother
                     lcsqlstr += ReadString(423265)
                     lcsqlstr += ReadString(2441247) + tcclientcode + ReadString(751)
                     lcsqlstr += ReadString(2441247) + tcclientcode + ReadString(751)
-                    lcsqlstr += ReadString(2441320) + tcclientcode + ReadString(751)
+                    lcsqlstr += ReadString(2441320) + tcrefno + ReadString(751)
                     lcsqlstr += ReadString(788754)
                     lcsqlstr += ReadString(2265890)
                     lcsqlstr += ReadString(2427545)
