@@ -98,7 +98,7 @@ Partial Public Class clsMasterother
 
                     lcSql = lcSql + " AND staffterminals.firmnumber = " + tcfirmnumber + " AND    "
                     lcSql = lcSql + " staffterminals.clientcode = " + tcclientcode + "  AND   "
-                    lcSql = lcSql + " UPPER (PROCESSSTATUS.SOURCEDESTOPTION) = '" + tcdoctype + "' "
+                    lcSql = lcSql + " UPPER (PROCESSSTATUS.SOURCEDESTOPTION) = '" + tcdoctype.Replace("'", "''") + "' "
 
 
                 Case 5
@@ -280,7 +280,7 @@ Partial Public Class clsMasterother
                      "Select 1 FROM CITYSTATE	" +
               "  Inner Join UPLDBSEGMENTWISE On CITYSTATE.STATECODE = UPLDBSEGMENTWISE.STATECODE	" +
               "  Inner Join FILECRITERIA On (UPLDBSEGMENTWISE.CLIENTCODE = FILECRITERIA.CLIENTCODE And UPLDBSEGMENTWISE.FIRMNUMBER = FILECRITERIA.FIRMNUMBER)" +
-              "  where FILECRITERIA.FIRMNUMBER = " + tcfirm + " And FILECRITERIA.CLIENTCODE = " + tcclientcode + " And UPLDBSEGMENTWISE.EXCHSEGMENT = '" & tcExchange & "'"
+              "  where FILECRITERIA.FIRMNUMBER = " + tcfirm + " And FILECRITERIA.CLIENTCODE = " + tcclientcode + " And UPLDBSEGMENTWISE.EXCHSEGMENT = '" & tcExchange.Replace("'", "''") & "'"
 
                 If tcSegmentClosoure = True Then
                     lcSql = lcSql + " AND UPLDBSEGMENTWISE.closestatus='Y' "
