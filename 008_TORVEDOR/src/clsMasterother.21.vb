@@ -33,6 +33,14 @@ Partial Public Class clsMasterother
                 mSQL = mSQL & " ORDER BY PRTID"
 
         End Select
+        If gcKSINSQL = "ENC$" Then
+            ''logger
+            RandomNum = Rnd()
+            mSQL = mSQL & " /*" & RandomNum
+            Logger.WriteLog(LogCategory.cInfoLevel3, " Before encryption query " & mSQL)
+            mSQL = CommonCryptoEngine.EncryptSql(mSQL, "<SQL_ENCRYPTION_KEY>")
+            Logger.WriteLog(LogCategory.cInfoLevel3, " Encrypted query " & mSQL)
+        End If
 
         Return mSQL
     End Function
