@@ -155,9 +155,9 @@ Partial Public Class clsMasterother
                             "" & vbCrLf & "INNER JOIN " & _
                             "" & vbCrLf & "" & _
                             "" & vbCrLf & "(SELECT BROK_CODE,SELL_RATE,BUY_RATE FROM SAUDA_SETTLEMENT_FILE)RES1" & _
-                            "" & vbCrLf & "ON PER_BROK_PER_SD5D.PER_BROK_FC=RES1.BROK_CODE" & _
+                            "" & vbCrLf & "ON PER_BROK_PER_SD5D.PER_BROK_FC=RES1.BROK_CODE GROUP BY BROK_CODE)PAS" & _
                             "" & vbCrLf & "INNER JOIN" & _
-                            "" & vbCrLf & "SELECT BROKERAGE_SETUP.BROK_CODE,BROKERAGE_CODE.TRANTYPE FROM BROKERAGE_SETUP INNER JOIN BROKERAGE_CODE ON BROKERAGE_CODE.CODE = BROKERAGE_SETUP.BROK_CODE WHERE BROKERAGE_CODE.PERMISSION='ALLOW')RES3 ON PAS.BROK_CODE = RES3.BROK_CODE) GROUP BY BROK_CODE,PASTYP)"
+                            "" & vbCrLf & "(SELECT BROKERAGE_SETUP.BROK_CODE,BROKERAGE_CODE.TRANTYPE FROM BROKERAGE_SETUP INNER JOIN BROKERAGE_CODE ON BROKERAGE_CODE.CODE = BROKERAGE_SETUP.BROK_CODE WHERE BROKERAGE_CODE.PERMISSION='ALLOW')RES3 ON PAS.BROK_CODE = RES3.BROK_CODE) GROUP BY BROK_CODE,PASTYP)"
                 End If
             ' Same rate queries as case 1, with FIRM_NO added to the select and grouping, and a
             ' filter on the given firm and broker code.
@@ -196,7 +196,7 @@ Partial Public Class clsMasterother
                         "" & vbCrLf & " SELECT TRANTYPE,BROKERAGE_CODE.CODE AS BROK_CODE,NVL(PER_BROKER_DEL,0) AS BSAMT FROM BROKERAGE_CODE " & _
                         "" & vbCrLf & " WHERE BROKERAGE_CODE.PER_BROK_TYPE='ROUND TURN' AND TRANTYPE='LONGS' " & _
                         "" & vbCrLf & " ) Z " & _
-                        "" & vbCrLf & " WHERE FIRM_NO='" & tcfirmnumber & "' AND BROK_CODE='" & tcbrokcode & "' GROUP BY TRANTYPE, BROK_CODE "
+                        "" & vbCrLf & " WHERE EXISTS (SELECT 1 FROM SAUDA_SETTLEMENT_FILE WHERE SAUDA_SETTLEMENT_FILE.FIRM_NO='" & tcfirmnumber & "' AND SAUDA_SETTLEMENT_FILE.BROK_CODE=Z.BROK_CODE) AND BROK_CODE='" & tcbrokcode & "' GROUP BY TRANTYPE, BROK_CODE "
                 ElseIf tccytevo = "VALUE" Then
                     ' This is the only branch that also filters on client code (PAS.CL_CODE). It
                     ' is the only place tcClcode is used.
@@ -238,9 +238,9 @@ Partial Public Class clsMasterother
                         "" & vbCrLf & "INNER JOIN " & _
                         "" & vbCrLf & "" & _
                         "" & vbCrLf & "(SELECT FIRM_NO,BROK_CODE,SELL_RATE,BUY_RATE FROM SAUDA_SETTLEMENT_FILE)RES1" & _
-                        "" & vbCrLf & "ON PER_BROK_PER_SD5D.PER_BROK_FC=RES1.BROK_CODE" & _
+                        "" & vbCrLf & "ON PER_BROK_PER_SD5D.PER_BROK_FC=RES1.BROK_CODE GROUP BY FIRM_NO,BROK_CODE)PAS" & _
                         "" & vbCrLf & "INNER JOIN" & _
-                        "" & vbCrLf & "SELECT BROKERAGE_SETUP.BROK_CODE,BROKERAGE_CODE.TRANTYPE FROM BROKERAGE_SETUP INNER JOIN BROKERAGE_CODE ON BROKERAGE_CODE.CODE = BROKERAGE_SETUP.BROK_CODE WHERE BROKERAGE_CODE.PERMISSION='ALLOW')RES3 ON PAS.BROK_CODE = RES3.BROK_CODE) GROUP BY FIRM_NO,BROK_CODE,PASTYP)" & _
+                        "" & vbCrLf & "(SELECT BROKERAGE_SETUP.BROK_CODE,BROKERAGE_CODE.TRANTYPE FROM BROKERAGE_SETUP INNER JOIN BROKERAGE_CODE ON BROKERAGE_CODE.CODE = BROKERAGE_SETUP.BROK_CODE WHERE BROKERAGE_CODE.PERMISSION='ALLOW')RES3 ON PAS.BROK_CODE = RES3.BROK_CODE) GROUP BY FIRM_NO,BROK_CODE,PASTYP)" & _
                         "" & vbCrLf & "WHERE FIRM_NO='" & tcfirmnumber & "' AND BROK_CODE='" & tcbrokcode & "'"
                 ElseIf tccytevo = "LOT" Then
                     lcsql = "" : lcsql = "" & _
