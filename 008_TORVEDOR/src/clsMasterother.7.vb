@@ -657,7 +657,7 @@ Partial Public Class clsMasterother
 
             Case 2
                 getCKYCResponseFile = StringResources.ReadString(53021)
-                getCKYCResponseFile = StringResources.ReadString(2303506)
+                getCKYCResponseFile &= StringResources.ReadString(2303506)
 
             Case 3
                 ' Selection 3 starts from the fragment read with 53021 and appends 2303856 to
