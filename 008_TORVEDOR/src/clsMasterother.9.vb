@@ -24,9 +24,9 @@ Partial Public Class clsMasterother
                     lc_sql = lc_sql & StringResources.ReadString(2318948)
                     If Not ddpFormEntryDate.Trim = String.Empty Then
                         lc_sql = lc_sql & StringResources.ReadString(2319086)
-                        lc_sql = lc_sql & StringResources.ReadString(2319220) & ddpFormEntryDate & StringResources.ReadString(2319283)
+                        lc_sql = lc_sql & StringResources.ReadString(2319220) & ddpFormEntryDate.Replace("'", "''") & StringResources.ReadString(2319283)
                         lc_sql = lc_sql & StringResources.ReadString(2319086)
-                        lc_sql = lc_sql & StringResources.ReadString(2319318) & ddpFormEntryDateTo & StringResources.ReadString(2319381)
+                        lc_sql = lc_sql & StringResources.ReadString(2319318) & ddpFormEntryDateTo.Replace("'", "''") & StringResources.ReadString(2319381)
                     End If
 
                     lc_sql = lc_sql & StringResources.ReadString(2319414)
@@ -40,8 +40,8 @@ Partial Public Class clsMasterother
                     lc_sql = lc_sql & StringResources.ReadString(2320094)
                     If tcCompanyinfo = StringResources.ReadString(720130) Then lc_sql = lc_sql & StringResources.ReadString(2320175)
                     If Not ddpFormEntryDate.Trim = String.Empty Then
-                        lc_sql = lc_sql & StringResources.ReadString(2320248) & ddpFormEntryDate & StringResources.ReadString(2320329)
-                        lc_sql = lc_sql & StringResources.ReadString(2320362) & ddpFormEntryDateTo & StringResources.ReadString(2320329)
+                        lc_sql = lc_sql & StringResources.ReadString(2320248) & ddpFormEntryDate.Replace("'", "''") & StringResources.ReadString(2320329)
+                        lc_sql = lc_sql & StringResources.ReadString(2320362) & ddpFormEntryDateTo.Replace("'", "''") & StringResources.ReadString(2320329)
                     End If
                     lc_sql = lc_sql & StringResources.ReadString(2320443)
                 End If
