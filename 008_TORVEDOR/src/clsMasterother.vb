@@ -53,9 +53,9 @@ Partial Public Class clsMasterother
                 lcselquery = ""
                 lcselquery += StringResources.ReadString(2192507)
                 lcselquery += StringResources.ReadString(2189379)
-                lcselquery = lcselquery & StringResources.ReadString(2192839) & tcholidaydate & StringResources.ReadString(213618)
+                lcselquery = lcselquery & StringResources.ReadString(2192839) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
                 If tcfirm <> "" Then
-                    lcselquery = lcselquery & StringResources.ReadString(2192981) & tcfirm & StringResources.ReadString(13870)
+                    lcselquery = lcselquery & StringResources.ReadString(2192981) & tcfirm.Replace("'", "''") & StringResources.ReadString(13870)
                 End If
                 lcselquery += StringResources.ReadString(2189454)
             Case 11
