@@ -17,6 +17,9 @@ Partial Public Class clsModification
     Public Function getkradetails(ByVal loclsconnect As clsconnection, ByVal tnAngleselection As Integer, ByVal tccondition As String, ByVal tccommonno As String,
                                   ByVal tclogintype As String, ByVal tcpanval As String, ByVal tcvalue As String, ByVal tcbranchfilter As String, ByVal tcclientcode As String, ByVal tccompanyinfo As String, Optional ByVal gcksinsql As String = Nothing) As Object
         Dim lcretjson As String = String.Empty
+        If tcclientcode IsNot Nothing Then tcclientcode = tcclientcode.Replace("'", "''")
+        If tccommonno IsNot Nothing Then tccommonno = tccommonno.Replace("'", "''")
+        If tcpanval IsNot Nothing Then tcpanval = tcpanval.Replace("'", "''")
 
         Select Case tnAngleselection
             Case 1
