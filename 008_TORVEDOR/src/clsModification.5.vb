@@ -61,9 +61,9 @@ Partial Public Class clsModification
                     loselect = StringResources.ReadString(2647103)
 
                 Case Is = 3
-                    loselect = loselect + StringResources.ReadString(2647313) + tcNdpid + StringResources.ReadString(2647424) + tcMASTERPOAID + StringResources.ReadString(751)
+                    loselect = loselect + StringResources.ReadString(2647313) + Replace(tcNdpid, "'", "''") + StringResources.ReadString(2647424) + Replace(tcMASTERPOAID, "'", "''") + StringResources.ReadString(751)
                     loselect += StringResources.ReadString(2647463)
-                    loselect = loselect + StringResources.ReadString(2647783) + tcNdpid + StringResources.ReadString(2647424) + tcMASTERPOAID + StringResources.ReadString(751)
+                    loselect = loselect + StringResources.ReadString(2647783) + Replace(tcNdpid, "'", "''") + StringResources.ReadString(2647424) + Replace(tcMASTERPOAID, "'", "''") + StringResources.ReadString(751)
 
                 Case Is = 4
                     loselect = StringResources.ReadString(2647987)
@@ -106,7 +106,7 @@ Partial Public Class clsModification
                     loselect += StringResources.ReadString(2651277)
                     loselect += StringResources.ReadString(2309427)
                     loselect += StringResources.ReadString(2309563)
-                    loselect = loselect + StringResources.ReadString(2309196) + tcClientcode + StringResources.ReadString(13870)
+                    loselect = loselect + StringResources.ReadString(2309196) + Replace(tcClientcode, "'", "''") + StringResources.ReadString(13870)
                     loselect += StringResources.ReadString(2651435)
                     loselect += StringResources.ReadString(2651583)
                     loselect += StringResources.ReadString(574290)
@@ -132,7 +132,7 @@ Partial Public Class clsModification
                     loselect += StringResources.ReadString(2651277)
                     loselect += StringResources.ReadString(2309427)
                     loselect += StringResources.ReadString(2309563)
-                    loselect = loselect + StringResources.ReadString(2309196) + tcClientcode + StringResources.ReadString(13870)
+                    loselect = loselect + StringResources.ReadString(2309196) + Replace(tcClientcode, "'", "''") + StringResources.ReadString(13870)
                     loselect += StringResources.ReadString(2310431)
                     loselect += StringResources.ReadString(574290)
 
@@ -150,7 +150,7 @@ Partial Public Class clsModification
                     loselect += StringResources.ReadString(2653256)
                     loselect += StringResources.ReadString(2653494)
                     loselect += StringResources.ReadString(2653666)
-                    loselect = loselect + StringResources.ReadString(2653834) + mnNewCommonClientnumber + StringResources.ReadString(53021)
+                    loselect = loselect + StringResources.ReadString(2653834) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(53021)
                     loselect += StringResources.ReadString(2653925)
 
                 Case Is = 9
