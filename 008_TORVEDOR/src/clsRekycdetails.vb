@@ -116,14 +116,14 @@ Public Class clsRekycdetails
         mcstring = mcstring + StringResources.ReadString(2707313)
 
         If (Not (chkEditEntireDt)) Then
-            mcstring = mcstring + StringResources.ReadString(2707394) + fromdate.ToString() + StringResources.ReadString(2707481)
-            mcstring = mcstring + StringResources.ReadString(1374924) + todate.ToString() + StringResources.ReadString(190196)
+            mcstring = mcstring + StringResources.ReadString(2707394) + EscapeSqlLiteral(fromdate.ToString()) + StringResources.ReadString(2707481)
+            mcstring = mcstring + StringResources.ReadString(1374924) + EscapeSqlLiteral(todate.ToString()) + StringResources.ReadString(190196)
         End If
         If (lcreuesttype.ToString() IsNot Nothing And lcreuesttype.ToString().Trim() <> "") Then
-            mcstring = mcstring + StringResources.ReadString(2707522) + lcreuesttype.ToString() + StringResources.ReadString(2707599)
+            mcstring = mcstring + StringResources.ReadString(2707522) + EscapeSqlLiteral(lcreuesttype.ToString()) + StringResources.ReadString(2707599)
         End If
         If lcclientcode.ToString() <> "" Then
-            mcstring = mcstring + StringResources.ReadString(2707604) + lcclientcode.ToString().Trim() + StringResources.ReadString(13870)
+            mcstring = mcstring + StringResources.ReadString(2707604) + EscapeSqlLiteral(lcclientcode.ToString().Trim()) + StringResources.ReadString(13870)
         End If
         If lcfirmnaumber.ToString() IsNot Nothing Then
             mcstring = mcstring + StringResources.ReadString(2707661) + lcfirmnaumber.ToString().Trim() + StringResources.ReadString(13870)
@@ -154,16 +154,16 @@ Public Class clsRekycdetails
         mcstring = mcstring + StringResources.ReadString(2705675)
         mcstring = mcstring + StringResources.ReadString(2708910)
         If chkEditEntireDt = False Then
-            mcstring = mcstring + StringResources.ReadString(2707394) + fromdate.ToString() + StringResources.ReadString(2707481)
-            mcstring = mcstring + StringResources.ReadString(1374924) + todate.ToString() + StringResources.ReadString(190196)
+            mcstring = mcstring + StringResources.ReadString(2707394) + EscapeSqlLiteral(fromdate.ToString()) + StringResources.ReadString(2707481)
+            mcstring = mcstring + StringResources.ReadString(1374924) + EscapeSqlLiteral(todate.ToString()) + StringResources.ReadString(190196)
         End If
 
         If (lcreuesttype.ToString() IsNot Nothing And lcreuesttype.ToString() <> "") Then
-            mcstring = mcstring + StringResources.ReadString(2708981) + lcreuesttype.ToString().Trim() + StringResources.ReadString(751)
+            mcstring = mcstring + StringResources.ReadString(2708981) + EscapeSqlLiteral(lcreuesttype.ToString().Trim()) + StringResources.ReadString(751)
         End If
 
         If lcclientcode.ToString() <> "" Then
-            mcstring = mcstring + StringResources.ReadString(2707604) + lcclientcode.ToString().Trim() + StringResources.ReadString(13870)
+            mcstring = mcstring + StringResources.ReadString(2707604) + EscapeSqlLiteral(lcclientcode.ToString().Trim()) + StringResources.ReadString(13870)
         End If
         mcstring = mcstring + StringResources.ReadString(2709008)
         If gcksinsql = StringResources.ReadString(2143) Then
@@ -206,15 +206,15 @@ Public Class clsRekycdetails
                 mcstring = mcstring + StringResources.ReadString(2709883) + mncommonclientnumber + StringResources.ReadString(13870)
             Case 3
                 mcstring = mcstring + StringResources.ReadString(2709942)
-                mcstring = mcstring + StringResources.ReadString(149672) + mcclientcode + StringResources.ReadString(149717) + mnekycdocid + StringResources.ReadString(53021)
+                mcstring = mcstring + StringResources.ReadString(149672) + EscapeSqlLiteral(mcclientcode) + StringResources.ReadString(149717) + EscapeSqlLiteral(mnekycdocid) + StringResources.ReadString(53021)
             Case 4
                 mcstring = mcstring + StringResources.ReadString(2710140)
                 mcstring = mcstring + StringResources.ReadString(2710312)
-                mcstring = mcstring + StringResources.ReadString(2167541) + mcclientcode + StringResources.ReadString(2710389) + mnekycdocid
+                mcstring = mcstring + StringResources.ReadString(2167541) + EscapeSqlLiteral(mcclientcode) + StringResources.ReadString(2710389) + EscapeSqlLiteral(mnekycdocid)
             Case 5
                 mcstring = mcstring + StringResources.ReadString(2710438)
                 mcstring = mcstring + StringResources.ReadString(2710590)
-                mcstring = mcstring + StringResources.ReadString(2167541) + mcclientcode + StringResources.ReadString(2710389) + mnekycdocid
+                mcstring = mcstring + StringResources.ReadString(2167541) + EscapeSqlLiteral(mcclientcode) + StringResources.ReadString(2710389) + EscapeSqlLiteral(mnekycdocid)
         End Select
         If gcksinsql = StringResources.ReadString(2143) Then
             randomnum = CStr(Rnd())
@@ -597,6 +597,12 @@ Public Class clsRekycdetails
             Logger.WriteLog(LogCategory.DEBUG, StringResources.ReadString(2217) + mcstring)
         End If
         Return mcstring
+    End Function
+
+    '! Doubles single quotes in a value placed inside a SQL string literal
+    Private Function EscapeSqlLiteral(ByVal value As String) As String
+        If value Is Nothing Then Return value
+        Return value.Replace("'", "''")
     End Function
 
 End Class
