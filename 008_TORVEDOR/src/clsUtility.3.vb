@@ -11,9 +11,9 @@ Partial Public Class clsUtility
 
             Case 2 'Check software type available
                 lcsql = lcsql & "Select count(*) from " & loclsconnect.lcInsHead & "ldwebconfig "
-                lcsql = lcsql & "where SoftwareVersion='' and configname ='N_shariah' "
+                lcsql = lcsql & "where SoftwareVersion is null and configname ='N_shariah' "
                 lcsql = lcsql & "and softwaretype='LD' "
-                lcsql = lcsql & "and nvl(settings,'') <> '' "
+                lcsql = lcsql & "and settings is not null "
 
         End Select
         '----Modification : LD Encryption (08 Dec 2021) Start-----
@@ -46,7 +46,7 @@ Partial Public Class clsUtility
                 lcsql = "INSERT INTO " & loclsconnect.lcInsHead & "ldcomportalerror (companycode,applicationcode,profileid,message,datesent)	" & _
                 "VALUES('" & Replace(tcrecepient, "'", "''") & "'" & "," & "''" & "," & "''" & "," & "'" & Replace(tcmsg, "'", "''") & "'" & "," & "'" & Now.Date.ToString("yyyyMMdd") & "')"
             Case 4 'COM portal - Send SMS)
-                lcsql = "Insert into " & loclsconnect.lcInsHead & "Ldsmslog (ErrorDate,Sender,recepient,message,result) Values(SYSDATE, ?tcrecepient,?tcmsg,?respcode)"
+                lcsql = "Insert into " & loclsconnect.lcInsHead & "Ldsmslog (ErrorDate,recepient,message,result) Values(SYSDATE, ?tcrecepient,?tcmsg,?respcode)"
 
             Case 5 'COM portal - Create com portal
                 lcsql = "Insert into " & loclsconnect.lcInsHead & "ldcomportalerror (companycode,applicationcode,profileid,datesent,message)	" & _
@@ -194,7 +194,7 @@ Partial Public Class clsUtility
                     lcsql = lcsql & "NUSER_LOGNAME = '" & Replace(tccondition, "'", "''") & "'"
                     lcsql = lcsql & " AND (" & tccompanyinfo & ")"
                     lcsql = lcsql & ";" & vbCrLf & vbCrLf
-                    lcsql = lcsql & "Select dbms_lob.substr(NUSER_fname, " & tccompanyinfo & ") AS USERNAME "
+                    lcsql = lcsql & "Select dbms_lob.substr(NUSER_fname, dbms_lob.getlength(NUSER_fname)) AS USERNAME "
                     lcsql = lcsql & "From " & loclsconnect.lcInsHead & "SYDUSER WHERE "
                     lcsql = lcsql & "NUSER_LOGNAME = '" & Replace(tccondition, "'", "''") & "'"
                 Else
