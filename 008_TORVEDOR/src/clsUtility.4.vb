@@ -89,7 +89,7 @@ Partial Public Class clsUtility
                     If tcpoa = StringResources.ReadString(223294) Then
                         strSQL = strSQL & StringResources.ReadString(2838518)
                     Else
-                        strSQL = StringResources.ReadString(2838605)
+                        strSQL = strSQL & StringResources.ReadString(2838605)
                     End If
                 ElseIf tcacctype = StringResources.ReadString(2838712) Then
                     strSQL = StringResources.ReadString(2837622)
