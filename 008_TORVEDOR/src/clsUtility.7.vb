@@ -71,10 +71,10 @@ Partial Public Class clsUtility
                     lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887331) & tcactype & StringResources.ReadString(751)
                 End If
                 If tcclientcode <> "" Then
-                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & tcclientcode & StringResources.ReadString(751)
+                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & EscapeSqlText(tcclientcode) & StringResources.ReadString(751)
                 End If
                 If tctransnumber <> "" Then
-                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887479) & tctransnumber
+                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887479) & "'" & EscapeSqlText(tctransnumber) & "'"
                 End If
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(867574)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887562)
@@ -170,7 +170,7 @@ Partial Public Class clsUtility
                     lcSqlStrSub = lcSqlStrSub & tccondition
                 End If
             Case 8
-                lcSqlStrSub = StringResources.ReadString(2892209) & tcclientcode & StringResources.ReadString(384601)
+                lcSqlStrSub = StringResources.ReadString(2892209) & EscapeSqlText(tcclientcode) & StringResources.ReadString(384601)
             Case 9
                 lcSqlStrSub = StringResources.ReadString(53021)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892499)
@@ -212,9 +212,9 @@ Partial Public Class clsUtility
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(401381)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(401553)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2896986)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(637988) & tddatefrom & StringResources.ReadString(638031)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(637988) & EscapeSqlText(tddatefrom) & StringResources.ReadString(638031)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(638064)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(638222) & tcdateto & StringResources.ReadString(638031)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(638222) & EscapeSqlText(tcdateto) & StringResources.ReadString(638031)
             Case 16
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2897144)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2897271)
@@ -232,7 +232,7 @@ Partial Public Class clsUtility
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898088)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898167)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2896500)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898309) & tctransnumber & StringResources.ReadString(253554)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898309) & EscapeSqlText(tctransnumber) & StringResources.ReadString(253554)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2896658)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(640779)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898390)
@@ -248,6 +248,13 @@ Partial Public Class clsUtility
             Logger.WriteLog(LogCategory.DEBUG, StringResources.ReadString(2217) & lcSqlStrSub)
         End If
         Return lcSqlStrSub
+    End Function
+
+    Private Shared Function EscapeSqlText(ByVal tcValue As String) As String
+        If tcValue Is Nothing Then
+            Return tcValue
+        End If
+        Return tcValue.Replace("'", "''")
     End Function
 
 #End Region
