@@ -55,7 +55,7 @@ Partial Public Class clsUtility
                 getuser = getuser & "select a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
 
             Case 7
-                getuser = "select a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
+                getuser = "select distinct a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
 
             Case 8
                 getuser = ""
