@@ -215,7 +215,7 @@ Public Class clsClientPCR
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99383)
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99448)
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99620)
-                If lcbackofficecode.ToString() <> "" Then
+                If lcbackofficecode <> "" Then
                     getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99695) + lcbackofficecode.ToString() + StringResources.ReadString(20273)
                 End If
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99768)
@@ -531,7 +531,7 @@ Public Class clsClientPCR
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99383)
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(127288)
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(127458)
-                If lcbackofficecode.ToString() <> "" Then
+                If lcbackofficecode <> "" Then
                     getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(99695) + lcbackofficecode.ToString() + StringResources.ReadString(20273)
                 End If
                 getpcrauditreportuery = getpcrauditreportuery + StringResources.ReadString(127541)
