@@ -84,6 +84,7 @@ Partial Public Class clsClientReports
                         strsql1 += StringResources.ReadString(718097)
                         strsql1 = strsql1 + StringResources.ReadString(616468) + EscapeSqlLiteral(p_cFromDate) + StringResources.ReadString(213618)
                         strsql1 = strsql1 + StringResources.ReadString(616652) + EscapeSqlLiteral(p_cTodate) + StringResources.ReadString(213781)
+                        strsql1 += strcondition
                         If loclsconnect.gnlogintype = 1 Then
                             strsql1 += loclsconnect.Branchfilter("dtl.bookingbranchcode", "dtl.LDCODE")
                         End If
