@@ -26,7 +26,7 @@ Partial Public Class clsLdmasterdetails
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827094)
 
                 If tcBankcode.Trim() <> String.Empty And tcStartchequeno.Trim() <> String.Empty Then
-                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827187) & tcBankcode & StringResources.ReadString(751)
+                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827187) & EscapeSqlLiteral(tcBankcode) & StringResources.ReadString(751)
                     lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827254) & tcStartchequeno
                 End If
 
@@ -53,7 +53,7 @@ Partial Public Class clsLdmasterdetails
 
                 lcSqlstmt = StringResources.ReadString(1828029)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1828193)
-                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1828286) & tcBankcode & StringResources.ReadString(751)
+                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1828286) & EscapeSqlLiteral(tcBankcode) & StringResources.ReadString(751)
 
             Case 5
                 lcSqlstmt = StringResources.ReadString(1828347)
@@ -94,7 +94,7 @@ Partial Public Class clsLdmasterdetails
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1829153)
 
                 If tcCompanycode.Trim() <> String.Empty Then
-                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1829202) & tcCompanycode & StringResources.ReadString(751)
+                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1829202) & EscapeSqlLiteral(tcCompanycode) & StringResources.ReadString(751)
                 End If
 
                 If tcFirm.Trim() <> String.Empty Then
@@ -164,7 +164,7 @@ Partial Public Class clsLdmasterdetails
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1829153)
 
                 If tcCompanycode.Trim() <> String.Empty Then
-                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1829202) & tcCompanycode & StringResources.ReadString(751)
+                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1829202) & EscapeSqlLiteral(tcCompanycode) & StringResources.ReadString(751)
                 End If
 
                 If tcFirm.Trim() <> String.Empty Then
@@ -209,8 +209,8 @@ Partial Public Class clsLdmasterdetails
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835444)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835481)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835572)
-                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835621) & tcCompanycode & StringResources.ReadString(751)
-                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835666) & tcFirm & StringResources.ReadString(751)
+                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835621) & EscapeSqlLiteral(tcCompanycode) & StringResources.ReadString(751)
+                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1835666) & EscapeSqlLiteral(tcFirm) & StringResources.ReadString(751)
 
             Case 7
                 lcSqlstmt = StringResources.ReadString(1835721)
@@ -247,7 +247,7 @@ Partial Public Class clsLdmasterdetails
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1837056)
 
                 If tcCouriercode.Trim() <> String.Empty Then
-                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1837113) & tcCouriercode & StringResources.ReadString(751)
+                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1837113) & EscapeSqlLiteral(tcCouriercode) & StringResources.ReadString(751)
                 End If
             Case 2
                 lcSqlstmt = StringResources.ReadString(1837184)
