@@ -264,9 +264,9 @@ Public Class Archive
     ''' <remarks></remarks>
     Public Function GetZipEntries(ByVal pArchiveFullName As String) _
         As ReadOnlyCollection(Of ZipArchiveEntry)
-        Using ar As ZipArchive = ZipFile.OpenRead(pArchiveFullName)
-            Return ar.Entries
-        End Using
+        ' The archive is read into memory and left open so the returned entries stay usable.
+        Dim ar As New ZipArchive(New MemoryStream(File.ReadAllBytes(pArchiveFullName)), ZipArchiveMode.Read)
+        Return ar.Entries
 
     End Function
     ''' <summary>
@@ -341,8 +341,8 @@ Public Class Archive
     ''' <returns>拡張子を含まない物</returns>
     ''' <remarks></remarks>
     Public Shared Function FileNameWithoutExten(ByVal pcOnlyFileName As String) As String
-        ' Cuts at the first dot, so "a.b.xml" gives "a"; a name with no dot makes IndexOf return
-        ' -1 and Substring throw.
+        ' Cuts at the first dot, so "a.b.xml" gives "a"; a name with no dot is returned as it is.
+        If pcOnlyFileName.IndexOf(".") < 0 Then Return pcOnlyFileName
         Return pcOnlyFileName.Substring _
             (0, pcOnlyFileName.IndexOf("."))
     End Function
@@ -408,11 +408,14 @@ Public Class Archive
                 End If
 
             Case ArchiveAction.Error
-                ' This throws whether or not the archive exists.
-                Throw New System.Exception("既存ファイルがあり、[Re:格納]が選択されました。")
+                ' This throws only when the archive already exists.
+                If ExistFile = True Then
+                    Throw New System.Exception("既存ファイルがあり、[Re:格納]が選択されました。")
+                End If
 
             Case ArchiveAction.Ignore
                 If ExistFile = True Then
+                    rMod = ZipArchiveMode.Read
                 End If
 
         End Select
@@ -426,6 +429,8 @@ Public Class Archive
                              ByVal OverWriteMethod As OverWrite, _
                              ByVal compress As CompressionLevel) As Boolean
 
+        ' Read mode means the existing archive is left untouched.
+        If zipMode = ZipArchiveMode.Read Then Return True
         ' In Update mode the whole archive is held in memory until disposal writes it back.
         Using ar As ZipArchive = ZipFile.Open(pArchiveFullName, zipMode)
             If zipMode = ZipArchiveMode.Create Then
