@@ -79,9 +79,10 @@ Public Class XMLOperation
         pcXmlFileName = IIf(pcXmlFileName.Equals(String.Empty), Guid.NewGuid().ToString(), pcXmlFileName)
         Dim lcXmlFileName As String = Path.Combine(AppPaths.TempFolder, pcXmlFileName)
 
-        ' The Boolean in lcResult is not passed on. The returned flag is always True.
+        ' The Boolean in lcResult is passed on. On failure no file is written.
         Dim lcResult As Tuple(Of DataSet, Boolean) = AppPaths.Connection.LD_DataSet(pMultipleSql)
         pcErrorMsg = AppPaths.Connection.gcMessage
+        If Not lcResult.Item2 Then Return New Tuple(Of String, Boolean)(lcXmlFileName, False)
 
         Return WriteDataSetAsXml(lcResult.Item1, pcXmlFileName)
     End Function
