@@ -150,12 +150,12 @@ Public Class ZipFileOperation : Implements IDisposable
         End If
     End Function
     Private Sub WriteLogUsage(pcQuery As String, puserCreden As RequestIdentity)
-        Dim lcMsg As String = String.Format("Request for ZIP from webservice:DataTableToZipFile.Query is being sent by  User:{0} from Machine {1} having IP {2}:{3}", puserCreden.UserName, puserCreden.MachineIp, puserCreden.MachineName, pcQuery)
-        Logger.WriteLog(LogCategory.USAGE, pcQuery)
+        Dim lcMsg As String = String.Format("Request for ZIP from webservice:DataTableToZipFile.Query is being sent by  User:{0} from Machine {1} having IP {2}:{3}", puserCreden.UserName, puserCreden.MachineName, puserCreden.MachineIp, pcQuery)
+        Logger.WriteLog(LogCategory.USAGE, lcMsg)
     End Sub
     Private Sub WriteLogUsage(pcQuery As Object, puserCreden As RequestIdentity)
         Dim lcString As New StringBuilder
-        Dim lcLog As String = String.Format("Request for ZIP from webservice.Query is being sent by  User:{0} from Machine {1} having IP {2}", puserCreden.UserName, puserCreden.MachineIp, puserCreden.MachineName)
+        Dim lcLog As String = String.Format("Request for ZIP from webservice.Query is being sent by  User:{0} from Machine {1} having IP {2}", puserCreden.UserName, puserCreden.MachineName, puserCreden.MachineIp)
         lcString.Append(lcLog)
         If TypeOf pcQuery Is String Then
             lcString.Append(pcQuery)
@@ -164,6 +164,7 @@ Public Class ZipFileOperation : Implements IDisposable
                 lcString.Append(pcQuery & ";")
             Next
         End If
+        Logger.WriteLog(LogCategory.USAGE, lcString.ToString())
         lcString = Nothing
     End Sub
 
