@@ -1861,17 +1861,17 @@ Public Class clsClientMaster_new
                     lcsql = " select cclientcode as ""ClientCode"" from tblimportlog "
 
                     If Not String.IsNullOrEmpty(tcclientcode) Then
-                        lcsql = lcsql & " where cclientcode = '" & tcclientcode & "' "
+                        lcsql = lcsql & " where cclientcode = '" & tcclientcode.Replace("'", "''") & "' "
                     End If
                     lcsql = lcsql & " group by cclientcode "
                 Case 2
                     lcsql = " select cfilename as ""FileName"" from tblimportlog "
                     lcsql = lcsql & " where 1=1 "
                     If tcclientcode <> "" Then
-                        lcsql = lcsql & " and cclientcode = '" & tcclientcode & "' "
+                        lcsql = lcsql & " and cclientcode = '" & tcclientcode.Replace("'", "''") & "' "
                     End If
                     If tcuser <> "" Then
-                        lcsql = lcsql & " and cuser = '" & tcuser & "' "
+                        lcsql = lcsql & " and cuser = '" & tcuser.Replace("'", "''") & "' "
                     End If
                     lcsql = lcsql & " group by cfilename "
                 Case 3
@@ -1974,7 +1974,7 @@ Public Class clsClientMaster_new
                 Case 9
                     lcsql = " select cuser as ""UserName"" from tblimportlog "
                     If tcclientcode <> "" Then
-                        lcsql = lcsql & " where cclientcode = '" & tcclientcode & "' "
+                        lcsql = lcsql & " where cclientcode = '" & tcclientcode.Replace("'", "''") & "' "
                     End If
                     lcsql = lcsql & " group by cuser "
             End Select
