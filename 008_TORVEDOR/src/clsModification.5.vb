@@ -156,20 +156,20 @@ Partial Public Class clsModification
                 Case Is = 9
                     loselect += StringResources.ReadString(2654055)
                     loselect += StringResources.ReadString(2654233)
-                    loselect = loselect + StringResources.ReadString(2654316) + mnNewCommonClientnumber + StringResources.ReadString(53021)
+                    loselect = loselect + StringResources.ReadString(2654316) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(53021)
                     loselect += StringResources.ReadString(2654399)
                     loselect += StringResources.ReadString(2654565)
                     loselect += StringResources.ReadString(2654652)
                     loselect += StringResources.ReadString(2654665)
                     loselect += StringResources.ReadString(2655081)
-                    loselect = loselect + StringResources.ReadString(2655174) + mnNewCommonClientnumber + StringResources.ReadString(332975)
+                    loselect = loselect + StringResources.ReadString(2655174) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(332975)
                     loselect += StringResources.ReadString(2655265)
                     loselect += StringResources.ReadString(2655445)
                     loselect += StringResources.ReadString(2655621)
                     loselect += StringResources.ReadString(2654652)
                     loselect += StringResources.ReadString(2655708)
                     loselect += StringResources.ReadString(2655081)
-                    loselect = loselect + StringResources.ReadString(2655174) + mnNewCommonClientnumber + StringResources.ReadString(332975)
+                    loselect = loselect + StringResources.ReadString(2655174) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(332975)
                     loselect += StringResources.ReadString(2656124)
                     loselect += StringResources.ReadString(2655445)
                     loselect += StringResources.ReadString(2656304)
@@ -183,24 +183,24 @@ Partial Public Class clsModification
                         loselect += StringResources.ReadString(2656838)
                         loselect += StringResources.ReadString(2656998)
                         loselect += StringResources.ReadString(2657428)
-                        loselect = loselect + StringResources.ReadString(2657485) + mnNewCommonClientnumber + StringResources.ReadString(53021)
+                        loselect = loselect + StringResources.ReadString(2657485) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(53021)
                         loselect += StringResources.ReadString(2657584)
                     Else
                         loselect = " "
                         loselect += StringResources.ReadString(2657677)
-                        loselect = loselect + StringResources.ReadString(47088) + tcClientcode + StringResources.ReadString(2657831)
+                        loselect = loselect + StringResources.ReadString(47088) + Replace(tcClientcode, "'", "''") + StringResources.ReadString(2657831)
                         loselect += StringResources.ReadString(2656604)
                         loselect += StringResources.ReadString(2657860)
                         loselect += StringResources.ReadString(2658152)
                         loselect += StringResources.ReadString(2657428)
-                        loselect = loselect + StringResources.ReadString(2657485) + mnNewCommonClientnumber + StringResources.ReadString(53021)
+                        loselect = loselect + StringResources.ReadString(2657485) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(53021)
                     End If
 
                 Case Is = 11
                     loselect += StringResources.ReadString(2658552)
                     loselect += StringResources.ReadString(2658764)
                     loselect += StringResources.ReadString(2658871)
-                    loselect = loselect + StringResources.ReadString(2658918) + mnNewCommonClientnumber + StringResources.ReadString(13870)
+                    loselect = loselect + StringResources.ReadString(2658918) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(13870)
                     loselect += StringResources.ReadString(2659015)
 
                 Case Is = 12
@@ -208,13 +208,13 @@ Partial Public Class clsModification
                     loselect += StringResources.ReadString(2659201)
                     loselect += StringResources.ReadString(2659413)
                     loselect += StringResources.ReadString(2659518)
-                    loselect = loselect + StringResources.ReadString(2659567) + mnNewCommonClientnumber + StringResources.ReadString(13870)
+                    loselect = loselect + StringResources.ReadString(2659567) + Replace(mnNewCommonClientnumber, "'", "''") + StringResources.ReadString(13870)
                     loselect += StringResources.ReadString(2659666)
 
                 Case Is = 13
-                    loselect = loselect + StringResources.ReadString(2659848) + tcNdpid + StringResources.ReadString(53021)
+                    loselect = loselect + StringResources.ReadString(2659848) + Replace(tcNdpid, "'", "''") + StringResources.ReadString(53021)
                     loselect += StringResources.ReadString(2647463)
-                    loselect = loselect + StringResources.ReadString(2647783) + tcNdpid + StringResources.ReadString(53021)
+                    loselect = loselect + StringResources.ReadString(2647783) + Replace(tcNdpid, "'", "''") + StringResources.ReadString(53021)
 
             End Select
 
