@@ -33,8 +33,8 @@ Partial Public Class clsClientReports
                         lcFilters = ""
 
                         lcFilters = lcFilters & StringResources.ReadString(732023)
-                        lcFilters = lcFilters & StringResources.ReadString(748467) & p_cFromDate & StringResources.ReadString(213618)
-                        lcFilters = lcFilters & StringResources.ReadString(616652) & p_cTodate & StringResources.ReadString(213781)
+                        lcFilters = lcFilters & StringResources.ReadString(748467) & p_cFromDate.Replace("'", "''") & StringResources.ReadString(213618)
+                        lcFilters = lcFilters & StringResources.ReadString(616652) & p_cTodate.Replace("'", "''") & StringResources.ReadString(213781)
                     Else
                         If p_nEntireClient = 0 Then
                             If p_cClientSelection = StringResources.ReadString(582036) Then
