@@ -39,6 +39,10 @@ Partial Public Class clsClientReports
         Dim lcFirstwhere As Boolean = False
         Dim laReportcond() As String
         Dim lcDaterangecls = ""
+        p_cFromDate = EscapeSqlLiteral(p_cFromDate)
+        p_cTodate = EscapeSqlLiteral(p_cTodate)
+        p_cClientFrom = EscapeSqlLiteral(p_cClientFrom)
+        p_cClientTo = EscapeSqlLiteral(p_cClientTo)
 
 
         Select Case tnAngleselection
@@ -187,6 +191,10 @@ Partial Public Class clsClientReports
         Dim lcFirstwhere As Boolean = False
         Dim laReportcond() As String
         Dim lcDaterangecls = ""
+        p_cFromDate = EscapeSqlLiteral(p_cFromDate)
+        p_cTodate = EscapeSqlLiteral(p_cTodate)
+        p_cClientFrom = EscapeSqlLiteral(p_cClientFrom)
+        p_cClientTo = EscapeSqlLiteral(p_cClientTo)
 
 
         Select Case tnAngleselection
