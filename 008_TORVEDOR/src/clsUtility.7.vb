@@ -94,10 +94,10 @@ Partial Public Class clsUtility
                     lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887331) & tcactype & StringResources.ReadString(751)
                 End If
                 If tcclientcode <> "" Then
-                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & tcclientcode & StringResources.ReadString(751)
+                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & EscapeSqlText(tcclientcode) & StringResources.ReadString(751)
                 End If
                 If tctransnumber <> "" Then
-                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887479) & tctransnumber
+                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887479) & "'" & EscapeSqlText(tctransnumber) & "'"
                 End If
             Case 5
                 lcSqlStrSub = ""
@@ -122,7 +122,7 @@ Partial Public Class clsUtility
                     lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887331) & tcactype & StringResources.ReadString(751)
                 End If
                 If tcclientcode <> "" Then
-                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & tcclientcode & StringResources.ReadString(751)
+                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & EscapeSqlText(tcclientcode) & StringResources.ReadString(751)
                 End If
                 If tclogintype = tcval Then
                     lcSqlStrSub = lcSqlStrSub & tccondition
@@ -146,7 +146,7 @@ Partial Public Class clsUtility
                     lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887331) & tcactype & StringResources.ReadString(751)
                 End If
                 If tcclientcode <> "" Then
-                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & tcclientcode & StringResources.ReadString(751)
+                    lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2887400) & EscapeSqlText(tcclientcode) & StringResources.ReadString(751)
                 End If
                 If tclogintype = tcval Then
                     lcSqlStrSub = lcSqlStrSub & tccondition
@@ -155,14 +155,14 @@ Partial Public Class clsUtility
                 lcSqlStrSub = ""
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2890912)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891082)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891127) & tcclientcode & StringResources.ReadString(751)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891127) & EscapeSqlText(tcclientcode) & StringResources.ReadString(751)
             Case 7
                 lcSqlStrSub = ""
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891212)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891416)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891612)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891677)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891790) & tcclientcode & StringResources.ReadString(253554)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891790) & EscapeSqlText(tcclientcode) & StringResources.ReadString(253554)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891857)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2891984)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892142)
@@ -174,25 +174,25 @@ Partial Public Class clsUtility
             Case 9
                 lcSqlStrSub = StringResources.ReadString(53021)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892499)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892562) & tcclientcode & StringResources.ReadString(2892850)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892562) & EscapeSqlText(tcclientcode) & StringResources.ReadString(2892850)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(788754)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892919) & tcclientcode & StringResources.ReadString(2893205)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2892919) & EscapeSqlText(tcclientcode) & StringResources.ReadString(2893205)
             Case 10
                 lcSqlStrSub = StringResources.ReadString(53021)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2893276) & tcclientcode & StringResources.ReadString(20273)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2893276) & EscapeSqlText(tcclientcode) & StringResources.ReadString(20273)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(788754)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2893652) & tcclientcode & StringResources.ReadString(20273)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2893652) & EscapeSqlText(tcclientcode) & StringResources.ReadString(20273)
             Case 11
                 lcSqlStrSub = StringResources.ReadString(53021)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2894028) & tcclientcode & StringResources.ReadString(20273)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2894028) & EscapeSqlText(tcclientcode) & StringResources.ReadString(20273)
             Case 12
                 lcSqlStrSub = StringResources.ReadString(53021)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2894306) & tcclientcode & StringResources.ReadString(20273)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2894306) & EscapeSqlText(tcclientcode) & StringResources.ReadString(20273)
             Case 13
-                lcSqlStrSub = StringResources.ReadString(2894580) & tcclientcode & StringResources.ReadString(13870)
+                lcSqlStrSub = StringResources.ReadString(2894580) & EscapeSqlText(tcclientcode) & StringResources.ReadString(13870)
             Case 14
                 lcSqlStrSub = StringResources.ReadString(53021)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2894762) & tcclientcode & StringResources.ReadString(20273)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2894762) & EscapeSqlText(tcclientcode) & StringResources.ReadString(20273)
             Case 15
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2895084)
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2895736)
@@ -238,7 +238,7 @@ Partial Public Class clsUtility
                 lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898390)
             Case 17
                 lcSqlStrSub = StringResources.ReadString(53021)
-                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898477) & tcclientcode & StringResources.ReadString(20273)
+                lcSqlStrSub = lcSqlStrSub & StringResources.ReadString(2898477) & EscapeSqlText(tcclientcode) & StringResources.ReadString(20273)
         End Select
         If gcKSINSQL = StringResources.ReadString(2143) Then
             RandomNum = CStr(Rnd())
