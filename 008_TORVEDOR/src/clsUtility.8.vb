@@ -26,7 +26,7 @@ Partial Public Class clsUtility
                 getuser += ""
 
             Case 3
-                getuser = "select a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
+                getuser = "select distinct a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
 
             Case 4
                 getuser = ""
@@ -52,7 +52,7 @@ Partial Public Class clsUtility
 
             Case 6
                 getuser = ""
-                getuser = getuser & "select a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
+                getuser = getuser & "select distinct a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
 
             Case 7
                 getuser = "select distinct a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
@@ -92,13 +92,13 @@ Partial Public Class clsUtility
             Case 10 'Billing
 
                 getuser = ""
-                getuser = getuser & "select a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
+                getuser = getuser & "select distinct a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
 
             Case 11
                 getuser = "select '' AS userid,'1' as isactive,SYS_GUID() AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
             Case 12
                 getuser = ""
-                getuser = getuser & "select a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
+                getuser = getuser & "select distinct a.coauser AS userid,nvl(a.as_pwd,'<DEFAULT_PASSWORD>') as passwd,NULL AS rowguid,a.crole from tbuser00 a,tbrole00 b where  a.coauser='" & tccondition & "'"
 
             Case 13
                 'validate the user
