@@ -114,7 +114,7 @@ Partial Public Class clsImportExport
                         Else
                             If tcDateCriteria = "B" Then
                                 strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcFromdate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Modified Date"""
-                                strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcTodate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""tcTodate"""
+                                strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcTodate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Modified End Date"""
                             ElseIf tcDateCriteria = "R" Then
                                 strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcFromdate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Reject Start Date"""
                                 strquery = strquery & "," & vbCrLf & "to_char(to_date('" & tcTodate & "','dd/mm/yyyy'),'dd-MON-yyyy') as ""Reject End Date"""
