@@ -136,17 +136,17 @@ Partial Public Class clsImportExport
                         locsql &= StringResources.ReadString(1613917)
                         locsql &= StringResources.ReadString(1614006)
                         If tcKRAappdt <> String.Empty Then
-                            locsql = locsql & StringResources.ReadString(1603028) & tcKRAappdt & StringResources.ReadString(213618)
+                            locsql = locsql & StringResources.ReadString(1603028) & Replace(tcKRAappdt, "'", "''") & StringResources.ReadString(213618)
                         Else
                             If tcDateCriteria = StringResources.ReadString(1599823) Then
-                                locsql = locsql & StringResources.ReadString(1599846) & tcFromdate & StringResources.ReadString(213618)
-                                locsql = locsql & StringResources.ReadString(1600034) & tcTodate & StringResources.ReadString(213618)
+                                locsql = locsql & StringResources.ReadString(1599846) & Replace(tcFromdate, "'", "''") & StringResources.ReadString(213618)
+                                locsql = locsql & StringResources.ReadString(1600034) & Replace(tcTodate, "'", "''") & StringResources.ReadString(213618)
                             ElseIf tcDateCriteria = "CLIENTNUM" Then
-                                locsql = locsql & StringResources.ReadString(1605506) & tcFromdate & StringResources.ReadString(213618)
-                                locsql = locsql & StringResources.ReadString(1605684) & tcTodate & StringResources.ReadString(213618)
+                                locsql = locsql & StringResources.ReadString(1605506) & Replace(tcFromdate, "'", "''") & StringResources.ReadString(213618)
+                                locsql = locsql & StringResources.ReadString(1605684) & Replace(tcTodate, "'", "''") & StringResources.ReadString(213618)
                             Else
-                                locsql = locsql & StringResources.ReadString(1601026) & tcFromdate & StringResources.ReadString(213618)
-                                locsql = locsql & StringResources.ReadString(1601208) & tcTodate & StringResources.ReadString(213618)
+                                locsql = locsql & StringResources.ReadString(1601026) & Replace(tcFromdate, "'", "''") & StringResources.ReadString(213618)
+                                locsql = locsql & StringResources.ReadString(1601208) & Replace(tcTodate, "'", "''") & StringResources.ReadString(213618)
                             End If
                         End If
                     End If
