@@ -39,7 +39,7 @@ Partial Public Class clsImportExport
                             lcselectsql = lcselectsql & StringResources.ReadString(1705247)
                             lcselectsql = lcselectsql & StringResources.ReadString(1706301) & tcholder
                             lcselectsql = lcselectsql & StringResources.ReadString(1706366)
-                            lcselectsql = lcselectsql & StringResources.ReadString(1705530) & tcclientcode & StringResources.ReadString(751)
+                            lcselectsql = lcselectsql & StringResources.ReadString(1705530) & Replace(tcclientcode, "'", "''") & StringResources.ReadString(751)
 
                         End If
 
@@ -58,7 +58,7 @@ Partial Public Class clsImportExport
                         lcselectsql = lcselectsql & StringResources.ReadString(1707617)
                         lcselectsql = lcselectsql & StringResources.ReadString(1706301) & tcholder
                         lcselectsql = lcselectsql & StringResources.ReadString(1707732)
-                        lcselectsql = lcselectsql & StringResources.ReadString(1705530) & tcclientcode & StringResources.ReadString(751)
+                        lcselectsql = lcselectsql & StringResources.ReadString(1705530) & Replace(tcclientcode, "'", "''") & StringResources.ReadString(751)
                         lcselectsql = lcselectsql & StringResources.ReadString(1707819) & tctransnumber
 
                     End If
@@ -74,7 +74,7 @@ Partial Public Class clsImportExport
                     lcselectsql = lcselectsql & StringResources.ReadString(1705247)
                     lcselectsql = lcselectsql & StringResources.ReadString(1708180)
                     lcselectsql = lcselectsql & StringResources.ReadString(1705411)
-                    lcselectsql = lcselectsql & StringResources.ReadString(1705530) & tcclientcode & StringResources.ReadString(751)
+                    lcselectsql = lcselectsql & StringResources.ReadString(1705530) & Replace(tcclientcode, "'", "''") & StringResources.ReadString(751)
 
                 Case 4
                     lcselectsql = ""
