@@ -26,7 +26,7 @@ Partial Public Class clsImportExport
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768422)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768562)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768702)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768842) & tcfirm & StringResources.ReadString(751)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768842) & Replace(tcfirm, "'", "''") & StringResources.ReadString(751)
                 Case 4
                     lcSqlStrexp = StringResources.ReadString(53021)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1768982)
@@ -100,7 +100,7 @@ Partial Public Class clsImportExport
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1773419)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1773581)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1773745)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1773858) & tcfirm & StringResources.ReadString(751)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1773858) & Replace(tcfirm, "'", "''") & StringResources.ReadString(751)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1773939)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1774058)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1774366)
@@ -196,7 +196,7 @@ Partial Public Class clsImportExport
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784033)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784134)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784233)
-                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784310) & tcfirm & StringResources.ReadString(751)
+                    lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784310) & Replace(tcfirm, "'", "''") & StringResources.ReadString(751)
                 Case 8
                     lcSqlStrexp = StringResources.ReadString(1784391) & Replace(tcfirm, "'", "''") & StringResources.ReadString(500105) & Replace(tcfinancialyear, "'", "''") & StringResources.ReadString(500105) & Replace(tccondition, "'", "''") & StringResources.ReadString(1784486)
                     lcSqlStrexp = lcSqlStrexp & StringResources.ReadString(1784493)
