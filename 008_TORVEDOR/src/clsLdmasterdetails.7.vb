@@ -48,7 +48,7 @@ Partial Public Class clsLdmasterdetails
                                  Resources.StringResources.ReadString(1848723) & _
                                  Resources.StringResources.ReadString(1847319)
                 If tcDealercode.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1848778) & tcDealercode & Resources.StringResources.ReadString(751)
+                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1848778) & EscapeSqlLiteral(tcDealercode) & Resources.StringResources.ReadString(751)
                 End If
 
             Case 3
@@ -68,7 +68,7 @@ Partial Public Class clsLdmasterdetails
                                  Resources.StringResources.ReadString(1849377) & _
                                  Resources.StringResources.ReadString(1849418)
                 If tcDealercode.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1849511) & tcDealercode & Resources.StringResources.ReadString(751)
+                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1849511) & EscapeSqlLiteral(tcDealercode) & Resources.StringResources.ReadString(751)
                 End If
             Case 5
                 lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1849600) & _
@@ -94,7 +94,7 @@ Partial Public Class clsLdmasterdetails
                                      Resources.StringResources.ReadString(1851063) & _
                                      Resources.StringResources.ReadString(1851164)
                 If tcDealercode.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect & Resources.StringResources.ReadString(1851261) & tcDealercode & Resources.StringResources.ReadString(751)
+                    lcDealerSelect = lcDealerSelect & Resources.StringResources.ReadString(1851261) & EscapeSqlLiteral(tcDealercode) & Resources.StringResources.ReadString(751)
                 End If
             Case 7
                 lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1851352) & _
@@ -116,7 +116,7 @@ Partial Public Class clsLdmasterdetails
                                     Resources.StringResources.ReadString(1851965) & _
                                     Resources.StringResources.ReadString(1852143)
                 If tcDealercode.Trim <> String.Empty Then
-                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852242) & tcDealercode & Resources.StringResources.ReadString(13870)
+                    lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852242) & EscapeSqlLiteral(tcDealercode) & Resources.StringResources.ReadString(13870)
                 End If
                 If tcFirm.Trim <> String.Empty Then
                     lcDealerSelect = lcDealerSelect + Resources.StringResources.ReadString(1852313) & EscapeSqlLiteral(tcFirm) & Resources.StringResources.ReadString(751)
@@ -173,7 +173,7 @@ Partial Public Class clsLdmasterdetails
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1854094)
 
                 If Not tcEntityName = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1854328) & tcEntityName & Resources.StringResources.ReadString(751)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1854328) & EscapeSqlLiteral(tcEntityName) & Resources.StringResources.ReadString(751)
                 End If
 
             Case 3
@@ -235,13 +235,13 @@ Partial Public Class clsLdmasterdetails
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858070)
 
                 If Not tcDebarredcode = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858189) & tcDebarredcode & Resources.StringResources.ReadString(751)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858189) & EscapeSqlLiteral(tcDebarredcode) & Resources.StringResources.ReadString(751)
                 End If
                 If Not tcEntityName = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858250) & tcEntityName & Resources.StringResources.ReadString(13870)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858250) & EscapeSqlLiteral(tcEntityName) & Resources.StringResources.ReadString(13870)
                 End If
                 If Not tcFirm = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858307) & tcFirm & Resources.StringResources.ReadString(13870)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1858307) & EscapeSqlLiteral(tcFirm) & Resources.StringResources.ReadString(13870)
                 End If
 
 
@@ -259,7 +259,7 @@ Partial Public Class clsLdmasterdetails
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1859007)
                 lcclientselect = lcclientselect & Resources.StringResources.ReadString(1859090)
                 If Not tcClientcode = "" Then
-                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1859137) & tcClientcode & Resources.StringResources.ReadString(751)
+                    lcclientselect = lcclientselect & Resources.StringResources.ReadString(1859137) & EscapeSqlLiteral(tcClientcode) & Resources.StringResources.ReadString(751)
                 End If
 
         End Select
