@@ -45,7 +45,7 @@ Partial Public Class clsLdmasterdetails
 
                 lcSqlstmt = StringResources.ReadString(1827790)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827825)
-                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827884) & tcBankcode & StringResources.ReadString(13870)
+                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827884) & EscapeSqlLiteral(tcBankcode) & StringResources.ReadString(13870)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827929) & tcStartchequeno
                 lcSqlstmt &= StringResources.ReadString(1827980) & tcFirm
 
