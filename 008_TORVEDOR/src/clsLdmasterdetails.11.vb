@@ -57,8 +57,8 @@ Partial Public Class clsLdmasterdetails
                     lcStrsql += StringResources.ReadString(1896785)
                     lcStrsql += StringResources.ReadString(1896931)
                     lcStrsql += StringResources.ReadString(1897065)
-                    If tcScripcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1897158) & tcScripcode & StringResources.ReadString(751)
-                    If tcClientcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1897219) & tcClientcode & StringResources.ReadString(751)
+                    If tcScripcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1897158) & tcScripcode.Replace("'", "''") & StringResources.ReadString(751)
+                    If tcClientcode.Trim <> String.Empty Then lcStrsql += StringResources.ReadString(1897219) & tcClientcode.Replace("'", "''") & StringResources.ReadString(751)
 
                 End If
 
