@@ -76,7 +76,7 @@ Partial Public Class clsLdmasterdetails
                     lccommand = lccommand & ReadString(1970302) & Long.Parse(tnBookno.Trim).ToString()
                 End If
                 If IsNothing(tcFirm) = False AndAlso Not tcFirm.Trim = String.Empty Then
-                    lccommand = lccommand & ReadString(1970385) & tcFirm & ReadString(13870)
+                    lccommand = lccommand & ReadString(1970385) & tcFirm.Replace("'", "''") & ReadString(13870)
                 End If
 
 
