@@ -148,26 +148,26 @@ Partial Public Class clsLdmasterdetails
                     lcSqlstr = ""
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037038)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037151) & tcfirm & StringResources.ReadString(13870)
-                    lcSqlstr = lcSqlstr & StringResources.ReadString(2037218) & tccondition & StringResources.ReadString(13870)
+                    lcSqlstr = lcSqlstr & StringResources.ReadString(2037218) & Replace(tccondition, "'", "''") & StringResources.ReadString(13870)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037273)
                 Case 19
 
                     lcSqlstr = ""
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037352)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037465) & tcfirm & StringResources.ReadString(13870)
-                    lcSqlstr = lcSqlstr & StringResources.ReadString(2037532) & tccondition & StringResources.ReadString(13870)
+                    lcSqlstr = lcSqlstr & StringResources.ReadString(2037532) & Replace(tccondition, "'", "''") & StringResources.ReadString(13870)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037587)
                 Case 20
                     lcSqlstr = ""
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037666)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037816) & tcfirm & StringResources.ReadString(13870)
-                    lcSqlstr = lcSqlstr & StringResources.ReadString(2037901) & tccondition & StringResources.ReadString(13870)
+                    lcSqlstr = lcSqlstr & StringResources.ReadString(2037901) & Replace(tccondition, "'", "''") & StringResources.ReadString(13870)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2037974)
                 Case 21
                     lcSqlstr = ""
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2038071)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2038249) & tcfirm & StringResources.ReadString(13870)
-                    lcSqlstr = lcSqlstr & StringResources.ReadString(2038354) & tccondition & StringResources.ReadString(13870)
+                    lcSqlstr = lcSqlstr & StringResources.ReadString(2038354) & Replace(tccondition, "'", "''") & StringResources.ReadString(13870)
                     lcSqlstr = lcSqlstr & StringResources.ReadString(2038447)
                 Case 22
                     lcSqlstr = StringResources.ReadString(2038564)
