@@ -7,4 +7,10 @@ Public Class LdMasterDetailsSqlTests
         Dim sql As String = New TORVEDOR.clsLdmasterdetails().getLdFiiIcXlsFieldMaster(New TORVEDOR.clsconnection, 1, "", "", "", 0, "0")
         Assert.EndsWith(" from ldfiic_lcms_view", sql)
     End Sub
+
+    <Fact>
+    Public Sub OptionBrokerageByYearAndMonthIsGrouped()
+        Dim sql As String = New TORVEDOR.clsLdmasterdetails().getDisplayOptionBrok(New TORVEDOR.clsconnection, 1, "", "", "A", "1")
+        Assert.EndsWith(vbCrLf & "group by BLBR_YEAR,BLBR_MON", sql)
+    End Sub
 End Class
