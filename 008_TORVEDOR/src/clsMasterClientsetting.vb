@@ -639,9 +639,9 @@ Public Class clsMasterClientsetting
                         t_sql &= StringResources.ReadString(2110606)
                         t_sql &= StringResources.ReadString(2110916)
                         t_sql &= StringResources.ReadString(2112185)
-                        t_sql &= StringResources.ReadString(2111074) & tcemailmobile.Trim.ToUpper & StringResources.ReadString(751)
-                        t_sql &= StringResources.ReadString(2111179) & tcpan.Trim & StringResources.ReadString(751)
-                        t_sql &= StringResources.ReadString(2111266) & tcclientcode.Trim & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2111074) & tcemailmobile.Trim.ToUpper.Replace("'", "''") & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2111179) & tcpan.Trim.Replace("'", "''") & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2111266) & tcclientcode.Trim.Replace("'", "''") & StringResources.ReadString(751)
                     Else
                         t_sql = StringResources.ReadString(2112327)
                         t_sql &= StringResources.ReadString(2112457)
@@ -649,9 +649,9 @@ Public Class clsMasterClientsetting
                         t_sql &= StringResources.ReadString(2112702)
                         t_sql &= StringResources.ReadString(2112860)
                         t_sql &= StringResources.ReadString(2113018)
-                        t_sql &= StringResources.ReadString(2113178) & tcemailmobile.Trim.ToUpper & StringResources.ReadString(751)
-                        t_sql &= StringResources.ReadString(2113285) & tcpan.Trim & StringResources.ReadString(751)
-                        t_sql &= StringResources.ReadString(2113374) & tcclientcode.Trim & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2113178) & tcemailmobile.Trim.ToUpper.Replace("'", "''") & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2113285) & tcpan.Trim.Replace("'", "''") & StringResources.ReadString(751)
+                        t_sql &= StringResources.ReadString(2113374) & tcclientcode.Trim.Replace("'", "''") & StringResources.ReadString(751)
                     End If
                 Case 2
                     If (tcacctype = StringResources.ReadString(1294796) Or tcacctype = StringResources.ReadString(2046416) Or tcacctype = StringResources.ReadString(2109507) Or tcacctype = StringResources.ReadString(2109510)) Then
@@ -1164,10 +1164,10 @@ Public Class clsMasterClientsetting
                     StringResources.ReadString(500105) & tcbranchemail.Replace("'", "''") & StringResources.ReadString(500105) & tcemailbody.Replace("'", "''") &
                     StringResources.ReadString(416266) & 0 & StringResources.ReadString(416276) & tcuserid & StringResources.ReadString(2147769)
                 Case 2
-                    t_sql = StringResources.ReadString(2147413) & tcinspecificcode & StringResources.ReadString(500105) & tcmobileno &
-                    StringResources.ReadString(500105) & tcbranchemail & StringResources.ReadString(500105) & tcemailbody &
+                    t_sql = StringResources.ReadString(2147413) & tcinspecificcode & StringResources.ReadString(500105) & tcmobileno.Replace("'", "''") &
+                    StringResources.ReadString(500105) & tcbranchemail.Replace("'", "''") & StringResources.ReadString(500105) & tcemailbody.Replace("'", "''") &
                     StringResources.ReadString(416266) & 0 & StringResources.ReadString(416276) & tcuserid &
-                    StringResources.ReadString(500105) & tcmsg & StringResources.ReadString(20273)
+                    StringResources.ReadString(500105) & tcmsg.Replace("'", "''") & StringResources.ReadString(20273)
             End Select
 
             If gcKSINSQL = StringResources.ReadString(2143) Then
