@@ -63,9 +63,9 @@ Partial Public Class clsMasterother
                 lcselquery += StringResources.ReadString(2193056)
                 lcselquery += StringResources.ReadString(2193446)
                 lcselquery += StringResources.ReadString(2190053)
-                lcselquery = lcselquery & StringResources.ReadString(2193670) & tcholidaydate & StringResources.ReadString(213618)
+                lcselquery = lcselquery & StringResources.ReadString(2193670) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
                 If tcfirm <> "" Then
-                    lcselquery = lcselquery & StringResources.ReadString(2193816) & tcfirm
+                    lcselquery = lcselquery & StringResources.ReadString(2193816) & tcfirm.Replace("'", "''")
                 End If
                 lcselquery += StringResources.ReadString(2193865)
             Case 12
@@ -73,24 +73,24 @@ Partial Public Class clsMasterother
                 lcselquery += StringResources.ReadString(2193934)
                 lcselquery += StringResources.ReadString(2194388)
                 lcselquery += StringResources.ReadString(2190760)
-                lcselquery = lcselquery & StringResources.ReadString(2193670) & tcholidaydate & StringResources.ReadString(213618)
+                lcselquery = lcselquery & StringResources.ReadString(2193670) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
                 If tcfirm <> "" Then
-                    lcselquery = lcselquery & StringResources.ReadString(2194666) & tcfirm & StringResources.ReadString(751)
+                    lcselquery = lcselquery & StringResources.ReadString(2194666) & tcfirm.Replace("'", "''") & StringResources.ReadString(751)
                 End If
                 lcselquery += StringResources.ReadString(2193865)
             Case 13
                 lcselquery = ""
                 lcselquery += StringResources.ReadString(2194733)
-                lcselquery = lcselquery & StringResources.ReadString(2194802) & tcholidaydate & StringResources.ReadString(213618)
+                lcselquery = lcselquery & StringResources.ReadString(2194802) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
             Case 14
                 lcselquery = ""
                 lcselquery += StringResources.ReadString(2195016)
 
-                lcselquery = lcselquery & StringResources.ReadString(2195270) & tcholidaydate & StringResources.ReadString(213618)
+                lcselquery = lcselquery & StringResources.ReadString(2195270) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
             Case 15
                 lcselquery = ""
                 lcselquery += StringResources.ReadString(2195524)
-                lcselquery = lcselquery & StringResources.ReadString(2195764) & tcholidaydate & StringResources.ReadString(213618)
+                lcselquery = lcselquery & StringResources.ReadString(2195764) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
             Case 16
                 lcselquery = ""
                 lcselquery = lcselquery & StringResources.ReadString(2196050)
