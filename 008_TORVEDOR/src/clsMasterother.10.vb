@@ -236,7 +236,7 @@ Partial Public Class clsMasterother
                 strBuffer = strBuffer & StringResources.ReadString(2346474) & tccomclnumber & StringResources.ReadString(53021)
                 strBuffer = strBuffer & StringResources.ReadString(2346583) & Firm & StringResources.ReadString(13870)
             Case 15
-                strBuffer = StringResources.ReadString(2346674) & tcClientcode & StringResources.ReadString(751)
+                strBuffer = StringResources.ReadString(2346674) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(751)
                 If tccliententrythruinward = StringResources.ReadString(23648) Then
                     strBuffer += StringResources.ReadString(2346789)
                 Else
@@ -244,18 +244,18 @@ Partial Public Class clsMasterother
                 End If
             Case 16
                 strBuffer = ""
-                strBuffer = StringResources.ReadString(2346931) & tcClientcode & StringResources.ReadString(253554)
+                strBuffer = StringResources.ReadString(2346931) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(253554)
                 strBuffer += StringResources.ReadString(2347065)
             Case 17
                 strBuffer = ""
-                strBuffer = StringResources.ReadString(2347138) & tcClientcode & StringResources.ReadString(253554)
+                strBuffer = StringResources.ReadString(2347138) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(253554)
                 strBuffer += StringResources.ReadString(2347065)
             Case 18
                 strBuffer = StringResources.ReadString(2347276)
                 strBuffer += StringResources.ReadString(2347488)
                 strBuffer += StringResources.ReadString(2347668)
                 strBuffer += StringResources.ReadString(2347842)
-                strBuffer = strBuffer & StringResources.ReadString(2348120) & tcClientcode & StringResources.ReadString(13870)
+                strBuffer = strBuffer & StringResources.ReadString(2348120) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(13870)
                 strBuffer += StringResources.ReadString(2348201)
             Case 19
                 strBuffer = StringResources.ReadString(2348272) & tcLDowncode & StringResources.ReadString(2348393) & Firm.Trim & StringResources.ReadString(13870)
@@ -332,14 +332,14 @@ Partial Public Class clsMasterother
                 strBuffer = ""
                 strBuffer = StringResources.ReadString(2351406)
                 strBuffer += StringResources.ReadString(2351473)
-                strBuffer = strBuffer & StringResources.ReadString(2351542) & tcClientcode & StringResources.ReadString(751)
+                strBuffer = strBuffer & StringResources.ReadString(2351542) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(751)
                 strBuffer += StringResources.ReadString(2322987)
                 strBuffer += StringResources.ReadString(2323139)
             Case 32
                 strBuffer = ""
                 strBuffer += StringResources.ReadString(2351609)
                 strBuffer += StringResources.ReadString(2351473)
-                strBuffer = strBuffer & StringResources.ReadString(2351542) & tcClientcode & StringResources.ReadString(751)
+                strBuffer = strBuffer & StringResources.ReadString(2351542) & EscapeSqlLiteral(tcClientcode) & StringResources.ReadString(751)
                 strBuffer += StringResources.ReadString(2322987)
                 strBuffer += StringResources.ReadString(2323139)
         End Select
