@@ -19,7 +19,7 @@ Partial Public Class clsMasterother
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2368854) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(20273)
             Case 2
                 lcSqlstring = ""
-                lcSqlstring = StringResources.ReadString(2368941) & tcClientCode & StringResources.ReadString(751)
+                lcSqlstring = StringResources.ReadString(2368941) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(751)
             Case 3
                 lcSqlstring = StringResources.ReadString(2369133)
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2369279)
@@ -29,7 +29,7 @@ Partial Public Class clsMasterother
                 lcSqlstring = StringResources.ReadString(2369768)
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2117703) & EscapeSqlLiteral(tcClientCode) & StringResources.ReadString(2369837) & EscapeSqlLiteral(tcDoccumentClossed) & StringResources.ReadString(751)
             Case 5
-                lcSqlstring = StringResources.ReadString(2369886) & tcClientCode.Trim() & StringResources.ReadString(751)
+                lcSqlstring = StringResources.ReadString(2369886) & EscapeSqlLiteral(tcClientCode.Trim()) & StringResources.ReadString(751)
             Case 6
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2369993)
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2370253)
@@ -57,7 +57,7 @@ Partial Public Class clsMasterother
                 lcSqlstring = lcSqlstring & StringResources.ReadString(806205)
             Case 8
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2370894)
-                lcSqlstring = lcSqlstring & StringResources.ReadString(149672) & tcClientCode.ToString().Trim() & StringResources.ReadString(2370959) & tcDoccumentClossed & StringResources.ReadString(751)
+                lcSqlstring = lcSqlstring & StringResources.ReadString(149672) & EscapeSqlLiteral(tcClientCode.ToString().Trim()) & StringResources.ReadString(2370959) & EscapeSqlLiteral(tcDoccumentClossed) & StringResources.ReadString(751)
             Case 9
                 lcSqlstring = ""
                 lcSqlstring = lcSqlstring & StringResources.ReadString(2183561)
