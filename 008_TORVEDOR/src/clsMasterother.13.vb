@@ -117,19 +117,19 @@ Partial Public Class clsMasterother
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2105807)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2380769)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2380870)
-                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2380989) + tccondition + StringResources.ReadString(751)
+                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2380989) + tccondition.Replace("'", "''") + StringResources.ReadString(751)
             Case 11
                 lcSqlStrings = ""
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2106251)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381076)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381157)
-                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381214) + tccondition + StringResources.ReadString(751)
+                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381214) + tccondition.Replace("'", "''") + StringResources.ReadString(751)
             Case 12
                 lcSqlStrings = ""
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2106571)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381281)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381386)
-                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381469) + tccondition + StringResources.ReadString(751)
+                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381469) + tccondition.Replace("'", "''") + StringResources.ReadString(751)
             Case 13
                 lcSqlStrings = ""
                 lcSqlStrings = StringResources.ReadString(2381560)
@@ -141,7 +141,7 @@ Partial Public Class clsMasterother
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381813)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2375748)
                 lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381872)
-                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381947) + tccondition + StringResources.ReadString(751)
+                lcSqlStrings = lcSqlStrings + StringResources.ReadString(2381947) + tccondition.Replace("'", "''") + StringResources.ReadString(751)
                 If CBool(tcvalue) Then
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382022)
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2382113)
@@ -245,7 +245,7 @@ Partial Public Class clsMasterother
                 Case 7
                     lcSqlStrings = ""
                     lcSqlStrings = lcSqlStrings + StringResources.ReadString(2386137)
-                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2386309) + tcNSDLBranch + StringResources.ReadString(13870)
+                    lcSqlStrings = lcSqlStrings + StringResources.ReadString(2386309) + tcNSDLBranch.Replace("'", "''") + StringResources.ReadString(13870)
             End Select
             If gcKSINSQL = StringResources.ReadString(2143) Then
                 RandomNum = CStr(Rnd())
