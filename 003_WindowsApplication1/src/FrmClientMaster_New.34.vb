@@ -36,7 +36,7 @@ Partial Public Class FrmClientMaster_New : Inherits XtraForm : Implements IMenuD
             lstrselectqry &= "  NSDL.CCNA_MODEOFOPERTION_CODE,NSDL.CCNA_POAN,NSDL.CCNC_POA_STATUS ,NSDL.CCND_POA_VALIDITY ,NSDL.CCNN_UCC_FLAG,"
             lstrselectqry &= "  NSDL.CCNN_NOMINATION_FLAG,NSDL.CCNN_SPECIAL_AC_FLAG,NSDL.CCNN_NRI_AC_FLAG,NSDL.CCNA_RESIDENT_STATUS , "
             lstrselectqry &= "  NOMM.CCNA_NOMINEE_NAME ,NOMM.CCND_NOMINEE_DOB ,NOMM.CCNN_NOMINEE_SHARE_PERCENT, NOMM.CCNA_NOMINEE_RELATION ,"
-            lstrselectqry &= "  NOMM.CCNC_GUARDIAN_CATEGY ,NOMM.CCNC_NOMINEE_TYPE,NOMM.CCNN_ID ,NSDL.CCND_OTHER_CREATED_ON"
+            lstrselectqry &= "  NOMM.CCNC_GUARDIAN_CATEGY ,NOMM.CCNC_NOMINEE_TYPE,NOMM.CCNN_ID ,NSDL.CCND_OTHER_CREATED_ON ,HISTORY.CCND_FROM_DATE ,HISTORY.CCND_TO_DATE"
             lstrselectqry &= " FROM CCT_NSDL_OTHER_DETAILS  NSDL "
             lstrselectqry &= " LEFT JOIN (SELECT DIS.CCNN_OTHER_INTERNAL_REF , LISTAGG (DIS.CCND_FROM_DATE, ',' ON OVERFLOW TRUNCATE '...' WITHOUT COUNT) "
             lstrselectqry &= " WITHIN GROUP (ORDER BY DIS.CCNN_OTHER_INTERNAL_REF ) CCND_FROM_DATE , "
@@ -46,7 +46,7 @@ Partial Public Class FrmClientMaster_New : Inherits XtraForm : Implements IMenuD
             lstrselectqry &= " NOMM.CCNN_OTHER_INTERNAL_REF = NSDL.CCNN_OTHER_INTERNAL_REF "
             lstrselectqry += " INNER JOIN CCT_CLIENT_MASTER_HOLDER HOLD ON (HOLD.CCNN_INTERNAL_REF = NSDL.CCNN_CLIENT_INTERNAL_REF)  "
             lstrselectqry &= " WHERE NSDL.CCNC_DELETE_FLAG = '0'"
-            lstrselectqry = lstrselectqry & " AND CCND_CLIENT_NUMBER =" & mnpcommonclientnumber
+            lstrselectqry = lstrselectqry & " AND HOLD.CCND_CLIENT_NUMBER =" & mnpcommonclientnumber
             If Gstrocharge = 1 Then
                 Gstrrandomno = CStr(Rnd())
                 lstrselectqry = lstrselectqry & "||" & Gstrrandomno
@@ -62,7 +62,7 @@ Partial Public Class FrmClientMaster_New : Inherits XtraForm : Implements IMenuD
                     loUsrNSDLDetails.grconnsdlnholderdetails.DataSource = Nothing
                 End If
             End If
-            lodtbl.Dispose()
+            If lodtbl IsNot Nothing Then lodtbl.Dispose()
             setNSDLGrids("holderotherdt")
             If loUsrNSDLDetails.grconnsdlnholderdetails.DataSource IsNot Nothing Then
                 SetFontStyleHolder("CCNN_DP_INTERNAL_REF")
@@ -124,7 +124,7 @@ Partial Public Class FrmClientMaster_New : Inherits XtraForm : Implements IMenuD
                 Logger.WriteLog(LogCategory.Debug, "gSQLString Nomine; " + lstrselect)
             End If
             Dim lodtbl As DataTable
-            lodtbl = objclsSendReceive.SendReceivemessage(lstrselect, Gstroceditval, Gstroceditval, garroctransaction(0), lstrerror, Gstrocharge)
+            lodtbl = objclsSendReceive.SendReceivemessage(lstrselect, Gstroceditval, Gstrocsocet, garroctransaction(0), lstrerror, Gstrocharge)
             If lodtbl IsNot Nothing Then
                 If lodtbl.Rows.Count > 0 Then
                     loUsrNSDLDetails.grconnsdlclnomineedt.DataSource = lodtbl.DefaultView
@@ -133,7 +133,7 @@ Partial Public Class FrmClientMaster_New : Inherits XtraForm : Implements IMenuD
                     loUsrNSDLDetails.grconnsdlclnomineedt.DataSource = Nothing
                 End If
             End If
-            lodtbl.Dispose()
+            If lodtbl IsNot Nothing Then lodtbl.Dispose()
             setNSDLGrids("nomineequ")
             If loUsrNSDLDetails.grconnsdlclnomineedt.DataSource IsNot Nothing Then
                 SetFontStyleros("CCNN_INTERNAL_REF", "grvwnsdlclnomineedt")
