@@ -18,7 +18,7 @@ Partial Public Class FrmClientMaster_New
 
     ''' <summary>
     ''' Loads the nominee/guardian rows for the client in mnpcommonclientnumber into the NSDL grid.
-    ''' loUsrNSDLDetails and loUsrCDSLDetails must be assigned first, or the call ends in
+    ''' loUsrNSDLDetails must be assigned first, or the call ends in
     ''' ProcessException.
     ''' </summary>
     Public Sub ShownsdlnmguardianRecord()
@@ -83,7 +83,7 @@ Partial Public Class FrmClientMaster_New
             End If
 
             Call setNSDLGrids(calstrEPCNAMESCREENENTITLEMENT(2356515))
-            If (loUsrCDSLDetails.grconcdslnmguardian.DataSource IsNot Nothing) Then
+            If (loUsrNSDLDetails.grconnsdlnmguardian.DataSource IsNot Nothing) Then
 
                 Call setTheScreenEntitlementField(calstrEPCNAMESCREENENTITLEMENT(2349899), calstrEPCNAMESCREENENTITLEMENT(2246215))
                 Call setTheScreenEntitlementField(calstrEPCNAMESCREENENTITLEMENT(2350022), calstrEPCNAMESCREENENTITLEMENT(2246215))
