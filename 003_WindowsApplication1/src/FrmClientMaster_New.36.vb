@@ -160,6 +160,7 @@ Partial Public Class FrmClientMaster_New
             lstr = lstr + "b.nsdlshname,"
             lstr = lstr + "b.nsdlshmapin,"
             lstr = lstr + "b.nsdlshmobile,"
+            lstr = lstr + "b.nsdlshemail,"
             lstr = lstr + "b.nsdlshfatherhusband,"
             lstr = lstr + "b.nsdlshpan,"
             lstr = lstr + "b.nsdlnmguardianpin,"
@@ -556,8 +557,8 @@ Partial Public Class FrmClientMaster_New
                         loUsrNSDLDetails.ctxtnsdlnmguardiancity.Text = ltblnsdldpmodedt.Rows(0)("nsdlnmguardiancity").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdlnmguardianpin.Text = ltblnsdldpmodedt.Rows(0)("nsdlnmguardianpin").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdlthname.Text = ltblnsdldpmodedt.Rows(0)("nsdlthname").ToString.Trim
-                        loUsrNSDLDetails.ctxtnsdlshemail.Properties.AccessibleDescription = ltblnsdldpmodedt.Rows(0)("nsdlthemail").ToString.Trim
-                        loUsrNSDLDetails.ctxtnsdlshemail.Text = decryptInput("EMAIL", ltblnsdldpmodedt.Rows(0)("nsdlthemail").ToString.Trim)
+                        loUsrNSDLDetails.ctxtnsdlshemail.Properties.AccessibleDescription = ltblnsdldpmodedt.Rows(0)("nsdlshemail").ToString.Trim
+                        loUsrNSDLDetails.ctxtnsdlshemail.Text = decryptInput("EMAIL", ltblnsdldpmodedt.Rows(0)("nsdlshemail").ToString.Trim)
 
                         loUsrNSDLDetails.ctxtnsdlthemail.Properties.AccessibleDescription = ltblnsdldpmodedt.Rows(0)("nsdlthemail").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdlthemail.Text = decryptInput("EMAIL", ltblnsdldpmodedt.Rows(0)("nsdlthemail").ToString.Trim)
@@ -622,7 +623,7 @@ Partial Public Class FrmClientMaster_New
                         loUsrNSDLDetails.lensdlstate.EditValue = ltblnsdldpmodedt.Rows(0)("nsdlstate").ToString.Trim
                         loUsrNSDLDetails.lensdlstate.Text = ltblnsdldpmodedt.Rows(0)("nsdlstate").ToString.Trim
                         loUsrNSDLDetails.lensdlcountry.EditValue = ltblnsdldpmodedt.Rows(0)("nsdlcountry").ToString.Trim
-                        loUsrNSDLDetails.lensdlcountry.Text = ltblnsdldpmodedt.Rows(0)("nsdlbankcountry").ToString.Trim
+                        loUsrNSDLDetails.lensdlcountry.Text = ltblnsdldpmodedt.Rows(0)("nsdlcountry").ToString.Trim
                         loUsrNSDLDetails.lensdlforeigncountry.EditValue = ltblnsdldpmodedt.Rows(0)("nsdlforeigncountry").ToString.Trim
                         loUsrNSDLDetails.lensdlforeigncountry.Text = ltblnsdldpmodedt.Rows(0)("nsdlforeigncountry").ToString.Trim
                         loUsrNSDLDetails.lensdlbankactype.Text = ltblnsdldpmodedt.Rows(0)("nsdlbankactype").ToString.Trim
@@ -664,7 +665,7 @@ Partial Public Class FrmClientMaster_New
                         loUsrNSDLDetails.lensdlbankstatus.EditValue = ltblnsdldpmodedt.Rows(0)("nsdlbankstatus").ToString.Trim
                         ' The trimmed text is compared with the number 0, so VB converts it to a
                         ' number first. Only a nonzero category triggers the reason lookup.
-                        If ltblnsdldpmodedt.Rows(0)("NonKyccategory").ToString.Trim <> 0 Then
+                        If Val(ltblnsdldpmodedt.Rows(0)("NonKyccategory").ToString.Trim) <> 0 Then
                             Dim loVal As New clsValidate
                             Dim lcRes As String = ""
                             Dim lstr1 As String = ""
@@ -915,7 +916,8 @@ Partial Public Class FrmClientMaster_New
                         loUsrNSDLDetails.ctxtnsdl3rdnomnmobileno.Properties.AccessibleDescription = ltblnsdldpmodedt.Rows(0)("nsdl3rdnommobileno").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdl3rdnomnmobileno.Text = decryptInput("MOBILE", ltblnsdldpmodedt.Rows(0)("nsdl3rdnommobileno").ToString.Trim)
                         loUsrNSDLDetails.ctxtnsdl3rdnomntelno.Text = ltblnsdldpmodedt.Rows(0)("nsdl3rdnomtelno").ToString.Trim
-                        loUsrNSDLDetails.ctxtnsdl3rdnomnemailid.Text = ltblnsdldpmodedt.Rows(0)("nsdl3rdnomemailid").ToString.Trim
+                        loUsrNSDLDetails.ctxtnsdl3rdnomnemailid.Properties.AccessibleDescription = ltblnsdldpmodedt.Rows(0)("nsdl3rdnomemailid").ToString.Trim
+                        loUsrNSDLDetails.ctxtnsdl3rdnomnemailid.Text = decryptInput("EMAIL", ltblnsdldpmodedt.Rows(0)("nsdl3rdnomemailid").ToString.Trim)
                         loUsrNSDLDetails.ctxtnsdl2ndnomguarname.Text = ltblnsdldpmodedt.Rows(0)("nsdl2ndguardianname").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdl3rdnomguarname.Text = ltblnsdldpmodedt.Rows(0)("nsdl3rdguardianname").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdl2ndguaraddress1.Text = ltblnsdldpmodedt.Rows(0)("nsdl2ndguardianaddress1").ToString.Trim
@@ -1015,7 +1017,7 @@ Partial Public Class FrmClientMaster_New
                         Else
                             loUsrNSDLDetails.ddpDocumentReceivedDate.DateTime = ltblnsdldpmodedt.Rows(0)("drecdocrecddate")
                         End If
-                        loUsrNSDLDetails.ctxtnoofcoparceners.Text = ltblnsdldpmodedt.Rows(0)("nsdlNofofcoparceners")
+                        loUsrNSDLDetails.ctxtnoofcoparceners.Text = ltblnsdldpmodedt.Rows(0)("nsdlNofofcoparceners").ToString.Trim
                         If IsDBNull(ltblnsdldpmodedt.Rows(0)("nsdldateofformation")) Then
                             loUsrNSDLDetails.ddpdateofformation.Text = ""
                         Else
@@ -1037,7 +1039,7 @@ Partial Public Class FrmClientMaster_New
                         End If
                         loUsrNSDLDetails.ctxtnsdlkartapan.Properties.AccessibleDescription = ltblnsdldpmodedt.Rows(0)("nsdlkartapan").ToString.Trim
                         loUsrNSDLDetails.ctxtnsdlkartapan.Text = decryptInput("PAN", ltblnsdldpmodedt.Rows(0)("nsdlkartapan").ToString.Trim)
-                        loUsrNSDLDetails.ctxtnsdlkartaaadharno.Text = ltblnsdldpmodedt.Rows(0)("nsdlkartaaadharno")
+                        loUsrNSDLDetails.ctxtnsdlkartaaadharno.Text = ltblnsdldpmodedt.Rows(0)("nsdlkartaadharno").ToString.Trim
                         loUsrNSDLDetails.lensdlhufchangenamereason.EditValue = ltblnsdldpmodedt.Rows(0)("nsdlhufchangenamereason").ToString.Trim
 
 
