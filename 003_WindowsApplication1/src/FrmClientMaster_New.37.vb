@@ -200,19 +200,18 @@ Partial Public Class FrmClientMaster_New
                 End If
                 dtaccno = executeQueryDataTable(strSql, gstrOraconn, gGetSelectQuery, gstrDbParams(0), lstrwhere, gstrEncryptFlag)
                 loUsrJVDetails.cboVelnedexJVSeries.Properties.Items.Clear()
-                loUsrJVDetails.cboVelnedexJVSeries.Dispose()
                 If dtaccno.Rows.Count > 0 Then
                     For intcount As Long = 0 To dtaccno.Rows.Count - 1
                         loUsrJVDetails.cboVelnedexJVSeries.Properties.Items.Add(dtaccno.Rows(CInt(intcount))("JVSERIES"))
                     Next
-                    loUsrJVDetails.cboVelnedexJVSeries.SelectedItem = 1
+                    loUsrJVDetails.cboVelnedexJVSeries.SelectedIndex = 0
                     dtaccno.Dispose()
                 End If
 
                 strSql = ""
                 strSql = strSql & "SELECT DISTINCT FL.LDFIRMNAME,FL.LDFIRMCODE FROM LDFIRMMASTER FL "
                 strSql = strSql & " WHERE FL.DFRMBUSINESSUNIT IS NOT NULL"
-                strSql = strSql & " AND FL.CLOSINGDATE1 IS NULL AND FL.LDFIRMSTATUS='ACTIVE' and  FL.LDFIRMNAME='" & loUsrLDDetails.leldfirmname.EditValue.ToString().Trim().Replace("'", "''") & "'"
+                strSql = strSql & " AND FL.CLOSINGDATE1 IS NULL AND FL.LDFIRMSTATUS='ACTIVE' and  FL.LDFIRMNAME='" & Convert.ToString(loUsrLDDetails.leldfirmname.EditValue).Trim().Replace("'", "''") & "'"
 
                 If CDbl(gstrEncryptFlag) = 1 Then
                     gstrclientcode = CStr(Rnd())
