@@ -59,13 +59,16 @@ Partial Public Class FrmClientMaster_New
                     loUsrStockHolding.GrVwBankChgDet.SetRowCellValue(i, "REPO_TABLE_CODE", "C")
                 Next
 
-                ' ReadOnly flags set here stay set if the box is later cleared. The other branch
-                ' only changes the view-wide Editable switch.
+                ' ReadOnly flags set here are cleared again by the other branch, which also
+                ' turns on the view-wide Editable switch.
                 If loUsrStockHolding.chkMultipleCheck.Checked Then
                     For liCol As Integer = 0 To loUsrStockHolding.GrVwBankChgDet.Columns.Count - 1
                         loUsrStockHolding.GrVwBankChgDet.Columns(liCol).OptionsColumn.ReadOnly = True
                     Next
                 Else
+                    For liCol As Integer = 0 To loUsrStockHolding.GrVwBankChgDet.Columns.Count - 1
+                        loUsrStockHolding.GrVwBankChgDet.Columns(liCol).OptionsColumn.ReadOnly = False
+                    Next
                     loUsrStockHolding.GrVwBankChgDet.OptionsBehavior.Editable = True
                 End If
 
@@ -128,11 +131,11 @@ Partial Public Class FrmClientMaster_New
                     lsSql += vbCrLf + " Where A.NACTYPECODE=7"
                 End If
 
-            End If
-            ' The company filter and the GROUP BY that the max() columns need are only added when
-            ' connecting directly.
-            If geConnectionMode = ConnectionMode.Direct Then
-                lsSql = lsSql + vbCrLf + " And A.CACCATCODE='" + gsCompany.Trim() + "'"
+                ' The company filter is only added when connecting directly. The GROUP BY that
+                ' the max() columns need is always added.
+                If geConnectionMode = ConnectionMode.Direct Then
+                    lsSql = lsSql + vbCrLf + If(lsSql.Contains(" Where "), " And", " Where") + " A.CACCATCODE='" + gsCompany.Trim() + "'"
+                End If
                 lsSql += vbCrLf + " group by A.NACTYPECODE,A.CACCATCODE"
             End If
             ' The random suffix after "~" makes the encrypted text differ each time the same SQL
@@ -152,8 +155,8 @@ Partial Public Class FrmClientMaster_New
 
             loUsrGenInfo.grVwDummy.HideFindPanel()
             loDtDummy = Nothing
-            showMsgString(GeneralConstants.ErrorOccured)
         Catch ex As Exception
+            showMsgString(GeneralConstants.ErrorOccured)
             WriteErrorLog(ex, Nothing)
         End Try
     End Sub
