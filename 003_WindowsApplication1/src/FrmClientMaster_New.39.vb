@@ -231,7 +231,7 @@ Partial Public Class FrmClientMaster_New
 
                         If lcTable IsNot Nothing Then
 
-                            If lcTable.Rows.Count > 0 Then
+                            If lcTable.Columns.Count > 0 Then
 
                                 loUsrKRADetails.grConkradirector.DataSource = lcTable.DefaultView
                                 fnRepoComboFmlyAddPeople()
