@@ -200,7 +200,7 @@ Partial Public Class FrmClientMaster_New
             repotxtkrapan.Name = "repotxtkrapan"
             ' AutoComplete is off, so the mask never fills in characters the user has not typed.
             repotxtkrapan.Mask.AutoComplete = AutoCompleteType.None
-            repotxtkrapan.Mask.EditMask = "\c{3}\p{Lu}\c{5}\d{4}\c"
+            repotxtkrapan.Mask.EditMask = "\c{3}\p{Lu}\c\d{4}\c"
             repotxtkrapan.Mask.MaskType = MaskType.RegEx
 
             ' No mask is set here, so MaxLength 12 limits length only. The numeric EditFormat does
@@ -258,7 +258,7 @@ Partial Public Class FrmClientMaster_New
             repotxtkraemailid.CharacterCasing = CharacterCasing.Lower
             repotxtkraemailid.Name = "repotxtkraemailid"
             repotxtkraemailid.Mask.AutoComplete = AutoCompleteType.None
-            repotxtkraemailid.Mask.EditMask = "\w{3,4}.?\w{1,3}\p{P}\w{3,10}\p{P}\w{2,5}(\p{P}\w{2,3}){0,2}"
+            repotxtkraemailid.Mask.EditMask = "[\w.%+-]+@[\w-]+(\.[\w-]+)+"
             repotxtkraemailid.Mask.MaskType = MaskType.RegEx
 
             ' The name as per PAN allows 135 characters, much more than the 30 set for the name
