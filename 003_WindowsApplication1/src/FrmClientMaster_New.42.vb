@@ -404,7 +404,7 @@ Partial Public Class FrmClientMaster_New
                 Case "Credit Sub Broker 1 & 2"
                     If strMultiFirmEnabled = "Y" Then
                         ' Editing on both multi-firm sub-broker grids is enabled before loading.
-                        ' The check inside the 3 & 4 block may turn it back off.
+                        ' The check after the 3 & 4 block may turn it back off.
                         loUsrMultiFirm.grVwMFSubbrk1and2.OptionsBehavior.Editable = True
                         loUsrMultiFirm.grVwMFSubbrk3and4.OptionsBehavior.Editable = True
                         If loUsrMultiFirm.grVwMFSubbrk1and2.RowCount = 0 Then
@@ -466,14 +466,13 @@ Partial Public Class FrmClientMaster_New
                                 End If
                                 idt.Dispose()
                             End If
-                            ' This lock sits inside the 3 & 4 load block. It therefore runs only
-                            ' on a call that loads that grid. On later calls the two views keep
-                            ' the editable state set above.
-                            If strUserSpecificFirmCode = "" Then
-                                loUsrMultiFirm.grVwMFSubbrk1and2.OptionsBehavior.Editable = False
-                                loUsrMultiFirm.grVwMFSubbrk3and4.OptionsBehavior.Editable = False
-                            End If
                             idt = Nothing
+                        End If
+                        ' This lock sits after both load blocks, so it runs on every call to
+                        ' this section.
+                        If strUserSpecificFirmCode = "" Then
+                            loUsrMultiFirm.grVwMFSubbrk1and2.OptionsBehavior.Editable = False
+                            loUsrMultiFirm.grVwMFSubbrk3and4.OptionsBehavior.Editable = False
                         End If
                     End If
 
@@ -559,10 +558,10 @@ Partial Public Class FrmClientMaster_New
                                 Dim dtx As Date = Date.Parse(loUsrGenInfo.ddpgendob.Text)
                                 buyears = 0
                                 ' The yyyy/MM/dd round trip drops the time of day. DateDiff with
-                                ' Month counts calendar-month boundaries crossed and ignores the
-                                ' day of month. A birth late in a month is therefore credited with
-                                ' that month early.
+                                ' Month counts calendar-month boundaries crossed. One month is taken
+                                ' off while the day of month of the birth has not yet been reached.
                                 buyears = DateDiff(DateInterval.Month, dtx, Date.Parse(Now.ToString("yyyy/MM/dd")))
+                                If Date.Today.Day < dtx.Day Then buyears -= 1
                                 ' Example: 779 months gives 64.9, marked "N"; 780 months gives
                                 ' 65.0, marked "Y".
                                 buyears = buyears / 12
@@ -678,8 +677,7 @@ Partial Public Class FrmClientMaster_New
 
             End Select
             ' In VB, a Nothing string compares equal to "", so an unset firm code also locks these
-            ' grids. This runs only when nothing above threw. After an exception the grids keep
-            ' the editable state set at the top.
+            ' grids. The same lock is applied in the Catch after an exception.
             If strUserSpecificFirmCode = "" Then
                 loUsrLDDetails.grVwldbankdetails.OptionsBehavior.Editable = False
                 loUsrLDDetails.grVwdpdetails.OptionsBehavior.Editable = False
@@ -687,6 +685,10 @@ Partial Public Class FrmClientMaster_New
             End If
         Catch ex As Exception
             logErr(ex, Nothing)
+            If strUserSpecificFirmCode = "" Then
+                loUsrLDDetails.grVwldbankdetails.OptionsBehavior.Editable = False
+                loUsrLDDetails.grVwdpdetails.OptionsBehavior.Editable = False
+            End If
         End Try
     End Sub
 
