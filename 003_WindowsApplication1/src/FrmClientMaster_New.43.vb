@@ -37,11 +37,11 @@ Partial Public Class FrmClientMaster_New
         Try
             Select Case lcgridname
                 Case "UTISA Header"
-                    RepoletxtUTISACLCD.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+                    RepoletxtUTISACLCD.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
                     RepoletxtUTISACLCD.Mask.EditMask = "[A-Za-z][A-Za-z]"
                     RepoletxtUTISACLCD.MaxLength = 2
 
-                    RepoleUTISAZONECD.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+                    RepoleUTISAZONECD.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
                     RepoleUTISAZONECD.Mask.EditMask = "[A-Za-z][A-Za-z][A-Za-z][A-Za-z][A-Za-z]"
                     RepoleUTISAZONECD.MaxLength = 5
 
@@ -319,7 +319,8 @@ Partial Public Class FrmClientMaster_New
                         .Columns("CM_CHADD").Caption = "Date of POA Creation"
                         .Columns("CM_CHADD").Width = 100
                         .Columns("CM_CHADD").ColumnEdit = RepoletxtpoaDt
-                        .Columns("CM_CHADD").DisplayFormat.FormatString = "#,###.00"
+                        .Columns("CM_CHADD").DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+                        .Columns("CM_CHADD").DisplayFormat.FormatString = "d"
 
                         .Columns("CM_OLDFFCODE").Caption = "Date of POA updation"
                         .Columns("CM_OLDFFCODE").Width = 100
