@@ -157,9 +157,9 @@ Partial Public Class FrmClientMaster_New
                 Case "LDBOSUBGROUPCODE"
                     lcSQLScript = String.Empty
                     lcSQLScript += "Select SubBrokercode,SubBrokerName from bse..BSESubBroker where Deleted=0"
-                    ' The brokersubcode column is compared with the LD branch code box here and
-                    ' with the firm code below. A row qualifies only when it equals both.
-                    lcSQLScript = lcSQLScript + " and upper(Brokersubcode)='" + SqlText(loUsrLDDetails.ctxtldbranchcode.Text) + "'"
+                    ' The Branchcode column is compared with the LD branch code box here and
+                    ' brokersubcode with the firm code below. A row qualifies only when both match.
+                    lcSQLScript = lcSQLScript + " and upper(Branchcode)='" + SqlText(loUsrLDDetails.ctxtldbranchcode.Text) + "'"
                     lcSQLScript = lcSQLScript + " and upper(SubBrokercode)='" + SqlText(loUsrLDDetails.ctxtldsubgroup.Text) + "'"
                     lcSQLScript = lcSQLScript + " and upper(brokersubcode) ='" + SqlText(loUsrLDDetails.leldfirmname.EditValue.ToString) + "'"
                     If goRegistry.Encryption = 1 Then
