@@ -219,7 +219,7 @@ Partial Public Class FrmClientMaster_New
 
                         dt = org.GetAdapter(lsSql, tcSqlcnstring, tcSqluser, tcSqlschema(0), error1, gblFlagEncryDecry)
 
-                        loUsrLDDetails.grConldbankdetails.DataSource = dt.DefaultView
+                        If dt IsNot Nothing Then loUsrLDDetails.grConldbankdetails.DataSource = dt.DefaultView
                         loUsrLDDetails.leldbankname.EditValue = ""
                         loUsrLDDetails.leldbankname.Text = ""
 
@@ -246,11 +246,11 @@ Partial Public Class FrmClientMaster_New
 
                     End If
 
-                    dt.Dispose()
+                    If dt IsNot Nothing Then dt.Dispose()
 
                 End If
 
-                dt.Dispose()
+                If dt IsNot Nothing Then dt.Dispose()
 
             End If
 
@@ -743,6 +743,7 @@ Partial Public Class FrmClientMaster_New
 
                         dtdefault = org.GetAdapter(lsSql, tcSqlcnstring, tcSqluser, tcSqlschema(0), error1, gblFlagEncryDecry)
 
+                        If dtdefault IsNot Nothing Then
                         dtdefault.Clear()
 
                         Dim drINITR As DataRow = dtdefault.NewRow
@@ -823,6 +824,7 @@ Partial Public Class FrmClientMaster_New
 
                         dtdefault.Dispose()
                         dtdefault = Nothing
+                        End If
 
                     End If
                 End If
@@ -844,7 +846,7 @@ Partial Public Class FrmClientMaster_New
 
             dt = org.GetAdapter(lsSql, tcSqlcnstring, tcSqluser, tcSqlschema(0), error1, gblFlagEncryDecry)
 
-            If dt.Rows.Count > 0 Then
+            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                 lsJobbingFlag = dt.Rows(0).Item(StringPool.Read(1638630)).ToString.Trim
                 dt.Dispose()
             End If
@@ -1084,7 +1086,7 @@ Partial Public Class FrmClientMaster_New
 
             dt = org.GetAdapter(lsSql, tcSqlcnstring, tcSqluser, tcSqlschema(0), error1, gblFlagEncryDecry)
 
-            If dt.Rows.Count > 0 Then
+            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                 loUsrLDDetails.grConldnristatus.DataSource = dt.DefaultView
                 Call SettingControlEnableDisable(StringPool.Read(1388741))
                 dt.Dispose()
@@ -1105,7 +1107,7 @@ Partial Public Class FrmClientMaster_New
 
             dt = org.GetAdapter(lsSql, tcSqlcnstring, tcSqluser, tcSqlschema(0), error1, gblFlagEncryDecry)
 
-            If dt.Rows.Count > 0 Then
+            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
                 For LoopIndex = 0 To dt.Rows.Count - 1
                     If dt.Rows(LoopIndex).Item(StringPool.Read(2168069)).ToString = StringPool.Read(2193) Then
                         LocatedRow = loUsrLDDetails.grVwldnristatus.LocateByValue(StringPool.Read(1695908), dt.Rows(LoopIndex).Item(StringPool.Read(1695908)).ToString)
