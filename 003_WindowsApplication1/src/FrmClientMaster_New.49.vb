@@ -29,7 +29,7 @@ Partial Public Class FrmClientMaster_New
                 query = String.Empty
                 query = query + " SELECT C.EBS_SMSSENDING,C.EBS_SMSMOBILENO NO, "
                 query = query + " C.EBS_SMSUPDFLAG,C.CDSL_BENNUMBER,ebs_seq,CDSL_BENEFICIARYNAME BENNAME   "
-                query = query + " FROM EMAILSMS_BALLOT C WHERE CDSL_CLIENTCODE = "
+                query = query + " FROM EMAILSMS_BALLOT C WHERE CDSL_CLIENTCODE = " & clientcode & ""
             Else
                 query = String.Empty
                 query = query + " SELECT C.EBS_SMSSENDING,C.EBS_SMSMOBILENO NO, "
@@ -250,21 +250,19 @@ Partial Public Class FrmClientMaster_New
             CDSLsetup = Nothing
             query = String.Empty
             query = query + " SELECT C.CDSL_RELTYPE,C.CDSL_RELNAME,C.CDSL_RELSHARE,"
-            query = query + "C.CDSL_RELSHARESTATUS,"
+            query = query + "C.CDSL_RELSHARESTATUS "
             query = query + " FROM CDSL_HOLDERMASTER C WHERE CDSL_CLIENTCODE = " & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -273,7 +271,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -283,7 +280,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -293,7 +289,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -303,7 +298,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -313,7 +307,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -323,7 +316,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -333,7 +325,6 @@ Partial Public Class FrmClientMaster_New
             query = query + ""
             query = query + ""
             query = query + ""
-            query = query + "" & clientcode & ""
             query = query + ""
             query = query + ""
             query = query + ""
@@ -378,7 +369,7 @@ Partial Public Class FrmClientMaster_New
                     query = query + " CDSL_POAFROMSETUPCODE,"
                     query = query + " CDSL_POAOPERATORACFLAG,CDSL_SETUPDATE,"
                     query = query + " CDSL_POAEFFECTIVEFROM,CDSL_POAEFFECTIVEUPTO,"
-                    query = query + " CDSL_POAREQTELNO,CDSL_POAREQMOBNO,"
+                    query = query + " CDSL_POAREQTELNO,CDSL_POAREQMOBNO,CDSL_POAREMARKS "
                     query = query + " FROM CDSL_MASTERPOA  WHERE CDSL_CLIENTCODE = " & clientcode & ""
                 Else
                     query = String.Empty
@@ -602,7 +593,7 @@ Partial Public Class FrmClientMaster_New
                 query = query + " CDSL_EMAILFLAG,"
             End If
             ' SPL is always an empty literal column.
-            query = query + " CDSL_AUTOEMAIL,''  SPL,"
+            query = query + " CDSL_AUTOEMAIL,''  SPL "
             query = query + " FROM CDSL_AUTHEMAIL WHERE CDSL_CLIENTCODE = " & clientcode & ""
             query = query + ""
 
