@@ -86,6 +86,7 @@ Partial Public Class FrmClientMaster_New
                         ' collection picks the firm-type tab below. Reordering these lines, or
                         ' opening the form when the collection already holds items, changes which
                         ' value that check sees.
+                        clientlevel.gc_aryudp.Clear()
                         clientlevel.gc_aryudp.Add(tbl.Tables(0).Rows(0)(0).ToString, Nothing, Nothing, Nothing)
                         clientlevel.gc_aryudp.Add(tbl.Tables(0).Rows(0)(1).ToString, Nothing, Nothing, Nothing)
                         clientlevel.gc_aryudp.Add(tbl.Tables(0).Rows(0)(2).ToString, Nothing, Nothing, Nothing)
@@ -118,7 +119,7 @@ Partial Public Class FrmClientMaster_New
                         clientlevel.print_finm_iso_ctry_cd = tbl.Tables(1).Rows(0)("finm_iso_ctry_cd").ToString
                         clientlevel.print_finm_legal_ident = tbl.Tables(1).Rows(0)("finm_legal_ident").ToString
                         clientlevel.print_finm_othr_ident = tbl.Tables(1).Rows(0)("finm_othr_ident").ToString
-                        clientlevel.print_finm_phnm = tbl.Tables(1).Rows(0)("finm_othr_ident").ToString
+                        clientlevel.print_finm_phnm = tbl.Tables(1).Rows(0)("finm_phnm").ToString
                         clientlevel.print_finm_email = tbl.Tables(1).Rows(0)("finm_email").ToString
                         clientlevel.print_finm_sebi_regn_nmbr = tbl.Tables(1).Rows(0)("finm_sebi_regn_nmbr").ToString
                         clientlevel.print_finm_dtls = tbl.Tables(1).Rows(0)("finm_dtls").ToString
@@ -155,8 +156,8 @@ Partial Public Class FrmClientMaster_New
                         clientlevel.print_finm_ext_info2 = Trim(CStr(tbl.Tables(1).Rows(0)("FINM_EXT_INFO2")))
                         clientlevel.print_finm_ext_info3 = Trim(CStr(tbl.Tables(1).Rows(0)("FINM_EXT_INFO3")))
                         clientlevel.print_finm_ext_info4 = Trim(CStr(tbl.Tables(1).Rows(0)("FINM_EXT_INFO4")))
-                        clientlevel.print_usm_mapping_clt = IIf(IsDBNull(tbl.Tables(1).Rows(0)("usm_mapping_clt").ToString()), clientlevel.g_SysNull, tbl.Tables(1).Rows(0)("usm_mapping_clt").ToString())
-                        clientlevel.print_usm_mapping_user = IIf(IsDBNull(tbl.Tables(1).Rows(0)("usm_mapping_user").ToString()), clientlevel.g_SysNull, tbl.Tables(1).Rows(0)("usm_mapping_user").ToString())
+                        clientlevel.print_usm_mapping_clt = IIf(IsDBNull(tbl.Tables(1).Rows(0)("usm_mapping_clt")), clientlevel.g_SysNull, tbl.Tables(1).Rows(0)("usm_mapping_clt").ToString())
+                        clientlevel.print_usm_mapping_user = IIf(IsDBNull(tbl.Tables(1).Rows(0)("usm_mapping_user")), clientlevel.g_SysNull, tbl.Tables(1).Rows(0)("usm_mapping_user").ToString())
 
                         clientlevel.print_Login_CO = Trim(clientlevel.Deserialize(Of String)(tbl.Tables(1).Rows(0)("Dpam_crn_no")))
                         clientlevel.print_Login_PDFPWD = Trim(clientlevel.Deserialize(Of String)(tbl.Tables(1).Rows(0)("dsam_bo_sba_code")))
@@ -201,10 +202,9 @@ Partial Public Class FrmClientMaster_New
         Me.tabgeneralinfo.Controls.Add(Me.loUsrGenInfo)
         Me.tbpgkradetails.Controls.Add(Me.loUsrKRADetails)
         Me.tbpagFatcaDetails.Controls.Add(Me.loUsrFATCADet)
-        ' Both panels go on the same page and both are docked Fill. tablddetails receives no panel
-        ' here.
+        ' Each panel goes on its own page and both are docked Fill.
         Me.tabnsdldetails.Controls.Add(Me.loUsrNSDLDetails)
-        Me.tabnsdldetails.Controls.Add(Me.loUsrLDDetails)
+        Me.tablddetails.Controls.Add(Me.loUsrLDDetails)
 
         ' Option Compare Text makes these string comparisons case-insensitive, so "uti" also
         ' matches. At most one firm-type branch runs.
