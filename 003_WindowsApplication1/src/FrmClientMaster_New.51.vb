@@ -169,7 +169,7 @@ Partial Public Class FrmClientMaster_New
                     lsSQL = CommonCryptoEngine.EncryptSql(lsSQL, "<SQL_ENCRYPTION_KEY>")
                 End If
                 loDTChild = DBEngine.GetDataTable(lsSQL, lscen_con, lscen_cmd, lscen_da(0), lsErrMsg, mcCOMMON_CONSTANTS)
-                If loDTChild.Rows.Count > 0 Then
+                If loDTChild IsNot Nothing AndAlso loDTChild.Rows.Count > 0 Then
                     loUsrNSDLDetails.grconnsdlfeesdetails.DataSource = loDTChild.DefaultView
                     loDTChild.Dispose()
                 End If
