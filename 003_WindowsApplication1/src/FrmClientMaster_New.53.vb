@@ -126,9 +126,9 @@ Partial Public Class FrmClientMaster_New
                     End With
                 Case mdlConstants.ccgrdfeesdetails
                     With loUsrCDSLDetails.grvwcdslfeesdetails
-                        .Columns(0).Caption = mdlConstants.cckstrfreqp : .Columns(0).Width = 10 : .Columns(0).FieldName = mdlConstants.ccfeestartdate : .Columns(0).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near : .Columns(0).ColumnEdit = rgfreqp
-                        .Columns(1).Caption = mdlConstants.cckstrfromdate : .Columns(1).Width = 10 : .Columns(1).FieldName = mdlConstants.ccfeeenddate : .Columns(1).DisplayFormat.FormatType = FormatType.DateTime : .Columns(1).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near : .Columns(1).OptionsColumn.AllowEdit = False
-                        .Columns(2).Caption = mdlConstants.cckstrtodate : .Columns(2).Width = 10 : .Columns(2).FieldName = mdlConstants.ccautosdfees : .Columns(2).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near : .Columns(2).DisplayFormat.FormatType = FormatType.DateTime : .Columns(2).OptionsColumn.AllowEdit = True
+                        .Columns(0).Caption = mdlConstants.cckstrfreqp : .Columns(0).Width = 10 : .Columns(0).FieldName = mdlConstants.ccautosdfees : .Columns(0).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near : .Columns(0).ColumnEdit = rgfreqp
+                        .Columns(1).Caption = mdlConstants.cckstrfromdate : .Columns(1).Width = 10 : .Columns(1).FieldName = mdlConstants.ccfeestartdate : .Columns(1).DisplayFormat.FormatType = FormatType.DateTime : .Columns(1).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near : .Columns(1).OptionsColumn.AllowEdit = False
+                        .Columns(2).Caption = mdlConstants.cckstrtodate : .Columns(2).Width = 10 : .Columns(2).FieldName = mdlConstants.ccfeeenddate : .Columns(2).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Near : .Columns(2).DisplayFormat.FormatType = FormatType.DateTime : .Columns(2).OptionsColumn.AllowEdit = True
                         .BestFitColumns()
                         .OptionsView.ColumnAutoWidth = True
                         ' Fees rows are fetched only when three things hold: the grid is empty,
@@ -198,7 +198,7 @@ Partial Public Class FrmClientMaster_New
                                             lcPKStr = CommonCryptoEngine.EncryptSql(lcPKStr, "CBC_64")
                                         End If
                                         dtFeesDetails = GetdataTable(lcPKStr, gstrCDSLSchema, gstrConnectionString, garrDBParams(0), lcActionMode, pblnIsEncryptionOn)
-                                        loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
+                                        If dtFeesDetails IsNot Nothing Then loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
                                     End If
 
                                     ' When garrParameters(16) is "Y", whatever was bound above is
@@ -219,7 +219,7 @@ Partial Public Class FrmClientMaster_New
                                         loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
                                     End If
                                 End If
-                                dtFeesDetails.Dispose()
+                                If dtFeesDetails IsNot Nothing Then dtFeesDetails.Dispose()
                             End If
                         End If
                     End With
@@ -295,8 +295,10 @@ Partial Public Class FrmClientMaster_New
                                 lcPKStr = CommonCryptoEngine.EncryptSql(lcPKStr, "CBC_64")
                             End If
                             dtShare = GetdataTable(lcPKStr, gstrCDSLSchema, gstrConnectionString, garrDBParams(0), lcActionMode, pblnIsEncryptionOn)
-                            loUsrCDSLDetails.grConcdslsharinginfo.DataSource = dtShare.DefaultView
-                            dtShare.Dispose()
+                            If dtShare IsNot Nothing Then
+                                loUsrCDSLDetails.grConcdslsharinginfo.DataSource = dtShare.DefaultView
+                                dtShare.Dispose()
+                            End If
                             dtShare = Nothing
                         End If
                     End With
@@ -370,7 +372,7 @@ Partial Public Class FrmClientMaster_New
                                 End With
                             End If
                         End If
-                        dtEmail.Dispose()
+                        If dtEmail IsNot Nothing Then dtEmail.Dispose()
                     End If
                 Case mdlConstants.ccgrdcdslfreeze
                     Dim dtFreeze As DataTable = Nothing
@@ -399,7 +401,7 @@ Partial Public Class FrmClientMaster_New
                                 End With
                             End If
                         End If
-                        dtFreeze.Dispose()
+                        If dtFreeze IsNot Nothing Then dtFreeze.Dispose()
                     End If
                 Case mdlConstants.cccdslexchcmid
                     Dim dtCDSLexchcmid As DataTable = Nothing
@@ -438,21 +440,6 @@ Partial Public Class FrmClientMaster_New
                     End If
                 Case mdlConstants.cccashinventSharingInfo
                     Dim dtCDSLUCCDetails As DataTable = Nothing
-                    ' Captions and editors are applied only when the UCC grid already has rows. On
-                    ' the call that first loads it, the load below runs after this check. The
-                    ' layout therefore takes effect on a later call once rows exist.
-                    If (loUsrCDSLDetails.grvwUCCDetails.RowCount > 0) Then
-                        With loUsrCDSLDetails.grvwUCCDetails
-                            .Columns(0).Caption = "UCC Code" : .Columns(0).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(0).OptionsColumn.AllowEdit = True
-                            .Columns(1).Caption = "Exch CODE" : .Columns(1).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(1).ColumnEdit = rguccexch
-                            .Columns(2).Caption = "Related UCC code" : .Columns(2).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(2).ColumnEdit = rguccrelated
-                            .Columns(3).Caption = "TM id" : .Columns(3).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(3).ColumnEdit = rguccTMid
-                            .Columns(4).Caption = "CM id" : .Columns(0).OptionsColumn.AllowEdit = True : .Columns(4).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(4).ColumnEdit = loUsrCDSLDetails.repolecdslCMID
-                            .Columns(5).Caption = "Type" : .Columns(5).OptionsColumn.AllowEdit = True : .Columns(5).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(5).ColumnEdit = loUsrCDSLDetails.repolecdslTMID
-                            .Columns(6).Caption = "POA Details" : .Columns(6).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(6).ColumnEdit = rgucctype
-                            .OptionsBehavior.AllowAddRows = True
-                        End With
-                    End If
                     If (loUsrCDSLDetails.grvwUCCDetails.RowCount = 0) Then
                         lcPKStr = String.Empty
                         ' DISTINCT removes duplicate UCC combinations coming from repeated
@@ -471,6 +458,20 @@ Partial Public Class FrmClientMaster_New
                             End If
                             dtCDSLUCCDetails.Dispose()
                         End If
+                    End If
+                    ' Captions and editors are applied only when the UCC grid has rows. The load
+                    ' above runs first, so the layout also takes effect on the call that loads it.
+                    If (loUsrCDSLDetails.grvwUCCDetails.RowCount > 0) Then
+                        With loUsrCDSLDetails.grvwUCCDetails
+                            .Columns(0).Caption = "UCC Code" : .Columns(0).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(0).OptionsColumn.AllowEdit = True
+                            .Columns(1).Caption = "Exch CODE" : .Columns(1).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(1).ColumnEdit = rguccexch
+                            .Columns(2).Caption = "Related UCC code" : .Columns(2).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(2).ColumnEdit = rguccrelated
+                            .Columns(3).Caption = "TM id" : .Columns(3).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(3).ColumnEdit = rguccTMid
+                            .Columns(4).Caption = "CM id" : .Columns(0).OptionsColumn.AllowEdit = True : .Columns(4).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(4).ColumnEdit = loUsrCDSLDetails.repolecdslCMID
+                            .Columns(5).Caption = "Type" : .Columns(5).OptionsColumn.AllowEdit = True : .Columns(5).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(5).ColumnEdit = loUsrCDSLDetails.repolecdslTMID
+                            .Columns(6).Caption = "POA Details" : .Columns(6).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default : .Columns(6).ColumnEdit = rgucctype
+                            .OptionsBehavior.AllowAddRows = True
+                        End With
                     End If
                 Case mdlConstants.cccdslnominee
                     Dim dtCDSLNominee As DataTable = Nothing
@@ -672,6 +673,7 @@ Partial Public Class FrmClientMaster_New
                             showcdslrepository(cccNomineeLegGRDRelationName, cccstrASCC2)
                             showcdslrepository(cccNomineeRefNo, cccstrASCC2)
                             showcdslrepository(cccNomineeAddress1, cccstrASCC2)
+                            showcdslrepository(cccNomineeAddress2, cccstrASCC2)
                             showcdslrepository(cccNomineeAddress3, cccstrASCC2)
                         End If
                     End If
