@@ -24,6 +24,9 @@ Partial Public Class FrmClientMaster_New
         Try
             Dim gcountryname As String = ""
             Dim dt As New DataTable
+            For Each dpIdChar As Char In loUsrNSDLDetails.ctxtnsdldpid.Text
+                If Not Char.IsLetterOrDigit(dpIdChar) Then Exit Sub
+            Next
             Dim query As String = gstrcommonsp + "LoadCountry(" + loUsrNSDLDetails.ctxtnsdldpid.Text + ")"
 
             If gCASASolutionPhase = 1 Then
