@@ -81,11 +81,11 @@ Partial Public Class FrmClientMaster_New
             msSQL = String.Empty
             ' SUBSTR(Column_Name, 5, 2) takes the two characters after the four-letter ANXR prefix
             ' and converts them to a number, so ANXR07 becomes 7 and ANXR12 becomes 12.
-            msSQL += "Select  Table_Name, CONVERT(number, SUBSTR(Column_Name, 5, 2)) Column_Name, Comments, data_type, data_length from All_Col_Comments"
+            msSQL += "Select  c.Table_Name, TO_NUMBER(SUBSTR(c.Column_Name, 5, 2)) Column_Name, c.Comments, t.data_type, t.data_length from All_Col_Comments c, All_Tab_Columns t"
             ' The firm number is part of the table name, and single quotes in it are doubled so it
             ' stays inside the string literal. Ordering by table and then annexure number keeps
-            ' the rows in numeric sequence, which the positional match below relies on.
-            msSQL = msSQL & " Where Table_Name Like ('" & Replace(lcfirmnumber, "'", "''") & "ACC_DET_MAS') AND column_name like 'ANXR%' order by 1, 2"
+            ' the rows in numeric sequence.
+            msSQL = msSQL & " Where c.Table_Name Like ('" & Replace(lcfirmnumber, "'", "''") & "ACC_DET_MAS') AND c.column_name like 'ANXR%' AND t.Owner = c.Owner AND t.Table_Name = c.Table_Name AND t.Column_Name = c.Column_Name order by 1, 2"
             ' When SQL encryption is on, a random value is appended and also stored on
             ' CommonModule, and the query is logged before it is encrypted. The same flag goes to
             ' ExecQuery.
@@ -100,11 +100,10 @@ Partial Public Class FrmClientMaster_New
             If myDS.Rows.Count > 0 Then
                 Dim iCount As Integer = 0
                 For j As Integer = 0 To myDS.Rows.Count - 1
-                    iCount = j + 1
-                    ' Matching is positional. Row j is used only if its annexure number equals j +
-                    ' 1, and the string-to-integer comparison is numeric. A missing number, such
-                    ' as rows 1, 3, 4, shifts every later row out of step, so those labels keep
-                    ' their defaults.
+                    iCount = CInt(Val(myDS.Rows(j)("Column_Name").ToString()))
+                    ' Each row is matched by its own annexure number, and the string-to-integer
+                    ' comparison is numeric. A missing number, such as rows 1, 3, 4, leaves only
+                    ' that label at its default.
                     If myDS.Rows(j)("Column_Name").ToString() = iCount Then
                         Dim lsLabelDececription As String = myDS.Rows(j)("Comments").ToString
                         Dim lslabeltype As String = "lblLabelIdentifire" & iCount & ""
