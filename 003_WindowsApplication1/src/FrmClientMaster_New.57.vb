@@ -54,7 +54,7 @@ Partial Public Class FrmClientMaster_New
                     oGridView.Columns.Item(2).Width = 5
                     oGridView.Columns.Item(2).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
                     oGridView.Columns.Item(2).FieldName = "nsdlfeesamt"
-                    oGridView.Columns.Item(2).DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+                    oGridView.Columns.Item(2).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
 
                     ' With ColumnAutoWidth on, the widths set above act only as relative shares of
                     ' the view width, not as fixed pixel sizes.
@@ -143,7 +143,7 @@ Partial Public Class FrmClientMaster_New
                             ldtExecute = DbHelper.FillDt(strQuery, gConnection, gLinkedServer, gLinkedServerTarget(0), lblErrMsg, gdebugFlag)
 
                             If ldtExecute.Rows.Count > 0 Then
-                                loUsrNSDLDetails.grvwnsdlfeesdetails.OptionsBehavior.Editable = True
+                                loUsrNSDLDetails.grvwnsdlsmsdetails.OptionsBehavior.Editable = True
 
                                 loUsrNSDLDetails.grconnsdlsmsdetails.DataSource = ldtExecute.DefaultView
                             End If
