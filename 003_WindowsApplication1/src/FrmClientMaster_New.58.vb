@@ -123,7 +123,7 @@ Partial Public Class FrmClientMaster_New
             For Each drRow As Object In lcCodes
                 lcwhere = String.Empty
                 lcwhere = lcwhere & " select "
-                lcwhere = lcwhere & " loreferencecode as code,loreferencemasterecode as ProspectMasterCode,loDescription as Comments from core_ProductProcessorEnhanceDtls "
+                lcwhere = lcwhere & " loreferencecode as code,loreferencemasterecode as ProspectMasterCode,loDescription as Comments,core_ProductProcessorEnhanceDtls.* from core_ProductProcessorEnhanceDtls "
                 lcwhere = lcwhere & " where lofundClientMasterEcode=" & mncomclientnumber
                 lcwhere = lcwhere & " and loReferenceCode='" & drRow.ToString().Replace("'", "''") & "'"
                 If gnEncrypt = 1 Then
