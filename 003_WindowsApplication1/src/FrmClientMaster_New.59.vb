@@ -137,7 +137,7 @@ Partial Public Class FrmClientMaster_New
                 lssql = CommonCryptoEngine.EncryptSql(lssql, ResText(38056))
             End If
             loConsql = GetDataTableFromServer(lssql, gcServerName, gcDatabaseName, gcConnStrings(0), lsRetMsg, gcEncryptSqlFlag)
-            If loConsql.Rows.Count > 0 Then
+            If Not loConsql Is Nothing AndAlso loConsql.Rows.Count > 0 Then
                 lsFlagValue = loConsql.Rows(0).Item(ResText(1638630)).ToString.Trim
                 loConsql.Dispose()
             End If
@@ -378,7 +378,7 @@ Partial Public Class FrmClientMaster_New
                                         bitsegment = True
                                     End If
                                 End If
-                                ldtnew.Dispose()
+                                If Not ldtnew Is Nothing Then ldtnew.Dispose()
                                 lsEntryBy = loConsql.Rows(mrow).Item(ResText(4259)).ToString.Trim
                             End If
                         Next
@@ -458,7 +458,7 @@ Partial Public Class FrmClientMaster_New
                                 gfrmClientMaster.loUsrMultiFirm.grVwMFBankDetails.SetRowCellValue(mrow, ResText(1732292), 1)
                             End If
                         End If
-                        ldtnew.Dispose()
+                        If Not ldtnew Is Nothing Then ldtnew.Dispose()
 
                     Next
 
@@ -504,7 +504,7 @@ Partial Public Class FrmClientMaster_New
                     End If
                     loConsql = GetDataTableFromServer(lssql, gcServerName, gcDatabaseName, gcConnStrings(0), lsRetMsg, gcEncryptSqlFlag)
 
-                    gfrmClientMaster.loUsrMultiFirm.grConMFBankDetails.DataSource = loConsql.DefaultView
+                    If Not loConsql Is Nothing Then gfrmClientMaster.loUsrMultiFirm.grConMFBankDetails.DataSource = loConsql.DefaultView
 
                     gfrmClientMaster.loUsrMultiFirm.grVwMFBankDetails.Columns(ResText(4259)).OptionsColumn.AllowEdit = True
 
@@ -543,7 +543,7 @@ Partial Public Class FrmClientMaster_New
             SetRepoGridLookupEdit(ResText(1646544), ResText(5403), ResText(2134), "")
             SetRepoGridLookupEdit(ResText(1742205), mbin_grid_allow_updation)
             SetRepoGridLookupEdit(ResText(1646614), ResText(5403), ResText(2134), "")
-            loConsql.Dispose()
+            If Not loConsql Is Nothing Then loConsql.Dispose()
 
             loConsql = Nothing
             lssql = ResText(2572330) & mmpcommonclientnumber & ResText(2574728) & mbin_grid_allow_updation
@@ -677,7 +677,7 @@ Partial Public Class FrmClientMaster_New
             End If
             loConsql = GetDataTableFromServer(lssql, gcServerName, gcDatabaseName, gcConnStrings(0), lsRetMsg, gcEncryptSqlFlag)
             FillGridFromQuery(lssql, lsRetMsg, gfrmClientMaster.loUsrMultiFirm.grconMFSubbrk3and4, ResText(4259), True, True, gfrmClientMaster.mcRefCode, gcEncryptSqlFlag)
-            loConsql.Dispose()
+            If Not loConsql Is Nothing Then loConsql.Dispose()
 
             loConsql = Nothing
             lssql = ResText(2588188) & mbin_grid_allow_updation & ResText(2588466)
@@ -697,7 +697,7 @@ Partial Public Class FrmClientMaster_New
             End If
             SetGroupingByColumn(gfrmClientMaster.loUsrMultiFirm.grconMFUserDefine, ResText(4259))
 
-            loConsql.Dispose()
+            If Not loConsql Is Nothing Then loConsql.Dispose()
             loConsql = Nothing
 
             If gcClientType = ResText(1384340) Or mcClientCategory = ResText(135876) And gfrmClientMaster.loUsrGenInfo.chkselectdummyrecord.CheckState = CheckState.Checked Or mcClientCategory = ResText(149407) Then
