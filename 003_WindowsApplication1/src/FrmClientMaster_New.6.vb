@@ -42,7 +42,7 @@ Partial Public Class FrmClientMaster_New
     End Sub
     Private Sub TextBox_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim g As Graphics = e.Graphics
-        Dim rect As System.Drawing.RectangleF = g.ClipBounds
+        Dim rect As System.Drawing.RectangleF = DirectCast(sender, System.Windows.Forms.Control).ClientRectangle
         rect.Inflate(-1.0F, -1.0F)
         g.DrawRectangle(Pens.Red, rect.Left, rect.Top, rect.Width, rect.Height)
     End Sub
