@@ -307,7 +307,6 @@ Partial Public Class FrmClientMaster_New
                     ' When no row qualifies, no query runs and both firm-number columns keep
                     ' whatever editor they already had.
                     If lstrQuery <> "" Then
-                        lstrQuery &= ")"
                         If gstrEncryptSql = 1 Then
                             gstrQueryToken = CStr(Rnd())
                             lstrQuery = lstrQuery & " --" & gstrQueryToken
@@ -320,8 +319,8 @@ Partial Public Class FrmClientMaster_New
                             If dtTemp.Rows.Count > 0 Then
                                 With ripGridlookup
                                     .DataSource = dtTemp.DefaultView
-                                    .DisplayMember = "CPT_FIRM_NO"
-                                    .ValueMember = "CPT_FIRM_NO"
+                                    .DisplayMember = "FIRM_NO"
+                                    .ValueMember = "FIRM_NO"
                                     .CloseUpKey = New KeyShortcut(Keys.Space)
                                     .TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
                                     .NullText = ""
@@ -332,8 +331,8 @@ Partial Public Class FrmClientMaster_New
                                 loUsrMultiFirm.grVwMFDpDetails.Columns("CPT_FIRM_NO").ColumnEdit = ripGridlookup
 
                             End If
+                            dtTemp.Dispose()
                         End If
-                        dtTemp.Dispose()
                     End If
                     dtTemp = Nothing
 
