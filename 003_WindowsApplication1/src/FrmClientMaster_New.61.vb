@@ -135,6 +135,7 @@ Partial Public Class FrmClientMaster_New
                                                            MessageBoxButtons.OK,
                                                            MessageBoxIcon.Error)
                             leAcType.Focus()
+                            e.Cancel = True
                             Return
                         End If
                     End If
