@@ -447,7 +447,7 @@ Partial Public Class FrmClientMaster_New
                     loUsrLDDetails.grVwldsubbrk3and4.OptionsBehavior.Editable = False
                 End If
                 If gstrClientCategory = "Corporate" Then
-                    If loUsrLDDetails.lelduccclientcategory.EditValue = "Individual" AndAlso loUsrLDDetails.lelduccclientcategory.EditValue = "Associate" Then
+                    If loUsrLDDetails.lelduccclientcategory.EditValue = "Individual" OrElse loUsrLDDetails.lelduccclientcategory.EditValue = "Associate" Then
                         loUsrLDDetails.grpldnriacflag.Enabled = True
                         loUsrLDDetails.chkldnriacflag.CheckState = CheckState.Checked
                         SetNRISetup("Y")
@@ -918,7 +918,7 @@ Partial Public Class FrmClientMaster_New
             ' For a type 3 Corporate client it repeats the NRI setup already done inside that
             ' branch.
             If gstrClientCategory = "Corporate" Then
-                If loUsrLDDetails.lelduccclientcategory.EditValue = "Individual" AndAlso loUsrLDDetails.lelduccclientcategory.EditValue = "Associate" Then
+                If loUsrLDDetails.lelduccclientcategory.EditValue = "Individual" OrElse loUsrLDDetails.lelduccclientcategory.EditValue = "Associate" Then
                     loUsrLDDetails.grpldnriacflag.Enabled = True
                     loUsrLDDetails.chkldnriacflag.Enabled = True
                     loUsrLDDetails.chkldnriacflag.CheckState = CheckState.Checked
