@@ -220,6 +220,8 @@ Partial Public Class FrmClientMaster_New
 
         Catch ex As Exception
             exceptionhandlingButtonClick(ex, Nothing)
+        Finally
+            pcFORMSCOUNTRYBROWSE.Dispose()
         End Try
 
     End Sub
