@@ -267,7 +267,7 @@ Partial Public Class FrmClientMaster_New
                 ' excluded. A null CS_INUSE reads as 'N'.
                 sqlstr = "SELECT CS_CSCODE,NVL(CS_INUSE,'N') CS_INUSE, CSCDDTL.CSCDDTL_CSCODE FROM CLICODES,CSCDDTL WHERE" & _
                         " CSCDDTL.CSCDDTL_REMARK1='BROKERAGE RECIPT TRANSFER' AND CLICODES.CS_CSCODE = CSCDDTL.CSCDDTL_CSCODE" & _
-                        " AND NVL(CSCDDTL.CSCDDTL_STATUS,'A')<>'D' AND CLICODES.CS_CSCODE='" & UCase(OraConstring.Trim) & "'"
+                        " AND NVL(CSCDDTL.CSCDDTL_STATUS,'A')<>'D' AND CLICODES.CS_CSCODE='" & Replace(UCase(ctxtClientCode.Text.Trim()), "'", "''") & "'"
 
                 If DevelopmentServer = 1 Then
                     sqlstrGlobal = CStr(Rnd())
@@ -329,14 +329,15 @@ Partial Public Class FrmClientMaster_New
                             Exit Sub
                         End If
                     End If
-                    datClicode.Dispose()
                 End If
 
-                If datClicode.Rows(0).Item("").ToString() = "LD" Then
+                If datClicode IsNot Nothing AndAlso datClicode.Rows.Count > 0 AndAlso datClicode.Rows(0).Item("").ToString() = "LD" Then
                     If DevExpress.XtraEditors.XtraMessageBox.Show("", "", MessageBoxButtons.YesNo) = DialogResult.No Then
+                        datClicode.Dispose()
                         Exit Sub
                     End If
                 End If
+                If datClicode IsNot Nothing Then datClicode.Dispose()
 
                 msCode = "LD"
 
