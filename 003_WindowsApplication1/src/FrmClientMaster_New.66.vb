@@ -41,9 +41,9 @@ Partial Public Class FrmClientMaster_New
             lsSql = String.Empty
             lsSql = lsSql & clsStrings.GetString(2626161) & mnpcommonclientnumber
             clsPL.gsRandomSalt = CStr(Rnd())
-            lsQuery += clsStrings.GetString(38018) & clsPL.gsRandomSalt
-            Logger.WriteLog(LogCategory.Information, clsStrings.GetString(38023) & lsQuery)
-            lsQuery = CCMService.Common.CommonCryptoEngine.EncryptSql(lsQuery, clsStrings.GetString(38056))
+            lsSql += clsStrings.GetString(38018) & clsPL.gsRandomSalt
+            Logger.WriteLog(LogCategory.Information, clsStrings.GetString(38023) & lsSql)
+            lsSql = CCMService.Common.CommonCryptoEngine.EncryptSql(lsSql, clsStrings.GetString(38056))
             Dim lsStatus As String = objDataReader.GetRecord(lsSql, CInt(clsPL.cint_productTypesingledouble))
             If UCase(lsStatus.Trim) = clsStrings.GetString(2006847) Then
                 XtraMessageBox.Show(clsStrings.GetString(2006866), objconstant.Getstring(ConstantClass.stringconstant.cnfmsg))
@@ -88,14 +88,14 @@ Partial Public Class FrmClientMaster_New
             End If
             ldtmulti = objodbcdatareader.GetDataTable(lsSql, clsPL.gsUserName, clsPL.gsUserToken, clsPL.gsDatabaseNames(0), lsErrorMsg, clsPL.cint_productTypesingledouble)
 
-            ldtmulti.Dispose()
             ' A missing table, or one with no rows, means the code is not in tbca_account_master.
             ' The user is told and the load stops with the cursor reset.
-            If ldtmulti Is Nothing Or ldtmulti.Rows.Count = 0 Then
+            If ldtmulti Is Nothing OrElse ldtmulti.Rows.Count = 0 Then
                 Dim loDiaG As DialogResult = XtraMessageBox.Show(objconstant.Getstring(ConstantClass.stringconstant.LdClcodenotavl), clsStrings.GetString(1127371) & Me.Text)
                 Me.Cursor = Cursors.Arrow
                 Exit Sub
             End If
+            ldtmulti.Dispose()
             lsSql = objconstant.Getstring(ConstantClass.stringconstant.Readldbankdetails) & ctxtClientCode.Text.Trim.Replace("'", "''") & "'"
             ldtmulti = Nothing
 
@@ -183,7 +183,7 @@ Partial Public Class FrmClientMaster_New
                         End If
                     Else
                         If XtraMessageBox.Show(objconstant.Getstring(ConstantClass.stringconstant.BofChanged), objconstant.Getstring(ConstantClass.stringconstant.Changeboid), MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                            mbBoidConfirmed = False
+                            mbBoidConfirmed = True
                         End If
                     End If
                 ElseIf leAcType.EditValue = 4 Or leAcType.EditValue = 5 Or leAcType.EditValue = 6 Or leAcType.EditValue = 7 Then
@@ -572,7 +572,7 @@ Partial Public Class FrmClientMaster_New
                 clsPL.ControlWalker(loUsrSpecDetails, True)
             ElseIf clsPL.gMenuDetails(16) = enmMenueId.StockHoldingInv Then
                 If tbpagStkHoldPg.Controls.Count = 0 Then
-                    tbpagStkHoldPg.Controls.Add(loUsrSpecDetails)
+                    tbpagStkHoldPg.Controls.Add(loUsrStockHolding)
                 End If
                 tbpagStkHoldPg.PageVisible = True
                 tbpagStkHoldPg.PageEnabled = True
@@ -649,7 +649,7 @@ Partial Public Class FrmClientMaster_New
                     loUsrLDDetails.chkldpassonlotbrok.Enabled = False
                 End If
                 If clsPL.gMenuDetails(16) = enmMenueId.UtiBankSpecific Then
-                    loUsrKRADetails.ddpfhkraappldt.DateTime = Format(Today, "dd/MM/yyyy")
+                    loUsrKRADetails.ddpfhkraappldt.DateTime = Today
                 End If
             End If
             ' The director grid becomes read-only for entity 135876 and editable for "NO". Any
@@ -721,7 +721,7 @@ Partial Public Class FrmClientMaster_New
                     loUsrCDSLDetails.grpcdsl2ndNmguardiandet.Enabled = True
                     loUsrCDSLDetails.grpcdsl3rdNmguardiandet.Enabled = True
                 End If
-                If loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "BFSI" Or loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> clsStrings.GetString(2629703) Then
+                If loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "BFSI" AndAlso loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> clsStrings.GetString(2629703) Then
                     loUsrCDSLDetails.lecdslclearingmemberexchid.Enabled = False
                     loUsrCDSLDetails.ntxtcdslclearingmembercorpid.Enabled = False
                     loUsrCDSLDetails.ntxtcdslclearingmemberid.Enabled = False
