@@ -209,7 +209,8 @@ Partial Public Class FrmClientMaster_New
             If gstrlegal(16) = AUDIT Then
                 Dim myButtons As System.Windows.Forms.DialogResult
                 myButtons = DevExpress.XtraEditors.XtraMessageBox.Show("Audit check done by is already filled", "Information")
-                End
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                Exit Sub
             End If
 
             If gstrSCREEN = g_str_New Then
@@ -333,7 +334,7 @@ Partial Public Class FrmClientMaster_New
                 Next
             End If
 
-            If Not gblnVerifyFlow Then
+            If Not gblnVerifyFlow AndAlso Not blnDirect Then
                 For Each MyBarManager As Object In barmgrclmast.Items
                     If Not MyBarManager.Caption.Trim = "" Then
                         If MyBarManager.Caption = g_str_ClientInfo Then
@@ -344,7 +345,7 @@ Partial Public Class FrmClientMaster_New
                     End If
                     MyBarManager.Tag = MyBarManager.Caption
                 Next
-            Else
+            ElseIf gblnVerifyFlow Then
                 For Each MyBarManager As Object In barmgrclmast.Items
                     If Not MyBarManager.Caption.Trim = "" Then
                         If MyBarManager.Caption = g_str_Auth Then
@@ -762,6 +763,8 @@ Partial Public Class FrmClientMaster_New
             ' A failure at any step skips every later setup step, while the steps already applied
             ' stay in effect.
             HandleException(ex, Nothing)
+        Finally
+            Me.Cursor = Cursors.Arrow
         End Try
         ' This sits outside the Try, so the client name box is disabled even when a step above
         ' throws.
