@@ -22,8 +22,9 @@ Partial Public Class FrmClientMaster_New
         loUsrLDDetails.grVwdpdetails.OptionsBehavior.Editable = True
         Try
             ' This leaves dpRowIndex one past the last row whose code cell is non-blank. For
-            ' example, if rows 0 and 2 have codes, it becomes 3. If no row has a code, dpRowIndex
-            ' keeps the value it held before this call.
+            ' example, if rows 0 and 2 have codes, it becomes 3. If no row has a code, it stays 0.
+            ' It is then moved to the position the next added row takes.
+            dpRowIndex = 0
             For i As Integer = 0 To loUsrLDDetails.grVwdpdetails.RowCount - 1
                 If loUsrLDDetails.grVwdpdetails.GetRowCellValue(i, cda349dbc7c82f72eec74e03f8d61da9b(1542136)) IsNot Nothing Then
                     If loUsrLDDetails.grVwdpdetails.GetRowCellValue(i, cda349dbc7c82f72eec74e03f8d61da9b(1542136)).ToString().Trim() <> "" Then
@@ -32,14 +33,17 @@ Partial Public Class FrmClientMaster_New
                 End If
 
             Next
+            Dim fillEntryBoxes As Boolean = (dpRowIndex = 0)
+            dpRowIndex = loUsrLDDetails.grVwdpdetails.RowCount
             ' First of three slots. Each slot is skipped when its code is blank after trimming,
             ' while its ID is not checked for blank.
             If dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636293)).ToString().Trim() <> "" Then
                 ' Pairs for which IsDPDetailExists returns True are not added again.
                 If Not IsDPDetailExists(dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636293)).ToString(), dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636322)).ToString()) Then
-                    ' With no coded grid rows, the pair goes into the entry boxes. The check below
-                    ' then matches it, so no grid row is added for it.
-                    If dpRowIndex = 0 Then
+                    ' With no coded grid rows, the first pair that reaches here goes into the entry
+                    ' boxes. The check below then matches it, so no grid row is added for it.
+                    If fillEntryBoxes Then
+                        fillEntryBoxes = False
                         loUsrLDDetails.ctxtdpcode.Text = dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636293)).ToString()
                         loUsrLDDetails.ctxtdpid.Text = dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636322)).ToString()
                     End If
@@ -108,7 +112,8 @@ Partial Public Class FrmClientMaster_New
             ' slot so rows are appended in slot order.
             If dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636347)).ToString().Trim() <> "" Then
                 If Not IsDPDetailExists(dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636347)).ToString(), dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636376)).ToString()) Then
-                    If dpRowIndex = 0 Then
+                    If fillEntryBoxes Then
+                        fillEntryBoxes = False
                         loUsrLDDetails.ctxtdpcode.Text = dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636347)).ToString()
                         loUsrLDDetails.ctxtdpid.Text = dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636376)).ToString()
                     End If
@@ -164,7 +169,8 @@ Partial Public Class FrmClientMaster_New
             ' earlier slots.
             If dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636410)).ToString().Trim() <> "" Then
                 If Not IsDPDetailExists(dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636410)).ToString(), dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636441)).ToString()) Then
-                    If dpRowIndex = 0 Then
+                    If fillEntryBoxes Then
+                        fillEntryBoxes = False
                         loUsrLDDetails.ctxtdpcode.Text = dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636410)).ToString()
                         loUsrLDDetails.ctxtdpid.Text = dtClientData.Rows(0).Item(cda349dbc7c82f72eec74e03f8d61da9b(2636441)).ToString()
                     End If
