@@ -31,7 +31,7 @@ Partial Public Class FrmClientMaster_New
                             "lddetails_gensec, dpsrno, scripname, dematshrqty, freezeye_tofile, freezeshrtype, " + _
                             "freezebthfrmdt, freezebthtodt, status, optionalinfo_yn, gcx_io_yn " + _
                             " From client_dpdetail" + _
-                            " where ldcreference =" + lcstockdummy + "'"
+                            " where ldcreference ='" + lcstockdummy + "'"
 
         If gnencrencyptionyn = 1 Then
             gcsqlrandomkey = CStr(Rnd())
@@ -59,10 +59,10 @@ Partial Public Class FrmClientMaster_New
         lcstrsql += "nvl(freezeye_tofile, '') freezeye_tofile ,nvl(freezeshrtype, '')  freezeshrtype ,nvl(freezebthfrmdt, '')  freezebthfrmdt ,"
         lcstrsql += "nvl(freezebthtodt, '') freezebthtodt ,nvl(status, '') status, nvl(optionalinfo_yn, '')  optionalinfo_yn , nvl(gcx_io_yn, '')  gcx_io_yn   "
         lcstrsql += " From v_client_dpdetail_ecn_base where ecn_time=(select max(ecn_time) from v_client_dpdetail_ecn_base where processid='COMMON CLIENT') AND "
-        lcstrsql = lcstrsql + " PROCESSID=" + lcfilternewvalue + "  and "
+        lcstrsql = lcstrsql + " PROCESSID='" + lcfilternewvalue + "'  and "
         lcstrsql += ""
-        lcstrsql = lcstrsql + "" + loUsrLDDetails.leldfirmname.EditValue.ToString() + "'"
-        lcstrsql = lcstrsql + "" + loUsrLDDetails.leldfirmname.EditValue.ToString() + "'"
+        lcstrsql = lcstrsql + "" + loUsrLDDetails.leldfirmname.EditValue.ToString().Replace("'", "''") + "'"
+        lcstrsql = lcstrsql + "" + loUsrLDDetails.leldfirmname.EditValue.ToString().Replace("'", "''") + "'"
         lcstrsql += ""
 
         If gnencrencyptionyn = 1 Then
