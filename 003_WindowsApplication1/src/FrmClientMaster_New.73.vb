@@ -152,9 +152,9 @@ Partial Public Class FrmClientMaster_New
                             If barItem.Tag = "Index Search" Then
                                 ' In both branches "Index Search" is hidden and every other tagged
                                 ' item is shown.
-                                barItem.Visibility = False
+                                barItem.Visibility = BarItemVisibility.Never
                             Else
-                                barItem.Visibility = True
+                                barItem.Visibility = BarItemVisibility.Always
                             End If
 
                         End If
@@ -173,9 +173,9 @@ Partial Public Class FrmClientMaster_New
                         If Not barItem.Tag = "" Then
                             'set the sub menu property to be not visible
                             If barItem.Tag = "Index Search" Or barItem.Tag = "" Then
-                                barItem.Visibility = False
+                                barItem.Visibility = BarItemVisibility.Never
                             Else
-                                barItem.Visibility = True
+                                barItem.Visibility = BarItemVisibility.Always
                             End If
 
                         End If
