@@ -185,6 +185,8 @@ Partial Public Class FrmClientMaster_New
 
         Catch ex As Exception
             Call c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+        Finally
+            cacommonsearch.Dispose()
         End Try
 
     End Sub
@@ -261,7 +263,7 @@ Partial Public Class FrmClientMaster_New
                                         loUsrGenInfo.ctxtGenlastname.Text.Trim
                     End If
 
-                    loUsrNSDLDetails.ctxtnsdlprimaryname.Text = loUsrGenInfo.ctxtGenfirstname.Text.Trim & " " & loUsrGenInfo.ctxtGenmiddlename.Text.Trim & " " & loUsrGenInfo.ctxtGenlastname.Text.Trim
+                    loUsrNSDLDetails.ctxtnsdlprimaryname.Text = loUsrGenInfo.ctxtGenfirstname.Text.Trim & " " & loUsrGenInfo.ctxtGenmiddlename.Text.Trim & IIf(loUsrGenInfo.ctxtGenmiddlename.Text.Trim = "", "", " ") & loUsrGenInfo.ctxtGenlastname.Text.Trim
 
             End Select
         Catch ex1 As Exception
