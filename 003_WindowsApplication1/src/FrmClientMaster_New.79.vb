@@ -105,13 +105,6 @@ Partial Public Class FrmClientMaster_New
                     lsSqlQuery = CommonCryptoEngine.EncryptSql(lsSqlQuery, "<SQL_QUERY_ENCRYPTION_KEY>")
                 End If
 
-                If gInt_ENcryp = 1 Then
-                    gStr_ADON_SqlQuery = CStr(Rnd())
-                    lsSqlQuery = lsSqlQuery & "--" & gStr_ADON_SqlQuery
-                    Logger.WriteLog(LogCategory.DBEvent, "Check Dup Rec" & lsSqlQuery)
-                    lsSqlQuery = CommonCryptoEngine.EncryptSql(lsSqlQuery, "<SQL_QUERY_ENCRYPTION_KEY>")
-                End If
-
                 lsRecNoi = lclsValidate.GetRecord(lsSqlQuery, gInt_ENcryp)
                 lnCount = Convert.ToInt32(lsRecNoi)
                 If lnCount > 0 Then
