@@ -71,7 +71,6 @@ Partial Public Class FrmClientMaster_New
             Dim strsql As String = String.Empty
 
             strsql = "NSDLDPID_Get"
-            strsql = strsql & " AND CLSAVE.CLCODE = "
             If myPublic.gsdbmsKey = 1 Then
 
                 myPublic.TrackLog = Rnd()
