@@ -115,8 +115,8 @@ Partial Public Class FrmClientMaster_New
                     With loUsrMultiFirm.grVwMFDpDetails
                         .AddNewRow()
                         .SetRowCellValue(lnRowIndex, "ENT_ID", lcfirm)
-                        .SetRowCellValue(lnRowIndex, "CLI_DPID", tmpDPtable.Rows(0)("SDPM_DPID").ToString())
-                        .SetRowCellValue(lnRowIndex, "CLI_DPAC", tmpDPtable.Rows(0)("SDPM_BENID").ToString())
+                        .SetRowCellValue(lnRowIndex, "CLI_DPID", tmpDPtable.Rows(0)("SDPM_DPID").ToString().Trim())
+                        .SetRowCellValue(lnRowIndex, "CLI_DPAC", tmpDPtable.Rows(0)("SDPM_BENID").ToString().Trim())
                         .SetRowCellValue(lnRowIndex, "cli_dptype", "NSDL")
                         .SetRowCellValue(lnRowIndex, "CLI_DEFDP", "SDP")
                         Dim dpid As String = .GetRowCellValue(lnRowIndex, "CLI_DPID").ToString().Trim
@@ -148,8 +148,8 @@ Partial Public Class FrmClientMaster_New
                     With loUsrMultiFirm.grVwMFDpDetails
                         .AddNewRow()
                         .SetRowCellValue(lnRowIndex, "ENT_ID", lcfirm)
-                        .SetRowCellValue(lnRowIndex, "CLI_DPID", tmpDPtable.Rows(0)("FDPM_DPID").ToString())
-                        .SetRowCellValue(lnRowIndex, "CLI_DPAC", tmpDPtable.Rows(0)("FDPM_BENID").ToString())
+                        .SetRowCellValue(lnRowIndex, "CLI_DPID", tmpDPtable.Rows(0)("FDPM_DPID").ToString().Trim())
+                        .SetRowCellValue(lnRowIndex, "CLI_DPAC", tmpDPtable.Rows(0)("FDPM_BENID").ToString().Trim())
                         .SetRowCellValue(lnRowIndex, "cli_dptype", "NSDL")
                         .SetRowCellValue(lnRowIndex, "CLI_DEFDP", "FDP")
                         Dim dpid As String = .GetRowCellValue(lnRowIndex, "CLI_DPID").ToString().Trim
