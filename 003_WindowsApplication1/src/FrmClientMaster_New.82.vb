@@ -58,7 +58,7 @@ Partial Public Class FrmClientMaster_New
             lcSqlnew = "select * from cl_client_details "
             lcSqlnew += " where "
             lcSqlnew += " guid "
-            lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+            lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
             lcSqlnew += ""
             If gDbType = 1 Then
                 gnewclientcode = Rnd()
@@ -85,7 +85,7 @@ Partial Public Class FrmClientMaster_New
                         If UserLevel = "LE" Then
                             lcSqlnew = String.Empty
                             lcSqlnew += "select * from cl_client_details where guid "
-                            lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                            lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                             If gDbType = 1 Then
                                 gnewclientcode = Rnd()
                                 lcSqlnew = lcSqlnew + " or clientcode='" + gnewclientcode
@@ -119,7 +119,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += " where guid "
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 If Not lcretval Then
@@ -137,7 +137,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += ""
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 lcSqlnew += ""
@@ -160,7 +160,7 @@ Partial Public Class FrmClientMaster_New
 
                             lcSqlnew = String.Empty
                             lcSqlnew += "select * from cl_client_details where guid "
-                            lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                            lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                             lcSqlnew = lcSqlnew + "" + lcfirm + "'"
                             If gDbType = 1 Then
                                 gnewclientcode = Rnd()
@@ -194,7 +194,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += " where guid "
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 If Not lcretval Then
@@ -213,7 +213,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += ""
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 lcSqlnew += ""
@@ -240,7 +240,7 @@ Partial Public Class FrmClientMaster_New
                     Else
                         lcSqlnew = String.Empty
                         lcSqlnew += "select * from cl_client_details where guid "
-                        lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                        lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                         If gDbType = 1 Then
                             gnewclientcode = Rnd()
                             lcSqlnew = lcSqlnew + " or clientcode='" + gnewclientcode
@@ -275,7 +275,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += " where guid "
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 If Not lcretval Then
@@ -293,7 +293,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += ""
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 lcSqlnew += ""
@@ -320,7 +320,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += " where guid "
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 If Not lcretval Then
@@ -341,7 +341,7 @@ Partial Public Class FrmClientMaster_New
                     If lcSqlnew <> "" Then
                         If gProdType = "CL" Or gProdType = "" And lnCheckFlag = 1 Then
                             If lcSqlnew.IndexOf("cdslstatusclient") > 0 Then
-                                lcSqlnew = lcSqlnew + " AND CLICODE != '" + gFrmClientMaster.loUsrLDDetails.ctxtldowncode.Text + "'"
+                                lcSqlnew = lcSqlnew + " AND CLICODE != '" + gFrmClientMaster.loUsrLDDetails.ctxtldowncode.Text.Replace("'", "''") + "'"
                             End If
                         End If
                         loda = modDataAccess.GetRecord(lcSqlnew, gConstr, gConnectionType, gCraOleConstr(0), lcSql, gDbType)
@@ -359,7 +359,7 @@ Partial Public Class FrmClientMaster_New
                             lcSqlnew += "select a.investorid as guid,clientcode as clientcode,Uccclientcategory as lelduccclientcategory from cl_client_details a,cminvestor_id_new as b Where "
                             lcSqlnew += ""
                             lcSqlnew += ""
-                            lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "'"
+                            lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "'"
                             If gDbType = 1 Then
                                 gnewclientcode = Rnd()
                                 lcSqlnew = lcSqlnew + " or clientcode='" + gnewclientcode
@@ -369,7 +369,7 @@ Partial Public Class FrmClientMaster_New
 
                             lcguid = modDataAccess.GetRecord(lcSqlnew, gConstr, gConnectionType, gCraOleConstr(0), lcSql, gDbType)
 
-                            If lcguid.Rows.Count < 0 Then
+                            If lcguid.Rows.Count > 0 Then
                                 For lcrowcount = 0 To lcguid.Rows.Count - 1
                                     If lcfirm.Trim() <> "" Then
                                         lcpanlist = lcpanlist + lcguid.Rows(lcrowcount)("guid").ToString() + vbCrLf
@@ -422,7 +422,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew = String.Empty
                                 lcSqlnew += "select * from cl_client_details "
                                 lcSqlnew += ""
-                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "')"
+                                lcSqlnew = lcSqlnew + " IN (SELECT INVESTORID FROM CMINVESTOR_ID_NEW WHERE PAN='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "')"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 lcSqlnew += ""
@@ -470,7 +470,7 @@ Partial Public Class FrmClientMaster_New
                         lcSqlnew += ""
                         lcSqlnew += ""
                         lcSqlnew += ""
-                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription + "'"
+                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Replace("'", "''") + "'"
                         lcSqlnew = lcSqlnew + "" + ctxtClientCode.Text + "'"
                         If Not lcretval Then
                             lcSqlnew += ""
@@ -489,7 +489,7 @@ Partial Public Class FrmClientMaster_New
                             lcSqlnew += ""
                         End If
                         lcSqlnew = lcSqlnew + "" + lcfirm + "'"
-                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription + "'"
+                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Replace("'", "''") + "'"
                         lcSqlnew = lcSqlnew + "" + ctxtClientCode.Text + "'"
                         If gComboStatus(16) = "1002" And lcfirm.Trim() = "" Then
                             lcSqlnew = String.Empty
@@ -502,7 +502,7 @@ Partial Public Class FrmClientMaster_New
                             Else
                                 lcSqlnew += ""
                             End If
-                            lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription + "'"
+                            lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Replace("'", "''") + "'"
                             lcSqlnew = lcSqlnew + "" + ctxtClientCode.Text + "'"
                         End If
                     End If
@@ -514,7 +514,7 @@ Partial Public Class FrmClientMaster_New
                         lcSqlnew += ""
                         lcSqlnew += ""
                         lcSqlnew += ""
-                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription + "'"
+                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Replace("'", "''") + "'"
                         lcSqlnew = lcSqlnew + "" + ctxtClientCode.Text + "'"
                         lcSqlnew &= "" & gFrmClientMaster.loUsrLDDetails.lelduccclientcategory.EditValue & "'"
                         If Not lcretval Then
@@ -529,7 +529,7 @@ Partial Public Class FrmClientMaster_New
                         lcSqlnew += ""
                         lcSqlnew += ""
                         lcSqlnew += ""
-                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription + "'"
+                        lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Replace("'", "''") + "'"
                         lcSqlnew = lcSqlnew + "" + ctxtClientCode.Text + "'"
                         lcSqlnew &= "" & gFrmClientMaster.loUsrLDDetails.lelduccclientcategory.EditValue & "'"
                         lcSqlnew += ""
@@ -559,7 +559,7 @@ Partial Public Class FrmClientMaster_New
                         lcSqlnew += "select a.investorid as guid,clientcode as clientcode,Uccclientcategory as lelduccclientcategory from cl_client_details a,cminvestor_id_new as b Where "
                         lcSqlnew += ""
                         lcSqlnew += ""
-                        lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "'"
+                        lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "'"
                         If gDbType = 1 Then
                             gnewclientcode = Rnd()
                             lcSqlnew = lcSqlnew + " or clientcode='" + gnewclientcode
@@ -572,6 +572,7 @@ Partial Public Class FrmClientMaster_New
                                 Dim lres As DialogResult
                                 lres = XtraMessageBox.Show("Pan No. not valid Error", "Check")
                                 Dim lbfocus As Boolean = gFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Focus()
+                                Checkpaninld = False
                                 lcguid.Dispose()
                                 Exit Function
                             End If
@@ -609,7 +610,7 @@ Partial Public Class FrmClientMaster_New
                             lcSqlnew += ""
                             lcSqlnew += ""
                             lcSqlnew += ""
-                            lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription + "'"
+                            lcSqlnew = lcSqlnew + "" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Replace("'", "''") + "'"
                             lcSqlnew = lcSqlnew + "" + ctxtClientCode.Text + "'"
                             lcSqlnew += ""
                             lcSqlnew += ""
@@ -638,7 +639,7 @@ Partial Public Class FrmClientMaster_New
                             lcSqlnew += "select a.investorid as guid,clientcode as clientcode,Uccclientcategory as lelduccclientcategory from cl_client_details a,cminvestor_id_new as b Where "
                             lcSqlnew += ""
                             lcSqlnew += ""
-                            lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "'"
+                            lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "'"
                             If gDbType = 1 Then
                                 gnewclientcode = Rnd()
                                 lcSqlnew = lcSqlnew + " or clientcode='" + gnewclientcode
@@ -651,6 +652,7 @@ Partial Public Class FrmClientMaster_New
                                     Dim lres As DialogResult
                                     lres = XtraMessageBox.Show("Pan No. not valid Error", "Check")
                                     Dim lbfocus As Boolean = gFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Focus()
+                                    Checkpaninld = False
                                     lcguid.Dispose()
                                     Exit Function
                                 End If
@@ -683,7 +685,7 @@ Partial Public Class FrmClientMaster_New
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 lcSqlnew += ""
-                                lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim() + "'"
+                                lcSqlnew = lcSqlnew + "a.guid=b.investorid and  b.pan='" + gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Trim().Replace("'", "''") + "'"
                                 lcSqlnew += ""
                                 lcSqlnew += ""
                                 If gComboStatus(16) = "" Then
@@ -707,10 +709,13 @@ Partial Public Class FrmClientMaster_New
                         End If
                     End If
                 End If
-                loda.Dispose()
+                If Not loda Is Nothing Then
+                    loda.Dispose()
+                End If
             End If
         Catch lcex As Exception
             LogError(lcex, Nothing)
+            Checkpaninld = False
         End Try
 
     End Function
