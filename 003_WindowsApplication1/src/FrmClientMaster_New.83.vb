@@ -89,9 +89,8 @@ Partial Public Class FrmClientMaster_New
                         If logrid.GetRowCellValue(i, "booktype") = lcBooktype Then
                             If logrid.GetRowCellValue(i, "product") = lnprod Then
                                 If logrid.GetRowCellValue(i, lcbrokfield) = lcbrokcode Then
-                                    ' Reset for each matching earlier row, so the last matching
-                                    ' row decides the result, even if a message was already shown
-                                    ' for an earlier conflict.
+                                    ' Reset for each matching earlier row; the first conflict
+                                    ' found ends the search with True.
                                     Searchbrok = False   'WHEN UPTO DT MATCHES IGNORE OTHERWISE MAKE IT FALSE
                                     ' Blocks when an earlier row's validity ends on or after the
                                     ' new upper date. Formatting then CDate compares dates only,
@@ -99,6 +98,7 @@ Partial Public Class FrmClientMaster_New
                                     If CDate(Format(logrid.GetRowCellValue(i, "validupto"), "dd/MM/yyyy")) = ldvalidupto Or CDate(Format(logrid.GetRowCellValue(i, "validupto"), "dd/MM/yyyy")) > ldvalidupto Then
                                         XtraMessageBox.Show("Can not add since validity period is defined for this exchange/segment defined earlier", "CCM")
                                         Searchbrok = True
+                                        Exit Function
                                     End If
                                 End If
                             End If
@@ -136,8 +136,8 @@ Partial Public Class FrmClientMaster_New
                 lcOrdTitl.Add("COMPCODE")
                 lcOrdTitl.Add("l_acttype = '" + cprevcode)
                 lcOrdTitl.Add("FIELDOPTION = '" + lcoption)
-                lcOrdTitl.Add("userchoice = '" + lcFirmname)
-                lcOrdTitl.Add("l_data = '" + lcdata)
+                lcOrdTitl.Add("userchoice = '" + Replace(lcFirmname, "'", "''"))
+                lcOrdTitl.Add("l_data = '" + Replace(lcdata, "'", "''"))
                 lcOrdTitl.Add("Activecode = '" + lclcact)
                 lcOrdTitl.Add("Flag = '" + "A" + "'")
                 lcOrdTitl.Add("DisplayAlertLvlTo = " & 0)
