@@ -72,7 +72,7 @@ Partial Public Class FrmClientMaster_New
 
         Try
             If leAcType.EditValue = 1 Or leAcType.EditValue = 3 Or leAcType.EditValue = 5 Or leAcType.EditValue = 7 Then
-                If gloFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Text.Trim = "002 - DP BO AC WITH LD" AndAlso gloFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Text.Trim = "005 - DP BO AC WOUT LD" AndAlso gloFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Text.Trim = "" Then
+                If gloFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Text.Trim = "002 - DP BO AC WITH LD" OrElse gloFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Text.Trim = "005 - DP BO AC WOUT LD" OrElse gloFrmClientMaster.loUsrLDDetails.lelduccclientcategory.Text.Trim = "" Then
                     Return True
                 End If
             End If
