@@ -139,7 +139,7 @@ Partial Public Class FrmClientMaster_New
                         GlDtUserDetls = Nothing
                     End If
 
-                    Call SetRepoGridLookupEdit("accno", loUsrLDDetails.leldfirmname.EditValue.ToString.Trim, "", "")
+                    Call SetRepoGridLookupEdit("accno", Convert.ToString(loUsrLDDetails.leldfirmname.EditValue).Trim, "", "")
 
                 End If
 
@@ -176,15 +176,15 @@ Partial Public Class FrmClientMaster_New
                                                 If loUsrGenInfo.DxValidationProvider1.GetValidationRule(loItem.Control).ToString.Trim <> "0" Or loUsrGenInfo.DxValidationProvider1.GetValidationRule(loItem.Control).ToString.Trim <> "" Then
 
                                                     If loUsrGenInfo.DxValidationProvider1.GetValidationRule(loItem.Control).ErrorText.ToString = "Value must be filled !" Then
-                                                        If loItem.Control.EditValue.ToString.Trim = "" Then
-                                                            If loItem.EditValue.Text = "FIELD_CAPTION" Then
-                                                                If gblClientSettings(16) = "SETTING_VALUE_2" And loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("P") Then
+                                                        If Convert.ToString(loItem.Control.EditValue).Trim = "" Then
+                                                            If loItem.Text = "FIELD_CAPTION" Then
+                                                                If gblClientSettings(16) = "SETTING_VALUE_2" And Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("P") Then
                                                                     GoTo skip
                                                                 End If
                                                             End If
-                                                            If loItem.EditValue.Text = "FIELD_CAPTION" And Not (loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("C") Or loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("F") Or loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("T") Or loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("H") Or loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("A") Or loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("B") Or loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1).Contains("L")) Then
+                                                            If loItem.Text = "FIELD_CAPTION" And Not (Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("C") Or Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("F") Or Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("T") Or Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("H") Or Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("A") Or Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("B") Or Mid(loUsrGenInfo.ctxtGenpan.Text, 4, 1).Contains("L")) Then
 
-                                                                XtraMessageBox.Show(loItem.EditValue.Text & " Cant be Blank!!")
+                                                                XtraMessageBox.Show(loItem.Text & " Cant be Blank!!")
                                                                 loItem.Control.Focus()
                                                                 e.Cancel = True
                                                                 Exit Sub
@@ -218,8 +218,8 @@ skip:
                                                 If loUsrKRADetails.DxValidationProvider1.GetValidationRule(loItem.Control).ToString.Trim <> "0" Or loUsrKRADetails.DxValidationProvider1.GetValidationRule(loItem.Control).ToString.Trim <> "" Then
 
                                                     If loUsrKRADetails.DxValidationProvider1.GetValidationRule(loItem.Control).ErrorText.ToString = "Value must be filled !" Then
-                                                        If loItem.Control.EditValue.ToString.Trim = "" Then
-                                                            XtraMessageBox.Show(loItem.EditValue.Text & " Cant be Blank!!")
+                                                        If Convert.ToString(loItem.Control.EditValue).Trim = "" Then
+                                                            XtraMessageBox.Show(loItem.Text & " Cant be Blank!!")
                                                             loItem.Control.Focus()
                                                             e.Cancel = True
                                                             Exit Sub
