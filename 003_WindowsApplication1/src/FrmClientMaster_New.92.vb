@@ -24,7 +24,7 @@ Partial Public Class FrmClientMaster_New
                     '' clientform and cdsl form should be binded on same tabpage so we check tabbings 
                     If Tab = "" Then
 
-                        If (gofrmClientMaster.loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "GIFT" Or loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "STAR") And (gofrmClientMaster.loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "BRONZE" Or (loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "SILVER" AndAlso loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "PLATINUM")) Then
+                        If (gofrmClientMaster.loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "GIFT" AndAlso loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "STAR") And (gofrmClientMaster.loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "BRONZE" AndAlso (loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "SILVER" AndAlso loUsrCDSLDetails.ntxtcdslproduct.Text.Trim <> "PLATINUM")) Then
 
 
                             gofrmClientMaster.loUsrCDSLDetails.ntxtcdslproduct.Enabled = False
@@ -151,10 +151,10 @@ Partial Public Class FrmClientMaster_New
                         lnmaxamount = lcRow.Rows(0).Item("dpm_margin_max")
 
                         If lnminamount <> 0 Then
-                            ' When the amount equals the maximum, the minimum check is skipped.
+                            ' When the amount equals a nonzero maximum, the minimum check is skipped.
                             ' For example, with min 5000 and max 20000, an amount of 3000 fails
                             ' and 20000 passes on to the maximum check.
-                            If lnmarginamt <> lnmaxamount Then
+                            If lnmaxamount = 0 OrElse lnmarginamt <> lnmaxamount Then
                                 If lnmarginamt >= lnminamount Then
                                     checkstockmarginmoney = True
                                 Else
