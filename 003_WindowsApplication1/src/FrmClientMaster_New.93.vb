@@ -31,7 +31,7 @@ Partial Public Class FrmClientMaster_New
         Else
             ' The value is embedded as a quoted SQL literal, so every single quote in it is
             ' doubled to keep the literal closed.
-            sqll = sqll & "select Pkg_Utility_Bak.Func_Get_Decrypted_Aadhar_Number('" & Replace(dd, "'", "''") & "" & Replace(dd, "'", "''") & "" & Replace(dd, "'", "''") & "" & Replace(dd, "'", "''") & "') from dual"
+            sqll = sqll & "select Pkg_Utility_Bak.Func_Get_Decrypted_Aadhar_Number('" & Replace(dd, "'", "''") & "') from dual"
             ' The random suffix is appended before logging and before encryption, so the logged
             ' text is exactly the text that gets encrypted. Only this branch changes the query.
             ' With any other flag value, the plain select is sent.
