@@ -39,6 +39,8 @@ Partial Public Class FrmClientMaster_New
             End If
         Catch ex As Exception
             LogException(ex, Nothing)
+        Finally
+            dt.Dispose()
         End Try
     End Sub
 
@@ -70,10 +72,11 @@ Partial Public Class FrmClientMaster_New
         Dim lcseltab As String = CStr(locontrol.Tag)
         Try
             Dim dt As New frmCommonSearch
+            Dim searchby As frmCommonSearch = Nothing
             Try
                 If pfrmClientMaster.pcScrCode = "" Then Exit Function
 
-                Dim searchby As New frmCommonSearch
+                searchby = New frmCommonSearch
 
                 lcSql = ""
                 lcSql += "  SELECT INITCAP(a.cvarname) state,a.ccode"
@@ -107,12 +110,12 @@ Partial Public Class FrmClientMaster_New
                 Dim doDr As DialogResult = searchby.ShowDialog(Me)
 
                 If searchby.pcSearchRetString <> "" Then
-                    ' A return string with fewer than three fields throws here; the inner Catch
+                    ' A return string with fewer than four fields throws here; the inner Catch
                     ' logs it and no grid cell is changed.
                     Dim str() As String = Split(searchby.pcSearchRetString, "<DELIMITER>")
                     lcstate = str(0).Trim()
-                    lccity = str(1).Trim()
-                    lcpin = str(2).Trim()
+                    lccity = str(2).Trim()
+                    lcpin = str(3).Trim()
                     ' The editor receives the state, while the pin and city go to the focused
                     ' row's cells below.
                     locontrol.EditValue = lcstate
@@ -139,6 +142,9 @@ Partial Public Class FrmClientMaster_New
                 End If
             Catch ex As System.Exception
                 LogException(ex, Nothing)
+            Finally
+                If searchby IsNot Nothing Then searchby.Dispose()
+                dt.Dispose()
             End Try
         Catch ex As System.Exception
             LogException(ex, Nothing)
