@@ -51,7 +51,7 @@ Partial Public Class FrmClientMaster_New
 
 
                         If sender.Text.Trim <> "" Then
-                            If lvari2 = "" Then
+                            If Convert.ToString(lvari2) = "" Then
 
                                 DevExpress.XtraEditors.XtraMessageBox.Show("Please Fill Nominee " & lvari1 & " First Details", Me.Text)
                                 sender.EditValue = ""
