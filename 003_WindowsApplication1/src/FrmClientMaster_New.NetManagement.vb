@@ -71,6 +71,7 @@ Partial Public Class FrmClientMaster_New
                 DT_DPCode.Dispose()
             Else
                 lPOADevMsg = "Authorised Person Does Not Exists, Please Authorise through Add Client Selection Screen"
+                RecIsFirm = False
             End If
         Catch ex As Exception
             LogError(ex, Nothing)
