@@ -234,7 +234,7 @@ Partial Public Class frmClmastModification
                 lcSql &= "AND TBLCCMKRACLADDTDET.CRELATIONSHIPCODE=TBLCCMKRARELATIONSHIP.CRELATIONSHIPCODE(+) "
                 lcSql &= "AND TBLCCMKRACLADDTDET.CSTATE=TBLCCMKRASTATES.CSTATECODE "
                 lcSql &= " and ncommonclientnumber = " & CurrentCommonClientNumber
-                lcSql &= " and NTRANNUMBER = " & CurrentTransNumber
+                lcSql &= " and NTRANNUMBER = " & CurrentTransNumber & " "
                 ' This line ends with the transaction number and the next fragment begins with
                 ' ORDER BY, so the space between them has to come from one of the two fragments.
                 lcSql &= "ORDER BY TBLCCMKRACLADDTDET.NHOLDER,TBLCCMKRACLADDTDET.NTRANSACTION "
