@@ -62,7 +62,12 @@ Public Class FrmCommonBrowse
 
             ldt_Browse = LD_DataTable(pcBrowQuery, gcUserId, gcUserPass, gcDataString(0), lcErrorString)
 
-            If ldt_Browse Is Nothing Then Exit Sub
+            If ldt_Browse Is Nothing Then
+                WaitFrom.Dispose()
+                ' Closed once the load is over: closed within it, the dialog never ends its modal loop, and the windows that it disabled stay disabled.
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                Exit Sub
+            End If
 
             ' With zero rows the grid stays unbound, and no summary or width setup runs.
             If ldt_Browse.Rows.Count > 0 Then
@@ -228,7 +233,7 @@ Public Class FrmCommonBrowse
                     pcString = pcString & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(0))
                     If mbmultivalue = True Then
                         Select Case pcBrowFormCap
-                            Case "NBFC POA Slip Book", "Custodian Master", "Pledgee Master", "Ctcl Ip And Branch Master"
+                            Case "NBFC POA Slip Book", "Custodian Master", "Pledgee Master", "Ctcl Ip And Branch Master", "Browse :Debbared Entity Master"
                                 pcString = grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(0)) & "," & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(1)) & "," & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(2))
                             Case "Browse : Client Details Modification Branch"
                                 pcString = grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(0)) & "~" & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(1)) & "~" & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(2)) & "~" & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(8)) & "~" & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(7))
