@@ -93,7 +93,13 @@ Public Class FrmCommonBrowse
                     ' source.
                     dtfilter = goDataAccess.GetDataTable(pcBrowQuery, gcDbUserId, gcDbPassword, gaDbSources(0), lcErrmsg, goLoginUser)
             End Select
-            If dtfilter Is Nothing Then Return
+            If dtfilter Is Nothing Then
+                frmWait.Dispose()
+                If lcErrmsg <> "" Then XtraMessageBox.Show(lcErrmsg, pcBrowFormCap)
+                ' Closed once the load is over, as in FrmCommonBrowse.2.vb.
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                Return
+            End If
 
             ' With no rows, nothing below is set up, and the form is shown with an empty grid.
             If dtfilter.Rows.Count > 0 Then
@@ -329,9 +335,9 @@ Public Class FrmCommonBrowse
 
                     If mbmultivalue = True Then
                         Select Case pcBrowFormCap
-                            ' Branch is not listed here. With multi-value on, Enter returns two
-                            ' fields for Branch while double-click returns three.
-                            Case FormCaptions.FormCap_CC, FormCaptions.FormCap_SubClient, FormCaptions.FormCap_Region, FormCaptions.FormCap_Bank
+                            ' Branch is listed here as well. With multi-value on, Enter returns
+                            ' three fields for Branch, as double-click does.
+                            Case FormCaptions.FormCap_CC, FormCaptions.FormCap_SubClient, FormCaptions.FormCap_Region, FormCaptions.FormCap_Bank, FormCaptions.FormCap_Branch
                                 lcretstring = grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(0)) & AppChildJoinDelimiter & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(1)) & AppChildJoinDelimiter & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(2))
                             Case FormCaptions.FormCap_Dateentry
                                 lcretstring = grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(0)) & AppParentJoinDelimiter & grvwBrowse.GetRowCellValue(grvwBrowse.FocusedRowHandle, grvwBrowse.Columns(1)) & _
