@@ -82,7 +82,11 @@ Public Class FrmCommonBrowse_new
                 Case Else
 
             End Select
-            If global_Datatable Is Nothing Then Exit Sub
+            If global_Datatable Is Nothing Then
+                w.Dispose()
+                Me.Visible = True
+                Exit Sub
+            End If
             If global_Datatable.Rows.Count > 0 Then
                 grconBrowse.DataSource = global_Datatable.DefaultView
                 ' Any negative handle makes Confirm, double-click and Enter do nothing, so the
@@ -180,7 +184,7 @@ Public Class FrmCommonBrowse_new
                 End If
                 If grVwBrowse.Columns.Count > 1 Then
                     grVwBrowse.Columns(1).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
-                    grVwBrowse.Columns(1).SummaryItem.DisplayFormat = "N0"
+                    grVwBrowse.Columns(1).SummaryItem.DisplayFormat = "{0:N0}"
                 End If
                 ' Replaces the "ALL" caption set at the start of Load.
                 Me.Text = pcBrowFormCap
@@ -245,9 +249,9 @@ Public Class FrmCommonBrowse_new
 
                 If mbmultivalue = True Then
                     Select Case pcBrowFormCap
-                        ' This list lacks "Exception Master", so for that caption Enter returns
-                        ' two values while Confirm or double-click returns three.
-                        Case "ABC List", "ClientCusCat Master", "Booking Branch Master", "Remote_Mast"
+                        ' Same list as ConfirmSelection, so Enter, Confirm and double-click
+                        ' return three values for these captions.
+                        Case "ABC List", "ClientCusCat Master", "Booking Branch Master", "Remote_Mast", "Exception Master"
                             strBrowRetString = grVwBrowse.GetRowCellValue(grVwBrowse.FocusedRowHandle, grVwBrowse.Columns(0)) & "|" & grVwBrowse.GetRowCellValue(grVwBrowse.FocusedRowHandle, grVwBrowse.Columns(1)) & "|" & grVwBrowse.GetRowCellValue(grVwBrowse.FocusedRowHandle, grVwBrowse.Columns(2))
                         Case "Code List"
                             ' Column 8 is joined before column 7. With columns 0, 1, 2, 8 and 7
@@ -342,6 +346,13 @@ Public Class FrmCommonBrowse_new
                     vchlne1 = CCMService.Common.CommonCryptoEngine.DecryptSql(pcBrowQuery, "<SQL_CRYPTO_KEY>")
                     ardata = Split(vchlne1, "/*")
                     vchlne1 = ardata(0)
+                Else
+                    d1 = pcBrowQuery.IndexOf("order by")
+                    If Not d1 = -1 Then
+                        vchlne = pcBrowQuery.Substring(d1)
+                        pcBrowQuery = pcBrowQuery.Replace(vchlne, "")
+                    End If
+                    vchlne1 = pcBrowQuery
                 End If
                 ' Single quotes are doubled so the prefix stays inside the literal. A Tag of "O'"
                 ' gives like 'O''%'.
@@ -382,7 +393,10 @@ Public Class FrmCommonBrowse_new
                     ' staying on screen.
                     If global_Datatable.Rows.Count = 0 Then grconBrowse.DataSource = Nothing
             End Select
-            If global_Datatable Is Nothing Then Exit Sub
+            If global_Datatable Is Nothing Then
+                w.Dispose()
+                Exit Sub
+            End If
             If global_Datatable.Rows.Count > 0 Then
                 grconBrowse.DataSource = global_Datatable.DefaultView
                 grVwBrowse.FocusedRowHandle = -999997
@@ -467,7 +481,7 @@ Public Class FrmCommonBrowse_new
                 End If
                 If grVwBrowse.Columns.Count > 1 Then
                     grVwBrowse.Columns(1).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Count
-                    grVwBrowse.Columns(1).SummaryItem.DisplayFormat = "N0"
+                    grVwBrowse.Columns(1).SummaryItem.DisplayFormat = "{0:N0}"
                 End If
                 Me.Text = pcBrowFormCap
                 If pcColWidth = String.Empty Then
