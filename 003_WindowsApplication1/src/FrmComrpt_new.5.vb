@@ -133,7 +133,7 @@ Partial Public Class frmComRpt_new
                     cTxtFileName.Text = "Unprocessed voucher details.xls"
 
                 Case 23
-                    Me.Text = "UNPROCESSED VOUCHER"
+                    Me.Text = "POST DEVOLUTION LIST"
                     grpDateSelection.Text = "POST DEVOLUTION "
                     cTxtFileName.Text = "Default output File Name:PostDevolution _List"
                 Case 24
