@@ -58,6 +58,7 @@ Public Class FrmCore
     ''' <remarks></remarks>
     Public mbApplyCDSLColIndex As Boolean = True
     Public mnPosition As Integer = 0
+    Private moHeaderFont As Font = Nothing
 
 #End Region
 
@@ -362,6 +363,12 @@ Public Class FrmCore
         ShowHideVScrollBar()
     End Sub
     Private Sub FrmCore_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    End Sub
+    Private Sub FrmCore_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        If moHeaderFont IsNot Nothing Then
+            moHeaderFont.Dispose()
+            moHeaderFont = Nothing
+        End If
     End Sub
 #End Region
 
@@ -677,8 +684,9 @@ Public Class FrmCore
             End If
         End If
 
+        If moHeaderFont Is Nothing Then moHeaderFont = New Font(LcWc.Item(2653730), 7.8!, FontStyle.Bold)
         For Each loCol As GridColumn In grv.Columns
-            loCol.AppearanceHeader.Font = New Font(LcWc.Item(2653730), 7.8!, FontStyle.Bold)
+            loCol.AppearanceHeader.Font = moHeaderFont
             loCol.AppearanceHeader.Options.UseFont = True
             loCol.AppearanceHeader.Options.UseTextOptions = True
             loCol.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Center
@@ -895,6 +903,7 @@ Public Class FrmCore
     Private Function ActiveControlIsLayoutControl() As Boolean
 
         'Atstart, active control may not be LayoutControl
+        If Me.ActiveControl Is Nothing Then Return False
         Dim lcAcbtiveCtrlName As String = Me.ActiveControl.GetType.FullName
         If Not lcAcbtiveCtrlName.Equals(LcWc.Item(2196021)) Then Return False
 
