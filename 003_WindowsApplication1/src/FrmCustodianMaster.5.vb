@@ -116,9 +116,9 @@ Partial Public Class FrmCustodianMaster
 
     Private Sub ctxtterminalcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtterminalcode.KeyDown
         Try
-            Dim frmSearch As New frmCommonSearch
             Dim sql As String = ""
             If e.KeyCode = Keys.F2 Then
+                Using frmSearch As New frmCommonSearch
                 sql = c0906fac1c02c6afd0285c0b5a35382b0.getLDCustodian(CGeneral.LoggedDatabase, 7, "", "", CmbFirmName.Text.Replace(FormStrings(8), FormStrings(14)), CGeneral.AppDatabaseType)
                 ' Only for this database type, the query arrives encrypted. After decrypting it,
                 ' only the part before the first separator is run.
@@ -147,6 +147,7 @@ Partial Public Class FrmCustodianMaster
                     ctxtterminalcode.Text = retarr(2).ToString
                     ctxtInstitution.Text = retarr(0).ToString
                 End If
+                End Using
             End If
         Catch Ex As Exception
             CGeneral.ShowError(Ex, Me)
