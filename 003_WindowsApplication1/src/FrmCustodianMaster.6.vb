@@ -73,6 +73,8 @@ Partial Public Class FrmCustodianMaster
             End With
         Catch ex As Exception
             Call ShowException(ex, Me)
+        Finally
+            lobjBrowse.Dispose()
         End Try
 
     End Sub
@@ -105,6 +107,7 @@ Partial Public Class FrmCustodianMaster
                 Call Sub_FillDetails(lcRetSplit(0).Trim, lcRetSplit(1).Trim, lcRetSplit(2).Trim)
                 dnFillDisplay.Position = lobjSearch.pnNetPosition
             End If
+            lobjSearch.Dispose()
         Catch ex As Exception
             Call ShowException(ex, Me)
         End Try
