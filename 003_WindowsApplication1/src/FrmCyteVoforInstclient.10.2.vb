@@ -329,10 +329,12 @@ Partial Public Class FrmCyteVoforInstclient
                 lcsqlstring = "select oowncode,fibsacct from ldfibs@cmldlink where ldfibs.OOWNCODE='" & Replace(ctxtldclientcode.Text, "'", "''") & "' "
                 lcsqlstring = lcsqlstring & "and ldfibs.firmnumber='" & Replace(ccboFirmnumber.Text, "'", "''") & "' "
                 If Not ccboBranch.Text = "" Then
-                    lcsqlstring = lcsqlstring & "and ldfibs.brcode='" & Replace(ccboBranch.Text, "'", "''") & "' "
+                    Dim lcsilmcbranch As String = Me.Splitdata(ccboBranch.Text)
+                    lcsqlstring = lcsqlstring & "and ldfibs.brcode in (" & lcsilmcbranch.Substring(0, lcsilmcbranch.Length - 1) & ") "
                 End If
                 If Not ccbofamily.Text = "" Then
-                    lcsqlstring = lcsqlstring & "and ldfibs.family='" & Replace(ccbofamily.Text, "'", "''") & "' "
+                    Dim lcsilmcfamily As String = Me.Splitdata(ccbofamily.Text)
+                    lcsqlstring = lcsqlstring & "and ldfibs.family in (" & lcsilmcfamily.Substring(0, lcsilmcfamily.Length - 1) & ") "
                 End If
                 lcdata = LD_DataTable(lcsqlstring, gcUserId, gcUserPass, gcDataString(0), lcErrmsg)
                 ' When the code is not found, the code and name are cleared but execution
