@@ -44,11 +44,11 @@ Partial Public Class FrmCyteVoforInstclient
 
                 If Me.ccboFirmnumber.Text <> "" Then
 
-                    ' A negative handle, such as the new-item row, is clamped to 0. Row 0 is then
-                    ' read and copied in place of the focused row.
+                    ' A negative handle, such as the new-item row, means no committed data row is
+                    ' focused, so there is nothing to check or copy.
                     lnRow = .FocusedRowHandle
                     If lnRow < 0 Then
-                        lnRow = 0
+                        Exit Sub
                     End If
 
                     ' Rows with an empty value in this column are skipped. A DBNull value gives ""
@@ -85,7 +85,7 @@ Partial Public Class FrmCyteVoforInstclient
                             Exit Sub
                         End If
 
-                        If Format(.GetRowCellValue(lnRow, Cl12ld7903576f14401eb3cdf42c482a32ee8A4), "dd-MMM-yyyy").ToString < "01-Jan-2009" Then
+                        If CDate(.GetRowCellValue(lnRow, Cl12ld7903576f14401eb3cdf42c482a32ee8A4)) < CDate("01-Jan-2009") Then
                             lsCustomerId = .GetRowCellValue(lnRow, Clld2a785cf2b147d6ae8c917d27c5eec5A4).ToString
                             Dim lsClientnumber As String = .GetRowCellValue(lnRow, ClSoltoA4).ToString
                             ' For example, "A, B, C" splits into three items. Length - 1 >= 1
@@ -99,23 +99,26 @@ Partial Public Class FrmCyteVoforInstclient
                                     Dim dblNewDate As String = CStr(.GetRowCellValue(lnRow, Cl12ld7903576f14401eb3cdf42c482a32ee8A4))
                                     ' A row is added for every selected client, including the
                                     ' current row's own client. The test below only skips the
-                                    ' check call for that client, not the row.
+                                    ' check call for that client; a client the check rejects
+                                    ' gets no row.
                                     For lnI As Integer = 0 To lsClientnumbers.Length - 1
                                         Dim lsClientnumber1 As String = Trim(lsClientnumbers(lnI))
 
                                         If lsClientnumber1.ToString.Trim <> lsClientnumber.ToString.Trim Then
                                             xlnNewRow = c8914cdffae0f9d8e726bcb2d39686eec(C2, C28,
                                                grvwlddeliverybrokerage, lnRow, dblNewDate, CInt(.GetRowCellValue(lnRow, ClTimingDiA4)), lsClientnumber1.ToString.Trim, "Delivery Brokerage")
+                                            If xlnNewRow = True Then
+                                                Continue For
+                                            End If
                                         End If
 
                                         .AddNewRow()
 
-                                        ' The new row's handle is taken as RowCount - 1, so this
-                                        ' relies on the committed row landing last. With sorting
-                                        ' or grouping active, that handle may point to a different
-                                        ' row.
+                                        ' The new row's handle is taken from the focus, which
+                                        ' moves to the committed row, wherever sorting or
+                                        ' grouping places it.
                                         xlnNewRow = .UpdateCurrentRow()
-                                        lnNewRow = .RowCount - 1
+                                        lnNewRow = .FocusedRowHandle
 
                                         ' Focus moves to the new row, but every value below is
                                         ' still read from lnRow, the source row.
