@@ -56,11 +56,11 @@ Partial Public Class FrmCyteVoforInstclient
                         .SetRowCellValue(objvwgrid, "orderdate", "")
                         Exit Sub
                     Else
-                        If CheckDuplicatedldturnoverbrokerage(strfirmnum, strclientnum, grvwldturnoverbrokerage, objvwgrid, CType("", DateTime), .GetRowCellValue(objvwgrid, "turnoverserviceid"), .GetRowCellValue(objvwgrid, "extrabrokerage"), "") = True Then
+                        If CheckDuplicatedldturnoverbrokerage(strfirmnum, strclientnum, grvwldturnoverbrokerage, objvwgrid, Nothing, .GetRowCellValue(objvwgrid, "turnoverserviceid"), .GetRowCellValue(objvwgrid, "extrabrokerage"), "") = True Then
                             Exit Sub
                         End If
                     End If
-                    If Format(.GetRowCellValue(objvwgrid, "orderdate"), "MM/dd/yyyy").ToString < "" Then
+                    If Format(.GetRowCellValue(objvwgrid, "orderdate"), "MM/dd/yyyy").ToString <> "" Then
                         strhserecid = .GetRowCellValue(objvwgrid, "Description1").ToString
                         Dim strdescription1 As String = .GetRowCellValue(objvwgrid, "extrabrokerage").ToString
                         ' The checked combo shows its selections joined by ", ", so "A, B, C"
