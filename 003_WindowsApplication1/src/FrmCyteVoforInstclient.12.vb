@@ -65,7 +65,7 @@ Partial Public Class FrmCyteVoforInstclient
                     ' but the cell keeps its value.
                     If checkdate(firm, clientcd, Me.grvwextrabrokerage, i, "", .GetRowCellValue(i, "iseqno"), .GetRowCellValue(i, "cextrabro"), "") Then Exit Sub
 
-                    If Format(Me.grvwextrabrokerage.GetRowCellValue(i, "dinepdc"), "yyyy/MM/dd").ToString < "" Then
+                    If Format(Me.grvwextrabrokerage.GetRowCellValue(i, "dinepdc"), "yyyy/MM/dd").ToString <> "" Then
                         preExpdt = Me.grvwextrabrokerage.GetRowCellValue(i, "clodtxn").ToString
                         extrabro = .GetRowCellValue(i, "cextrabro").ToString
 
