@@ -20,6 +20,7 @@ Partial Public Class FrmCyteVoforInstclient
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        Dim sw As StreamWriter = Nothing
         Try
             Dim strTitle, strAddress, strPinCode, strCity, strState, dtCurrent As String
             strTitle = "" : strAddress = "" : strPinCode = "" : strCity = "" : strState = "" : dtCurrent = ""
@@ -41,7 +42,7 @@ Partial Public Class FrmCyteVoforInstclient
 
                 ' Append is False, so a second save on the same day overwrites that day's file.
                 ' Encoding.Default writes in the system's ANSI code page.
-                Dim sw As New StreamWriter(pathExcel & strname, False, System.Text.Encoding.Default)
+                sw = New StreamWriter(pathExcel & strname, False, System.Text.Encoding.Default)
 
 
                 With grvwldjobbingbrokerage
@@ -259,6 +260,8 @@ Partial Public Class FrmCyteVoforInstclient
             End If
         Catch ex As System.Exception
             HandleException(ex, Me)
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
     End Sub
 
