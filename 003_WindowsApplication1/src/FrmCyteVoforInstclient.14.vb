@@ -114,7 +114,7 @@ Partial Public Class FrmCyteVoforInstclient
                                     If ErrorV = True Then
                                         Exit Sub
                                     Else
-                                        If Format(grvwldcarryforbrokerage.GetRowCellValue(RowhandleInt, "pcCarryEffDate"), "MM/dd/yyyy").ToString() < "ReimbMethodRate/$" Then
+                                        If CDate(grvwldcarryforbrokerage.GetRowCellValue(RowhandleInt, "pcCarryEffDate")) < CDate("ReimbMethodRate/$") Then
                                             ClsName = CStr((grvwldcarryforbrokerage.GetRowCellValue(RowhandleInt, "pcCarryBrok")).ToString())
                                             Dim reimbcon = CStr((.GetRowCellValue(RowhandleInt, "branch")).ToString())
                                             ' The client text is split on commas. Length - 1 >= 1
@@ -129,10 +129,12 @@ Partial Public Class FrmCyteVoforInstclient
                                                         Dim clientName As String = Trim(cntr(r))
                                                         ' The rule check is skipped for the client that
                                                         ' matches the source row's own branch. A new row is
-                                                        ' still added for every client, including that
-                                                        ' branch.
+                                                        ' added for every client the check accepts,
+                                                        ' including that branch.
                                                         If Not clientName.ToString().Trim() = reimbcon.ToString().Trim() Then
-                                                            ruleNewValueChk(pcCube, Reimbtype, grvwldcarryforbrokerage, RowhandleInt, PcCarryEffDate, CInt(.GetRowCellValue(RowhandleInt, "pfypOrder")), clientName.ToString().Trim(), "")
+                                                            If ruleNewValueChk(pcCube, Reimbtype, grvwldcarryforbrokerage, RowhandleInt, PcCarryEffDate, CInt(.GetRowCellValue(RowhandleInt, "pfypOrder")), clientName.ToString().Trim(), "") = True Then
+                                                                Continue For
+                                                            End If
                                                         End If
                                                         ' UpdateCurrentRow commits the added row. The code
                                                         ' then takes RowCount - 1 as its handle and focuses
