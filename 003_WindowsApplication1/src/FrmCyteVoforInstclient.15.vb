@@ -62,7 +62,7 @@ Partial Public Class FrmCyteVoforInstclient
                             Case 2
                                 Sql = Sql + " and PlaCcmp.autotype='AUTO'"
                             Case 3
-                                Sql = Sql + " and PlaCcmp.Region=''"
+                                Sql = Sql + " and PlaCcmp.Region is null"
                         End Select
 
 
@@ -181,7 +181,9 @@ Partial Public Class FrmCyteVoforInstclient
                 ' The code must have an active relation that is not of type 'BF', on an active
                 ' branch of the chosen firm. The branch and family texts are compared whole here,
                 ' not through GetDelimString.
-                Sql = "select a.ldclientcodechar CustomerCode, AtBranchCode BranchCode  from ldclientaftrel a,adminbranchignumber b " + _
+                Sql = "select a.ldclientcodechar CustomerCode, AtBranchCode BranchCode, " + _
+                "(select max(c.ClientName) from LdClientMaster c where c.LdClientCodeChar=a.ldclientcodechar) CustomerName " + _
+                " from ldclientaftrel a,adminbranchignumber b " + _
                 "where a.atbranchcode=b.branchignumber and b.rcstatus='A' " + _
                 "and a.rcstatus='A' and ldclienttypeid<>'BF' and ldclientcodechar='" + ctxtldclientcode.Text.Replace("'", "''") + "'"
 
