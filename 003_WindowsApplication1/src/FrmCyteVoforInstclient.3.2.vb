@@ -64,7 +64,7 @@ Partial Public Class FrmCyteVoforInstclient
                         ccboBranch.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
                     End While
                     declrd.Close()
-                    ccboFirmnumber.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+                    ccboBranch.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
                 Case "Family"
                     ' Without a branch there is nothing to filter families by, and the old family
                     ' list is kept as it was.
@@ -137,7 +137,7 @@ Partial Public Class FrmCyteVoforInstclient
                     While declrd.Read
                         Call ccboclient.Properties.Items.Add(IIf(IsDBNull(declrd.Item("CLDOWNCODE")) = True, "", declrd.Item("CLDOWNCODE")))
                         ccboclient.Properties.CloseUpKey = New KeyShortcut(Keys.Space)
-                        ccboFirmnumber.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+                        ccboclient.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
                     End While
                     declrd.Close()
                     ccboclient.Properties.Appearance.Font = New System.Drawing.Font("Bookman Old Style", 7.8F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
