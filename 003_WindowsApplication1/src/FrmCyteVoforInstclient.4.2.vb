@@ -18,6 +18,7 @@ Partial Public Class FrmCyteVoforInstclient
                 If grvwldjobbingbrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then
                     If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(lnIndex, "DVALIDUPTO")) Then
                         XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -" & Me.Text)
+                        e.Allow = False
                         Exit Sub
                     End If
                     Dim lcexchange As String = grvwldjobbingbrokerage.GetRowCellValue(lnIndex, "CEXCHCODE")
@@ -41,11 +42,11 @@ Partial Public Class FrmCyteVoforInstclient
         ElseIf mcRole = "" Then
             Exit Sub
         End If
-        If grvwlddeliverybrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
+        If grvwldjobbingbrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
             pcLDFirmcode = ccboFirmnumber.Text
-            lccode = grvwlddeliverybrokerage.GetRowCellValue(grvwlddeliverybrokerage.FocusedRowHandle, grvwlddeliverybrokerage.Columns("BROKCODE")).ToString
+            lccode = grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("BROKCODE")).ToString
             Dim frm As New frmDisplayDelbrok(lccode)
             frm.ShowDialog(Me)
             ' ShowDialog does not dispose the form when it closes, so it is disposed here.
