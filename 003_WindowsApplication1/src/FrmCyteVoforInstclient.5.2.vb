@@ -37,9 +37,9 @@ Partial Public Class FrmCyteVoforInstclient
 
                 lcday = CInt(gcSystemdate.DayOfWeek)
                 If lcday <> 6 And lcday <> 0 And lcday <> 1 Then
-                    lcCmd = "Select to_char(sysdate-1,'dd/mm/yyyy') as ""SYSDATE"", to_date('" & ldvalidupto & "' , 'dd/mm/yyyy') as ""DOB"" from dual "
+                    lcCmd = "Select to_char(sysdate-1,'dd/mm/yyyy') as ""SYSDATE"", to_date('" & ldvalidupto.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' , 'dd/mm/yyyy') as ""DOB"" from dual "
                 Else
-                    lcCmd = "Select to_char(sysdate-3,'dd/mm/yyyy') as ""SYSDATE"", to_date('" & ldvalidupto & "' , 'dd/mm/yyyy') as ""DOB"" from dual "
+                    lcCmd = "Select to_char(sysdate-3,'dd/mm/yyyy') as ""SYSDATE"", to_date('" & ldvalidupto.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' , 'dd/mm/yyyy') as ""DOB"" from dual "
                 End If
 
                 dt = LD_DataTable(lcCmd, gcUserId, gcUserPass, gcDataString(0), lcFileName)
@@ -60,13 +60,13 @@ Partial Public Class FrmCyteVoforInstclient
                 lcCmd = "select DHOLIDAY from ldbo.tblholidaymaster@cmldlink where cfirmnumber in (" & lccfirmnumber.Substring(0, lccfirmnumber.Length - 1) & ") "
                 dt = LD_DataTable(lcCmd, gcUserId, gcUserPass, gcDataString(0), lcFileName)
                 If dt Is Nothing = False Then
-                    If dt.Rows.Count > 0 Then
-                        If ldvalidupto = dt.Rows(0).Item("DHOLIDAY") Then
+                    For Each loHolidayRow As DataRow In dt.Rows
+                        If ldvalidupto = loHolidayRow.Item("DHOLIDAY") Then
                             XtraMessageBox.Show("Entered date has holiday", "ZENSATRO:  Error")
                             Searchbrok = True
                             Exit Function
                         End If
-                    End If
+                    Next
                 End If
                 If Format(ldvalidupto, "dd/MM/yyyy") = "31/12/2999" Then
                     For lnMstr = 0 To logrid.RowCount - 1
@@ -89,11 +89,11 @@ Partial Public Class FrmCyteVoforInstclient
                                 If logrid.GetRowCellValue(lnMstr, "CEXCHCODE") = lcexch Then
                                     If logrid.GetRowCellValue(lnMstr, "CBOOKTYPE") = lcBooktype Then
                                         If logrid.GetRowCellValue(lnMstr, "NPROUCTCODE") = lnProductcode Then
-                                            If CDate(Format(logrid.GetRowCellValue(lnMstr, "DVALIDUPTO"), "dd/MM/yyyy")) = ldvalidupto Then
+                                            If CDate(logrid.GetRowCellValue(lnMstr, "DVALIDUPTO")).Date = ldvalidupto Then
                                                 XtraMessageBox.Show("Brokerage valid upto date is already assigned ", "ZENSATRO - " & Text)
                                                 Searchbrok = True
                                             Else
-                                                If CDate(Format(logrid.GetRowCellValue(lnMstr, "DVALIDUPTO"), "dd/MM/yyyy")) > ldvalidupto Then
+                                                If CDate(logrid.GetRowCellValue(lnMstr, "DVALIDUPTO")).Date > ldvalidupto Then
                                                     XtraMessageBox.Show("Brokerage valid upto date can not smaller than previosuly assigned date", "ZENSATRO - " & Text)
                                                     Searchbrok = True
                                                 End If
@@ -108,7 +108,7 @@ Partial Public Class FrmCyteVoforInstclient
             Else
                 For lnMstr = 0 To logrid.RowCount - 1
                     If lnMstr <> lncurrentrow Then
-                        If IsDBNull(logrid.GetRowCellValue(lnMstr, "CLDOWNCODE")) = True Then Exit Function
+                        If IsDBNull(logrid.GetRowCellValue(lnMstr, "CLDOWNCODE")) = True Then Continue For
                         If logrid.GetRowCellValue(lnMstr, "CLDOWNCODE").ToString.Trim = lcldowncode.Trim Then
                             If logrid.GetRowCellValue(lnMstr, "CEXCHCODE") = lcexch Then
                                 If logrid.GetRowCellValue(lnMstr, "CBOOKTYPE") = lcBooktype Then
@@ -125,6 +125,7 @@ Partial Public Class FrmCyteVoforInstclient
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+            Searchbrok = True
         End Try
     End Function
 
