@@ -236,7 +236,7 @@ Partial Public Class FrmCyteVoforInstclient
         If mcRole = "" Then
             Exit Sub
         End If
-        If CType(grvwldturnoverbrokerage.FocusedColumn, DevExpress.XtraGrid.Columns.GridColumn).FieldName = "CBOOKTYPE" Then
+        If CType(grvwldturnoverbrokerage.FocusedColumn, DevExpress.XtraGrid.Columns.GridColumn).FieldName = "CBOOKTYPE" AndAlso grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns("BROKCODE")) IsNot Nothing Then
             ' These values are set before ShowDialog so the dialog can read the caller, the firm
             ' text and the focused row's BROKCODE.
             mbCalledFromClient = True
