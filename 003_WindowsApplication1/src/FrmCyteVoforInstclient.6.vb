@@ -56,7 +56,7 @@ Partial Public Class FrmCyteVoforInstclient
             Dim lnno As Integer
             If Regex.IsMatch(ex.StackTrace, "LDC.vb:line\s(\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, "LDC.vb:line\s(\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    lnno = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "LDC.vb:line\s(\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                    lnno = CInt(Regex.Match(ex.StackTrace, "LDC.vb:line\s(\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
             XtraMessageBox.Show(Me, "Error Occured. Error is : " & ex.Message & " in module " & System.Reflection.MethodBase.GetCurrentMethod().Name & "at line number : " & lnno, "LDC - Error")
@@ -133,7 +133,7 @@ Partial Public Class FrmCyteVoforInstclient
                         ccboBranch.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                     End While
                     dt.Close()
-                    ccboFirmnumber.Properties.Appearance.Font = New System.Drawing.Font("Calibri", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+                    ccboBranch.Properties.Appearance.Font = New System.Drawing.Font("Calibri", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
             Case "Familycode"
 
                     If ccboBranch.Text = "" Then
@@ -228,7 +228,7 @@ Partial Public Class FrmCyteVoforInstclient
                     While dt.Read
                         ccboclient.Properties.Items.Add(IIf(IsDBNull(dt.Item("NAME")), "", dt.Item("NAME")))
                         ccboclient.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
-                        ccboFirmnumber.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+                        ccboclient.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                     End While
                     dt.Close()
                     ccboclient.Properties.Appearance.Font = New System.Drawing.Font("Calibri", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
