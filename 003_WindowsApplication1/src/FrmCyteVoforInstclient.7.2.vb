@@ -220,6 +220,7 @@ Partial Public Class FrmCyteVoforInstclient
         ''To Account Level
         If mcuact = "" Then Exit Sub
         If mcRole = "" Then Exit Sub
+        If Not grvwextrabrokerage.IsValidRowHandle(grvwextrabrokerage.FocusedRowHandle) Then Exit Sub
         If grvwextrabrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
             ' These are set before the dialog opens so they are in place while it runs.
             mbCalledFromClient = True
