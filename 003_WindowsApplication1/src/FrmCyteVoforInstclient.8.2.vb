@@ -41,6 +41,7 @@ Partial Public Class FrmCyteVoforInstclient
                     ' Leaving the DVALIDUPTO cell may add rows, while leaving BROKCODE may copy
                     ' the brokerage. Which path runs depends on the column just left, not the one
                     ' now focused.
+                    If e.PrevFocusedColumn Is Nothing Then Exit Sub
                     If e.PrevFocusedColumn.FieldName = "DVALIDUPTO" Then
                         ' An empty date shows a message and stops here, so no row is added.
                         If IsDBNull(Me.grvwextrabrokerage.GetRowCellValue(lnrow, "DVALIDUPTO")) Then
