@@ -24,8 +24,8 @@ Partial Public Class FrmCyteVoforInstclient
     Dim nojobbinginstclientvw As Boolean
 
     ''' <summary>
-    ''' Leaving a row shows a message for an empty Effdate, but e.Allow is never changed, so the row
-    ''' change still happens.
+    ''' Leaving a row shows a message for an empty Effdate, and e.Allow is set False, so the row
+    ''' change is cancelled.
     ''' </summary>
     Private Sub grvwldjobbingbrokerage_BeforeLeaveRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvwldjobbingbrokerage.BeforeLeaveRow
         Dim rowindex As Integer = grvwldjobbingbrokerage.FocusedRowHandle
@@ -37,6 +37,7 @@ Partial Public Class FrmCyteVoforInstclient
                 If grvwldjobbingbrokerage.FocusedColumn.FieldName = "Effdate" Then
                     If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(rowindex, "Effdate")) Then
                         Dim result As DialogResult = XtraMessageBox.Show("Effective date can not be empty", "Entry Error for " + Me.Text)
+                        e.Allow = False
                     Else
                         Dim xFirmnumber As String = grvwldjobbingbrokerage.GetRowCellValue(rowindex, "Firmnumber")
                         Dim xDesignation As String = grvwldjobbingbrokerage.GetRowCellValue(rowindex, "DesignationOfProduct")
@@ -65,15 +66,14 @@ Partial Public Class FrmCyteVoforInstclient
         If xnodelivery = "" Then
             Exit Sub
         End If
-        ' This reads the delivery view's focused column and row, not the jobbing view's, even
-        ' though the double-click is on the jobbing grid.
-        If grvwlddeliverybrokerage.FocusedColumn.FieldName = "DesignationOfProduct" Then
+        ' This reads the jobbing view's focused column and row, where the double-click happened.
+        If grvwldjobbingbrokerage.FocusedColumn.FieldName = "DesignationOfProduct" Then
             ' These shared values are assigned before ShowDialog, so they are set while
             ' frmDisplayDelbrok is open.
             FocusedFirmnumber = True
             ProductCalledFromclient = False
             Getfirmnumber = ccboFirmnumber.Text
-            Dim temp As String = grvwlddeliverybrokerage.GetRowCellValue(grvwlddeliverybrokerage.FocusedRowHandle, grvwlddeliverybrokerage.Columns("SubjectName")).ToString
+            Dim temp As String = grvwldjobbingbrokerage.GetRowCellValue(grvwldjobbingbrokerage.FocusedRowHandle, grvwldjobbingbrokerage.Columns("SubjectName")).ToString
             Dim frmDisplay As New frmDisplayDelbrok(temp)
             Dim dialog As DialogResult = frmDisplay.ShowDialog(CType(Me, IWin32Window))
             ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
@@ -103,10 +103,9 @@ Partial Public Class FrmCyteVoforInstclient
                     Exit Sub
                 End If
                 rowindex = .FocusedRowHandle
-                ' A negative handle, such as the new-item row or no focused row, falls back to the
-                ' first data row, 0.
+                ' A negative handle, such as the new-item row or no focused row, is not checked.
                 If rowindex < 0 Then
-                    rowindex = 0
+                    Exit Sub
                 End If
                 ' Rows without a firm number are skipped.
                 If .GetRowCellValue(rowindex, "Firmnumber").ToString.Trim = "" Then
@@ -212,9 +211,9 @@ Partial Public Class FrmCyteVoforInstclient
                         temp = grvwldjobbingbrokerage.GetRowCellValue(rowindex, "SubjectName").ToString
                         i = XtraMessageBox.Show("Do you want to change whole Table subject name", "Change for " + Text, MessageBoxButtons.YesNoCancel)
                         If i = DialogResult.Yes Then
-                            ' Only the focused row and the rows below it get the new subject name.
-                            ' Rows above it and rows without a firm number keep theirs.
-                            For n = rowindex To grvwldjobbingbrokerage.RowCount - 1
+                            ' Every row gets the new subject name.
+                            ' Rows without a firm number keep theirs.
+                            For n = 0 To grvwldjobbingbrokerage.RowCount - 1
                                 If grvwldjobbingbrokerage.GetRowCellValue(n, "Firmnumber").ToString.Trim <> "" Then
                                     grvwldjobbingbrokerage.SetRowCellValue(n, "SubjectName", temp.ToString())
                                 End If
