@@ -32,6 +32,7 @@ Partial Public Class FrmCyteVoforInstclient
         Dim lcfileturnover As String
         Dim lcfileextra As String
         Dim lcfilecarry As String
+        Dim lddaily As StreamWriter = Nothing
 
         Try
             lcbridge = ""
@@ -66,7 +67,7 @@ Partial Public Class FrmCyteVoforInstclient
                 lcbridge = "\jobbing" & filename
                 lcfilejobbing = "jobbing" & filename
 
-                Dim lddaily As New StreamWriter(gcLocalOutPutFolder & lcbridge, False, Encoding.Default)
+                lddaily = New StreamWriter(gcLocalOutPutFolder & lcbridge, False, Encoding.Default)
 
                 With grvwldjobbingbrokerage
                     For n = 0 To .RowCount() - 1
@@ -339,6 +340,10 @@ Partial Public Class FrmCyteVoforInstclient
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            If lddaily IsNot Nothing Then
+                lddaily.Close()
+            End If
         End Try
     End Sub
 #End Region
