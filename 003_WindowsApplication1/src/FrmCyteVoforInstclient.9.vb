@@ -56,9 +56,9 @@ Partial Public Class FrmCyteVoforInstclient
 
                 Select Case CStr(gdtSystemDate.DayOfWeek)
                     Case 6, 0, 1
-                        strSql = Prompt.PROMPT_104B_LDBROK_EFFECTIVE_DATE & dtEffectivedate & Prompt.PROMPT_104_LDBROK_EFFECTIVE_DATE_END
+                        strSql = Prompt.PROMPT_104B_LDBROK_EFFECTIVE_DATE & dtEffectivedate.ToString(Prompt.PROMPT_096_SYNTAX, System.Globalization.CultureInfo.InvariantCulture) & Prompt.PROMPT_104_LDBROK_EFFECTIVE_DATE_END
                     Case Else
-                        strSql = Prompt.PROMPT_104_LDBROK_EFFECTIVE_DATE_LE & dtEffectivedate & Prompt.PROMPT_104_LDBROK_EFFECTIVE_DATE_END
+                        strSql = Prompt.PROMPT_104_LDBROK_EFFECTIVE_DATE_LE & dtEffectivedate.ToString(Prompt.PROMPT_096_SYNTAX, System.Globalization.CultureInfo.InvariantCulture) & Prompt.PROMPT_104_LDBROK_EFFECTIVE_DATE_END
                 End Select
 
                 If gsSecureMode = Prompt.PROMPT_SECURE_MODE_ON Then
@@ -118,7 +118,7 @@ Partial Public Class FrmCyteVoforInstclient
 
                 If Format(dtEffectivedate, Prompt.PROMPT_096_SYNTAX) = Prompt.PROMPT_107_01_01START Then
                     For i = 0 To grvwCurrentBrokView.RowCount - 1
-                        If grvwCurrentBrokView.GetRowCellValue(i, Good_Source_Column) = sOrigfirm Then
+                        If i <> intCurrentRow AndAlso grvwCurrentBrokView.GetRowCellValue(i, Good_Source_Column) = sOrigfirm Then
                             If grvwCurrentBrokView.GetRowCellValue(i, Brokertype_Column) = sBrokertype Then
                                 If grvwCurrentBrokView.GetRowCellValue(i, Account_Column) = sAccount Then
                                     If grvwCurrentBrokView.GetRowCellValue(i, Version_Column) = iVersion Then
