@@ -208,6 +208,7 @@ Partial Public Class FrmDailyDataVerify
         With TryCast(sender.DataSource, DataTable)
             drw = .Rows(e.NewIndex).Item(0)
         End With
+        If GetOtherVGridCtrl(sender).DataSource Is Nothing Then Exit Sub
         Dim lodr As Object = (From odr As Object In TryCast(GetOtherVGridCtrl(sender).DataSource, DataTable).Rows
                             Where odr.Item(0).Equals(drw) Select odr).FirstOrDefault
         If lodr Is Nothing Then Exit Sub
@@ -251,8 +252,8 @@ Partial Public Class FrmDailyDataVerify
                 ltDataTable.Dispose()
             End If
             ltDataTable = Nothing
+            IsDataLoading = False
         End Try
-        IsDataLoading = False
     End Sub
 
     Private Sub OnRefresh()
@@ -296,6 +297,7 @@ Partial Public Class FrmDailyDataVerify
             .ctxtReportHeader.Text = lcCompanyName
             .ctxtPageHeader.Text = lcCompanyName
             .ShowPreviewDialog()
+            .Dispose()
         End With
     End Sub
 #End Region
@@ -361,8 +363,9 @@ Partial Public Class FrmDailyDataVerify
 
     Private Sub DrawString(ByVal e As CustomDrawRowValueCellEventArgs)
         If IsDBNull(e.CellText) Then Exit Sub
-        Dim Brush As SolidBrush = New SolidBrush(e.Appearance.ForeColor)
-        e.Graphics.DrawString(e.CellText, e.Appearance.Font, Brush, e.Bounds)
+        Using Brush As SolidBrush = New SolidBrush(e.Appearance.ForeColor)
+            e.Graphics.DrawString(e.CellText, e.Appearance.Font, Brush, e.Bounds)
+        End Using
     End Sub
 
     Private Sub AssignColor(ByVal pdtrow As Object, ByVal e As CustomDrawRowValueCellEventArgs)
@@ -371,8 +374,9 @@ Partial Public Class FrmDailyDataVerify
         ' matching row. So " 10" and "10" count as equal. A cell that differs gets a left-to-right
         ' gradient from its back colour to red.
         If Not pdtrow(e.Row.Properties.FieldName).ToString.Trim.Equals(e.CellText.Trim) Then
-            Dim LgrBrush = New Drawing2D.LinearGradientBrush(e.Bounds, e.Appearance.BackColor, Color.Red, LinearGradientMode.Horizontal)
-            e.Graphics.FillRectangle(LgrBrush, e.Bounds)
+            Using LgrBrush = New Drawing2D.LinearGradientBrush(e.Bounds, e.Appearance.BackColor, Color.Red, LinearGradientMode.Horizontal)
+                e.Graphics.FillRectangle(LgrBrush, e.Bounds)
+            End Using
             DrawString(e)
         End If
     End Sub
