@@ -95,7 +95,7 @@ Partial Public Class FrmDailyDataVerify
         ' open their editor. Every row needs a Tag, since Tag.Equals on a row with no Tag throws.
         If Not sender.FocusedRow.Tag.Equals(1) Then
         Else
-            e.Cancel = Not sender.FocusedRow.Properties.ReadOnly.Equals("False")
+            e.Cancel = CBool(sender.FocusedRow.Properties.ReadOnly)
         End If
     End Sub
 
@@ -108,8 +108,23 @@ Partial Public Class FrmDailyDataVerify
     Private Sub VGCdataInput_FocusedRowChanged(sender As Object, e As DevExpress.XtraVerticalGrid.Events.FocusedRowChangedEventArgs) Handles VgrConDataVerify1.FocusedRowChanged, VgrConDataVerify2.FocusedRowChanged
         ' Focus is mirrored the same way, so moving to a row in one grid moves the other grid
         ' along with it.
-        GetOtherGridCtrl(CType(sender, VGridControl)).FocusedRow = (TryCast(sender, VGridControl)).FocusedRow
+        Dim sourceGrid As VGridControl = CType(sender, VGridControl)
+        Dim otherGrid As VGridControl = GetOtherGridCtrl(sourceGrid)
+        Dim matchingRow As DevExpress.XtraVerticalGrid.Rows.BaseRow = GetRowAtSamePosition(sourceGrid, otherGrid, sourceGrid.FocusedRow)
+        If matchingRow IsNot Nothing Then otherGrid.FocusedRow = matchingRow
     End Sub
+
+    Private Function GetRowAtSamePosition(source As VGridControl, target As VGridControl, row As DevExpress.XtraVerticalGrid.Rows.BaseRow) As DevExpress.XtraVerticalGrid.Rows.BaseRow
+        If row Is Nothing Then Return Nothing
+        Dim s As DevExpress.XtraVerticalGrid.Rows.BaseRow = source.GetFirstVisible()
+        Dim t As DevExpress.XtraVerticalGrid.Rows.BaseRow = target.GetFirstVisible()
+        While s IsNot Nothing AndAlso t IsNot Nothing
+            If s Is row Then Return t
+            s = source.GetNextVisible(s)
+            t = target.GetNextVisible(t)
+        End While
+        Return Nothing
+    End Function
 
 #End Region
 
