@@ -119,6 +119,7 @@ Partial Public Class FrmDailyDataVerify
     End Sub
     Private Sub mnuBestFit_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles _
         mnuBestFit.ItemClick
+        If CurrentGridCtrl Is Nothing Then Return
         CurrentGridCtrl.BestFit()
     End Sub
     Private Sub mnuExportAlldata_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) _
@@ -161,8 +162,8 @@ Partial Public Class FrmDailyDataVerify
         Finally
             If Not Dt1 Is Nothing Then Dt1.Dispose()
             Dt1 = Nothing
+            bIsInSearch = False
         End Try
-        bIsInSearch = False
     End Sub
 
     Private Sub InitializeData()
@@ -184,7 +185,7 @@ Partial Public Class FrmDailyDataVerify
     End Sub
     Private Sub PrintData()
         ' Print uses the last entered grid and does nothing when that grid has no data.
-        If CurrentGridCtrl.DataSource Is Nothing Then Return
+        If CurrentGridCtrl Is Nothing OrElse CurrentGridCtrl.DataSource Is Nothing Then Return
         GetSettings()
         Dim strReportHeader As String = ""
         Dim Report As New ReportLdDailyDataVerify()
