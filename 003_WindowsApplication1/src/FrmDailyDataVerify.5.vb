@@ -11,6 +11,7 @@ Imports DevExpress.XtraVerticalGrid
 Imports DevExpress.XtraVerticalGrid.Events
 Imports System.IO
 Imports System.IO.Path
+Imports System.Globalization
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraBars
@@ -49,21 +50,7 @@ Partial Public Class FrmDailyDataVerify
                                   Where row(0) = firstSR And row(1) = secondSR And row(2) = thirdSR
                                   Select row).FirstOrDefault()
 
-        If FoundRow Is Nothing Then
-            FoundRow = (From row In TryCast(GetCurrentGridControl(CType(sender, VGridControl)).DataSource, DataTable).Rows
-                        Where row(0) <> firstSR
-                        Select row).FirstOrDefault()
-            If FoundRow Is Nothing Then
-                FoundRow = (From row In TryCast(GetCurrentGridControl(CType(sender, VGridControl)).DataSource, DataTable).Rows
-                            Where row(0) <> firstSR
-                            Select row).FirstOrDefault()
-                If FoundRow IsNot Nothing Then
-                    PerformCustomDraw(FoundRow, e)
-                End If
-            Else
-                PerformCustomDraw(FoundRow, e)
-            End If
-        Else
+        If FoundRow IsNot Nothing Then
             PerformCustomDraw(FoundRow, e)
         End If
 
@@ -76,8 +63,9 @@ Partial Public Class FrmDailyDataVerify
         If IsDBNull(e.CellText) Then
             Exit Sub
         End If
-        Dim SBrush As New SolidBrush(e.Appearance.ForeColor)
-        e.Graphics.DrawString(e.CellText, e.Appearance.Font, SBrush, e.Bounds)
+        Using SBrush As New SolidBrush(e.Appearance.ForeColor)
+            e.Graphics.DrawString(e.CellText, e.Appearance.Font, SBrush, e.Bounds)
+        End Using
     End Sub
 
     Private Sub PerformCustomDraw(viewDRaw As Object, e As CustomDrawRowValueCellEventArgs)
@@ -85,10 +73,11 @@ Partial Public Class FrmDailyDataVerify
             Exit Sub
         End If
         If viewDRaw(e.Row.Properties.FieldName).ToString.Trim.Equals(e.CellText.Trim) = False Then
-            Dim brush As New System.Drawing.Drawing2D.LinearGradientBrush(
+            Using brush As New System.Drawing.Drawing2D.LinearGradientBrush(
             e.Bounds, e.Appearance.BackColor, Color.Red, System.Drawing.Drawing2D.LinearGradientMode.Horizontal)
-            'Graphics, and perform the custom drawing on the cell using the brush.
-            e.Graphics.FillRectangle(brush, e.Bounds)
+                'Graphics, and perform the custom drawing on the cell using the brush.
+                e.Graphics.FillRectangle(brush, e.Bounds)
+            End Using
             DoCustomDraw(e)
 
         End If
@@ -109,7 +98,7 @@ Partial Public Class FrmDailyDataVerify
     Private Sub ShowPreviewExportAll()
         'PREPARE FOR EXPORT ALL
         vGrExportAlldata.DataSource = Nothing
-        If Not mDataVerify1 Is Nothing AndAlso mDataVerify1.Rows.Count = 0 Then
+        If mDataVerify1 Is Nothing OrElse mDataVerify1.Rows.Count = 0 Then
             engine.ShowMessageBoxInfo(gCON.MessageNoData, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
             Exit Sub
         End If
@@ -167,11 +156,11 @@ Partial Public Class FrmDailyDataVerify
         Dim conditionHelper As String = String.Empty
 
         If chkcboOwnCode.EditValue.ToString.Equals(String.Empty) = False AndAlso FirstCod.Equals(String.Empty) = False Then
-            conditionHelper &= " and " & FirstCod & " = " & GetOwnComboboxEditValuesBackWithQuot() & "    "
+            conditionHelper &= " and " & FirstCod & " in ('" & GetOwnComboboxEditValuesBackWithQuot() & "')    "
         End If
 
         If (dtxtDatefrom.DateTime.Date <> Today.Date Or dtxtDateTo.DateTime.Date <> Today.Date) AndAlso SecondCod.Equals(String.Empty) = False Then
-            conditionHelper &= " and " & SecondCod & " between To_Date('" & dtxtDatefrom.DateTime.Date & "', 'MM/dd/yyyy') and To_Date('" & dtxtDateTo.DateTime.Date & "', 'MM/dd/yyyy') "
+            conditionHelper &= " and " & SecondCod & " between To_Date('" & dtxtDatefrom.DateTime.Date.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "', 'MM/dd/yyyy') and To_Date('" & dtxtDateTo.DateTime.Date.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "', 'MM/dd/yyyy') "
 
         End If
 
