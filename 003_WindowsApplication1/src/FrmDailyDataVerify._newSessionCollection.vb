@@ -24,7 +24,7 @@ Partial Public Class FrmDailyDataVerify
         End If
         ' The date range is added only when at least one of the two dates is not today.
         If (Not dtxtDatefrom.DateTime.Date = Today.Date Or Not dtxtDateTo.DateTime.Date = Today.Date) AndAlso Not lcDateColName.Equals(String.Empty) Then
-            lcCondition = lcCondition & " and " & lcDateColName & " between to_date('" & dtxtDatefrom.DateTime.Date & "','dd/MM/yyyy') and to_date('" & dtxtDateTo.DateTime.Date & "','dd/MM/yyyy')"
+            lcCondition = lcCondition & " and " & lcDateColName & " between to_date('" & dtxtDatefrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') and to_date('" & dtxtDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy')"
         End If
         Return lcCondition
     End Function
@@ -34,7 +34,7 @@ Partial Public Class FrmDailyDataVerify
     End Function
 
     Private Function ValidateDate() As Boolean
-        If dtxtDatefrom.DateTime.Date > dtxtDatefrom.DateTime.Date Then
+        If dtxtDatefrom.DateTime.Date > dtxtDateTo.DateTime.Date Then
             moCcmToolTip.ShowToolTip(dtxtDatefrom, "From date greater than To date. ", Nothing, ToolTipLocation.LeftCenter, False)
             Return False
         End If
