@@ -1,6 +1,7 @@
 Imports DevExpress.XtraGrid.Views.Grid.ViewInfo
 Imports DevExpress.XtraVerticalGrid
 Imports System.Text.Json
+Imports System.Globalization
 
 Public Class FrmDailydataverify_Helper
     Private moDailydataverify As FrmDailyDataVerify = Nothing
@@ -20,9 +21,9 @@ Public Class FrmDailydataverify_Helper
         End If
         If moDailydataverify.dtxtDatefrom.DateTime.Date <> Nothing Or moDailydataverify.dtxtDateTo.DateTime.Date <> Nothing Then
             If Not pcOwnTable.Equals(String.Empty) Then
-                lcCriteria &= " AND " & pcOwnTable & "." & " CC" & ".DD_0_Upload_Date BETWEEN '" &
-                              moDailydataverify.dtxtDatefrom.DateTime.Date & "' AND '" &
-                              moDailydataverify.dtxtDateTo.DateTime.Date & "' "
+                lcCriteria &= " AND " & pcOwnTable & ".DD_0_Upload_Date BETWEEN '" &
+                              moDailydataverify.dtxtDatefrom.DateTime.Date.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "' AND '" &
+                              If(moDailydataverify.dtxtDateTo.DateTime.Date = Nothing, Date.MaxValue.Date, moDailydataverify.dtxtDateTo.DateTime.Date).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "' "
             End If
         End If
         Return lcCriteria
@@ -37,8 +38,8 @@ Public Class FrmDailydataverify_Helper
 
     Friend Function GetDisplayQuery_Helper() As String
 
-        Return "SELECT * FROM (" & GetDisplayQuery_Helper_Zone() & AddAdditionalCriteria("ccmdd_zoneuploaddata.DdOwnCode", "ccmdd") &
-        " UNION ALL " & GetDisplayQuery_Helper_CDSL() & AddAdditionalCriteria("ccmdd_cdsluploaddata.DdOwnCode", "ccmdd") &
+        Return "SELECT * FROM (" & GetDisplayQuery_Helper_Zone() & AddAdditionalCriteria("ccmdd_zoneuploaddata.DdOwnCode", "ccmdd_zoneuploaddata") &
+        " UNION ALL " & GetDisplayQuery_Helper_CDSL() & AddAdditionalCriteria("ccmdd_cdsluploaddata.DdOwnCode", "ccmdd_cdsluploaddata") &
         ") ORDER BY DdOwnCode"
 
     End Function
