@@ -219,7 +219,11 @@ Public Class frmDalvezoBlockSeries
         AddHandler pcBrowFrm.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
         pcBrowFrm.ShowDialog(Me)
         With pcBrowFrm
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                RemoveHandler .grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
+                Exit Sub
+            End If
         End With
         Dim lcBrowsecode() As String = Split(pcBrowFrm.pcBrowRetString, ",")
         If lcBrowsecode.Count > 0 Then
@@ -227,6 +231,7 @@ Public Class frmDalvezoBlockSeries
             Call FindIndex(pcSerch, Nothing, True, False)
         End If
         RemoveHandler pcBrowFrm.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        pcBrowFrm.Dispose()
         pcBrowFrm = Nothing
     End Sub
 
@@ -253,11 +258,13 @@ Public Class frmDalvezoBlockSeries
             Call FindIndex(pcSearch, Nothing, True, False)
         End If
         RemoveHandler pcSerchFrm.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        pcSerchFrm.Dispose()
         pcSerchFrm = Nothing
     End Sub
     Public Sub OnDelete()
         Dim lcReturnMsg As String = String.Empty
-        If CallProcedure(lcReturnMsg) Then CommonAfterOperation(Nothing)
+        If Not CallProcedure(lcReturnMsg) Then Exit Sub
+        CommonAfterOperation(Nothing)
         If Not lcReturnMsg.Equals(String.Empty) Then
             ZensatroShowMessage(lcReturnMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
         End If
