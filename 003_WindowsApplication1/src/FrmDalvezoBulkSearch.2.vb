@@ -40,7 +40,7 @@ Public Class FrmDalvezoBulkSearch
             strName = ""
             If cTxtClientName.Text <> "" Then
                 strName = cTxtClientName.Text.ToUpper
-                ClientDataString = Split(strName, " ", -1, CompareMethod.Text)
+                ClientDataString = Split(strName.Trim, " ", -1, CompareMethod.Text)
             End If
             Dim StrLine As String
             StrLine = ""
@@ -78,7 +78,12 @@ Public Class FrmDalvezoBulkSearch
                         ' trailing comma: 'P1','P2', becomes 'P1','P2'.
                         strPan = strPan.Substring(0, strPan.Length - 1)
                         strPanName = strPanName.Substring(0, strPanName.Length - 1)
+                    Else
+                        XtraMessageBox.Show("File cannot be Empty", "ZENSATRO_FILE")
+                        Exit Sub
                     End If
+                Else
+                    Exit Sub
                 End If
             ElseIf ChkImportFile.CheckState = CheckState.Unchecked Then
                 ' Blank-field checks apply only when no file is imported; the file supplies the
