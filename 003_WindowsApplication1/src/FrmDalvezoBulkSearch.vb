@@ -28,13 +28,13 @@ Public Class FrmDalvezoBulkSearch
                             Exit Sub
                         End If
                         Dim i As Integer = 0
-                        Do While sLine <> vbNullString
+                        Do While sLine IsNot Nothing
                             sLine = sr.ReadLine()
                             Dim arr(1) As String
                             arr = Split(sLine, "|")
                             If sLine <> vbNullString Then
                                 str_Arr1 = str_Arr1 & "~" & arr(0) & "°"
-                                str_Arr2 = str_Arr2 & "~" & arr(1).Trim & "°"
+                                str_Arr2 = str_Arr2 & "~" & If(arr.Length > 1, arr(1).Trim, "") & "°"
                             End If
                         Loop
                     End Using
@@ -42,6 +42,8 @@ Public Class FrmDalvezoBulkSearch
                         str_Arr1 = str_Arr1.Substring(0, str_Arr1.Length - 1)
                         str_Arr2 = str_Arr2.Substring(0, str_Arr2.Length - 1)
                     End If
+                Else
+                    Exit Sub
                 End If
             ElseIf ChkImportFile.CheckState = CheckState.Unchecked Then
                 If RadioGroup1.SelectedIndex = 0 And cTxtPanNumber.Text = "" Then
