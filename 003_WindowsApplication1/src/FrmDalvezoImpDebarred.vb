@@ -66,8 +66,8 @@ Partial Class FrmDalvezoImpDebarred
                     Exit Sub
                 End If
 
-                ' mcfile is set only when a file is picked through the dialog; the procedure call
-                ' and the local copy both use it.
+                ' mcfile is set here when a file is picked and again at import from the edit box;
+                ' the procedure call and the local copy both use it.
                 mcfile = FileDialog.SafeFileName
                 pcSourceFile = lcFileName
                 ' The copy in gcLocalOutPutFolder keeps the picked file name and is the one passed
@@ -111,6 +111,12 @@ Partial Class FrmDalvezoImpDebarred
 
             WaitForm.Instance("Importing...", Me) = True
 
+            mcfile = XmlFileInfo.Name
+            pcTargetFile = generalmodule.gcLocalOutPutFolder & "\" & mcfile
+            If XmlFileInfo.FullName <> Path.GetFullPath(pcTargetFile) Then
+                FileCopy(XmlFileInfo.FullName, pcTargetFile)
+            End If
+
             Ftptransfer(gcLocalOutPutFolder, mcfile)
 
             If Ftp_Transfer(XmlFileInfo.FullName, gcHostname, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT") = False Then
@@ -124,6 +130,8 @@ Partial Class FrmDalvezoImpDebarred
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            WaitForm.Instance("Loading...", Nothing) = False
         End Try
 
     End Sub
@@ -132,7 +140,7 @@ Partial Class FrmDalvezoImpDebarred
 
     ''' <summary>
     ''' This is rebuilt from the edit box text on every read, so it follows later edits to the box,
-    ''' while mcfile keeps the name picked in the dialog.
+    ''' and mcfile is taken from it when the import starts.
     ''' </summary>
     Public ReadOnly Property XmlFileInfo() As FileInfo
         Get
@@ -185,7 +193,11 @@ Partial Class FrmDalvezoImpDebarred
 
         ' The firm is read again on each import, so FirmNumber follows the current parameter
         ' table.
+        FirmNumber = String.Empty
         GetCurrentFirm()
+        If String.IsNullOrEmpty(FirmNumber) Then
+            Return False
+        End If
         Return True
 
     End Function
