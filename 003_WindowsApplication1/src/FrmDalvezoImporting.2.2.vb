@@ -263,10 +263,10 @@ Partial Public Class FrmDalvezoImporting
             Try
                 If frmFolderDlg.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     ' Joining with a backslash doubles it when a drive root such as C:\ is chosen,
-                    ' giving "C:\\Response.txt"; the replace collapses it back to one.
+                    ' giving "C:\\Response.txt"; such a path is joined without the extra one.
                     Dim respFilePath As String = frmFolderDlg.SelectedPath & "\" & txt_RespFile.Text
-                    If (respFilePath.Contains("\\")) Then
-                        respFilePath = respFilePath.Replace("\\", "\")
+                    If (frmFolderDlg.SelectedPath.EndsWith("\")) Then
+                        respFilePath = frmFolderDlg.SelectedPath & txt_RespFile.Text
                     End If
                     Logger.WriteLog(LogCategory.Inf, " DownloadRespFile Response file path :- " & respFilePath)
                     If Not (Ftp_Download(respFilePath, Nothing, Nothing, Nothing, CInt(Val(gcFTPportnumber.Trim)), "DOCUMENT", True)) Then
@@ -355,18 +355,18 @@ Partial Public Class FrmDalvezoImporting
         ' The appended text begins with "and", so the base query from GetStatsQuery has to end
         ' inside a where clause. The subquery picks the latest transaction id logged today for
         ' this user and file name. Only the name is used, not the folder, so two same-named files
-        ' imported on one day resolve to whichever ran last. Only Informational rows are selected,
-        ' so the Failed bars drawn from this data are always zero. Quotes are doubled to keep
+        ' imported on one day resolve to whichever ran last. Informational and Failed rows are
+        ' selected for the Success and Failed bars drawn from this data. Quotes are doubled to keep
         ' names with apostrophes inside the string literals.
         query = query & "      and ntransactionid = " & _
                         "       (select max(ntransactionid) " & _
                         "          from tblimportlog where cuser = '" & Replace(gcUserId, "'", "''") & "' and " & _
                         "                              cfilename = '" & XmlFileInfo.Name.Replace("'", "''") & "' and " & _
-                        "                              trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy')) " & _
-                        "  and cmessage_type = 'Informational' " & _
+                        "                              trunc(ddate) = trunc(sysdate)) " & _
+                        "  and cmessage_type in ('Informational', 'Failed') " & _
                         "  and cuser = '" & Replace(gcUserId, "'", "''") & "' " & _
                         "  and cfilename ='" & XmlFileInfo.Name.Replace("'", "''") & "' " & _
-                        "  and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy') " & _
+                        "  and trunc(ddate) = trunc(sysdate) " & _
                         " order by ntransactionid,nholder "
         dtData = GetDataTable(query)
     End Sub
@@ -531,7 +531,7 @@ Partial Public Class FrmDalvezoImporting
     End Sub
 
     ''' <summary>
-    ''' Reads the file as Windows-1252 whatever its actual bytes are, then overwrites the same file
+    ''' Reads the file as UTF-8 when its bytes are valid UTF-8, otherwise as Windows-1252, then overwrites the same file
     ''' in place as UTF-8. The file sent by FTP afterwards is this rewritten copy, not the user's
     ''' original bytes.
     ''' </summary>
@@ -543,7 +543,14 @@ Partial Public Class FrmDalvezoImporting
         requiredEncoder = Encoding.GetEncoding(1252)
 
         'reading entire file content in string from File
-        Dim originalFileContent = System.IO.File.ReadAllText(XmlFileInfo.FullName, requiredEncoder)
+        Dim fileBytes As Byte() = System.IO.File.ReadAllBytes(XmlFileInfo.FullName)
+        Dim originalFileContent As String
+        Try
+            originalFileContent = New UTF8Encoding(False, True).GetString(fileBytes)
+        Catch ex As DecoderFallbackException
+            originalFileContent = requiredEncoder.GetString(fileBytes)
+        End Try
+        originalFileContent = originalFileContent.TrimStart(ChrW(&HFEFF))
 
         'load the original content string in XDocument after removing ProcessingInstruction
         Dim newXdoc = XDocument.Parse(originalFileContent)
