@@ -280,9 +280,9 @@ Partial Public Class FrmDalvezoImporting
         lcquery = lcquery + " and ntransactionid ="
         lcquery = lcquery + " (select max(ntransactionid)"
         lcquery = lcquery + " from tblimportlog"
-        lcquery = lcquery + " where cuser = 'ZENSATRO'  and cfilename = '" + Replace(XmlFileInfo.Name, "'", "''") + "' and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy'))"
+        lcquery = lcquery + " where cuser = 'ZENSATRO'  and cfilename = '" + Replace(XmlFileInfo.Name, "'", "''") + "' and trunc(ddate) = trunc(sysdate))"
         lcquery = lcquery + " and cmessage_type = 'Informational'  and cuser = '" + Replace(gcUserId, "'", "''") + "' and cfilename = '" + Replace(XmlFileInfo.Name, "'", "''") + "' and cimportstatus='R' "
-        lcquery = lcquery + " and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy') order by ntransactionid, nholder"
+        lcquery = lcquery + " and trunc(ddate) = trunc(sysdate) order by ntransactionid, nholder"
         Dim dt As DataTable
         Dim lcErrRet As String
         dt = LD_DataTable(lcquery, gcUserId, gcUserPass, gcDataString(0), lcErrRet)
@@ -294,9 +294,9 @@ Partial Public Class FrmDalvezoImporting
         lcquery = lcquery + " and ntransactionid ="
         lcquery = lcquery + " (select max(ntransactionid)"
         lcquery = lcquery + " from tblimportlog"
-        lcquery = lcquery + " where cuser = 'ZENSATRO' and cfilename = '" + Replace(XmlFileInfo.Name, "'", "''") + "' and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy'))"
+        lcquery = lcquery + " where cuser = 'ZENSATRO' and cfilename = '" + Replace(XmlFileInfo.Name, "'", "''") + "' and trunc(ddate) = trunc(sysdate))"
         lcquery = lcquery + " and cmessage_type = 'Informational'  and cuser = '" + Replace(gcUserId, "'", "''") + "' and cfilename = '" + Replace(XmlFileInfo.Name, "'", "''") + "' and cimportstatus = 'S'"
-        lcquery = lcquery + " and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy') order by ntransactionid, nholder"
+        lcquery = lcquery + " and trunc(ddate) = trunc(sysdate) order by ntransactionid, nholder"
         dt = LD_DataTable(lcquery, gcUserId, gcUserPass, gcDataString(0), lcErrRet)
         lblSuccesscount.Text = dt.Rows(0).Item("cimportstatus")
 
@@ -322,6 +322,8 @@ Partial Public Class FrmDalvezoImporting
                         Return
                     End If
                 Next
+            Else
+                Return
             End If
 
             Dim arlParameterList As New ArrayList()
