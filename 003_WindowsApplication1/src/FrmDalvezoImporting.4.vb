@@ -48,22 +48,20 @@ Partial Public Class FrmDalvezoImporting
 
                 ' SelectedPath already ends in a backslash for a drive root, so "C:\" & "\" & name
                 ' gives "C:\\name". This collapses the doubled separator.
-                If (filePath.Contains("\\")) Then
-                    filePath = filePath.Replace("\\", "\")
+                If (filePath.Substring(2).Contains("\\")) Then
+                    filePath = filePath.Substring(0, 2) & filePath.Substring(2).Replace("\\", "\")
                 End If
                 Logger.WriteLog(LogCategory.Debug, "DalvezoImportGridView.Instance.ExportSaveXmlTokenResponse() filepath : " & filePath)
 
                 If Not SaveXmlTokenResponse(filePath, Nothing, Nothing, Nothing, CInt(gSetupType), ProductType.Dalvezo, True) Then
                     MsgShow("Antwort Datei erfolgreich exportiert.", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                    ' The audit entry is recorded only when a folder was chosen and the export succeeded.
+                    ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Save, MenuNames.mnuImpDalvezoXml)
                 End If
 
                 ShowStatistics(filePath)
 
             End If
-
-            ' This runs after the If, so the audit entry is recorded whether or not a folder was
-            ' chosen.
-            ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Save, MenuNames.mnuImpDalvezoXml)
 
         Catch ex As Exception
             ExceptionOccurred(ex, Me)
@@ -93,6 +91,7 @@ Partial Public Class FrmDalvezoImporting
             If System.Configuration.ConfigurationManager.AppSettings("DALVEZO_BATCHIMPORT") IsNot Nothing Then
 
                 Dim pBatchImportStatus As Boolean = GenerateXmlToken(System.AppDomain.CurrentDomain.BaseDirectory & "InputXMLs\", gMenuCode, Nothing, Nothing, CInt(gSetupType), ProductType.Dalvezo)
+                WaitForm.Instance("Loading Statistics", Nothing) = False
 
                 Return
             End If
