@@ -115,7 +115,7 @@ Partial Public Class FrmDalvezoPCR
                 End With
             ElseIf searchGroup = ButtonSearchGroupByPanelCode.Follow Then
                 Dim hb As String = String.Empty
-                If level2ChildrenCode IsNot Nothing Then level2ChildrenCode = hb
+                If level2ChildrenCode IsNot Nothing Then hb = level2ChildrenCode
                 With SListOgg
                     .Add("<RIQUADRO")
                     .Add("param_14=" + level1ChildrenCode)
@@ -130,7 +130,7 @@ Partial Public Class FrmDalvezoPCR
                     Else
                         .Add("param_17=" + CStr(c6566f0577c754867980115681ee25f98.CodiceConto))
                     End If
-                    ' hb is never assigned after its declaration, so param_18 always goes out
+                    ' hb holds the level-2 child code when given, otherwise param_18 goes out
                     ' empty.
                     .Add("param_18=" + hb)
                     .Add("param_19=" + level3ChildrenCode)
@@ -175,9 +175,9 @@ Partial Public Class FrmDalvezoPCR
                 Exit Function
             End If
 
-            ' Every "OK" and every "|" in the reply is removed, not only the prefix. For example,
+            ' Only the leading "OK" and the "|" after it are removed. For example,
             ' "OK|<r/>" becomes "<r/>".
-            XmlRequest = sResp.ToString.Replace("OK", "").Replace("|", "").Trim
+            XmlRequest = sResp.ToString.Substring(2).TrimStart().TrimStart("|"c).Trim
             GetTransaction = True
 
         Catch eccetto As Exception
