@@ -108,11 +108,11 @@ Partial Public Class FrmDalvezoPCR
 
         ' Each exit below clears IsWaiting, so the wait indicator is not left showing after
         ' validation, confirmation or the transaction fails.
-        If Not ValidateSave() Then
-            waitForm.Instance.IsWaiting = False
-            Exit Sub
-        End If
         Try
+            If Not ValidateSave() Then
+                waitForm.Instance.IsWaiting = False
+                Exit Sub
+            End If
             If Not ToolBarCancelConfirmation() Then
                 waitForm.Instance.IsWaiting = False
                 Exit Sub
@@ -141,6 +141,7 @@ Partial Public Class FrmDalvezoPCR
 
         Catch ex As Exception
 
+            waitForm.Instance.IsWaiting = False
             LogError(ex, Me)
             Exit Sub
         End Try
