@@ -23,13 +23,13 @@ Partial Public Class FrmClientMaster_New
             ' Only the LDMF business unit sets up this grid. For others it is untouched.
             If gaSysParams(16) = GeneralConstants.LDMF Then
                 Dim lsFldName As String = "FIRM_SHORT_NAME"
-                Dim lsleval As String = loUsrLDDetails.leldfirmname.EditValue.ToString().Trim()
+                Dim lsleval As String = Convert.ToString(loUsrLDDetails.leldfirmname.EditValue).Trim()
                 Dim lsFldName1 As String = ""
                 Dim lsleval1 As String = ""
                 SetRepoGridLookupEdit(lsFldName, lsleval, lsFldName1, lsleval1)
 
                 lsFldName1 = "FIRM_SHORT_NAME"
-                lsleval1 = loUsrLDDetails.leldfirmname.EditValue.ToString().Trim()
+                lsleval1 = Convert.ToString(loUsrLDDetails.leldfirmname.EditValue).Trim()
                 lsleval = ""
                 lsFldName = ""
                 SetRepoGridLookupEdit(lsFldName1, lsleval1, lsleval, lsFldName)
@@ -74,8 +74,7 @@ Partial Public Class FrmClientMaster_New
 
             End If
         Catch ex As Exception
-            ' Errors are logged and swallowed, including a null firm name at the ToString call, so
-            ' the grid may be only partly set up.
+            ' Errors are logged and swallowed, so the grid may be only partly set up.
             WriteErrorLog(ex, Nothing)
         End Try
     End Sub
