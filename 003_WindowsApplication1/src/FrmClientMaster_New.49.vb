@@ -380,9 +380,9 @@ Partial Public Class FrmClientMaster_New
                     query = query + "" & CLng(ctxtClientCode.Text.Trim) & ""
                     query = query + " CDSL_SETUPPOAFLAG,CDSL_POAGPABPAFLAG,"
                     query = query + " CDSL_POAFROMSETUPCODE,"
-                    query = query + ""
-                    query = query + ""
-                    query = query + " CDSL_POAREQTELNO,CDSL_POAREQMOBNO,"
+                    query = query + " CDSL_POAOPERATORACFLAG,CDSL_SETUPDATE,"
+                    query = query + " CDSL_POAEFFECTIVEFROM,CDSL_POAEFFECTIVEUPTO,"
+                    query = query + " CDSL_POAREQTELNO,CDSL_POAREQMOBNO,CDSL_POAREMARKS "
                     query = query + " FROM CDSL_MASTERPOA  WHERE CDSL_CLIENTCODE = " & clientcode & ""
                 End If
 
