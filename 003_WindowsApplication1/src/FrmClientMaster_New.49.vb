@@ -184,7 +184,7 @@ Partial Public Class FrmClientMaster_New
             If loUsrCDSLDetails.grvwcdslfeesdetails.RowCount = 0 Then
                 query = String.Empty
                 query = query + " SELECT C.EBS_FEE_NAME,C.EBS_FEE_RATEAMT, "
-                query = query + ""
+                query = query + " C.EBS_SEQ,C.EBS_SEQNO,C.EBS_FROMDT,C.EBS_TODT   "
                 query = query + " FROM CDSL_EMPANELLEDACCOUNT_FEEDET C WHERE CDSL_CLIENTCODE = " & gDefaultClientCode & ""
 
                 If PubGSEncryptFlag = 1 Then
