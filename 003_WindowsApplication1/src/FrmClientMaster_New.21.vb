@@ -773,6 +773,7 @@ Partial Public Class FrmClientMaster_New
 
                         dblClientAge = 0
                         Me.dblClientAge = DateDiff(DateInterval.Month, dtDob, DateTime.Parse(Now.ToString("dd-MMM-yyyy")))
+                        If Date.Today.Day < dtDob.Day Then dblClientAge -= 1
                         dblClientAge = dblClientAge / 12
 
                         For jt As Integer = 0 To loUsrSpecDetails.grVwUTISAdetails.RowCount - 1
