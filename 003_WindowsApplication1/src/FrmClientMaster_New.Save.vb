@@ -139,6 +139,7 @@ Partial Public Class FrmClientMaster_New
             .pcColWidth = "100,300"
             .pcBrowQuery = "select cclientcode as ""Client Code"", cclientname as ""Client Name"" from tblclmast order by cclientcode"
             .ShowDialog(Me)
+            .Dispose()
         End With
         If loBrowse.pcBrowRetString = "" Then Return False
         ESCfee()
