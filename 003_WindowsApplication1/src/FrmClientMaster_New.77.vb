@@ -47,7 +47,9 @@ Partial Public Class FrmClientMaster_New
         loUsrLDDetails.grVwdpdetails.OptionsBehavior.Editable = True
         Try
             ' Leaves flag one past the last row whose DPID is not blank. For DPIDs "A", "", "B",
-            ' "" it ends at 3. If no row has a DPID, flag keeps the value it had before this call.
+            ' "" it ends at 3. If no row has a DPID, it stays 0. It is then moved to the position
+            ' the next added row takes.
+            flag = 0
             For i = 0 To loUsrLDDetails.grVwdpdetails.RowCount - 1
                 If Not loUsrLDDetails.grVwdpdetails.GetRowCellValue(i, "DPID") Is Nothing Then
                     If (loUsrLDDetails.grVwdpdetails.GetRowCellValue(i, "DPID").ToString()).Trim() <> "" Then
@@ -55,15 +57,18 @@ Partial Public Class FrmClientMaster_New
                     End If
                 End If
             Next
+            Dim fillEntryBoxes As Boolean = (flag = 0)
+            flag = loUsrLDDetails.grVwdpdetails.RowCount
 
             With loUsrLDDetails.grVwdpdetails
 
                 If c_tmp2.Rows(0).Item("Bd_Ncdp_Dpcode").ToString().Trim() <> "" Then
                     If Not DPPOA(c_tmp2.Rows(0).Item("Bd_Ncdp_Dpcode").ToString, c_tmp2.Rows(0).Item("Bd_Ncdp_Dpid").ToString) Then
-                        ' With no filled row yet, this account goes into the header code and id
-                        ' boxes. The check below then finds them equal, so it does not get a grid
-                        ' row as well.
-                        If flag = 0 Then
+                        ' With no filled row yet, the first account that reaches here goes into the
+                        ' header code and id boxes. The check below then finds them equal, so it
+                        ' does not get a grid row as well.
+                        If fillEntryBoxes Then
+                            fillEntryBoxes = False
                             loUsrLDDetails.ctxtdpcode.Text = c_tmp2.Rows(0).Item("Bd_Ncdp_Dpcode").ToString
                             loUsrLDDetails.ctxtdpid.Text = c_tmp2.Rows(0).Item("Bd_Ncdp_Dpid").ToString
                         End If
@@ -91,8 +96,7 @@ Partial Public Class FrmClientMaster_New
                             ' Bdetailid is one-based, so the row at index 2 gets 3.
                             .SetRowCellValue(flag, "Bdetailid", flag + 1)
                             .SetRowCellValue(flag, "trantype", "BDOC01")
-                            ' Moves to the next row and makes flag non-zero. Later accounts then
-                            ' can no longer overwrite the header boxes.
+                            ' Moves to the next row.
                             flag = flag + 1
                         End If
                     End If
@@ -101,7 +105,8 @@ Partial Public Class FrmClientMaster_New
                 ' Second account, handled with the same steps as the first.
                 If c_tmp2.Rows(0).Item("B2_Ncdp_Dpcode").ToString().Trim() <> "" Then
                     If Not DPPOA(c_tmp2.Rows(0).Item("B2_Ncdp_Dpcode").ToString, c_tmp2.Rows(0).Item("B2_Ncdp_Dpid").ToString) Then
-                        If flag = 0 Then
+                        If fillEntryBoxes Then
+                            fillEntryBoxes = False
                             loUsrLDDetails.ctxtdpcode.Text = c_tmp2.Rows(0).Item("B2_Ncdp_Dpcode").ToString
                             loUsrLDDetails.ctxtdpid.Text = c_tmp2.Rows(0).Item("B2_Ncdp_Dpid").ToString
                         End If
@@ -131,7 +136,8 @@ Partial Public Class FrmClientMaster_New
                 ' Third account, handled with the same steps as the first.
                 If c_tmp2.Rows(0).Item("B3_Ncdp_Dpcode").ToString().Trim() <> "" Then
                     If Not DPPOA(c_tmp2.Rows(0).Item("B3_Ncdp_Dpcode").ToString, c_tmp2.Rows(0).Item("B3_Ncdp_Dpid").ToString) Then
-                        If flag = 0 Then
+                        If fillEntryBoxes Then
+                            fillEntryBoxes = False
                             loUsrLDDetails.ctxtdpcode.Text = c_tmp2.Rows(0).Item("B3_Ncdp_Dpcode").ToString
                             loUsrLDDetails.ctxtdpid.Text = c_tmp2.Rows(0).Item("B3_Ncdp_Dpid").ToString
                         End If
