@@ -98,6 +98,7 @@ Partial Public Class FrmClientMaster_New
 						Else
 						End If
 					Next j
+					If lbFlag = False And pnDupliCount = 0 Then Exit For
 				Else
 				End If
 			Next i
