@@ -88,7 +88,7 @@ Partial Public Class FrmClientMaster_New
             ' Option Compare Text makes this check case-insensitive, and a Nothing cell compares
             ' as an empty string, so a blank guardian type also enters this branch. Inside it the
             ' field always ends up empty, whether or not something was typed.
-            If pvarguar <> "NA" Then
+            If Convert.ToString(pvarguar) <> "NA" Then
                 If sender.Text.Trim <> "" Then
                     Dim sm3 As DialogResult
                     sm3 = DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter GUARDIAN First Name", Me.Text)
