@@ -580,7 +580,7 @@ Partial Public Class frmClmastModification
                 marginsscflag = False
                 tempSQLString += "SELECT NTRANSACTIONNO , CDESCRIPTION,nvl(NAMOUNT,0) as NAMOUNT,CCHEQUENUMBER,DCHEQUEDATE,trim(CBANKNAME) as CBANKNAME, trim(CBANKCODE) as CBANKCODE ,CBANKACCOUNTNUMBER, CBSERIESCODE ,CDEPOSITBANKCODE , nvl(trim(CCHECKBOUNCE),'N') as CCHECKBOUNCE  "
                 tempSQLString += "FROM TBLUTISPECIFICBANK "
-                tempSQLString += "where ncommonclientnumber = " & CurrentCommonClientNumber
+                tempSQLString += "where ncommonclientnumber = " & CurrentCommonClientNumber & " "
                 ' Margin cheque rows are kept only when InStr finds " 32," in str. Account-opening
                 ' and Value Pac rows are always excluded.
                 If InStr(str, " 32,", CompareMethod.Text) > 0 Then
