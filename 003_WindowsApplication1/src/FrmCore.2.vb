@@ -62,6 +62,7 @@ Partial Public Class FrmCore
         End Get
     End Property
     Public mcSpecialChars As String = "!@#$%^&*()+=,<>/?'"";:[]{}|\`~"
+    Private Shared ReadOnly moHeaderFont As New Font("Bookman Old Style", 7.8, FontStyle.Bold)
 #Region " All Base Data Property & Procedure "
     Public Sub ClearCheckedListBox(ByVal chkLstBox As DevExpress.XtraEditors.CheckedComboBoxEdit)
         For Each item In chkLstBox.Properties.Items
@@ -581,7 +582,7 @@ Partial Public Class FrmCore
 
 
         For Each loAGridCol In pGrv.Columns
-            loAGridCol.AppearanceHeader.Font = New Font("Bookman Old Style", 7.8, FontStyle.Bold)
+            loAGridCol.AppearanceHeader.Font = moHeaderFont
             loAGridCol.AppearanceHeader.Options.UseFont = True
             loAGridCol.AppearanceHeader.Options.UseTextOptions = True
             loAGridCol.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
@@ -824,6 +825,7 @@ Partial Public Class FrmCore
     Private Function IsTextBox() As Boolean
         Dim lcKey As String
         Dim lcLayoutKey As String
+        If Me.ActiveControl Is Nothing Then Return False
         lcKey = Me.ActiveControl.GetType().FullName
 
         If Not lcKey.Equals("DevExpress.XtraLayout.LayoutControl") Then
