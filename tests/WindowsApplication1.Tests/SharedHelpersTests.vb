@@ -7,7 +7,7 @@ Imports Xunit
 ' database (db/start.sh, db/115_shared_helpers.sql): FrmCommonBrowse over a seeded table, and a grid's layout
 ' saved through its menu (clsShortCutMenu, FrmLayout) and read back. The menu window the helpers disable and
 ' parent to is the program's MDI menu; here a form of that name stands in for it. Needs an X display.
-Public Class SharedHelpersTests
+Partial Public Class SharedHelpersTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
 
     Private Shared Sub LogIn()
