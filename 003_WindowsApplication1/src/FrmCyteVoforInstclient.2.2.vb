@@ -118,7 +118,7 @@ Partial Public Class FrmCyteVoforInstclient
             grvwldcarryforbrokerage.OptionsBehavior.Editable = False
             grvwldjobbingbrokerage.OptionsBehavior.Editable = False
             grvwldturnoverbrokerage.OptionsBehavior.Editable = False
-            grvwextrabrokerage.OptionsBehavior.Editable = False
+            grvwlddeliverybrokerage.OptionsBehavior.Editable = False
 
             lblclientname.Text = ""
 
@@ -167,6 +167,7 @@ Partial Public Class FrmCyteVoforInstclient
 
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             If Regex.IsMatch(ex.StackTrace, ":line") = True Then
                 If Val(Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
                     nLine = CInt(Val(Regex.Match(ex.StackTrace, ":line\s*(\d+)").Groups(1).Value))
