@@ -143,6 +143,7 @@ Partial Public Class FrmCyteVoforInstclient
                 If .FocusedColumn.FieldName = "DVALIDUPTO" Then
                     If IsDBNull(.GetRowCellValue(lnfocusrow, "DVALIDUPTO")) Then
                         XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO - " & Text)
+                        e.Allow = False
                         Exit Sub
                     End If
                     lcexch = .GetRowCellValue(lnfocusrow, "CEXCHCODE")
@@ -173,6 +174,7 @@ Partial Public Class FrmCyteVoforInstclient
                 If grvwlddeliverybrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then
                     If IsDBNull(grvwlddeliverybrokerage.GetRowCellValue(lnfocusrow, "DVALIDUPTO")) Then
                         XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO -" & Text)
+                        e.Allow = False
                         Exit Sub
                     End If
                     lcexch = grvwlddeliverybrokerage.GetRowCellValue(lnfocusrow, "CEXCHCODE")
