@@ -192,7 +192,7 @@ Partial Public Class FrmCyteVoforInstclient
 
     ''' <summary>
     ''' This checks the turnover grid's validity date only while the focused column is DVALIDUPTO.
-    ''' e.Allow is never changed, so leaving the row is never blocked, even after a message.
+    ''' An empty date sets e.Allow False, so the row is not left.
     ''' </summary>
     Private Sub grvwldturnoverbrokerage_BeforeLeaveRow(sender As Object, e As RowAllowEventArgs) Handles grvwldturnoverbrokerage.BeforeLeaveRow
         Dim nRowHandle = grvwldturnoverbrokerage.FocusedRowHandle
@@ -207,6 +207,7 @@ Partial Public Class FrmCyteVoforInstclient
                 If CType(grvwldturnoverbrokerage.FocusedColumn, DevExpress.XtraGrid.Columns.GridColumn).FieldName = "DVALIDUPTO" Then
                     If IsDBNull(grvwldturnoverbrokerage.GetRowCellValue(nRowHandle, "DVALIDUPTO")) Then
                         XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO - " & Me.Text)
+                        e.Allow = False
                         Exit Sub
                     End If
                     CEXCHCODE = grvwldturnoverbrokerage.GetRowCellValue(nRowHandle, "CEXCHCODE")
