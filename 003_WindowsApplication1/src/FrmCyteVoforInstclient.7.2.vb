@@ -178,7 +178,7 @@ Partial Public Class FrmCyteVoforInstclient
 
     ''' <summary>
     ''' Validates the date when a row of the extra brokerage grid is left with DVALIDUPTO focused.
-    ''' e.Allow is never changed, so leaving the row is not blocked.
+    ''' An empty date sets e.Allow False, so the row is not left.
     ''' </summary>
     Private Sub grvwextrabrokerage_BeforeLeaveRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvwextrabrokerage.BeforeLeaveRow
         Dim nFocusRow As Integer = grvwextrabrokerage.FocusedRowHandle
@@ -191,6 +191,7 @@ Partial Public Class FrmCyteVoforInstclient
             If grvwextrabrokerage.FocusedColumn.FieldName = "DVALIDUPTO" Then         ' dval
                 If IsDBNull(grvwextrabrokerage.GetRowCellValue(nFocusRow, "DVALIDUPTO")) = True Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Enter Valid upto date", "ZENSATRO - " & Text)
+                    e.Allow = False
                     Exit Sub
                 End If
                 Dim lcexch As String
