@@ -42,6 +42,7 @@ Partial Public Class FrmCyteVoforInstclient
         ElseIf mcRole = "" Then
             Exit Sub
         End If
+        If Not grvwldjobbingbrokerage.IsValidRowHandle(grvwldjobbingbrokerage.FocusedRowHandle) Then Exit Sub
         If grvwldjobbingbrokerage.FocusedColumn.FieldName = "CBOOKTYPE" Then
             mbCalledFromClient = True
             mbCalledFrombrokslabverify = False
