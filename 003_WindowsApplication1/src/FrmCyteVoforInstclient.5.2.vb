@@ -194,6 +194,7 @@ Partial Public Class FrmCyteVoforInstclient
     Private Sub grvwlddeliverybrokerage_DoubleClick(sender As Object, e As EventArgs) Handles grvwlddeliverybrokerage.DoubleClick
         If mcuact = "" Then Exit Sub
         If mcRole = "" Then Exit Sub
+        If Not grvwlddeliverybrokerage.IsValidRowHandle(grvwlddeliverybrokerage.FocusedRowHandle) Then Exit Sub
         With grvwlddeliverybrokerage
             If .FocusedColumn.FieldName = "CBOOKTYPE" Then
                 pcLDFirmcode = ccboFirmnumber.Text
