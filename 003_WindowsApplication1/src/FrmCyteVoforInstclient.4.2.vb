@@ -68,6 +68,7 @@ Partial Public Class FrmCyteVoforInstclient
             If grvwldjobbingbrokerage.DataSource Is Nothing = True Then
                 Exit Sub
             End If
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             With grvwldjobbingbrokerage
                 If ccboFirmnumber.Text <> "" Then
                     lcRowhandle = .FocusedRowHandle
