@@ -47,6 +47,7 @@ Partial Public Class FrmCyteVoforInstclient
             End If
 
             If grvwlddeliverybrokerage.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             With grvwlddeliverybrokerage
 
