@@ -29,6 +29,7 @@ Partial Public Class FrmCyteVoforInstclient
             ' this handler does nothing while it stays False.
             If mbTurnbrok = False Then Exit Sub
             If grvwldturnoverbrokerage.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             With grvwldturnoverbrokerage
                 If ccboFirmnumber.Text <> "" Then
                     nfocusedrow = .FocusedRowHandle
