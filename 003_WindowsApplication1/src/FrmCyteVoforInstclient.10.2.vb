@@ -30,6 +30,7 @@ Partial Public Class FrmCyteVoforInstclient
             If grvwldcarryforbrokerage.DataSource Is Nothing Then
                 Exit Sub
             End If
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             With grvwldcarryforbrokerage
                 If ccboFirmnumber.Text <> "" Then
                     lnrowHandle = .FocusedRowHandle
