@@ -48,10 +48,10 @@ Public Class FrmDailydataverify_Helper
             moForm.dtxtDateTo.DateTime.Date.CompareTo(New Date(1, 1, 1)) <> 0) AndAlso
             lcDateColName.Equals(String.Empty) = False Then
 
-            ' Concatenating a Date writes it in the current culture's short date format, with no
-            ' time at midnight, which .Date ensures. Oracle parses that text as dd/MM/yyyy, so the
-            ' culture format must match. BETWEEN includes both bounds, each at midnight.
-            lcCondition = lcCondition & " and " & lcDateColName & " between to_date('" & moForm.dtxtDatefrom.DateTime.Date & "','dd/MM/yyyy') and to_date('" & moForm.dtxtDateTo.DateTime.Date & "','dd/MM/yyyy')"
+            ' Each date is written as dd/MM/yyyy whatever the culture, the mask to_date reads, so
+            ' a month-first culture neither swaps day and month nor fails. BETWEEN includes both
+            ' bounds, each at midnight.
+            lcCondition = lcCondition & " and " & lcDateColName & " between to_date('" & moForm.dtxtDatefrom.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy') and to_date('" & moForm.dtxtDateTo.DateTime.Date.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "','dd/MM/yyyy')"
 
         End If
         Return lcCondition
