@@ -103,7 +103,10 @@ Partial Public Class FrmDailyDataVerify
     End Sub
 
     Private Sub VgrConDataVerify1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraVerticalGrid.Events.FocusedRowChangedEventArgs) Handles VgrConDataVerify1.FocusedRowChanged, VgrConDataVerify2.FocusedRowChanged
-        GetOtherVGridCtrl(sender).FocusedRow = TryCast(sender, VGridControl).FocusedRow
+        ' Each grid has its own rows, so the other grid's row of the same field is focused.
+        Dim lRow As BaseRow = TryCast(sender, VGridControl).FocusedRow
+        If lRow Is Nothing OrElse lRow.Properties.FieldName = "" Then Exit Sub
+        GetOtherVGridCtrl(sender).FocusedRow = GetOtherVGridCtrl(sender).GetRowByFieldName(lRow.Properties.FieldName)
     End Sub
 
     Private Sub VgrConDataVerify1_FocusedRecordChanged(ByVal sender As Object, ByVal e As DevExpress.XtraVerticalGrid.Events.IndexChangedEventArgs) Handles VgrConDataVerify1.FocusedRecordChanged, VgrConDataVerify2.FocusedRecordChanged
