@@ -56,20 +56,18 @@ Public Class FrmDalvezoBulkSearch
                         End If
                         Dim strcsvstid() As String
                         ' The first line was read above and is never used, so it is treated as a
-                        ' header. Comparing a String to Nothing in VB also matches "", so a blank
-                        ' line ends the loop just as end of file does.
-                        While StrLine <> Nothing
+                        ' header. Only end of file ends the loop; a blank line is skipped below.
+                        While StrLine IsNot Nothing
                             StrLine = TextReader.ReadLine()
                             ReDim strcsvstid(1)
-                            ' Every data line needs at least two comma-separated fields, ID then
-                            ' name. A line with one field puts index 1 out of range and ends in
-                            ' the Catch.
+                            ' Each data line holds the ID, then the name; a line with the ID alone
+                            ' gives an empty name.
                             strcsvstid = Split(StrLine, ",", -1, CompareMethod.Text)
                             If StrLine <> Nothing Then
                                 ' Each entry is quoted and comma-terminated, so lines "P1,N1" and
                                 ' "P2,N2" build 'P1','P2', and 'N1','N2', for use inside IN (...).
                                 strPan = strPan & "'" & SqlText(strcsvstid(0)) & "',"
-                                strPanName = strPanName & "'" & SqlText(strcsvstid(1).Trim) & "',"
+                                strPanName = strPanName & "'" & SqlText(If(strcsvstid.Length > 1, strcsvstid(1).Trim, "")) & "',"
                             End If
                         End While
                     End Using
