@@ -1,0 +1,34 @@
+Imports System.Windows.Forms
+Imports Xunit
+
+' The Dalvezo bulk search (group DD's mends) as the menu opens it for the seeded user after an HO login.
+Partial Public Class ClmastModificationTests
+    ''' <summary>The Dalvezo bulk search by client name finds the client of a name typed with a space before it.</summary>
+    <Fact>
+    Public Sub DalvezoBulkSearchFindsTheClientOfANameTypedAfterASpace()
+        Dim client = {"tblclmast (ncommonclientnumber, cclientcode, cclientname) values (1311, 'PCR1311', 'PCR NAME CLIENT')",
+                      "tblcldetails (ncommonclientnumber, cpannumber, cclientcity) values (1311, 'PCRZZ1311K', 'MUMBAI')",
+                      "tblldcldetails (ncommonclientnumber, cfirmnumber, cowncode) values (1311, 'F31', 'PCR1311')",
+                      "tblldcldpbank (ncommonclientnumber, cfirmnumber, cbranchcode) values (1311, 'F31', 'B31')",
+                      "tblldclcontactinfo (ncommonclientnumber, cfirmnumber) values (1311, 'F31')",
+                      "tblldcldocuments (ncommonclientnumber, cpassportno) values (1311, 'P1311')",
+                      "tblldclcostinfo (ncommonclientnumber, cstatus) values (1311, 'A')"}
+        Dim search = OtherMastersTests.Opened("mnuDalvezoBulkSearch", "FrmDalvezoBulkSearch")
+        Try
+            For Each row In client
+                ReportsTests.Execute("insert into " & row)
+            Next
+            Dim screen = search.Screen
+            OtherMastersTests.Member(screen, "RadioGroup1").SelectedIndex = 1
+            OtherMastersTests.Type(screen, "cTxtClientName", " PCR NAME CLIENT")
+            Assert.Empty(OtherMastersTests.Doing(Sub() CType(OtherMastersTests.Member(screen, "BtnSearch"), DevExpress.XtraEditors.SimpleButton).PerformClick()))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grVwSearchName")
+            Assert.Contains("PCR1311", Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "ClientCode"))))
+        Finally
+            OtherMastersTests.Leave(search)
+            For Each row In client
+                ReportsTests.Execute("delete from " & row.Split(" "c)(0) & " where ncommonclientnumber = 1311")
+            Next
+        End Try
+    End Sub
+End Class
