@@ -185,7 +185,7 @@ Partial Public Class FrmClientMaster_New
                                                 lcPKStr = CommonCryptoEngine.EncryptSql(lcPKStr, "CBC_64")
                                             End If
                                             dtFeesDetails = GetdataTable(lcPKStr, gstrCDSLSchema, gstrConnectionString, garrDBParams(0), lcActionMode, pblnIsEncryptionOn)
-                                            loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
+                                            If dtFeesDetails IsNot Nothing Then loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
                                         End If
                                     Else
                                         lcPKStr = String.Empty
@@ -216,7 +216,7 @@ Partial Public Class FrmClientMaster_New
                                             lcPKStr = CommonCryptoEngine.EncryptSql(lcPKStr, "CBC_64")
                                         End If
                                         dtFeesDetails = GetdataTable(lcPKStr, gstrCDSLSchema, gstrConnectionString, garrDBParams(0), lcActionMode, pblnIsEncryptionOn)
-                                        loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
+                                        If dtFeesDetails IsNot Nothing Then loUsrCDSLDetails.grConcdslfeesdetails.DataSource = dtFeesDetails.DefaultView
                                     End If
                                 End If
                                 If dtFeesDetails IsNot Nothing Then dtFeesDetails.Dispose()
