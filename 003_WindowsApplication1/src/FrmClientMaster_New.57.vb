@@ -85,7 +85,7 @@ Partial Public Class FrmClientMaster_New
 
                             ' The grid is bound only when rows come back. An empty result leaves
                             ' the grid's earlier DataSource in place rather than clearing it.
-                            If ldtExecute.Rows.Count > 0 Then
+                            If Not ldtExecute Is Nothing AndAlso ldtExecute.Rows.Count > 0 Then
                                 loUsrNSDLDetails.grconnsdlfeesdetails.DataSource = ldtExecute.DefaultView
                                 ldtExecute.Dispose()
 
@@ -142,12 +142,12 @@ Partial Public Class FrmClientMaster_New
 
                             ldtExecute = DbHelper.FillDt(strQuery, gConnection, gLinkedServer, gLinkedServerTarget(0), lblErrMsg, gdebugFlag)
 
-                            If ldtExecute.Rows.Count > 0 Then
+                            If Not ldtExecute Is Nothing AndAlso ldtExecute.Rows.Count > 0 Then
                                 loUsrNSDLDetails.grvwnsdlsmsdetails.OptionsBehavior.Editable = True
 
                                 loUsrNSDLDetails.grconnsdlsmsdetails.DataSource = ldtExecute.DefaultView
                             End If
-                            ldtExecute.Dispose()
+                            If Not ldtExecute Is Nothing Then ldtExecute.Dispose()
                         End If
                         ldtExecute = Nothing
 
@@ -269,8 +269,8 @@ Partial Public Class FrmClientMaster_New
 
 
                         ldtExecute = DbHelper.FillDt(strQuery, gConnection, gLinkedServer, gLinkedServerTarget(0), lblErrMsg, gdebugFlag)
-                        loUsrNSDLDetails.grConnsdlpoadet.DataSource = ldtExecute.DefaultView
-                        ldtExecute.Dispose()
+                        If Not ldtExecute Is Nothing Then loUsrNSDLDetails.grConnsdlpoadet.DataSource = ldtExecute.DefaultView
+                        If Not ldtExecute Is Nothing Then ldtExecute.Dispose()
                         ldtExecute = Nothing
                     End If
                     oGRIDVIEW = Nothing
@@ -305,11 +305,11 @@ Partial Public Class FrmClientMaster_New
                         End If
 
                         ldtExecute = DbHelper.FillDt(strQuery, gConnection, gLinkedServer, gLinkedServerTarget(0), lblErrMsg, gdebugFlag)
-                        loUsrNSDLDetails.grconnsdlcoparcener.DataSource = ldtExecute.DefaultView
+                        If Not ldtExecute Is Nothing Then loUsrNSDLDetails.grconnsdlcoparcener.DataSource = ldtExecute.DefaultView
 
                         ' The view is made editable only when the table has rows. With an empty
                         ' result it keeps whatever Editable setting it already had.
-                        If ldtExecute.Rows.Count > 0 Then
+                        If Not ldtExecute Is Nothing AndAlso ldtExecute.Rows.Count > 0 Then
                             loUsrNSDLDetails.grvwnsdlcoparcener.OptionsBehavior.Editable = True
                         End If
 
@@ -331,7 +331,7 @@ Partial Public Class FrmClientMaster_New
 
                         SetRepoGridLookupEdit("NSDLOCPROCESSIND", CStr(RepoNSDLOccProcessIndtxt.Identifier), CStr(RepoNSDLOccProcessIndtxt.Identifier), "")
                         SetRepoGridLookupEdit("nsdlcopdeactmode", CStr(RepoNSDLOccDeactmode.Identifier), CStr(RepoNSDLOccDeactmode.Identifier), "")
-                        ldtExecute.Dispose()
+                        If Not ldtExecute Is Nothing Then ldtExecute.Dispose()
                         ldtExecute = Nothing
                     End If
 
