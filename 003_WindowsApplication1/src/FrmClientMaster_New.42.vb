@@ -676,18 +676,15 @@ Partial Public Class FrmClientMaster_New
                     End If
 
             End Select
+        Catch ex As Exception
+            logErr(ex, Nothing)
+        Finally
             ' In VB, a Nothing string compares equal to "", so an unset firm code also locks these
-            ' grids. The same lock is applied in the Catch after an exception.
+            ' grids, after an exception too.
             If strUserSpecificFirmCode = "" Then
                 loUsrLDDetails.grVwldbankdetails.OptionsBehavior.Editable = False
                 loUsrLDDetails.grVwdpdetails.OptionsBehavior.Editable = False
 
-            End If
-        Catch ex As Exception
-            logErr(ex, Nothing)
-            If strUserSpecificFirmCode = "" Then
-                loUsrLDDetails.grVwldbankdetails.OptionsBehavior.Editable = False
-                loUsrLDDetails.grVwdpdetails.OptionsBehavior.Editable = False
             End If
         End Try
     End Sub

@@ -82,11 +82,12 @@ Partial Public Class FrmClientMaster_New
                         End If
                     End If
 
+                    ' A nominee is a minor while the 18th birthday falls after the branch cut-off date.
+                    Dim lbMinor As Boolean = DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date)
                     ' Under Option Compare Text these option comparisons ignore case, so "Gen" and
                     ' "GEN" take the same branch.
                     If lcOption = "Gen" Then
-                        ' A nominee is a minor while the 18th birthday falls after the branch cut-off date.
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrCDSLDetails.chkcdslnomineeminorflag.CheckState = CheckState.Checked
                             loUsrCDSLDetails.chkcdslnomineeminorflag.Enabled = False
                             loUsrCDSLDetails.grpcdslnomineeguardian.Enabled = True
@@ -129,7 +130,7 @@ Partial Public Class FrmClientMaster_New
                             Next
                         End If
                     ElseIf lcOption = "Second" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrCDSLDetails.chkcdsl2ndnomminor.CheckState = CheckState.Checked
                             loUsrCDSLDetails.chkcdsl2ndnomminor.Enabled = False
                             loUsrCDSLDetails.grpcdsl2ndNmguardiandet.Enabled = True
@@ -163,7 +164,7 @@ Partial Public Class FrmClientMaster_New
                             Next
                         End If
                     ElseIf lcOption = "Third" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrCDSLDetails.chkcdsl3rdnomminor.CheckState = CheckState.Checked
                             loUsrCDSLDetails.chkcdsl3rdnomminor.Enabled = False
                             loUsrCDSLDetails.grpcdsl3rdNmguardiandet.Enabled = True
@@ -197,7 +198,7 @@ Partial Public Class FrmClientMaster_New
                             Next
                         End If
                     ElseIf lcOption = "PANMASTER" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             ' If the general minor flag is already checked, the user is sent to
                             ' fill in the NSDL guardian details and the result is False. Otherwise
                             ' the NSDL minor flag is set and focus moves to the guardian name.
@@ -222,7 +223,7 @@ Partial Public Class FrmClientMaster_New
                             loUsrNSDLDetails.ctxtnsdlnmguardianpin.Text = ""
                         End If
                     ElseIf lcOption = "Legal" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrLDDetails.chkldnomineeminor.CheckState = CheckState.Checked
                             ' Unlike the depository sections, the legal nominee minor checkbox
                             ' stays enabled when set, so the user can still change it.
@@ -232,7 +233,7 @@ Partial Public Class FrmClientMaster_New
                             loUsrLDDetails.chkldnomineeminor.Enabled = False
                         End If
                     ElseIf lcOption = "Second_Legal" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrLDDetails.chkldshnomineeminor.CheckState = CheckState.Checked
                             loUsrLDDetails.chkldshnomineeminor.Enabled = True
                         Else
@@ -240,7 +241,7 @@ Partial Public Class FrmClientMaster_New
                             loUsrLDDetails.chkldshnomineeminor.Enabled = False
                         End If
                     ElseIf lcOption = "Third_Legal" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrLDDetails.chkldthnomineeminor.CheckState = CheckState.Checked
                             loUsrLDDetails.chkldthnomineeminor.Enabled = True
                         Else
@@ -248,7 +249,7 @@ Partial Public Class FrmClientMaster_New
                             loUsrLDDetails.chkldthnomineeminor.Enabled = False
                         End If
                     ElseIf lcOption = "SECONDNSDL" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             ' For the second and third NSDL nominees only the flag is set;
                             ' guardian controls are left unchanged.
                             loUsrNSDLDetails.chknsdl2ndnomminorflag.CheckState = CheckState.Checked
@@ -256,18 +257,18 @@ Partial Public Class FrmClientMaster_New
                             loUsrNSDLDetails.chknsdl2ndnomminorflag.CheckState = CheckState.Unchecked
                         End If
                     ElseIf lcOption = "THIRDNSDL" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrNSDLDetails.chknsdl3rdnomminorflag.CheckState = CheckState.Checked
                         Else
                             loUsrNSDLDetails.chknsdl3rdnomminorflag.CheckState = CheckState.Unchecked
                         End If
                     ElseIf lcOption = "GENCMR" Or lcOption = "PANMASTER-CMR" Or lcOption = "PCK-CMR" Or lcOption = "FLAG-GUIDLN" Or lcOption = "FLAG-GUIDLNMINOR" Or lcOption = "LD-CLIENT" Or lcOption = "Minor Flag SHNM" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Date of birth is exceeding branch cut off date.", "Branch Cut Off Date")
                             ValidDOB = False
                         End If
                     ElseIf lcOption = "NSDLCMR" Or lcOption = "NSDLCMRMINORFLAG" Or lcOption = "NSDLBAT" Or lcOption = "NSDLUSER" Then
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             Dim lsmg As DialogResult = XtraMessageBox.Show("Date of birth is exceeding branch cut off date. Please Fill NSDL Nominee Guardian Details", "Branch Cut Off Date")
                             ValidDOB = False
                         End If
@@ -277,7 +278,7 @@ Partial Public Class FrmClientMaster_New
                         ' so that field must point at the nominee row being edited before this is
                         ' called.
                         lnCurrRow = loUsrCDSLDetails.mnFocusrownom
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrCDSLDetails.grvwcdslnominee.SetRowCellValue(lnCurrRow, "cdslnonomifminorflag", "Y")
                         Else
                             loUsrCDSLDetails.grvwcdslnominee.SetRowCellValue(lnCurrRow, "cdslnonomifminorflag", "N")
@@ -287,7 +288,7 @@ Partial Public Class FrmClientMaster_New
                         ' The NSDL grid uses its own focused-row field, mnNSDLFocusrownom, which
                         ' is kept separately from the one used by the depository grid.
                         lnCurrRow = loUsrNSDLDetails.mnNSDLFocusrownom
-                        If DateAdd(DateInterval.Year, 18, lcDateofBirth) > CType(lcTable.Rows(0)("brscutoffdate"), Date) Then
+                        If lbMinor Then
                             loUsrNSDLDetails.grvwnsdlclnomineedt.SetRowCellValue(lnCurrRow, "nsdlnomifminorflag", "Y")
                         Else
                             loUsrNSDLDetails.grvwnsdlclnomineedt.SetRowCellValue(lnCurrRow, "nsdlnomifminorflag", "N")

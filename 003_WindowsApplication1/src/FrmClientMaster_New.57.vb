@@ -269,8 +269,10 @@ Partial Public Class FrmClientMaster_New
 
 
                         ldtExecute = DbHelper.FillDt(strQuery, gConnection, gLinkedServer, gLinkedServerTarget(0), lblErrMsg, gdebugFlag)
-                        If Not ldtExecute Is Nothing Then loUsrNSDLDetails.grConnsdlpoadet.DataSource = ldtExecute.DefaultView
-                        If Not ldtExecute Is Nothing Then ldtExecute.Dispose()
+                        If Not ldtExecute Is Nothing Then
+                            loUsrNSDLDetails.grConnsdlpoadet.DataSource = ldtExecute.DefaultView
+                            ldtExecute.Dispose()
+                        End If
                         ldtExecute = Nothing
                     End If
                     oGRIDVIEW = Nothing

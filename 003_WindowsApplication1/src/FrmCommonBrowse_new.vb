@@ -337,21 +337,16 @@ Public Class FrmCommonBrowse_new
             If pcBrowQueryTemp = "" Then
                 vchlne = ""
                 vchlne1 = ""
+                d1 = pcBrowQuery.IndexOf("order by")
+                If Not d1 = -1 Then
+                    vchlne = pcBrowQuery.Substring(d1)
+                    pcBrowQuery = pcBrowQuery.Replace(vchlne, "")
+                End If
                 If gCustumDBOption = "ORACLE" Then
-                    d1 = pcBrowQuery.IndexOf("order by")
-                    If Not d1 = -1 Then
-                        vchlne = pcBrowQuery.Substring(d1)
-                        pcBrowQuery = pcBrowQuery.Replace(vchlne, "")
-                    End If
                     vchlne1 = CCMService.Common.CommonCryptoEngine.DecryptSql(pcBrowQuery, "<SQL_CRYPTO_KEY>")
                     ardata = Split(vchlne1, "/*")
                     vchlne1 = ardata(0)
                 Else
-                    d1 = pcBrowQuery.IndexOf("order by")
-                    If Not d1 = -1 Then
-                        vchlne = pcBrowQuery.Substring(d1)
-                        pcBrowQuery = pcBrowQuery.Replace(vchlne, "")
-                    End If
                     vchlne1 = pcBrowQuery
                 End If
                 ' Single quotes are doubled so the prefix stays inside the literal. A Tag of "O'"
