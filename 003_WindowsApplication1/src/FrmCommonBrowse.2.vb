@@ -64,8 +64,7 @@ Public Class FrmCommonBrowse
 
             If ldt_Browse Is Nothing Then
                 WaitFrom.Dispose()
-                ' Closed once the load is over: closed within it, the dialog never ends its modal loop, and the windows that it disabled stay disabled.
-                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                Me.Close()
                 Exit Sub
             End If
 

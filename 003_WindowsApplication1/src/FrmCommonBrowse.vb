@@ -96,8 +96,7 @@ Public Class FrmCommonBrowse
             If dtfilter Is Nothing Then
                 frmWait.Dispose()
                 If lcErrmsg <> "" Then XtraMessageBox.Show(lcErrmsg, pcBrowFormCap)
-                ' Closed once the load is over, as in FrmCommonBrowse.2.vb.
-                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                Me.Close()
                 Return
             End If
 

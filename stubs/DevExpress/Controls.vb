@@ -111,6 +111,18 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLayout(e)
         End Sub
 
+        ''' <summary>A dialog closed while it loads (a browse whose query failed) closes once its load is over, as in
+        ''' WinForms: closed within the load, Mono's dialog never ends its modal loop, and the windows that it disabled
+        ''' stay disabled.</summary>
+        Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+            If Not _loaded AndAlso Modal Then
+                e.Cancel = True
+                BeginInvoke(New MethodInvoker(AddressOf Close))
+                Return
+            End If
+            MyBase.OnFormClosing(e)
+        End Sub
+
         ''' <summary>
         ''' Mono's Form validates every child as it closes; WinForms validates the active control only, so a screen
         ''' whose other editors hold a saved code or nothing still closes from its Exit.
