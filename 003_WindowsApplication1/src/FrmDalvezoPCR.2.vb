@@ -64,9 +64,9 @@ Partial Public Class FrmDalvezoPCR
         Dim intMax As Integer
         Try
             If plist_RequestButtons.Count = 0 Then Exit Sub
-            ' Width is the character count of the longest caption used as pixels. A 12-character
-            ' caption gives every button a size of 12 by 35.
-            intMax = (From btnAll As DevExpress.XtraEditors.SimpleButton In plist_RequestButtons Select btnAll.Text.Length).Max
+            ' Width is the best-fit pixel width of the widest button, caption and icon included,
+            ' and every button is given that width and a height of 35.
+            intMax = (From btnAll As DevExpress.XtraEditors.SimpleButton In plist_RequestButtons Select btnAll.CalcBestSize().Width).Max
             For Each btn As DevExpress.XtraEditors.SimpleButton In plist_RequestButtons
                 btn.Size = New Size(intMax, 35)
             Next
@@ -127,6 +127,7 @@ Partial Public Class FrmDalvezoPCR
                 .ShowDialog(Me)
             End With
             Dim arrRetValue() As String = Split(frmsch.pcSearchRetString, apc("\a"))
+            frmsch.Dispose()
             ' A cancelled search returns a string with no separator, which splits into a single
             ' element, so nothing is applied.
             If arrRetValue.Count > 1 Then
@@ -155,6 +156,7 @@ Partial Public Class FrmDalvezoPCR
                 .ShowDialog(Me)
             End With
             Dim arrRetValue() As String = Split(frmsch.pcSearchRetString, apc("\a"))
+            frmsch.Dispose()
             If arrRetValue.Count > 1 Then
                 butEditBranchCode.Text = arrRetValue(0).Trim
                 ctxtBranchName.Text = arrRetValue(1).Trim
