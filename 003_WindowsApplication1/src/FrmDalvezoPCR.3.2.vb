@@ -6,6 +6,7 @@ Imports CCMService.Common
 Imports System.Text
 Imports DevExpress.XtraEditors
 Imports System.IO
+Imports System.Globalization
 Imports DevExpress.XtraVerticalGrid
 
 Partial Public Class FrmDalvezoPCR
@@ -43,12 +44,11 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pAddType.CorrPinCode & FileSeparator) 'AddressPinCode
             mcsyub.Append(pAddType.CorrProofCode & FileSeparator) 'CorrProofCode
             mcsyub.Append(pAddType.CorrProofId & FileSeparator) 'CorrProofId
-            ' The "/" in a custom .NET date format is the current culture's date separator, not a
-            ' literal slash. Under a culture that uses "/", 5 March 2021 is written as
-            ' "05/03/2021". Under a culture that uses "-" or ".", the same date comes out with
-            ' that character instead.
-            mcsyub.Append(pAddType.CorrProofDateOfIssue.ToString("dd/MM/yyyy") & FileSeparator) 'CorrProofDateOfIssue
-            mcsyub.Append(pAddType.CorrProofDateOfExpiry.ToString("dd/MM/yyyy") & FileSeparator) 'CorrProofDateOfExpiry
+            ' The "/" in a custom .NET date format is the culture's date separator, not a
+            ' literal slash. The invariant culture is passed, so 5 March 2021 is always written as
+            ' "05/03/2021", whatever culture the program runs under.
+            mcsyub.Append(pAddType.CorrProofDateOfIssue.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'CorrProofDateOfIssue
+            mcsyub.Append(pAddType.CorrProofDateOfExpiry.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'CorrProofDateOfExpiry
             If pAddType.PermAddress1 = "" Then
                 mcsyub.Append("N" & FileSeparator) ' perm address change flag
             Else
@@ -63,8 +63,8 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pAddType.PermPinCode & FileSeparator) 'AddressPinCode
             mcsyub.Append(pAddType.PermProofCode & FileSeparator) 'PermProofCode
             mcsyub.Append(pAddType.PermProofId & FileSeparator) 'PermProofId
-            mcsyub.Append(pAddType.PermProofDateOfIssue.ToString("dd/MM/yyyy") & FileSeparator) 'PermProofDateOfIssue
-            mcsyub.Append(pAddType.PermProofDateOfExpiry.ToString("dd/MM/yyyy") & FileSeparator) 'PermProofDateOfExpiry
+            mcsyub.Append(pAddType.PermProofDateOfIssue.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'PermProofDateOfIssue
+            mcsyub.Append(pAddType.PermProofDateOfExpiry.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'PermProofDateOfExpiry
             mcsyub.Append(pAddType.ContactChanged & FileSeparator) ' Contact Change Flag
             mcsyub.Append(pAddType.MobileNo & FileSeparator) 'MobileNo
             mcsyub.Append(pAddType.OfficeNo & FileSeparator) 'OfficeNo
@@ -81,9 +81,9 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pThridParty.ThirdPartyRelation & FileSeparator) 'ThirdPartyRelation
             mcsyub.Append(pThridParty.ThirdPartyPan & FileSeparator) 'ThirdPartyPan
             mcsyub.Append(pThridParty.TradingACClosureDTChanged & FileSeparator) ' TradingAcClosure Flag
-            mcsyub.Append(pThridParty.TradingACClosureDT.ToString("dd/MM/yyyy") & FileSeparator) 'TradingACClosureDT
+            mcsyub.Append(pThridParty.TradingACClosureDT.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'TradingACClosureDT
             mcsyub.Append(pThridParty.DPACClosureDTChanged & FileSeparator) ' DpACClosure Flag
-            mcsyub.Append(pThridParty.DPACClosureDT.ToString("dd/MM/yyyy") & FileSeparator) 'DPACClosureDT
+            mcsyub.Append(pThridParty.DPACClosureDT.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'DPACClosureDT
             mcsyub.Append(pThridParty.DormACActivateChanged & FileSeparator) ' DormAC Activation Flag 
             mcsyub.Append(pThridParty.DormACActivate & FileSeparator) 'DormACActivate
             mcsyub.Append(pBankDpExposure.ExposureChanged & FileSeparator) 'ExposureChanged Flag
@@ -108,7 +108,7 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pNomRequest.NomineeName & FileSeparator) 'NomineeName
             mcsyub.Append(pNomRequest.NomRelation & FileSeparator) 'NomRelation
             mcsyub.Append(pNomRequest.NomPanNo & FileSeparator) 'NomPanNo
-            mcsyub.Append(pNomRequest.NomDOB.ToString("dd/MM/yyyy") & FileSeparator) 'NomDOB
+            mcsyub.Append(pNomRequest.NomDOB.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'NomDOB
             mcsyub.Append(pNomRequest.NomAdd1 & FileSeparator) 'NomAdd1
             mcsyub.Append(pNomRequest.NomAdd2 & FileSeparator) 'NomAdd2
             mcsyub.Append(pNomRequest.NomAdd3 & FileSeparator) 'NomAdd3
@@ -125,7 +125,7 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pNomRequest.GuardianName & FileSeparator) 'GuardianName
             mcsyub.Append(pNomRequest.GuarRelation & FileSeparator) 'GuarRelation
             mcsyub.Append(pNomRequest.GuarPanNo & FileSeparator) 'GuarPanNo
-            mcsyub.Append(pNomRequest.GuarDOB.ToString("dd/MM/yyyy") & FileSeparator) 'GuarDOB
+            mcsyub.Append(pNomRequest.GuarDOB.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'GuarDOB
             mcsyub.Append(pNomRequest.GuarAdd1 & FileSeparator) 'GuarAdd1
             mcsyub.Append(pNomRequest.GuarAdd2 & FileSeparator) 'GuarAdd2
             mcsyub.Append(pNomRequest.GuarAdd3 & FileSeparator) 'GuarAdd3
@@ -146,18 +146,18 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pNameSign.LastName2Holder & FileSeparator) 'LastName2Holder
             mcsyub.Append(pNameSign.ThirdHolderNameChanged & FileSeparator) 'ThirdHolderNameChangedFlag
             mcsyub.Append(pNameSign.FirstName3Holder & FileSeparator) 'FirstName3Holder
-            mcsyub.Append(pNameSign.MiddleName2Holder & FileSeparator) 'MiddleName3Holder
+            mcsyub.Append(pNameSign.MiddleName3Holder & FileSeparator) 'MiddleName3Holder
             mcsyub.Append(pNameSign.LastName3Holder & FileSeparator) 'LastName3Holder
             mcsyub.Append(pNomRequest.DpNomineeName & FileSeparator) 'DpNomineeName
             mcsyub.Append(pNomRequest.DpNomRelation & FileSeparator) 'DpNomRelation
             mcsyub.Append(pNomRequest.DpnomPanNo & FileSeparator) 'DpnomPanNo
-            mcsyub.Append(pNomRequest.NomDOB.ToString("dd/MM/yyyy") & FileSeparator) 'DpNomDOB
+            mcsyub.Append(pNomRequest.DpNomDOB.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'DpNomDOB
             mcsyub.Append(pNomRequest.DpNomAdd1 & FileSeparator) 'DpNomAdd1
             mcsyub.Append(pNomRequest.DpNomAdd2 & FileSeparator) 'DpNomAdd2
             mcsyub.Append(pNomRequest.DpNomAdd3 & FileSeparator) 'DpNomAdd3
             mcsyub.Append(pNomRequest.DpNomCity & FileSeparator) 'DpNomCity
             mcsyub.Append(pNomRequest.DpNomState & FileSeparator) 'DpNomState
-            mcsyub.Append(pNomRequest.NomPinCode & FileSeparator) 'DpNomPinCode
+            mcsyub.Append(pNomRequest.DpNomPinCode & FileSeparator) 'DpNomPinCode
             mcsyub.Append(pNomRequest.DpNomCountry & FileSeparator) 'DpNomCountry
             mcsyub.Append(pNomRequest.DpNomResNo & FileSeparator) 'DpNomResNo
             mcsyub.Append(pNomRequest.DpNomineeFaxNo & FileSeparator) 'DpNomFaxNo
@@ -168,7 +168,7 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pNomRequest.DpGuardianName & FileSeparator) 'DpGuardianName
             mcsyub.Append(pNomRequest.DpGuarRelation & FileSeparator) 'DpGuarRelation
             mcsyub.Append(pNomRequest.DpGuarPanNo & FileSeparator) 'DpGuarPanNo
-            mcsyub.Append(pNomRequest.DpGuarDOB.ToString("dd/MM/yyyy") & FileSeparator) 'DpGuarDOB
+            mcsyub.Append(pNomRequest.DpGuarDOB.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'DpGuarDOB
             mcsyub.Append(pNomRequest.DpGuarAdd1 & FileSeparator) 'DpGuarAdd1
             mcsyub.Append(pNomRequest.DpGuarAdd2 & FileSeparator) 'DpGuarAdd2
             mcsyub.Append(pNomRequest.DpGuarAdd3 & FileSeparator) 'DpGuarAdd3
@@ -189,13 +189,13 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pAddType.ProofType & FileSeparator) 'ProofType
             mcsyub.Append(pAddType.ProofId & FileSeparator) 'ProofId
             mcsyub.Append(pAddType.ProofPlaceofIssue & FileSeparator)
-            mcsyub.Append(pAddType.ProofDateofIssue.ToString("dd/MM/yyyy") & FileSeparator) 'proofdateofissue
-            mcsyub.Append(pAddType.ProofDateofExpiry.ToString("dd/MM/yyyy") & FileSeparator) 'proofdateofexpiry
+            mcsyub.Append(pAddType.ProofDateofIssue.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'proofdateofissue
+            mcsyub.Append(pAddType.ProofDateofExpiry.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator) 'proofdateofexpiry
             mcsyub.Append(pAddType.IsdCode & FileSeparator) 'Isdcode
 
             mcsyub.Append(pThridParty.AuthorisationDetails & FileSeparator)
             mcsyub.Append(pThridParty.AuthorizationType & FileSeparator)
-            mcsyub.Append(pThridParty.AuthorizationDate.ToString("dd/MM/yyyy") & FileSeparator)
+            mcsyub.Append(pThridParty.AuthorizationDate.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator)
             mcsyub.Append(pAddType.Krafathername & FileSeparator)
             mcsyub.Append(pAddType.KraNationalityCode & FileSeparator)   'KraNationality code 01 = Indian
             Dim kraNationCode As String = ""
@@ -207,7 +207,7 @@ Partial Public Class FrmDalvezoPCR
             Else
                 mcsyub.Append(pAddType.KraNationalityOther & FileSeparator)    'other nationality if code is not 01
             End If
-            mcsyub.Append(pAddType.KraDob.ToString("dd/MM/yyyy") & FileSeparator)
+            mcsyub.Append(pAddType.KraDob.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator)
 
             mcsyub.Append(pAddType.KraOccupationcode & FileSeparator)
             Dim kraOccCode As String = ""
@@ -241,7 +241,7 @@ Partial Public Class FrmDalvezoPCR
             mcsyub.Append(pEConDietSeg.CAICODE & FileSeparator)
 
             mcsyub.Append(pEConDietSeg.NNETWORTH & FileSeparator)
-            mcsyub.Append(pEConDietSeg.DNETWORTHDATE.ToString("dd/MM/yyyy") & FileSeparator)
+            mcsyub.Append(pEConDietSeg.DNETWORTHDATE.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & FileSeparator)
             mcsyub.Append(pEConDietSeg.CCURRMCODE & FileSeparator)   'newly added for currency function 
             mcsyub.Append(pEConDietSeg.CCURDEALERCODE & FileSeparator)
             mcsyub.Append(pNameSign.Delinkingflag & FileSeparator)
@@ -308,7 +308,7 @@ Partial Public Class FrmDalvezoPCR
             ' The count only decides whether rows are written and BANKFLAG is set. Once it is
             ' above zero, every row in the list is written, including those with Action "4".
             ActiveBankCount = (From x In pBankDpExposure.BankDetail
-                               Where x.Action IsNot "4"
+                               Where x.Action <> "4"
                                Select x).Count
             If ActiveBankCount > 0 Then
                 ProfileRequestFlag.BANKFLAG = "Y"
@@ -363,10 +363,12 @@ Partial Public Class FrmDalvezoPCR
                 Next
             End If
 
-            If pBankDpExposure.BankDetailDp Is Nothing Then Return True
-            ActiveBankCountDp = (From x In pBankDpExposure.BankDetailDp
-                                           Where x.Action IsNot "4"
-                                           Select x).Count
+            If pBankDpExposure.BankDetailDp Is Nothing AndAlso ActiveBankCount = 0 Then Return True
+            If pBankDpExposure.BankDetailDp IsNot Nothing Then
+                ActiveBankCountDp = (From x In pBankDpExposure.BankDetailDp
+                                               Where x.Action <> "4"
+                                               Select x).Count
+            End If
             If ActiveBankCountDp > 0 Then
                 ProfileRequestFlag.BANKFLAG = "Y"
                 For Each mcrec In pBankDpExposure.BankDetailDp

@@ -17,6 +17,7 @@ Public Class NameSignRequest
     Public Property MiddleName2Holder As String
     Public Property LastName2Holder As String
     Public Property FirstName3Holder As String
+    Public Property MiddleName3Holder As String
     Public Property LastName3Holder As String
     Public Property Delinkingflag As String = "N"
     Public Property DelinkRemark As String = ""
