@@ -41,7 +41,13 @@ Partial Public Class FrmDalvezoPCR
 
         ' The tabs are cleared before the Nothing check, so a Nothing page still leaves the
         ' control empty.
+        Dim oldPages As New List(Of XtraTabPage)(tabCtrlUploadDoc.TabPages.Cast(Of XtraTabPage)())
         tabCtrlUploadDoc.TabPages.Clear()
+        For Each oldPage As XtraTabPage In oldPages
+            Dim oldImage As Image = oldPage.Image
+            oldPage.Dispose()
+            If oldImage IsNot Nothing Then oldImage.Dispose()
+        Next
 
         If TabPage Is Nothing Then
             Exit Sub
@@ -166,8 +172,8 @@ Partial Public Class FrmDalvezoPCR
                     tpRecapito.Controls.Add(tabCtrl1)
 
                     'L'immagine dell'allegato creato dalla richiesta
-                    Dim pathFilenameCreati As String = String.Format("_Temp\{0}\{1}\{2}.zip", AppDomain.CurrentDomain.BaseDirectory, tpHeader.Text, "Societa", PcrDataDocumento._ID.ToString)
-                    Dim pathFilenameSocieta As String = String.Format("_Temp\{0}\{1}\{2}\{3}.pdf", AppDomain.CurrentDomain.BaseDirectory, tpHeader.Text, "Recapito", PcrDataDocumento._ID.ToString)
+                    Dim pathFilenameCreati As String = String.Format("{0}_Temp\{1}\{2}\{3}.zip", AppDomain.CurrentDomain.BaseDirectory, tpHeader.Text, "Societa", PcrDataDocumento._ID.ToString)
+                    Dim pathFilenameSocieta As String = String.Format("{0}_Temp\{1}\{2}\{3}.pdf", AppDomain.CurrentDomain.BaseDirectory, tpHeader.Text, "Recapito", PcrDataDocumento._ID.ToString)
                     Dim fi_creati As New FileInfo(pathFilenameCreati)
                     Dim fiSocieta_creati As New FileInfo(pathFilenameSocieta)
 
@@ -243,6 +249,13 @@ Partial Public Class FrmDalvezoPCR
 
                                         Dim pdfpcr_3000 As New PdfViewer()
                                         pdfpcr_3000.Dock = DockStyle.Fill
+
+                                        If gf_AppendRowDetPratica = True Then
+                                            f += 1
+                                        End If
+                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("SOCIETA'") = "SOCIETA'"
+                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("FilePath") = fiImmaginiCreati.FullName.ToString
+                                        gf_AppendRowDetPratica = True
 
                                         pdfpcr_3000.LoadDocument(fiImmaginiCreati.FullName)
 
@@ -322,7 +335,7 @@ Partial Public Class FrmDalvezoPCR
 
                             Dim arrFiles As FileInfo() = di.GetFiles()
 
-                            Dim targetFiles As List(Of FileInfo) = arrFiles.Where(Function(f1) f1.Extension = ".PDF").Select(Function(f1) f1).ToList
+                            Dim targetFiles As List(Of FileInfo) = arrFiles.Where(Function(f1) f1.Extension = ".PDF" AndAlso f1.FullName <> fiSocieta_creati.FullName).Select(Function(f1) f1).ToList
 
                             Dim nImgs As Integer = targetFiles.Count
                             ' As above, one working row is added per PDF, with values copied from
@@ -355,6 +368,13 @@ Partial Public Class FrmDalvezoPCR
 
                                         Dim pdfpcr_3000 As New PdfViewer()
                                         pdfpcr_3000.Dock = DockStyle.Fill
+
+                                        If gf_AppendRowDetPratica = True Then
+                                            f += 1
+                                        End If
+                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("ARCHIVIO") = "ARCHIVIO"
+                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("ZipPath") = fiImmagini.FullName.ToString
+                                        gf_AppendRowDetPratica = True
 
                                         pdfpcr_3000.LoadDocument(fiImmagini.FullName)
 
