@@ -339,7 +339,7 @@ Partial Public Class FrmDalvezoPCR
             ' relation is "0"; any other relation value lets it through. An empty or blank
             ' email or mobile skips its own checks.
             If CurrentAdvRequestType.RequestTypeInDB = 4 Then
-                If pAddType.EmailId.ToString.Trim.Contains("@dalvezo") Then
+                If pAddType.EmailId.ToString.Trim.IndexOf("@dalvezo", StringComparison.OrdinalIgnoreCase) >= 0 Then
                     ZensatroShowMessage("Email id does not allowed", Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                     Return False
                 End If
