@@ -145,7 +145,7 @@ Partial Public Class FrmDalvezoPCR
 
     ''' <summary>
     ''' Returns True only when the procedure result starts with "99". lcReturnMsg is then set to the
-    ''' message with every "99" and "~" removed, so "99~Saved" becomes "Saved".
+    ''' message with the leading "99" and every "~" removed, so "99~Saved" becomes "Saved".
     ''' </summary>
     Friend Function CallProcedure(ByRef lcReturnMsg As String, _
                     Optional ByVal pbAcceptReject As ProcedureCall = ProcedureCall.RequestSave, _
@@ -218,7 +218,7 @@ Partial Public Class FrmDalvezoPCR
                     .Add("icdpnominationflag" & DD & "I" & DD & "C" & DD & ProfileRequestFlag.DPNOMINATIONFLAG)
                     ' The date is sent as text with the day first and a four-digit year, for
                     ' example 05/03/yyyy. The procedure receives it as a string, not a date.
-                    .Add("icDatePart" & DD & "I" & DD & "C" & DD & System.DateTime.Now.ToString("dd/MM/yyyy"))
+                    .Add("icDatePart" & DD & "I" & DD & "C" & DD & System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
 
                     .Add("icusername" & DD & "I" & DD & "C" & DD & gcUserId)
                     .Add("icAuthorisationflag" & DD & "I" & DD & "C" & DD & ProfileRequestFlag.AUTHORISATIONFLAG)
@@ -239,9 +239,9 @@ Partial Public Class FrmDalvezoPCR
 
             ElseIf pbAcceptReject = ProcedureCall.AcceptReject Then
                 Dim lcinvalue As String = String.Empty
-                ' Whatever reason is passed in, icRejectionReason below is always sent as an empty
-                ' string.
-                If Not pcRejReason Is Nothing Then pcRejReason = lcinvalue
+                ' A reason passed in is sent as icRejectionReason below; without one an empty
+                ' string is sent.
+                If Not pcRejReason Is Nothing Then lcinvalue = pcRejReason
 
                 With lcInParams
                     .Add("oresult" & DD & "O" & DD & DC & DD)
@@ -293,7 +293,7 @@ Partial Public Class FrmDalvezoPCR
                 Errormanager.DisplayError(Errormanager.enmErrorStrings.ExecutionErr, lcMessage, Me.Text, "Call Procedure", gcUserId, Nothing)
                 Return False
             Else
-                lcReturnMsg = lcMessage.ToString.Replace("99", "").Replace("~", "").Trim
+                lcReturnMsg = lcMessage.ToString.Substring(2).Replace("~", "").Trim
 
 
                 Return True
