@@ -197,11 +197,12 @@ Partial Public Class FrmDalvezoPCR
                 If link.Tag = GetValueInGlobalResources(GlobalResource.DIETFlg, GlobalResource.DIETFlg) Or link.Tag = GetValueInGlobalResources(1142953) Then
                     Dim msgResult As DialogResult = ShowMessageBox(GetValueInGlobalResources(6176314), Me.ParentForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me)
                     If msgResult = DialogResult.Yes Then
-                        Dim reasonForm = If(_clientInfo Is Nothing, New FrmDalvezoRejectReason(), New FrmDalvezoRejectReason(CStr(_clientInfo.ClientCode), link.Tag.ToString()))
-                        Dim result As DialogResult = reasonForm.ShowDialog(Me)
-                        If result = DialogResult.No Then
-                            Exit Sub
-                        End If
+                        Using reasonForm = If(_clientInfo Is Nothing, New FrmDalvezoRejectReason(), New FrmDalvezoRejectReason(CStr(_clientInfo.ClientCode), link.Tag.ToString()))
+                            Dim result As DialogResult = reasonForm.ShowDialog(Me)
+                            If result = DialogResult.No Then
+                                Exit Sub
+                            End If
+                        End Using
                     Else
                         Exit Sub
                     End If
