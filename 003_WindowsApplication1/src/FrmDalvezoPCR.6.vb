@@ -35,7 +35,7 @@ Partial Public Class FrmDalvezoPCR
 
             Dim strSql As String = ""
 
-            strSql = "select * from zensatro_pcr_mas where pcr_no in (select max(pcr_no) from zensatro_pcr_mas where ld_code_no = " & TransNoLiteral(pcTransNo) & ")"
+            strSql = "select * from zensatro_pcr_mas where pcr_no in (select max(pcr_no) from zensatro_pcr_mas where ld_code_no = " & If(String.IsNullOrWhiteSpace(pcTransNo), "NULL", TransNoLiteral(pcTransNo)) & ")"
 
             ' Same cry_str and encryption step as in LoadPCR. It must run after the full statement
             ' is built because the clause is appended at the end.
