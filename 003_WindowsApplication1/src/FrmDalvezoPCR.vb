@@ -193,7 +193,11 @@ Partial Public Class FrmDalvezoPCR
         Try
 
             Me.navBarSelection.ActiveGroup = navgrpClientSel    'set the activegroupclientselection
+            Dim oldRequestControls() As Control = Me.flowpnl_Requests.Controls.Cast(Of Control)().ToArray()
             Me.flowpnl_Requests.Controls.Clear()   'clear all the createdprofilecontent
+            For Each oldRequestControl As Control In oldRequestControls
+                oldRequestControl.Dispose()
+            Next
             CreateRequestbuttons.Clear()
 
             stitemClient.Caption = LD_Client
@@ -210,8 +214,12 @@ Partial Public Class FrmDalvezoPCR
             If charf Then
                 CloseSelectProfile()
                 NewRequestLoadedList.Clear()
+                Dim oldTabPages() As DevExpress.XtraTab.XtraTabPage = tabCtrlUploadDoc.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Concat(tabCtrlProfile.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)()).ToArray()
                 tabCtrlUploadDoc.TabPages.Clear()
                 tabCtrlProfile.TabPages.Clear()
+                For Each oldTabPage As DevExpress.XtraTab.XtraTabPage In oldTabPages
+                    oldTabPage.Dispose()
+                Next
             End If
 
             Dim x As New NavBarGroup
