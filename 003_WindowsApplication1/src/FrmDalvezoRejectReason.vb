@@ -68,8 +68,7 @@ Public Class FrmDalvezoRejectReason
             Dim isFetched As Boolean = False
             Dim strQuery As String = "Select StatusText from tblNcdStatus"
             If LoggedInUserRole = "Admin" Then
-                LoggedInBranch = Rnd()
-                strQuery &= " where (StatusText='Deleted' or StatusText='Done' or statustext='pending') and BranchCode='" & LoggedInBranch
+                strQuery &= " where (StatusText='Deleted' or StatusText='Done' or statustext='pending') and BranchCode='" & LoggedInBranch & "'"
                 Logger.WriteLog(LogCategory.Information, "FrmNCD loadStatus Rnd no." & strQuery)
                 strQuery = CommonCryptoEngine.EncryptSql(strQuery, "<ENCRYPTION_KEY>")
                 Logger.WriteLog(LogCategory.Information, "FrmNCD loadStatus- Query" & strQuery)
@@ -398,9 +397,6 @@ Public Class FrmDalvezoRejectReason
                 strQuery = "" & FrmDalvezoPCR.CurrentCommonClientNumber & "" & FrmDalvezoPCR.CurrentFirmNumber & "" & FrmDalvezoPCR.CurrentTransNumber
             End If
             If LoggedInUserRole = "Admin" Then
-                LoggedInBranch = Rnd()
-                strQuery &= " where (StatusText='Deleted' or StatusText='Done' or statustext='pending') and BranchCode='" & LoggedInBranch
-                Logger.WriteLog(LogCategory.Information, "FrmNCD loadStatus Rnd no." & strQuery)
                 strQuery = CommonCryptoEngine.EncryptSql(strQuery, "<ENCRYPTION_KEY>")
                 Logger.WriteLog(LogCategory.Information, "FrmNCD loadStatus- Query" & strQuery)
             End If
@@ -487,6 +483,7 @@ Public Class FrmDalvezoRejectReason
     End Sub
     Private Sub FrmElssComments_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         OnRejectionLoad(RejType.RejectReason)
+        WaitForm.Instance(WinMsgs.LOADING_MSG) = False
     End Sub
     Private Sub barbut_Exit_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles barbut_Exit.ItemClick
         Me.Close()
@@ -529,7 +526,7 @@ Public Class FrmDalvezoRejectReason
                 Exit Sub
             End If
             CType(TryCast(sender, DevExpress.XtraGrid.GridControl), Control).Focus()
-            Dim ptPopUpPosition = sender.PointToClient(New Point(e.X, e.Y))
+            Dim ptPopUpPosition = sender.PointToScreen(New Point(e.X, e.Y))
             popMnu_Rejection.ShowPopup(ptPopUpPosition)
         Catch ex As Exception
             LogException(ex, Me)
@@ -555,7 +552,7 @@ Public Class FrmDalvezoRejectReason
                 moCcmTooltip.ShowToolTip(DalvezoErrorMsg.ErrorMessage0016, grVwRejComment, grVwRejComment.FocusedRowHandle, colRejReason, Nothing)
                 Exit Sub
             End If
-            _objRejectionList.RejectionDetail(grVwRejComment.FocusedRowHandle).RejReason = CStr(e.NewValue)
+            _objRejectionList.RejectionDetail(grVwRejComment.GetDataSourceRowIndex(grVwRejComment.FocusedRowHandle)).RejReason = CStr(e.NewValue)
         Catch ex As Exception
             LogException(ex, Me)
         End Try
