@@ -117,6 +117,10 @@ Public Class FrmDalvezoSignImport
     End Sub
 
     Private Sub FrmDalvezoSignImport_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If ImportInProgress() = False Then
+            e.Cancel = True
+            Exit Sub
+        End If
         If DevExpress.XtraEditors.XtraMessageBox.Show(" Do You Want To Exit ?   ", "ZENSATRO - " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes Then
             ' The menu entry is re-enabled only when the user confirms; answering No keeps the
             ' form open.
@@ -289,7 +293,7 @@ Public Class FrmDalvezoSignImport
             ' cached Sign and SignPath are reset. A failure after a download therefore leaves the
             ' Sign cell empty. Values other than "0", "1" and "2" are ignored, such as the "-1"
             ' from the client query.
-            AddAndRaiseEvent(e.RowHandle, Nothing, e.Value, colStatus, grvwSignImport.GetRowCellValue(e.RowHandle, colCommonClientNo), "")
+            AddAndRaiseEvent(grvwSignImport.GetDataSourceRowIndex(e.RowHandle), Nothing, e.Value, colStatus, grvwSignImport.GetRowCellValue(e.RowHandle, colCommonClientNo), "")
 
         End If
 
@@ -374,7 +378,6 @@ Public Class FrmDalvezoSignImport
 
         If ValidateOnImport() = False Then
 
-            imgCache = Nothing
             Exit Sub
 
         End If
@@ -410,7 +413,8 @@ Public Class FrmDalvezoSignImport
 
                                   For i As Integer = 0 To query.Count - 1
 
-                                      pcCurrentRowIndex = dt.Rows.IndexOf(query(i))
+                                      Dim pnListIndex As Integer = dt.Rows.IndexOf(query(i))
+                                      pcCurrentRowIndex = grvwSignImport.GetRowHandle(pnListIndex)
 
                                       ' Setting the flag to "2" raises CellValueChanged, which
                                       ' creates this row's entry in imgCache. The Sign and
@@ -456,7 +460,7 @@ Public Class FrmDalvezoSignImport
                                                       img.Save(ms, ImageFormat.Tiff)
                                                       Dim b() As Byte = ms.ToArray
 
-                                                      TryCast(imgCache(pcCurrentRowIndex), SignStruct).Sign = b
+                                                      TryCast(imgCache(pnListIndex), SignStruct).Sign = b
 
                                                   End Using
 
@@ -471,23 +475,23 @@ Public Class FrmDalvezoSignImport
 
                                                   Logger.WriteLog(LogCategory.Log, "Got Image ")
 
-                                                  TryCast(imgCache(pcCurrentRowIndex), SignStruct).SignPath = lcOutpath
+                                                  TryCast(imgCache(pnListIndex), SignStruct).SignPath = lcOutpath
 
                                                   ' The procedure gets the local file path rather than
                                                   ' the bytes, so the file must still exist here and
                                                   ' is deleted only afterwards. The holder text
                                                   ' converts to the Integer parameter, so "01" becomes
                                                   ' 1.
-                                                  If CallProcedure(result, TryCast(imgCache(pcCurrentRowIndex), SignStruct).CommonClientNumber, lcOutpath, pnHolder) = True Then
+                                                  If CallProcedure(result, TryCast(imgCache(pnListIndex), SignStruct).CommonClientNumber, lcOutpath, pnHolder) = True Then
 
                                                       Logger.WriteLog(LogCategory.Log, "Procedure Called ")
 
-                                                      Using mstream As New IO.MemoryStream(TryCast(imgCache(pcCurrentRowIndex), SignStruct).Sign)
+                                                      Using mstream As New IO.MemoryStream(TryCast(imgCache(pnListIndex), SignStruct).Sign)
                                                           ' Success is stored only in imgCache, as status 1,
                                                           ' and the StatusFlag cell keeps "2". Status 1 shows
                                                           ' the Yes icon and stops ImportInProgress from
                                                           ' counting the row.
-                                                          AddAndRaiseEvent(pcCurrentRowIndex, TryCast(imgCache(pcCurrentRowIndex), SignStruct).Sign, Status.Success, colSign, TryCast(imgCache(pcCurrentRowIndex), SignStruct).CommonClientNumber, TryCast(imgCache(pcCurrentRowIndex), SignStruct).SignPath)
+                                                          AddAndRaiseEvent(pnListIndex, TryCast(imgCache(pnListIndex), SignStruct).Sign, Status.Success, colSign, TryCast(imgCache(pnListIndex), SignStruct).CommonClientNumber, TryCast(imgCache(pnListIndex), SignStruct).SignPath)
                                                       End Using
 
                                                       grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Success.")
@@ -499,8 +503,8 @@ Public Class FrmDalvezoSignImport
 
                                                   End If
 
-                                                  If IO.File.Exists(TryCast(imgCache(pcCurrentRowIndex), SignStruct).SignPath) Then
-                                                      System.IO.File.Delete(TryCast(imgCache(pcCurrentRowIndex), SignStruct).SignPath)
+                                                  If IO.File.Exists(lcOutpath) Then
+                                                      System.IO.File.Delete(lcOutpath)
                                                   End If
 
                                               Else
@@ -602,7 +606,7 @@ Public Class FrmDalvezoSignImport
 
         grvwSignImport_CustomUnboundColumnData(grvwSignImport, New DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs(pCol, pRowIndex, pStatus, True))
 
-        grvwSignImport.RefreshRow(pRowIndex)
+        grvwSignImport.RefreshRow(grvwSignImport.GetRowHandle(pRowIndex))
 
     End Sub
 
@@ -677,6 +681,8 @@ Public Class FrmDalvezoSignImport
 
         Catch ex As Exception
 
+            WaitForm.Instance("Loading...", Nothing) = False
+
             CatchOperations(ex, Me)
 
         End Try
@@ -704,8 +710,8 @@ Public Class FrmDalvezoSignImport
 
         lblSelectedCount.Text = "Selected : 0 , UnSelected : 0 "
 
-        dte_Todate.DateTime = Date.Today.ToString("dd/MM/yyyy")
-        dte_Fromdate.DateTime = Date.Today.ToString("dd/MM/yyyy")
+        dte_Todate.DateTime = Date.Today
+        dte_Fromdate.DateTime = Date.Today
 
     End Sub
 
