@@ -20,9 +20,16 @@ Partial Public Class FrmDalvezoPCR
     ''' </summary>
     Private Sub LoadUploadedDocDetailInfo(ByVal sender As XtraTabPage)
         If sender Is Nothing Then Exit Sub
+        Dim prevDocInDate As DataTable = dtDocInDate
         dtDocInDate = Nothing
         Dim _SelectIndex As Integer = 0
+        Dim oldPages As New List(Of XtraTabPage)(tabCtrlUploadDoc.TabPages.Cast(Of XtraTabPage)())
         tabCtrlUploadDoc.TabPages.Clear()
+        For Each oldPage As XtraTabPage In oldPages
+            Dim oldImage As Image = oldPage.Image
+            oldPage.Dispose()
+            If oldImage IsNot Nothing Then oldImage.Dispose()
+        Next
         Dim _dtdocInfo As DataTable
         Dim _qrystr As String
         ' TryCast yields Nothing when the page's first control does not implement IDataOperations,
@@ -41,13 +48,14 @@ Partial Public Class FrmDalvezoPCR
         Dim cln3 As DataColumn = dtDocInDate.Columns.Add(LTxT(CttString._TXT_EMPTY))
         Dim cln5 As DataColumn = dtDocInDate.Columns.Add(LTxT(CttString._TXT_DOCFOLDER))
 
-        If dtDocInDate.Rows.Count > 0 Then
+        ' The files recorded by the previous load are deleted.
+        If prevDocInDate IsNot Nothing AndAlso prevDocInDate.Rows.Count > 0 Then
             Dim dedline, flpth As String
             dedline = "" : flpth = ""
 
-            For preocin As Integer = 0 To dtDocInDate.Rows.Count - 1
-                dedline = dtDocInDate.Rows(preocin)(LTxT(CttString._TXT_DOCFILEPATH)).ToString()
-                flpth = dtDocInDate.Rows(preocin)(LTxT(CttString._TXT_DOCFILEPATHstatic)).ToString()
+            For preocin As Integer = 0 To prevDocInDate.Rows.Count - 1
+                dedline = prevDocInDate.Rows(preocin)(LTxT(CttString._TXT_DOCFILEPATH)).ToString()
+                flpth = prevDocInDate.Rows(preocin)(LTxT(CttString._TXT_DOCFILEPATHstatic)).ToString()
                 If IO.File.Exists(dedline) Then IO.File.Delete(dedline)
                 If IO.File.Exists(flpth) Then IO.File.Delete(flpth)
             Next
@@ -107,17 +115,17 @@ Partial Public Class FrmDalvezoPCR
                     tabPageDOCImage.Controls.Add(Tab_pdf_control_image)
                     Dim Tab_dossier_control_image As New XtraTabControl() With {.Dock = DockStyle.Fill}
                     tabPageDOCPdfiIDX.Controls.Add(Tab_dossier_control_image)
-                    ' The path is BaseDirectory\Documents\<code>\<tab title>. The title becomes
-                    ' the archive's file name and the code becomes its folder. For example, base
-                    ' C:\App\, code 3 and title Passport give the file
-                    ' C:\App\Documents\3\Passport, which is unpacked into C:\App\Documents\3.
-                    Dim FolderName As String = String.Format("{0}Documents\{2}\{1}", AppDomain.CurrentDomain.BaseDirectory, tbpg.Text, docdet.code.ToString())
-                    Dim Foldernamestatic As String = String.Format("{0}Documents\{2}\{1}", AppDomain.CurrentDomain.BaseDirectory, tbpg.Text, docdet.code.ToString())
+                    ' The path is BaseDirectory\Documents\<code>\<row>\<tab title>. The title becomes
+                    ' the archive's file name and the code and row become its folder. For example,
+                    ' base C:\App\, code 3, row 0 and title Passport give the file
+                    ' C:\App\Documents\3\0\Passport, which is unpacked into C:\App\Documents\3\0.
+                    Dim FolderName As String = String.Format("{0}Documents\{2}\{3}\{1}", AppDomain.CurrentDomain.BaseDirectory, tbpg.Text, docdet.code.ToString(), idx)
+                    Dim Foldernamestatic As String = String.Format("{0}Documents\{2}\{3}\{1}", AppDomain.CurrentDomain.BaseDirectory, tbpg.Text, docdet.code.ToString(), idx)
                     Dim fi_dyn = New FileInfo(FolderName)
                     Dim fi_static = New FileInfo(Foldernamestatic)
                     Dim _dirNm As New DirectoryInfo(fi_dyn.Directory.FullName)
-                    ' Each row starts from an empty category folder, so files left by an earlier
-                    ' row with the same code are removed.
+                    ' Each row starts from an empty folder of its own, so files left by an earlier
+                    ' load of the same row are removed.
                     If _dirNm.Exists Then _dirNm.Delete(True)
                     _dirNm.Create()
                     Try
@@ -140,23 +148,23 @@ Partial Public Class FrmDalvezoPCR
                             Dim Success As Boolean = archiver.UnZipToDirectory(fi_dyn.FullName, fi_dyn.Directory.FullName, Archive.OverWrite.Never)
 
                             Dim listfile() = _dirNm.GetFiles()
-                            _lst = (From li In listfile Where li.Extension <> ".db.tmp" Select li).ToList()
+                            _lst = (From li In listfile Where Not li.Name.EndsWith(".db.tmp", StringComparison.OrdinalIgnoreCase) AndAlso li.FullName <> fi_dyn.FullName Select li).ToList()
                             _itmcnt = _lst.Count()
                             ' The original row stands for the first file, and this loop adds one
                             ' row per extra file. For example, 3 extracted files add 2 rows.
-                            ' Values are copied by position from row 0, not from the current
-                            ' document's row. This relies on the query returning eight columns, so
-                            ' that indexes 8 and 9 are the path columns added above.
+                            ' Values are copied by position from the current document's row. This
+                            ' relies on the query returning eight columns, so that indexes 8 and 9
+                            ' are the path columns added above.
                             For nonkmerow As Integer = 1 To _itmcnt - 1
                                 Dim ddoc As DataRow = dtDocInDate.NewRow
-                                ddoc(0) = dtDocInDate.Rows(0)(0)
-                                ddoc(1) = dtDocInDate.Rows(0)(1)
-                                ddoc(2) = dtDocInDate.Rows(0)(2)
-                                ddoc(3) = dtDocInDate.Rows(0)(3)
-                                ddoc(4) = dtDocInDate.Rows(0)(4)
-                                ddoc(5) = dtDocInDate.Rows(0)(5)
-                                ddoc(6) = dtDocInDate.Rows(0)(6)
-                                ddoc(7) = dtDocInDate.Rows(0)(7)
+                                ddoc(0) = dtDocInDate.Rows(idx)(0)
+                                ddoc(1) = dtDocInDate.Rows(idx)(1)
+                                ddoc(2) = dtDocInDate.Rows(idx)(2)
+                                ddoc(3) = dtDocInDate.Rows(idx)(3)
+                                ddoc(4) = dtDocInDate.Rows(idx)(4)
+                                ddoc(5) = dtDocInDate.Rows(idx)(5)
+                                ddoc(6) = dtDocInDate.Rows(idx)(6)
+                                ddoc(7) = dtDocInDate.Rows(idx)(7)
                                 ddoc(8) = ""
                                 ddoc(9) = ""
                                 dtDocInDate.Rows.Add(ddoc)
@@ -223,7 +231,7 @@ Partial Public Class FrmDalvezoPCR
                             Dim Successstatic As Boolean = archiverstatic.UnZipToDirectory(fi_static.FullName, fi_static.Directory.FullName, Archive.OverWrite.Never)
 
                             Dim listfilestatic() = _dirNmstatic.GetFiles()
-                            _lst = (From li In listfilestatic Where li.Extension <> ".db.tmp" Select li).ToList()
+                            _lst = (From li In listfilestatic Where Not li.Name.EndsWith(".db.tmp", StringComparison.OrdinalIgnoreCase) AndAlso li.FullName <> fi_static.FullName Select li).ToList()
                             _itmcnt = _lst.Count()
                             ' Without a dynamic binary the original row is still free to take the
                             ' first static file, so one row fewer is added. For example, 3 static
@@ -233,14 +241,14 @@ Partial Public Class FrmDalvezoPCR
                             End If
                             For nonkmerow As Integer = 1 To _itmcnt
                                 Dim ddoc As DataRow = dtDocInDate.NewRow
-                                ddoc(0) = dtDocInDate.Rows(0)(0)
-                                ddoc(1) = dtDocInDate.Rows(0)(1)
-                                ddoc(2) = dtDocInDate.Rows(0)(2)
-                                ddoc(3) = dtDocInDate.Rows(0)(3)
-                                ddoc(4) = dtDocInDate.Rows(0)(4)
-                                ddoc(5) = dtDocInDate.Rows(0)(5)
-                                ddoc(6) = dtDocInDate.Rows(0)(6)
-                                ddoc(7) = dtDocInDate.Rows(0)(7)
+                                ddoc(0) = dtDocInDate.Rows(idx)(0)
+                                ddoc(1) = dtDocInDate.Rows(idx)(1)
+                                ddoc(2) = dtDocInDate.Rows(idx)(2)
+                                ddoc(3) = dtDocInDate.Rows(idx)(3)
+                                ddoc(4) = dtDocInDate.Rows(idx)(4)
+                                ddoc(5) = dtDocInDate.Rows(idx)(5)
+                                ddoc(6) = dtDocInDate.Rows(idx)(6)
+                                ddoc(7) = dtDocInDate.Rows(idx)(7)
                                 ddoc(8) = ""
                                 ddoc(9) = ""
                                 dtDocInDate.Rows.Add(ddoc)
@@ -261,6 +269,7 @@ Partial Public Class FrmDalvezoPCR
                                         ' late-bound. It ends up holding only the last PDF tab.
                                         objDocRowInfo = Tab_dossier_control_image.TabPages.Add
                                         objDocRowInfo.Name = pdf.Name
+                                        objDocRowInfo.Text = pdf.Name
                                         objDocRowInfo.Controls.Add(pdfViewer)
                                         If IO.File.Exists(pdf.FullName) Then IO.File.Delete(pdf.FullName)
                                     Case Else
