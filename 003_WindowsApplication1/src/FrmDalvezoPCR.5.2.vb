@@ -121,12 +121,13 @@ Partial Public Class FrmDalvezoPCR
                                                     ParentForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me)
             If lcRet = Windows.Forms.DialogResult.Yes Then
 
-                Dim lcFrmPcrRej As New FrmDalvezoRejectReason()
-                ' Any result other than Yes from the reason dialog cancels the rejection without
-                ' reloading.
-                If lcFrmPcrRej.ShowDialog(Me) <> Windows.Forms.DialogResult.Yes Then
-                    Return False
-                End If
+                Using lcFrmPcrRej As New FrmDalvezoRejectReason()
+                    ' Any result other than Yes from the reason dialog cancels the rejection without
+                    ' reloading.
+                    If lcFrmPcrRej.ShowDialog(Me) <> Windows.Forms.DialogResult.Yes Then
+                        Return False
+                    End If
+                End Using
 
                 OnLoad()
                 Return True
