@@ -224,6 +224,7 @@ Partial Public Class FrmDalvezoPCR
 
 
             Dim pcFilter() As String = Split(fmSearch.pcSearchRetString, SearchFileFieldSepChar, -1, CompareMethod.Text)
+            fmSearch.Dispose()
 
             If (pcFilter.Count > 1) Then
                 ' The fields are taken by position from the search result. 8 is the request

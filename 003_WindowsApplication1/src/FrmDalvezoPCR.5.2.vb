@@ -573,6 +573,7 @@ Partial Public Class FrmDalvezoPCR
             End With
 
             Dim lcRetStr() As String = Split(lcFrmSearch.pcSearchRetString, DD)
+            lcFrmSearch.Dispose()
             ' A result that splits into more than one part means a row was returned. Index 8 is
             ' the request type name, and index 11 is its status.
             If lcRetStr.Count > 1 Then
