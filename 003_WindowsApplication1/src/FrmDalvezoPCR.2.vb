@@ -173,7 +173,11 @@ Partial Public Class FrmDalvezoPCR
     Private Sub CloseAllTabpages()
         Try
             If tabCtrlProfile.TabPages.Count > 0 Then
+                Dim oldTabPages() As DevExpress.XtraTab.XtraTabPage = tabCtrlProfile.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().ToArray()
                 tabCtrlProfile.TabPages.Clear()
+                For Each oldTabPage As DevExpress.XtraTab.XtraTabPage In oldTabPages
+                    oldTabPage.Dispose()
+                Next
                 ' The page ID list is cleared together with the tab pages so the two stay matched.
                 If flist_TabPageIDs IsNot Nothing Then flist_TabPageIDs.Clear()
             End If

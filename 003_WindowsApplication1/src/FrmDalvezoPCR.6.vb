@@ -119,7 +119,15 @@ Partial Public Class FrmDalvezoPCR
 
             End If
 
-            If Me.tmer Then tabCtrlUploadDoc.TabPages.Clear()
+            If Me.tmer Then
+                Dim oldPages As New List(Of XtraTabPage)(tabCtrlUploadDoc.TabPages.Cast(Of XtraTabPage)())
+                tabCtrlUploadDoc.TabPages.Clear()
+                For Each oldPage As XtraTabPage In oldPages
+                    Dim oldImage As Image = oldPage.Image
+                    oldPage.Dispose()
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
+                Next
+            End If
 
             dtClientCode.Dispose()
 
