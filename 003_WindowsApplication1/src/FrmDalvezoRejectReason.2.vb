@@ -334,9 +334,9 @@ Public Class FrmDalvezoRejectReason
                 ZensatroShowMessage("Error occured. Please see log for error detail. ", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
                 Return False
             Else
-                ' Every "99" and every "~" is stripped, not just the prefix. For example,
-                ' "99~Saved" becomes "Saved", but "99~Row 199 saved" becomes "Row 1 saved".
-                lcReturnMsg = mcProcMsg.ToString().Replace("99", "").Replace("~", "").Trim()
+                ' The leading "99" and every "~" are stripped. For example, "99~Saved" becomes
+                ' "Saved", and "99~Row 199 saved" becomes "Row 199 saved".
+                lcReturnMsg = mcProcMsg.ToString().Substring(2).Replace("~", "").Trim()
             End If
             Return True
         Catch ex As Exception
