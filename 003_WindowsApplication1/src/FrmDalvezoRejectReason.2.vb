@@ -563,6 +563,7 @@ Public Class FrmDalvezoRejectReason
 
     Private Sub FrmDalvezoRejectReason_Load(sender As Object, e As EventArgs) Handles Me.Load
         OnRejectionLoad("Rejectfrm")
+        WaitForm.Instance("Loading...", Nothing) = False
 
     End Sub
 
