@@ -643,7 +643,7 @@ Public Class FrmDalvezoRejectReason
                 Return
             End If
 
-            RejectionStruct.RejectionDetail(grVwRejComment.FocusedRowHandle).RejReason = e.NewValue
+            RejectionStruct.RejectionDetail(grVwRejComment.GetDataSourceRowIndex(grVwRejComment.FocusedRowHandle)).RejReason = e.NewValue
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
@@ -668,7 +668,7 @@ Public Class FrmDalvezoRejectReason
         Try
             If grVwRejComment.FocusedRowHandle < 0 Then Exit Sub
 
-            RejectionStruct.RejectionDetail(grVwRejComment.FocusedRowHandle).Status = e.NewValue
+            RejectionStruct.RejectionDetail(grVwRejComment.GetDataSourceRowIndex(grVwRejComment.FocusedRowHandle)).Status = e.NewValue
 
             ' "A" returns before the reason is cleared and before the step validation runs.
             If e.NewValue = "A" Then
@@ -684,7 +684,7 @@ Public Class FrmDalvezoRejectReason
             ' Any status other than "R" or "E" clears the reason, so such a row is saved with an
             ' empty reason.
             If e.NewValue <> "R" And e.NewValue <> "E" Then
-                RejectionStruct.RejectionDetail(grVwRejComment.FocusedRowHandle).RejReason = String.Empty
+                RejectionStruct.RejectionDetail(grVwRejComment.GetDataSourceRowIndex(grVwRejComment.FocusedRowHandle)).RejReason = String.Empty
             End If
 
 
