@@ -573,7 +573,7 @@ Public Class FrmDalvezoRejectReason
             If grVwRejComment.FocusedRowHandle < 0 Then
                 Exit Sub
             End If
-            _objRejectionList.RejectionDetail(grVwRejComment.FocusedRowHandle).Status = CStr(e.NewValue)
+            _objRejectionList.RejectionDetail(grVwRejComment.GetDataSourceRowIndex(grVwRejComment.FocusedRowHandle)).Status = CStr(e.NewValue)
             If e.NewValue = "Pending" Then
                 Exit Sub
             End If
@@ -585,7 +585,7 @@ Public Class FrmDalvezoRejectReason
             End If
             ' Statuses other than Deleted and Query need no reason, so it is cleared.
             If e.NewValue <> "Deleted" And e.NewValue <> "Query" Then
-                _objRejectionList.RejectionDetail(grVwRejComment.FocusedRowHandle).RejReason = String.Empty
+                _objRejectionList.RejectionDetail(grVwRejComment.GetDataSourceRowIndex(grVwRejComment.FocusedRowHandle)).RejReason = String.Empty
             End If
 
             Dim objCommFn As New CommFn
