@@ -97,9 +97,9 @@ Partial Public Class FrmDalvezoPCR
                     .Add("cod_branca=" + CurrentBranchCode)
                     .Add("campo19=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo19)
                     .Add("campo20=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo20)
-                    ' In this format "/" and ":" follow the current culture's date and time
-                    ' separators.
-                    .Add("op_data=" + Now.ToString("dd/MM/yyyy HH:mm"))
+                    ' The invariant culture keeps "/" and ":" whatever culture the program runs
+                    ' under.
+                    .Add("op_data=" + Now.ToString("dd/MM/yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture))
                     .Add("op_des_prenotatore=" + CurrentUserCode)
                     .Add("campo21=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo21)
                     .Add("param_08=" + CurrentFormCode)
