@@ -168,7 +168,7 @@ Partial Public Class FrmDatamismatchReport
                 '''fill LD combo
                 If .Properties.DataSource Is Nothing Then
                     bankquery = ""
-                    bankquery += vbCrLf & "select distinct ld.ldname ldname,CASE WHEN LD.LDNAME='GENERAL' THEN NULL ELSE ld.ldcode ldcode  "
+                    bankquery += vbCrLf & "select distinct ld.ldname ldname,CASE WHEN LD.LDNAME='GENERAL' THEN NULL ELSE ld.ldcode END ldcode  "
                     bankquery += vbCrLf & "from ld_oauth_token lod "
                     bankquery += vbCrLf & "join ldmast ld on ld.ldcode= lod.ldcode "
                     bankquery += ""
