@@ -130,7 +130,7 @@ Partial Public Class FrmDatamismatchReport
                 Dim array1 As String = ""
                 Dim k As Integer
                 ' Old tabs are removed first, so only the current run's categories are shown.
-                tabMismatchdata.TabPages.Clear()
+                ClearTabPages()
                 For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In chkcmbLDsubtype.Properties.Items
                     If item.CheckState = CheckState.Checked Then
                         ' The entire-date flag is passed as 1 or 0, and both dates as the DateEdit
@@ -151,7 +151,7 @@ Partial Public Class FrmDatamismatchReport
                     crateTabPage("xtraTabPage" & dlopen, "GridControl" & dlopen, "gridView" & dlopen, ds.Tables(k))
                     formatgridview()
                 Next
-            ElseIf cmbOption.Text = "NSDL" Then
+            ElseIf cmbOption.Text = "CDSL" Then
                 Dim CDSLcomparequer As New clsCDSLcomparequery
                 Dim ds As New DataSet
                 Dim dt As New DataTable
@@ -178,7 +178,7 @@ Partial Public Class FrmDatamismatchReport
                 Dim dt As New DataTable
                 Dim NSDLqueryget As String = ""
                 Dim k As Integer
-                tabMismatchdata.TabPages.Clear()
+                ClearTabPages()
                 For Each item As DevExpress.XtraEditors.Controls.CheckedListBoxItem In chkcmbLDsubtype.Properties.Items
                     If item.CheckState = CheckState.Checked Then
                         NSDLqueryget = NSDLcomparequer.getNSDLquery(CInt(item.Value), IIf(chkEEntireDate.Checked = True, 1, 0), ddpFromdate.Text, ddpTodate.Text, chkmodified.CheckState, EncryptionEnabled)
@@ -197,6 +197,16 @@ Partial Public Class FrmDatamismatchReport
         Catch ex As Exception
             HandleError(ex, Nothing)
         End Try
+    End Sub
+    Private Sub ClearTabPages()
+        Dim oldPages As New System.Collections.Generic.List(Of DevExpress.XtraTab.XtraTabPage)
+        For Each page As DevExpress.XtraTab.XtraTabPage In tabMismatchdata.TabPages
+            oldPages.Add(page)
+        Next
+        tabMismatchdata.TabPages.Clear()
+        For Each page As DevExpress.XtraTab.XtraTabPage In oldPages
+            page.Dispose()
+        Next
     End Sub
     ''' <summary>
     ''' Builds one tab page holding a docked grid bound to dtPage and captioned with its TableName.
