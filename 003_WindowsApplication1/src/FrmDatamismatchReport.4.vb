@@ -69,9 +69,9 @@ Partial Public Class FrmDatamismatchReport
     Private Sub RowCellDrawAgainst2Tables(ByVal ccmgrid As DevExpress.XtraGrid.Views.Grid.GridView, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs, Optional ByVal mainCompany As String = "Own", Optional ByVal againstCompany As String = "Ccm")
         Try
             Dim Idx As Integer
-            ' The visible index is used to index the Columns collection, so pairing relies on the
-            ' visible order matching the collection order.
-            Idx = e.Column.VisibleIndex
+            ' The absolute index is used to index the Columns collection, so pairing follows the
+            ' collection order whatever the visible order.
+            Idx = e.Column.AbsoluteIndex
             ' The last column has no right-hand partner, so stop before Idx + 1 runs past the end.
             If Idx >= ccmgrid.Columns.Count - 1 Then
                 Exit Sub
@@ -116,7 +116,7 @@ Partial Public Class FrmDatamismatchReport
     Private Sub RowCellDrawCCMandCDSL(ByVal ccmgrid As DevExpress.XtraGrid.Views.Grid.GridView, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs, Optional ByVal mainCompany As String = "CCM", Optional ByVal againstCompany As String = "CDSL")
         Try
             Dim Idx As Integer
-            Idx = e.Column.VisibleIndex
+            Idx = e.Column.AbsoluteIndex
             If Idx >= ccmgrid.Columns.Count - 1 Then Exit Sub
             If (ccmgrid.Columns.Item(Idx).FieldName.Substring(3).ToString.Trim = ccmgrid.Columns.Item(Idx + 1).FieldName.Substring(4).ToString.Trim()) Then
                 If Not IsDBNull(ccmgrid.GetRowCellValue(e.RowHandle, ccmgrid.Columns.Item(Idx))) And Not IsDBNull(ccmgrid.GetRowCellValue(e.RowHandle, ccmgrid.Columns.Item(Idx + 1))) Then
@@ -141,7 +141,7 @@ Partial Public Class FrmDatamismatchReport
     Private Sub RowCellDrawCCMandNSDL(ByVal ccmgrid As DevExpress.XtraGrid.Views.Grid.GridView, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs, Optional ByVal mainCompany As String = "CCM", Optional ByVal againstCompany As String = "NSDL")
         Try
             Dim Idx As Integer
-            Idx = e.Column.VisibleIndex
+            Idx = e.Column.AbsoluteIndex
             If Idx >= ccmgrid.Columns.Count - 1 Then Exit Sub
             If (ccmgrid.Columns.Item(Idx).FieldName.Substring(3).ToString.Trim = ccmgrid.Columns.Item(Idx + 1).FieldName.Substring(4).ToString.Trim()) Then
                 If Not IsDBNull(ccmgrid.GetRowCellValue(e.RowHandle, ccmgrid.Columns.Item(Idx))) And Not IsDBNull(ccmgrid.GetRowCellValue(e.RowHandle, ccmgrid.Columns.Item(Idx + 1))) Then
@@ -168,6 +168,7 @@ Partial Public Class FrmDatamismatchReport
             ' colour.
             TextBrush = New SolidBrush(e.Appearance.ForeColor)
             e.Graphics.DrawString(e.DisplayText, e.Appearance.Font, TextBrush, e.Bounds)
+            TextBrush.Dispose()
         End If
     End Sub
     Private Sub grdMisMatchView_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs)
