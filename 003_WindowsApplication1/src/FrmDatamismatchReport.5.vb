@@ -47,8 +47,8 @@ Partial Public Class FrmDatamismatchReport
                     For Each chklist As DevExpress.XtraEditors.Controls.CheckedListBoxItem In chkcmbLDsubtype.Properties.Items
                         If chklist.CheckState = CheckState.Checked Then
                             ' CheckState converts as Unchecked 0, Checked 1 and Indeterminate 2.
-                            Qrycdsl = objcdsl.getCDSLquery(CInt(chklist.Value), 0, ddpFromdate.Text, ddpTodate.Text, CInt(chkmodified.CheckState), ConstCDSL)
-                            dt = clsgetdata(Qrycdsl, ConstCDSL)
+                            Qrycdsl = objnsdl.getNSDLquery(CInt(chklist.Value), IIf(chkEEntireDate.Checked = True, 1, 0), ddpFromdate.Text, ddpTodate.Text, CInt(chkmodified.CheckState), Nothing)
+                            dt = clsgetdata(Qrycdsl, Nothing)
                             ' Tables are named by item description. Two checked items with the
                             ' same description make Tables.Add throw, which is caught by GEXP.
                             dt.TableName = chklist.Description
@@ -84,10 +84,10 @@ Partial Public Class FrmDatamismatchReport
     End Sub
 
     Private Sub btnExporttoOffline_Click()
+        Dim sw As StreamWriter = Nothing
         Try
             If cmbOption.Text = "CDSL" Then
             Else
-                Dim sw As StreamWriter
                 Dim strfilename As String
                 ' The stamp gives 14 digits, so the name is BRIREREX_ plus those digits plus .txt.
                 ' Two exports in the same second get the same name, and the second one overwrites
@@ -187,6 +187,7 @@ Partial Public Class FrmDatamismatchReport
                 End If
             End If
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             GEXP(ex, Nothing)
         End Try
     End Sub
