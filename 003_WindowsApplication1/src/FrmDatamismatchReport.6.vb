@@ -61,7 +61,7 @@ Partial Public Class FrmDatamismatchReport
                 result = .ShowDialog()
             End With
             ' An empty name from the dialog ends the method before any folder is created.
-            If FrmMain.Cmdlg.FileName = "" Then Exit Sub
+            If result <> DialogResult.OK OrElse FrmMain.Cmdlg.FileName = "" Then Exit Sub
 
             Dim Path1 As String
             Path1 = FrmMain.Cmdlg.FileName
@@ -145,6 +145,10 @@ Partial Public Class FrmDatamismatchReport
                     ' Skips the copy when source and target name the same file, ignoring case.
                     If UCase(filenameold) <> UCase(filenamenew) Then
                         success = CopyExcelFile(filenameold, filenamenew)
+                        If Not success Then
+                            DevExpress.XtraEditors.XtraMessageBox.Show(Me, "File could not be copied: " + filenamenew, "Message - " & Me.Text)
+                            Exit Sub
+                        End If
                     End If
                 End If
             Next
