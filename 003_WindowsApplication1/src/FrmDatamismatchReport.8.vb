@@ -207,7 +207,7 @@ Partial Public Class FrmDatamismatchReport
                 lconcol.Add("Type=" & lcCalculate)
                 lconcol.Add("MIPath=" & moShortCutMenu.LayoutName)
                 lconcol.Add("FieldWidth=" & CStr(moDRGridView.Columns(lcFieldName).Width))
-                lconcol.Add("UNBOUNDFORMULA=" & loDtBrowse.Rows(0)("UNBOUNDFORMULA"))
+                lconcol.Add("UNBOUNDFORMULA=" & If(loDtBrowse.Rows.Count > 0, loDtBrowse.Rows(0)("UNBOUNDFORMULA"), String.Empty))
                 Dim lcResult As String = CStr(InsertSrvRecord("SYS_BROWSECAT", lconcol, gModuleName, gconnectionstringclient, gLicenseInfo(0), 1))
                 ' Same "S|" status convention as the browse lookup.
                 If lcResult.Substring(0, 2) <> "S|" Then
