@@ -131,7 +131,14 @@ Public Class FrmDatamismatchReport
             lcquery = ""
             ' The old tabs are removed first, so a failed query leaves the tab area empty rather
             ' than stale.
+            Dim loOldPages As New List(Of DevExpress.XtraTab.XtraTabPage)
+            For Each loOldPage As DevExpress.XtraTab.XtraTabPage In tabMismatchdata.TabPages
+                loOldPages.Add(loOldPage)
+            Next
             tabMismatchdata.TabPages.Clear()
+            For Each loOldPage As DevExpress.XtraTab.XtraTabPage In loOldPages
+                loOldPage.Dispose()
+            Next
             For Each loItem As DevExpress.XtraEditors.Controls.CheckedListBoxItem In chkcmbLDsubtype.Properties.Items
                 If loItem.CheckState = CheckState.Checked Then
                     lcquery = lcclswrite.getquery(CInt(loItem.Value), 0, ddpFromdate.Text, ddpTodate.Text)
@@ -202,7 +209,7 @@ Public Class FrmDatamismatchReport
                 ' When both values are null, nothing is highlighted. When exactly one is null, the
                 ' cell is highlighted only if the other value is non-blank after trimming.
                 If Not IsDBNull(gridview.GetRowCellValue(e.RowHandle, gridview.Columns(lnColIndex))) And Not IsDBNull(gridview.GetRowCellValue(e.RowHandle, gridview.Columns(lnColIndex + 1))) Then
-                    If (gridview.GetRowCellValue(e.RowHandle, gridview.Columns(lnColIndex)).ToString.Trim <> gridview.GetRowCellValue(e.RowHandle, gridview.Columns(lnColIndex + 1))).ToString.Trim Then
+                    If gridview.GetRowCellValue(e.RowHandle, gridview.Columns(lnColIndex)).ToString.Trim <> gridview.GetRowCellValue(e.RowHandle, gridview.Columns(lnColIndex + 1)).ToString.Trim Then
                         e.Appearance.BackColor = Color.Yellow
 
                     End If
@@ -305,7 +312,7 @@ Public Class FrmDatamismatchReport
                 .FileName = lcFileName
                 .CheckFileExists = False
                 .CheckPathExists = True
-                .ShowDialog()
+                If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             End With
             If frmMenu.Cmdlg.FileName = "" Then
                 Exit Sub
