@@ -69,6 +69,8 @@ Public Class FrmDomainName
             Call RetrieveData(frmBrowse.pcBrowRetString)
         Catch ex As Exception
             Call LD_ExceptionToFile(ex, Me)
+        Finally
+            frmBrowse.Dispose()
         End Try
     End Sub
 
@@ -87,9 +89,14 @@ Public Class FrmDomainName
                         Call LD_ExceptionToFile(ex, Nothing)
                         Exit Sub
                     End Try
+                    If L_count = 0 Then
+                        DevExpress.XtraEditors.XtraMessageBox.Show("The domain name does not exist.", "Information - " & Me.Text, MessageBoxButtons.OK)
+                        Exit Sub
+                    End If
                     DevExpress.XtraEditors.XtraMessageBox.Show("Domain name deleted successfully.", "Information - " & Me.Text, MessageBoxButtons.OK)
-                    ' The reload writes to the box only when a row comes back. If nothing is left,
-                    ' the deleted name stays shown.
+                    ' The reload writes to the box only when a row comes back. The box is cleared
+                    ' first, so if nothing is left it stays empty.
+                    ctxtDomainname.Text = ""
                     Call RetrieveData()
                 Else
                     DevExpress.XtraEditors.XtraMessageBox.Show("Please enter the domain name.", "Information - " & Me.Text, MessageBoxButtons.OK)
