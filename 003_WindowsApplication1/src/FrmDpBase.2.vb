@@ -46,12 +46,14 @@ Public Class FrmDpBase
 
     Public Sub New(ByVal pLD As CCMDPBase.DpDetail, Optional ByVal pCDSL As CCMDPBase.DpDetail = Nothing, Optional ByVal pNSDL As CCMDPBase.DpDetail = Nothing)
 
+        InitialiseDpBase()
+
         'Assign Dps to be shown
         DpShown = pLD
         DpShown = pCDSL
         DpShown = pNSDL
 
-        InitialiseDpBase()
+        AssignCurrentDp(Nothing)
     End Sub
 #End Region
 
@@ -118,6 +120,8 @@ Public Class FrmDpBase
 
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            mnuBarAutomate.mbFirePosChanged = True
         End Try
     End Sub
 
@@ -199,6 +203,7 @@ Public Class FrmDpBase
     End Function
 
     Public Sub InitialiseDpBase()
+        If moFrmDpChanging IsNot Nothing Then moFrmDpChanging.Dispose()
         moFrmDpChanging = New FrmDpChanging()
 
         ' Keeps the current depository when this runs again for Ctrl+O. On the first call there is
