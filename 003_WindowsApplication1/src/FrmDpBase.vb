@@ -12,10 +12,11 @@ Public Class FrmDpBase
         InitialiseDpBase()
     End Sub
     Public Sub New(ByVal pLD As CCMDPBase.DpDetail, Optional ByVal pCDSL As CCMDPBase.DpDetail = Nothing, Optional ByVal pNSDL As CCMDPBase.DpDetail = Nothing)
+        InitialiseDpBase()
         DpShown = pLD
         DpShown = pCDSL
         DpShown = pNSDL
-        InitialiseDpBase()
+        AssignCurrentDp(Nothing)
     End Sub
     Private moFrmDpChanging As FrmDpChanging = Nothing
     Private WithEvents moCCMDP As CCMDP
@@ -186,6 +187,9 @@ Public Class FrmDpBase
         Return lcLocn2
     End Function
     Public Sub InitialiseDpBase()
+        If moFrmDpChanging IsNot Nothing Then
+            moFrmDpChanging.Dispose()
+        End If
         moFrmDpChanging = New FrmDpChanging
         Dim dp As CCMDPBase.DpDetail = Nothing
         ' The old depository is read before moCCMDP is replaced, so Ctrl+O keeps the current
