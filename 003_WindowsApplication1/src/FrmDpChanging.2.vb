@@ -18,6 +18,7 @@ Public Class FrmDpChanging
 #End Region
     Public Sub New()
         InitializeComponent()
+        Me.KeyPreview = True
     End Sub
     Public Sub New(ByVal pDpList As CCMDP)
 
