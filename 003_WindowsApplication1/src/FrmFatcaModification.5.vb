@@ -202,12 +202,15 @@ Partial Public Class FrmFatcaModification
 
         Catch ex As Exception
             LW_FatalErrors(ex, Nothing)
+        Finally
+            UserSearchForm.Dispose()
         End Try
     End Sub
 
     Private Sub LD_Browse() Handles Me.FunBrowse
+        Dim UserController As FrmCommonBrowse = Nothing
         Try
-            Dim UserController As New FrmCommonBrowse
+            UserController = New FrmCommonBrowse
 
             ' The browse list is limited to the current branch and the link condition.
             Dim lcQuery As String = objclsModification.getFatcaModification(PbAppId, 4, "", "", "", PbBranchId, 1, LD_GetLinkCondition("AND XBLinkId", ""), "" _
@@ -254,6 +257,8 @@ Partial Public Class FrmFatcaModification
             Me.cmdTransmit.Enabled = False
         Catch ex As Exception
             LW_FatalErrors(ex, Me)
+        Finally
+            If UserController IsNot Nothing Then UserController.Dispose()
         End Try
     End Sub
 End Class
