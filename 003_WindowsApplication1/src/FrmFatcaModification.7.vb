@@ -9,10 +9,10 @@ Partial Public Class FrmFatcaModification
     ''' every later position the reader expects.
     ''' </summary>
     Private Sub ExportDetails()
+        Dim objWriter_3 As System.IO.StreamWriter = Nothing
         Try
             Dim p As String = ""
-            Dim objWriter_3 As System.IO.StreamWriter
-            tDateRun = Now.ToString("yyyyMMdd") + "HHmmss"
+            tDateRun = Now.ToString("yyyyMMddHHmmss")
 
             ' The file name is this fixed prefix followed directly by tDateRun.
             p = "CCF03432" + tDateRun
@@ -134,7 +134,7 @@ Partial Public Class FrmFatcaModification
 
             out1 &= UsrFATCADet1.ctxtFatcaTaxpay3remark.Text + DATA_SEPERATOR
 
-            out1 &= UsrFATCADet1.ctxtFatcaTaxpay3remark.Text + DATA_SEPERATOR
+            out1 &= UsrFATCADet1.ctxtFatcaTaxpay4remark.Text + DATA_SEPERATOR
 
             out1 &= UsrFATCADet1.ddpCRSDeclaration.Text + DATA_SEPERATOR
 
@@ -369,6 +369,8 @@ Partial Public Class FrmFatcaModification
             ' Any failure, including creating the file, is shown to the user here and not
             ' rethrown, so the caller cannot tell that the export did not happen.
             ShowMsgERR(ex, Me)
+        Finally
+            If objWriter_3 IsNot Nothing Then objWriter_3.Close()
         End Try
     End Sub
 End Class
