@@ -43,6 +43,7 @@ Partial Public Class FrmFatcaModification
                     End If
                     Kill(dfModule.gcExportPath & "" & mcSheetName)
                     Dim bln As Boolean = validateFatca(mcClientIndex)
+                    If Not bln Then Exit Sub
                     Dim PanlistItems As String = String.Empty
                     Dim dtPan As New DataTable
                     Dim cIndex As Integer = 0
@@ -287,7 +288,7 @@ Partial Public Class FrmFatcaModification
                 End If
             End If
             If e.KeyCode = Keys.F10 Then
-                Dim frmQuickSearch As New frmQuickSearch
+                Using frmQuickSearch As New frmQuickSearch
                 frmQuickSearch.SendToBack()
                 frmQuickSearch.mcloption = "0217"
                 frmQuickSearch.MdiParent = Nothing
@@ -304,6 +305,7 @@ Partial Public Class FrmFatcaModification
                     Exit Sub
                 End If
                 mcComCLNo = frmQuickSearch.mccomclno
+                End Using
                 DisplayRecord(mcComCLNo)
                 ' All three category lookups are reloaded for the account in mcAccNo.
                 FillUccCategoryLookup(UsrFATCADet1.leFatcaUccCategory)
