@@ -73,7 +73,7 @@ Partial Public Class frmInward
                     If lstrResponse = "Connected" Then
                         Dim vmsg As DialogResult = XtraMessageBox.Show("CSV file is invalid", "Log File")
                         Return
-                    ElseIf lstrResponse.Substring(0, 2) <> "OK" Then
+                    ElseIf Microsoft.VisualBasic.Left(lstrResponse, 2) <> "OK" Then
                         Dim lresult As DialogResult = MessageBox.Show(lstrResponse, "Terminal")
                     Else
                         ' Shows the 21 characters after the "OK" prefix and one separator.
@@ -110,7 +110,7 @@ Partial Public Class frmInward
             ' Typed text filters only inside the opened popup, not in the closed cell.
             repBankLookUpEdit.SearchMode = SearchMode.OnlyInPopup
             repAccountAmount.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
-            repAccountAmount.Mask.EditMask = "^[A-Za-z]{4}0[A-Z0-9a-z]{6}$"
+            repAccountAmount.Mask.EditMask = "n"
             repAccountAmount.Mask.UseMaskAsDisplayFormat = True
             ' The branch lookup is loaded only for these two configuration values.
             If Callgen.cfgCust(16) = "106" Or Callgen.cfgCust(16) = "113" Then
