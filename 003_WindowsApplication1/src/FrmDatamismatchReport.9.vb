@@ -193,9 +193,9 @@ Public Class FrmDatamismatchReport
     Private Sub oncustomdrawcell(ByVal gridview As DevExpress.XtraGrid.Views.Grid.GridView, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs, Optional ByVal pcField1Replace As String = "Ld", Optional ByVal pcField2Replace As String = "Ccm")
         Dim lnColIndex As Integer
         Try
-            ' VisibleIndex is used as a position in Columns, so the pairing holds only while the
-            ' visible order matches the data-table column order.
-            lnColIndex = e.Column.VisibleIndex
+            ' The absolute index is used as a position in Columns, so the pairing follows the
+            ' data-table column order whatever the visible order.
+            lnColIndex = e.Column.AbsoluteIndex
 
             ' Only the left column of a pair is ever tinted, and the last column has no right-hand
             ' partner.
