@@ -62,6 +62,8 @@ Public Class FrmDomainName
             showClientDetails(lobjbrowse.pcBrowRetString)
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            lobjbrowse.Dispose()
         End Try
     End Sub
     Private Sub FrmDomainName_frmDelete() Handles Me.frmDelete
@@ -75,8 +77,9 @@ Public Class FrmDomainName
                     lcSql = lcSql + " delete from tbldomain where cdomainname = '" & ctxtDomainname.Text.ToString.Trim.Replace("'", "''") & "'"
                     moDataTable = LD_DataTable(lcSql, gcUserId, gcUserPass, gcDataString(0), lcResult)
                     XtraMessageBox.Show("Records deleted Successfully", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
-                    ' This reloads the first remaining domain. If the table is now empty, the
-                    ' deleted name stays in the box.
+                    ' This reloads the first remaining domain. The box is cleared first, so if the
+                    ' table is now empty it stays empty.
+                    ctxtDomainname.Text = ""
                     ShowDomainDetails()
                 Else
                     XtraMessageBox.Show("Please Select The Domain Name", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
