@@ -95,7 +95,7 @@ Public Class FrmDpBase
             End If
 
             ' Position-changed handling is switched off while the grid refills and switched on
-            ' again once the fill succeeds.
+            ' again once the fill ends, whether or not it succeeds.
             mnuBarAutomate.mbFirePosChanged = False
 
             ModGeneral.FillDNFillDisplay(lcSql, moDataTable, moNavDataTable, colaray, mnuBarAutomate.DNFillDisplay, Me, mnPosition, gcKSINSQL)
@@ -103,6 +103,8 @@ Public Class FrmDpBase
             mnuBarAutomate.mbFirePosChanged = True
         Catch ex As Exception
             ShowError(ex, Me)
+        Finally
+            mnuBarAutomate.mbFirePosChanged = True
         End Try
     End Sub
     Public Sub FillFirmDetails(Optional ByRef pChkFirmCombo As CheckedComboBoxEdit = Nothing, Optional ByVal pDtFirm As DataTable = Nothing)
