@@ -14,6 +14,7 @@ Public Class FrmDpChanging
         moCCMDP = Nothing
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
+        Me.KeyPreview = True
 
     End Sub
     ''' <summary>
