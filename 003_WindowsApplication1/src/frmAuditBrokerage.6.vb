@@ -221,7 +221,7 @@ Partial Public Class frmAuditBrokerage
                 lstArrColumns1.Add("PARAMETER6 '" & moShortCutMenu.LayoutName)
                 lstArrColumns1.Add("PARAMETER7 '" & grvwAuditBankDetails.Columns(cColumnName).Width)
                 Dim cNewFunName As String = "UNBOUNDINSERT_OR_UPDATELAYOUT"
-                lstArrColumns1.Add("'" & oDS_UXL_SqlOutput.Rows(0).Item(gc_UXL_PACKAGE_NAME))
+                lstArrColumns1.Add("'" & If(oDS_UXL_SqlOutput.Rows.Count > 0, oDS_UXL_SqlOutput.Rows(0).Item(gc_UXL_PACKAGE_NAME), String.Empty))
 
                 Dim strSqlOutput As String = Output(cNewFunName, lstArrColumns1, gc_Broker, gc_PassCode, gc_ClientPath(0), 1)
                 ' The same two-character status convention applies. A success message is also
