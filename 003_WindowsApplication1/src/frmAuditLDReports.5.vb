@@ -346,7 +346,7 @@ Public Class frmAuditLDReports
                 larrInputs.Add("IcColumntype¥I¥C¥" & lcColType)
                 larrInputs.Add("IcReportname¥I¥C¥" & moShortCutMenu.LayoutName)
                 larrInputs.Add("InColumnwidth¥I¥N¥" & grvwAuditBankDetails.Columns(lcColFieldName).Width)
-                larrInputs.Add("InColumnsumm¥I¥N¥" & ldt.Rows(0)("nColumnsumm"))
+                larrInputs.Add("InColumnsumm¥I¥N¥" & If(ldt.Rows.Count > 0, ldt.Rows(0)("nColumnsumm"), 0))
 
                 Dim lcResults As String = LD_ExecProcedure("ZENSATRO.SP_CcmAddreportcolumn", larrInputs, gcUserId, gcUserPass, gcDataString(0), 1)
                 If Not lcResults.Substring(0, 2) = "99" Then
