@@ -379,7 +379,7 @@ Public Class frmPMLAReport
                         objclsfunc.Add(gctype_FieldType & Exprss)
                         objclsfunc.Add(gctype_FieldName & moShortCutMenu.LayoutName)
                         objclsfunc.Add(gctype_fieldwidth & grvwpmla.Columns.Item(column).Width)
-                        objclsfunc.Add(gctype_CHANGEDBY & dsEnTry.Rows(0)("changedby"))
+                        objclsfunc.Add(gctype_CHANGEDBY & If(dsEnTry.Rows.Count > 0, dsEnTry.Rows(0)("changedby"), String.Empty))
                         Dim paramList As String = GblFunProcparaLst(_Postallcondition, objclsfunc, gc_Module, gc_CmdType, gcCmCompParam(0), 1)
                         If Not paramList.Substring(0, 2) = "OK" Then
                             Select Case DevExpress.XtraEditors.XtraMessageBox.Show(paramList.Substring(2), "CMS - " + Me.Text, MessageBoxButtons.OK)
