@@ -482,7 +482,7 @@ Public Class frmEKYC
                 lhVar.Add("9$Col_Function" & lcFunction)
                 lhVar.Add("9$create_layoutname" & moShortCutMenu.LayoutName)
                 lhVar.Add("9$CP_Code_Width" & GrVwMain.Columns(lcFieldName).Width)
-                lhVar.Add("9$finyear_curr" & lods.Rows(0)(CP_FINYEARCURR))
+                lhVar.Add("9$finyear_curr" & If(lods.Rows.Count > 0, lods.Rows(0)(CP_FINYEARCURR), String.Empty))
 
                 Dim lcInsertResult As String
                 lcInsertResult = prFun_varSub("$$insert_in_DP", lhVar, strcompanycode, strFinyear, strConStr(0), 1)
