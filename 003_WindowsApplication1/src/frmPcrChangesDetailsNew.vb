@@ -669,7 +669,7 @@ Public Class frmPcrChangesDetailsNew
                 larrParams.Add("" & lstrType)
                 larrParams.Add("" & moShortCutMenu.LayoutName)
                 larrParams.Add("" & CStr(Me.grvwpcrchangesdt.Columns(lstrFieldName).Width))
-                larrParams.Add("" & ldtExpression.Rows(0)(""))
+                larrParams.Add("" & If(ldtExpression.Rows.Count > 0, ldtExpression.Rows(0)(""), ""))
                 lstrReturn = CStr(clsUtilityXtra.fnExecuteProcedure("", larrParams, CommonKey, CommonIV, mnWebServiceCtry(0), 1L))
                 If lstrReturn.Substring(0, 2) <> "00" Then
                     XtraMessageBox.Show(lstrReturn.Substring(2), "Cannot Export " & Me.Text, MessageBoxButtons.OK)
