@@ -38,13 +38,11 @@ Partial Public Class FrmEmailSending
 
 
             Dim i As Integer
-            If dataset IsNot Nothing Then
-                ' With no rows, the message is shown and loading stops, so no client is selected
-                ' and the defaults below are not set.
-                If dataset.Rows.Count = 0 Then
-                    Dim result As DialogResult = XtraMessageBox.Show("No Staff Registered in " & Me.Text)
-                    Return
-                End If
+            ' With no table or no rows, the message is shown and loading stops, so no client is selected
+            ' and the defaults below are not set.
+            If dataset Is Nothing OrElse dataset.Rows.Count = 0 Then
+                Dim result As DialogResult = XtraMessageBox.Show("No Staff Registered in " & Me.Text)
+                Return
             End If
 
             For i = 0 To dataset.Rows.Count - 1 Step 1
