@@ -33,6 +33,10 @@ Partial Public Class FrmEmailSending
 
                 dt = modDatabase.GetDataTable(strEmailSql, modGlobal.strServerName, modGlobal.strDatabaseName, modGlobal.strServerPort(0), strError, modGlobal.strClientCode)
 
+                If dt Is Nothing Then
+                    XtraMessageBox.Show(strError, Text)
+                    Exit Sub
+                End If
                 If (Not dt Is Nothing) Then
                     If (dt.Rows.Count = 0) Then
                         XtraMessageBox.Show("Email Configuration Setup Pending in " & Me.Text)
@@ -51,6 +55,10 @@ Partial Public Class FrmEmailSending
             End If
 
             mail = New System.Net.Mail.MailMessage
+
+            If modGlobal.strEmailType <> "GS" And CboReportType.Text <> "Attendance Summary" And CboReportType.Text <> "Attendance Bulk Upload Status" Then
+                objOutlookMail = CreateObject("Outlook.Application").CreateItem(0)
+            End If
 
             If CboReportType.Text <> "Attendance Summary" And CboReportType.Text <> "MOM Attendance (Excel)" And CboReportType.Text <> "Attendance Bulk Upload Status" Then
                 EmailPDFReportAdd()
@@ -177,7 +185,7 @@ Partial Public Class FrmEmailSending
                         If GrVwMain.GetRowCellValue(intSelRow, "isSelected") = 1 Then
                             dtmain = TryCast(GrVwMain.DataSource, DataView).ToTable()
                             Dim rows = dtmain.Rows
-                            Dim filteredRows = rows.Cast(Of Object)().Where(Function(row) row.Field(Of Integer)("isSelected") = 1).Select(Function(row) row)
+                            Dim filteredRows = rows.Cast(Of DataRow)().Where(Function(row) row.Field(Of Integer)("isSelected") = 1).Select(Function(row) row)
                             Dim arr = filteredRows.ToArray()
                             myDs = arr
                         End If
@@ -198,6 +206,8 @@ Partial Public Class FrmEmailSending
                     End If
 
                     For i = 0 To dt.Rows.Count - 1
+                        mail.Dispose()
+                        mail = New System.Net.Mail.MailMessage
                         mail.Subject = "Attendance Summary from " & ddpFromdate.DateTime.ToString("MM/dd/yyyy") & " To " & ddpTodate.DateTime.ToString("MM/dd/yyyy")
                         mail.Body = ""
                         mail.Body = mail.Body & ""
@@ -431,21 +441,22 @@ Partial Public Class FrmEmailSending
                         End If
 
                         Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email send start")
-                        Dim emlSmtp As New System.Net.Mail.SmtpClient
-                        Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email send start SmtpClient")
-                        emlSmtp.Credentials = New System.Net.NetworkCredential(modGlobal.strSmtpUser, modGlobal.strSmtpPassword)
-                        emlSmtp.Host = modGlobal.strSmtpHost
-                        emlSmtp.Port = modGlobal.intSmtpPort
-                        emlSmtp.EnableSsl = modGlobal.blnEnableSsl
-                        emlSmtp.Send(mail)
+                        Using emlSmtp As New System.Net.Mail.SmtpClient
+                            Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email send start SmtpClient")
+                            emlSmtp.Credentials = New System.Net.NetworkCredential(modGlobal.strSmtpUser, modGlobal.strSmtpPassword)
+                            emlSmtp.Host = modGlobal.strSmtpHost
+                            emlSmtp.Port = modGlobal.intSmtpPort
+                            emlSmtp.EnableSsl = modGlobal.blnEnableSsl
+                            emlSmtp.Send(mail)
 
-                        Email = True
+                            Email = True
 
-                        Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Credentials : " & modGlobal.strSmtpUser)
-                        Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Credentials User : " & "********")
-                        Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Host : " & emlSmtp.Host)
-                        Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Port : " & modGlobal.intSmtpPort)
-                        Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Port : " & emlSmtp.EnableSsl)
+                            Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Credentials : " & modGlobal.strSmtpUser)
+                            Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Credentials User : " & "********")
+                            Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Host : " & emlSmtp.Host)
+                            Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Port : " & modGlobal.intSmtpPort)
+                            Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Port : " & emlSmtp.EnableSsl)
+                        End Using
 
                         mail.Body = mail.Body.Replace("'", "")
                         Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "mail.Body Data : " & mail.Body)
@@ -466,6 +477,7 @@ Partial Public Class FrmEmailSending
                             Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Message Id Stack Trace Error : " & ex.StackTrace)
                         End Try
                     Next
+                    mail.Dispose()
                     XtraMessageBox.Show("Email Sent Successfully", "" & Text)
                     btnClear_Click(sender, e)
 
@@ -489,12 +501,14 @@ Partial Public Class FrmEmailSending
                         mail.Attachments.Add(New System.Net.Mail.Attachment(strAttachmentPath))
                     End If
 
-                    Dim emlSmtp As New System.Net.Mail.SmtpClient
-                    emlSmtp.Credentials = New System.Net.NetworkCredential(modGlobal.strSmtpUser, modGlobal.strSmtpPassword)
-                    emlSmtp.Host = modGlobal.strSmtpHost
-                    emlSmtp.Port = modGlobal.intSmtpPort
-                    emlSmtp.EnableSsl = modGlobal.blnEnableSsl
-                    emlSmtp.Send(mail)
+                    Using emlSmtp As New System.Net.Mail.SmtpClient
+                        emlSmtp.Credentials = New System.Net.NetworkCredential(modGlobal.strSmtpUser, modGlobal.strSmtpPassword)
+                        emlSmtp.Host = modGlobal.strSmtpHost
+                        emlSmtp.Port = modGlobal.intSmtpPort
+                        emlSmtp.EnableSsl = modGlobal.blnEnableSsl
+                        emlSmtp.Send(mail)
+                    End Using
+                    mail.Dispose()
                     Email = True
                 Else
                     objAttachments = objOutlookMail.Attachments
