@@ -36,8 +36,9 @@ Partial Public Class FrmEmailSending
         Dim Sendstr As Boolean
         For count As Integer = 0 To saveData.Rows.Count - 1
             ToEmailID = saveData.Rows(count).Item("SalEmpEmailNotificationAllowedCCMID").ToString
-            exFilePath = Application.StartupPath & "\EmpEmailDetails" & Format(Now, "DD-MMM-YYYY HH-MM-SS") & ".txt"
+            exFilePath = Application.StartupPath & "\EmpEmailDetails" & Format(Now, "dd-MMM-yyyy HH-mm-ss") & ".txt"
             Dim SW As New System.IO.StreamWriter(exFilePath)
+            strOneLine = ""
             ' Leaves out the last two grid columns. With seven columns, indexes 0 to 4 give five
             ' header names, matching the five values written per data line.
             For iC = 0 To GrVwMain.Columns.Count - 3
@@ -77,9 +78,15 @@ Partial Public Class FrmEmailSending
                 smtpc.Host = gHost
                 smtpc.Port = gPort
                 smtpc.EnableSsl = gIsTLS
-                smtpc.Send(mailMsg)
+                Try
+                    smtpc.Send(mailMsg)
+                Finally
+                    mailMsg.Dispose()
+                    smtpc.Dispose()
+                End Try
                 Sendstr = True
             Else
+                xlapp = CreateObject("Excel.Application")
                 xlwb = xlapp.Workbooks
                 xlwb.Add(exFilePath, , 1, "")
                 ' One worksheet is added for each comma-separated piece of ToEmailID.
@@ -90,7 +97,7 @@ Partial Public Class FrmEmailSending
                         ' Moves i onto the comma, so Next resumes just past it.
                         i = InStr(i, ToEmailID, ",")
                     Else
-                        If InStr(i, ToEmailID, "") > 0 Then
+                        If InStr(i, ToEmailID, ",") > 0 Then
                             only7dig = Mid(ToEmailID, i, InStr(i, ToEmailID, "") - i)
                             clsSheet = xlapp.Worksheets.Add(only7dig)
                             i = InStr(i, ToEmailID, "")
