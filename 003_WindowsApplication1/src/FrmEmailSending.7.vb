@@ -37,11 +37,11 @@ Partial Public Class FrmEmailSending
             Dim objValidate As New clsValidate
 
             ' The send-mail cell is parsed as a number, so a ticked row must hold a numeric value.
-            ' Only ticked rows get their own format text, which ends up after "Regards" in the
-            ' body.
+            ' Only ticked rows get their own format text, which replaces the default greeting at
+            ' the top of the body.
             If CDbl(GrVwMain.GetRowCellValue(rowhandle, grConcSendMail).ToString.Trim) = 1 Then
 
-                cEmailText &= GrVwMain.GetRowCellValue(rowhandle, grColEmailFormat).ToString.Trim()
+                Emailformat = GrVwMain.GetRowCellValue(rowhandle, grColEmailFormat).ToString.Trim()
 
             End If
             If Not IsDBNull(GrVwMain.GetRowCellValue(rowhandle, grcClientGroupFooter)) Then
@@ -54,7 +54,7 @@ Partial Public Class FrmEmailSending
                 Emailformat = "Dear Sir,"
             End If
 
-            Dim EmailBody As String = "<br />" & cClientGroupFooter &
+            Dim EmailBody As String = Emailformat & "<br />" & cClientGroupFooter &
             "<br /><strong>Mr/Ms/M/s. " & CStr(GrVwMain.GetRowCellValue(rowhandle, grcGroupName)) &
             "</strong><br /><strong>Company Name : </strong>" & CStr(GrVwMain.GetRowCellValue(rowhandle, grConCompId)) &
             "<br /><strong>File No      :</strong> " & CStr(GrVwMain.GetRowCellValue(rowhandle, grConFileNo)) &
@@ -79,14 +79,14 @@ Partial Public Class FrmEmailSending
             ' selects the SMTP path.
             If cProgress.SETUP_Sql_Or_Oracle = "ORACLE" Then
 
-                Dim SmtpMail As New System.Net.Mail.SmtpClient
+                Using SmtpMail As New System.Net.Mail.SmtpClient
 
                 SmtpMail.Credentials = New System.Net.NetworkCredential(ccEmailusername, ccEmailps)
                 SmtpMail.Host = ccEmailhost
                 SmtpMail.Port = ccEmailpost
                 SmtpMail.EnableSsl = ccEmailssl
 
-                Dim Mail As New System.Net.Mail.MailMessage
+                Using Mail As New System.Net.Mail.MailMessage
                 Mail.From = New System.Net.Mail.MailAddress(ccEmailfrom)
 
 
@@ -105,7 +105,10 @@ Partial Public Class FrmEmailSending
                 ' mail.
                 Mail.Subject = " Intimation For Investment  " + cName + " for corporate registry"
                 Mail.Body = EmailBody
+                Mail.IsBodyHtml = True
                 SmtpMail.Send(Mail)
+                End Using
+                End Using
 
             Else
                 Dim OutlookApp As New Microsoft.Office.Interop.Outlook.Application
@@ -116,7 +119,7 @@ Partial Public Class FrmEmailSending
                 Dim Outlookmsg As Object
                 Outlookmsg = OutlookApp.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
                 Outlookmsg.Subject = " Intimation For Investment  " + cName + " for corporate registry"
-                Outlookmsg.Body = EmailBody
+                Outlookmsg.HTMLBody = EmailBody
 
 
                 ' Same rule as the SMTP path: blank addresses are skipped.
@@ -129,7 +132,6 @@ Partial Public Class FrmEmailSending
                 End If
 
                 Outlookmsg.Send()
-                Outlookmsg.Close()
 
             End If
 
