@@ -15,6 +15,7 @@ Imports CCMService.Authentication
 Imports CCMService.Service
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
+Imports System.Globalization
 
 ''' <summary>
 ''' Lists sent e-mails of one type, optionally limited to a send-date range, and opens the stored
@@ -76,7 +77,7 @@ Public Class FrmEmail_Entry
                     Exit Sub
                 End If
                 Me.lcfilepath = System.Windows.Forms.Application.StartupPath & "\email\" + lFile + ".pdf"
-                Dim lofile = New FileStream(System.Windows.Forms.Application.StartupPath & "\email\" + lFile + ".pdf", FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                Dim lofile = New FileStream(System.Windows.Forms.Application.StartupPath & "\email\" + lFile + ".pdf", FileMode.Create, FileAccess.ReadWrite)
                 lofile.Write(lImage, 0, lImage.Length)
                 lofile.Close()
                 lofile = Nothing
@@ -94,8 +95,12 @@ Public Class FrmEmail_Entry
                                 ' Reading all bytes into memory closes the file, so the viewer
                                 ' holds no lock on it.
                                 Dim stream As New MemoryStream(File.ReadAllBytes(Me.lcfilepath))
+                                Dim loViewerForm As New XtraForm
+                                loPdfViewer = New DevExpress.XtraPdfViewer.PdfViewer
+                                loPdfViewer.Dock = DockStyle.Fill
+                                loViewerForm.Controls.Add(loPdfViewer)
                                 loPdfViewer.LoadDocument(stream)
-                                loPdfViewer.Show()
+                                loViewerForm.Show()
                                 WaitForm.Instance.IsBusy = False
 
 
@@ -106,6 +111,8 @@ Public Class FrmEmail_Entry
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
+        Finally
+            WaitForm.Instance.IsBusy = False
         End Try
     End Sub
 
@@ -148,7 +155,8 @@ Public Class FrmEmail_Entry
         grConEmailRecord.DataSource = Nothing
         WaitForm.Instance.IsBusy = True
         lodatatable = GetRefreshQuery()
-        If lodatatable.Rows.Count = 0 Then
+        If lodatatable Is Nothing OrElse lodatatable.Rows.Count = 0 Then
+            WaitForm.Instance.IsBusy = False
             XtraMessageBox.Show("No Records Found", "ZENSATRO -" & Me.Text, MessageBoxButtons.OK)
         Else
             WaitForm.Instance.IsBusy = False
@@ -168,8 +176,8 @@ Public Class FrmEmail_Entry
         If Not (dteditStartOpening.Text.Trim.Equals(String.Empty) OrElse dteditStartOpening.Text.Trim.Equals(String.Empty)) Then
             ' Converting to text and back drops the time of day, so both ends of the range compare
             ' whole days and are inclusive.
-            org_qry = org_qry & " and to_date(to_char(a.dsenddate,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date & "','dd/MM/yyyy') "
-            org_qry = org_qry & " and to_date(to_char(a.dsenddate,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date & "','dd/MM/yyyy') "
+            org_qry = org_qry & " and to_date(to_char(a.dsenddate,'dd/MM/yyyy'),'dd/MM/yyyy') >= to_date('" & dteditStartOpening.DateTime.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
+            org_qry = org_qry & " and to_date(to_char(a.dsenddate,'dd/MM/yyyy'),'dd/MM/yyyy') <= to_date('" & dteditEndOpening.DateTime.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & "','dd/MM/yyyy') "
         ElseIf dteditStartOpening.DateTime.Date.Equals(dteditEndOpening.DateTime.Date) Or chkEditEntireDt.CheckState = CheckState.Checked Then
             ' With Entire Date checked, both date editors have been cleared, so GetDateCondn
             ' returns an empty string and every date is listed.
