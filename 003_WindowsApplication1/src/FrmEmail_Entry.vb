@@ -81,7 +81,7 @@ Public Class FrmEmail_Entry
                 gcDocRefNo = Application.StartupPath & "\TempFile\" & DocName & ".pdf"
 
 
-                Dim fs As New FileStream(Application.StartupPath & "\TempFile\" & DocName & ".pdf", FileMode.OpenOrCreate, FileAccess.ReadWrite)
+                Dim fs As New FileStream(Application.StartupPath & "\TempFile\" & DocName & ".pdf", FileMode.Create, FileAccess.ReadWrite)
 
                 fs.Write(fbytBlob, 0, fbytBlob.Length)
                 fs.Close()
@@ -94,13 +94,13 @@ Public Class FrmEmail_Entry
                     If My.Computer.FileSystem.FileExists(gcDocRefNo) Then
                         Try
                             Dim proMin As Process
-                            proMin = System.Diagnostics.Process.Start(Str(0), Str(1))
+                            proMin = System.Diagnostics.Process.Start(Action, """" & gcDocRefNo & """")
                         Catch exp As Exception
                             Try
                                 Action = COMMON_ACTION_VIEWPDF
                                 Dim autoStr As String = String.Format("{0}" & gcDelimiter & "{1}" & gcDelimiter, Action, gcDocRefNo)
                                 Dim proMax As Process
-                                proMax = System.Diagnostics.Process.Start(autoStr(0), autoStr(1))
+                                proMax = System.Diagnostics.Process.Start(Action, """" & gcDocRefNo & """")
 
                             Catch ex As Exception
                                 ' This is the last fallback, used when both launch attempts fail.
@@ -121,6 +121,8 @@ Public Class FrmEmail_Entry
             End If
         Catch ex As Exception
             PublishException(ex, Me)
+        Finally
+            WaitForm.Instance.Visible = False
         End Try
     End Sub
 
@@ -165,7 +167,8 @@ Public Class FrmEmail_Entry
         grConEmailRecord.DataSource = Nothing
         WaitForm.Instance.Visible = True
         DtEmailRecord = GetAllRecords()
-        If DtEmailRecord.Rows.Count = 0 Then
+        If DtEmailRecord Is Nothing OrElse DtEmailRecord.Rows.Count = 0 Then
+            WaitForm.Instance.Visible = False
             DevExpress.XtraEditors.XtraMessageBox.Show("No Data Available.", "Task Archive" & Me.Text, MessageBoxButtons.OK)
             Exit Sub
         End If
