@@ -24,6 +24,7 @@ Partial Public Class FrmEmailSending
         Dim data As New DataTable
         Dim response As String = String.Empty
         Try
+            GrVwMain.OptionsBehavior.Editable = False
             ' Option Compare Text makes these matches case-insensitive, but spaces and punctuation
             ' must match the combo item exactly. For example, "T & A Summary" would fall to Case
             ' Else.
@@ -146,8 +147,8 @@ Partial Public Class FrmEmailSending
                     GrVwMain.Columns("CanWD").Width = 90
                     GrVwMain.Columns("ReplacementFor").Width = 90
                     GrVwMain.Columns("RequestEcode").Width = 80
-                    ' Editing is switched on for the whole view, and nothing in this handler turns
-                    ' it off. It stays on when a later click loads another report type.
+                    ' Editing is switched on for the whole view. The start of this handler turns
+                    ' it off again before a later click loads another report type.
                     GrVwMain.OptionsBehavior.Editable = True
                 Case "Reimbursement/Advance"
                     GrVwMain.Columns.Clear()
