@@ -41,6 +41,7 @@ Public Class FrmExpression
         End If
 
         Dim column As GridColumn
+        Me.imageComboBoxEdit1.Properties.Items.Clear()
         For Each column In Me.ExpressionGridView.Columns
             ' The item value is the column object itself, so EditValue maps back to a GridColumn;
             ' image index -1 shows no image.
