@@ -360,7 +360,7 @@ Partial Class FrmInstrumentMaster
         Me.CmbInstrumentExpDay.Properties.AppearanceReadOnly.Options.UseFont = True
         Me.CmbInstrumentExpDay.Properties.AppearanceReadOnly.Options.UseForeColor = True
         Me.CmbInstrumentExpDay.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Delete)})
-        Me.CmbInstrumentExpDay.Properties.Items.AddRange(New Object() {"JAN", "FEB", "MAR", "APR", "MAY", "JUN", "JUL"})
+        Me.CmbInstrumentExpDay.Properties.Items.AddRange(New Object() {"MON", "TUE", "WED", "THU", "FRI", "SAT", "SUN"})
         Me.CmbInstrumentExpDay.Size = New System.Drawing.Size(154, 22)
         Me.CmbInstrumentExpDay.StyleController = Me.LayoutControl1
         Me.CmbInstrumentExpDay.TabIndex = 8
