@@ -114,6 +114,8 @@ Public Class FrmInstrumentMaster
             Edit_Click()
         ElseIf e.Item.Name = tl_Save Then
             Save_Click()
+        ElseIf e.Item.Name = tl_Cancel Then
+            CancelClick()
         ElseIf e.Item.Name = tl_template Then
             template_Click()
         ElseIf e.Item.Name = tl_last Then
@@ -161,7 +163,7 @@ Public Class FrmInstrumentMaster
     End Sub
     Private Sub lovFirm()
         Dim pcSql As String = ""
-        Dim LovFirmCode As New FrmCommonBrowse
+        Using LovFirmCode As New FrmCommonBrowse
         pcSql = "select firmcd as ""Firm_ID"",firm as Firm from FIRM"
         With LovFirmCode
             .pcBrowFormCap = "Firm LOV"
@@ -177,12 +179,13 @@ Public Class FrmInstrumentMaster
         ' This check must stay ahead of stringarray(1). An empty return, when nothing is picked,
         ' splits into a single element.
         If LovFirmCode.pcBrowRetString = "" Then Exit Sub
-        GridInstrumentExpDisplay(stringarray(1), stringarray(0))
-        GetData_Firm_Instrument_Display(stringarray(1), stringarray(0))
+        GridInstrumentExpDisplay(dtMaster.Rows(index).Item("INSTRUMENT").ToString, stringarray(0))
+        GetData_Firm_Instrument_Display(cTxtInstrumentType.Text, stringarray(1))
+        End Using
     End Sub
     Private Sub lovInstrumentType()
         Dim pcSql As String = ""
-        Dim LovInstrumentType As New frmCommonSearch
+        Using LovInstrumentType As New frmCommonSearch
         pcSql = "Select Distinct Instrument_Type as ""Instrument_Type"" from INSTRUMENT_MASTER"
         With LovInstrumentType
             .pcSearchFormCap = "Instrument Type LOV"
@@ -197,15 +200,16 @@ Public Class FrmInstrumentMaster
         If LovInstrumentType.pcSearchRetString = "" Then Exit Sub
         GridInstrumentExpDisplay(stringarray(1), stringarray(0))
         GetData_Firm_Instrument_Display(stringarray(1), stringarray(0))
+        End Using
     End Sub
     ''' <summary>
     ''' Clears and unlocks the editors, then reloads firms so the checked list starts empty. The
-    ''' Save item is disabled after the toolbar toggle.
+    ''' Save item is enabled after the toolbar toggle.
     ''' </summary>
     Private Sub New_Click()
         MyToolBar.LD_EnableDisableToolBar(LDBarManger, tl_new)
         For Each item In LDBarManger.Items
-            If (item.Tag = tl_Save) Then item.Enabled = False
+            If (item.Tag = tl_Save) Then item.Enabled = True
         Next
         commonFunctionCodes.LD_ClearControls(Me)
         commonFunctionCodes.LD_EnableChange(Me, True)
@@ -218,7 +222,7 @@ Public Class FrmInstrumentMaster
     Private Sub Edit_Click()
         MyToolBar.LD_EnableDisableToolBar(LDBarManger, tl_Edit)
         For Each item In LDBarManger.Items
-            If (item.Tag = tl_Save) Then item.Enabled = False
+            If (item.Tag = tl_Save) Then item.Enabled = True
         Next
         CmbInstrumentExpDay.Enabled = True
         MpStrAction = "Edit"
