@@ -280,6 +280,7 @@ Public Class FrmIpVerification
                 Me.AxWindowsMediaPlayer1.currentPlaylist.clear()
                 Me.AxWindowsMediaPlayer1.URL = Nothing
             End If
+            oFileStream.Close()
 
             Dim st As New MemoryStream
 
@@ -440,9 +441,9 @@ Public Class FrmIpVerification
                         Dim fiumziodate As Date = CDate(GrVwMain.GetRowCellValue(row, "CISTAFF_ID"))
                         strMultiSQL = ""
                         Dim vbstate As String = CStr(GrVwMain.GetRowCellValue(row, "CLIENT_STATUS"))
-                        Dim vbverifieddate As String = CStr(GrVwMain.GetRowCellValue(row, "CIVERIFIED_DATE"))
+                        Dim vbverifieddate As String = Convert.ToString(GrVwMain.GetRowCellValue(row, "CIVERIFIED_DATE"))
                         Dim vbclientcode As String = CStr(GrVwMain.GetRowCellValue(row, "CIFIRST_NAME"))
-                        Dim vbverifiedby As String = CStr(GrVwMain.GetRowCellValue(row, "VERIFIED_BY"))
+                        Dim vbverifiedby As String = Convert.ToString(GrVwMain.GetRowCellValue(row, "VERIFIED_BY"))
 
                         ' Mode 6 writes the row's status. The date goes in dd-MMM-yy form, so 5
                         ' March 2024 becomes "05-Mar-24" in an English culture.
@@ -551,7 +552,7 @@ Public Class FrmIpVerification
 
                         If dtMaps.Rows.Count > 0 Then
 
-                            If Not String.IsNullOrWhiteSpace(CStr(dtMaps.Rows(0)("DEVICE_ID"))) Then
+                            If Not String.IsNullOrWhiteSpace(dtMaps.Rows(0)("DEVICE_ID").ToString) Then
                                 Dim escort As String = dtMaps.Rows(0)("DEVICE_ID").ToString.Trim
                                 Dim telegramstring As String
                                 If GrVwMain.GetRowCellValue(row, "CLIENT_STATUS").ToString.Trim = "VERIFIED" Then
