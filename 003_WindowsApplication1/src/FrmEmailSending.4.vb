@@ -37,15 +37,15 @@ Partial Public Class FrmEmailSending
                 For Y As Integer = 0 To GrVwMain.RowCount - 1
                     Path = ""
                     ' A cell value of Nothing concatenates as an empty string, so the field stays
-                    ' and only its text is blank.
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCNO") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCNAME") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCTYPE") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCSRC") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCDESC") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCDATE") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCEMAIL") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Location")
+                    ' and only its text is blank. A value with a comma, quote or line break is quoted.
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCNO")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCNAME")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCTYPE")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCSRC")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCDESC")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCDATE")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCEMAIL")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Location"))
                     sw.WriteLine(Path)
                 Next
                 sw.Close()
@@ -144,6 +144,14 @@ Partial Public Class FrmEmailSending
         End Select
     End Sub
 
+    Private Shared Function CsvField(ByVal value As Object) As String
+        Dim text As String = "" & value
+        If text.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & text.Replace("""", """""") & """"
+        End If
+        Return text
+    End Function
+
 
     ''' <summary>
     ''' Writes every grid column of every row, with the same file naming as GetPath. Errors are
@@ -156,7 +164,7 @@ Partial Public Class FrmEmailSending
             ' Checkin log" gives Checkout_-_Checkin_log. The time stamp follows the prefix
             ' directly.
             lcFileName = Application.StartupPath & "\Report\" & lcoption.Replace(" ", "_") & Format(Now(), "dd-MMM-yyyy HHmmss") & ".csv"
-            Dim sw As New StreamWriter(lcFileName)
+            Using sw As New StreamWriter(lcFileName)
             For i As Integer = 0 To GrVwMain.Columns.Count - 1
                 Path = Path & GrVwMain.Columns(i).FieldName & ","
             Next
@@ -170,12 +178,12 @@ Partial Public Class FrmEmailSending
                     ' Unlike the fixed reports, each value here is trimmed before it is written.
                     Path += GrVwMain.GetRowCellValue(Y, GrVwMain.Columns(k).FieldName).ToString().Trim() & ","
                 Next
-                ' TrimEnd removes every trailing comma, so empty cells at the end of a row leave
-                ' no field behind.
-                Path = Path.TrimEnd(",")
+                ' Only the final separator is removed, so empty cells at the end of a row keep
+                ' their fields.
+                If Path.EndsWith(",") Then Path = Path.Substring(0, Path.Length - 1)
                 sw.WriteLine(Path)
             Next
-            sw.Close()
+            End Using
         Catch ex As Exception
             ShowErr(ex, Me)
         End Try
