@@ -63,10 +63,10 @@ Partial Public Class FrmEmailSending
 
                 For Y As Integer = 0 To GrVwMain.RowCount - 1
                     Path = ""
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCNAME") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DOCTYPE") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Location") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "FileCount")
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCNAME")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DOCTYPE")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Location")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "FileCount"))
                     sw.WriteLine(Path)
                 Next
                 sw.Close()
@@ -84,10 +84,10 @@ Partial Public Class FrmEmailSending
                 sw.WriteLine(Path)
                 For Y As Integer = 0 To GrVwMain.RowCount - 1
                     Path = ""
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "LCDES") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Location") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Bin") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "FileCount")
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "LCDES")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Location")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Bin")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "FileCount"))
                     sw.WriteLine(Path)
                 Next
                 sw.Close()
@@ -104,14 +104,14 @@ Partial Public Class FrmEmailSending
                 sw.WriteLine(Path)
                 For Y As Integer = 0 To GrVwMain.RowCount - 1
                     Path = ""
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Documentno") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DocumentName") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DocumentDate") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "VersionNo") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Location") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Reference1") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Reference2") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "IssuedToName")
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Documentno")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DocumentName")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DocumentDate")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "VersionNo")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Location")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Reference1")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Reference2")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "IssuedToName"))
                     sw.WriteLine(Path)
                 Next
                 sw.Close()
@@ -127,12 +127,12 @@ Partial Public Class FrmEmailSending
                 sw.WriteLine(Path)
                 For Y As Integer = 0 To GrVwMain.RowCount - 1
                     Path = ""
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DocumentName") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DocumentNo") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Bin") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "DocumentDate") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "EmpName") & ","
-                    Path = Path & GrVwMain.GetRowCellValue(Y, "Location")
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DocumentName")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DocumentNo")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Bin")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "DocumentDate")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "EmpName")) & ","
+                    Path = Path & CsvField(GrVwMain.GetRowCellValue(Y, "Location"))
                     sw.WriteLine(Path)
                 Next
                 sw.Close()
@@ -176,7 +176,7 @@ Partial Public Class FrmEmailSending
                 Path = ""
                 For k As Integer = 0 To GrVwMain.Columns.Count - 1
                     ' Unlike the fixed reports, each value here is trimmed before it is written.
-                    Path += GrVwMain.GetRowCellValue(Y, GrVwMain.Columns(k).FieldName).ToString().Trim() & ","
+                    Path += CsvField(GrVwMain.GetRowCellValue(Y, GrVwMain.Columns(k).FieldName).ToString().Trim()) & ","
                 Next
                 ' Only the final separator is removed, so empty cells at the end of a row keep
                 ' their fields.
