@@ -515,11 +515,11 @@ Partial Public Class FrmEmailSending
                     objAttachments.Add(strAttachmentPath, , 1, "")
 
                     For i = 1 To Len(StrEmailto)
-                        If InStr(i, StrEmailto, "") > 0 Then
-                            strAddress = Mid(StrEmailto, i, InStr(i, StrEmailto, "") - i)
+                        If InStr(i, StrEmailto, ",") > 0 Then
+                            strAddress = Mid(StrEmailto, i, InStr(i, StrEmailto, ",") - i)
                             objRecipient = objOutlookMail.Recipients.Add(strAddress)
-                            i = InStr(i, StrEmailto, "")
-                        ElseIf InStr(i, StrEmailto, "") > 0 Then
+                            i = InStr(i, StrEmailto, ",")
+                        ElseIf InStr(i, StrEmailto, ",") > 0 Then
                             strAddress = Mid(StrEmailto, i, InStr(i, StrEmailto, "") - i)
                             objRecipient = objOutlookMail.Recipients.Add(strAddress)
                             i = InStr(i, StrEmailto, "")
