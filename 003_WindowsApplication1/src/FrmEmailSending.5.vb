@@ -409,6 +409,10 @@ Partial Public Class FrmEmailSending
                             End If
 
                             dtEmails = modDatabase.GetDataTable(strEmail, modGlobal.strServerName, modGlobal.strDatabaseName, modGlobal.strServerPort(0), strError, modGlobal.strClientCode)
+                            If dtEmails Is Nothing Then
+                                XtraMessageBox.Show(strError, Text)
+                                Exit Sub
+                            End If
                             Logger.WriteLog(CCMService.Common.LogCategory.ServiceDetails, "Email Count From sp_reports for mail attachment." & dtEmails.Rows.Count)
                             If dtEmails IsNot Nothing Then
                                 If dtEmails.Rows.Count = 0 Then
