@@ -80,7 +80,7 @@ Partial Public Class FrmKRADetails
             End If
 
         Catch ex As Exception
-
+            Call showmessage(ex, Me)
         End Try
     End Sub
     Private Sub lefhkrapancopyattached_HandleCreated(sender As Object, e As EventArgs) Handles lefhkrapancopyattached.HandleCreated, leshkrapanattached.HandleCreated, lethkrapancopyattached.HandleCreated
