@@ -96,7 +96,7 @@ Partial Public Class FrmKRADetails
                         grVwkradirector.SetRowCellValue(rowhandle, "RES_Building_Number", dtkra.Rows(0)("RES_Building_Number").ToString.Trim)
                         grVwkradirector.SetRowCellValue(rowhandle, "RES_Street", dtkra.Rows(0)("RES_Street").ToString.Trim)
                         grVwkradirector.SetRowCellValue(rowhandle, "RES_Landmark", dtkra.Rows(0)("RES_Landmark").ToString.Trim)
-                        grVwkradirector.SetRowCellValue(rowhandle, "Director Residence Pincode", dtkra.Rows(0)("RES_State").ToString.Trim)
+                        grVwkradirector.SetRowCellValue(rowhandle, "RES_State", dtkra.Rows(0)("RES_State").ToString.Trim)
                     End If
                 End If
             ElseIf e.PrevFocusedColumn.FieldName = "Director Residence Pincode" Then
@@ -186,7 +186,7 @@ Partial Public Class FrmKRADetails
         ' Director ID Proof skips the check below and keeps the grid's default editability.
         If grVwkradirector.FocusedColumn.FieldName = "Director ID Proof" Then Exit Sub
         ' The editor is cancelled or allowed based on the cell in column 3 of the focused row.
-        If IsDBNull(grVwkradirector.GetRowCellValue(grVwkradirector.FocusedRowHandle, grVwkradirector.Columns(3)).ToString.Trim) Then
+        If IsDBNull(grVwkradirector.GetRowCellValue(grVwkradirector.FocusedRowHandle, grVwkradirector.Columns(3))) Then
             If grVwkradirector.GetRowCellValue(grVwkradirector.FocusedRowHandle, grVwkradirector.Columns(3)).ToString.Trim = "" Then
                 e.Cancel = True
             End If
