@@ -65,7 +65,7 @@ Partial Public Class FrmKRADetails
                     dr.Columns("krastatustxtbhx").FieldName = "krastatustxtbhx"
                     dr.Columns("krastatustxtbhx").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Default
 
-                    dr.Columns("krayeartxtbhx").Caption = "Seq. No."
+                    dr.Columns("krayeartxtbhx").Caption = "KRA Year"
                     dr.Columns("krayeartxtbhx").Width = 100
                     dr.Columns("krayeartxtbhx").FieldName = "krayeartxtbhx"
                     dr.Columns("krayeartxtbhx").ColumnEdit = RepotxtKraYear
@@ -122,10 +122,10 @@ Partial Public Class FrmKRADetails
 
                     '******************* Add Less Part marks Column ***********'
 
-                    dr.Columns("krapartoiftxtbhx").Caption = "Add. Less Part. Marks"
-                    dr.Columns("krapartoiftxtbhx").Width = 75
-                    dr.Columns("krapartoiftxtbhx").FieldName = "krapartoiftxtbhx"
-                    dr.Columns("krapartoiftxtbhx").ColumnEdit = Repotxtkraaddminusparto
+                    dr.Columns("kraaddoiftxtbhx").Caption = "Add. Less Part. Marks"
+                    dr.Columns("kraaddoiftxtbhx").Width = 75
+                    dr.Columns("kraaddoiftxtbhx").FieldName = "kraaddoiftxtbhx"
+                    dr.Columns("kraaddoiftxtbhx").ColumnEdit = Repotxtkraaddminusparto
 
 
                     dr.Columns("kraself_remarktxtbhx").Caption = "Remarks"
