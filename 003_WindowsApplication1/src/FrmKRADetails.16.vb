@@ -190,10 +190,10 @@ Partial Public Class FrmKRADetails
                     lefhkraPFRAddproof.Text = dt1.Rows(0)("FHKRAPFRADDPROOF").ToString().Trim()
 
                     lefhkrapfrcountry.EditValue = IIf(dt1.Rows(0)("FHKRAPFRCOUNTRY").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRAPFRCOUNTRY").ToString().Trim())
-                    lefhkrapfrcountry.Text = IIf(dt1.Rows(0)("FHKRACORRADDRESSCOUNTRY").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRACORRADDRESSCOUNTRY").ToString().Trim())
+                    lefhkrapfrcountry.Text = IIf(dt1.Rows(0)("FHKRAPFRCOUNTRY").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRAPFRCOUNTRY").ToString().Trim())
                     lefhkraothernationality.Text = IIf(dt1.Rows(0)("FHKRAOTHERNATIONALITY").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRAOTHERNATIONALITY").ToString().Trim())
 
-                    lefhkrapfrstate.EditValue = IIf(dt1.Rows(0)("FHKRACORRADDRESSSTATE").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRACORRADDRESSSTATE").ToString().Trim())
+                    lefhkrapfrstate.EditValue = IIf(dt1.Rows(0)("FHKRAPFRSTATE").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRAPFRSTATE").ToString().Trim())
                     lefhkrapfrstate.Text = IIf(dt1.Rows(0)("FHKRAPFRSTATE").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRAPFRSTATE").ToString().Trim())
 
                     lefhkrapoliticalconn.EditValue = IIf(dt1.Rows(0)("FHKRAPOLITICALCONN").ToString().Trim() = "", "SELECT", dt1.Rows(0)("FHKRAPOLITICALCONN").ToString().Trim())
@@ -808,12 +808,11 @@ Partial Public Class FrmKRADetails
                     Dim txtHldFatherName As TextEdit = TryCast(tpage.Controls.Find($"ctxtkrafathername{mSearchText}", True).FirstOrDefault(), TextEdit)
                     Dim leHldCkycIdProof As LookUpEdit = TryCast(tpage.Controls.Find($"lekrackycidproof{mSearchText}", True).FirstOrDefault(), LookUpEdit)
 
-                    ' Only the first row's HOLDERTAB is compared, and it is compared with the
-                    ' caption as shown, before the "___" replacement. Under Option Compare Text
-                    ' the comparison ignores case. Every row is then written into this one tab's
-                    ' controls, so with several rows the last row is what stays on screen.
-                    If tpage.Text = dt1.Rows(0)("HOLDERTAB") Then
-                        For iRow As Integer = 0 To dt1.Rows.Count - 1
+                    ' Each row's HOLDERTAB is compared with the caption as shown, before the
+                    ' "___" replacement. Under Option Compare Text the comparison ignores case.
+                    ' Only the rows that name this tab are written into its controls.
+                    For iRow As Integer = 0 To dt1.Rows.Count - 1
+                        If tpage.Text = dt1.Rows(iRow)("HOLDERTAB") Then
                             mSearchText = dt1.Rows(iRow)("HOLDERTAB").ToString().Trim()
                             txtHldAadharNo.Text = dt1.Rows(iRow)("FHKRAADHARNO").ToString().Trim()
                             txtHldNetworth.Text = dt1.Rows(iRow)("FHKRANETWORTH").ToString().Trim()
@@ -939,8 +938,8 @@ Partial Public Class FrmKRADetails
                             Else
                                 chkHldModified.Checked = False
                             End If
-                        Next
-                    End If
+                        End If
+                    Next
                 Next
             End If
         Catch ex As Exception
