@@ -165,7 +165,7 @@ Partial Public Class FrmKRADetails
                 If Val(Regex.Match(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
                     ' Val reads digits from the given offset and stops at the first non-digit, so
                     ' any text after the number is dropped.
-                    stkline = CInt(Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)))
+                    stkline = CInt(Val(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "line", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 5)))
                 End If
             End If
             str_ex_msg = "Method :" + ex.Message + "Method :" + System.Reflection.MethodInfo.GetCurrentMethod().Name + " line " + CStr(stkline)
@@ -183,7 +183,7 @@ Partial Public Class FrmKRADetails
             ' CInt throws if lpoa_serial_number is not numeric. That lands in the catch below and
             ' leaves dt_ds_info_detail unchanged.
             strSQL = clsService.getkradetails(gns_cnst_kraftyp_Rug_ckpoa_inv_det, 23, "", "", CInt(lpoa_serial_number), "", 1, stroutput, "", "", gns_gss_kra_infoservice)
-            dt_ds_info_detail = tbls_load_tbllist(strSQL, gns_gss_kra_tranid, gns_gss_kra_infodetail, gns_gsi_kra_maxtime(0), strTemp, gns_gss_kra_infoservice)
+            dt_ds_info_detail = tbls_load_tbllist(strSQL, gns_gss_kra_infodetail, gns_gss_kra_tranid, gns_gsi_kra_maxtime(0), strTemp, gns_gss_kra_infoservice)
         Catch ex As Exception
             showerror(ex, Me)
         End Try
