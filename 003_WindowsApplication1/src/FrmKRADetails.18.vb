@@ -179,10 +179,10 @@ Partial Class FrmKRADetails
             repotxtkraaddressline3.CharacterCasing = CharacterCasing.Upper
             repotxtkraaddressline3.Name = cStrings.GetString(2412385)
 
-            repotxtkracity.MaxLength = 6
+            repotxtkracity.MaxLength = 36
             repotxtkracity.Name = cStrings.GetString(2412414)
 
-            repotxtkraPinCode.MaxLength = 36
+            repotxtkraPinCode.MaxLength = 6
             repotxtkraPinCode.CharacterCasing = CharacterCasing.Upper
             repotxtkraPinCode.Name = cStrings.GetString(2412441)
 
