@@ -425,17 +425,17 @@ Partial Public Class FrmKRADetails
     End Sub
 
     ''' <summary>
-    ''' This lookup controls leshkraresproof. A blank status keeps that lookup disabled and sends
+    ''' This lookup controls lefhkraresproof. A blank status keeps that lookup disabled and sends
     ''' the cursor on to lefhkraoccupation. Any value enables it and puts the cursor there.
     ''' </summary>
     Private Sub lefhkraresstatus_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles lefhkraresstatus.Validating
         Try
             If lefhkraresstatus.Text = "" Then
-                leshkraresproof.Enabled = False
+                lefhkraresproof.Enabled = False
                 lefhkraoccupation.Focus()
             Else
-                leshkraresproof.Enabled = True
-                leshkraresproof.Focus()
+                lefhkraresproof.Enabled = True
+                lefhkraresproof.Focus()
             End If
         Catch ex As Exception
             exceptionProcedure.ShowException(ex, Me)
