@@ -41,6 +41,7 @@ Partial Public Class FrmKRADetails
                     .Properties.DataSource = ConvertToNormalVersion(cc, list, gc_Dec, gc_Key(0), key, gc_userid).DefaultView
                     .Properties.CloseUpKey = New KeyShortcut(Keys.Space)
 
+                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New LookUpColumnInfo("ccode", 20, "Code"))
                     .Properties.Columns.Add(New LookUpColumnInfo("cname", 20, "Country"))
 
