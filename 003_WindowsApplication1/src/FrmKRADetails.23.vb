@@ -51,9 +51,9 @@ Partial Public Class FrmKRADetails
                 Ctl.Properties.ValueMember = "FATHERSPOUSEFLAG"
                 Ctl.Properties.ShowHeader = False
                 Ctl.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
-                ' Index 0 is the name column added first above; hiding it leaves only Code in the
-                ' dropdown while the edit box still shows the name.
-                Ctl.Properties.Columns(0).Visible = False
+                ' Index 1 is the code column added second above; hiding it leaves only Name in the
+                ' dropdown, matching what the edit box shows.
+                Ctl.Properties.Columns(1).Visible = False
             End If
             Ctl = Nothing
         Catch ex As Exception
