@@ -103,6 +103,8 @@ Partial Public Class FrmKRADetails
             End Select
         Catch ex As Exception
             GlobalVariables.CatchException(ex, Nothing)
+        Finally
+            WaitForm.Instance.Visible = False
         End Try
 
 
