@@ -197,7 +197,7 @@ Partial Public Class FrmKRADetails
                 .Text = ""
             }
 
-            txtHDueDate1PUB.Properties.Mask.EditMask = "00/00/0000"
+            txtHDueDate1PUB.Properties.Mask.EditMask = "dd/MM/yyyy"
             txtHDueDate1PUB.Properties.Mask.UseMaskAsDisplayFormat = True
             ' The caret moves on to the next date part once the current one is filled.
             txtHDueDate1PUB.Properties.Mask.MaskType = MaskType.DateTimeAdvancingCaret
