@@ -175,6 +175,7 @@ Partial Public Class FrmKRADetails
         Dim message As String = ""
         message = ""
         WaitForm.Instance.ShowWaitForm()
+        Try
         With lar_ColIdArrayList
             .Add("1")
             .Add(LoginName)
@@ -188,8 +189,12 @@ Partial Public Class FrmKRADetails
                     Dim msgret As DialogResult = XtraMessageBox.Show("KRA detail is there for this PAN. So please delete the PAN through second holder details screen first.", MSG_ZENSATRO)
                     Exit Function
                 Else
-                    ' Delete flag S marks the second holder, T the third holder, and N no delete.
-                    .Add("CCMRCDELFLAG='S'")
+                    ' Delete flag S marks the second holder, T the third holder, A both, and N no delete.
+                    If ChkTHDelete.CheckState = CheckState.Checked Then
+                        .Add("CCMRCDELFLAG='A'")
+                    Else
+                        .Add("CCMRCDELFLAG='S'")
+                    End If
                 End If
             ElseIf ChkTHDelete.CheckState = CheckState.Checked Then
                 .Add("CCMRCDELFLAG='T'")
@@ -207,7 +212,9 @@ Partial Public Class FrmKRADetails
             .Add("CCMRCSYSTEMNAME='" & gcs_SYSTEMNAME & "'")
             .Add("CCMCLFHKRASCHEME='" & 1 & "'")
         End With
-        WaitForm.Instance.HideWaitForm()
+        Finally
+            WaitForm.Instance.HideWaitForm()
+        End Try
         Dim ret_Message As String = String.Empty
         ls_Query = Insert_Update_Delete_Proc(gc_CLIENTKRADTLS, lar_ColIdArrayList, Oracle_Connection, Oracle_ADP, Oracle_CMD, gArr, G_ERR_GENERATE, OraTran, gen_ARR(0), ret_Message)
         ' The procedure's result starts with a two-character status code. It counts as success
@@ -250,7 +257,11 @@ Partial Public Class FrmKRADetails
                     Dim msgret As DialogResult = XtraMessageBox.Show("KRA detail is there for this PAN. So please delete the PAN through second holder details screen first.", MSG_ZENSATRO)
                     Exit Function
                 Else
-                    .Add("CCMRCDELFLAG='S'")
+                    If ChkTHDelete.CheckState = CheckState.Checked Then
+                        .Add("CCMRCDELFLAG='A'")
+                    Else
+                        .Add("CCMRCDELFLAG='S'")
+                    End If
                 End If
             ElseIf ChkTHDelete.CheckState = CheckState.Checked Then
                 .Add("CCMRCDELFLAG='T'")
