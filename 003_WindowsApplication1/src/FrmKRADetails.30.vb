@@ -105,7 +105,7 @@ Partial Public Class FrmKRADetails
             .Size = New System.Drawing.Size(178, 20)
             ' A null EditValue shows as a grayed indeterminate box, not as unchecked.
             .Properties.NullStyle = DevExpress.XtraEditors.Controls.StyleIndeterminate.Grayed
-            .Properties.ContentAlignment = CType(256, DevExpress.Utils.HorzAlignment)
+            .Properties.ContentAlignment = DevExpress.Utils.HorzAlignment.Default
             .Properties.GlyphAlignment = DevExpress.Utils.HorzAlignment.Far
             .StyleController = LayoutControl2
         End With
