@@ -81,7 +81,6 @@ Partial Public Class FrmKRADetails
             .Location = New System.Drawing.Point(144, 0)
             .Size = New System.Drawing.Size(63, 18)
         End With
-        Me.Location = New System.Drawing.Point(144, 0)
 
 
         Dim edtDateProof As New DateEdit With {.Name = String.Format("edt{0}", LookupName.Replace("lkp", ""))}
