@@ -49,9 +49,13 @@ Partial Public Class FrmKRADetails
         If String.IsNullOrEmpty(value) Then
             Return ""
         ElseIf value.Contains("GMT+0530") OrElse value.Contains("GMT+05:30") Then
-            value = value.Replace("GMT+05:30", " ")
+            value = value.Replace("GMT+05:30", " ").Replace("GMT+0530", " ")
 
-            Return String.Format("{0:yyyy-MM-dd}", value)
+            Dim parsed As DateTime
+            If DateTime.TryParse(value, parsed) Then
+                Return String.Format("{0:yyyy-MM-dd}", parsed)
+            End If
+            Return value
         Else
             Return value
         End If
