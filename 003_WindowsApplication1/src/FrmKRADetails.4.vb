@@ -22,6 +22,10 @@ Partial Public Class FrmKRADetails
     ''' field for whatever reads the file.
     ''' </summary>
     Private Sub SaveXmlFiles()
+        Dim objwriter As System.IO.StreamWriter = Nothing
+        Dim objwriter1 As System.IO.StreamWriter = Nothing
+        Dim objwriter2 As System.IO.StreamWriter = Nothing
+        Dim objwriter3 As System.IO.StreamWriter = Nothing
         Try
             Dim appno As Integer
             Dim scode As String = ""
@@ -51,15 +55,15 @@ Partial Public Class FrmKRADetails
             Dim dt4 As New DataTable
             dt4 = objval.exeqry_oraoledb(scode1, DbUserId, DbPassword, DbSources(0), errormsg1, LoginUserId)
 
-            ' The time part is always the literal "11:00:00", not the current time, and it follows
+            ' The time part is always the literal "110000", not the current time, and it follows
             ' the date with no separator. Two saves on the same day with the same SBSUploadDate
             ' result therefore produce the same four names, and the second save overwrites the
             ' first.
             Dim k As String = ""
             Dim j As String = SBSUploadDate()
-            ' The date pattern uses "dd/MM/yyyy", so the date part, and the file names built from
-            ' it, contain the format's date separator.
-            k = Format(Now, "dd/MM/yyyy") + "11:00:00"
+            ' The date pattern uses "ddMMyyyy", so the date part, and the file names built from
+            ' it, contain no date separator.
+            k = Format(Now, "ddMMyyyy") + "110000"
             k = j + k
 
             ' Commits any cell still being edited in the director grid, so the GetRowCellValue
@@ -74,10 +78,10 @@ Partial Public Class FrmKRADetails
             ' Append is False, so an existing file with the same name is truncated.
             ' Encoding.Default is the system ANSI code page on .NET Framework, so characters
             ' outside that code page are not written as typed.
-            Dim objwriter As New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmlfhkradec, False, System.Text.Encoding.Default)
-            Dim objwriter1 As New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmlchequedec, False, System.Text.Encoding.Default)
-            Dim objwriter2 As New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmuploadkradec, False, System.Text.Encoding.Default)
-            Dim objwriter3 As New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmluploadchequedec, False, System.Text.Encoding.Default)
+            objwriter = New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmlfhkradec, False, System.Text.Encoding.Default)
+            objwriter1 = New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmlchequedec, False, System.Text.Encoding.Default)
+            objwriter2 = New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmuploadkradec, False, System.Text.Encoding.Default)
+            objwriter3 = New System.IO.StreamWriter(ScrXmlPath + "\" + sbsxmluploadchequedec, False, System.Text.Encoding.Default)
 
             Dim str As String = ""
             Dim str1 As String = ""
@@ -188,7 +192,7 @@ Partial Public Class FrmKRADetails
             str1 = str1 & IIf(ddpfhkraincomedate.Text = "01-01-1900", "", ddpfhkraincomedate.Text) + "|"
             str1 = str1 & IIf(chkfhkracustomer.CheckState = CheckState.Checked, "Y", "N") + "|"
             str1 = str1 & IIf(chkfhkracustomer.CheckState = CheckState.Checked, "Y", "N") + "|"
-            str1 = str1 + (leKraAddnlUpdateType.EditValue).ToString + "|"
+            str1 = str1 + Convert.ToString(leKraAddnlUpdateType.EditValue) + "|"
             ' The first-holder line and its closing "</record>" are the whole cheque1 file. That
             ' writer is closed here, before any other file is finished.
             objwriter1.WriteLine(str1)
@@ -679,6 +683,10 @@ Partial Public Class FrmKRADetails
             ' Any failure, such as an empty query result, a missing control or a file error, ends
             ' here and no zip step runs.
             ExceptionError(ex, Me)
+            objwriter?.Dispose()
+            objwriter1?.Dispose()
+            objwriter2?.Dispose()
+            objwriter3?.Dispose()
         End Try
     End Sub
 
