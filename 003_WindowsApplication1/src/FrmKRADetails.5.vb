@@ -153,9 +153,9 @@ Partial Public Class FrmKRADetails
 
 
             populatelookup()
-            ' The account type is only set when dt has at least two rows. With a single row it is
+            ' The account type is set from the first row when dt has at least one row. With no rows it is
             ' left unset.
-            If dt.Rows.Count > 1 Then
+            If dt.Rows.Count > 0 Then
                 LeAcType.Text = dt.Rows(0)("It_acty").ToString
             End If
 
