@@ -17,6 +17,7 @@ Partial Public Class FrmKRADetails
             sSQL = moMasterlookup.getStateLookup(gsCompanyCode, 7, "", gsConnectionString)
             With sender
                 .Properties.DataSource = DBHelper.GetDataTable_List(sSQL, gsUserID, gsMachineName, gsFinancialYear(0), strFilter, gsConnectionString).DefaultView
+                .Properties.Columns.Clear()
                 .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("STAT_NO", 20, "State Code"))
                 .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("STAT_NAME", 20, "State Name"))
                 .Properties.DisplayMember = "STAT_NAME"
