@@ -67,7 +67,7 @@ Partial Public Class FrmKRADetails
     ''' </summary>
     Private Sub Find_Click1() Handles Me.Find
         Try
-            Dim searchForm As New frmCommonSearch
+            Using searchForm As New frmCommonSearch
             ' Assigned before the dialog opens. The DialogResult is never checked; only the
             ' returned string decides whether anything loads.
             gcQuerySearch = AllQueryArray(119)
@@ -89,6 +89,7 @@ Partial Public Class FrmKRADetails
                 GetKRAHedData(StrContNo)
                 BtnKRADetCloseClick(StrContNo)
             End If
+            End Using
             ' Outside the If, so sending stays disabled even when the search is cancelled.
             btnTransmitToLD.Enabled = False
         Catch Exp As Exception
