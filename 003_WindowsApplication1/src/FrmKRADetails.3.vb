@@ -242,6 +242,7 @@ Partial Public Class FrmKRADetails
         Dim message As String = ""
         message = ""
         WaitForm.Instance.ShowWaitForm()
+        Try
         With lar_ColIdArrayList
             .Add("1")
             .Add(LoginName)
@@ -278,7 +279,9 @@ Partial Public Class FrmKRADetails
             .Add("CCMRCSYSTEMNAME='" & gcs_SYSTEMNAME & "'")
             .Add("CCMCLFHKRASCHEME='" & 0 & "'")
         End With
-        WaitForm.Instance.HideWaitForm()
+        Finally
+            WaitForm.Instance.HideWaitForm()
+        End Try
         Dim ret_Message As String = String.Empty
         ls_Query = Insert_Update_Delete_Proc(gc_CLIENTKRADTLS, lar_ColIdArrayList, Oracle_Connection, Oracle_ADP, Oracle_CMD, gArr, G_ERR_GENERATE, OraTran, gen_ARR(0), ret_Message)
         If ls_Query.Substring(0, 2) <> gen_ARR(0) Then
