@@ -282,7 +282,7 @@ Partial Public Class FrmKRADetails
             str = str & IIf(ddpshkraincomedate.Text = "01-01-1900", "", ddpshkraincomedate.Text) + "|"
             str = str & IIf(chkkrshacustomer.CheckState = CheckState.Checked, "Y", "N") + "|"
             str = str & IIf(chkshkramodified.CheckState = CheckState.Checked, "Y", "N") + "|"
-            str = str + (leshkraupdatetype.EditValue).ToString + "|"
+            str = str + Convert.ToString(leshkraupdatetype.EditValue) + "|"
 
             ' The UID flag follows the update type here, so it is the final field of the
             ' second-holder line.
@@ -374,7 +374,7 @@ Partial Public Class FrmKRADetails
             str = str & IIf(ddpthkraincomedate.Text = "01-01-1900", "", ddpthkraincomedate.Text) + "|"
             str = str & IIf(chkthkracustomer.CheckState = CheckState.Checked, "Y", "N") + "|"
             str = str & IIf(chkthkramodified.CheckState = CheckState.Checked, "Y", "N") + "|"
-            str = str + (leshkraupdatetype.EditValue).ToString + "|"
+            str = str + Convert.ToString(leshkraupdatetype.EditValue) + "|"
             If chkThUidVerification.Checked = True Then
                 str = str + "Y|"
             Else
