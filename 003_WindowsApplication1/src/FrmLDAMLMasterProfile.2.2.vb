@@ -57,11 +57,11 @@ Partial Public Class FrmLDAMLMasterProfile
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
 
             GetDnFillDisplay()
-            ' Rows(0) assumes GetDnFillDisplay loaded at least one profile. With an empty table
-            ' this throws, the Catch below handles it, and the remaining loads are skipped.
-            GetDisplayRecord(modtDataNavigator.Rows(0)("namlprofilecode").ToString)
+            ' Rows(0) is read only when GetDnFillDisplay loaded at least one profile. With an
+            ' empty table the first-record loads are skipped and the other loads still run.
+            If modtDataNavigator.Rows.Count > 0 Then GetDisplayRecord(modtDataNavigator.Rows(0)("namlprofilecode").ToString)
             GetAllFirmNumber()
-            GetFirmNumberGrid(modtDataNavigator.Rows(0)("namlprofilecode").ToString, Nothing)
+            If modtDataNavigator.Rows.Count > 0 Then GetFirmNumberGrid(modtDataNavigator.Rows(0)("namlprofilecode").ToString, Nothing)
             GetGridDetails()
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
@@ -160,9 +160,9 @@ Partial Public Class FrmLDAMLMasterProfile
     Private Sub grVwFirm_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
 
-            ' Acts only outside add and edit mode, on rows past handle 0 whose Select cell is "1".
+            ' Acts only outside add and edit mode, on data rows from handle 0 whose Select cell is "1".
             ' The profile is reloaded first so that setting the firm is the last step.
-            If grVwFirm.FocusedRowHandle > 0 And mcuact <> "I" And mcuact <> "U" Then
+            If grVwFirm.FocusedRowHandle >= 0 And mcuact <> "I" And mcuact <> "U" Then
 
                 If grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "Select").ToString = "1" Then
 
