@@ -119,7 +119,7 @@ Partial Public Class FrmLDAMLMasterProfile
                     LD_print()
                 Case "bBtnRefresh"
                     LDBar_RefreshGrid()
-                Case Consts.bBtnAdd
+                Case "bBtnClose"
                     LDBar_Close()
             End Select
         Catch ex As Exception
@@ -186,9 +186,9 @@ Partial Public Class FrmLDAMLMasterProfile
     Private Sub grVwFirm_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
 
-            ' Row handle 0 is not reacted to here. The selection only follows the firm grid while
+            ' Negative row handles are not reacted to here. The selection only follows the firm grid while
             ' not adding or editing, and only for rows whose Select cell equals Consts.True1.
-            If grVwFirm.FocusedRowHandle > 0 And (StrOper <> Consts.Add And StrOper <> Consts.Edit) Then
+            If grVwFirm.FocusedRowHandle >= 0 And (StrOper <> Consts.Add And StrOper <> Consts.Edit) Then
                 If grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "Select").ToString = Consts.True1 Then
                     ClearCmbFirms(cTxtAMCProfileCode.Text)
                     CmbFirmNumber.Text = grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "cfirmNa")
