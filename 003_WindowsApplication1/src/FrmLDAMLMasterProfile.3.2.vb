@@ -27,13 +27,13 @@ Partial Public Class FrmLDAMLMasterProfile
                 Exit Sub
             End If
 
-            If Convert.ToDouble(cTxtTotalReceipt.Text) < Convert.ToDouble(cTxtDailyReceipt.Text) Then
+            If Convert.ToDouble(IIf(cTxtTotalReceipt.Text.Trim = "", "0", cTxtTotalReceipt.Text.Trim)) < Convert.ToDouble(IIf(cTxtDailyReceipt.Text.Trim = "", "0", cTxtDailyReceipt.Text.Trim)) Then
                 XtraMessageBox.Show("Daily Receipt Cheque cannot be Greater than Total Receipt in a year.", "ZENSATRO: AML Master Profile")
                 cTxtDailyReceipt.Focus()
                 Exit Sub
             End If
 
-            If Convert.ToDouble(cTxtTotalPaymets.Text) < Convert.ToDouble(cTxtDailyPayment.Text) Then
+            If Convert.ToDouble(IIf(cTxtTotalPaymets.Text.Trim = "", "0", cTxtTotalPaymets.Text.Trim)) < Convert.ToDouble(IIf(cTxtDailyPayment.Text.Trim = "", "0", cTxtDailyPayment.Text.Trim)) Then
                 XtraMessageBox.Show("Daily Payment Cheque cannot be Greater than Total Payment in a year.", "ZENSATRO: AML Master Profile")
                 cTxtDailyPayment.Focus()
                 Exit Sub
