@@ -122,14 +122,14 @@ Partial Public Class FrmLDAMLMasterProfile
             End If
 
 
-            If Convert.ToDouble(Me.cTxtTotalReceipt.Text) < Convert.ToDouble(Me.cTxtDailyReceipt.Text) Then
+            If Me.cTxtTotalReceipt.Text.Trim <> "" AndAlso Me.cTxtDailyReceipt.Text.Trim <> "" AndAlso Convert.ToDouble(Me.cTxtTotalReceipt.Text) < Convert.ToDouble(Me.cTxtDailyReceipt.Text) Then
                 Dim dr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Daily Receipt  can not be greater than Total Receipt Amount", "Message", MessageBoxButtons.OK)
                 Dim dr1 As Boolean = Me.cTxtDailyReceipt.Focus()
                 Exit Sub
 
             End If
 
-            If Convert.ToDouble(Me.cTxtTotalPaymets.Text) < Convert.ToDouble(Me.cTxtDailyPayment.Text) Then
+            If Me.cTxtTotalPaymets.Text.Trim <> "" AndAlso Me.cTxtDailyPayment.Text.Trim <> "" AndAlso Convert.ToDouble(Me.cTxtTotalPaymets.Text) < Convert.ToDouble(Me.cTxtDailyPayment.Text) Then
                 Dim dr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Daily Payment can not be greater than Total Payment Amount", "Message", MessageBoxButtons.OK)
 
                 Dim dr1 As Boolean = Me.cTxtDailyPayment.Focus()
@@ -193,7 +193,7 @@ Partial Public Class FrmLDAMLMasterProfile
             WaitForm.Instance.Visible = False
             pcRetValue = CCMService.Common.clsFinancial.FinSetupVoucherMaster(LD_ClientLevel, dtProduct, CCMService.lw_DB_MasterDB, CCMService.lw_DB_MasterDB_USERNAME, lw_databasekey(0))
 
-            If pcRetValue.Substring(0, 2) <> "14784" Then
+            If Not pcRetValue.StartsWith("14784") Then
                 Dim dr As DialogResult
                 ' "14784" is removed from the returned text before the message is shown.
                 dr = DevExpress.XtraEditors.XtraMessageBox.Show(pcRetValue.Replace("14784", "").ToString, "Message", MessageBoxButtons.OK)
@@ -219,6 +219,7 @@ Partial Public Class FrmLDAMLMasterProfile
             End If
 
         Catch ex As Exception
+            WaitForm.Instance.Visible = False
             TORVEDORMod.LDExceptionHandler(ex, Me)
 
         End Try
