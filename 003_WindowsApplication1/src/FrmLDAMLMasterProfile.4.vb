@@ -48,20 +48,19 @@ Partial Public Class FrmLDAMLMasterProfile
                 LedgerCode = dt.Rows(0).Item("Ledger_code").ToString.Trim
 
                 cTxtAMCProfileCode.Text = dt.Rows(0).Item("AMCPROFILECODE").ToString.Trim
-                ' A stored limit of zero shows as an empty box rather than "0". The string is
-                ' converted to a number for the comparison, so a blank or non-numeric value raises
-                ' an error and the Catch below runs, leaving the remaining boxes unchanged.
-                cTxtDailyJobbing.Text = IIf(dt.Rows(0).Item("Daily_JobBooking").ToString.Trim = 0.0, "", dt.Rows(0).Item("Daily_JobBooking").ToString.Trim)
-                cTxtTotalJobbing.Text = IIf(dt.Rows(0).Item("Total_JobBooking").ToString.Trim = 0.0, "", dt.Rows(0).Item("Total_JobBooking").ToString.Trim)
-                cTxtDailyDelivery.Text = IIf(dt.Rows(0).Item("Daily_Delivery").ToString.Trim = 0.0, "", dt.Rows(0).Item("Daily_Delivery").ToString.Trim)
-                cTxtTotalDelivery.Text = IIf(dt.Rows(0).Item("Total_Delivery").ToString.Trim = 0.0, "", dt.Rows(0).Item("Total_Delivery").ToString.Trim)
-                cTxtDailyTotal.Text = IIf(dt.Rows(0).Item("Daily_Total").ToString.Trim = 0.0, "", dt.Rows(0).Item("Daily_Total").ToString.Trim)
-                cTxtTillDateTotal.Text = IIf(dt.Rows(0).Item("Tilldate_Total").ToString.Trim = 0.0, "", dt.Rows(0).Item("Tilldate_Total").ToString.Trim)
+                ' A stored limit of zero shows as an empty box rather than "0". A blank or null
+                ' value also shows as an empty box, and non-numeric text is shown as it is.
+                cTxtDailyJobbing.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Daily_JobBooking").ToString.Trim), "", dt.Rows(0).Item("Daily_JobBooking").ToString.Trim)
+                cTxtTotalJobbing.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Total_JobBooking").ToString.Trim), "", dt.Rows(0).Item("Total_JobBooking").ToString.Trim)
+                cTxtDailyDelivery.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Daily_Delivery").ToString.Trim), "", dt.Rows(0).Item("Daily_Delivery").ToString.Trim)
+                cTxtTotalDelivery.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Total_Delivery").ToString.Trim), "", dt.Rows(0).Item("Total_Delivery").ToString.Trim)
+                cTxtDailyTotal.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Daily_Total").ToString.Trim), "", dt.Rows(0).Item("Daily_Total").ToString.Trim)
+                cTxtTillDateTotal.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Tilldate_Total").ToString.Trim), "", dt.Rows(0).Item("Tilldate_Total").ToString.Trim)
 
-                cTxtDailyReceipt.Text = IIf(dt.Rows(0).Item("Daily_Receipt").ToString.Trim = 0.0, "", dt.Rows(0).Item("Daily_Receipt").ToString.Trim)
-                cTxtTotalReceipt.Text = IIf(dt.Rows(0).Item("Total_Receipt").ToString.Trim = 0.0, "", dt.Rows(0).Item("Total_Receipt").ToString.Trim)
-                cTxtDailyPayment.Text = IIf(dt.Rows(0).Item("Daily_Payment").ToString.Trim = 0.0, "", dt.Rows(0).Item("Daily_Payment").ToString.Trim)
-                cTxtTotalPaymets.Text = IIf(dt.Rows(0).Item("Total_Payment").ToString.Trim = 0.0, "", dt.Rows(0).Item("Total_Payment").ToString.Trim)
+                cTxtDailyReceipt.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Daily_Receipt").ToString.Trim), "", dt.Rows(0).Item("Daily_Receipt").ToString.Trim)
+                cTxtTotalReceipt.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Total_Receipt").ToString.Trim), "", dt.Rows(0).Item("Total_Receipt").ToString.Trim)
+                cTxtDailyPayment.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Daily_Payment").ToString.Trim), "", dt.Rows(0).Item("Daily_Payment").ToString.Trim)
+                cTxtTotalPaymets.Text = IIf(IsBlankOrZero(dt.Rows(0).Item("Total_Payment").ToString.Trim), "", dt.Rows(0).Item("Total_Payment").ToString.Trim)
 
 
             End If
@@ -69,6 +68,11 @@ Partial Public Class FrmLDAMLMasterProfile
             GlobalVariables.DisplayMsgBox(ex, Me)
         End Try
     End Sub
+
+    Private Function IsBlankOrZero(ByVal value As String) As Boolean
+        Dim d As Double
+        Return value = "" OrElse (Double.TryParse(value, d) AndAlso d = 0.0)
+    End Function
 
     Private Sub BindCompany()
         Try
