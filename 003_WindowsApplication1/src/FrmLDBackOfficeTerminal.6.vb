@@ -47,17 +47,18 @@ Partial Public Class FrmLdBackOfficeTerminal
             If c5250cd5f1d5242ff16dbfcc112407b08 = "Edit" Then
                 addList.Add("CMTRMH_INUM = '" + CmbFirmNumber.EditValue.ToString.Replace(", ", ",") + ",")
             Else
-                addList.Add("CMTRMH_INUM = '" + LsFirm + ",")
+                addList.Add("CMTRMH_INUM = '" + LsFirm)
             End If
             addList.Add("CMTRMH_EXCHANGE_CODE = '" + leexchangeCode.Text.Trim)
             addList.Add("CMTRMH_ACM_TERM_EXT_ID = '" + cTxtTerminalNo.Text.Trim)
             addList.Add("CMTRMH_INTERNAL_TERMINAL = " & IIf(ChkInternalTerminal.EditValue = True, "'Y'", "'N'"))
             If cTxtIncludeExcludeCode.Text = "" Then
+                addList.Add("CMTRMH_INC_EXC_FLAG = 'N'")
                 addList.Add("CMTRMH_INC_EXC_CODE = null")
             Else
                 addList.Add("CMTRMH_INC_EXC_FLAG = 'Y'")
+                addList.Add("CMTRMH_INC_EXC_CODE = '" + cTxtIncludeExcludeCode.Text.Trim)
             End If
-            addList.Add("CMTRMH_INC_EXC_CODE = '" + cTxtIncludeExcludeCode.Text.Trim)
             If cTxtJobbingClient.Text = "" Then
                 addList.Add("CMTRMH_JOBBING_CLIENT = null")
             Else
