@@ -84,8 +84,8 @@ Partial Public Class FrmLdBackOfficeTerminal
             moldToolBar.LD_ToolBar(Me, LDBarManager, Bar1, lsToolbar)
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
             ' Order matters here. The navigator table must be loaded before row 0 is read. With no
-            ' terminal rows, Rows(0) throws, and the remaining setup, including closing the wait
-            ' form, is skipped.
+            ' terminal rows, Rows(0) throws, and the remaining setup is skipped; the wait form is
+            ' then closed in the Catch block.
             GetExchange()
             GetDataNavigator()
             GetGridDetails()
@@ -99,6 +99,7 @@ Partial Public Class FrmLdBackOfficeTerminal
             GetFirmNumberGrid(moDtDataNavigator.Rows(0).Item("termin").ToString, moFirm)
             WaitForm.Instance("Loading...", Nothing) = False
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             generalmodule.CatchOperations(ex, Me)
         End Try
     End Sub
@@ -138,8 +139,8 @@ Partial Public Class FrmLdBackOfficeTerminal
                 ' shown.
                 strGrid = grVwTerminalParam.GetFocusedDataSourceRowIndex
                 If strGrid >= 0 Then
-                    DisplayRecords(grVwTerminalParam.GetRowCellValue(strGrid, "Terminal Code"))
-                    GetFirmNumberGrid(grVwTerminalParam.GetRowCellValue(strGrid, "Terminal Code"), grVwTerminalParam.GetRowCellValue(strGrid, "Firm Number"))
+                    DisplayRecords(grVwTerminalParam.GetFocusedRowCellValue("Terminal Code"))
+                    GetFirmNumberGrid(grVwTerminalParam.GetFocusedRowCellValue("Terminal Code"), grVwTerminalParam.GetFocusedRowCellValue("Firm Number"))
                     ' This moves the navigator to the same index so both controls point at one
                     ' record.
                     DnFillDisplay1.Position = strGrid
