@@ -23,11 +23,10 @@ Partial Public Class FrmLdBackOfficeTerminal
                     lcFirmNumbercode = ""
                     For liRow As Integer = 0 To Me.GrVwFirmNumber.RowCount - 1
                         If Me.GrVwFirmNumber.GetRowCellValue(liRow, "Select") = 1 Then
-                            ' liRow is used both as the grid row handle and as the index into
-                            ' moAllFirm. This only picks the right firm while the grid rows are in
-                            ' the same order as moAllFirm. For example, ticking the rows for firms
-                            ' 101 and 205 gives "101,205," with a trailing comma.
-                            lcFirmNumbercode = lcFirmNumbercode & moAllFirm.Rows(liRow).Item("FirmNumber").ToString.Replace("'", "''") & ","
+                            ' The firm number is read from the grid row itself, so sorting or
+                            ' filtering the grid does not change the firm picked. For example,
+                            ' ticking the rows for firms 101 and 205 gives "'101','205',".
+                            lcFirmNumbercode = lcFirmNumbercode & "'" & Me.GrVwFirmNumber.GetDataRow(liRow).Item("FirmNumber").ToString.Replace("'", "''") & "',"
                         End If
                     Next
                     Dim lcExecuteQuery As String
@@ -36,7 +35,7 @@ Partial Public Class FrmLdBackOfficeTerminal
                     lcExecuteQuery = ""
                     lcResultMessage = ""
                     loResultDT = New DataTable
-                    lcExecuteQuery = "select distinct termin.termin from termin where termin.firmnumber in '" & lcFirmNumbercode & "' and termin.exchange='" & Convert.ToString(leexchangeCode.EditValue).Replace("'", "''") & "' "
+                    lcExecuteQuery = "select distinct termin.termin from termin where termin.termin='" & cTxtTerminalNo.Text.Replace("'", "''") & "' and termin.firmnumber in (" & lcFirmNumbercode & "'') and termin.exchange='" & Convert.ToString(leexchangeCode.EditValue).Replace("'", "''") & "' "
 
                     loResultDT = ModDataCall.LD_DataTable(lcExecuteQuery, gcUserId, gcUserPass, gcDataString(0), lcResultMessage)
                     ' A Nothing result counts as no match. Any returned row counts as a duplicate,
