@@ -299,7 +299,7 @@ Partial Public Class FrmLdBackOfficeTerminal
                 If lcFirmNum.EndsWith(",") Then
                     lcstrSQLQuery = lcstrSQLQuery & String.Format("('{0}')", lcFirmNum.Substring(0, lcFirmNum.Length - 1).Replace("'", "''").Replace(",", "','"))
                 Else
-                    lcstrSQLQuery = lcstrSQLQuery & String.Format("('{0}')", lcFirmNum.Replace("'", "''"))
+                    lcstrSQLQuery = lcstrSQLQuery & String.Format("('{0}')", lcFirmNum.Replace("'", "''").Replace(", ", "','"))
                 End If
             Else
                 lcstrSQLQuery = lcstrSQLQuery & " select distinct compcomb.exchcode as ""Exchange Code"" from compcomb@cmldlink order by compcomb.exchcode"
