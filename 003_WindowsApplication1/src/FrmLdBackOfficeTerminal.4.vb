@@ -97,7 +97,7 @@ Partial Public Class FrmLdBackOfficeTerminal
     End Sub
 
     Private Sub openFrmFindBackOfficeTerminal() Handles Me.FindRequested
-        Dim FrmFind As frmCommonSearch
+        Dim FrmFind As frmCommonSearch = Nothing
         Dim strSQLFind As String
         Dim arrSearch() As String
 
@@ -133,6 +133,8 @@ Partial Public Class FrmLdBackOfficeTerminal
             End If
         Catch ex As Exception
             ExceptionLogging(ex, Me)
+        Finally
+            If FrmFind IsNot Nothing Then FrmFind.Dispose()
         End Try
     End Sub
 
