@@ -42,7 +42,7 @@ Partial Public Class FrmLdBackOfficeTerminal
                 ' The checked combo joins firms with ", ", so "3, 7" is sent as "3,7,".
                 arList.Add("icFirmnumber" & "¥I¥C¥" & CmbFirmNumber.EditValue.ToString.Replace(", ", ",") & ",")
             Else
-                arList.Add("icFirmnumber" & "¥I¥C¥" & lcfirmnumber & ",")
+                arList.Add("icFirmnumber" & "¥I¥C¥" & lcfirmnumber)
             End If
             arList.Add("icExchcode" & "¥I¥C¥" & leexchangeCode.Text.Trim)
             arList.Add("icTerminalnumber" & "¥I¥C¥" & cTxtTerminalNo.Text.Trim)
@@ -115,7 +115,12 @@ Partial Public Class FrmLdBackOfficeTerminal
             Dim nfirmnumber As Integer = 0
 
 
-            pcFirmS = CmbFirmNumber.EditValue
+            ' The checked combo joins firms with ", ", so "3, 7" becomes "3,7,".
+            pcFirmS = If(CmbFirmNumber.EditValue Is Nothing, "", CmbFirmNumber.EditValue.ToString.Replace(", ", ",") & ",")
+            Dim lcFirmList As String = If(mcuact = "I", pcFirmS, moFirm)
+            If lcFirmList IsNot Nothing Then
+                nfirmnumber = lcFirmList.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Length
+            End If
             Dim frm As New frmCommonSearch
             pHelpon = ""
             Dim lcclientcde As String = ""
