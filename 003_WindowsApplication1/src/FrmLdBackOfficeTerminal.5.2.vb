@@ -23,10 +23,10 @@ Partial Public Class FrmLdBackOfficeTerminal
             Dim lcfirmnumber As String = ""
             For itemRow As Integer = 0 To Me.GrVwFirmNumber.RowCount - 1
                 If Me.GrVwFirmNumber.GetRowCellValue(itemRow, "Select") = 1 Then
-                    ' Firm numbers are read from moAllFirm by grid row index, so the grid rows
-                    ' must stay in the same order as the table. Each number is followed by a
+                    ' The firm number is read from the grid row itself, so sorting or filtering
+                    ' the grid does not change the firm read. Each number is followed by a
                     ' comma, e.g. "3,7,".
-                    lcfirmnumber = lcfirmnumber & moAllFirm.Rows(itemRow).Item("FirmNumber").ToString & ","
+                    lcfirmnumber = lcfirmnumber & Me.GrVwFirmNumber.GetDataRow(itemRow).Item("FirmNumber").ToString & ","
                 End If
             Next
             If mcuact = "I" Then
