@@ -237,9 +237,8 @@ Partial Public Class FrmLdBackOfficeTerminal
             If GrVwFirmNumber.FocusedRowHandle > 0 Then
                 DisplayRecords(Me.cTxtTerminalNo.Text)
                 If GrVwFirmNumber.GetRowCellValue(GrVwFirmNumber.FocusedRowHandle, "Select") = 1 Then
-                    ' The focused row handle is also used as the moAllFirm index, so the same
-                    ' row-order rule applies.
-                    CmbFirmNumber.Text = moAllFirm.Rows(GrVwFirmNumber.FocusedRowHandle).Item("Firm").ToString
+                    ' The firm is read from the focused grid row itself, whatever the grid's order.
+                    CmbFirmNumber.Text = GrVwFirmNumber.GetFocusedDataRow.Item("Firm").ToString
                 End If
             End If
         Catch ex As Exception
