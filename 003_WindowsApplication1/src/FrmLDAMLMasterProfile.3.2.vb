@@ -265,23 +265,28 @@ Partial Public Class FrmLDAMLMasterProfile
                 mbFirm = moDtable.Rows(0)("Firm").ToString.Trim
                 cTxtAMCProfileCode.Text = moDtable.Rows(0)("Profile Code").ToString.Trim
                 ' The value is compared numerically with 0, so a stored zero shows as an empty
-                ' field. This is the reverse of the "0" sent for blanks on save.
-                cTxtDailyJobbing.Text = IIf(moDtable.Rows(0)("Daily Jobbing Turnover").ToString.Trim = 0, "", moDtable.Rows(0)("Daily Jobbing Turnover").ToString.Trim)
-                cTxtTotalJobbing.Text = IIf(moDtable.Rows(0)("Total Jobbing Turnover").ToString.Trim = 0, "", moDtable.Rows(0)("Total Jobbing Turnover").ToString.Trim)
-                cTxtDailyDelivery.Text = IIf(moDtable.Rows(0)("Daily Delivery Turnover").ToString.Trim = 0, "", moDtable.Rows(0)("Daily Delivery Turnover").ToString.Trim)
-                cTxtTotalDelivery.Text = IIf(moDtable.Rows(0)("Total Delivery Turnover").ToString.Trim = 0, "", moDtable.Rows(0)("Total Delivery Turnover").ToString.Trim)
-                cTxtDailyTotal.Text = IIf(moDtable.Rows(0)("Daily Turn Over").ToString.Trim = 0, "", moDtable.Rows(0)("Daily Turn Over").ToString.Trim)
-                cTxtTillDateTotal.Text = IIf(moDtable.Rows(0)("Total Turnover").ToString.Trim = 0, "", moDtable.Rows(0)("Total Turnover").ToString.Trim)
-                cTxtDailyReceipt.Text = IIf(moDtable.Rows(0)("Daily Receipt Cheque").ToString.Trim = 0, "", moDtable.Rows(0)("Daily Receipt Cheque").ToString.Trim)
-                cTxtTotalReceipt.Text = IIf(moDtable.Rows(0)("Till Date Receipt").ToString.Trim = 0, "", moDtable.Rows(0)("Till Date Receipt").ToString.Trim)
-                cTxtDailyPayment.Text = IIf(moDtable.Rows(0)("Daily Payment Cheque").ToString.Trim = 0, "", moDtable.Rows(0)("Daily Payment Cheque").ToString.Trim)
-                cTxtTotalPaymets.Text = IIf(moDtable.Rows(0)("Till Date Payment").ToString.Trim = 0, "", moDtable.Rows(0)("Till Date Payment").ToString.Trim)
+                ' field, as does a null. This is the reverse of the "0" sent for blanks on save.
+                cTxtDailyJobbing.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Daily Jobbing Turnover").ToString.Trim), "", moDtable.Rows(0)("Daily Jobbing Turnover").ToString.Trim)
+                cTxtTotalJobbing.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Total Jobbing Turnover").ToString.Trim), "", moDtable.Rows(0)("Total Jobbing Turnover").ToString.Trim)
+                cTxtDailyDelivery.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Daily Delivery Turnover").ToString.Trim), "", moDtable.Rows(0)("Daily Delivery Turnover").ToString.Trim)
+                cTxtTotalDelivery.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Total Delivery Turnover").ToString.Trim), "", moDtable.Rows(0)("Total Delivery Turnover").ToString.Trim)
+                cTxtDailyTotal.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Daily Turn Over").ToString.Trim), "", moDtable.Rows(0)("Daily Turn Over").ToString.Trim)
+                cTxtTillDateTotal.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Total Turnover").ToString.Trim), "", moDtable.Rows(0)("Total Turnover").ToString.Trim)
+                cTxtDailyReceipt.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Daily Receipt Cheque").ToString.Trim), "", moDtable.Rows(0)("Daily Receipt Cheque").ToString.Trim)
+                cTxtTotalReceipt.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Till Date Receipt").ToString.Trim), "", moDtable.Rows(0)("Till Date Receipt").ToString.Trim)
+                cTxtDailyPayment.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Daily Payment Cheque").ToString.Trim), "", moDtable.Rows(0)("Daily Payment Cheque").ToString.Trim)
+                cTxtTotalPaymets.Text = IIf(IsBlankOrZero(moDtable.Rows(0)("Till Date Payment").ToString.Trim), "", moDtable.Rows(0)("Till Date Payment").ToString.Trim)
             End If
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
 
     End Sub
+
+    Private Function IsBlankOrZero(ByVal value As String) As Boolean
+        Dim d As Double
+        Return value = "" OrElse (Double.TryParse(value, d) AndAlso d = 0.0)
+    End Function
 
     ''' <summary>
     ''' Loads the full firm list twice into separate tables. Ticking a firm in the combo and ticking
