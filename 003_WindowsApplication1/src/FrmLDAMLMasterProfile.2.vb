@@ -67,12 +67,12 @@ Partial Public Class FrmLDAMLMasterProfile
             ' The form opens in view mode: fields locked and the toolbar in its cancelled state.
             clsToolBar.LD_EnableDisableToolBar(LDBarManager, Consts.Cancel)
             LD_GetFirmNumber()
-            ' DtLDAMLMasterProfile must hold at least one row by now. Otherwise Rows(0) throws and
-            ' the tooltips and wait-form step below are skipped.
-            ClearCmbFirms(DtLDAMLMasterProfile.Rows(0).Item("CFIRMNO").ToString)
+            ' Rows(0) is read only when DtLDAMLMasterProfile holds a row. With none, the first
+            ' record is not shown and the tooltips and wait-form step below still run.
+            If DtLDAMLMasterProfile.Rows.Count > 0 Then ClearCmbFirms(DtLDAMLMasterProfile.Rows(0).Item("CFIRMNO").ToString)
 
             ClearCheckList()
-            LD_DisplayAMLMasterCode(DtLDAMLMasterProfile.Rows(0).Item("CFIRMNO").ToString, Nothing)
+            If DtLDAMLMasterProfile.Rows.Count > 0 Then LD_DisplayAMLMasterCode(DtLDAMLMasterProfile.Rows(0).Item("CFIRMNO").ToString, Nothing)
             LD_SetControlToolTips()
             WaitForm.Instance("Loading", False) = True
         Catch ex As Exception
