@@ -77,7 +77,7 @@ Partial Public Class FrmLdBackOfficeTerminal
             PopulateCharAppearanceInCode()
 
             ' Rows(0) needs _dtTerminalInfo to hold at least one row; with none, the load stops
-            ' here and the Catch shows the error.
+            ' here, and the Catch closes the wait form and shows the error.
             PopulateTerminalID(_dtTerminalInfo.Rows(0).Item("TerminalID"))
 
 
@@ -91,6 +91,7 @@ Partial Public Class FrmLdBackOfficeTerminal
             WaitForm.Instance("IsClose", Nothing) = False
 
         Catch ex As Exception
+            WaitForm.Instance("IsClose", Nothing) = False
             ShowException(ex, Me)
         End Try
     End Sub
