@@ -71,6 +71,7 @@ Partial Public Class FrmLdBackOfficeTerminal
                 ' the later call decides what is shown.
                 GetFirmNumberGrid(lcStrSearchReturnString(1), lcStrSearchReturnString(0))
             End If
+            lcFindForm.Dispose()
 
         Catch ex As Exception
             CatchOperations(ex, Me)
