@@ -345,14 +345,14 @@ Partial Public Class FrmLDCTCLTerminal
                 End If
 
                 .Add("icCtclidnoalloted¥I¥C¥" + Me.cTxtODCtclNo.Text.ToString.Trim())
-                .Add("idCtclidallotementdate¥I¥C¥" + Me.DtODAlloted.DateTime.ToString("dd-MMM-yyyy").Trim)
-                .Add("idCtcliddisabledate¥I¥C¥" + DtODDisable.DateTime.ToString("dd-MMM-yyyy").Trim)
+                .Add("idCtclidallotementdate¥I¥C¥" + If(Me.DtODAlloted.DateTime = Date.MinValue, "", Me.DtODAlloted.DateTime.ToString("dd-MMM-yyyy").Trim))
+                .Add("idCtcliddisabledate¥I¥C¥" + If(DtODDisable.DateTime = Date.MinValue, "", DtODDisable.DateTime.ToString("dd-MMM-yyyy").Trim))
                 .Add("icNatureofpayment¥I¥C¥" + Me.cTxtODPayment.Text.ToString.Trim())
                 ' The status is reduced to its first letter, "A" for ACTIVE or "D" for
                 ' DISABLED.
                 .Add("icCtclidstatus¥I¥C¥" + CType(CmbODStatus, DevExpress.XtraEditors.TextEdit).Text.ToString.Substring(0, 1).Trim)
                 .Add("icncfmregistration¥I¥C¥" + Me.cTxtODNcfm.Text.ToString.Trim())
-                .Add("idncfmvalidupto¥I¥C¥" + Me.DtValidUpto.DateTime.ToString("dd-MMM-yyyy").Trim)
+                .Add("idncfmvalidupto¥I¥C¥" + If(Me.DtValidUpto.DateTime = Date.MinValue, "", Me.DtValidUpto.DateTime.ToString("dd-MMM-yyyy").Trim))
                 .Add("icctclidpurpose¥I¥C¥" + CType(CboODPurpose, DevExpress.XtraEditors.TextEdit).Text.ToString.Trim())
                 .Add("icnameofsubbroker¥I¥C¥" + Me.cTxtODSubBroker.Text.ToString.Trim())
                 .Add("icsubbrokersebiregno¥I¥C¥" + Me.cTxtODRegNo.Text.ToString.Trim())
