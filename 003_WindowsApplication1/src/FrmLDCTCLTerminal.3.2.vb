@@ -215,13 +215,13 @@ Partial Public Class FrmLDCTCLTerminal
             If loSearch.pcSearchRetString <> "" Then
                 DisplayRecord(laSearch(0), laSearch(1))
                 GetFirmNumberGrid(laSearch(1), laSearch(0))
+                ' pnNetPosition moves the navigator to the found record, keeping it in step with the
+                ' fields filled above.
+                dnFillDisplay.Position = loSearch.pnNetPosition
+                ' The row is found by the grid column caption "CTCL ID", so renaming that column stops
+                ' the grid from following the found record.
+                grVwCTCLTerminal.FocusedRowHandle = grVwCTCLTerminal.LocateByValue("CTCL ID", laSearch(1))
             End If
-            ' pnNetPosition moves the navigator to the found record, keeping it in step with the
-            ' fields filled above.
-            dnFillDisplay.Position = loSearch.pnNetPosition
-            ' The row is found by the grid column caption "CTCL ID", so renaming that column stops
-            ' the grid from following the found record.
-            grVwCTCLTerminal.FocusedRowHandle = grVwCTCLTerminal.LocateByValue("CTCL ID", laSearch(1))
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
