@@ -151,9 +151,9 @@ Partial Public Class FrmLDCTCLTerminal
                 CboConnectionMode.Text = dsAoi.Rows(0)(ca_ConnectionMode()).ToString.Trim
                 cTxtAPSName.Text = dsAoi.Rows(0)(ca_APSName()).ToString.Trim
                 cTxtAPSFatherName.Text = dsAoi.Rows(0)(ca_APSFatherName()).ToString.Trim
-                ' Text is converted implicitly to a date here. An empty or unreadable value
-                ' throws, and every field below stays as it was.
-                DtAPSDOF.DateTime = dsAoi.Rows(0)(ca_APSDoF()).ToString.Trim
+                ' The date is set through Text, so an empty value clears the field instead of
+                ' being converted to a date.
+                DtAPSDOF.Text = dsAoi.Rows(0)(ca_APSDoF()).ToString.Trim
                 cTxtAPSResidential.Text = dsAoi.Rows(0)(ca_APSResidential()).ToString.Trim
                 cTxtAPSAdderess1.Text = dsAoi.Rows(0)(ca_APSAddress1()).ToString.Trim
                 cTxtAPSAddress2.Text = dsAoi.Rows(0)(ca_APSAddress2()).ToString.Trim
@@ -186,15 +186,15 @@ Partial Public Class FrmLDCTCLTerminal
 
 
                 cTxtODCtclNo.Text = dsAoi.Rows(0)(ca_ODCtcnNo()).ToString.Trim
-                DtODAlloted.DateTime = dsAoi.Rows(0)(ca_ODDateofALloted()).ToString.Trim
+                DtODAlloted.Text = dsAoi.Rows(0)(ca_ODDateofALloted()).ToString.Trim
                 ' Only "Surrendered" shows Y; any other status shows N.
                 CmbODStatus.Text = IIf(dsAoi.Rows(0)(ca_ODStatus()).ToString.Trim = "Surrendered", "Y", "N")
-                ' This date is set through Text, not DateTime, so it avoids the string-to-date
-                ' conversion used by the other date fields.
+                ' This date is set through Text, not DateTime, so it avoids a string-to-date
+                ' conversion, as the other date fields do.
                 DtODDisable.Text = dsAoi.Rows(0)(Ca_ODDateofDisable()).ToString.Trim
                 cTxtODPayment.Text = dsAoi.Rows(0)(ca_ODPayment()).ToString.Trim
                 cTxtODNcfm.Text = dsAoi.Rows(0)(ca_ODNcfm()).ToString.Trim
-                DtValidUpto.DateTime = dsAoi.Rows(0)(ca_ODValidUpto()).ToString.Trim
+                DtValidUpto.Text = dsAoi.Rows(0)(ca_ODValidUpto()).ToString.Trim
                 CboODPurpose.Text = dsAoi.Rows(0)(Ca_ODPurpose()).ToString.Trim
                 cTxtODSubBroker.Text = dsAoi.Rows(0)(ca_ODSubbroker()).ToString.Trim
                 cTxtODRegNo.Text = dsAoi.Rows(0)(ca_ODRegNo()).ToString.Trim
