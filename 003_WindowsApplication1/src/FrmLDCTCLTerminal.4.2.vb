@@ -81,9 +81,9 @@ Partial Class FrmLDCTCLTerminal
 
     Private Sub grVwFirm_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
-            ' Only handles above zero reach DisplayRecord. Negative handles (no focused row,
-            ' group or new-item rows) and handle 0, the first data row, are passed over.
-            If grVwFirm.FocusedRowHandle > 0 Then
+            ' Only handles of zero and above reach DisplayRecord. Negative handles (no focused
+            ' row, group or new-item rows) are passed over.
+            If grVwFirm.FocusedRowHandle >= 0 Then
                 ' The CTCL number comes from the text box, not from the grid row, so the grid
                 ' row supplies only the firm number.
                 DisplayRecord(grVwFirm.GetFocusedRowCellValue("FirmNumber"), cTxtODCtclNo.Text)
@@ -241,12 +241,14 @@ Partial Class FrmLDCTCLTerminal
     End Sub
 
     ''' <summary>
-    ''' Runs on every edit, including the first digit typed, and switches tabs without the
-    ''' six-character check that the Leave handler applies.
+    ''' Runs on every edit, and switches tabs only once the pincode has the six characters
+    ''' that the Leave handler also checks for.
     ''' </summary>
     Private Sub cTxtAPDPermntPincode_EditValueChanged(sender As Object, e As EventArgs) Handles cTxtAPDPermntPincode.EditValueChanged
-        XtraTabControl1.SelectedTabPage = XtraTabPage3
-        CboODRelationship.Focus()
+        If cTxtAPDPermntPincode.Text.Length = 6 Then
+            XtraTabControl1.SelectedTabPage = XtraTabPage3
+            CboODRelationship.Focus()
+        End If
     End Sub
 
     ''' <summary>
@@ -324,16 +326,15 @@ Partial Class FrmLDCTCLTerminal
     End Sub
 
     ''' <summary>
-    ''' The length check sits outside the mcUserAct test, so in "R" mode a pincode shorter than
-    ''' six characters, including an empty one, still cancels validation. cTxtAPDPincode below
-    ''' wraps both checks in the mode test instead.
+    ''' Both the empty check and the length check are skipped in "R" mode, as in
+    ''' cTxtAPDPincode below.
     ''' </summary>
     Private Sub cTxtPinCode_Validating(sender As Object, e As CancelEventArgs) Handles cTxtPinCode.Validating
         Try
             If cTxtPinCode.Text = "" And mcUserAct <> "R" Then
                 moCcmToolTip.ShowToolTip(cTxtPinCode, "Pincode Cannot be Left Empty", System.Drawing.SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftBottom, True)
                 e.Cancel = True
-            ElseIf cTxtPinCode.Text.Length < 6 Then
+            ElseIf cTxtPinCode.Text.Length < 6 And mcUserAct <> "R" Then
                 moCcmToolTip.ShowToolTip(cTxtPinCode, "PinCode should be 6 digit long", System.Drawing.SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftBottom, True)
                 e.Cancel = True
             End If
