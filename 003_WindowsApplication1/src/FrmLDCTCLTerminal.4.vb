@@ -27,11 +27,11 @@ Partial Public Class FrmLDCTCLTerminal
             ' The caption list has five entries, so the query is expected to return exactly five
             ' columns.
             If strArraySplit.Count <> GlbDtLDCtclTerminal.Columns.Count Then
-                Dim DialogResult As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Access Denied")
+                Dim DialogResult As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("The column captions do not match the columns returned.")
             End If
             ' Captions are assigned by position, so the column order of the query decides which
             ' caption each column gets.
-            For introw As Integer = 0 To GlbDtLDCtclTerminal.Columns.Count - 1
+            For introw As Integer = 0 To Math.Min(strArraySplit.Count, GlbDtLDCtclTerminal.Columns.Count) - 1
                 GlbDtLDCtclTerminal.Columns(introw).Caption = strArraySplit(introw)
             Next
 
