@@ -48,12 +48,15 @@ Partial Public Class FrmLDCTCLTerminal
             Call LD_EnableChange(Me, False)
             Call pEnableDisableToolBarButton()
             Call pFillGrid()
-            ' This reads row 0 of dtFillGrid, so pFillGrid must return at least one row. With
-            ' none, the exception jumps to the handler and the remaining steps are skipped,
-            ' including the focus, tab and wait-form lines.
-            Call pGridShow(dtFillGrid.Rows(0)(ModuleConstants.IFCtclNo).ToString, dtFillGrid.Rows(0)(ModuleConstants.IFName).ToString)
+            ' Row 0 of dtFillGrid is read only when pFillGrid returned at least one row, so the
+            ' remaining steps still run when it returns none.
+            If dtFillGrid.Rows.Count > 0 Then
+                Call pGridShow(dtFillGrid.Rows(0)(ModuleConstants.IFCtclNo).ToString, dtFillGrid.Rows(0)(ModuleConstants.IFName).ToString)
+            End If
             Call pDisplayRecords()
-            Call pEditDisplayRecords(dtFillGrid.Rows(0)(ModuleConstants.IFName).ToString, Nothing)
+            If dtFillGrid.Rows.Count > 0 Then
+                Call pEditDisplayRecords(dtFillGrid.Rows(0)(ModuleConstants.IFName).ToString, Nothing)
+            End If
             CmbFirmNumber.Focus()
             XtraTabControl1.SelectedTabPage = XtraTabPage1
             ' This sits inside the Try, so it runs only if every earlier load step succeeded.
@@ -141,8 +144,8 @@ Partial Public Class FrmLDCTCLTerminal
     Private Sub grVwFirm_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
             ' Handle 0 is the first data row and negative handles are not data rows, so focusing
-            ' the first row or a non-data row changes nothing here.
-            If grVwFirm.FocusedRowHandle > 0 Then
+            ' a non-data row changes nothing here.
+            If grVwFirm.FocusedRowHandle >= 0 Then
                 Call pGridShow(grVwFirm.GetFocusedRowCellValue("IF_CTCL_NO"), Me.cTxtODCtclNo.Text)
                 ' The firm number is filled only when TC_NO_COUNT is exactly 1. With any other
                 ' count the combo keeps its current text.
@@ -294,12 +297,13 @@ Partial Public Class FrmLDCTCLTerminal
 
 
     ''' <summary>
-    ''' Any change, even the first digit typed, jumps to tab 3. The Leave handler instead waits for
-    ''' six characters.
+    ''' A change jumps to tab 3 only once six characters are present, as in the Leave handler.
     ''' </summary>
     Private Sub cTxtAPDPermntPincode_EditValueChanged(sender As Object, e As EventArgs) Handles cTxtAPDPermntPincode.EditValueChanged
-        Me.XtraTabControl1.SelectedTabPage = XtraTabPage3
-        Me.CboODRelationship.Focus()
+        If Me.cTxtAPDPermntPincode.Text.Length = 6 Then
+            Me.XtraTabControl1.SelectedTabPage = XtraTabPage3
+            Me.CboODRelationship.Focus()
+        End If
     End Sub
 
     ''' <summary>
