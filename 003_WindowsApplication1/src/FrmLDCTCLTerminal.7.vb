@@ -101,7 +101,7 @@ Partial Public Class FrmLDCTCLTerminal
             If cTxtPinCode.Text = "" And STRACTION <> "DELETE" Then
                 Call ShowToolTip(Me.cTxtPinCode, "Please Enter Pincode", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftBottom, True)
                 e.Cancel = True : Exit Sub
-            ElseIf cTxtPinCode.Text.Length < 6 Then
+            ElseIf cTxtPinCode.Text.Length < 6 And STRACTION <> "DELETE" Then
                 Call ShowToolTip(Me.cTxtPinCode, "Enter 6 digits in Pincode", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftBottom, True)
                 e.Cancel = True : Exit Sub
             End If
