@@ -75,7 +75,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                     strtrancode += grVwFirmNumber.GetRowCellValue(iCount, "Firmsrno").ToString() + Chr(9)
                 End If
             Next iCount
-            arrQuery.Add(" delete from CLM_ADMS_TERMINAL_MAPPING  t   where t.terminallid ='" + LDorberenCon.ToString + "' and FIRMSRNO in (" + strtrancode + ")")
+            arrQuery.Add(" delete from CLM_ADMS_TERMINAL_MAPPING  t   where t.terminallid ='" + LDorberenCon.ToString + "' and FIRMSRNO in (" + strtrancode.TrimEnd(Chr(9)).Replace(Chr(9).ToString(), ",") + ")")
             If pcNavPos = "Y" Then
                 arrQuery.Add(" delete from MF_TERMINAL_MASTER t where t.terminalstring= '" + CmboFirmNumber.EditValue.ToString().Replace("'", "''") + "'")
             Else
@@ -88,7 +88,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                                        ", '" + cTxtTerminal.Text.Trim.Replace("'", "''") + "' " + _
                                         ", '" + leexchange.EditValue + "' " + _
                                         ", '" + UCase(PubUserName) + "' " + _
-                                        ", '" + Date.Now().ToString("yyyy-MM-dd hh:mm:ss") + "' " + _
+                                        ", '" + Date.Now().ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "' " + _
                                         ", '" + LDorberenCon.ToString + "')")
             arrQuery.Add("insert into CLM_ADMS_TERMINAL_MAPPING(   TERMINALSRNO, CCMSTARTINGCODE" + _
              ", CCMREPLACESTARTINGCODE, FIRMSRNO, ENTEREDBY, ENTEREDONN, TERMINALLID)" + _
@@ -97,7 +97,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                          ", '" + cTXtReplaceClientCode.Text.Trim.Replace("'", "''") + "' " + _
                      ", '" + LeProductProduction.EditValue.ToString.Trim + "' " + _
                          ", '" + UCase(PubUserName) + "' " + _
-                            ", '" + Date.Now().ToString + "' " + _
+                            ", '" + Date.Now().ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "' " + _
              ", '" + cTxtCTCLTerminalID.Text.Trim.Replace("'", "''") + "')")
 
             WaitForm.Instance.Label1.Text = "Updating Records !!!"
@@ -120,6 +120,8 @@ Partial Public Class FrmLDGCTCLTerminalMast
             cancel_click()
 
         Catch ex As Exception
+            WaitForm.Instance.Label1.Text = ""
+            WaitForm.Instance.Visible = False
             LD_handle_error(ex, Me)
         End Try
     End Sub
