@@ -173,10 +173,10 @@ Partial Public Class FrmLDGCTCLTerminalMast
                 If cTxtClientCodeBegning.Text <> "N/A" Then
                     Dim textLength As Integer = cTxtClientCodeBegning.Text.Trim.Length
                     ' The prefix must end in "0", so "1230" passes and "1234" fails. An empty or
-                    ' all-space value makes Substring(-1) throw instead of showing the tooltip.
-                    Dim finalVal As String = cTxtClientCodeBegning.Text.Trim.Substring(textLength - 1)
+                    ' all-space value also fails and shows the tooltip.
+                    Dim finalVal As String = If(textLength > 0, cTxtClientCodeBegning.Text.Trim.Substring(textLength - 1), "")
                     If finalVal <> "0" Then
-                        objToolTip.ShowToolTip(cTxtClientCodeBegning.Text, "Invalid Format  ", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomCenter, True)
+                        objToolTip.ShowToolTip(cTxtClientCodeBegning, "Invalid Format  ", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomCenter, True)
                         cTxtClientCodeBegning.Focus()
                         Exit Sub
                     End If
@@ -185,7 +185,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                 ' not "N/A".
                 If cTxtCTCLTerminalID.Text <> "N/A" And leexchange.EditValue.ToString.ToUpper = "PH" Then
                     If cTxtCTCLTerminalID.Text.Trim.Length > 16 Then
-                        objToolTip.ShowToolTip(cTxtClientCodeBegning.Text, "Terminal ID Length is 16 char only !!!", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomCenter, True)
+                        objToolTip.ShowToolTip(cTxtCTCLTerminalID, "Terminal ID Length is 16 char only !!!", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomCenter, True)
                         cTxtCTCLTerminalID.Focus()
                         Exit Sub
                     End If
@@ -217,7 +217,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                     ' This drops the trailing comma and doubles any single quotes, so "NSE,BSE,"
                     ' becomes "NSE,BSE". An empty firmString makes Substring(0, -1) throw, which
                     ' ends in HandleException.
-                    sql = sql + String.Format("AND EXCHANGE_CODE IN ('{0}')", firmString.Substring(0, firmString.Length - 1).Replace("'", "''").Replace(", ", "','"))
+                    sql = sql + String.Format("AND EXCHANGE_CODE IN ('{0}')", firmString.Substring(0, firmString.Length - 1).Replace("'", "''").Replace(",", "','"))
                     If UseCCMServices = "ON" Then
                         Dim sessionBytes(3) As Byte
                         Using rng As New System.Security.Cryptography.RNGCryptoServiceProvider()
