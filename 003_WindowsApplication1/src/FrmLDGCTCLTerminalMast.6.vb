@@ -117,9 +117,9 @@ Partial Public Class FrmLDGCTCLTerminalMast
             ' cannot overwrite unsaved input.
             If vUserAction <> Genral_Text.Edit And vUserAction <> Genral_Text.Add Then
 
-                ' Only handles above zero load a record. Negative handles are DevExpress special
+                ' Only handles of zero or above load a record. Negative handles are DevExpress special
                 ' rows such as the new-item or group rows.
-                If grVwCTCLTerminal.FocusedRowHandle > 0 Then
+                If grVwCTCLTerminal.FocusedRowHandle >= 0 Then
                     fill_Terminal(grVwCTCLTerminal.GetRowCellValue(grVwCTCLTerminal.FocusedRowHandle, Genral_Text.autokey).ToString)
                     Me.FillCompanyGrid(grVwCTCLTerminal.GetRowCellValue(grVwCTCLTerminal.FocusedRowHandle, Genral_Text.autokey).ToString, grVwCTCLTerminal.GetRowCellValue(grVwCTCLTerminal.FocusedRowHandle, Genral_Text.autokey).ToString)
                 End If
@@ -189,7 +189,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
 
     Private Sub grVwFirmNumber_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirmNumber.FocusedRowChanged
         Try
-            If grVwFirmNumber.FocusedRowHandle > 0 Then
+            If grVwFirmNumber.FocusedRowHandle >= 0 Then
                 ' In Add or Edit any focused row fills the combo. Otherwise only rows with
                 ' FiCtcl_Col = 1 do.
                 If vUserAction = Genral_Text.Edit Or vUserAction = Genral_Text.Add Then
