@@ -11,9 +11,9 @@ Partial Public Class FrmLDGCTCLTerminalMast
 
     Private Sub txtfirmNumber_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles CmboFirmNumber.Validating
         Try
-            ' An empty firm cancels validation, so focus stays on the combo until a firm is
-            ' chosen.
-            If CmboFirmNumber.Text.ToString = "" And (strCode <> "Add" Or strCode <> "Edit") Then
+            ' In Add or Edit mode an empty firm cancels validation, so focus stays on the combo
+            ' until a firm is chosen.
+            If CmboFirmNumber.Text.ToString = "" And (strCode = "Add" Or strCode = "Edit") Then
                 oToolTipCtrl.ShowToolTip(CmboFirmNumber, "Firm number must not be empty", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             End If
@@ -124,7 +124,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
     End Sub
 
     Private Sub leexchange_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles leexchange.Validating
-        If leexchange.Text.ToString = "" And (strCode <> "Add" Or strCode <> "Edit") Then
+        If leexchange.Text.ToString = "" And (strCode = "Add" Or strCode = "Edit") Then
             oToolTipCtrl.ShowToolTip(leexchange, "Service value code must not be empty", System.Drawing.SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             e.Cancel = True
         End If
