@@ -166,7 +166,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                 ' Option Compare Text makes these "=" and "<>" checks case-insensitive, so "n/a"
                 ' is treated like "N/A".
                 If cTxtClientCodeBegning.Text = "N/A" Then
-                    objToolTip.ShowToolTip(cTxtClientCodeBegning.Text, "Client code should be 4 digit sequence", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomCenter, True)
+                    objToolTip.ShowToolTip(cTxtClientCodeBegning, "Client code should be 4 digit sequence", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.BottomCenter, True)
                     cTxtClientCodeBegning.Focus()
                     Exit Sub
                 End If
