@@ -131,12 +131,12 @@ Partial Public Class FrmLDCTCLTerminal
                 End If
 
                 .Add("ODCTCLNo=" & cTxtODCtclNo.Text.ToString.Trim)
-                .Add("ODDateAlloted=" & DtODAlloted.DateTime.ToString("dd-MMM-yyyy").Trim)
-                .Add("ODDateDisabled=" & DtODDisable.DateTime.ToString("dd-MMM-yyyy").Trim)
+                .Add("ODDateAlloted=" & If(DtODAlloted.DateTime = Date.MinValue, "", DtODAlloted.DateTime.ToString("dd-MMM-yyyy").Trim))
+                .Add("ODDateDisabled=" & If(DtODDisable.DateTime = Date.MinValue, "", DtODDisable.DateTime.ToString("dd-MMM-yyyy").Trim))
                 .Add("ODPayment=" & cTxtODPayment.Text.ToString.Trim)
                 .Add("ODStatus=" & CmbODStatus.Text.ToString.Substring(0, 1).Trim)
                 .Add("CTCLSanctionNo=" & cTxtODNcfm.Text.ToString.Trim)
-                .Add("ValidUpto=" & DtValidUpto.DateTime.ToString("dd-MMM-yyyy").Trim)
+                .Add("ValidUpto=" & If(DtValidUpto.DateTime = Date.MinValue, "", DtValidUpto.DateTime.ToString("dd-MMM-yyyy").Trim))
                 .Add("ODPurpose=" & CboODPurpose.Text.ToString.Trim)
                 .Add("ODSubBrokerName=" & cTxtODSubBroker.Text.ToString.Trim)
                 .Add("ODRegistrationNo=" & cTxtODRegNo.Text.ToString.Trim)
