@@ -235,7 +235,7 @@ Public Class FrmLDCategoryMaster
         Dim lsFirmNo As String = dRow("FirmNumber").ToString
 
         ' The firm number is passed apart from the key, since one key can exist for several firms.
-        Dim lsWhereCon As String = String.Format("CategoryCode ='{0}' AND SubCategoryCode ='{1}' AND SchemeCode ='{2}'", lsCatCode, lsSubCatCode, lsSchemeCode)
+        Dim lsWhereCon As String = String.Format("CategoryCode ='{0}' AND SubCategoryCode ='{1}' AND SchemeCode ='{2}'", lsCatCode.Replace("'", "''"), lsSubCatCode.Replace("'", "''"), lsSchemeCode.Replace("'", "''"))
         FindIndex(lsWhereCon, lsFirmNo, True, True)
     End Sub
 
@@ -287,7 +287,7 @@ Public Class FrmLDCategoryMaster
             Dim lscSubCategoryCode As String = ctxtSubCategoryCode.Text
             Dim lcSchemeCode As String = ctxtSchemeCode.Text
 
-            Dim lsWhereCon As String = String.Format("CategoryCode ='{0}' AND SubCategoryCode ='{1}' AND SchemeCode ='{2}'", lcCategoryCode, lscSubCategoryCode, lcSchemeCode)
+            Dim lsWhereCon As String = String.Format("CategoryCode ='{0}' AND SubCategoryCode ='{1}' AND SchemeCode ='{2}'", lcCategoryCode.Replace("'", "''"), lscSubCategoryCode.Replace("'", "''"), lcSchemeCode.Replace("'", "''"))
             FindIndex(lsWhereCon, lcFirmNumber, False, True)
 
 
