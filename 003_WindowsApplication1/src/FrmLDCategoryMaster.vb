@@ -184,9 +184,9 @@ Partial Public Class FrmLDCategoryMaster
 
     Private Function CheckInOtherSubGroupExist() As Boolean
 
-        ' The sub-group mapping check runs only outside ADD mode. Option Compare Text makes this
+        ' The sub-group mapping check runs only in ADD mode. Option Compare Text makes this
         ' comparison case-insensitive.
-        If mCucat = "ADD" Then Return True
+        If mCucat <> "ADD" Then Return True
         Dim lcQuery As String = moDTMaster.getLDCategoryMaster(PubConnection, 3, ctxtCategoryCode.Text, ctxtSubCategoryCode.Text, ctxtSchemeCode.Text, GetFirmNumber("FIRMNO"), gVT)
         Dim ladt As DataTable = ExeDataTable(lcQuery, gVT)
         If Not ladt Is Nothing And ladt.Rows.Count > 0 Then
