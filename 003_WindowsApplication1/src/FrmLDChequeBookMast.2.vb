@@ -82,7 +82,7 @@ Public Class FrmLDChequeBookMast
         If CheckFirmSelected() = False Then
             Exit Sub
         End If
-        Dim firmnumbers As String = "('" & GetFirmNumber("','") & "')"
+        Dim firmnumbers As String = "'" & GetFirmNumber("','") & "'"
         Dim lcSql As String = " select oowncode as ""BankCode"",fibsacct as ""BankName"" FROM Ldfibs@CMLDLINK " & _
                                 " where FirmNumber in (" + firmnumbers + ") and " & _
                                 "Substr(Ldfibs.Fibstype, 1, 5) = 'Bank '  " & _
@@ -147,7 +147,7 @@ Public Class FrmLDChequeBookMast
         If ValidateOnSave_Common(chkCboEditFirmNo, "Select Firm To Save.") = False Then Return False
         If ValidateOnSave_Common(ctxtBankCode, "Bank Code cannot be blank. ") = False Then Return False
         If ValidateOnSave_Common(ntxtBookNo, "Cheque Book No cannot be blank.") = False Then Return False
-        If ntxtBookNo.Text.Equals(0) Then
+        If Val(ntxtBookNo.Text.Trim) = 0 Then
             moCcmTooltip.ShowToolTip(ntxtBookNo, "Cheque Book No must be greater than 0.", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.TopLeft, True)
             StatusLblCaption = "Cheque Book No must be greater than 0."
             Return False
@@ -155,7 +155,7 @@ Public Class FrmLDChequeBookMast
         If ValidateOnSave_Common(ntxtStartCheque, "Start Cheque No cannot be blank.") = False Then Return False
         If ValidateOnSave_Common(ntxtEndCheque, "End Cheque No cannot be blank.") = False Then Return False
         If Not (ntxtEndCheque.Text.Trim.Equals(String.Empty) OrElse ntxtStartCheque.Text.Trim.Equals(String.Empty)) Then
-            If ntxtStartCheque.Text > ntxtEndCheque.Text Then
+            If Val(ntxtStartCheque.Text.Trim) > Val(ntxtEndCheque.Text.Trim) Then
                 moCcmTooltip.ShowToolTip(ntxtStartCheque, "StartCheque No must be greater than EndCheque No.", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.TopLeft, True)
                 StatusLblCaption = "StartCheque No must be greater than EndCheque No."
                 Return False
