@@ -183,7 +183,7 @@ Public Class FrmLDChequeBookMast
         If HasToValidateMandatoryValue(chkCboEditFirmNo, "Firm No must have a value") = False Then Return False
         If HasToValidateMandatoryValue(ctxtBankCode, "Bank code must have a value") = False Then Return False
         If HasToValidateMandatoryValue(ntxtBookNo, "Book No must have a value") = False Then Return False
-        If ntxtBookNo.Text.Equals(0) Then
+        If Val(ntxtBookNo.Text.Trim) = 0 Then
             moCcmTooltip.ShowToolTip(ntxtBookNo, "Book No must greater than zero")
             StatusLblCaption = "Book No must greater than zero"
             Return False
@@ -193,7 +193,7 @@ Public Class FrmLDChequeBookMast
 
         If Not ntxtEndCheque.Text.Trim.Equals(String.Empty) AndAlso
              Not ntxtStartCheque.Text.Trim.Equals(String.Empty) Then
-            If ntxtStartCheque.Text > ntxtEndCheque.Text Then
+            If Val(ntxtStartCheque.Text.Trim) > Val(ntxtEndCheque.Text.Trim) Then
                 moCcmTooltip.ShowToolTip(ntxtStartCheque, "Start Cheque must less than End Cheque")
                 StatusLblCaption = "Start Cheque must less than End Cheque"
                 Return False
