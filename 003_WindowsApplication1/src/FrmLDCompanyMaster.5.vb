@@ -139,7 +139,7 @@ Partial Public Class FrmLDCompanyMaster
         Dim dr = grVWAllData.GetFocusedDataRow()
         Dim lcFocList = dr.Item(_NM).ToString
         Dim lcFocScr = dr.Item(_CL).ToString
-        FindIndex(String.Format(_NM + " = '{0}'", lcFocList), lcFocScr, True, True)
+        FindIndex(String.Format(_NM + " = '{0}'", lcFocList.Replace("'", "''")), lcFocScr, True, True)
     End Sub
     Public Overrides Sub FillDNFillDisplay()
         Dim lcstr = ""
