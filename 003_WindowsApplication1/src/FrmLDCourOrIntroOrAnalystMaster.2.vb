@@ -99,7 +99,7 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
         End If
         Dim lcFirmno = Me.grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
 
-        Dim whereCondition = String.Format("Code='{0}'", ctxtCode.Text)
+        Dim whereCondition = String.Format("Code='{0}'", ctxtCode.Text.Replace("'", "''"))
         FindIndex(whereCondition, lcFirmno, False, True)
     End Sub
 
@@ -363,8 +363,8 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
         ElseIf moLocCombo.TxtEditState.Text.Trim.Length > 20 Then
             moCcmTooltip.ShowToolTip(moLocCombo.TxtEditState, "Length of state is greater than 20.", SystemIcons.Exclamation.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
-        ElseIf moLocCombo.TxtEditCountry.Text.Trim.Length > 15 Then
-            moCcmTooltip.ShowToolTip(moLocCombo.TxtEditCountry, "Length of country is greater than 15.", SystemIcons.Exclamation.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+        ElseIf moLocCombo.TxtEditCountry.Text.Trim.Length > 20 Then
+            moCcmTooltip.ShowToolTip(moLocCombo.TxtEditCountry, "Length of country is greater than 20.", SystemIcons.Exclamation.ToBitmap(), DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         ElseIf CheckForAddressIndex(ctxtAdd1, ctxtAdd2, ctxtAdd3) = False Then
             Return False
@@ -397,7 +397,7 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
         Dim dr As DataRow = grVWAllData.GetFocusedDataRow
         Dim Code As String = dr("Code").ToString()
         Dim Firm As String = dr("FirmNumber").ToString()
-        FindIndex(String.Format("Code ='{0}'", Code), Firm, True, True)
+        FindIndex(String.Format("Code ='{0}'", Code.Replace("'", "''")), Firm, True, True)
 
     End Sub
 
@@ -437,9 +437,9 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
         Dim lcErrorMsg As String = String.Empty
         If CallProcedure(lcErrorMsg) = True Then
             CommonAfterOperation(grVwFirmDetails)
-        End If
-        If Not (lcErrorMsg.Equals(String.Empty)) Then
-            ZensatroShowMessage(lcErrorMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
+            If Not (lcErrorMsg.Equals(String.Empty)) Then
+                ZensatroShowMessage(lcErrorMsg, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
+            End If
         End If
     End Sub
 
