@@ -311,7 +311,7 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
             Return False
         End If
 
-        If (moLocationTrio.TxtEditCountry.Text.Trim().Length > 15) Then
+        If (moLocationTrio.TxtEditCountry.Text.Trim().Length > 20) Then
             moCcmTooltip.ShowToolTip(moLocationTrio.TxtEditCountry, StringTable.Lookup(5227546), SystemIcons.Exclamation.ToBitmap(), ToolTipLocation.LeftCenter, True)
             Return False
         End If
@@ -375,7 +375,8 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
     Public Sub OnDelete() Implements IZensatroOperation.OnDelete
         Dim lcMessage As String = String.Empty
 
-        If ValidateDetailsForGovt(lcMessage) Then CommonAfterOperation(grVwFirmDetails)
+        If Not ValidateDetailsForGovt(lcMessage) Then Exit Sub
+        CommonAfterOperation(grVwFirmDetails)
         If Not lcMessage.Equals(String.Empty) Then
             Dim dialogResult As DialogResult = GlobalModule.ShowMessage(lcMessage, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
         End If
