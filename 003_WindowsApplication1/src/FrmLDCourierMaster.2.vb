@@ -252,8 +252,8 @@ Public Class FrmLDCourierMaster
             Return False
         End If
 
-        If moLocCombo.TxtEditCountry.Text.Trim.Length > 15 Then
-            moCcmTooltip.ShowToolTip(moLocCombo.TxtEditCountry, "Length of country is greater than 15.", SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+        If moLocCombo.TxtEditCountry.Text.Trim.Length > 20 Then
+            moCcmTooltip.ShowToolTip(moLocCombo.TxtEditCountry, "Length of country is greater than 20.", SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         End If
 
@@ -381,8 +381,8 @@ Public Class FrmLDCourierMaster
         lcMessage = String.Empty
         If CallProcedure(lcMessage) Then
             CommonAfterOperation(grVwFirmDetails)
+            If Not lcMessage.Equals(String.Empty) Then ZensatroShowMessage(lcMessage, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
         End If
-        If Not lcMessage.Equals(String.Empty) Then ZensatroShowMessage(lcMessage, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
     End Sub
 
     Public Sub OnSave()
