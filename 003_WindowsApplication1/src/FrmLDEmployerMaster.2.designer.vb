@@ -832,7 +832,7 @@ Partial Class FrmLDEmployerMaster
         Me.SimpleLabelItem11.Location = New System.Drawing.Point(0, 48)
         Me.SimpleLabelItem11.Name = "SimpleLabelItem11"
         Me.SimpleLabelItem11.Size = New System.Drawing.Size(136, 24)
-        Me.SimpleLabelItem11.Text = "Email Id :"
+        Me.SimpleLabelItem11.Text = "Employer Name :"
         Me.SimpleLabelItem11.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
         Me.SimpleLabelItem11.TextSize = New System.Drawing.Size(106, 16)
         '
@@ -843,7 +843,7 @@ Partial Class FrmLDEmployerMaster
         Me.SimpleLabelItem6.Location = New System.Drawing.Point(232, 72)
         Me.SimpleLabelItem6.Name = "SimpleLabelItem6"
         Me.SimpleLabelItem6.Size = New System.Drawing.Size(70, 24)
-        Me.SimpleLabelItem6.Text = "I'd    :"
+        Me.SimpleLabelItem6.Text = "Mob.No :"
         Me.SimpleLabelItem6.TextSize = New System.Drawing.Size(65, 16)
         '
         'SimpleLabelItem1
@@ -874,7 +874,7 @@ Partial Class FrmLDEmployerMaster
         Me.SimpleLabelItem12.Location = New System.Drawing.Point(0, 0)
         Me.SimpleLabelItem12.Name = "SimpleLabelItem12"
         Me.SimpleLabelItem12.Size = New System.Drawing.Size(136, 26)
-        Me.SimpleLabelItem12.Text = "Pan No :"
+        Me.SimpleLabelItem12.Text = "Email Id :"
         Me.SimpleLabelItem12.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
         Me.SimpleLabelItem12.TextSize = New System.Drawing.Size(62, 16)
         '
@@ -885,7 +885,7 @@ Partial Class FrmLDEmployerMaster
         Me.SimpleLabelItem13.Location = New System.Drawing.Point(232, 96)
         Me.SimpleLabelItem13.Name = "SimpleLabelItem13"
         Me.SimpleLabelItem13.Size = New System.Drawing.Size(70, 26)
-        Me.SimpleLabelItem13.Text = "Mob.No :"
+        Me.SimpleLabelItem13.Text = "PAN No :"
         Me.SimpleLabelItem13.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.CustomSize
         Me.SimpleLabelItem13.TextSize = New System.Drawing.Size(55, 16)
         '
