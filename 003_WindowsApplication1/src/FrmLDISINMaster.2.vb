@@ -59,9 +59,11 @@ Partial Public Class FrmLDISINMaster
                             Next
                             ' Drops the pipe the loop leaves after the last firm, e.g. "12|34|"
                             ' becomes "12|34".
-                            strArray = strArray.Substring(0, strArray.Length - 1)
-                            strFirm = String.Format(gCmbString, strArray.Replace(cPipe, gSingleNotQuot))
-                            strResult = oLdmaster.getLdISINMaster(CCMUserLevel, 7, Me.cTxtSecurityCode.Text, "", strFirm, CCMPassword)
+                            If strArray.Length > 0 Then
+                                strArray = strArray.Substring(0, strArray.Length - 1)
+                                strFirm = String.Format(gCmbString, strArray.Replace(cPipe, gSingleNotQuot))
+                                strResult = oLdmaster.getLdISINMaster(CCMUserLevel, 7, Me.cTxtSecurityCode.Text, "", strFirm, CCMPassword)
+                            End If
                         End If
                     End If
                     dt = ConvertStringToDatatable(strResult, COLSEPARATORBYT, ROWSEPARATORBYT, ID_LdApplication(0), 1, CCMPassword)
@@ -182,9 +184,9 @@ Partial Public Class FrmLDISINMaster
 
     Private Sub grVwFirm_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Try
-            ' Negative handles, such as the auto filter row, are ignored. Because the test is > 0,
-            ' handle 0 (the first data row) is also skipped.
-            If Me.grVwFirm.FocusedRowHandle > 0 Then
+            ' Negative handles, such as the auto filter row, are ignored. Handle 0 (the first
+            ' data row) is handled like any other data row.
+            If Me.grVwFirm.FocusedRowHandle >= 0 Then
                 If Me.grVwFirm.GetRowCellValue(Me.grVwFirm.FocusedRowHandle, cIsSel) = 1 Then
                     Call fillEdit(Me.cTxtISINCode.Text, Nothing)
                     Me.CmbFirmNumber.EditValue = Me.grVwFirm.GetRowCellValue(Me.grVwFirm.FocusedRowHandle, cFirmName)
