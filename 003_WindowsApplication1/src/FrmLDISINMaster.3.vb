@@ -86,9 +86,8 @@ Partial Public Class FrmLDISINMaster
                 cTxtSecurityCode.Text = dtDetails.Rows(0)("").ToString().Trim()
                 cTxtISINCode.Text = dtDetails.Rows(0)("").ToString().Trim()
                 cTxtISINType.Text = dtDetails.Rows(0)("").ToString().Trim()
-                ' The stored flag toggles the current checkbox state rather than setting it, so
-                ' the result depends on what was shown before.
-                ChkDefaultISIN.Checked = IIf(dtDetails.Rows(0)("").ToString().Trim() = "", ChkDefaultISIN.Checked, Not ChkDefaultISIN.Checked)
+                ' The stored flag sets the checkbox state directly.
+                ChkDefaultISIN.Checked = IIf(dtDetails.Rows(0)("").ToString().Trim() = "", True, False)
                 comInstrumentType.Text = dtDetails.Rows(0)("").ToString().Trim()
             End If
         Catch ex As Exception
@@ -136,9 +135,9 @@ Partial Public Class FrmLDISINMaster
                 If strMode = "" Then
                     strFilter = String.Format("", CallByName(CmbFirmNumber.EditValue, "", CallType.Get, "", ""))
                     strSQL = clsLdISINmasterdetails.getLdISINMaster(modGlobal.gstrUserCode, 8, "", "", strFilter, modGlobal.gstrDBType)
-                Else
+                ElseIf strFirms <> "" Then
                     ' Drops the trailing character added after the last firm. With no ticked firm
-                    ' the length is zero, so Substring throws and the handler reports it.
+                    ' the unfiltered query built above is used.
                     strFirmFilter = String.Format("", strFirms.Substring(0, strFirms.Length - 1))
                     strSQL = clsLdISINmasterdetails.getLdISINMaster(modGlobal.gstrUserCode, 8, "", "", strFirmFilter, modGlobal.gstrDBType)
                 End If
