@@ -111,7 +111,7 @@ Partial Public Class FrmLDISINMaster
 
                 If CmbFirmNumber.EditValue <> "" Then
                     If mode = Const_Edit Then
-                        strfirmlist = String.Format(Const_SegmentInClause, CmbFirmNumber.EditValue.GetValue(Const_Comma, ","))
+                        strfirmlist = String.Format(Const_SegmentInClause, CmbFirmNumber.EditValue.ToString.Replace(Const_Comma, ","))
                         strSql = ObjclsLDSIN.getLdISINMaster(GlobalCRUDRead, 1, cTxtSecurityCode.Text, "", strfirmlist, GlobalDbType)
                     Else
                         ' This strips the trailing separator before it becomes an IN clause. If no
