@@ -373,7 +373,7 @@ Partial Class FrmLDISINMaster
         Me.cTxtISINCode.Properties.AppearanceReadOnly.Options.UseFont = True
         Me.cTxtISINCode.Properties.AppearanceReadOnly.Options.UseForeColor = True
         Me.cTxtISINCode.Properties.Mask.AutoComplete = DevExpress.XtraEditors.Mask.AutoCompleteType.Optimistic
-        Me.cTxtISINCode.Properties.Mask.EditMask = "[a-z]{2}"
+        Me.cTxtISINCode.Properties.Mask.EditMask = "[A-Za-z]{2}[A-Za-z0-9]{9}[0-9]"
         Me.cTxtISINCode.Properties.Mask.IgnoreMaskBlank = False
         Me.cTxtISINCode.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Me.cTxtISINCode.Size = New System.Drawing.Size(117, 20)
