@@ -25,15 +25,19 @@ Public Class FrmLDOpeningBalPrint
         strSql = strSql & " From tblOpenbal@Cmldlink  tblOpenbal,Ldfibs@Cmldlink "
         strSql = strSql & " where tblopenbal.cfirmnumber = Ldfibs.firmnumber"
         strSql = strSql & " and tblopenbal.caccountcode=Ldfibs.oowncode"
-        ' Exchange and branch filters come only from the editor text. The All check boxes just
-        ' enable or disable the editors.
-        strSql = strSql & " and cexchcode in "
-        ' The editor text is a ", "-separated list, turned into a quoted IN list: "NSE, BSE"
-        ' becomes ('NSE','BSE'). Quotes are doubled before the separator is replaced, so only
-        ' apostrophes inside values get doubled.
-        strSql = strSql & String.Format("('{0}')", LeExchange.Text.Replace("'", "''").Replace(", ", "','"))
-        strSql = strSql & " and cbranch in "
-        strSql = strSql & String.Format("('{0}')", LeBranch.Text.Replace("'", "''").Replace(", ", "','"))
+        ' Exchange and branch filters come from the editor text, unless the matching All check box
+        ' is checked, in which case that filter is left out.
+        If ChkAllExchange.CheckState <> CheckState.Checked Then
+            strSql = strSql & " and cexchcode in "
+            ' The editor text is a ", "-separated list, turned into a quoted IN list: "NSE, BSE"
+            ' becomes ('NSE','BSE'). Quotes are doubled before the separator is replaced, so only
+            ' apostrophes inside values get doubled.
+            strSql = strSql & String.Format("('{0}')", LeExchange.Text.Replace("'", "''").Replace(", ", "','"))
+        End If
+        If ChkAllBranch.CheckState <> CheckState.Checked Then
+            strSql = strSql & " and cbranch in "
+            strSql = strSql & String.Format("('{0}')", LeBranch.Text.Replace("'", "''").Replace(", ", "','"))
+        End If
         ' Zero balances are left out of the report.
         strSql = strSql & " and tblopenbal.nopening!='0.00'"
         dt = New DataTable
@@ -112,9 +116,11 @@ Public Class FrmLDOpeningBalPrint
             .Properties.DataSource = Data_Table
             .Properties.DisplayMember = "Branch"
             .Properties.ValueMember = "Branch"
-            ' Rows(1) skips row 0, which the blank union row is meant to take. The table needs at
-            ' least two rows, or this throws.
-            .Text = Data_Table.Rows(1).Item("Branch").ToString
+            ' Rows(1) skips row 0, which the blank union row is meant to take. With fewer than two
+            ' rows the text is left as it is.
+            If Data_Table.Rows.Count > 1 Then
+                .Text = Data_Table.Rows(1).Item("Branch").ToString
+            End If
         End With
 
     End Sub
