@@ -10,10 +10,10 @@ Public Class FrmLDOpeningBalPrint
         DBConnect()
         Dim buildExchange As String = "", Optioncon As String = ""
         Dim ExchangeCnt, BranchCnt As String
-        ' The All check boxes are not read here. Both lists come from the editor text whether or
-        ' not the editors are enabled.
-        ExchangeCnt = QuotedList(LeExchange.Text)
-        BranchCnt = QuotedList(LeBranch.Text)
+        ' When an All box is ticked, its list holds every value loaded into the editor; otherwise
+        ' it comes from the editor text.
+        ExchangeCnt = QuotedList(If(ChkAllExchange.CheckState = CheckState.Checked, AllValues(LeExchange.Properties.DataSource, "PartName"), LeExchange.Text))
+        BranchCnt = QuotedList(If(ChkAllBranch.CheckState = CheckState.Checked, AllValues(LeBranch.Properties.DataSource, "Branch"), LeBranch.Text))
 
         ' The lists go in already quoted, so they must not be quoted again further down.
         buildExchange = ObjclsLdMasterDetailsdll.getLdOpeningBalance(msPrjCode, 7, ExchangeCnt, BranchCnt, "", msComCode)
@@ -63,6 +63,15 @@ Public Class FrmLDOpeningBalPrint
         Return String.Format("'{0}'", String.Join("','", parts))
     End Function
 
+    Private Shared Function AllValues(ByVal source As Object, ByVal column As String) As String
+        Dim dt As DataTable = CType(source, DataTable)
+        Dim values(dt.Rows.Count - 1) As String
+        For i As Integer = 0 To dt.Rows.Count - 1
+            values(i) = dt.Rows(i).Item(column).ToString
+        Next
+        Return String.Join("' , '", values)
+    End Function
+
     Private Shadows Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         If DevExpress.XtraEditors.XtraMessageBox.Show("Do You want to close the form...", "Close the Form", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             Me.Close()
@@ -89,9 +98,9 @@ Public Class FrmLDOpeningBalPrint
             .Properties.DataSource = dtbranch
             .Properties.DisplayMember = "Branch"
             .Properties.ValueMember = "Branch"
-            ' The table must hold at least two rows, or this throws. The second row's branch
+            ' The table must hold at least one row, or this throws. The first row's branch
             ' becomes the starting text.
-            .Text = dtbranch.Rows(1).Item("Branch").ToString
+            .Text = dtbranch.Rows(0).Item("Branch").ToString
         End With
     End Sub
 
@@ -105,14 +114,14 @@ Public Class FrmLDOpeningBalPrint
             .Properties.DataSource = dtexchange
             .Properties.DisplayMember = "PartName"
             .Properties.ValueMember = "PartName"
-            ' The table must hold at least two rows, or this throws. The second row's PartName
+            ' The table must hold at least one row, or this throws. The first row's PartName
             ' becomes the starting text.
-            .Text = dtexchange.Rows(1).Item("PartName").ToString
+            .Text = dtexchange.Rows(0).Item("PartName").ToString
         End With
     End Sub
 
     ''' <summary>
-    ''' Space reloads the list and resets the text to the second row, so any ticked items are
+    ''' Space reloads the list and resets the text to the first row, so any ticked items are
     ''' replaced.
     ''' </summary>
     Private Sub LeBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LeBranch.KeyDown
