@@ -221,7 +221,7 @@ Partial Public Class FrmLDCategoryMaster
         Dim lcFirmno As String = ldr("CFIRMNO").ToString
         Dim lcFindStr As String
 
-        lcFindStr = String.Format("CCATEGORYCODE = '{0}' AND CSUBCODE='{1}' AND CSCHEMECODE='{2}'", lcCategorycode, lcSubCategorycode, lcSchemeCode)
+        lcFindStr = String.Format("CCATEGORYCODE = '{0}' AND CSUBCODE='{1}' AND CSCHEMECODE='{2}'", lcCategorycode.Replace("'", "''"), lcSubCategorycode.Replace("'", "''"), lcSchemeCode.Replace("'", "''"))
 
         FindIndex(lcFindStr, lcFirmno, True, True)
     End Sub
@@ -270,7 +270,7 @@ Partial Public Class FrmLDCategoryMaster
         Dim lcSubcategorycode As String = ctxtSubCategoryCode.Text
         Dim lcSchemecode As String = ctxtSchemeCode.Text
         Dim lcFindStr As String
-        lcFindStr = String.Format("CCATEGORYCODE = '{0}' AND CSUBCODE='{1}' AND CSCHEMECODE='{2}'", lcCategorycode, lcSubcategorycode, lcSchemecode)
+        lcFindStr = String.Format("CCATEGORYCODE = '{0}' AND CSUBCODE='{1}' AND CSCHEMECODE='{2}'", lcCategorycode.Replace("'", "''"), lcSubcategorycode.Replace("'", "''"), lcSchemecode.Replace("'", "''"))
         FindIndex(lcFindStr, lcFirmno, False, True)
 
     End Sub
