@@ -38,7 +38,7 @@ Public Class FrmLDCourierMaster
         lcFirmNumber = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         ' The record is re-located with the current courier code and the clicked firm. This lets a
         ' code held by several firms show that firm's details.
-        lcFindStr = String.Format("Code='{0}'", ctxtCode.Text)
+        lcFindStr = String.Format("Code='{0}'", ctxtCode.Text.Replace("'", "''"))
         FindIndex(lcFindStr, lcFirmNumber, False, True)
     End Sub
 
@@ -292,7 +292,7 @@ Public Class FrmLDCourierMaster
         focussedDataRow = grVWAllData.GetFocusedDataRow
         lcCode = focussedDataRow("Code").ToString
         lcfirmnumber = focussedDataRow("FirmNumber").ToString
-        lcFindStr = String.Format("Code ='{0}'", lcCode)
+        lcFindStr = String.Format("Code ='{0}'", lcCode.Replace("'", "''"))
         FindIndex(lcFindStr, lcfirmnumber, True, True)
     End Sub
 
