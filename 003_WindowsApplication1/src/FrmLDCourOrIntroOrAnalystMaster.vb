@@ -65,7 +65,7 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
             Exit Sub
         End If
         Dim lcFirmNo As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, StringTable.Lookup(140202))
-        Dim lcFilter As String = String.Format(StringTable.Lookup(37150), ctxtCode.Text)
+        Dim lcFilter As String = String.Format(StringTable.Lookup(37150), ctxtCode.Text.Replace("'", "''"))
         FindIndex(lcFilter, lcFirmNo, False, True)
     End Sub
 
@@ -344,7 +344,7 @@ Public Class FrmLDCourOrIntroOrAnalystMaster
         Dim dataRow As DataRow = grVWAllData.GetFocusedDataRow
         Dim lcCode As String = dataRow.Item(StringTable.Lookup(34742)).ToString()
         Dim lcFirmNo As String = dataRow.Item(StringTable.Lookup(140202)).ToString()
-        FindIndex(String.Format(StringTable.Lookup(2812402), lcCode), lcFirmNo, True, True)
+        FindIndex(String.Format(StringTable.Lookup(2812402), lcCode.Replace("'", "''")), lcFirmNo, True, True)
     End Sub
 
 #End Region
