@@ -137,8 +137,10 @@ Public Class FrmLDOpeningBalPrint
             .Properties.DataSource = Data_Table
             .Properties.DisplayMember = "Code"
             .Properties.ValueMember = "Code"
-            ' Same rule as for branches: Rows(1) needs at least two rows.
-            .Text = Data_Table.Rows(1).Item("Code").ToString
+            ' Same rule as for branches: with fewer than two rows the text is left as it is.
+            If Data_Table.Rows.Count > 1 Then
+                .Text = Data_Table.Rows(1).Item("Code").ToString
+            End If
         End With
 
     End Sub
