@@ -13,10 +13,10 @@ Partial Public Class FrmLDOpeningBalance
             ElseIf e.KeyCode = Keys.P AndAlso e.Control Then
                 BtnPrinter.Focus()
                 BtnPrinter_Click(sender, e)
-            ElseIf e.KeyCode = Keys.S AndAlso e.Control Then
+            ElseIf e.KeyCode = Keys.S AndAlso e.Control AndAlso BtnSave.Enabled Then
                 BtnSave.Focus()
                 BtnSave_Click(sender, e)
-            ElseIf e.KeyCode = Keys.F AndAlso e.Control Then
+            ElseIf e.KeyCode = Keys.F AndAlso e.Control AndAlso BtnFind.Enabled Then
                 BtnFind.Focus()
                 BtnFind_Click(sender, e)
             ElseIf e.KeyCode = Keys.X AndAlso e.Control Then
