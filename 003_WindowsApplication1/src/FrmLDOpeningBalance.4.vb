@@ -48,7 +48,7 @@ Partial Public Class FrmLDOpeningBalance
             cTxtCreditTotal.Text = credittotal
             ' The file is created or overwritten, not appended to, and is written in the system
             ' ANSI code page.
-            Dim othWriter2 As New StreamWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & FileName, False, System.Text.Encoding.Default)
+            Using othWriter2 As New StreamWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & FileName, False, System.Text.Encoding.Default)
 
             For intLine As Integer = 0 To grVwOpeningBalance.RowCount - 1
                 ' The late-bound comparison turns "0" into a number when the cell holds a number.
@@ -76,6 +76,7 @@ Partial Public Class FrmLDOpeningBalance
             ' The end marker closes the file after the last data line.
             othWriter2.WriteLine(sFinFichierXML)
             othWriter2.Close()
+            End Using
 
 
 
@@ -95,7 +96,7 @@ Partial Public Class FrmLDOpeningBalance
 
                 xDesc = "3_" & ResultFileName
 
-                Dim othWriterDesc As New StreamWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & xDesc, False, System.Text.Encoding.Default)
+                Using othWriterDesc As New StreamWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & xDesc, False, System.Text.Encoding.Default)
 
                 For intLine As Integer = 0 To grVwOpeningBalance.RowCount - 1
                     If grVwOpeningBalance.GetRowCellValue(intLine, "iFactureCum") > "0" Then
@@ -149,10 +150,11 @@ Partial Public Class FrmLDOpeningBalance
                 Next
                 othWriterDesc.WriteLine(sFinFichierXML)
                 othWriterDesc.Close()
+                End Using
 
                 CreateWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & xDesc, Me)
                 filenameTotoFact = "2_" & ResultFileName
-                Dim othWriter As New StreamWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & filenameTotoFact, False, System.Text.Encoding.Default)
+                Using othWriter As New StreamWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & filenameTotoFact, False, System.Text.Encoding.Default)
 
                 strFactureDet = ""
                 For intLine As Integer = 0 To grVwOpeningBalance.RowCount - 1
@@ -202,6 +204,7 @@ Partial Public Class FrmLDOpeningBalance
 
                 othWriter.WriteLine(sFinFichierXML)
                 othWriter.Close()
+                End Using
 
                 CreateWriter(gs_CurrentXP4Path & [Enum].GetName(GetType(ePARAMETRE), ePARAMETRE.RES_FOLDER) & "\" & filenameTotoFact, Me)
             End If
