@@ -282,7 +282,7 @@ Public Class FrmLDOpeningBalance
 
             ' False overwrites any existing file with that name. Encoding.Default is the system
             ' ANSI code page.
-            Dim swSave As New StreamWriter(gcLocalOutPutFolder & "\" & gcSaveFileObNameIn, False, System.Text.Encoding.Default)
+            Using swSave As New StreamWriter(gcLocalOutPutFolder & "\" & gcSaveFileObNameIn, False, System.Text.Encoding.Default)
 
             For nLoop1 As Integer = 0 To grVwOpeningBalance.RowCount - 1
 
@@ -319,9 +319,12 @@ Public Class FrmLDOpeningBalance
             ' Every file ends with this trailer line.
             swSave.WriteLine("99|EOF")
             swSave.Close()
+            End Using
             ' This runs before the balance check, so the opening-balance file is sent whether or
             ' not the totals match.
-            TransferToLd(gcLocalOutPutFolder & "\" & gcSaveFileObNameIn, Me)
+            If Not TransferToLd(gcLocalOutPutFolder & "\" & gcSaveFileObNameIn, Me) Then
+                Exit Sub
+            End If
 
 
             If Debit = Credit Then
@@ -538,7 +541,7 @@ Public Class FrmLDOpeningBalance
             pcSql = pcSql & " t.cexchcode as EXCHCODE,"
             pcSql = pcSql & " nvl(t1.nopening, 0) as  ""OpeningBalance"","
             pcSql = pcSql & " t.oowncode||'-'||t.cproductdescription as ""ICode"","
-            pcSql = pcSql & " 'Debit' as ""DrCr"","
+            pcSql = pcSql & " nvl(t1.cdebitcredit, 'Debit') as ""DrCr"","
             pcSql = pcSql & " t.cbranch as BRANCHCODE,"
             ' Accounts with no stored row get sub-product 0. Save turns this into 1 in the ledger
             ' files.
@@ -749,7 +752,7 @@ Public Class FrmLDOpeningBalance
 
     ''' <summary>
     ''' Returns False when the local file is missing, when the output folder is missing, or on any
-    ''' exception. Callers continue either way.
+    ''' exception. BtnSave_Click stops when the opening-balance transfer fails.
     ''' </summary>
     Private Function TransferToLd(ByVal pcFilePath As String, ByVal moFrm As DevExpress.XtraEditors.XtraForm) As Boolean
 
