@@ -99,8 +99,6 @@ Partial Public Class FrmLDSlipBookDetails
             dnFillDisplay.Enabled = True
             mobjToolbar.LD_EnableDisableToolBar(LDBarManager, gc_Save)
             mobjFunctions.LD_EnableChange(Me, False)
-            ' After a successful save the form is always in view mode from this point on.
-            mFlgAction = gc_View
             FillDisplay()
             FillDisplaySlipBookDetails()
             If mFlgAction = gc_Edit Then
@@ -108,10 +106,13 @@ Partial Public Class FrmLDSlipBookDetails
                 FillfirmDetails(dtfirmNumber.Rows(0).Item(gc_FirmNumber).ToString(), dtfirmNumber.Rows(0).Item(gc_Depository).ToString(), dtfirmNumber.Rows(0).Item(gc_BookType).ToString(), dtfirmNumber.Rows(0).Item(gc_BookNumber).ToString(), Nothing)
             Else
                 FillfirmDetails(CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text, leexchange.EditValue, Nothing)
-                FillDetails(CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text, leexchange.EditValue)
+                FillDetails(Split(CmbFirmNumber.EditValue.ToString(), gc_column_End)(0), CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text)
             End If
+            ' After the book is reloaded, the form is put back in view mode.
+            mFlgAction = gc_View
             grVwFirmNo.OptionsBehavior.Editable = True
         Catch ex As Exception
+            WaitForm.Instance("Done", Nothing) = False
             fnErrorLog(ex, Nothing)
         End Try
     End Sub
@@ -195,6 +196,7 @@ Partial Public Class FrmLDSlipBookDetails
                 FillDetails(strReturn(0), strReturn(1), strReturn(2), strReturn(3))
                 FillfirmDetails(strReturn(0), strReturn(1), strReturn(2), strReturn(3), frmSearch.grvwSearch.GetRowCellValue(frmSearch.grvwSearch.FocusedRowHandle, "Firm Number"))
             End If
+            frmSearch.Dispose()
         Catch ex As Exception
             fnErrorLog(ex, Nothing)
         End Try
@@ -226,6 +228,7 @@ Partial Public Class FrmLDSlipBookDetails
                 FillfirmDetails(pcTestSplit(0),
                           pcTestSplit(1), frmbrowse.grvwBrowse.GetRowCellValue(frmbrowse.grvwBrowse.FocusedRowHandle, frmbrowse.grvwBrowse.Columns(2)), frmbrowse.grvwBrowse.GetRowCellValue(frmbrowse.grvwBrowse.FocusedRowHandle, frmbrowse.grvwBrowse.Columns(3)), frmbrowse.grvwBrowse.GetRowCellValue(frmbrowse.grvwBrowse.FocusedRowHandle, frmbrowse.grvwBrowse.Columns(4)))
             End If
+            frmbrowse.Dispose()
         Catch ex As Exception
             fnErrorLog(ex, Nothing)
         End Try
