@@ -133,7 +133,9 @@ Partial Public Class FrmLDSlipBookDetails
 
     Private Sub grVwSlipBookDetails_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwSlipBookDetails.FocusedRowChanged
         Try
-            If grVwSlipBookDetails.FocusedRowHandle > 0 Then
+            ' The first row loads when the user moves to it from another row; a list just bound, whose first row the
+            ' screen shows already, does not load it again.
+            If grVwSlipBookDetails.FocusedRowHandle > 0 OrElse (grVwSlipBookDetails.FocusedRowHandle = 0 AndAlso e.PrevFocusedRowHandle > 0) Then
                 FillAllDetails(grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.bookType).ToString, grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.bnciCode).ToString, grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.depository).ToString, grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.branchId).ToString)
                 FillFirmNumber(grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.bookType).ToString, grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.bnciCode).ToString, grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.depository).ToString, grVwSlipBookDetails.GetFocusedRowCellValue(gcDbHead.branchId).ToString)
             End If
