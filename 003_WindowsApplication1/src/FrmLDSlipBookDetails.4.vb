@@ -165,11 +165,12 @@ Partial Public Class FrmLDSlipBookDetails
             PopulateDatasource()
             ConvertUpperToLower()
             ' Rows(0) needs PopulateDatasource to have filled dt with at least one row. An empty
-            ' table throws here, so the catch shows the error and the wait form at the end stays
-            ' visible.
-            LoadData(dt.Rows(0)("ST_SLIP_BOOK_ID").ToString(), dt.Rows(0)("ST_DEPOSITORY_TYPE_CODE").ToString(), dt.Rows(0)("N_BOOK_NUMBER").ToString(), dt.Rows(0)("VC2_BOOK_TYPE").ToString())
-            LoadRemaingBookNumbers(dt.Rows(0)("ST_SLIP_BOOK_ID").ToString(), dt.Rows(0)("ST_DEPOSITORY_TYPE_CODE").ToString(), dt.Rows(0)("N_BOOK_NUMBER").ToString(), dt.Rows(0)("VC2_BOOK_TYPE").ToString(), sender)
-            ' Hidden only after both loads succeed. Any exception above skips this line.
+            ' table skips both loads.
+            If dt.Rows.Count > 0 Then
+                LoadData(dt.Rows(0)("ST_SLIP_BOOK_ID").ToString(), dt.Rows(0)("ST_DEPOSITORY_TYPE_CODE").ToString(), dt.Rows(0)("N_BOOK_NUMBER").ToString(), dt.Rows(0)("VC2_BOOK_TYPE").ToString())
+                LoadRemaingBookNumbers(dt.Rows(0)("ST_SLIP_BOOK_ID").ToString(), dt.Rows(0)("ST_DEPOSITORY_TYPE_CODE").ToString(), dt.Rows(0)("N_BOOK_NUMBER").ToString(), dt.Rows(0)("VC2_BOOK_TYPE").ToString(), sender)
+            End If
+            ' Hidden after both loads succeed or are skipped. Any exception above skips this line.
             WaitForm.Instance.Visible = False
         Catch ex As Exception
             Call MessageBox(ex, Nothing)
