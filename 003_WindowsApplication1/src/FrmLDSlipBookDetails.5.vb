@@ -256,12 +256,9 @@ Partial Public Class FrmLDSlipBookDetails
 
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
             moldCommonFunction.LD_EnableChange(Me, False)
-            ' After a successful call the form goes back to read mode ("R"), with the navigator
-            ' and toolbar restored above.
-            mcuact = "R"
             GetDnFillDisplay()
             GetGridDetails()
-            If mcuact = "D" Then
+            If mcuact = "D" AndAlso modtDataNavigtor.Rows.Count > 0 Then
                 DisplayRecord(modtDataNavigtor.Rows(0)("cbooktype").ToString, modtDataNavigtor.Rows(0)("cslipbook").ToString, modtDataNavigtor.Rows(0)("nbooknumber").ToString, modtDataNavigtor.Rows(0)("cexchcode").ToString)
                 GetFirmNumberGrid(modtDataNavigtor.Rows(0)("cbooktype").ToString, modtDataNavigtor.Rows(0)("cslipbook").ToString, modtDataNavigtor.Rows(0)("nbooknumber").ToString, modtDataNavigtor.Rows(0)("cexchcode").ToString, Nothing)
             Else
@@ -269,6 +266,9 @@ Partial Public Class FrmLDSlipBookDetails
                 GetFirmNumberGrid(CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text, leexchange.EditValue, Nothing)
                 DisplayRecord(CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text, leexchange.EditValue)
             End If
+            ' After a successful call the form goes back to read mode ("R"), with the navigator
+            ' and toolbar restored above.
+            mcuact = "R"
             grVwFirmNo.OptionsBehavior.Editable = True
         Catch ex As Exception
             CatchOperations(ex, Nothing)
