@@ -2,7 +2,7 @@
 ''' Uses the same topic ids 1128 to 1137 as CDSLBranch_Help, so F1 on these controls opens the same
 ''' topics.
 ''' </summary>
-Public Class FrmLanbeDexExtracharge_Help
+Partial Public Class FrmLanbeDexExtracharge_Help
 
     Dim chkCboEditFirmNo As String = ""
     Dim leRegionCode As String = ""
