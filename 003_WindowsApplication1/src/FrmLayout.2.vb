@@ -190,6 +190,7 @@ Public Class FrmLayout
         constring = "User Id=" & gcUserId & ";Password=" & gcUserPass & ";Data Source=" & gcDataString(0) & ";Pooling=FALSE;"
         con = New OracleConnection(constring)
         con.Open()
+        Try
 
 
         lnRowsAffected = 0
@@ -197,7 +198,7 @@ Public Class FrmLayout
         lcSaveSql = ""
         ' This lookup decides between update and insert, keyed on operator, report code and layout
         ' name.
-        lcSaveSql += " select coperator from tblccmlayout where coperator='" & gcUserId.Replace("'", "''") & "'"
+        lcSaveSql += " select coperator from tblccmlayout where coperator='" & gcUserId.Trim.ToUpper.Replace("'", "''") & "'"
         lcSaveSql += " and nreportcode=" & lnreportid
         lcSaveSql += " and creportname='" & lclayoutname.Replace("'", "''") & "'"
 
@@ -206,14 +207,14 @@ Public Class FrmLayout
         ' A Nothing table falls through to the insert, the same as finding no matching row.
         If Not IsNothing(ldtLayoutData) Then
             If ldtLayoutData.Rows.Count > 0 Then
-                lcSaveSql = "update tblccmlayout    set creportlayout = :BlobParameter,         cisdefault = '" & lcdefault & "'   where coperator = '" & gcUserId.Replace("'", "''") & "'     and nreportcode = " & lnreportid & "     and creportname = '" & lclayoutname.Replace("'", "''") & "'"
+                lcSaveSql = "update tblccmlayout    set creportlayout = :BlobParameter,         cisdefault = '" & lcdefault & "'   where coperator = '" & gcUserId.Trim.ToUpper.Replace("'", "''") & "'     and nreportcode = " & lnreportid & "     and creportname = '" & lclayoutname.Replace("'", "''") & "'"
             Else
                 lcSaveSql = ""
-                lcSaveSql = lcSaveSql & "Insert into tblccmlayout (coperator,nreportcode,creportname,creportlayout,cisdefault) values ('" & gcUserId.Replace("'", "''") & "'," & lnreportid & ",'" & lclayoutname.Replace("'", "''") & "',:BlobParameter, '" & lcdefault & "')"
+                lcSaveSql = lcSaveSql & "Insert into tblccmlayout (coperator,nreportcode,creportname,creportlayout,cisdefault) values ('" & gcUserId.Trim.ToUpper.Replace("'", "''") & "'," & lnreportid & ",'" & lclayoutname.Replace("'", "''") & "',:BlobParameter, '" & lcdefault & "')"
             End If
         Else
             lcSaveSql = ""
-            lcSaveSql = lcSaveSql & "Insert into tblccmlayout (coperator,nreportcode,creportname,creportlayout,cisdefault) values ('" & gcUserId.Replace("'", "''") & "'," & lnreportid & ",'" & lclayoutname.Replace("'", "''") & "',:BlobParameter, '" & lcdefault & "')"
+            lcSaveSql = lcSaveSql & "Insert into tblccmlayout (coperator,nreportcode,creportname,creportlayout,cisdefault) values ('" & gcUserId.Trim.ToUpper.Replace("'", "''") & "'," & lnreportid & ",'" & lclayoutname.Replace("'", "''") & "',:BlobParameter, '" & lcdefault & "')"
         End If
 
         ' Only the blob is bound as a parameter. The other values are inlined with single quotes
@@ -236,6 +237,10 @@ Public Class FrmLayout
         Else
             Return False
         End If
+        Finally
+            con.Close()
+            con.Dispose()
+        End Try
 
     End Function
 
