@@ -146,18 +146,22 @@ Public Class FrmLayout
             sql_str = CommonCryptoEngine.EncryptSql(sql_str, "<SQL_ENCRYPTION_KEY>")
             Logger.WriteLog(LogCategory.Information, "EncryptSQL >>" & sql_str)
         End If
-        dt = LDPublic.ReadTable(sql_str, glbPara.userid, glbPara.Server, glbPara.passsystem(0), strOK, Nothing)
+        dt = LDPublic.ReadTable(sql_str, glbPara.userid, glbPara.Server, glbPara.passsystem(0), strOK, glbPara.GOActive)
+        If Not strOK.StartsWith("OK") Then
+            myoraconnx.Close()
+            Return False
+        End If
         If dt IsNot Nothing Then
             If dt.Rows.Count > 0 Then
-                sql_str = "INSERT INTO " + paraIsdefault + ".LD_TERM_REPORT(userid,report_id_srno,LayoutName,LayoutCode) values ('" + glbPara.userid + "'," & _
-                pararptid & ",'" + paralayoutname + "'"
+                sql_str = "INSERT INTO LDPROJ.LD_TERM_REPORT(userid,report_id_srno,LayoutName,LayoutCode,ldtermtable) values ('" + glbPara.userid + "'," & _
+                pararptid & ",'" + paralayoutname + "','" + paraIsdefault + "',:1)"
             Else
                 sql_str = ""
-                sql_str &= "INSERT INTO LDPROJ.LD_TERM_REPORT(userid,report_id_srno,LayoutName,LayoutCode) values ('" + glbPara.userid + "'," & pararptid & ",'" + paralayoutname + "','" + paraIsdefault + "')"
+                sql_str &= "INSERT INTO LDPROJ.LD_TERM_REPORT(userid,report_id_srno,LayoutName,LayoutCode,ldtermtable) values ('" + glbPara.userid + "'," & pararptid & ",'" + paralayoutname + "','" + paraIsdefault + "',:1)"
             End If
         Else
             sql_str = ""
-            sql_str &= "INSERT INTO LDPROJ.LD_TERM_REPORT(userid,report_id_srno,LayoutName,LayoutCode) values ('" + glbPara.userid + "'," & pararptid & ",'" + paralayoutname + "','" + paraIsdefault + "')"
+            sql_str &= "INSERT INTO LDPROJ.LD_TERM_REPORT(userid,report_id_srno,LayoutName,LayoutCode,ldtermtable) values ('" + glbPara.userid + "'," & pararptid & ",'" + paralayoutname + "','" + paraIsdefault + "',:1)"
         End If
         Dim mycommand As New Oracle.ManagedDataAccess.Client.OracleCommand(sql_str, myoraconnx)
         p2 = New Oracle.ManagedDataAccess.Client.OracleParameter
@@ -193,7 +197,7 @@ Public Class FrmLayout
                 lcl_Str_SQL = CommonCryptoEngine.EncryptSql(lcl_Str_SQL, "<SQL_ENCRYPTION_KEY>")
                 Logger.WriteLog(LogCategory.Information, "EncryptSQL >>" & lcl_Str_SQL)
             End If
-            dt = LDPublic.ReadTable(lcl_Str_SQL, glbPara.userid, glbPara.Server, glbPara.passsystem(0), strErr, Nothing)
+            dt = LDPublic.ReadTable(lcl_Str_SQL, glbPara.userid, glbPara.Server, glbPara.passsystem(0), strErr, glbPara.GOActive)
             If strErr.Substring(0, 2) <> "OK" Then
                 XtraMessageBox.Show(strErr.Substring(2), "สำเร็จ", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
