@@ -108,12 +108,12 @@ Partial Public Class FrmLdAutomateEmail
 
     ''' <summary>
     ''' Writes the same value into the email column of every row in the bound view, including rows
-    ''' hidden by a grid filter. A data source must be bound first, because the loop has nothing to
-    ''' enumerate when it is Nothing.
+    ''' hidden by a grid filter. When no data source is bound, nothing is changed.
     ''' </summary>
     Private Sub grdViewPopC(pin1 As String)
 
         Dim tempds As Object = grConReportDetail.DataSource
+        If tempds Is Nothing Then Return
 
         ' BeginUpdate and EndUpdate allow a single repaint after all rows are set instead of one
         ' per row.
@@ -157,7 +157,8 @@ Partial Public Class FrmLdAutomateEmail
         ' The result is expected as code, name and type joined by the same separator. A result
         ' without the separator gives one element, so the fields stay unchanged.
         pcSplitOutputVal = Split(frmSearchData.pcSearchRetString, mcBlueBottleSplitVal)
-        If pcSplitOutputVal.Length > 1 Then
+        frmSearchData.Dispose()
+        If pcSplitOutputVal.Length > 2 Then
             SetFormValue(pcSplitOutputVal(0), pcSplitOutputVal(1), pcSplitOutputVal(2))
         End If
     End Sub
