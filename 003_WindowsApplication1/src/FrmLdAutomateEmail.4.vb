@@ -18,7 +18,7 @@ Partial Public Class FrmLdAutomateEmail
         If moDataTable.Rows.Count = 0 Then
         Else
             lcRepoNo = moDataTable.Rows(Lnstr)("MASTERNO")
-            If moDataTable.Rows.Count > 0 Then
+            If String.IsNullOrEmpty(lcRepoNo) Then
                 lcQuery = moMasterDetails.getLDAutomateEmail(goCCMOperations, 3, "", "", mcConType)
             Else
                 lcQuery = moMasterDetails.getLDAutomateEmail(goCCMOperations, 4, lcRepoNo, "", mcConType)
@@ -87,9 +87,8 @@ Partial Public Class FrmLdAutomateEmail
 
     Private Function ValidateFormClntcdeSelected() As Boolean
 
-        ' The master number comes from the first loaded row, not from ctxtClientCode. An empty
-        ' moDataTable throws here.
-        Dim mcMasterNo As String = moDataTable.Rows(0)("MASTERNO")
+        ' The master number comes from the client code entered in ctxtClientCode.
+        Dim mcMasterNo As String = ctxtClientCode.Text.Trim
         ' Quotes are stripped and each comma becomes "','", so "A,B" becomes "A','B", which reads
         ' as separate values once wrapped in single quotes.
         Dim mcFirmList As String = chkCboEditFirmNo.EditValue.ToString.Replace("'", "").Replace(",", "','")
@@ -135,14 +134,15 @@ Partial Public Class FrmLdAutomateEmail
         loRetVal = CallRPC("CCM33", lcColumns, CcmClassName, CcmFunctionName, CcmInterface(0), 1)
 
         ' When the flag is not "Y", the function falls through and returns False by default,
-        ' leaving lcOutMsg unchanged.
+        ' with lcOutMsg set to the returned message.
         If loRetVal(0, 2) <> "Y" Then
             Dim loDialogResult As DialogResult = _
             XtraMessageBox.Show(loRetVal(3), "Information", MessageBoxButtons.OK)
+            lcOutMsg = CStr(loRetVal(3))
         Else
             Dim loDialogResult As DialogResult = _
             XtraMessageBox.Show(loRetVal(3), "Information", MessageBoxButtons.OK)
-            lcOutMsg = loRetVal
+            lcOutMsg = CStr(loRetVal(3))
             Return True
         End If
 
@@ -259,7 +259,7 @@ Partial Public Class FrmLdAutomateEmail
                 Return
             Else
                 Dim lcFilterType() As String = Split(loBrowse.pcBrowRetString, ",")
-                If lcFilterType.Count > 0 Then
+                If lcFilterType.Count > 1 Then
                     Dim loFilterLine2 As String
                     ' Field 1 of the browse result is the master number used in the filter; field
                     ' 0 goes to FindIndex as its second argument.
