@@ -201,9 +201,9 @@ Partial Public Class FrmLdBeneficiaryMaster
             lcStrSql += " where tblben.cfirmnumber='" & Replace(FirmNumber, "'", "''") & "'"
             lcStrSql += " and tblben.cbendpcode='" & Replace(BenCode, "'", "''") & "'"
             lcStrSql += " and tblben.cbendpid='" & Replace(BenId, "'", "''") & "'"
-            ' Unlike the grid query this is an inner join, so an account without a matching
-            ' product returns no row and the fields keep their previous values.
-            lcStrSql += " and tblproductinformation.nproductcode=tblben.nproductcode"
+            ' Like the grid query this is an outer join, so an account without a matching
+            ' product still returns its row with a blank product description.
+            lcStrSql += " and tblben.nproductcode=tblproductinformation.nproductcode(+)"
             Dim dt As New DataTable
             dt = LD_DataTable(lcStrSql, gcUserId, gcUserPass, gcDataString(0), lcErrStr)
             If dt.Rows.Count > 0 Then
@@ -218,7 +218,7 @@ Partial Public Class FrmLdBeneficiaryMaster
 
                 ChkMarginAcc.EditValue = IIf(dt.Rows(0).Item("Margin Account").ToString.Trim = "Y", Not ChkMarginAcc.CanSelect, ChkMarginAcc.CanSelect)
                 If dt.Rows(0).Item("NBFC Approved").ToString.Trim <> "" Then
-                    ChkNBFCApproved.EditValue = IIf(dt.Rows(0).Item("NBFC Approved").ToString.Trim = "1", ChkNBFCApproved.CheckState = CheckState.Unchecked, ChkNBFCApproved.CheckState = CheckState.Checked)
+                    ChkNBFCApproved.Checked = (dt.Rows(0).Item("NBFC Approved").ToString.Trim = "1")
                 End If
                 ' Only the exact text "1" checks the box; null, blank or padded values leave it
                 ' unchecked.
