@@ -77,7 +77,7 @@ Partial Public Class FrmLdBeneficiaryMaster
                 ' The search form returns the picked row's fields joined by "¥", in query column
                 ' order: firm number, then beneficiary DP code. The grid row is located by
                 ' BeneficiaryId from the search grid's focused row, not by the returned string.
-                grVwBenefiaryAcc.FocusedRowHandle = grVwBenefiaryAcc.LocateByValue("BeneficiaryId", loSearch.grvwSearch.GetRowCellValue(loSearch.grvwSearch.FocusedRowHandle, "BeneficiaryId"))
+                grVwBenefiaryAcc.FocusedRowHandle = grVwBenefiaryAcc.LocateByValue("Beneficiary Id", loSearch.grvwSearch.GetRowCellValue(loSearch.grvwSearch.FocusedRowHandle, "BeneficiaryId"))
                 DisplayRecords(lcSrch(0), lcSrch(1), loSearch.grvwSearch.GetRowCellValue(loSearch.grvwSearch.FocusedRowHandle, "BeneficiaryId"))
                 ' GetFirmNumberGrid takes the code first and the firm second, the reverse of
                 ' DisplayRecords.
@@ -264,9 +264,8 @@ Partial Public Class FrmLdBeneficiaryMaster
     End Sub
     Private Sub grVwFirmNumber_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwFirmNumber.FocusedRowChanged
         Try
-            ' Handle 0 and negative handles are excluded, so focusing the first firm row does not
-            ' refresh the display.
-            If grVwFirmNumber.FocusedRowHandle > 0 Then
+            ' Negative handles are excluded, so only real firm rows refresh the display.
+            If grVwFirmNumber.FocusedRowHandle >= 0 Then
                 DisplayRecords(grVwFirmNumber.GetFocusedRowCellValue("FirmNumber"), cTxtBenCode.Text, cTxtBenefID.Text)
                 ' The firm name is copied only when the focused firm is ticked.
                 If grVwFirmNumber.GetRowCellValue(grVwFirmNumber.FocusedRowHandle, "Select") = 1 Then
@@ -316,9 +315,10 @@ Partial Public Class FrmLdBeneficiaryMaster
                 Else
                     lcFirmList = moFirmNumber & ","
                 End If
+                lnCount = lcFirmList.Split(",").Length - 1
                 lcQuery &= " select trim(tbldepo.cdpcode) as ""DP Id"" from ldbo.TBLDEPOSITORYMASTER@cmldlink tbldepo where tbldepo.cfirmnumber in "
                 If lnCount > 1 Then
-                    lcQuery &= String.Format("('{0}')", Replace(lcFirmList, ",", "','"))
+                    lcQuery &= String.Format("('{0}')", Replace(lcFirmList.Substring(0, lcFirmList.Length - 1), ", ", "','"))
                 Else
                     ' Drops the trailing comma added above. For example, "101," becomes ('101').
                     lcQuery &= String.Format("('{0}')", lcFirmList.Substring(0, lcFirmList.Length - 1))
@@ -389,7 +389,11 @@ Partial Public Class FrmLdBeneficiaryMaster
                 Else
                     lcQuery = ""
                     lcErrorMess = ""
-                    lcQuery = " select distinct tblbeneficiarymaster.cbendpid from ldbo.tblbeneficiarymaster@cmldlink where tblbeneficiarymaster.cbendpid='" & cTxtBenCode.Text.Replace("'", "''") & "'"
+                    lcQuery = " select distinct tblbeneficiarymaster.cbendpcode from ldbo.tblbeneficiarymaster@cmldlink where tblbeneficiarymaster.cbendpcode='" & cTxtBenCode.Text.Replace("'", "''") & "'"
+                    ' A code is taken only within the firms chosen, as the save's procedure refuses it.
+                    If CmbFirmName.EditValue <> "" Then
+                        lcQuery &= " and tblbeneficiarymaster.cfirmnumber in " & String.Format("('{0}')", Replace(Replace(CmbFirmName.EditValue, "'", "''"), ", ", "','"))
+                    End If
                     loDt = New DataTable
                     loDt = LD_DataTable(lcQuery, gcUserId, gcUserPass, gcDataString(0), lcErrorMess)
                     ' An empty result means the code is free. Any match cancels validation and
