@@ -149,7 +149,7 @@ Partial Public Class FrmLdBeneficiaryMaster
                 ChkMarginAcc.EditValue = IIf(dtacc.Rows(0)("LDML_MarginAbleAccount").ToString.Trim = "False", Not ChkMarginAcc.CanSelect(), ChkMarginAcc.CanSelect())
                 ' A blank NBFC value leaves the checkbox as it was rather than clearing it.
                 If dtacc.Rows(0)("LDML_NBFC_Approved").ToString.Trim <> "" Then
-                    ChkNBFCApproved.EditValue = IIf(dtacc.Rows(0)("LDML_NBFC_Approved").ToString.Trim = "YES", ChkNBFCApproved.CheckState = CheckState.Unchecked, ChkNBFCApproved.CheckState = CheckState.Checked)
+                    ChkNBFCApproved.Checked = IIf(dtacc.Rows(0)("LDML_NBFC_Approved").ToString.Trim = "YES", CheckState.Checked, CheckState.Unchecked)
                 End If
                 ' Option Compare Text makes this comparison case-insensitive, so "yes" also ticks.
                 ' The value is not trimmed, so trailing spaces leave the box unticked.
