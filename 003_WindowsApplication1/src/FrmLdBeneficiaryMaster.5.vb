@@ -121,6 +121,7 @@ Partial Public Class FrmLdBeneficiaryMaster
             grVwFirmNumber.Columns.Item(conFirmChildSelection).OptionsColumn.AllowEdit = False
             UserlogEntries(cTxtBenCode.Text, CmbFirmName.EditValue)
         Catch ex As Exception
+            WaitForm.Instance(StrCloseWaitForm, Nothing) = False
             ExceptionMessage(ex, Me)
         End Try
     End Sub
@@ -143,7 +144,7 @@ Partial Public Class FrmLdBeneficiaryMaster
             ' fetch all categories.
             If strformMode = StrRange Or strformMode = StrModify Then
                 ''If the mode is Fill Range We Get the Beneficiary Details Based on Account Number
-                Dim StrAccNo As String = String.Format("<VC2Type>{0}</VC2Type>", StrAccNumber.Substring(0, StrAccNumber.Length - 1).Replace(StrComma, StrSeparator))
+                Dim StrAccNo As String = String.Format("<VC2Type>{0}</VC2Type>", StrAccNumber.TrimEnd(StrComma.ToCharArray()).Replace(StrComma, StrSeparator))
                 strxml &= objclsModels.getLDBeneficiary(StrExchange, 4, "", "", StrAccNo, StrSchemaName)
             Else
                 strxml &= objclsModels.getLDBeneficiary(StrExchange, 4, "", "", "", StrSchemaName)
