@@ -28,9 +28,9 @@ Partial Public Class FrmLdBeneficiaryMaster
                 .pcBrowFormCap = LdBenfiaryMaster.cCrdtsdbts
                 .mbmultivalue = True
                 .pcBrowQuery = pcSqlStr
-                .ShowDialog(Me)
                 .Width = LdBenfiaryMaster.CrdtsdbtsWdth
                 .Location = New Point(100, 200)
+                .ShowDialog(Me)
             End With
             ' The browse form returns its fields joined by Chr(136). Field 0 and field 1 go to
             ' PassCreditorDebtorCode in that order, and to GenerateBenficiaryID in the reverse
@@ -48,6 +48,7 @@ Partial Public Class FrmLdBeneficiaryMaster
             ' Runs even when nothing was picked, so the navigator follows the browse form's
             ' position either way.
             dnFillDisplay.Position = FrmBrows.pnNetPosition
+            FrmBrows.Dispose()
         Catch ex As Exception
             WriteExceptionLog(ex, Me)
         End Try
@@ -228,6 +229,7 @@ Partial Public Class FrmLdBeneficiaryMaster
                 GenerateBenficiaryID(pcReturnArr(1), pcReturnArr(0))
             End If
             dnFillDisplay.Position = frmSearch.pnNetPosition
+            frmSearch.Dispose()
         Catch ex As Exception
             WriteExceptionLog(ex, Me)
         End Try
