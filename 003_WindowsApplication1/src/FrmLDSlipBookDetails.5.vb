@@ -256,15 +256,17 @@ Partial Public Class FrmLDSlipBookDetails
 
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
             moldCommonFunction.LD_EnableChange(Me, False)
+            ' The saved book's keys are read before the grid reloads, as moving to its first row shows that row.
+            Dim lcBookType As String = CmbDepository.Text, lcSlipBook As String = CmbBookType.Text, lcBookNumber As String = cTxtBookNumber.Text, lcExchCode As String = leexchange.EditValue
             GetDnFillDisplay()
             GetGridDetails()
             If mcuact = "D" AndAlso modtDataNavigtor.Rows.Count > 0 Then
                 DisplayRecord(modtDataNavigtor.Rows(0)("cbooktype").ToString, modtDataNavigtor.Rows(0)("cslipbook").ToString, modtDataNavigtor.Rows(0)("nbooknumber").ToString, modtDataNavigtor.Rows(0)("cexchcode").ToString)
                 GetFirmNumberGrid(modtDataNavigtor.Rows(0)("cbooktype").ToString, modtDataNavigtor.Rows(0)("cslipbook").ToString, modtDataNavigtor.Rows(0)("nbooknumber").ToString, modtDataNavigtor.Rows(0)("cexchcode").ToString, Nothing)
             Else
-                ' Reloads the saved record and its firm list from the key fields still on screen.
-                GetFirmNumberGrid(CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text, leexchange.EditValue, Nothing)
-                DisplayRecord(CmbDepository.Text, CmbBookType.Text, cTxtBookNumber.Text, leexchange.EditValue)
+                ' Reloads the saved record and its firm list from the keys read above.
+                GetFirmNumberGrid(lcBookType, lcSlipBook, lcBookNumber, lcExchCode, Nothing)
+                DisplayRecord(lcBookType, lcSlipBook, lcBookNumber, lcExchCode)
             End If
             ' After a successful call the form goes back to read mode ("R"), with the navigator
             ' and toolbar restored above.
