@@ -43,8 +43,8 @@ Public Class FrmLDOpeningBalance
     End Sub
 
     ''' <summary>
-    ''' The designer sets KeyPreview, so these shortcuts work from any control. The click handlers
-    ''' are called directly, so a disabled button does not stop its shortcut.
+    ''' The designer sets KeyPreview, so these shortcuts work from any control. Save and Find answer
+    ''' their shortcuts only while their buttons are enabled.
     ''' </summary>
     Private Sub FrmLDOpeningBalance_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
@@ -55,10 +55,10 @@ Public Class FrmLDOpeningBalance
             ElseIf e.KeyCode = Keys.P AndAlso e.Control Then
                 BtnPrinter.Focus()
                 BtnPrinter_Click(sender, e)
-            ElseIf e.KeyCode = Keys.S AndAlso e.Control Then
+            ElseIf e.KeyCode = Keys.S AndAlso e.Control AndAlso BtnSave.Enabled Then
                 BtnSave.Focus()
                 BtnSave_Click(sender, e)
-            ElseIf e.KeyCode = Keys.F AndAlso e.Control Then
+            ElseIf e.KeyCode = Keys.F AndAlso e.Control AndAlso BtnFind.Enabled Then
                 BtnFind.Focus()
                 BtnFind_Click(sender, e)
             ElseIf e.KeyCode = Keys.X AndAlso e.Control Then
