@@ -387,7 +387,9 @@ Public Class FrmLDOpeningBalance
 
                 swSaveLedDesc.WriteLine("99|EOF")
                 swSaveLedDesc.Close()
-                TransferToLd(gcLocalOutPutFolder & "\" & gcSaveFileLedDescNameIn, Me)
+                If Not TransferToLd(gcLocalOutPutFolder & "\" & gcSaveFileLedDescNameIn, Me) Then
+                    Exit Sub
+                End If
 
                 gcSaveFileLedNameIn = "FLedger" & lcFileStamp
                 Dim swSaveLed As New StreamWriter(gcLocalOutPutFolder & "\" & gcSaveFileLedNameIn, False, System.Text.Encoding.Default)
@@ -441,7 +443,9 @@ Public Class FrmLDOpeningBalance
 
                 swSaveLed.WriteLine("99|EOF")
                 swSaveLed.Close()
-                TransferToLd(gcLocalOutPutFolder & "\" & gcSaveFileLedNameIn, Me)
+                If Not TransferToLd(gcLocalOutPutFolder & "\" & gcSaveFileLedNameIn, Me) Then
+                    Exit Sub
+                End If
             End If
 
             ' The wait form is cleared again before LD_ExecProcedure runs.
@@ -752,7 +756,7 @@ Public Class FrmLDOpeningBalance
 
     ''' <summary>
     ''' Returns False when the local file is missing, when the output folder is missing, or on any
-    ''' exception. BtnSave_Click stops when the opening-balance transfer fails.
+    ''' exception. BtnSave_Click stops when a file's transfer fails.
     ''' </summary>
     Private Function TransferToLd(ByVal pcFilePath As String, ByVal moFrm As DevExpress.XtraEditors.XtraForm) As Boolean
 
