@@ -37,17 +37,23 @@ Partial Public Class FrmLdBeneficiaryMaster
 
                 lcQuery1 = ""
 
+                If lcFirmNumber = "" Then
+                    XtraMessageBox.Show("Select Firm Number from grid.")
+                    Exit Sub
+                End If
+
                 lcQuery1 += " select trim(tbldepo.cdpcode) as ""DP Id"" from ldbo.TBLDEPOSITORYMASTER@cmldlink tbldepo where tbldepo.cfirmnumber in "
                 ' Quotes are doubled before commas are expanded, so the added quotes are not
                 ' doubled again. "01,02," becomes "('01','02')".
                 lcQuery1 += String.Format("('{0}')", (lcFirmNumber.Substring(0, lcFirmNumber.Length - 1).Replace("'", "''").Replace(",", "','")))
+                lcQuery1 += String.Format(" and trim(tbldepo.cdpcode) = '{0}'", cTxtBeneficiaryId.Text.Trim.Replace("'", "''"))
 
                 mDatatbleupdate = New DataTable
 
                 mDatatbleupdate = LD_DataTable(lcQuery1, gcUserId, gcUserPass, gcDataString(0), lcError)
 
-                ' The update stops when none of the ticked firms has a row in the depository
-                ' master.
+                ' The update stops when none of the ticked firms has a row for the beneficiary's
+                ' DP id in the depository master.
                 If mDatatbleupdate.Rows.Count = 0 Then
                     XtraMessageBox.Show("Beneficiary Dp ID does not exist in Selected Firm.")
                     Exit Sub
@@ -118,11 +124,13 @@ Partial Public Class FrmLdBeneficiaryMaster
             FillDataNavigator()
             FillGrid()
             If mcuact = "D" Then
-                DisplayRecords(moDataTable.Rows(0).Item("Cfirmnumber"), moDataTable.Rows(0).Item("Cbendpcode"), moDataTable.Rows(0).Item("Cbendpid"))
+                If moDataTable.Rows.Count > 0 Then
+                    DisplayRecords(moDataTable.Rows(0).Item("Cfirmnumber"), moDataTable.Rows(0).Item("Cbendpcode"), moDataTable.Rows(0).Item("Cbendpid"))
+                End If
             ElseIf mcuact = "U" Then
                 DisplayRecords(moDataTable.Rows(dnFillDisplay.Position).Item("Cfirmnumber"), moDataTable.Rows(dnFillDisplay.Position).Item("Cbendpcode"), moDataTable.Rows(dnFillDisplay.Position).Item("Cbendpid"))
             ElseIf mcuact = "I" Then
-                DisplayRecords(CmbFirmName.EditValue, cTxtBenCode.Text, cTxtBenefID.Text)
+                DisplayRecords(CmbFirmName.EditValue, cTxtBenCode.Text, cTxtBeneficiaryId.Text)
             End If
             moLdToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
             moldCommonFunction.LD_EnableChange(Me, False)
@@ -135,6 +143,7 @@ Partial Public Class FrmLdBeneficiaryMaster
             Exit Sub
 
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             CatchOperations(ex, Me)
         End Try
     End Sub
@@ -328,6 +337,7 @@ Partial Public Class FrmLdBeneficiaryMaster
 
             End If
             dnFillDisplay.Position = loBrowse.pnNetPosition
+            loBrowse.Dispose()
         Catch ex As Exception
             CatchOperations(ex, Me)
         End Try
