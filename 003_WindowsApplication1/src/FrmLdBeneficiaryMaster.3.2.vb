@@ -331,7 +331,7 @@ Partial Public Class FrmLdBeneficiaryMaster
             ' An empty return means nothing was picked; the record shown and the firm grid are
             ' left unchanged.
             If loBrowse.pcBrowRetString <> "" Then
-                grVwBenefiaryAcc.FocusedRowHandle = grVwBenefiaryAcc.LocateByValue("BeneficiaryId", loBrowse.grvwBrowse.GetRowCellValue(loBrowse.grvwBrowse.FocusedRowHandle, "BeneficiaryId"))
+                grVwBenefiaryAcc.FocusedRowHandle = grVwBenefiaryAcc.LocateByValue("Beneficiary Id", loBrowse.grvwBrowse.GetRowCellValue(loBrowse.grvwBrowse.FocusedRowHandle, "BeneficiaryId"))
                 DisplayRecords(lcRetValue(0), lcRetValue(1), loBrowse.grvwBrowse.GetRowCellValue(loBrowse.grvwBrowse.FocusedRowHandle, "BeneficiaryId"))
                 GetFirmNumberGrid(lcRetValue(1), lcRetValue(0))
 
