@@ -121,8 +121,9 @@ Partial Public Class LdGeneralMastersTests
         End Try
     End Sub
     ''' <summary>
-    ''' Beneficiary Master opens on the stored accounts with no message; Add saves an account for firm 1, which its grid
-    ''' lists and shows when its row is clicked; Edit changes it and Delete removes it (ldbo.tblbeneficiarymaster).
+    ''' Beneficiary Master opens on the stored accounts with no message; Add saves an account for firm 1 (its DP id one
+    ''' that firm's depository master holds, as Edit's save checks), which its grid lists and shows when its row is
+    ''' clicked; Edit changes it and Delete removes it (ldbo.tblbeneficiarymaster).
     ''' </summary>
     <Fact>
     Public Sub BeneficiaryMasterAddsShowsChangesAndDeletesAnAccount()
@@ -133,7 +134,7 @@ Partial Public Class LdGeneralMastersTests
             Dim screen = Opened(menu, item, "FrmLdBeneficiaryMaster", shown)
             Assert.Empty(shown)
             Assert.Equal(3, Rows(Field(screen, "grConBeneficiaryDetails")).Rows.Count)
-            AddAccount(screen, "12099906", "00099006")
+            AddAccount(screen, "IN300100", "00099006")
             Field(screen, "cTxtAccDescription").Text = "POOL ONLY"
             Assert.Contains("ZENSATRO -Beneficiary Master: Saved Successfully.", Click(screen, "Save", "Yes"))
             Assert.True(OtherMastersTests.Buttons(screen).Single(Function(i) i.Name = "Exit").Enabled, "still in add mode")
@@ -143,7 +144,7 @@ Partial Public Class LdGeneralMastersTests
             Click(screen, "Edit", "OK")
             Field(screen, "cTxtAccDescription").Text = "POOL TWO"
             Assert.Contains("ZENSATRO -Beneficiary Master: Updated Successfully.", Click(screen, "Save", "Yes"))
-            Assert.Equal("POOL TWO", Scalar("select cdescription from ldbo.tblbeneficiarymaster where cbendpcode = '00099006' and cbendpid = '12099906' and cmarginexchange = 'NSE'"))
+            Assert.Equal("POOL TWO", Scalar("select cdescription from ldbo.tblbeneficiarymaster where cbendpcode = '00099006' and cbendpid = 'IN300100' and cmarginexchange = 'NSE'"))
             Replying("OK", Sub() accounts.FocusedRowHandle = accounts.LocateByValue("Beneficiary Code", "00099006"))
             Assert.Contains("ZENSATRO -Beneficiary Master: Deleted Successfully.", Click(screen, "Delete", "Yes"))
             Assert.Equal(0L, CLng(Scalar("select count(*) from ldbo.tblbeneficiarymaster where cbendpcode = '00099006'")))
