@@ -63,13 +63,8 @@ Partial Public Class BranchTerminalTests
 
     ''' <summary>The stored disable and NCFM valid-upto dates of the id's activations, as "disable/validupto" (empty for none).</summary>
     Private Shared Function ActivationDates(id As String) As Object
-        Dim program = GetType(WindowsApplication1.frmLogin).Assembly
-        Dim g = program.GetType("WindowsApplication1.generalmodule")
-        Dim err As String = ""
-        Dim sql = "select coalesce(to_char(dctcliddisabledate, 'YYYY-MM-DD'), '') || '/' || coalesce(to_char(dncfmvalidupto, 'YYYY-MM-DD'), '') as d " &
-                  "from tblctclactivation where cctclidnoalloted = '" & id & "'"
-        Dim args As Object() = {sql, g.GetField("gcUserId").GetValue(Nothing), g.GetField("gcUserPass").GetValue(Nothing), g.GetField("gcDataString").GetValue(Nothing)(0), err}
-        Dim table = CType(program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_DataTable", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Nothing, args), DataTable)
-        Return If(table Is Nothing OrElse table.Rows.Count = 0, Nothing, table.Rows(0)("d"))
+        Dim table = OtherMastersTests.Rows("select coalesce(to_char(dctcliddisabledate, 'YYYY-MM-DD'), '') || '/' || coalesce(to_char(dncfmvalidupto, 'YYYY-MM-DD'), '') as d " &
+                                           "from tblctclactivation where cctclidnoalloted = :p0", id)
+        Return If(table.Rows.Count = 0, Nothing, table.Rows(0)("d"))
     End Function
 End Class
