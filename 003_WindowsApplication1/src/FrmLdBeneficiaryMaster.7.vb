@@ -178,7 +178,7 @@ Partial Public Class FrmLdBeneficiaryMaster
 
     Private Sub grVwFirmNumber_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles grVwFirmNumber.FocusedRowChanged
         Try
-            If (grVwFirmNumber.FocusedRowHandle > 0) Then
+            If (grVwFirmNumber.FocusedRowHandle >= 0) Then
                 Call FillControls(grVwFirmNumber.GetFocusedRowCellValue("firm_number"), cTxtBenCode.Text, cTxtBenefID.Text)
                 If (grVwFirmNumber.GetRowCellValue(grVwFirmNumber.FocusedRowHandle, "is_client") = 1) Then
                     CmbFirmName.Text = grVwFirmNumber.GetRowCellValue(grVwFirmNumber.FocusedRowHandle, "firm_name").ToString
@@ -193,7 +193,7 @@ Partial Public Class FrmLdBeneficiaryMaster
             If Not (grVwBenefiaryAcc.FocusedRowHandle < 0) Then
                 dnFillDisplay.Position = grVwBenefiaryAcc.FocusedRowHandle
                 Call FillControls(grVwBenefiaryAcc.GetRowCellValue(grVwBenefiaryAcc.FocusedRowHandle, "firm_number"), grVwBenefiaryAcc.GetRowCellValue(grVwBenefiaryAcc.FocusedRowHandle, "benef_id"), grVwBenefiaryAcc.GetRowCellValue(grVwBenefiaryAcc.FocusedRowHandle, "beneff_codex"))
-                Call FillGrid(dtBeneficiaryAccounts.Rows(grVwBenefiaryAcc.FocusedRowHandle)("benef_id").ToString.Trim, dtBeneficiaryAccounts.Rows(grVwBenefiaryAcc.FocusedRowHandle)("firm_number").ToString.Trim)
+                Call FillGrid(grVwBenefiaryAcc.GetRowCellValue(grVwBenefiaryAcc.FocusedRowHandle, "benef_id").ToString.Trim, grVwBenefiaryAcc.GetRowCellValue(grVwBenefiaryAcc.FocusedRowHandle, "firm_number").ToString.Trim)
             End If
         Catch ex As Exception
             ExceptionLogging.SendErrorToText(ex, Me)
@@ -231,6 +231,7 @@ Partial Public Class FrmLdBeneficiaryMaster
 
                 Dim pcBrowRetValue As String = frmBrowse.pcBrowRetString
                 cTxtBeneficiaryId.Text = pcBrowRetValue
+                frmBrowse.Dispose()
 
             End If
         Catch ex As Exception
