@@ -58,9 +58,10 @@ Partial Public Class FrmLdBeneficiaryMaster
                     dtDetails = clsUtilities.convertCSVToDataTable(stroptype, APP_ColumnDelimiter, APP_RowDelimiter, APP_ColumnCount(0),
                              strMsg, APP_UserID)
                     If dtDetails.Rows.Count = 0 Or dtDetails Is Nothing Then
-                        ' The message is shown but e.Cancel is left unset, so focus still moves
-                        ' on.
+                        ' The message is shown and e.Cancel is set, so focus stays here until a
+                        ' known ID is entered.
                         Dim dlgresult As DialogResult = XtraMessageBox.Show(LangResource.msg_BenIDNotAvailable, LangResource.cntTitle_Error)
+                        e.Cancel = True
                         Exit Sub
                     End If
 
