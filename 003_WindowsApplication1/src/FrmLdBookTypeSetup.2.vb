@@ -394,7 +394,8 @@ Public Class FrmLdBookTypeSetup
 
     Private Sub OnDelete()
         Dim lcReturnMsg As String = String.Empty
-        If CallProcedure(lcReturnMsg) Then CommonAfterOperation(grVwFirmDetails)
+        If CallProcedure(lcReturnMsg) = False Then Exit Sub
+        CommonAfterOperation(grVwFirmDetails)
         If Not lcReturnMsg.Equals(String.Empty) Then ZensatroShowMessage(lcReturnMsg, Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
     End Sub
 
