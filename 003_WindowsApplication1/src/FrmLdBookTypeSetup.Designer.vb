@@ -360,7 +360,7 @@ Partial Class FrmLdBookTypeSetup
         Me.SimpleLabelItem1.Location = New System.Drawing.Point(0, 0)
         Me.SimpleLabelItem1.Name = "SimpleLabelItem1"
         Me.SimpleLabelItem1.Size = New System.Drawing.Size(138, 24)
-        Me.SimpleLabelItem1.Text = "Exchange Name"
+        Me.SimpleLabelItem1.Text = "Firm No"
         Me.SimpleLabelItem1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
         Me.SimpleLabelItem1.TextSize = New System.Drawing.Size(78, 16)
         '
@@ -371,7 +371,7 @@ Partial Class FrmLdBookTypeSetup
         Me.SimpleLabelItem2.Location = New System.Drawing.Point(0, 24)
         Me.SimpleLabelItem2.Name = "SimpleLabelItem2"
         Me.SimpleLabelItem2.Size = New System.Drawing.Size(138, 24)
-        Me.SimpleLabelItem2.Text = "Book TypeName"
+        Me.SimpleLabelItem2.Text = "Exchange Name"
         Me.SimpleLabelItem2.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
         Me.SimpleLabelItem2.TextSize = New System.Drawing.Size(69, 16)
         '
