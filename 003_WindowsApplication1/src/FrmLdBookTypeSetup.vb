@@ -159,10 +159,12 @@ Public Class FrmLdBookTypeSetup
     Private Sub CBEditFirmNo()
         mnuBarAutomate.moFormLayCtrl = LayCtrlSubGroup
         grVwFirmDetails.OptionsBehavior.Editable = False
-        ' This reads row 0 of moDataTable, so at least one setup row must exist when the form
-        ' loads, or this throws.
-        lnCurrentexchange = moDataTable.Rows(ZERO_VAL).Item("Name")
-        lncurrentBooktype = moDataTable.Rows(ZERO_VAL).Item(lcFieldBookType)
+        ' This reads row 0 of moDataTable only when at least one setup row exists when the form
+        ' loads.
+        If moDataTable.Rows.Count > ZERO_VAL Then
+            lnCurrentexchange = moDataTable.Rows(ZERO_VAL).Item("Name")
+            lncurrentBooktype = moDataTable.Rows(ZERO_VAL).Item(lcFieldBookType)
+        End If
     End Sub
 
     '------------------to fill the exchange------------
@@ -216,8 +218,8 @@ Public Class FrmLdBookTypeSetup
         ' A result starting with "2" counts as success, and the rest is handed back through
         ' Error_Msg for the caller to show. Any other result is shown here and returns
         ' CALL_FAILED.
-        If liResult.GetValue(0, 2) = "2" Then
-            Error_Msg = liResult.GetValue(2, liResult.Length - 2).ToString
+        If liResult.ToString.StartsWith("2") Then
+            Error_Msg = liResult.ToString.Substring(2, liResult.ToString.Length - 2)
         Else
             Error_Msg = liResult
             ShowMessageBox(Error_Msg, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
@@ -474,9 +476,9 @@ Public Class FrmLdBookTypeSetup
         Dim lcErrorString As String = String.Empty
 
         Dim llResult = AddLDBooktypeMaster(lcErrorString)
-        If llResult = CALL_SUCCESS Then
-            CommonAfterOperation(grVwFirmDetails)
-        End If
+        ' A failed call has already shown its message.
+        If llResult = CALL_FAILED Then Exit Sub
+        CommonAfterOperation(grVwFirmDetails)
         If Not lcErrorString.Equals(String.Empty) Then
             ShowMessageBox(lcErrorString, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
         End If
