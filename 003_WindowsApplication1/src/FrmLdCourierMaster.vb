@@ -271,7 +271,7 @@ Public Class FrmLDCourierMaster : Inherits FrmLdBase
             moCcmTooltip.ShowToolTip(moNewLocationTrio.TxtEditState, My.Resources.Resources.StringLiterals.Get(5227475), SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftBottom, True)
             Return False
         End If
-        If moNewLocationTrio.TxtEditCountry.Text.Trim.Length > 15 Then
+        If moNewLocationTrio.TxtEditCountry.Text.Trim.Length > 20 Then
             moCcmTooltip.ShowToolTip(moNewLocationTrio.TxtEditCountry, My.Resources.Resources.StringLiterals.Get(5227546), SystemIcons.Exclamation.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftBottom, True)
             Return False
         End If
