@@ -270,10 +270,11 @@ Public Class FrmLdCtclBranch
                                 .Add("PU_STR_ADMGRCODE|" & ctxtAdminGroupCode.Text)
                             End With
                             lcSaveStatus = LDPUCCNVCA("LD_SP_SAVECTCLBNASSIG", llCollection, clsAppVariables.gStrConnString, gCstrnew, gstrConnDetails(0), 1)
+                            If Not lcSaveStatus.Substring(0, 2) = gCintTwo Then Exit For
                         End If
                     Next
-                    ' lcSaveStatus is overwritten on each firm, so this check sees the result of
-                    ' the last call only. Its first two characters are the status code compared
+                    ' The loop stops at the first failed firm, so this check sees that failure or
+                    ' else the last call's result. Its first two characters are the status code compared
                     ' with gCintTwo, and the message starts at index 2.
                     arrResStatus = Split(lcSaveStatus, gCstampb)
                     If Not lcSaveStatus.Substring(0, 2) = gCintTwo Then
@@ -285,7 +286,7 @@ Public Class FrmLdCtclBranch
                         ' On success the branch list is reloaded, its first row is rebound, and
                         ' the form returns to display mode.
                         FillCtclBranchGrid()
-                        LD_ReplaceBindingArray(llDatatable.Rows(0).Item(1).ToString, llDatatable.Rows(0).Item(0).ToString)
+                        LD_ReplaceBindingArray(llDatatable.Rows(0).Item(0).ToString, llDatatable.Rows(0).Item(1).ToString)
                         DisplayCtclBranchDetail()
                         Me.Cursor = Cursors.Arrow
                         Call lodtoolbar.LD_EnableDisableToolBar(Me.brMainMenu, mnumode.DisplayMode)
@@ -331,11 +332,16 @@ Public Class FrmLdCtclBranch
                                 .Add("PU_STR_CTCLBCODE" & gCstampa & ctxtctclbranch.Text)
                             End With
                             lcSaveStatus = LDPUCCNVCA("LD_SP_SAVECTCLBNASSIG", llCollection, clsAppVariables.gStrConnString, gCstrnew, gstrConnDetails(0), 1)
+                            If Not lcSaveStatus.Substring(0, 2) = gCintTwo Then Exit For
                         End If
                     Next
 
-                    ' With no ticked firm no call is made and lcSaveStatus stays empty, so
-                    ' Substring(0, 2) below throws into the Catch.
+                    ' With no ticked firm no call is made and lcSaveStatus stays empty, so the
+                    ' cursor is restored and the delete stops before the status is read.
+                    If lcSaveStatus = "" Then
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
+                    End If
                     Dim arrResStatus() As String
                     arrResStatus = Split(lcSaveStatus, gCstampb)
                     If Not lcSaveStatus.Substring(0, 2) = gCintTwo Then
@@ -346,14 +352,18 @@ Public Class FrmLdCtclBranch
                         Dim Ax As DialogResult = XtraMessageBox.Show(lcSaveStatus.Substring(2), MsgBoxHeader & Me.Text, MessageBoxButtons.OK)
                         FillCtclBranchGrid()
 
-                        LD_ReplaceBindingArray(llDatatable.Rows(0).Item(1).ToString, llDatatable.Rows(0).Item(0).ToString)
-                        DisplayCtclBranchDetail()
+                        If llDatatable.Rows.Count > 0 Then
+                            LD_ReplaceBindingArray(llDatatable.Rows(0).Item(0).ToString, llDatatable.Rows(0).Item(1).ToString)
+                            DisplayCtclBranchDetail()
+                        End If
                         Me.Cursor = Cursors.Arrow
                         Call lodtoolbar.LD_EnableDisableToolBar(Me.brMainMenu, mnumode.DisplayMode)
                         Call objLDCF.LD_EnableChange(Me, False)
                         grvwFirmDetails.OptionsBehavior.Editable = False
                         grvwCtclBranch.OptionsBehavior.Editable = False
                     End If
+                Else
+                    Me.Cursor = Cursors.Arrow
                 End If
             Else
                 Exit Sub
@@ -595,7 +605,7 @@ Public Class FrmLdCtclBranch
             FillCtclBranchGrid()
 
             If llDatatable.Rows.Count > 0 Then
-                LD_ReplaceBindingArray(llDatatable.Rows(0).Item(1).ToString, llDatatable.Rows(0).Item(0).ToString)
+                LD_ReplaceBindingArray(llDatatable.Rows(0).Item(0).ToString, llDatatable.Rows(0).Item(1).ToString)
                 DisplayCtclBranchDetail()
             End If
             grvwCtclBranch.OptionsBehavior.Editable = False
