@@ -15,7 +15,7 @@ Public Class FrmLdNarrationmaster
         narrateCode = FocusedDataRow("NarrateCode").ToString()
         firmNoOnFocus = FocusedDataRow("FirmNumber").ToString()
 
-        FindIndex(String.Format("NarrateCode='{0}'", narrateCode), firmNoOnFocus, True, True)
+        FindIndex(String.Format("NarrateCode='{0}'", Replace(narrateCode, "'", "''")), firmNoOnFocus, True, True)
     End Sub
 
     Public Overrides Sub FillDNFillDisplay()
@@ -218,7 +218,7 @@ Public Class FrmLdNarrationmaster
         End If
         Dim gLdIfrmNo As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         Dim gLdcNarrationCode = ctxtNarrateCode.Text
-        FindIndex(String.Format("NarrateCode='{0}' ", gLdcNarrationCode), gLdIfrmNo, False, True)
+        FindIndex(String.Format("NarrateCode='{0}' ", Replace(gLdcNarrationCode, "'", "''")), gLdIfrmNo, False, True)
     End Sub
 
     Private Sub FrmLdNarrationmaster_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -293,6 +293,8 @@ Public Class FrmLdNarrationmaster
         ' Delete posts the values currently on screen through the same procedure as save.
         If CallProcedure(lcReturnMsg) Then
             CommonAfterOperation(grVwFirmDetails)
+        Else
+            Exit Sub
         End If
         If Not lcReturnMsg.Equals(String.Empty) Then
             ZensatroShowMessage(lcReturnMsg, Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
@@ -350,7 +352,7 @@ Public Class FrmLdNarrationmaster
         ' The returned string holds the firm first and then the code, split on ¥. Fewer than two
         ' parts means nothing was chosen.
         If lsSrchString.Count > 1 Then
-            FindIndex(String.Format("NarrateCode='{0}'", lsSrchString(1)), lsSrchString(0),
+            FindIndex(String.Format("NarrateCode='{0}'", Replace(lsSrchString(1), "'", "''")), lsSrchString(0),
                       True, False)
         End If
     End Sub
@@ -386,7 +388,7 @@ Public Class FrmLdNarrationmaster
         Dim lsCriteria As String
 
         If lsSrchString.Count > 0 Then
-            lsCriteria = "NarrateCode = '" & lsSrchString(1) & "'"
+            lsCriteria = "NarrateCode = '" & Replace(lsSrchString(1), "'", "''") & "'"
             FindIndex(lsCriteria, lsSrchString(0), True, False)
         End If
     End Sub
