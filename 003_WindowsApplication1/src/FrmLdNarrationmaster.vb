@@ -25,7 +25,7 @@ Public Class FrmLdNarrationmaster
         Dim objRow As DataRow = CType(grVWAllData, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedDataRow
         Dim strCode As String = objRow("NARRATIONNO").ToString()
         Dim lcFirmCode As String = objRow("FIRMNO").ToString()
-        FindIndex(String.Format("NARRATIONNO='{0}'", strCode), lcFirmCode, True, True)
+        FindIndex(String.Format("NARRATIONNO='{0}'", Replace(strCode, "'", "''")), lcFirmCode, True, True)
     End Sub
     Public Overrides Sub FillDNFillDisplay()
         Dim lcQueryString As String
@@ -126,7 +126,8 @@ Public Class FrmLdNarrationmaster
             If lobjExecSql.Contains("Error") Then
                 laryData = lobjExecSql.Split("|")
                 ' Only the text before the first "|" of an error reply is shown to the user.
-                pStrErrorMessage = laryData(0).Substring(laryData(0).IndexOf("completed!]") + 6)
+                Dim lnMarkerPos As Integer = laryData(0).IndexOf("completed!]")
+                pStrErrorMessage = If(lnMarkerPos < 0, laryData(0), laryData(0).Substring(lnMarkerPos + "completed!]".Length))
                 ShowMessage(pStrErrorMessage, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 Return False
             End If
@@ -232,7 +233,7 @@ Public Class FrmLdNarrationmaster
 
         Dim lnFirmNo As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FIRMNO")
         Dim lcCode As String = ctxtNarrateCode.Text
-        FindIndex(String.Format("NARRATIONNO='{0}'", lcCode), CStr(lnFirmNo), False, True)
+        FindIndex(String.Format("NARRATIONNO='{0}'", Replace(lcCode, "'", "''")), CStr(lnFirmNo), False, True)
     End Sub
 
 #End Region
@@ -315,12 +316,9 @@ Public Class FrmLdNarrationmaster
 
     Private Sub DeleteProc()
         Dim strErrormessage As String = String.Empty
-        If Save(strErrormessage) Then
-
-            CommonAfterOperation(grVwFirmDetails)
-
-        End If
-        ' Save fills the message on both success and failure, so it is shown either way.
+        ' A failed Save has already shown its message.
+        If Save(strErrormessage) = False Then Exit Sub
+        CommonAfterOperation(grVwFirmDetails)
         If Not strErrormessage.Equals(String.Empty) Then
             ShowMessage(strErrormessage, Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
         End If
@@ -377,7 +375,7 @@ Public Class FrmLdNarrationmaster
         ' The search returns "firm|code". For example, "01|N001" loads code N001 for firm 01. A
         ' reply with fewer than two parts means nothing was picked.
         strRetArr = Split(lobjSearch.pcSearchRetString, "|", -1, CompareMethod.Text)
-        If strRetArr.Count > 1 Then FindIndex(String.Format("NARRATIONNO='{0}'", strRetArr(1)), strRetArr(0), True, False)
+        If strRetArr.Count > 1 Then FindIndex(String.Format("NARRATIONNO='{0}'", Replace(strRetArr(1), "'", "''")), strRetArr(0), True, False)
     End Sub
 
     Private Sub BrowseProc()
@@ -397,7 +395,7 @@ Public Class FrmLdNarrationmaster
         ' The browse reply is "~"-separated, with the firm first and the narration code second.
         strRetArr = Split(lobjBrowse.pcBrowRetString, "~", -1, CompareMethod.Text)
         If strRetArr.Count > 0 Then
-            Dim lcCondition As String = "NARRATIONNO='" & strRetArr(1) & "'"
+            Dim lcCondition As String = "NARRATIONNO='" & Replace(strRetArr(1), "'", "''") & "'"
             FindIndex(lcCondition, strRetArr(0), True, False)
         End If
     End Sub
