@@ -81,6 +81,10 @@ Public Class FrmbeneficiaryIDmapping
             XtraMessageBox.Show("Please select Dp ID", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
             leGrDpId.Focus()
             Exit Sub
+        ElseIf chkEntireBranchCode.Checked = False AndAlso Convert.ToString(lebranchcode.EditValue).Trim = "" Then
+            XtraMessageBox.Show("Please Select Branch Code", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
+            lebranchcode.Focus()
+            Exit Sub
         Else
             If lsSaveMsg = MsgBoxResult.Yes Then
                 WaitForm.Instance("Loading...", Me) = True
@@ -212,10 +216,12 @@ Public Class FrmbeneficiaryIDmapping
         lsdr = leGrDpId.GetSelectedDataRow()
         ' BENDPIDCODE is trim(CBENDPID)||trim(CBENDPCODE). Only a 16-character key is split:
         ' Substring(8, 8) takes characters 9 to 16 as the DP code. Any other length shows a
-        ' message and returns focus without filling the DP code.
-        If lsdr("BENDPIDCODE").ToString.Length = 16 Then
+        ' message, clears the DP code and keeps focus in the Dp ID box.
+        If lsdr IsNot Nothing AndAlso lsdr("BENDPIDCODE").ToString.Length = 16 Then
             ctxtDpCode.Text = leGrDpId.GetSelectedDataRow()("BENDPIDCODE").ToString.Substring(8, 8)
         Else
+            ctxtDpCode.Text = ""
+            e.Cancel = True
             XtraMessageBox.Show("Invalid DP Details", Me.Text)
             leGrDpId.Focus()
         End If
