@@ -209,7 +209,7 @@ Public Class FrmbeneficiaryIDmapping
                     CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Info, "After encryption the Mquery " & stt)
                 End If
                 .Properties.DataSource = GetDataList(stt, ProjectConnectionName, Projectconstring2, ProjectDatabaseNames(0), errmsg, ProjectConnectionType).DefaultView
-                .Properties.DisplayMember = "DP ID"
+                .Properties.DisplayMember = "Gr_DP_code"
                 .Properties.ValueMember = "Gr_DP_id"
                 .Properties.ShowPopupShadow() = False
 
@@ -257,7 +257,7 @@ Public Class FrmbeneficiaryIDmapping
 
     ''' <summary>
     ''' This runs on Validating, not on popup close. An empty selection skips the length check, and
-    ''' a wrong length only warns and refocuses.
+    ''' a wrong length warns, clears the DP code and cancels validation.
     ''' </summary>
     Private Sub leGrDpId_Closed(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles leGrDpId.Validating
         If leGrDpId.EditValue = "" Then
@@ -268,6 +268,8 @@ Public Class FrmbeneficiaryIDmapping
                 ctxtDpCode.Text = leGrDpId.GetSelectedDataRow()("Gr_DP_id").ToString().Substring(8, 8)
             Else
                 Dim myStr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("The Selected ID is not a Correct Gr_DP_ID" & vbCrLf & vbCrLf & " You must Select a 16 Digit GR_DP_ID  " & vbCrLf & vbCrLf, Text)
+                ctxtDpCode.Text = ""
+                e.Cancel = True
                 leGrDpId.Focus()
             End If
         End If
