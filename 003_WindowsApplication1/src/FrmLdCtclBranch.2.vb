@@ -238,7 +238,9 @@ Public Class FrmLdCtclBranch
                             End With
                             ' The procedure is called once per ticked firm, each time with the
                             ' same branch code from the text box.
-                            loResult = LD_ExecProcedure("ZENSATRO.sp_CtclBranchMaster", lasHarray, gcUserId, gcUserPass, gcDataString(0), 1)
+                            Dim lsCallResult As String = LD_ExecProcedure("ZENSATRO.sp_CtclBranchMaster", lasHarray, gcUserId, gcUserPass, gcDataString(0), 1)
+                            ' The first failing result is kept so that it is the one reported.
+                            If loResult = "" OrElse loResult.StartsWith("99") Then loResult = lsCallResult
                         End If
 
                     Next
@@ -297,10 +299,17 @@ Public Class FrmLdCtclBranch
                                 .Add("icfirmnumber¥I¥C¥" + lsFirmnumber)
                                 .Add("icBranchCode¥I¥C¥" + ctxtctclbranch.Text)
                             End With
-                            lsResult = LD_ExecProcedure("ZENSATRO.sp_CtclBranchMaster", lasHarrayDt, gcUserId, gcUserPass, gcDataString(0), 1)
+                            Dim lsCallResult As String = LD_ExecProcedure("ZENSATRO.sp_CtclBranchMaster", lasHarrayDt, gcUserId, gcUserPass, gcDataString(0), 1)
+                            ' The first failing result is kept so that it is the one reported.
+                            If lsResult = "" OrElse lsResult.StartsWith("99") Then lsResult = lsCallResult
                         End If
 
                     Next
+                    If lsResult = "" Then
+                        XtraMessageBox.Show("Please select firm ", Me.Text)
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
+                    End If
                     Dim lsSplit() As String
                     lsSplit = Split(lsResult, "~")
                     If lsResult.Substring(0, 2) <> "99" Then
@@ -311,13 +320,19 @@ Public Class FrmLdCtclBranch
 
                     XtraMessageBox.Show(lsResult.Substring(2), "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                     Call FillAndDisplay()
-                    DisplayDetails(modatatable.Rows(0).Item(1).ToString, modatatable.Rows(0).Item(0).ToString)
+                    If modatatable.Rows.Count > 0 Then
+                        DisplayDetails(modatatable.Rows(0).Item(1).ToString, modatatable.Rows(0).Item(0).ToString)
+                    Else
+                        ctxtctclbranch.Text = ""
+                    End If
                     FillGrid()
                     Me.Cursor = Cursors.Arrow
                     moLDToolbar.LD_EnableDisableToolBar(brMainMenu, "Save")
                     moLdCommFunc.LD_EnableChange(Me, 0)
                     grvwFirmDetails.OptionsBehavior.Editable = False
                     grvwCtclBranch.OptionsBehavior.Editable = False
+                Else
+                    Me.Cursor = Cursors.Arrow
                 End If
 
             Else
