@@ -72,12 +72,13 @@ Partial Public Class FrmLdDirectClientMaster
             GetMainClientCode()
             FillDataNavigator()
             GetAllDataGrid()
-            ' Rows(0) needs FillDataNavigator to return at least one row. With an empty table this
-            ' line throws and control jumps to the Catch, so the later steps, including clearing
-            ' the wait form, do not run.
-            DisplayRecord(moDtDataNavigtor.Rows(0)("oowncode").ToString)
-            ' The firm grid is loaded for the same first record that DisplayRecord shows.
-            GetFirmNumberGrid(moDtDataNavigtor.Rows(0)("oowncode").ToString, Nothing)
+            ' Rows(0) needs FillDataNavigator to return at least one row. With an empty table no
+            ' record is shown and the later steps, including clearing the wait form, still run.
+            If moDtDataNavigtor.Rows.Count > 0 Then
+                DisplayRecord(moDtDataNavigtor.Rows(0)("oowncode").ToString)
+                ' The firm grid is loaded for the same first record that DisplayRecord shows.
+                GetFirmNumberGrid(moDtDataNavigtor.Rows(0)("oowncode").ToString, Nothing)
+            End If
             moLDCommonFunction.LD_EnableChange(Me, False)
             moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
             WaitForm.Instance.Loading = False
