@@ -99,10 +99,10 @@ Partial Public Class FrmLdDirectClientMaster
     Private Sub cTxtMainClientName_EditValueChanged(sender As Object, e As EventArgs) Handles leMainClientCode.EditValueChanged
         Try
             If dtLDFirm.Rows.Count > 0 Then
-                ' Only the first firm whose code equals the combo's edit value supplies the main
-                ' client name.
+                ' Only the first firm whose code equals the main client lookup's edit value
+                ' supplies the main client name.
                 Dim DirectGroup = (From DtRows In dtLDFirm
-                                   Where DtRows(LbLFirmCode) = chkCmbFirm.EditValue
+                                   Where DtRows(LbLFirmCode) = leMainClientCode.EditValue
                                    Select DtRows(LBlFirmDesc))
                 If (DirectGroup.Count > 0) Then
                     cTxtMainClientName.Text = DirectGroup.First().ToString()
@@ -264,7 +264,7 @@ Partial Public Class FrmLdDirectClientMaster
     Private Sub grVwFirm_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         Try
             ' Only rows whose check column is 1 copy their description into the firm combo text.
-            If grVwFirm.FocusedRowHandle > 0 Then
+            If grVwFirm.FocusedRowHandle >= 0 Then
 
                 If grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, LBLCheckData) = 1 Then
                     chkCmbFirm.Text = grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, LBlFirmDesc)
