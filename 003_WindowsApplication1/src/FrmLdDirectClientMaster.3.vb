@@ -53,9 +53,9 @@ Partial Public Class FrmLdDirectClientMaster
                 ' The action flag (A, E or D) is sent in the stFinYear_In entry.
                 .Add("stFinYear_In~" & eventflag)
             End With
-            WaitForm.Instance("stFlag_out", Nothing) = False
             Dim ProcMsg As String = ""
             ProcMsg = Pro_save_DPClientMaster("packageLD.Prc_Ins_Upd_DpClient", parMilieu, dbconstr, dbusernm, dbpasswd(0), 1)
+            WaitForm.Instance("stFlag_out", Nothing) = False
             ' The procedure result starts with a two-character status code; from index 3 on is the
             ' message text shown to the user. A result shorter than two characters throws here and
             ' is reported through ShowErrors.
