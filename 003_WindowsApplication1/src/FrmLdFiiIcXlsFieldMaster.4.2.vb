@@ -302,7 +302,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
             ' PostEditor commits any pending cell value before the table changes.
             grVwSelectionCriteria.PostEditor()
             ldtCurrentData.Rows.Add(String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, lnMax, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, 1, 1)
-            grVwSelectionCriteria.FocusedRowHandle = grVwSelectionCriteria.FocusedRowHandle + 1
+            grVwSelectionCriteria.FocusedRowHandle = grVwSelectionCriteria.RowCount - 1
             grVwSelectionCriteria.FocusedColumn = grVwSelectionCriteria.Columns("Selection")
             grVwSelectionCriteria.ShowEditor()
 
@@ -438,6 +438,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
                 ctxtProfileClientCode.Text = lSrchRetArray(0).ToString
             End If
         End If
+        lSrchForm.Dispose()
 
     End Sub
 
