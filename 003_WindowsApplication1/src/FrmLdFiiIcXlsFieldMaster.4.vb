@@ -253,6 +253,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
 
                 Dim st() As String
                 st = Split(fSearch.pcSearchRetString, mInternet.gc_tabdelimit)
+                fSearch.Dispose()
                 If st.Count > 1 Then
                     If ctxtClientCode.ContainsFocus Then
                         Me.ctxtClientCode.Text = st(0).ToString
