@@ -243,6 +243,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
         End Try
         ' Only the final ~ is dropped. For example, rows (A,X),(B,Y) build "A~B~X~Y~", which
         ' becomes "A~B~X~Y": all headers first, then all footers.
+        If lcHeaderFooter.LastIndexOf("~") < 0 Then Return lcHeaderFooter
         Return lcHeaderFooter.Substring(0, lcHeaderFooter.LastIndexOf("~")) 'remove last ~ sign from String
     End Function
 
