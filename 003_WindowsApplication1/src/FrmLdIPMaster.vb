@@ -313,14 +313,15 @@ Public Class FrmLdIPMaster
                             Dim ArrPara As New ArrayList
                             With ArrPara
                                 ' One LD_SaveRecord call is made per ticked firm. dialogres keeps
-                                ' only the result of the last call, and that is the result checked
-                                ' below.
+                                ' the first failed result, or the last result if every call
+                                ' succeeds, and that is the result checked below.
                                 .Add("99069#") 'data other
                                 .Add("99072#" & pcPrevCurrency) 'condition
                                 .Add("6876#" & FirmNo) 'enter value in firmnumber
                                 .Add("3078#" & ctxtIpAddress.Text) 'enter ip address
                             End With
-                            dialogres = LD_SaveRecord("99756##", ArrPara, CallType, UserID, gcoConString(0), 1)
+                            Dim pcResult As String = LD_SaveRecord("99756##", ArrPara, CallType, UserID, gcoConString(0), 1)
+                            If dialogres = "" OrElse dialogres Like "OK*" Then dialogres = pcResult
                         End If
                     Next
 
@@ -389,11 +390,17 @@ Public Class FrmLdIPMaster
                                 .Add("6876#" & FirmNo) 'enter value in firmnumber
                                 .Add("3078#" & ctxtIpAddress.Text) 'enter ip address
                             End With
-                            pcSelectQuerry = LD_SaveRecord("99756##", ArrPara, CallType, UserID, gcoConString(0), 1)
+                            Dim pcResult As String = LD_SaveRecord("99756##", ArrPara, CallType, UserID, gcoConString(0), 1)
+                            If pcSelectQuerry = "" OrElse pcSelectQuerry Like "OK*" Then pcSelectQuerry = pcResult
 
                         End If
 
                     Next
+                    If pcSelectQuerry = "" Then
+                        XtraMessageBox.Show("Kindly select firm", Me.Text)
+                        Me.Cursor = Cursors.Arrow
+                        Exit Sub
+                    End If
                     Dim Arrmsg() = Split(pcSelectQuerry, "$##$", , CompareMethod.Text)
                     If pcSelectQuerry.Substring(0, 2) <> "OK" Then
                         Dim dr As DialogResult = XtraMessageBox.Show(Arrmsg(0).Substring(2), "SOLTATRO " & Me.Text, MessageBoxButtons.OK)
@@ -403,9 +410,11 @@ Public Class FrmLdIPMaster
                         XtraMessageBox.Show(pcSelectQuerry.Substring(2), "SOLTATRO " & Me.Text, MessageBoxButtons.OK)
 
                         Call PopulateAddressGrid()
-                        ' After a delete, the screen reselects the first address, so dtApp must
-                        ' still hold at least one row.
-                        PopulateFields(dtApp.Rows(0)(1).ToString, dtApp.Rows(0)(0).ToString)
+                        ' After a delete, the screen reselects the first address when dtApp
+                        ' still holds at least one row.
+                        If dtApp.Rows.Count > 0 Then
+                            PopulateFields(dtApp.Rows(0)(1).ToString, dtApp.Rows(0)(0).ToString)
+                        End If
                         Call GridFormating()
                         Me.Cursor = Cursors.Arrow
 
