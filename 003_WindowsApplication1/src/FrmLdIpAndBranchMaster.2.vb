@@ -426,7 +426,8 @@ Public Class FrmLdIpAndBranchMaster
             Firmnumber = ""
             If grvwFirmDetails.RowCount > 0 Then
                 ' The procedure is called once for each ticked firm, with the same IP and branch
-                ' code. Only the result of the last call is kept and checked below.
+                ' code. The first failed result, or the last result if every call succeeds, is
+                ' checked below.
                 For i = 0 To grvwFirmDetails.RowCount - 1
                     If grvwFirmDetails.GetRowCellValue(i, "SEL") = 1 Then
                         Firmnumber = CType(grvwFirmDetails.GetRowCellValue(i, "CFIRMNUMBER"), String)
@@ -439,7 +440,8 @@ Public Class FrmLdIpAndBranchMaster
                             .Add("icbranchcode¥I¥C¥" & CtxtBranchCode.Text)
                         End With
                         WaitForm.Instance("Loading...", Nothing) = False
-                        lcSave_Str = LD_ExecProcedure("ZENSATRO.sp_CtclgrpServer", lcInputArray, gcUserId, gcUserPass, gcDataString(0), 1)
+                        Dim lcResult As String = LD_ExecProcedure("ZENSATRO.sp_CtclgrpServer", lcInputArray, gcUserId, gcUserPass, gcDataString(0), 1)
+                        If lcSave_Str = "" OrElse lcSave_Str.StartsWith("99") Then lcSave_Str = lcResult
                     End If
 
                 Next
@@ -502,13 +504,21 @@ Public Class FrmLdIpAndBranchMaster
                             .Add("icbranchcode¥I¥C¥" & CtxtBranchCode.Text)
                         End With
                         WaitForm.Instance("Loading...", Nothing) = False
-                        lcDeletestr = LD_ExecProcedure("ZENSATRO.sp_CtclgrpServer", lcInputArray, gcUserId, gcUserPass, gcDataString(0), 1)
+                        Dim lcResult As String = LD_ExecProcedure("ZENSATRO.sp_CtclgrpServer", lcInputArray, gcUserId, gcUserPass, gcDataString(0), 1)
+                        If lcDeletestr = "" OrElse lcDeletestr.StartsWith("99") Then lcDeletestr = lcResult
                     End If
                 Next
+                If lcDeletestr = "" Then
+                    WaitForm.Instance("Loading...", Nothing) = False
+                    Cursor = Cursors.Arrow
+                    XtraMessageBox.Show("Please select the firm", "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 Dim lcSplit As String()
                 lcSplit = Split(lcDeletestr, "~")
 
-                ' As with save, only the last procedure result decides the message shown.
+                ' As with save, the first failed result, or the last one if all succeed, decides
+                ' the message shown.
                 If lcDeletestr.Substring(0, 2) <> "99" Then
                     XtraMessageBox.Show(lcSplit(0).Substring(2), "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                     Cursor = Cursors.Arrow
@@ -516,13 +526,18 @@ Public Class FrmLdIpAndBranchMaster
                 Else
                     XtraMessageBox.Show(lcDeletestr.Substring(2), "ZENSATRO - " + Me.Text, MessageBoxButtons.OK)
                     FillAndDisplay()
-                    DisplayDetails(modatatable.Rows(0).Item(2).ToString(), modatatable.Rows(0).Item(0).ToString(), modatatable.Rows(0).Item(1).ToString())
+                    If modatatable.Rows.Count > 0 Then
+                        DisplayDetails(modatatable.Rows(0).Item(2).ToString(), modatatable.Rows(0).Item(0).ToString(), modatatable.Rows(0).Item(1).ToString())
+                    End If
                     FillGrid()
                     Cursor = Cursors.Arrow
                     moLDToolbar.LD_EnableDisableToolBar(brMainMenu, "Save")
                     moLdCommFunc.LD_EnableChange(Me, False)
                     grvwFirmDetails.OptionsBehavior.Editable = False
                 End If
+            Else
+                WaitForm.Instance("Loading...", Nothing) = False
+                Cursor = Cursors.Arrow
             End If
         Catch ex As Exception
             Dim ex1 As Exception = ex
