@@ -265,8 +265,8 @@ Public Class FrmLdIpAndBranchMaster
 
                             If grvwFirmDetails.RowCount > 0 Then
 
-                                ' One transaction runs per ticked firm, and pcResdata keeps only
-                                ' the result of the last call.
+                                ' One transaction runs per ticked firm. pcResdata keeps the first
+                                ' failed result, or the last result if every call succeeds.
                                 For j = 0 To grvwFirmDetails.RowCount - 1
                                     If grvwFirmDetails.GetRowCellValue(j, "chk") = 1 Then
                                         pcFirmcode = (grvwFirmDetails.GetRowCellValue(j, "firmcode")).ToString
@@ -281,7 +281,8 @@ Public Class FrmLdIpAndBranchMaster
 
                                         End With
                                         WaitForm.Instance.IsOn = False
-                                        pcResdata = gfnTransaction("isert_RECORD", pcArrLst, gProviderName, gConnectionString, gFnVCCM(0), 1)
+                                        Dim pcResult As String = gfnTransaction("isert_RECORD", pcArrLst, gProviderName, gConnectionString, gFnVCCM(0), 1)
+                                        If pcResdata = "" OrElse pcResdata.StartsWith("11") Then pcResdata = pcResult
                                     End If
                                 Next
                                 Dim pcArrspliter() = Split(pcResdata, "|", -1, CompareMethod.Text)
@@ -306,6 +307,7 @@ Public Class FrmLdIpAndBranchMaster
                                 LDcommonFunctions.LD_EnableChange(Me, False)
                                 grvwFirmDetails.OptionsBehavior.Editable = False
                                 grvwipbranch.OptionsBehavior.Editable = False
+                                grconipbranch.Enabled = True
 
 
                             End If
@@ -362,11 +364,19 @@ Public Class FrmLdIpAndBranchMaster
                                 .Add("3" & CtxtBranchCode.Text)
                             End With
                             WaitForm.Instance.IsOn = False
-                            ' As in Save, only the last call's result is checked and shown.
-                            pcResdata = gfnTransaction("isert_RECORD", pcArrLst, gProviderName, gConnectionString, gFnVCCM(0), 1)
+                            ' As in Save, the first failed result, or the last result if every
+                            ' call succeeds, is checked and shown.
+                            Dim pcResult As String = gfnTransaction("isert_RECORD", pcArrLst, gProviderName, gConnectionString, gFnVCCM(0), 1)
+                            If pcResdata = "" OrElse pcResdata.StartsWith("11") Then pcResdata = pcResult
 
                         End If
                     Next
+                    If pcResdata = "" Then
+                        WaitForm.Instance.IsOn = False
+                        Me.Cursor = Cursors.Arrow
+                        DevExpress.XtraEditors.XtraMessageBox.Show("Select the firm detail.", "Warning - " + Me.Text, MessageBoxButtons.OK)
+                        Exit Sub
+                    End If
                     Dim pcArrspliter() = Split(pcResdata, "|", -1, CompareMethod.Text)
                     If pcResdata.Substring(0, 2) <> "11" Then
                         Dim szmsg = (DevExpress.XtraEditors.XtraMessageBox.Show(pcArrspliter(0).Substring(2), "Warning - " + Me.Text, MessageBoxButtons.OK))
@@ -375,8 +385,12 @@ Public Class FrmLdIpAndBranchMaster
                     End If
                     Dim res = (DevExpress.XtraEditors.XtraMessageBox.Show(pcResdata.Substring(2), "Warning - " + Me.Text, MessageBoxButtons.OK))
                     FunToProceCall()
-                    ' Expects at least one row to remain after the delete.
-                    funrefreshGrid(dtGrid.Rows(0)(2).ToString, dtGrid.Rows(0)(0).ToString, dtGrid.Rows(0)(1).ToString)
+                    ' Refills from the first remaining row, or clears the editors when none remain.
+                    If dtGrid.Rows.Count > 0 Then
+                        funrefreshGrid(dtGrid.Rows(0)(2).ToString, dtGrid.Rows(0)(0).ToString, dtGrid.Rows(0)(1).ToString)
+                    Else
+                        LDcommonFunctions.LD_ClearControls(Me)
+                    End If
 
                     grvw_DataBind()
                     Me.Cursor = Cursors.Arrow
@@ -664,7 +678,7 @@ Public Class FrmLdIpAndBranchMaster
             End If
             If e.KeyCode = Keys.F1 Then
 
-                Help.ShowHelp(Me, Application.StartupPath & "\CCMHELP.chm", HelpNavigator.TopicId, "LM_CCM210.htm")
+                Help.ShowHelp(Me, Application.StartupPath & "\CCMHELP.chm", HelpNavigator.Topic, "LM_CCM210.htm")
 
             End If
 
@@ -680,9 +694,9 @@ Public Class FrmLdIpAndBranchMaster
         If e.KeyCode = Keys.F1 Then
             Select Case sender.Name
                 Case "CtxtBranchCode"
-                    Help.ShowHelp(Me, Application.StartupPath & "\CCMHELP.chm", HelpNavigator.TopicId, "LM_CCM210.htm")
+                    Help.ShowHelp(Me, Application.StartupPath & "\CCMHELP.chm", HelpNavigator.Topic, "LM_CCM210.htm")
                 Case "ctxtipAddress"
-                    Help.ShowHelp(Me, Application.StartupPath & "\CCMHELP.chm", HelpNavigator.TopicId, "LM_CCM210.htm")
+                    Help.ShowHelp(Me, Application.StartupPath & "\CCMHELP.chm", HelpNavigator.Topic, "LM_CCM210.htm")
             End Select
         End If
 
