@@ -212,7 +212,7 @@ Public Class FrmLdPOACategory
 
         Dim lcGrvText As String = dataRow("CATEGORY_CODE").ToString()
         Dim lcGrvtext1 As String = dataRow("FIRM_NO").ToString
-        Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvText)
+        Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvText.Replace("'", "''"))
         FindIndex(lcGridFilter, lcGrvtext1, True, True)
     End Sub
 
@@ -237,7 +237,7 @@ Public Class FrmLdPOACategory
         End If
         Dim lcGrvtext1 As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FIRM_NO")
         Dim lcGrvText As String = ctxtCategoryCode.Text
-        Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvText)
+        Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvText.Replace("'", "''"))
         FindIndex(lcGridFilter, lcGrvtext1, False, True)
     End Sub
     Private Sub IZensatroOperation_frmSave() Implements IZensatroOperation.frmSave
@@ -299,7 +299,7 @@ Public Class FrmLdPOACategory
         ' chosen.
         If sRetPart.Count > 1 Then
             Dim lcGrvText As String = sRetPart(1)
-            Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvText)
+            Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvText.Replace("'", "''"))
             FindIndex(lcGridFilter, sRetPart(0), True, False)
         End If
     End Sub
@@ -334,7 +334,7 @@ Public Class FrmLdPOACategory
             If sPart.Count > 0 Then
                 Dim lcGrvText As Object = lccommonbrow.grvwBrowse.GetRowCellValue(lccommonbrow.grvwBrowse.FocusedRowHandle, "FIRM_NO")
                 Dim lcGrvtext1 As Object = lccommonbrow.grvwBrowse.GetRowCellValue(lccommonbrow.grvwBrowse.FocusedRowHandle, "CATEGORY_CODE")
-                Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", lcGrvtext1)
+                Dim lcGridFilter As String = String.Format("CATEGORY_CODE='{0}'", Convert.ToString(lcGrvtext1).Replace("'", "''"))
                 FindIndex(lcGridFilter, sPart(0), True, False)
             End If
         End If
