@@ -166,7 +166,7 @@ Public Class FrmLdPOACategory
         Dim drFocusedItem As DataRow = grVWAllData.GetFocusedDataRow
         Dim categoryCode As String = drFocusedItem.Item("CategoryCode").ToString
         Dim firmNumber As String = drFocusedItem.Item("FirmNumber").ToString
-        Dim findexpression = String.Format("CategoryCode ='{0}'", categoryCode)
+        Dim findexpression = String.Format("CategoryCode ='{0}'", categoryCode.Replace("'", "''"))
         FindIndex(findexpression, firmNumber, True, True)
     End Sub
     Public Overrides Sub FillDNFillDisplay()
@@ -195,7 +195,7 @@ Public Class FrmLdPOACategory
         If mCucat = "I" Or mCucat = "U" Then Return
         Dim lcVal = Me.grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         Dim categoryCode As String = ctxtCategoryCode.Text
-        Dim findexpression = String.Format("CategoryCode ='{0}'", categoryCode)
+        Dim findexpression = String.Format("CategoryCode ='{0}'", categoryCode.Replace("'", "''"))
         FindIndex(findexpression, lcVal, False, True)
     End Sub
     Private Sub OnSave()
@@ -246,7 +246,7 @@ Public Class FrmLdPOACategory
     End Sub
     Private Sub OnBrowse()
         Dim lcSql = GetDisplayQuery() + GetOrderBy()
-        Dim lcBrowsForm As New FrmCommonBrowse
+        Using lcBrowsForm As New FrmCommonBrowse
         With lcBrowsForm
             .pcBrowFormCap = "Browse : " & Me.Text
             .pcColWidth = "100,100,100,100"
@@ -262,15 +262,16 @@ Public Class FrmLdPOACategory
         If strCol.Count > 0 Then
             Dim lcFirmNo = lcBrowsForm.grvwBrowse.GetRowCellValue(lcBrowsForm.grvwBrowse.FocusedRowHandle, "FirmNumber")
             Dim lcVal = lcBrowsForm.grvwBrowse.GetRowCellValue(lcBrowsForm.grvwBrowse.FocusedRowHandle, "CategoryCode")
-            Dim findexpression = String.Format("CategoryCode ='{0}'", lcVal)
+            Dim findexpression = String.Format("CategoryCode ='{0}'", Convert.ToString(lcVal).Replace("'", "''"))
             ' The first returned value is FirmNumber, because pcBrowseInputString lists it first.
             FindIndex(findexpression, strCol(0), True, False)
         End If
+        End Using
     End Sub
     Private Sub OnFind()
         Dim lcSql = GetDisplayQuery(lnQuerySeq:=3)
         Dim strcol() As String
-        Dim lcRowDetailId As New frmCommonSearch
+        Using lcRowDetailId As New frmCommonSearch
         With lcRowDetailId
             .pcSearchFormCap = "Find : " & Me.Text
             .pcColWidth = "100,100,100,100"
@@ -279,7 +280,7 @@ Public Class FrmLdPOACategory
             .SearchSQL = lcSql
             .OrderBy = GetOrderBy()
             ' Entries are "caption§column", separated by "¥".
-            .SearchFiledsList = "LD-FirmNumber§FIRMNUMBER¥LD-Category Code§ccategorycode¥LD-Category Name§ccategoryname¥LD-Max Poa Benefit§nmaxpoabenefit "
+            .SearchFiledsList = "LD-FirmNumber§cfirmnumber¥LD-Category Code§ccategorycode¥LD-Category Name§ccategoryname¥LD-Max Poa Benefit§nmaxpoabenefit "
             .ShowDialog(Me)
         End With
         strcol = Split(lcRowDetailId.pcSearchRetString, "¥")
@@ -287,9 +288,10 @@ Public Class FrmLdPOACategory
         ' nothing was chosen.
         If strcol.Count > 1 Then
             Dim lcVal = strcol(1)
-            Dim findexpression = String.Format("CategoryCode ='{0}'", lcVal)
+            Dim findexpression = String.Format("CategoryCode ='{0}'", lcVal.Replace("'", "''"))
             FindIndex(findexpression, strcol(0), True, False)
         End If
+        End Using
     End Sub
     Private Sub frmSave() Implements IZensatroOperation.frmSave
         OnSave()
