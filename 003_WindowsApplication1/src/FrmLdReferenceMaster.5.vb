@@ -129,7 +129,7 @@ Partial Public Class frmLdReferenceMaster
 
         ' Any reply that does not pass this check is shown to the user as it stands, and no
         ' approval reference is returned.
-        If objBatch.Substring(0, 2) <> "0" Then
+        If objBatch.Substring(0, 1) <> "0" Then
             Dim dialog_RD As DialogResult = ShowMessageBox(objBatch, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
             Return False
         End If
