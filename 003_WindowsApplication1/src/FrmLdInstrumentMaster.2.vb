@@ -45,9 +45,9 @@ Partial Public Class FrmLdInstrumentMaster
             '/// Create tool bar 
             mbtooles.LD_ToolBar(Me, LDBarManger, MainBar, arylst)
             CreateGridColumnMenus()
-            ' Load reads Rows(0) here and again below, so an empty instrument table throws and
-            ' ends in errHandler before the toolbar state is set.
-            FillCombo(dtTable.Rows(0)(CommonFields.cLDInstrument).ToString, Nothing)
+            ' Load reads Rows(0) here and again below only when the instrument table has rows,
+            ' so an empty table still reaches the toolbar state set-up.
+            If dtTable.Rows.Count > 0 Then FillCombo(dtTable.Rows(0)(CommonFields.cLDInstrument).ToString, Nothing)
 
             ManageHeader()
 
@@ -55,7 +55,7 @@ Partial Public Class FrmLdInstrumentMaster
             ' read-only.
             cmn.LD_EnableChange(Me, False)
             DisplayData()
-            dnFillDisplay_SelectChanged(dtTable.Rows(0)(CommonFields.cLDInstrument), Nothing)
+            If dtTable.Rows.Count > 0 Then dnFillDisplay_SelectChanged(dtTable.Rows(0)(CommonFields.cLDInstrument), Nothing)
 
             mbtooles.LD_EnableDisableToolBar(LDBarManger, ToolstripNameConstants.FillDetails)
             ' This flag is cleared only after every load step has succeeded.
@@ -82,11 +82,14 @@ Partial Public Class FrmLdInstrumentMaster
                 _currentRow -= 1
             End If
 
-            ' Next on the last row or Prev on the first moves outside the table, and the display
-            ' stays as it was. With 5 rows, Next from index 4 gives 5, which is outside 0..4.
+            ' Next on the last row or Prev on the first moves outside the table; the index goes
+            ' back to the navigator's position and the display stays as it was. With 5 rows,
+            ' Next from index 4 gives 5, which is outside 0..4.
             If _currentRow >= 0 And _currentRow <= dtTable.Rows.Count - 1 Then
                 FillCombo(dtTable.Rows.Item(_currentRow)(CommonFields.cLDInstrument).ToString, Nothing)
                 dnFillDisplay_SelectChanged(cTxtInstrumentType.Text, Nothing)
+            Else
+                _currentRow = Me.dnFillDisplay.Position
             End If
         Catch ex1 As Exception
             errHandler(ex1, Me)
@@ -119,12 +122,12 @@ Partial Public Class FrmLdInstrumentMaster
             Dim RowHandle As Integer = grVwFirm.FocusedRowHandle
             ' A flag of 0 becomes 1, and any other value becomes 0. IIf evaluates both branches
             ' before choosing.
-            Dim Value = IIf(grVwFirm.GetRowCellValue(RowHandle, CommonFields.cLDmasterflag) = 0D, 1D, 0D)
+            Dim Value = IIf(Convert.ToString(grVwFirm.GetRowCellValue(RowHandle, CommonFields.cLDmasterflag)) = "0", 1D, 0D)
             grVwFirm.SetFocusedRowCellValue(CommonFields.cLDmasterflag, Value)
         ElseIf grVwFirm.SelectedRowsCount > 1 Then
             Dim SelectedRowsHandles As Integer() = grVwFirm.GetSelectedRows
             For Each RowHandle As Integer In SelectedRowsHandles
-                Dim Value = IIf(grVwFirm.GetRowCellValue(RowHandle, CommonFields.cLDmasterflag) = 0D, 1D, 0D)
+                Dim Value = IIf(Convert.ToString(grVwFirm.GetRowCellValue(RowHandle, CommonFields.cLDmasterflag)) = "0", 1D, 0D)
                 grVwFirm.SetRowCellValue(RowHandle, CommonFields.cLDmasterflag, Value)
             Next
         End If
@@ -133,7 +136,7 @@ Partial Public Class FrmLdInstrumentMaster
         Try
             ' The focused row is read only when the grid has rows.
             If grVwInstrumentDetails.RowCount > 0 Then
-                FillCombo(CStr(grVwInstrumentDetails.GetRowCellValue(grVwInstrumentDetails.FocusedRowHandle, CommonFields.cLDexpDay)), CStr(grVwInstrumentDetails.GetRowCellValue(grVwInstrumentDetails.FocusedRowHandle, NSE_Fields.FIRM)))
+                FillCombo(cTxtInstrumentType.Text, CStr(grVwInstrumentDetails.GetRowCellValue(grVwInstrumentDetails.FocusedRowHandle, NSE_Fields.FIRM)))
                 dnFillDisplay_SelectChanged(cTxtInstrumentType.Text, CStr(grVwInstrumentDetails.GetRowCellValue(grVwInstrumentDetails.FocusedRowHandle, NSE_Fields.FIRM)))
             End If
         Catch ex1 As Exception
@@ -174,13 +177,13 @@ Partial Public Class FrmLdInstrumentMaster
             dtTable = clsMapByName.FillDataTable(strQuery, DBName, NSE_Common.Conversion_Type, StrConArr(Db_Connection.CCMCommon), 1, mode)
             ' Both the empty check and the duplicate check can fire, so the duplicate tooltip may
             ' replace the empty-text one; either of them cancels leaving the field.
-            If cmode <> ModeConstants.Add.AddMode Or cmode <> ModeConstants.Edit.EditMode Then
+            If strCallMode = CommonFile.StrCallModeAdd Or strCallMode = CommonFile.StrCallModeEdit Then
                 If cTxtInstrumentType.Text = "" Then
                     cToolTipctr.ShowToolTip(cTxtInstrumentType, ErrorConstants.InstrumentTypeError, SystemIcons.Information.ToBitmap, ToolTipLocation.LeftCenter, True)
                     e.Cancel = True
                 End If
-                ' Any row returned for the typed text counts as a duplicate.
-                If dtTable.Rows.Count > 0 Then
+                ' In add mode, any row returned for the typed text counts as a duplicate.
+                If dtTable.Rows.Count > 0 And strCallMode = CommonFile.StrCallModeAdd Then
                     cToolTipctr.ShowToolTip(cTxtInstrumentType, ErrorConstants.DuplicateInstrumentTypeError, SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                     e.Cancel = True
 
