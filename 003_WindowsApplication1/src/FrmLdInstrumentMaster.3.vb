@@ -120,11 +120,11 @@ Partial Public Class FrmLdInstrumentMaster
 
             ' Saving is gated on the "Edit" right, even when the screen is in Add mode.
             If AccessRights(sAccess, sMenuName) Then
-                ' With no stored details, the save goes ahead at once with an empty call mode.
-                ' SaveInstrumentMaster then shows "Updating" and sends the firms ticked in the
-                ' grid, not the combo.
+                ' With no stored details, the save goes ahead at once. Add mode is kept; any other
+                ' mode becomes an empty call mode, and SaveInstrumentMaster then shows "Updating"
+                ' and sends the firms ticked in the grid, not the combo.
                 If stb_InstrumentMasterDetails = "" Then
-                    strCallMode = ""
+                    If strCallMode <> CommonFile.StrCallModeAdd Then strCallMode = ""
                     SaveInstrumentMaster()
                     Exit Sub
                 End If
@@ -198,9 +198,9 @@ Partial Public Class FrmLdInstrumentMaster
                 If strCallMode = CommonFile.StrCallModeAdd Then
                     ' Add mode takes firms from the checked combo instead of the grid. The combo's
                     ' separator is swapped for ";" and a final ";" is added, so the list has the
-                    ' same shape as strFirmNumber. With nothing checked, EditValue is Nothing,
-                    ' ToString throws, and ManageException handles it.
-                    .Add(CommonFile.Ld_ParaOption & ChkCmbFirm.EditValue.ToString.Replace(CommonFile.Ld_ParaModName, ";") & ";")
+                    ' same shape as strFirmNumber. With nothing checked, EditValue is Nothing and
+                    ' the list stays empty, as strFirmNumber does.
+                    .Add(CommonFile.Ld_ParaOption & If(ChkCmbFirm.EditValue Is Nothing, "", ChkCmbFirm.EditValue.ToString.Replace(CommonFile.Ld_ParaModName, ";") & ";"))
                 Else
                     .Add(CommonFile.Ld_ParaOption & strFirmNumber)
                 End If
