@@ -89,6 +89,7 @@ Partial Public Class FrmLdTerminalParameters
             ' DisplayRecords gets the first two comma-separated fields. A returned value that
             ' contains a comma would shift them.
             lcstr = Split(browseform.pcBrowRetString, ",")
+            If browseform.pcBrowRetString = "" Then Exit Sub
 
             DisplayRecords(lcstr(0), lcstr(1))
         Catch ex As Exception
