@@ -213,6 +213,10 @@ Partial Public Class FrmLdTradingMemberMaster
                 Call MenuButtonFirstRecord()
             ElseIf e.Item.Name = ButtonPreviousRecord Then
                 Call MenuButtonPreviousRecord()
+            ElseIf e.Item.Name = ButtonNextRecord Then
+                Call grVwTradingMember.MoveNext()
+            ElseIf e.Item.Name = ButtonLastRecord Then
+                Call grVwTradingMember.MoveLast()
             End If
         Catch ex As Exception
             DeployJobException(ex, Me)
