@@ -14,13 +14,13 @@ Partial Public Class FrmLdTradingMemberMaster
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' This runs in every mode, not just add or edit, so a blank replacement code blocks leaving
-    ''' the field even while browsing. cTxtReplaceClientCode_Validating below also handles the same
+    ''' This applies only in add or edit mode, where a blank replacement code blocks leaving
+    ''' the field. cTxtReplaceClientCode_Validating below also handles the same
     ''' event.
     ''' </summary>
     Private Sub cTxtReplaceClientCode_Properties_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cTxtReplaceClientCode.Validating
         Try
-            If cTxtReplaceClientCode.Text = "" Then
+            If (mcuact = "I" Or mcuact = "U") AndAlso cTxtReplaceClientCode.Text = "" Then
                 moccmTooltip.ShowToolTip(cTxtReplaceClientCode, "Replacement Code cannot be left Blank ", SystemIcons.Exclamation.ToBitmap, ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             End If
@@ -351,7 +351,7 @@ Partial Public Class FrmLdTradingMemberMaster
                 ' Here the comma swap runs after String.Format, so each comma ends one literal and
                 ' starts the next. Example: "10,20" gives ('10','20'). With no firm chosen there
                 ' is no where clause, and every exchange is listed.
-                lcQuery += " where allexch.firmnumber in " & String.Format("('{0}')", CStr(ChkCmbFirm.EditValue).Replace("'", "''")).Replace(",", "','")
+                lcQuery += " where allexch.firmnumber in " & String.Format("('{0}')", CStr(ChkCmbFirm.EditValue).Replace("'", "''").Replace(", ", ",")).Replace(",", "','")
             End If
             ' Grouping lists an exchange code once even when several chosen firms share it.
             lcQuery += " group by allexch.code "
