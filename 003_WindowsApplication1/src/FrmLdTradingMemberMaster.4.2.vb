@@ -307,6 +307,7 @@ Partial Public Class FrmLdTradingMemberMaster
                 loDt = ModDataCall.LD_DataTable(lcNewString, gcUserId, gcUserPass, gcDataString(0), lcErrMsg)
 
                 If loDt.Rows.Count = 0 Then
+                    WaitForm.Instance.Visible("Loading...") = False
                     XtraMessageBox.Show(" Replace Client Code Does not exist in Selected Firm", "ZENSATRO - Trading Member Master")
                     Exit Sub
                 End If
@@ -363,16 +364,17 @@ Partial Public Class FrmLdTradingMemberMaster
 
             moCommonFunction.LD_EnableChange(Me, False)
             grVwFirm.OptionsBehavior.Editable = False
+            Dim lcLastAct As String = mcuact
             mcuact = "R"
 
             For Each lcBitems In LDBarManager.Items
                 If lcBitems.name = "Exit" Then lcBitems.enabled = True
             Next
 
-            If mcuact = "D" Then
-                DisplayRecord(moDtDataNavigtor.Rows(0)("ctmcode"))
+            If lcLastAct = "D" Then
+                If moDtDataNavigtor.Rows.Count > 0 Then DisplayRecord(moDtDataNavigtor.Rows(0)("ctmclicode").ToString())
             Else
-                DisplayRecord(cTxtTradingMember.Text)
+                DisplayRecord(cTxtTMClientCode.Text)
             End If
 
         Catch ex As Exception
@@ -469,7 +471,7 @@ Partial Public Class FrmLdTradingMemberMaster
             With loSrh
                 .pcSearchFormCap = " Search : Trading Member Master "
                 ' Each entry is label§column, and entries are separated by ¥.
-                .SearchFiledsList = "FirmNumber§tbltrading.cfirmnumber¥TradingMemberCode§tbltradingmembermaster.ctmcode¥ExchangeCode§tbltradingmembermaster.cexchcode"
+                .SearchFiledsList = "FirmNumber§tbltradingmembermaster.cfirmnumber¥TradingMemberCode§tbltradingmembermaster.ctmcode¥ExchangeCode§tbltradingmembermaster.cexchcode"
                 .SearchSQL = lcQuery
                 .ShowDialog()
             End With
