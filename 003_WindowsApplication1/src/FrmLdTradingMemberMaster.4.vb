@@ -15,6 +15,7 @@ Partial Public Class FrmLdTradingMemberMaster
     Dim strSeriesNo As String
     Dim objTooltip As CCMToolTipCtrl
     Dim strMsgName As String
+    Dim mbComboBranches As Boolean
     Dim dtdetail As DataTable
 #End Region
 
@@ -76,6 +77,9 @@ Partial Public Class FrmLdTradingMemberMaster
             Dim stritemName As String = ""
             If validateRights(strMsgAdd, stritemName) = True Then
                 StrAct = "Add"
+                ' A new record saves for the branches checked in the combo, until No sends the
+                ' user to the grid.
+                mbComboBranches = True
 
 
                 objclsCommon.LD_ClearControls(Me)
@@ -116,6 +120,7 @@ Partial Public Class FrmLdTradingMemberMaster
 
 
                     StrAct = "Modify"
+                    mbComboBranches = False
 
                     grVwFirm.OptionsBehavior.Editable = True
 
@@ -182,6 +187,7 @@ Partial Public Class FrmLdTradingMemberMaster
                     ' Stored so the next save skips this prompt and saves the branches checked in
                     ' the grid.
                     strMsgName = strResult
+                    mbComboBranches = False
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Please select the branches in the grid.", "MSG", MessageBoxButtons.OK) = Windows.Forms.DialogResult.OK Then
                         grVwFirm.OptionsBehavior.Editable = True
                         grVwFirm.Columns("colCheck").OptionsColumn.AllowEdit = True
@@ -243,7 +249,7 @@ Partial Public Class FrmLdTradingMemberMaster
             If cTxtReplaceClientCode.Text <> "" Then
                 Dim stsSqlCd As String = ""
 
-                If StrAct = "Add" Then
+                If mbComboBranches Then
 
                     ' In Add mode the branches come from the combo's checked items. Double quotes
                     ' are removed and apostrophes doubled before quoting.
@@ -264,6 +270,7 @@ Partial Public Class FrmLdTradingMemberMaster
                 ClntCdTb = ExecQuery(stsSqlCd, gCon, gblPassword, GblCommandOut(0), strerror, GblSchemaName)
                 ' An empty lookup for the chosen branches stops the save before MST_LDMT runs.
                 If ClntCdTb.Rows.Count = 0 Then
+                    WaitForm.Instance("Done", Nothing) = False
                     Dim dialog As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please Set Replace Client Code According Select Branch..", "MSG")
                     Exit Sub
                 End If
@@ -273,7 +280,7 @@ Partial Public Class FrmLdTradingMemberMaster
 
                 ' The first entry is always "Add". The actual mode travels in Set_Type.
                 .Add("Add")
-                If StrAct = "Add" Then
+                If mbComboBranches Then
 
                     ' A trailing comma is appended so this list ends the same way as BrachICIN in
                     ' modify mode.
@@ -347,6 +354,7 @@ Partial Public Class FrmLdTradingMemberMaster
             End If
 
         Catch ex As Exception
+            WaitForm.Instance("Done", Nothing) = False
             CallException(ex, Me)
 
 
