@@ -75,8 +75,6 @@ Public Class FrmNeatTerminalRegistration
             ' mode.
             If (mnuBarAutomate.msgBoxResult = DialogResult.Yes) Then
                 GetProcedure()
-                CommonAfterOperation(Nothing)
-                mnuBarAutomate.DNFillDisplay.Enabled = True
             ElseIf (mnuBarAutomate.msgBoxResult = DialogResult.No) Then
                 CommonAfterOperation(Nothing)
             ElseIf (mnuBarAutomate.msgBoxResult = DialogResult.Cancel) Then
@@ -122,7 +120,7 @@ Public Class FrmNeatTerminalRegistration
             Else
 
                 XtraMessageBox.Show(lcValue.Replace("99", " "), "ZENSATRO - Terminal Registrtion Master")
-                Return False
+                Return True
             End If
 
         Catch ex As Exception
