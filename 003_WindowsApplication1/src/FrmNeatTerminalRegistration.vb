@@ -74,8 +74,10 @@ Public Class FrmNeatTerminalRegistration
             If mnuBarAutomate.msgBoxResult = Windows.Forms.DialogResult.Yes Then
                 '---- Saving data, as user opt to save data permanently
                 SaveWork()
-                CommonAfterOperation(Nothing)
-                mnuBarAutomate.DNFillDisplay.Enabled = True
+                If mCucat = c_ViewMode Then
+                    CommonAfterOperation(Nothing)
+                    mnuBarAutomate.DNFillDisplay.Enabled = True
+                End If
             ElseIf mnuBarAutomate.msgBoxResult = Windows.Forms.DialogResult.No Then
                 CommonAfterOperation(Nothing)
             ElseIf mnuBarAutomate.msgBoxResult = Windows.Forms.DialogResult.Cancel Then
@@ -114,8 +116,8 @@ Public Class FrmNeatTerminalRegistration
             If lstrErrMessage.Substring(0, 2) <> c_ValidString Then
                 Dim losms As DialogResult = XtraMessageBox.Show(lstrErrMessage, c_SoftwareName)
             Else
-                XtraMessageBox.Show(lstrErrMessage.Replace(c_ValidString, c_Blank), c_SoftwareName)
-                lbVerifyData = False
+                lstrVerifyData = lstrErrMessage.Replace(c_ValidString, c_Blank)
+                lbVerifyData = True
 
             End If
 
@@ -229,7 +231,7 @@ Public Class FrmNeatTerminalRegistration
                 ' When OLEDB is used, GetDisplayQuery returns encrypted text with its own salt. It
                 ' is decrypted here, and only the part before the first salt splitter is kept, so
                 ' the machine ID can be appended and a fresh salt added below.
-                lstrSql = CommonCryptoEngine.DecryptSql(lstrSql, c_ConStrOASYS)
+                lstrSql = CommonCryptoEngine.DecryptSql(lstrSql, c_ConStrCCM)
                 Dim lstrTemp() As String = Split(lstrSql, c_SaltSplitter, , CompareMethod.Text)
                 lstrSql = lstrTemp(0)
             End If
