@@ -179,6 +179,7 @@ Partial Public Class FrmldBranchCtclLimit
                 End If
 
             End If
+            frmbottomgenCommBrowse.Dispose()
         Catch ex As Exception
             APPConfig.ErrorLog(ex, Me)
         End Try
@@ -261,9 +262,12 @@ Partial Public Class FrmldBranchCtclLimit
             Dim arrResult() As String = Split(frmSearch.pcSearchRetString, "")
             ' Part 1 of the search result goes in as the branch, part 2 as the second argument and
             ' part 0 as the product code.
-            Call Fill_Branch_ctcl_Limit(arrResult(1), arrResult(2), arrResult(0))
-            grvwbranchctcllimit.FocusedRowHandle = frmSearch.pnNetPosition
+            If UBound(arrResult) >= 2 Then
+                Call Fill_Branch_ctcl_Limit(arrResult(1), arrResult(2), arrResult(0))
+                grvwbranchctcllimit.FocusedRowHandle = frmSearch.pnNetPosition
+            End If
         End If
+        frmSearch.Dispose()
     End Sub
 
     Private Sub AddRecord() Handles Me.c8014d55d7d1b3d6e520e5ef5614b329e
