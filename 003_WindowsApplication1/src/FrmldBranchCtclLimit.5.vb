@@ -84,10 +84,13 @@ Partial Public Class FrmldBranchCtclLimit
                                 .Add("mctclcreditamount~" & ctxtcreditupto.Text)
                                 .Add("mbranchmrgncreditamt~" & ctxtcreditnetavailmargin.Text)
                             End With
-                            ' Each checked firm is sent in its own call and overwrites
-                            ' stxmlDetails. Only the last checked firm's response reaches the
-                            ' success check, so an earlier firm's failure is not shown.
-                            stxmlDetails = Send_Receive("PRO_BRANCHCTCLLIMIT_EXC", varConnArr, strLoginUser, strSessionId, arrServerUrl(0), 1)
+                            ' Each checked firm is sent in its own call. The first failed
+                            ' response is kept in stxmlDetails, so it reaches the success check
+                            ' even when a later firm succeeds.
+                            Dim stFirmResponse As String = Send_Receive("PRO_BRANCHCTCLLIMIT_EXC", varConnArr, strLoginUser, strSessionId, arrServerUrl(0), 1)
+                            If stxmlDetails = "" OrElse stxmlDetails.StartsWith("P|", StringComparison.OrdinalIgnoreCase) Then
+                                stxmlDetails = stFirmResponse
+                            End If
                         End If
                     Next
                     WaitForm.Instance("", Nothing) = False
@@ -134,6 +137,8 @@ Partial Public Class FrmldBranchCtclLimit
             End If
 
         Catch ex As Exception
+            WaitForm.Instance("", Nothing) = False
+            Me.Cursor = Cursors.Arrow
             LogException(ex, Me)
         End Try
     End Sub
@@ -141,6 +146,7 @@ Partial Public Class FrmldBranchCtclLimit
 
 #Region "Saves whenever the grid values is updated or Change to update "
     Private Sub UpdateRecord() Handles Me.UpdateRequested
+        Try
         ' Updates always go to the procedure with status "C", whatever the screen's current state.
         strclickstatus = "C"
 
@@ -184,7 +190,10 @@ Partial Public Class FrmldBranchCtclLimit
                             .Add("mctclcreditamount~" & ctxtcreditupto.Text)
                             .Add("mbranchmrgncreditamt~" & ctxtcreditnetavailmargin.Text)
                         End With
-                        stxmlDetails = Send_Receive("PRO_BRANCHCTCLLIMIT_EXC", varConnArr, strLoginUser, strSessionId, arrServerUrl(0), 1)
+                        Dim stFirmResponse As String = Send_Receive("PRO_BRANCHCTCLLIMIT_EXC", varConnArr, strLoginUser, strSessionId, arrServerUrl(0), 1)
+                        If stxmlDetails = "" OrElse stxmlDetails.StartsWith("P|", StringComparison.OrdinalIgnoreCase) Then
+                            stxmlDetails = stFirmResponse
+                        End If
                     End If
                 Next
                 WaitForm.Instance("", Nothing) = False
@@ -204,6 +213,11 @@ Partial Public Class FrmldBranchCtclLimit
             Exit Sub
         End If
 
+        Catch ex As Exception
+            WaitForm.Instance("", Nothing) = False
+            Me.Cursor = Cursors.Arrow
+            LogException(ex, Me)
+        End Try
     End Sub
 #End Region
 
@@ -303,9 +317,9 @@ Partial Public Class FrmldBranchCtclLimit
             ' Each regex call gives up after one second instead of blocking the error message.
             If Regex.IsMatch(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
                 If Val(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    ' Index + 6 skips the six characters of ":line ". intLine stays 0 when the
+                    ' Only the digits after the first ":line " are read. intLine stays 0 when the
                     ' stack trace has no line information.
-                    intLine = CInt(ex.StackTrace.Substring(Regex.Match(ex.StackTrace, ":line ", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6))
+                    intLine = CInt(Val(Regex.Match(ex.StackTrace, ":line (\d+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value))
                 End If
             End If
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Error : " & ex.Message & " in " & System.Reflection.MethodBase.GetCurrentMethod().Name & " at line " & intLine, "Error")
