@@ -92,10 +92,11 @@ Partial Public Class FrmLdTerminalParameters
             GetExchange()
             GetDataNavigator()
             GetGridDetails()
-            ' Rows(0) needs the navigator table to hold at least one row. If it is empty, the
-            ' exception goes to CatchOperations, and the focus, firm grid and wait-form steps
-            ' below are skipped.
-            DisplayRecords(moDtDataNavigator.Rows(0)("firmnumber"), moDtDataNavigator.Rows(0)("termin"))
+            ' Rows(0) needs the navigator table to hold at least one row, so the first record is
+            ' shown only when one exists.
+            If moDtDataNavigator.Rows.Count > 0 Then
+                DisplayRecords(moDtDataNavigator.Rows(0)("firmnumber"), moDtDataNavigator.Rows(0)("termin"))
+            End If
             moldCommonFunction.LD_EnableChange(Me, False)
 
             GrConFirmNumber.Focus()
@@ -171,9 +172,8 @@ Partial Public Class FrmLdTerminalParameters
     Private Sub grVwTerminalParam_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles grVwTerminalParam.FocusedRowChanged
         Try
             Dim RowIndex As String
-            ' The index is into the data source, not the visible grid row, and it is negative when
-            ' no data row has focus.
-            RowIndex = grVwTerminalParam.GetFocusedDataSourceRowIndex()
+            ' The handle is the focused grid row, and it is negative when no data row has focus.
+            RowIndex = grVwTerminalParam.FocusedRowHandle
 
 
             If RowIndex >= 0 Then
@@ -461,7 +461,7 @@ Partial Public Class FrmLdTerminalParameters
 
     Private Sub GrVwFirmNumber_LostFocus(sender As Object, e As EventArgs) Handles GrVwFirmNumber.LostFocus
         Dim moEnum = From x In moAllFirm
-                     Where x.Item("Select").Equals(0)
+                     Where x.Item("Select") = 1
                      Select x
         If GrVwFirmNumber.RowCount > 0 Then
             If moEnum.Count = 0 Then
