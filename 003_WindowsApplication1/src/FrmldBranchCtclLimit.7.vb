@@ -153,12 +153,12 @@ Public Class FrmldBranchCtclLimit
             grConbranchctcl.DataSource = moDatatable.DefaultView
             With grvwbranchctcllimit
                 .ColumnPanelRowHeight = 30
-                .Columns(0).Caption = "Firm Number"
+                .Columns(0).Caption = "Branch Code"
                 .Columns(0).Width = 95
-                .Columns(1).Visible = False
-                .Columns(1).Caption = "Branch Code"
+                .Columns(0).Visible = False
+                .Columns(1).Caption = "Product Code"
                 .Columns(1).Width = 100
-                .Columns(2).Caption = "Product Code"
+                .Columns(2).Caption = "Firm Number"
                 .Columns(2).Width = 100
                 .Columns(3).Caption = "Debit UpTo"
                 .Columns(3).Width = 95
@@ -390,7 +390,8 @@ Public Class FrmldBranchCtclLimit
             .ShowDialog(Me)
         End With
         ' The search returns fields joined by ¥ in the query's column order: firm, branch,
-        ' product.
+        ' product. Closing the window without a row gives nothing, and nothing is shown.
+        If String.IsNullOrEmpty(obj.pcSearchRetString) Then Exit Sub
         larrayretstring = Split(obj.pcSearchRetString, "¥")
         DisplayRecords(larrayretstring(1), larrayretstring(2), larrayretstring(0))
         grvwbranchctcllimit.FocusedRowHandle = obj.pnNetPosition
@@ -476,9 +477,10 @@ Public Class FrmldBranchCtclLimit
                                 .Add("incrnetavailmargin¥I¥N¥" + ctxtcreditnetavailmargin.Text)
 
                             End With
-                            ' Only the result of the last call survives in lcresult, because
-                            ' earlier calls' messages are overwritten before the check below.
-                            lcresult = LD_ExecProcedure("ZENSATRO.sp_ldBranchCtcl", larritems, gcUserId, gcUserPass, gcDataString(0), 1)
+                            ' lcresult keeps the first failing call's message; if every call
+                            ' succeeds, it holds the last call's message.
+                            Dim lcthisresult As String = LD_ExecProcedure("ZENSATRO.sp_ldBranchCtcl", larritems, gcUserId, gcUserPass, gcDataString(0), 1)
+                            If lcresult = "" OrElse lcresult.StartsWith("99") Then lcresult = lcthisresult
                         End If
                     Next
                     WaitForm.Instance("Loading...", Nothing) = False
