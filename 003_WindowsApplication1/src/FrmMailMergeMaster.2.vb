@@ -178,10 +178,10 @@ Partial Public Class FrmMailMergeMaster
                     strsql += "SubLetter, TEMPLATETEXT, EMAILTEMPLATE) "
                     strsql += "VALUES ("
                     strsql += "'WINNO', "
-                    strsql = strsql & "'" & CboLetterName.Text.Trim.Replace("'", "''") & "', "
+                    strsql = strsql & "'" & CboLetterName.Text.Trim.ToUpper.Replace("'", "''") & "', "
                     strsql = strsql & "'" & cTxtLetterDesc.Text.Replace("'", "''") & "', "
                     strsql += " "
-                    strsql = strsql & "'" & cbosublettername.Text.Trim.Replace("'", "''") & "', "
+                    strsql = strsql & "'" & cbosublettername.Text.Trim.ToUpper.Replace("'", "''") & "', "
                     ' The two placeholders come last and in this order, because the parameters
                     ' below are added in the same order.
                     strsql += ":TEMPLATETEXT, :EMAIL)"
@@ -208,6 +208,7 @@ Partial Public Class FrmMailMergeMaster
                 ' Nothing the statement writes is permanent until Commit runs after
                 ' ExecuteNonQuery.
                 trans = conn.BeginTransaction()
+                Try
                 '###########################################
 
                 Dim aBLOBImage As Byte() = Nothing
@@ -262,6 +263,14 @@ Partial Public Class FrmMailMergeMaster
 
                 cmd.Parameters.Clear()
                 trans.Commit()
+                Catch
+                    trans.Rollback()
+                    Throw
+                Finally
+                    trans.Dispose()
+                    cmd.Dispose()
+                    conn.Dispose()
+                End Try
 
 
                 '################################################
