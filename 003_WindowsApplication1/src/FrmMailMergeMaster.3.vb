@@ -28,14 +28,15 @@ Partial Public Class FrmMailMergeMaster
 
             Dim sqlinsdtl As New Text.StringBuilder
             For r = 0 To grvwMailingList.RowCount - 1
+                ' The row's key, matched as the select below matches it, for its insert's check and its updates.
+                Dim sqlwhere As String = " Where UPPER(TRIM(SUBSCRIBER_CODE)) = " & "'" & UCase(grvwMailingList.GetRowCellValue(r, "SUBSCRIBER_CODE").ToString.Trim).Replace("'", "''") & "' "
+                sqlwhere = sqlwhere & " AND   UPPER(TRIM(PROPERTY_CODE)) = " & "'" & UCase(grvwMailingList.GetRowCellValue(r, "PROPERTY_CODE").ToString.Trim).Replace("'", "''") & "' "
+                sqlwhere = sqlwhere & " AND   UPPER(TRIM(PROJECT_CODE)) = " & "'" & UCase(grvwMailingList.GetRowCellValue(r, "PROJECT_CODE").ToString.Trim).Replace("'", "''") & "' "
+                sqlwhere = sqlwhere & " AND   UPPER(TRIM(LETTER_NAME)) = " & "'" & UCase(CboLetterName.Text.Trim).Replace("'", "''") & "' "
+                sqlwhere = sqlwhere & " AND   UPPER(TRIM(SUBLETTER_NAME)) = " & "'" & UCase(cbosublettername.Text.Trim).Replace("'", "''") & "' "
                 If grvwMailingList.GetRowCellValue(r, "SELECTED") = 1 Then
                     sqltmp = ""
-                    sqltmp = sqltmp & "Select LETTER_NAME from LETTER_MASTER "
-                    sqltmp = sqltmp & " Where UPPER(TRIM(SUBSCRIBER_CODE)) = " & "'" & UCase(grvwMailingList.GetRowCellValue(r, "SUBSCRIBER_CODE").ToString.Trim).Replace("'", "''") & "' "
-                    sqltmp = sqltmp & " AND   UPPER(TRIM(PROPERTY_CODE)) = " & "'" & UCase(grvwMailingList.GetRowCellValue(r, "PROPERTY_CODE").ToString.Trim).Replace("'", "''") & "' "
-                    sqltmp = sqltmp & " AND   UPPER(TRIM(PROJECT_CODE)) = " & "'" & UCase(grvwMailingList.GetRowCellValue(r, "PROJECT_CODE").ToString.Trim).Replace("'", "''") & "' "
-                    sqltmp = sqltmp & " AND   UPPER(TRIM(LETTER_NAME)) = " & "'" & UCase(CboLetterName.Text.Trim).Replace("'", "''") & "' "
-                    sqltmp = sqltmp & " AND   UPPER(TRIM(SUBLETTER_NAME)) = " & "'" & UCase(cbosublettername.Text.Trim).Replace("'", "''") & "' "
+                    sqltmp = sqltmp & "Select LETTER_NAME from LETTER_MASTER " & sqlwhere
 
                     If StaticDataHarrier._Databaselocation = "Harrier" Then
                         StaticDataHarrier._MeetUP = CStr(Rnd())
@@ -53,19 +54,13 @@ Partial Public Class FrmMailMergeMaster
                                          UCase(grvwMailingList.GetRowCellValue(r, "PROPERTY_CODE").ToString.Trim).Replace("'", "''") & "' , " & "'" &
                                          UCase(grvwMailingList.GetRowCellValue(r, "PROJECT_CODE").ToString.Trim).Replace("'", "''") & "' , " & "'" &
                                          UCase(CboLetterName.Text.Trim).Replace("'", "''") & "' , " & "'" &
-                                         UCase(cbosublettername.Text.Trim).Replace("'", "''") & "' , 1)")
+                                         UCase(cbosublettername.Text.Trim).Replace("'", "''") & "' , 1); ")
+                    Else
+                        ' A row ticked again is made active again.
+                        sqlinsdtl.Append("UPDATE LETTER_MASTER SET ACTIVE_FLAG = 1 " & sqlwhere & "; ")
                     End If
-                ElseIf grvwMailingList.GetRowCellValue(r, "SELECTED") = 1 Then
-                    sqlinsdtl.Append("UPDATE LETTER_MASTER " & "WHERE SUBSCRIBER_CODE = " & "'" &
-                                     UCase(grvwMailingList.GetRowCellValue(r, "SUBSCRIBER_CODE").ToString.Trim).Replace("'", "''") &
-                                     "' " & "AND   PROPERTY_CODE = " & "'" &
-                                     UCase(grvwMailingList.GetRowCellValue(r, "PROPERTY_CODE").ToString.Trim).Replace("'", "''") &
-                                     "' " & "AND   PROJECT_CODE = " & "'" &
-                                     UCase(grvwMailingList.GetRowCellValue(r, "PROJECT_CODE").ToString.Trim).Replace("'", "''") &
-                                     "' " & "AND   LETTER_NAME = " & "'" &
-                                     UCase(CboLetterName.Text.Trim).Replace("'", "''") &
-                                     "' " & "AND   SUBLETTER_NAME = " & "'" &
-                                     UCase(cbosublettername.Text.Trim).Replace("'", "''") & "' ")
+                ElseIf grvwMailingList.GetRowCellValue(r, "SELECTED") = 0 Then
+                    sqlinsdtl.Append("UPDATE LETTER_MASTER SET ACTIVE_FLAG = 0 " & sqlwhere & "; ")
                 End If
             Next
 
@@ -104,7 +99,7 @@ Partial Public Class FrmMailMergeMaster
         cbosublettername.Properties.Items.Clear()
 
         sqltmp = ""
-        sqltmp = sqltmp & "Select distinct(SUBLETTER_NAME) from LETTER_MASTER  "
+        sqltmp = sqltmp & "Select distinct SUBLETTER_NAME, LETTER_DESC from LETTER_MASTER  "
         sqltmp = sqltmp & " WHERE UPPER(TRIM(LETTER_NAME)) = " & "'" & CboLetterName.Text.Trim.ToUpper.Replace("'", "''") & "'" & " "
         If StaticDataHarrier._Databaselocation = "Harrier" Then
             StaticDataHarrier._MeetUP = CStr(Rnd())
