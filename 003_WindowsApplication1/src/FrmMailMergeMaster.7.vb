@@ -34,7 +34,7 @@ Partial Public Class FrmMailMergeMaster
             Dim getDatacond As String = ""
             strSql = ""
 
-            strSql += "select distinct(unitmanagerid)"
+            strSql += "select distinct unitmanagerid, unit_in_charge, initial"
             ' Names are upper-cased on both sides so the match ignores case, and single quotes are
             ' doubled so a name with an apostrophe stays inside the SQL string literal.
             strSql = strSql & " FROM LeasingApplication.mailing_list a, LeasingApplication.letter_master m  where A.LETTER_ID = M.LETTER_ID and UPPER(m.LETTER_NAME)='" & UCase(Me.CboLetterName.Text.Trim).Replace("'", "''") & "'"
@@ -43,7 +43,7 @@ Partial Public Class FrmMailMergeMaster
 
             If clsLoad.classLoadCodes.envSystemLocale = CRYP_ENCRYPT Then
                 clsLoad.classLoadCodes.envEncryptID = Rnd()
-                strSql = strSql + "LK_ENCRYPT_ID = " + clsLoad.classLoadCodes.envEncryptID
+                strSql = strSql.Replace(" ORDER BY ", " and LK_ENCRYPT_ID = " & clsLoad.classLoadCodes.envEncryptID & " ORDER BY ")
                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Personal, "......FrmMailMergeMaster.vb - prgrefreshapproval() - Encrypt with ID Connected>>" + strSql)
                 strSql = CCMService.Common.CommonCryptoEngine.EncryptSql(strSql, "YOUR_SQL_ENCRYPTION_KEY")
                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Personal, "......FrmMailMergeMaster.vb - prgrefreshapproval() - After Encryption Connected>>" + strSql)
@@ -59,7 +59,7 @@ Partial Public Class FrmMailMergeMaster
                         ' A row is approved only when its fields match the supervisor row,
                         ' ignoring case and surrounding spaces. Every supervisor row is checked
                         ' against every grid row.
-                        If UCase(grvwMailingList.GetRowCellValue(r, "unitmanagerid").ToString.Trim) = UCase(dtSupervisor.Rows(i)("unitmanagerid").ToString.Trim) And UCase(grvwMailingList.GetRowCellValue(r, "unit_in_charge").ToString.Trim) = UCase(dtSupervisor.Rows(i)("unit_in_charge").ToString.Trim) And UCase(grvwMailingList.GetRowCellValue(r, "initial").ToString.Trim) = UCase(dtSupervisor.Rows(i)("unit_in_charge").ToString.Trim) Then
+                        If UCase(grvwMailingList.GetRowCellValue(r, "unitmanagerid").ToString.Trim) = UCase(dtSupervisor.Rows(i)("unitmanagerid").ToString.Trim) And UCase(grvwMailingList.GetRowCellValue(r, "unit_in_charge").ToString.Trim) = UCase(dtSupervisor.Rows(i)("unit_in_charge").ToString.Trim) And UCase(grvwMailingList.GetRowCellValue(r, "initial").ToString.Trim) = UCase(dtSupervisor.Rows(i)("initial").ToString.Trim) Then
 
                             grvwMailingList.SetRowCellValue(r, "approval", 1)
                         End If
@@ -99,6 +99,7 @@ Partial Public Class FrmMailMergeMaster
         Dim result As DialogResult
 
         result = frm2.ShowDialog(Me)
+        frm2.Dispose()
     End Sub
 
     Private Sub tabctrlMailmerge_SelectedPageChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles tabctrlMailmerge.SelectedPageChanged
