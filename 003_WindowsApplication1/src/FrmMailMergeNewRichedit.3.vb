@@ -90,6 +90,7 @@ Partial Public Class FrmMailMergeNewRichedit
                 ' An empty template leaves both editors showing whatever they held before.
                 If byteArray.Length > 0 Then
                     RichEditControl1.LoadDocument(ms, DocumentFormat.Rtf)
+                    ms.Position = 0
                     RichEditControl2.LoadDocument(ms, DocumentFormat.Rtf)
                 End If
                 ' Only the first row is used; any extra rows are ignored.
