@@ -36,6 +36,10 @@ Partial Public Class FrmMailMergeNewRichedit
             ' An empty filter returns every row of the bound table, and CopyToDataTable throws if
             ' that table has no rows.
             Dim selectedRows As DataRow() = dtData.Select("")
+            If selectedRows.Length = 0 Then
+                DevExpress.XtraEditors.XtraMessageBox.Show("There is no data to merge.", Me.Text)
+                Exit Sub
+            End If
             dtSelected = selectedRows.CopyToDataTable()
             ' Counters are reset before the worker thread starts, so the thread and the timer both
             ' begin from zero.
@@ -63,6 +67,10 @@ Partial Public Class FrmMailMergeNewRichedit
                 Dim dtData As New DataTable()
                 dtData = CType(grconData.DataSource, DataTable)
                 Dim selectedRows As DataRow() = dtData.Select("")
+                If selectedRows.Length = 0 Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show("There is no data to merge.", Me.Text)
+                    Exit Sub
+                End If
                 dtSelected = selectedRows.CopyToDataTable()
                 modMailMerge.TotalData = dtSelected.Rows.Count
                 modMailMerge.ProcessedData = 0
