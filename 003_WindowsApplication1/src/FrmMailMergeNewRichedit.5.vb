@@ -10,6 +10,7 @@ Partial Public Class FrmMailMergeNewRichedit
 
     Private Sub SaveMultiplePdf()
 
+        Dim pdfFile As StreamWriter = Nothing
         Try
 
             Validate_LetterName()
@@ -58,10 +59,9 @@ Partial Public Class FrmMailMergeNewRichedit
 
             End If
             TmpStrng = frmMenu.Cmdlg.FileName
-            ' TmpPath is cut by length, not by matching text. For "C:\Out\" plus a 26-character
-            ' suggested name it gives "C:\Out\". This is the folder only when the saved name kept
-            ' the suggested length.
-            TmpPath = Mid(TmpStrng, 1, Len(TmpStrng) - Len(lettername))
+            ' TmpPath is cut by the length of the chosen file name, so for "C:\Out\name.pdf" it
+            ' gives "C:\Out\".
+            TmpPath = Mid(TmpStrng, 1, Len(TmpStrng) - Len(Path.GetFileName(TmpStrng)))
 
             ' The writer below opens in append mode, so without this delete the detail lines would
             ' follow the old file's contents.
@@ -72,7 +72,7 @@ Partial Public Class FrmMailMergeNewRichedit
             End If
             ' The file the user chose receives the plain-text detail lines, one per letter, not
             ' PDF content.
-            Dim pdfFile As New StreamWriter(TmpStrng, True)
+            pdfFile = New StreamWriter(TmpStrng, True)
             ' Letters exported below are appended to this document through AddPdf.
             Dim doc As New iTextSharp.text.Document
             Dim writer As PdfWriter
@@ -84,9 +84,9 @@ Partial Public Class FrmMailMergeNewRichedit
 
                 Case "CC-LEYA LETTER.pdf", "CC-LEYIA LETTER.pdf", "CC-LEYA LETTER 1.pdf"
                     For i As Integer = 0 To DTmultiple.Rows.Count - 1
-                        ' This is a substring test on the names listed so far, so a number
-                        ' contained in one already listed counts as seen and gets no letter.
-                        If strpersonname.IndexOf(DTmultiple.Rows(i)("Application_no").ToString.Trim) < 0 Then
+                        ' Each listed number ends with vbCrLf, so matching it between line breaks
+                        ' finds only a whole number already listed.
+                        If (vbCrLf & strpersonname).IndexOf(vbCrLf & DTmultiple.Rows(i)("Application_no").ToString.Trim & vbCrLf) < 0 Then
                             strpersonname = strpersonname & DTmultiple.Rows(i)("Application_no").ToString.Trim & vbCrLf
                             ' The case number always comes from the first row, and the file name
                             ' is built from the letter name, not a three-character prefix.
@@ -232,6 +232,7 @@ Partial Public Class FrmMailMergeNewRichedit
                     End If
                     ' This Close covers both paths of Case Else.
                     pdfFile.Close()
+                    doc.Close()
 
             End Select
 
@@ -242,6 +243,8 @@ Partial Public Class FrmMailMergeNewRichedit
             ' Files written before the failure stay on disk.
             HandleException(ex, Me)
 
+        Finally
+            If pdfFile IsNot Nothing Then pdfFile.Close()
         End Try
 
     End Sub
