@@ -126,7 +126,7 @@ Partial Public Class FrmMailMergeNewRichedit
 
             dtAll = DirectCast(grconData.DataSource, DataTable)
             rowsAll = dtAll.Select("select='Y'")
-            dtQueue = rowsAll.CopyToDataTable
+            If rowsAll.Length > 0 Then dtQueue = rowsAll.CopyToDataTable
             If dtQueue.Rows.Count = 0 Then
                 Dim xSave As DialogResult
                 xSave = XtraMessageBox.Show("No records selected.", Me.Text)
@@ -156,7 +156,7 @@ Partial Public Class FrmMailMergeNewRichedit
                 RichEditControl2.Options.MailMerge.ViewMergedData = True
                 RichEditControl2.ExportToPdf(P_folderNew & newPdfFileName)
                 If RichEdit2 = "Big5" Then
-                    Dim client As New System.Net.WebClient
+                    Using client As New System.Net.WebClient
                     ' Under the debugger, uploads go to the local endpoint. Otherwise the endpoint
                     ' is derived from glProcessImageWS by swapping the service file name for
                     ' "DeleteThumbnail".
@@ -165,9 +165,7 @@ Partial Public Class FrmMailMergeNewRichedit
                     Else
                         client.UploadFile(glProcessImageWS.Replace("FrmMergeQueueService.svc", "DeleteThumbnail"), P_folderNew & newPdfFileName)
                     End If
-
-                    iPDF = iPDF + 1
-                    giRecNo = iPDF + 1
+                    End Using
                 End If
                 iPDF = iPDF + 1
                 giRecNo = iPDF + 1
@@ -195,7 +193,7 @@ Partial Public Class FrmMailMergeNewRichedit
         Dim rowsAll() As DataRow
         dtAll = DirectCast(grconData.DataSource, DataTable)
         rowsAll = dtAll.Select("select='Y'")
-        dtQueue = rowsAll.CopyToDataTable
+        If rowsAll.Length > 0 Then dtQueue = rowsAll.CopyToDataTable
 
         If dtQueue.Rows.Count > 0 Then
             For i As Integer = 0 To dtQueue.Rows.Count - 1
