@@ -51,13 +51,14 @@ Partial Public Class FrmMailMergeNewRichedit
         dtGrid = grconData.DataSource
         ' Every grid row is copied into a new table that replaces the rich-edit merge source.
         ' CopyToDataTable throws InvalidOperationException when there are no rows, so an empty
-        ' grid never reaches the Count check.
+        ' grid gets an empty copy of its columns and stops at the Count check.
         drSelected = dtGrid.Select("")
-        dtMerge = drSelected.CopyToDataTable()
+        dtMerge = If(drSelected.Length > 0, drSelected.CopyToDataTable(), dtGrid.Clone())
         objNamespace = objOutlook.GetNamespace("")
         objFolder = CallByName(objNamespace, "", CallType.Method, 4)
         If dtMerge.Rows.Count > 0 Then
             Dim xmlWriter As New XmlTextWriter(Application.StartupPath & "", Encoding.Default)
+            Try
             xmlWriter.WriteStartDocument(True)
             xmlWriter.Formatting = System.Xml.Formatting.Indented
             xmlWriter.Indentation = 2
@@ -91,24 +92,30 @@ Partial Public Class FrmMailMergeNewRichedit
                             Dim blnAppend As Boolean = objZip.AppendOneFileOrDir(strFilePath, False)
                             blnResult = objZip.WriteZipAndClose()
                             ' After zipping, only the archive is left on disk to be attached.
-                            If File.Exists(strFilePath) Then File.Delete(strFilePath)
+                            If blnNewZip AndAlso blnAppend AndAlso blnResult Then
+                                If File.Exists(strFilePath) Then File.Delete(strFilePath)
+                            Else
+                                strAttachment = strFilePath
+                            End If
                         End If
                         Try
                             If ModGlobal.gMailType = "" Then
-                                Dim objMessage As New MailMessage()
+                                Using objMessage As New MailMessage()
                                 objMessage.From = New MailAddress(ModGlobal.gMailFrom)
                                 objMessage.To.Add(New MailAddress(strEmail))
                                 objMessage.Subject = CboLetterName.Text.Trim()
                                 objMessage.IsBodyHtml = True
                                 objMessage.Body = rchtxtEmailBody.HtmlText
                                 objMessage.Attachments.Add(New Attachment(strAttachment))
-                                Dim objSmtp As New SmtpClient()
+                                Using objSmtp As New SmtpClient()
                                 objSmtp.Credentials = New System.Net.NetworkCredential(ModGlobal.gSmtpUser, ModGlobal.gSmtpPassword)
                                 objSmtp.Host = ModGlobal.gSmtpHost
                                 objSmtp.Port = ModGlobal.gSmtpPort
                                 objSmtp.EnableSsl = ModGlobal.gSmtpEnableSsl
                                 objSmtp.Send(objMessage)
                                 blnResult = True
+                                End Using
+                                End Using
                             Else
                                 objMail = objOutlook.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem)
                                 CallByName(objMail, "", CallType.Let, CboLetterName.Text.Trim())
@@ -143,6 +150,16 @@ Partial Public Class FrmMailMergeNewRichedit
                         Catch ex As Exception
                             strError = ex.Message
                             blnDone = False
+                            With xmlWriter
+                                .WriteStartElement("")
+                                .WriteStartElement("")
+                                .WriteString(dtMerge.Rows(CInt(lngRow))("").ToString())
+                                .WriteEndElement()
+                                .WriteStartElement("")
+                                .WriteString(strError)
+                                .WriteEndElement()
+                                .WriteEndElement()
+                            End With
                         End Try
                     Else
                         With xmlWriter
@@ -155,7 +172,7 @@ Partial Public Class FrmMailMergeNewRichedit
                             .WriteEndElement()
                             .WriteEndElement()
                         End With
-                        blnDone = True
+                        blnDone = False
                     End If
                 Else
                     With xmlWriter
@@ -168,9 +185,9 @@ Partial Public Class FrmMailMergeNewRichedit
                         .WriteEndElement()
                         .WriteEndElement()
                     End With
-                    blnDone = True
+                    blnDone = False
                 End If
-                ' Every branch above sets blnDone, so this entry always reflects the current row.
+                ' Every branch above sets blnDone, so this entry is written only for a row that was sent.
                 If blnDone Then
                     With xmlWriter
                         .WriteStartElement("")
@@ -194,6 +211,9 @@ Partial Public Class FrmMailMergeNewRichedit
             xmlWriter.Flush()
             xmlWriter.Close()
             xmlWriter = Nothing
+            Finally
+                If xmlWriter IsNot Nothing Then xmlWriter.Close()
+            End Try
             If Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf ShowEmailDisplay))
             End If
