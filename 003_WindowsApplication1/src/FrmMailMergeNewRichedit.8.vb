@@ -165,7 +165,7 @@ Partial Public Class FrmMailMergeNewRichedit
                 End If
             End If
         Catch ex As Exception
-
+            ShowError(ex, Me)
         End Try
     End Sub
 
