@@ -38,10 +38,12 @@ Public Class FrmMobileVerify
 
             ' This call runs on the UI thread, so the form stays unresponsive until the service
             ' answers.
-            Dim response As WebResponse = request.GetResponse()
-            Dim reader As New StreamReader(response.GetResponseStream())
-            'For getting whole Json data you can use
-            cJson = reader.ReadToEnd()
+            Using response As WebResponse = request.GetResponse()
+                Using reader As New StreamReader(response.GetResponseStream())
+                    'For getting whole Json data you can use
+                    cJson = reader.ReadToEnd()
+                End Using
+            End Using
 
             'To deserialize Json object to Dictionary<string,string> : System.Web.Script.Serialization
             Dim js As New System.Web.Script.Serialization.JavaScriptSerializer()
