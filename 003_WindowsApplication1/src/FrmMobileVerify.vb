@@ -35,9 +35,12 @@ Public Class FrmMobileVerify
             Dim request = HttpWebRequest.Create(strReq)
             ' This call blocks the form until the service answers, and an HTTP error status raises
             ' a WebException.
-            Dim httpResponse As WebResponse = request.GetResponse()
-            Dim reader As New StreamReader(httpResponse.GetResponseStream)
-            Dim responseString As String = reader.ReadToEnd
+            Dim responseString As String = String.Empty
+            Using httpResponse As WebResponse = request.GetResponse()
+                Using reader As New StreamReader(httpResponse.GetResponseStream)
+                    responseString = reader.ReadToEnd
+                End Using
+            End Using
             Dim serializer As New JavaScriptSerializer
             ' Item throws KeyNotFoundException for any missing field read below, and the catch
             ' then shows the error instead of partial results.
