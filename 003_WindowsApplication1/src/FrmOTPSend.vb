@@ -151,7 +151,7 @@ Public Class FrmOTPSend
         Try
 
             Dim lcTemp As String = String.Empty
-            Dim lcEmail As New System.Net.Mail.MailMessage
+            Using lcEmail As New System.Net.Mail.MailMessage
             Dim lcSubject As String
             lcSubject = "Informasi OTP Untuk Emp Cost Control Management"
 
@@ -193,12 +193,13 @@ Public Class FrmOTPSend
                     lcEmail.To.Add(New System.Net.Mail.MailAddress(Address(index)))
                 Next
                 lcEmail.IsBodyHtml = True
-                Dim SmtpMail As New Net.Mail.SmtpClient
+                Using SmtpMail As New Net.Mail.SmtpClient
                 SmtpMail.Credentials = New System.Net.NetworkCredential(clsMain.lcUserName_Auth, clsMain.lcUserPassword_Auth)
                 SmtpMail.Host = clsMain.lcHost_Auth
                 SmtpMail.Port = clsMain.lcPortOutMail_Auth
                 SmtpMail.EnableSsl = clsMain.lcEnableSSL_Auth
                 SmtpMail.Send(lcEmail)
+                End Using
 
                 lcSent = True
             Else
@@ -233,6 +234,7 @@ Public Class FrmOTPSend
                 lcMailItem.Save()
                 lcMailItem.Send()
             End If
+            End Using
 
         Catch ex As Exception
             clsMain.ErrorMsg(ex, Nothing)
