@@ -131,8 +131,8 @@ Partial Public Class FrmNSDLCharges
             Dim curRow As Integer = dnFillDisplay.Position
             Select Case e.Button.ButtonType.ToString
                 Case "First" : curRow = 0
-                Case "NextPage" : curRow += 1
-                Case "PrevPage" : curRow -= 1
+                Case "NextPage", "Next" : curRow += 1
+                Case "PrevPage", "Prev" : curRow -= 1
                 Case "Last" : curRow = dtChargeDtl.Rows.Count - 1
             End Select
             ' ---- Validation | Retrieve open -------------------------------------------------------------------------------------------------- 
