@@ -44,7 +44,7 @@ Partial Public Class FrmNSDLCharges
                         .Add("MAINCODE^" & ctxtMainCode.Text.ToString.Trim)
                         .Add("DESCRIPTION^" & ctxtDesc.Text.ToString.Trim)
                         .Add("OPERATOR^" & ctxtOperator.Text.ToString.Trim)
-                        .Add("RATE^" & CType(INTBRANCHCODE, String))
+                        .Add("RATE^" & leAMC.EditValue)
                         .Add("AMC^" & STRAMC)
                         .Add("REMI^" & STRREMETAXCODE)
                         ' The flags are sent as 1 for checked and 2 for unchecked, never 0.
@@ -93,6 +93,7 @@ Partial Public Class FrmNSDLCharges
                 GetData()
 
             Catch ex As Exception
+                WaitForm.Instance("Visible", Nothing) = False
                 LD_ErrorHandler(ex, Me)
             End Try
         End If
@@ -104,7 +105,7 @@ Partial Public Class FrmNSDLCharges
             Try
                 ' Only the first grid row is checked to decide whether there is anything to
                 ' cancel.
-                If grvwCharges.GetRowCellValue(0, "BRANCHCODE").ToString.Trim <> "" Then
+                If Convert.ToString(grvwCharges.GetRowCellValue(0, "BRANCHCODE")).Trim <> "" Then
                     If dtCharges.Rows.Count > 0 Then
                         ' Mode "V" reopens the detail fields but keeps the DP lookup locked. The
                         ' grid becomes editable, except for CHARGETYPE and VALUE.
@@ -283,6 +284,7 @@ Partial Public Class FrmNSDLCharges
 
             GetData()
         Catch ex As Exception
+            WaitForm.Instance("Visible", Nothing) = False
             LD_ErrorHandler(ex, Me)
         End Try
     End Sub
