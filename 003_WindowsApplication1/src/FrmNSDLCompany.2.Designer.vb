@@ -483,7 +483,7 @@ Partial Class FrmNSDLCompany
         Me.SimpleLabelItem1.Name = "lblShortName"
         Me.SimpleLabelItem1.Padding = New DevExpress.XtraLayout.Utils.Padding(10, 2, 2, 2)
         Me.SimpleLabelItem1.Size = New System.Drawing.Size(171, 24)
-        Me.SimpleLabelItem1.Text = "Company PAN"
+        Me.SimpleLabelItem1.Text = "Phone No"
         Me.SimpleLabelItem1.TextAlignMode = DevExpress.XtraLayout.TextAlignModeItem.AutoSize
         Me.SimpleLabelItem1.TextSize = New System.Drawing.Size(55, 15)
         '
