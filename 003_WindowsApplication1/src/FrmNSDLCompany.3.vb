@@ -222,6 +222,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
             AddHandler loBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             Dim ldrDlgResult As DialogResult = .ShowDialog(Me)
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
@@ -235,6 +236,7 @@ Partial Public Class FrmNSDLCompany : Inherits FrmNSDLBase : Implements IZensatr
             FindIndex(lcFinalFocusString, Nothing, True, False)
         End If
         RemoveHandler loBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        loBrowse.Dispose()
         loBrowse = Nothing
     End Sub
 
