@@ -11,12 +11,11 @@ Partial Class FrmNSDLCompany
   ''' </summary>
   Private Property NewValue() As Object
     Get
-      ' The getter writes back into mNewValue, so a single read while mCucat equals
-      ' AutoCreate.TrueConstant wipes the stored value for good. Changing mCucat afterwards does
-      ' not bring the old value back. IIf evaluates both arguments every time, so keep them free
+      ' The getter leaves mNewValue untouched, so a read while mCucat equals
+      ' AutoCreate.TrueConstant keeps the stored value. Changing mCucat afterwards brings
+      ' the stored value back. IIf evaluates both arguments every time, so keep them free
       ' of side effects.
-      mNewValue = IIf(mCucat = AutoCreate.TrueConstant, "", mNewValue)
-      Return mNewValue
+      Return IIf(mCucat = AutoCreate.TrueConstant, "", mNewValue)
     End Get
     Set(ByVal value As Object)
       ' The setter stores the value as given, without any check; blanking only ever happens on
@@ -32,7 +31,7 @@ Partial Class FrmNSDLCompany
   End Sub
 
   Private Sub FrmNSDLCompany_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-    Finalize()
+    Dispose()
   End Sub
 
 End Class
