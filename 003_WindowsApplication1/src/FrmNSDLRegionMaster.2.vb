@@ -272,7 +272,7 @@ Public Class FrmNSDLRegionMaster
         lcFirmNumber = drcurrentRow("FirmNumber").ToString()
         ' The code and the firm together pick the record, because one region code can have a row
         ' for each firm.
-        FindIndex(String.Format("RegionCode ='{0}'", lcCode), lcFirmNumber, True, True)
+        FindIndex(String.Format("RegionCode ='{0}'", lcCode.Replace("'", "''")), lcFirmNumber, True, True)
     End Sub
 
     Public Overrides Sub FillDNFillDisplay()
@@ -307,7 +307,7 @@ Public Class FrmNSDLRegionMaster
         If mCucat = "I" Or mCucat = "U" Then Exit Sub
         Dim lcFirmNumber = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         Dim lcRegcode As String = ctxtRegionCode.Text
-        FindIndex(String.Format("RegionCode ='{0}'", lcRegcode), lcFirmNumber, False, True)
+        FindIndex(String.Format("RegionCode ='{0}'", lcRegcode.Replace("'", "''")), lcFirmNumber, False, True)
     End Sub
 
     Private Sub chkCboEditDPID_Closed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles chkCboEditFirmNo.Closed
@@ -448,7 +448,11 @@ Public Class FrmNSDLRegionMaster
             .mbmultivalue = True
             AddHandler lobrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             .ShowDialog(Me)
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                RemoveHandler lobrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
+                Exit Sub
+            End If
         End With
 
         Dim mcBrowseFilterString() As String = Split(lobrowse.pcBrowRetString, ",")
@@ -460,11 +464,12 @@ Public Class FrmNSDLRegionMaster
             Dim lcCode = lobrowse.grvwBrowse.GetRowCellValue(lobrowse.grvwBrowse.FocusedRowHandle, "RegionCode")
             ' The region code plus the firm number pick one record, because one code can exist for
             ' several firms.
-            Dim lcDocFilterstr As String = " RegionCode = '" & lcCode & "'"
+            Dim lcDocFilterstr As String = " RegionCode = '" & Convert.ToString(lcCode).Replace("'", "''") & "'"
             FindIndex(lcDocFilterstr, lcFirmNumber, True, False)
 
         End If
         RemoveHandler lobrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        lobrowse.Dispose()
         lobrowse = Nothing
     End Sub
 
@@ -494,10 +499,11 @@ Public Class FrmNSDLRegionMaster
         ' is RegionCode and index 5 is FirmNumber.
         mcSearchFilterString = Split(lofind.pcSearchRetString, "¥")
         If mcSearchFilterString.Count > 1 Then
-            lcFindFilterString = " RegionCode = '" & mcSearchFilterString(3) & "'"
+            lcFindFilterString = " RegionCode = '" & mcSearchFilterString(3).Replace("'", "''") & "'"
             FindIndex(lcFindFilterString, mcSearchFilterString(5), True, False)
         End If
         RemoveHandler lofind.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        lofind.Dispose()
         lofind = Nothing
 
     End Sub
@@ -508,6 +514,8 @@ Public Class FrmNSDLRegionMaster
         ' form values.
         If CallProcedure(lcRetMessage) Then
             CommonAfterOperation(grVwFirmDetails)
+        Else
+            Exit Sub
         End If
         If Not lcRetMessage.Equals(String.Empty) Then
             ZensatroShowMessage(lcRetMessage, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Me)
