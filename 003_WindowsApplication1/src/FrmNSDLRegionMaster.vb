@@ -287,7 +287,7 @@ Public Class FrmNSDLRegionMaster
         If lcReturnArray.GetValue(0, 2) = "E" Then
             pcMessage = lcReturnArray.GetValue(2, lcReturnArray.Length - 2).ToString
         Else
-            pcMessage = lcReturnArray
+            pcMessage = lcReturnArray.GetValue(2, lcReturnArray.Length - 2).ToString
             Dim W As DialogResult = GlobalFunctions.ShowMessage(pcMessage, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
             Return False
         End If
@@ -522,7 +522,11 @@ Public Class FrmNSDLRegionMaster
             AddHandler lcbrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
             Dim llDialogResult As DialogResult = .ShowDialog(Me)
             ''''''''' if form is closed with the cancel button being clicked on the form'''''
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then
+                RemoveHandler lcbrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+                .Dispose()
+                Exit Sub
+            End If
         End With
 
         Dim larry() As String = Split(lcbrow.pcBrowRetString, "|")
@@ -535,6 +539,7 @@ Public Class FrmNSDLRegionMaster
             FindIndex(lcWhereClause, lccucat, True, False)
         End If
         RemoveHandler lcbrow.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        lcbrow.Dispose()
         lcbrow = Nothing
 
     End Sub
@@ -575,6 +580,7 @@ Public Class FrmNSDLRegionMaster
             FindIndex(lcWhereClause, larry(5), True, False)
         End If
         RemoveHandler lcSearchFlm.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
+        lcSearchFlm.Dispose()
         lcSearchFlm = Nothing
 
     End Sub
