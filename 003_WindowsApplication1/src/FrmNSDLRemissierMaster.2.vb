@@ -173,7 +173,7 @@ Public Class FrmNSDLRemissierMaster
         Dim ldrvSearch As System.Data.DataRow = Me.grVWAllData.GetFocusedDataRow()
         Dim lcCode As String = ldrvSearch("RemissierCode").ToString()
         Dim lcFirmNumber As String = ldrvSearch("FirmNumber").ToString()
-        FindIndex(String.Format("RemissierCode ='{0}'", lcCode), lcFirmNumber, True, True)
+        FindIndex(String.Format("RemissierCode ='{0}'", lcCode.Replace("'", "''")), lcFirmNumber, True, True)
     End Sub
 
     Public Overrides Sub FillDNFillDisplay()
@@ -194,7 +194,7 @@ Public Class FrmNSDLRemissierMaster
 
         Dim lcFirmNumber As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         Dim lcRCode As String = ctxtRemissierCode.Text
-        FindIndex(String.Format("RemissierCode ='{0}'", lcRCode), CStr(lcFirmNumber), False, True)
+        FindIndex(String.Format("RemissierCode ='{0}'", lcRCode.Replace("'", "''")), CStr(lcFirmNumber), False, True)
     End Sub
 
     Private Sub OnSave()
