@@ -204,7 +204,7 @@ Public Class FrmNSDLRemissierMaster
         Dim drOutPut As DataRow = CType(grVWAllData, ColumnView).GetFocusedDataRow()
         Dim lccode As String = drOutPut("Code").ToString()
         Dim lc_panno As String = drOutPut("ExtCustId").ToString
-        FindIndex(String.Format("Dpid='{0}'", lccode), lc_panno, True, True)
+        FindIndex(String.Format("Dpid='{0}'", lccode.Replace("'", "''")), lc_panno, True, True)
 
     End Sub
 
@@ -226,7 +226,7 @@ Public Class FrmNSDLRemissierMaster
         End If
         Dim lcFirmNo As Object = grVwFirmDetails.GetRowCellValue(e.RowHandle, "ExtCustId")
         Dim lcdr As String = ctxtRemissierCode.Text
-        FindIndex(String.Format("Dpid='{0}'", lcdr), lcFirmNo, False, True)
+        FindIndex(String.Format("Dpid='{0}'", lcdr.Replace("'", "''")), lcFirmNo, False, True)
     End Sub
     ''' <summary>
     ''' Yes validates and saves. No leaves the operation through CommonAfterOperation. Cancel
