@@ -241,7 +241,7 @@ Public Class FrmNSDLSMSMessageDetails
                 larrayrjt.Add("INFIRMNUMBER¥I¥N¥")
                 larrayrjt.Add("ICUACT¥I¥C¥" & mcuAct)
                 larrayrjt.Add("INSMSOUTPUTTYPE¥I¥N¥" & cTxtSMSCode.Text)
-                larrayrjt.Add("ICSMSMESSAGE¥I¥C¥" & cTxtDescription.Text)
+                larrayrjt.Add("ICSMSMESSAGE¥I¥C¥" & MeMessage.Text)
                 lcRejectsmsCode = ""
                 lcRejectsmsCode = LD_ExecProcedure("ZENSATRO.SP_CDSLSMSMessageDetails", larrayrjt, gcUserId, gcUserPass, gcDataString(0), 1)
 
@@ -255,17 +255,21 @@ Public Class FrmNSDLSMSMessageDetails
                     Exit Sub
                 Else
                 End If
+                ' The edited message is kept for the NSDL save below.
+                Dim lcEditedMessage As String = MeMessage.Text
                 FillDataNavigator()
                 GetGridDetails()
                 dnFillDisplay.Enabled = True
                 moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
                 If mcuAct = "U" Then
-                    ' The saved record is found again by its index in the reloaded list, not by
-                    ' its code.
-                    DisplayRecords(dtDataNavigator.Rows(mncount).Item("SMS Code"))
+                    ' The saved record is found again by its code, and its row in the reloaded
+                    ' list is looked up for the navigator.
+                    mncount = NavigatorRowOf(cTxtSMSCode.Text)
+                    DisplayRecords(cTxtSMSCode.Text)
 
                     dnFillDisplay.Position = mncount
                 End If
+                MeMessage.Text = lcEditedMessage
 
 
             End If
@@ -295,12 +299,15 @@ Public Class FrmNSDLSMSMessageDetails
                 Else
                 End If
                 XtraMessageBox.Show(lcRejectsmsCode.Substring(2), "SMS Message Details Save")
+                ' Kept before the reload, whose grid rebind may show its first row.
+                Dim lcSavedCode As String = cTxtSMSCode.Text
                 FillDataNavigator()
                 GetGridDetails()
                 dnFillDisplay.Enabled = True
                 moldToolBar.LD_EnableDisableToolBar(LDBarManager, "Save")
                 If mcuAct = "U" Then
-                    DisplayRecords(dtDataNavigator.Rows(mncount).Item("SMS Code"))
+                    mncount = NavigatorRowOf(lcSavedCode)
+                    DisplayRecords(lcSavedCode)
 
                     dnFillDisplay.Position = mncount
                 End If
@@ -314,6 +321,13 @@ Public Class FrmNSDLSMSMessageDetails
             CatchOperations(ex, Me)
         End Try
     End Sub
+
+    Private Function NavigatorRowOf(SMSCode As String) As Integer
+        For lnRow As Integer = 0 To dtDataNavigator.Rows.Count - 1
+            If dtDataNavigator.Rows(lnRow).Item("SMS Code").ToString = SMSCode Then Return lnRow
+        Next
+        Return dnFillDisplay.Position
+    End Function
 
     Private Sub FrmNSDLSMSMessageDetails_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
@@ -385,8 +399,9 @@ Public Class FrmNSDLSMSMessageDetails
     End Sub
 
     Private Sub grVwMessageDetails_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grVwMessageDetails.FocusedRowChanged
-        ' Guards against an empty grid, where there is no focused row to read.
-        If grVwMessageDetails.RowCount > 0 Then
+        ' Guards against an empty grid, where there is no focused row to read, and follows the
+        ' grid only while the navigator is enabled.
+        If grVwMessageDetails.RowCount > 0 And dnFillDisplay.Enabled Then
             DisplayRecords(grVwMessageDetails.GetRowCellValue(grVwMessageDetails.FocusedRowHandle, "SMS Code"))
         End If
 
