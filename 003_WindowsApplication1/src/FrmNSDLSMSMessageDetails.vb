@@ -74,6 +74,13 @@ Public Class FrmNSDLSMSMessageDetails
         End Try
     End Sub
 
+    Private Function FindSMSCodeRow(ByVal SMSCode As String) As Integer
+        For i As Integer = 0 To SqlTable.Rows.Count - 1
+            If SqlTable.Rows(i).Item("SMSCode").ToString() = SMSCode Then Return i
+        Next
+        Return -1
+    End Function
+
     Public Sub RefreshData()
         Try
             ' Only Yes resets the screen. No and Cancel leave the current edit state as it is.
@@ -220,8 +227,9 @@ Public Class FrmNSDLSMSMessageDetails
                     cToolBar.LD_EnableDisableToolBar(LDBarManager, "True")
                     If strSMSCode = "E" Then
                         ' strCurrIndex is a String that is implicitly converted to a row index of
-                        ' SqlTable, the navigator table, after it is refilled. It holds the last
-                        ' navigator position.
+                        ' SqlTable, the navigator table, after it is refilled. It is set to the row
+                        ' of the SMS code being saved.
+                        strCurrIndex = FindSMSCodeRow(cTxtSMSCode.Text)
                         DisplayRecords(SqlTable.Rows(strCurrIndex).Item("SMSCode"))
                         dnFillDisplay.Position = strCurrIndex
                     End If
@@ -257,6 +265,7 @@ Public Class FrmNSDLSMSMessageDetails
                 dnFillDisplay.Enabled = True
                 cToolBar.LD_EnableDisableToolBar(LDBarManager, "True")
                 If strSMSCode = "E" Then
+                    strCurrIndex = FindSMSCodeRow(cTxtSMSCode.Text)
                     DisplayRecords(SqlTable.Rows(strCurrIndex).Item("SMSCode"))
                     dnFillDisplay.Position = strCurrIndex
                 End If
@@ -309,14 +318,14 @@ Public Class FrmNSDLSMSMessageDetails
             If e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.First Then
                 strCurrIndex = 0
             ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Next Then
-                strCurrIndex = strCurrIndex + 1
+                strCurrIndex = Math.Min(strCurrIndex + 1, SqlTable.Rows.Count - 1)
             ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Prev Then
-                strCurrIndex = strCurrIndex - 1
+                strCurrIndex = Math.Max(strCurrIndex - 1, 0)
             ElseIf e.Button.ButtonType = DevExpress.XtraEditors.NavigatorButtonType.Last Then
                 strCurrIndex = SqlTable.Rows.Count - 1
             End If
-            ' Keeps Prev on the first row and Next on the last row in range. With 3 rows at
-            ' position 2, Next gives 3, which fails "< 3", so nothing is redisplayed.
+            ' Keeps the index in range when the table is empty. With 3 rows at position 2,
+            ' Next stays at 2, so the last record is redisplayed.
             If (strCurrIndex >= 0 And strCurrIndex < SqlTable.Rows.Count) Then
                 DisplayRecords(SqlTable.Rows(strCurrIndex).Item("SMSCode").ToString())
             End If
