@@ -208,7 +208,7 @@ Partial Public Class FrmCDSLZonalmaster
         Dim firmnumber As String = frwHead.Item("FirmNumber").ToString
         ' Zonal code alone does not identify a row here; FirmNumber picks between rows that share
         ' the code.
-        FindIndex(String.Format("ZonalCode ='{0}'", ZOCode), firmnumber, True, True)
+        FindIndex(String.Format("ZonalCode ='{0}'", ZOCode.Replace("'", "''")), firmnumber, True, True)
     End Sub
     ''' <summary>
     ''' This procedure Fills the Combo-Box in the Footer Which Works As note Pad When Form Is Loaded 
@@ -233,7 +233,7 @@ Partial Public Class FrmCDSLZonalmaster
         If (mCucat = "I" Or mCucat = "U") Then Exit Sub
         Dim firmnumber = grVwFirmDetails.GetRowCellValue(e.RowHandle, "FirmNumber")
         Dim ZOCode As String = ctxtZonalCode.Text
-        FindIndex(String.Format("ZonalCode ='{0}'", ZOCode), firmnumber, False, True)
+        FindIndex(String.Format("ZonalCode ='{0}'", ZOCode.Replace("'", "''")), firmnumber, False, True)
     End Sub
     Private Sub ctxtCity_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ctxtCity.KeyPress
         If Not moCcmValidation.ValidateCharacter(e, False, True) Then
@@ -295,7 +295,7 @@ Partial Public Class FrmCDSLZonalmaster
         lcbrowsefield = Split(frmBrowse.pcBrowRetString, ",")
         If lcbrowsefield.Count > 0 Then
             lcbrowCol = frmBrowse.grvwBrowse.GetRowCellValue(frmBrowse.grvwBrowse.FocusedRowHandle, "FirmNumber")
-            lcbrowValue = " ZonalCode = '" & lcbrowsefield(1) & "'"
+            lcbrowValue = " ZonalCode = '" & lcbrowsefield(1).Replace("'", "''") & "'"
             FindIndex(lcbrowValue, lcbrowCol, True, False)
         End If
         RemoveHandler frmBrowse.grconBrowse.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
@@ -325,7 +325,7 @@ Partial Public Class FrmCDSLZonalmaster
         ' the firm number.
         lcsearchfield = Split(frmsearch.pcSearchRetString, "¥")
         If lcsearchfield.Count > 1 Then
-            Dim lcfindrowval As String = " ZonalCode = '" & lcsearchfield(1) & "'"
+            Dim lcfindrowval As String = " ZonalCode = '" & lcsearchfield(1).Replace("'", "''") & "'"
             FindIndex(lcfindrowval, lcsearchfield(6), True, False)
         End If
         RemoveHandler frmsearch.grConSearch.DataSourceChanged, AddressOf grConFirmDetails_DataSourceChanged
