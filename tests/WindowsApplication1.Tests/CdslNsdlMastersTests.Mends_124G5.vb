@@ -45,4 +45,23 @@ Partial Public Class CdslNsdlMastersTests
             PoaLeave(menu, "mnuNSDLSMSMessageDetails")
         End Try
     End Sub
+
+    ''' <summary>The NSDL region master finds a region whose code holds an apostrophe with Browse.</summary>
+    <Fact>
+    Public Sub NsdlRegionMasterFindsARegionCodeWithAnApostrophe()
+        OtherMastersTests.LoggedInMenu()
+        OtherMastersTests.Rows("insert into dpnsdl.tblromast (nfirmnumber, czocode, crocode, croname) values (1, 'ZN', 'R''N1', 'Quote Region')")
+        Dim opened As (Screen As Form, Button As DevExpress.XtraBars.BarItem) = Nothing
+        Try
+            opened = OtherMastersTests.Opened("mnuNSDLRegionMaster", "FrmNSDLRegionMaster")
+            Dim screen = opened.Screen
+            OtherMastersTests.Type(screen, "ctxtRegionName", "")
+            Dim shown = Press(screen, "Browse", pick:=CStr(OtherMastersTests.Rows("select cdpid from dpnsdl.tblcompany where nfirmnumber = 1").Rows(0)(0)))
+            Assert.Equal("R'N1", OtherMastersTests.Member(screen, "ctxtRegionCode").Text)
+            Assert.True(OtherMastersTests.Member(screen, "ctxtRegionName").Text = "Quote Region", String.Join(" | ", shown))
+        Finally
+            If opened.Screen IsNot Nothing Then OtherMastersTests.Leave(opened)
+            OtherMastersTests.Rows("delete from dpnsdl.tblromast where crocode = 'R''N1'")
+        End Try
+    End Sub
 End Class
