@@ -105,7 +105,13 @@ Public Class FrmPCRAuditReport
                 lcPCRRptQuery_LD = GetRefreshQueryFromLDTable()
         End Select
 
-        AssignGridData(lcPCRRptQuery_CCM, lcPCRRptQuery_LD)
+        Try
+            AssignGridData(lcPCRRptQuery_CCM, lcPCRRptQuery_LD)
+        Catch lopexp As Exception
+            WaitForm.Instance("Loading...") = False
+            'Pass control to CatchOperations Module for Further processing
+            CatchOperations(lopexp, Me)
+        End Try
 
         WaitForm.Instance("Loading...") = False
 
@@ -1071,8 +1077,8 @@ Public Class FrmPCRAuditReport
 
 #Region " Bank Details "
     ''' <summary>
-    ''' BANKCODE and ACCOUNTNUMBER are keys and are trimmed here. The LD query does not trim them,
-    ''' so a padding difference keeps the rows from matching.
+    ''' BANKCODE and ACCOUNTNUMBER are keys and are trimmed here, as in the LD query, so a padding
+    ''' difference does not keep the rows from matching.
     ''' </summary>
     Private Function GetRefreshQueryFromCCM_Bank_PCRTable() As String
         Dim lcPCRRptQuery As String = ""
@@ -1120,8 +1126,8 @@ Public Class FrmPCRAuditReport
 
 #Region " Bank Details "
     ''' <summary>
-    ''' LD bank side. Values are taken without TRIM, and padding is ignored only by the trimmed
-    ''' comparison at the end of GetColuredColumnName.
+    ''' LD bank side. Key values are trimmed. Compared values are taken without TRIM, and their
+    ''' padding is ignored only by the trimmed comparison at the end of GetColuredColumnName.
     ''' </summary>
     Private Function GetRefreshQueryFromLD_Bank_PCRTable() As String
         Dim lcPCRRptQuery As String = ""
@@ -1130,8 +1136,8 @@ Public Class FrmPCRAuditReport
         lcPCRRptQuery += "TRIM(LDFIBS.OOWNCODE) AS ""OWNCODE"", "
         lcPCRRptQuery += "TRIM(LDFIBS.CTERMCODE) AS ""TERMINALID"", "
         lcPCRRptQuery += "TRIM(LDFIBS.FIRMNUMBER) AS ""FIRMNUMBER"", "
-        lcPCRRptQuery += "NVL(CLIENTBANKACCOUNT.BANKCODE,' ') AS ""BANKCODE"", "
-        lcPCRRptQuery += "NVL(CLIENTBANKACCOUNT.BANKACCOUNTNUMBER,' ') AS ""ACCOUNTNUMBER"", "
+        lcPCRRptQuery += "NVL(TRIM(CLIENTBANKACCOUNT.BANKCODE),' ') AS ""BANKCODE"", "
+        lcPCRRptQuery += "NVL(TRIM(CLIENTBANKACCOUNT.BANKACCOUNTNUMBER),' ') AS ""ACCOUNTNUMBER"", "
         lcPCRRptQuery += "NVL(CLIENTBANKACCOUNT.BANKNAME,' ') AS ""LD_BANKNAME"", "
         lcPCRRptQuery += "NVL(CLIENTBANKACCOUNT.BANKACCOUNTNUMBER,' ') AS ""LD_ACCOUNTNUMBER"", "
         lcPCRRptQuery += "NVL(CLIENTBANKACCOUNT.BANKBRANCHCODE,' ') AS ""LD_BRANCHCODE"", "
@@ -1436,7 +1442,7 @@ Public Class FrmPCRAuditReport
     Private Sub ctxtbackofficecode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtbackofficecode.KeyDown
 
         If e.KeyCode = Keys.F2 Then
-            Dim lo_clientsearch As New frmCommonSearch
+            Using lo_clientsearch As New frmCommonSearch
             Dim lcqueryforsearch As String = ""
             Dim lcqueryarr() As String
 
@@ -1467,6 +1473,7 @@ Public Class FrmPCRAuditReport
                 lcqueryarr = Split(lo_clientsearch.pcSearchRetString, "¥")
                 ctxtbackofficecode.Text = lcqueryarr(0).ToString.Trim()
             End With
+            End Using
         End If
     End Sub
 
