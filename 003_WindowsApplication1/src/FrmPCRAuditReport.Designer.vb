@@ -178,11 +178,11 @@ Partial Class FrmPCRAuditReport
         Me.dteDateTo.Properties.AutoHeight = False
         Me.dteDateTo.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.dteDateTo.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.dteDateTo.Properties.DisplayFormat.FormatString = "dd/mm/yyyy"
+        Me.dteDateTo.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
         Me.dteDateTo.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.dteDateTo.Properties.EditFormat.FormatString = "dd/mm/yyyy"
+        Me.dteDateTo.Properties.EditFormat.FormatString = "dd/MM/yyyy"
         Me.dteDateTo.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.dteDateTo.Properties.Mask.EditMask = "dd/mm/yyyy"
+        Me.dteDateTo.Properties.Mask.EditMask = "dd/MM/yyyy"
         Me.dteDateTo.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.dteDateTo.Properties.NullDate = ""
         Me.dteDateTo.Size = New System.Drawing.Size(108, 19)
@@ -201,11 +201,11 @@ Partial Class FrmPCRAuditReport
         Me.dteDateFrom.Properties.AutoHeight = False
         Me.dteDateFrom.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.dteDateFrom.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
-        Me.dteDateFrom.Properties.DisplayFormat.FormatString = "dd/mm/yyyy"
+        Me.dteDateFrom.Properties.DisplayFormat.FormatString = "dd/MM/yyyy"
         Me.dteDateFrom.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.dteDateFrom.Properties.EditFormat.FormatString = "dd/mm/yyyy"
+        Me.dteDateFrom.Properties.EditFormat.FormatString = "dd/MM/yyyy"
         Me.dteDateFrom.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.dteDateFrom.Properties.Mask.EditMask = "dd/mm/yyyy"
+        Me.dteDateFrom.Properties.Mask.EditMask = "dd/MM/yyyy"
         Me.dteDateFrom.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTimeAdvancingCaret
         Me.dteDateFrom.Size = New System.Drawing.Size(108, 19)
         Me.dteDateFrom.TabIndex = 0
