@@ -102,6 +102,8 @@ Partial Public Class FrmPCRAuditReport
                 SqlStr_ccm = LoadCCM_Segment_PCRAuditDetails()
                 SqlStr_ld = LoadLD_Segment_PCRAuditDetails()
             Case "Charges Master"
+                SqlStr_ccm = LoadCCM_Charges_Master_PCRAuditDetails()
+                SqlStr_ld = LoadLD_Charges_Master_PCRAuditDetails()
             Case Else
                 SqlStr_ccm = LoadCCM_Charges_Master_PCRAuditDetails()
                 SqlStr_ld = LoadLD_Charges_Master_PCRAuditDetails()
@@ -141,6 +143,8 @@ Partial Public Class FrmPCRAuditReport
                 pcrowdt_ccm.PrimaryKey = {pcrowdt_ccm.Columns("ID"), pcrowdt_ccm.Columns("BACK_OFFICE_CODE"), pcrowdt_ccm.Columns("REQUESTNO"), pcrowdt_ccm.Columns("SEGMENT_CODE"), pcrowdt_ccm.Columns("EXG_CODE")}
                 pcrowdt_ld.PrimaryKey = {pcrowdt_ld.Columns("ID"), pcrowdt_ld.Columns("BACK_OFFICE_CODE"), pcrowdt_ld.Columns("REQUESTNO"), pcrowdt_ld.Columns("SEGMENT_CODE"), pcrowdt_ld.Columns("EXG_CODE")}
             Case "Charges Master"
+                pcrowdt_ccm.PrimaryKey = {pcrowdt_ccm.Columns("ID"), pcrowdt_ccm.Columns("BACK_OFFICE_CODE"), pcrowdt_ccm.Columns("REQUESTNO")}
+                pcrowdt_ld.PrimaryKey = {pcrowdt_ld.Columns("ID"), pcrowdt_ld.Columns("BACK_OFFICE_CODE"), pcrowdt_ld.Columns("REQUESTNO")}
             Case Else
                 pcrowdt_ccm.PrimaryKey = {pcrowdt_ccm.Columns("ID"), pcrowdt_ccm.Columns("BACK_OFFICE_CODE"), pcrowdt_ccm.Columns("REQUESTNO")}
                 pcrowdt_ld.PrimaryKey = {pcrowdt_ld.Columns("ID"), pcrowdt_ld.Columns("BACK_OFFICE_CODE"), pcrowdt_ld.Columns("REQUESTNO")}
@@ -176,6 +180,9 @@ Partial Public Class FrmPCRAuditReport
                 Dim pcsegmentcodecol As DataColumn = dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("SEGMENT_CODE").ToString(), GetType(String))
                 Dim pcexgcodecol As DataColumn = dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("EXG_CODE").ToString(), GetType(String))
             Case "Charges Master"
+                dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("ID").ToString(), GetType(String))
+                Dim pcbackofficecodetcol As DataColumn = dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("BACK_OFFICE_CODE").ToString(), GetType(String))
+                Dim pcreqnocol As DataColumn = dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("REQUESTNO").ToString(), GetType(String))
             Case Else
                 dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("ID").ToString(), GetType(String))
                 Dim pcbackofficecodetcol As DataColumn = dtPCRRow.Columns.Add(pcrowdt_ccm.Columns("BACK_OFFICE_CODE").ToString(), GetType(String))
@@ -373,7 +380,7 @@ Partial Public Class FrmPCRAuditReport
                         Dim current As String = dtrecord.Columns.Item(i).Caption.Replace("New", "")
                         Dim autorize As String = CStr(dtrecord.Rows.Item(j).Item(i))
                         Dim prevous As String = dtrecord.Rows.Item(j).Item(i + 1).ToString()
-                        dtnew.Rows.Add(repno, current, autorize, prevous)
+                        dtnew.Rows.Add(repno, current, prevous, autorize)
                     End If
                 End If
             Next
@@ -395,7 +402,7 @@ Partial Public Class FrmPCRAuditReport
 
     Private Sub ctxtapiscremovetxt_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtbackofficecode.KeyDown
         If e.KeyCode = Keys.F2 Then
-            Dim frmdiplycodeno As New frmCommonSearch
+            Using frmdiplycodeno As New frmCommonSearch
             Dim arrOutPut() As String
             Dim stSqlStr As String = ""
             stSqlStr = m_clsClientPCR.getpcrauditreportuery(1, "", gblUserID)
@@ -412,6 +419,7 @@ Partial Public Class FrmPCRAuditReport
                 arrOutPut = Split(frmdiplycodeno.pcSearchRetString, "|~")
                 ctxtbackofficecode.Text = arrOutPut(0).ToString().Trim()
             End With
+            End Using
         End If
     End Sub
 
