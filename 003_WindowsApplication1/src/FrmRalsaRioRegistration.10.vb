@@ -177,11 +177,11 @@ Partial Public Class FrmRalsaRioRegistration
                     Case "MCX COMM"
                         lcResult = lcResult + "COMM_KYC_MCX="
                     Case "NSE SLB"
-                        lcResult = lcResult + "COMM_KYC_MCX="
+                        lcResult = lcResult + "SLB_KYC_NSE="
                     Case "NSE CDS"
                         lcResult = lcResult + "CD_KYC_NSE="
                     Case "BSE F&O"
-                        lcResult = lcResult + "CM_KYC_BSE="
+                        lcResult = lcResult + "FO_KYC_BSE="
                     Case "BSE SLB"
                         lcResult = lcResult + "SLB_KYC_BSE="
                     Case "BSE CDS"
@@ -296,7 +296,7 @@ Partial Public Class FrmRalsaRioRegistration
         End If
         If chkEditEntireBranch.CheckState = CheckState.Unchecked AndAlso
                 String.IsNullOrEmpty(leBranch.Text) Then
-            moCcmTooltip.ShowToolTip(leFirmname, "Please select Branch", Nothing, ToolTipLocation.LeftCenter, True)
+            moCcmTooltip.ShowToolTip(leBranch, "Please select Branch", Nothing, ToolTipLocation.LeftCenter, True)
             Return False
         End If
         If cboDtCriteriaType.EditValue = Nothing Then
