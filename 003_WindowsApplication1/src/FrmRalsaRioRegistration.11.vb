@@ -2,6 +2,7 @@ Option Compare Text
 
 Imports System.Text
 Imports System.Text.Json
+Imports System.Globalization
 Imports DevExpress.Utils
 Imports DevExpress.Utils.Drawing.Helpers
 Imports DevExpress.XtraEditors
@@ -89,9 +90,8 @@ Partial Public Class FrmRalsaRioRegistration
             If bool50file = True Then
                 Dim totalrows = cArray.Length
                 Dim ncnt = totalrows / 50
-                ' Math.Round uses banker's rounding, so 125 rows give 2.5 and round to 2, while
-                ' 175 rows give 3.5 and round to 4.
-                lnnooffiles = Math.Round(ncnt)
+                ' A part-filled last file still counts as a file, so the count is rounded up.
+                lnnooffiles = Math.Ceiling(ncnt)
 
                 Dim nfilecnt As Integer = 1
                 Dim pcFileName11 = ""
@@ -100,12 +100,9 @@ Partial Public Class FrmRalsaRioRegistration
                     ' In split mode only rows with NCHECK = 1 are written, even when
                     ' chkselectedclient is unchecked.
                     If lcrow("NCHECK") = 1 Then
-                        loSb.Append(lcrow("C3SCHM") & vbTab & lcrow("C16SCHMDESC") & vbTab)
-                        loWtr.WriteLine(loSb.ToString())
-                        loSb.Clear()
-                        sbcnt = sbcnt + 1
                         ' Each file holds at most 50 data rows followed by the "*EOF**" marker.
-                        ' The writer is then replaced with one for the next numbered file.
+                        ' When another row follows a full file, the writer is replaced with one
+                        ' for the next numbered file.
                         If sbcnt = 50 Then
                             loWtr.WriteLine("*EOF**")
                             loWtr.Close()
@@ -119,6 +116,10 @@ Partial Public Class FrmRalsaRioRegistration
                             loWtr = New System.IO.StreamWriter(CMDFOLDER & pcFileName11, False, System.Text.Encoding.Default)
                             sbcnt = 0
                         End If
+                        loSb.Append(lcrow("C3SCHM") & vbTab & lcrow("C16SCHMDESC") & vbTab)
+                        loWtr.WriteLine(loSb.ToString())
+                        loSb.Clear()
+                        sbcnt = sbcnt + 1
                     End If
                 Next
             Else
@@ -128,8 +129,8 @@ Partial Public Class FrmRalsaRioRegistration
                     loSb.Clear()
                 Next
             End If
-            ' This closes whichever file is open last. With exactly 100 written rows, the third
-            ' file holds only this marker.
+            ' This closes whichever file is open last. A new file is opened only when a row
+            ' follows, so no file holds only this marker.
             loWtr.WriteLine("*EOF**")
             loWtr.Close()
         Catch ex As Exception
@@ -169,15 +170,15 @@ Partial Public Class FrmRalsaRioRegistration
         ' Only the date parts are compared, so equal start and end days produce a single equality
         ' test instead of a range.
         If dteditStartOpening.DateTime.Date.CompareTo(dteditEndOpening.DateTime.Date).Equals(0) Then
-            ' The date is turned into text using the current culture. Oracle can parse it only if
-            ' that text fits the 'MM/dd/yyyy HH:MI:SS AM' mask. Each bound is midnight, so on the
+            ' The date is turned into text with the invariant culture so that it fits the
+            ' 'MM/dd/yyyy HH:MI:SS AM' mask. Each bound is midnight, so on the
             ' end day only values at exactly midnight fall inside the range.
-            GetDateCondn = " AND " & pcDateCol & " = TO_DATE('" & dteditStartOpening.DateTime.Date & "', 'MM/dd/yyyy HH:MI:SS AM') "
+            GetDateCondn = " AND " & pcDateCol & " = TO_DATE('" & dteditStartOpening.DateTime.Date.ToString("MM/dd/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture) & "', 'MM/dd/yyyy HH:MI:SS AM') "
         Else
             ' Both bounds are inclusive. The leading " AND " lets the result be appended straight
             ' after an existing WHERE clause.
-            GetDateCondn = " AND " & pcDateCol & " >= TO_DATE('" & dteditStartOpening.DateTime.Date & "', 'MM/dd/yyyy HH:MI:SS AM') " _
-                & " AND " & pcDateCol & " <= TO_DATE('" & dteditEndOpening.DateTime.Date & "', 'MM/dd/yyyy HH:MI:SS AM')"
+            GetDateCondn = " AND " & pcDateCol & " >= TO_DATE('" & dteditStartOpening.DateTime.Date.ToString("MM/dd/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture) & "', 'MM/dd/yyyy HH:MI:SS AM') " _
+                & " AND " & pcDateCol & " <= TO_DATE('" & dteditEndOpening.DateTime.Date.ToString("MM/dd/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture) & "', 'MM/dd/yyyy HH:MI:SS AM')"
         End If
         Return GetDateCondn
     End Function
@@ -195,7 +196,7 @@ Partial Public Class FrmRalsaRioRegistration
             ",M.C3BRANCH 'C3BRANCH_MAST', L.C21LONGNM 'C21LONGNM_MAST',M.C3BRANCH 'C3BRANCH_MASLAST', L.C21LONGNM 'C21LONGNM_MASLAST',D.N4SRAMTPAIDL,MSTLSTDT.C8TRANSDT 'C8TRANSDT_MSTADM_LST'," &
             "M.C6EX_DT,M.C3BROKDT,M.C4SUBBROK,D.C5TAXSTAT,D.C10INTPAN,D.C4DIVO,D.C3DIVMD,D.C3DIVPMD,D.C3CMODE,D.C3CORRCMODE,M.C30ENT_LOGIN_ID 'MST_GST',D.C30ENT_LOGIN_ID 'DTL_GST',D.C30EXUSERNO 'mstidval' , D.C30EXUSERNO 'dtlidval',D.N12ACCNO " &
             "FROM CCM85_CAMS_MST M " &
-            "LEFT JOIN (SELECT N12ACCNO,C50CMIID,C30DP_ID,C6DPTY_ID,C15BNFCRY_ID,C20BNFCRY,C5CMIID_SLAVE,N4SRAMTPAIDL FROM CCM91_CAMS_DTL WHERE C2FILLER <> 'D' AND NVL(C5CMIID_SLAVE,'    ')='    ') D ON M.C20BNFCRY = D.C20BNFCRY AND M.C3FAMCD=D.C3FAMCD AND M.C3FLDRNO=D.C3FLDRNO AND D.N12ACCNO = M.N12ACCNO " &
+            "LEFT JOIN (SELECT * FROM CCM91_CAMS_DTL WHERE C2FILLER <> 'D' AND NVL(C5CMIID_SLAVE,'    ')='    ') D ON M.C20BNFCRY = D.C20BNFCRY AND M.C3FAMCD=D.C3FAMCD AND M.C3FLDRNO=D.C3FLDRNO AND D.N12ACCNO = M.N12ACCNO " &
             "LEFT JOIN (SELECT C30CMDESC10N,C5CMIID,C50CMIID FROM CCM91_CAMS_DTL WHERE C2FILLER <> 'D' AND C30CMDESC10N LIKE '%IIAMSI%' AND NVL(C5CMIID_SLAVE,'    ')='    ') nsdl ON nsdl.C50CMIID=D.C50CMIID AND D.C50CMIID=M.C50CMIID_SENA " &
             "LEFT JOIN (SELECT C3SCHM,C8TRANSDT FROM CCM85_MPROCESS WHERE C16REMARKS=' ' AND C2FILLER <> 'D' AND C2STATUS='C' AND C30LSTOPR=' ') MSTLSTDT ON MSTLSTDT.C3SCHM=M.C3SCHM " &
             "LEFT JOIN (SELECT C12BEFORE_CODE,C3SCHEME,C20SCDDESC FROM CCM86_SCHEME_MAST WHERE C2FILLER <> 'D')msst on C3SCHM=msst.C3SCHEME " &
