@@ -21,8 +21,9 @@ Partial Public Class FrmRalsaRioRegistration
             'Implements functionality
             lposettledate = Now.ToString("yyMMdd")
             ' In a custom format, "/" is replaced by the current culture's date separator, so this
-            ' part of the name depends on the machine's regional settings.
-            lddate = Now.ToString("MM/dd/yyyy")
+            ' part of the name depends on the machine's regional settings. A slash separator is
+            ' written as a dash so the name holds no path separator.
+            lddate = Now.ToString("MM/dd/yyyy").Replace("/", "-")
             ' This has the same value and format as the settlement date, and both are read from
             ' the clock at call time.
             llfuturesettledate = Now.ToString("yyMMdd")
