@@ -465,12 +465,12 @@ Partial Public Class FrmRalsaRioRegistration
                     poAraylist.Add("p_CompulsoryDis Number:=" & IIf(chkSendCompulBankDetails.Checked, 1, 0))
                     lnIndex = poAraylist.Add("P_TYPE number:=" &
                                     IIf(ChkSegmentClosoure.CheckState = CheckState.Checked, "1", "2"))
-                    Call GenGBoxFun("PKG_MCX_UCC_API.PRC_UPLOAD_UCC", poAraylist)
                     If lbUploadbyAPI = True Then 'for UCC Upload Through API
                         poAraylist.Add("p_choice1 varchar2:=" + "'APIDir'")
                     Else
                         lnIndex = poAraylist.Add("p_Choice2 varchar2:=''")
                     End If
+                    Call GenGBoxFun("PKG_MCX_UCC_API.PRC_UPLOAD_UCC", poAraylist)
                     pcProcName = "PKG_MCX_UCC_API.PRC_UPLOAD_UCC"
                 End If
             Case ""
