@@ -39,7 +39,7 @@ Partial Public Class FrmRalsaRioRegistration
     Private Function GetclStatus(ByVal lcWhereColumn As String) As String
         ' A picked list "A,B" becomes "'A','B'", ready for an SQL In list.
         Dim lcStatusIn As String = "'" & Replace(leldatuthoclientstatus.EditValue, ",", "','", , , vbText) & "'"
-        If Not lcStatusIn.Equals(String.Empty) Then
+        If Not lcStatusIn.Equals("''") Then
             ' The column is upper-cased first, so an "a." alias also takes this branch.
             If lcWhereColumn.Trim.ToUpper.Contains("A.") Then
                 ' The "A." branch adds no leading " And ", unlike the other branch, and compares
