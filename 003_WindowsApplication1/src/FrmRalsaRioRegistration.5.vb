@@ -89,7 +89,8 @@ Partial Public Class FrmRalsaRioRegistration
             Next
 
         Catch ex As Exception
-
+            Logger.WriteLog(LogCategory.Information, "FillTotalrecArray failed: " & ex.Message)
+            Throw
         End Try
 
     End Function
