@@ -72,10 +72,10 @@ Partial Public Class FrmRalsaRioRegistration
                             MessageBox.Show(ltpl_dtaupload.Item2, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Nothing)
                         Else
                             If ldta.Rows.Count > 0 Then
-                                If ldta.Columns.Contains("CLIENT") And ldta.Columns.Contains("STATUS") Then
+                                If ldta.Columns.Contains("CLIENTCODE") And ldta.Columns.Contains("STATUS") Then
                                     For intloopcounter = 0 To ldta.Rows.Count - 1
                                         Dim clcode As String = ldta.Rows(intloopcounter).Item("CLIENTCODE").ToString.Trim
-                                        Dim Lcstatus As String = ldta.Rows(intloopcounter).Item("CLIENT").ToString.Trim
+                                        Dim Lcstatus As String = ldta.Rows(intloopcounter).Item("STATUS").ToString.Trim
                                         Dim clientremarks = ldta.Rows(intloopcounter).Item("STATUS").ToString.Trim
                                         ' Option Compare Text makes this comparison
                                         ' case-insensitive, but the trailing period must match.
@@ -246,6 +246,7 @@ Partial Public Class FrmRalsaRioRegistration
 
             End Select
 
+            Return New Tuple(Of String, Boolean)("", True)
 
         Catch ex As Exception
             ' Rows added before the exception stay in modataAPIuploadstatus, so the table can hold
