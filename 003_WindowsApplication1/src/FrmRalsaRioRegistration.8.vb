@@ -199,18 +199,16 @@ Partial Public Class FrmRalsaRioRegistration
     Public Function JsonStringToDataTable(jsonString As String) As DataTable
         Dim dt As New DataTable()
 
-        Dim splitTest() As String = Split(jsonString.Replace("[{", "").Replace("}]", ""), "},{", -1, CompareMethod.Text)
+        Using jsonDoc As JsonDocument = JsonDocument.Parse(jsonString)
+        Dim splitTest As JsonElement.ArrayEnumerator = jsonDoc.RootElement.EnumerateArray()
 
         Dim propertyList As List(Of String) = New List(Of String)
 
-        For Each item In splitTest
+        For Each item As JsonElement In splitTest
 
-            Dim splitValue() As String = Split(item.Replace("""", "").Replace("""", ""), ",", -1, CompareMethod.Text)
-
-            For Each splitItem In splitValue
+            For Each splitItem As JsonProperty In item.EnumerateObject()
                 Try
-                    Dim n As Integer = splitItem.IndexOf(":")
-                    Dim header As String = splitItem.Substring(0, n - 1).Replace("""", "")
+                    Dim header As String = splitItem.Name
                     If Not propertyList.Contains(header) Then
 
                         propertyList.Add(header)
@@ -236,17 +234,14 @@ Partial Public Class FrmRalsaRioRegistration
 
         Next
 
-        For Each item In splitTest
-
-            Dim splitValue() As String = Split(item.Replace("""", "").Replace("""", ""), ",", -1, CompareMethod.Text)
+        For Each item As JsonElement In splitTest
 
 
             Dim dr As DataRow = dt.NewRow()
-            For i = 0 To splitValue.Count - 1
+            For Each pair As JsonProperty In item.EnumerateObject()
                 Try
-                    Dim n As Integer = splitValue(i).IndexOf(":")
-                    Dim header As String = splitValue(i).Substring(0, n - 1).Replace("""", "")
-                    Dim value As String = splitValue(i).Substring(n + 1).Replace("""", "")
+                    Dim header As String = pair.Name
+                    Dim value As String = If(pair.Value.ValueKind = JsonValueKind.String, pair.Value.GetString(), pair.Value.GetRawText())
 
                     dr(header.Trim) = value
 
@@ -259,6 +254,7 @@ Partial Public Class FrmRalsaRioRegistration
             dt.Rows.Add(dr)
 
         Next
+        End Using
 
         Return dt
     End Function
