@@ -62,6 +62,7 @@ Partial Public Class FrmRalsaRioRegistration
             ' result is "Api Error".
             Dim postData As Byte() = encoding.GetBytes(tcUserAuth.ToString())
             Dim request As HttpWebRequest = TryCast(WebRequest.Create(lcUrl), HttpWebRequest)
+            If loProxy IsNot Nothing Then request.Proxy = loProxy
             request.Method = "POST"
             request.ContentType = "application/json"
             If tcoption = "GetCriteria" Then
@@ -71,10 +72,10 @@ Partial Public Class FrmRalsaRioRegistration
 
             ElseIf tcoption = "PostData" Then
                 ' The header string must hold four parts separated by "~": temp token, process id,
-                ' user id and authorization value, in that order. Fewer parts make the indexing
-                ' throw, and the general Catch turns that into an "Api Error" result.
+                ' user id and authorization value, in that order. Fewer parts raise an
+                ' authorization error, and the general Catch turns that into an "Api Error" result.
                 Dim header() As String = tcHeader.Split("~")
-                If header.Count > 0 Then
+                If header.Count >= 4 Then
                     request.Headers.Add("CcmsTempToken", header(0))
                     request.Headers.Add("CCMSProcessId", header(1))
                     request.Headers.Add("UserId", header(2))
@@ -91,6 +92,7 @@ Partial Public Class FrmRalsaRioRegistration
 
             Dim requestStream As Stream = request.GetRequestStream()
             requestStream.Write(postData, 0, postData.Length)
+            requestStream.Close()
 
             Console.WriteLine("Sending request to API...")
             Dim response As HttpWebResponse = TryCast(request.GetResponse(), HttpWebResponse)
@@ -99,6 +101,8 @@ Partial Public Class FrmRalsaRioRegistration
             Dim reader As New System.IO.StreamReader(dataStream)
             Console.WriteLine("Received response from API...")
             respContent = reader.ReadToEnd()
+            reader.Close()
+            response.Close()
             Logger.WriteLog(LogCategory.Info, "Data. " & respContent)
             Logger.WriteLog(LogCategory.Info, "----------CallURL End---------")
 
@@ -111,6 +115,8 @@ Partial Public Class FrmRalsaRioRegistration
                     Using reader As New StreamReader(errorResponse.GetResponseStream())
                         Dim errorText As String = reader.ReadToEnd()
                         Console.WriteLine("Response error body: " & errorText)
+                        Logger.WriteLog(LogCategory.Err_, "Id Failed. Url: " & lcUrl & " Details follow..." & errorText & "StackTrace: " & errorText)
+                        Return errorText
                     End Using
                 End Using
             Else
@@ -165,7 +171,7 @@ Partial Public Class FrmRalsaRioRegistration
 
         End If
 
-        Dim lcfi As New System.IO.FileInfo(UCCFileDirectory + "\")
+        Dim lcfi As New System.IO.FileInfo(UCCFileDirectory + "\" + pcUccFileName)
 
         Dim lofolderbrows As New System.Windows.Forms.FolderBrowserDialog
 
@@ -286,11 +292,16 @@ Partial Public Class FrmRalsaRioRegistration
                     lcUccFilePath = Trim(WebSerUccFileDumpPath).TrimEnd("/") & "/" & UccDumpSubFolder.Trim & "/"
                 End If
 
-                ' The server transfer runs before the folder copy to the server. Neither result is
-                ' checked before the upload is recorded below.
+                ' The server transfer runs before the folder copy to the server, so on a first
+                ' import it finds no file there. Only the folder copy is checked before the upload
+                ' is recorded below.
                 Dim GenResponse = TransferServerFile(lcUccFilePath + lcFileName, lcFileName, Nothing)
 
                 Dim chkUccDir As Boolean = FolderTransferToServerFB(lcFileTransDir, lcFileName)
+                If Not chkUccDir Then
+                    XtraMessageBox.Show(Messages.MsgFailedToLoadUCCfile)
+                    Exit Sub
+                End If
 
             Else
                 Exit Sub
