@@ -107,7 +107,7 @@ Partial Public Class FrmProductMaster
             If lnPosition >= 0 And lnPosition < gtblFillProductMaster.Rows.Count Then
                 ' The first column of the table is taken as the product code key.
                 ProductDisplay(gtblFillProductMaster.Rows(lnPosition).Item(0).ToString)
-                grVwProduct.FocusedRowHandle = lnPosition
+                grVwProduct.FocusedRowHandle = grVwProduct.GetRowHandle(lnPosition)
             End If
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Navigate, ParamsAudit.Instance.Audit("mnuproductmast", lomObj.mcClassName, ""))
 
@@ -163,7 +163,7 @@ Partial Public Class FrmProductMaster
             Else
                 ' Equal dates pass; only an end date strictly before the start date is
                 ' rejected.
-                If CDate(dtxtEndDate.Text) < CDate(dtxtStartDate.Text) Then
+                If dtxtStartDate.Text.Trim <> ("") AndAlso CDate(dtxtEndDate.Text) < CDate(dtxtStartDate.Text) Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Product End date  cannot be earlier than the Start date", "Action not completed" & Text, MessageBoxButtons.OK)
                     dtxtEndDate.Focus()
                     Exit Sub
@@ -203,6 +203,10 @@ Partial Public Class FrmProductMaster
         ' Any row returned for this code counts as a duplicate.
         lcSQL = lomObj.getProductMaster(glngSolutionId, 1, cProductCode.Trim, Nothing)
         ltblFillProductMaster = LDLib.csFill(lcSQL, lgstrConstr, gnCommandTimeout, gcDataProvider(0), lcErrorMsg, Nothing)
+        If lcErrorMsg <> "" OrElse ltblFillProductMaster Is Nothing Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(lcErrorMsg, "Action not completed" & Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End If
         If ltblFillProductMaster.Rows.Count > 0 Then
             'Product code already exist
             DevExpress.XtraEditors.XtraMessageBox.Show("Product  already exists", "Action not completed" & Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -228,13 +232,14 @@ Partial Public Class FrmProductMaster
             If DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to view the document ?", "Information to user", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Try
 
-                    Dim Viewdoc As New System.Diagnostics.Process()
+                    Using Viewdoc As New System.Diagnostics.Process()
                     Viewdoc.StartInfo.FileName = pcReportPath
                     Viewdoc.StartInfo.Verb = "Open"
                     Viewdoc.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                     ' The file opens through the shell "Open" verb, so the associated program
                     ' shows it; any start failure becomes a message instead of an error.
                     Viewdoc.Start()
+                    End Using
                 Catch
                     DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Could not open the file Please check the settings", Windows.Forms.Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
