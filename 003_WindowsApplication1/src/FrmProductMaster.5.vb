@@ -31,7 +31,7 @@ Partial Public Class FrmProductMaster
                 Dim check As DialogResult
                 check = XtraMessageBox.Show("Please Check The Slab Structure")
             End If
-            For vinti As Integer = 0 To VDL2.Columns.Count - 1
+            For vinti As Integer = 0 To Math.Min(VarSPL.Count, VDL2.Columns.Count) - 1
                 VDL2.Columns.Item(vinti).Caption = VarSPL(vinti)
             Next
             WaitForm.Instance("Loading...", Nothing) = False
@@ -40,7 +40,10 @@ Partial Public Class FrmProductMaster
         Finally
             ' The table is disposed here whether loading succeeded or not, after the grid has been
             ' organised from it.
-            VDL2.Dispose()
+            WaitForm.Instance("Loading...", Nothing) = False
+            If VDL2 IsNot Nothing Then
+                VDL2.Dispose()
+            End If
         End Try
 
     End Sub
