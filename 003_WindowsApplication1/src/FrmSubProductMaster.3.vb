@@ -74,7 +74,7 @@ Partial Public Class FrmSubProductMaster
 
     Private Sub FrmSubProductMaster_ImBrowseButtonClick() Handles Me.ImBrowseButtonClick
 
-        Dim frmBrow As New FrmCommonBrowse
+        Using frmBrow As New FrmCommonBrowse
         Dim lcQry As String
 
         lcQry = objclsCMMaster.getSubProductMaster(LDCOMMON.GCGRPCODE, 3, "", LDCOMMON.GCLOCCODE)
@@ -101,6 +101,7 @@ Partial Public Class FrmSubProductMaster
 
             End If
         End With
+        End Using
     End Sub
 
     Private Sub FrmSubProductMaster_ImApproveButtonClick() Handles Me.ImApproveButtonClick
