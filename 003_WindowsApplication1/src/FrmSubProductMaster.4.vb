@@ -75,13 +75,14 @@ Partial Public Class FrmSubProductMaster
                         Dim MsgString As String = LD_Database.LD_InsertData(eTrail.TableName.subproductmaster, arrItemDetails, enCnst, enUserCode, enFnYr(0), 1)
                         WaitForm.Instance("", Nothing) = False
                         Dim msgSplit() As String = Split(MsgString, enMsgDelimiter)
-                        If MsgString.Substring(0, 2) <> eTrail.ERROR_RETURN Then
+                        If MsgString.Substring(0, 2) = eTrail.ERROR_RETURN Then
                             XtraMessageBox.Show(msgSplit(0).Substring(2), Cnst + Text, MessageBoxButtons.OK)
                         Else
                             XtraMessageBox.Show(MsgString.Substring(2), Cnst + Text, MessageBoxButtons.OK)
                             arrItemDetails.Clear()
+                            Dim pcSavedCode As String = ctxtSubProductcode.Text.Trim()
                             LD_ClearData()
-                            FillDisplayMode(ctxtSubProductName.Text)
+                            FillDisplayMode(pcSavedCode)
                             ctrlProperty()
                             LD_ToolBar.LD_EnableDisableToolBar(brMainMenu, "VIEW")
                             lD_CommonFunctions.LD_EnableChange(Me, False)
