@@ -72,19 +72,19 @@ Partial Public Class FrmSubProductMaster
             newCurrentRowValue = DNFillDisplay.Position
 
             ' Each button type sets a target index: PrevItem the first row, NextItem the last,
-            ' Prev one higher, Next one lower; other buttons keep the current position.
+            ' Prev one lower, Next one higher; other buttons keep the current position.
             Select Case e.Button.ButtonType.ToString()
                 Case "PrevItem"
                     newCurrentRowValue = 0
                 Case "NextItem"
                     newCurrentRowValue = dtSubProductMaster.Rows.Count - 1
                 Case "Prev"
-                    newCurrentRowValue = newCurrentRowValue + 1
-                Case "Next"
                     newCurrentRowValue = newCurrentRowValue - 1
+                Case "Next"
+                    newCurrentRowValue = newCurrentRowValue + 1
             End Select
 
-            ' Targets outside the table are dropped, for example 5 rows at index 4 with Prev gives
+            ' Targets outside the table are dropped, for example 5 rows at index 4 with Next gives
             ' 5, so nothing changes.
             If (newCurrentRowValue >= 0) And (newCurrentRowValue < dtSubProductMaster.Rows.Count) Then
                 FillDisplayControls(dtSubProductMaster.Rows(newCurrentRowValue)(0).ToString)
@@ -123,7 +123,7 @@ Partial Public Class FrmSubProductMaster
 
             FormatControls(dtLoadDetail, Me, True, Nothing, "", False, True, False)
         Finally
-            dtLoadDetail.Dispose()
+            If dtLoadDetail IsNot Nothing Then dtLoadDetail.Dispose()
         End Try
 
     End Sub
