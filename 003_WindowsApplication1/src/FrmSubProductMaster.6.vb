@@ -8,7 +8,7 @@ Public Class FrmSubProductMaster
     Private moLdcommFunc As New LDcommonFunctions 'Instance for the common function
     ''' <summary>
     ''' Mode flag. "I" means insert, "U" update, "D" delete, "R" refresh and "X" a save prompt that
-    ''' was answered No or Cancel. The leave validators run only in "I" or "U", and grid and
+    ''' was answered Cancel. The leave validators run only in "I" or "U", and grid and
     ''' navigator clicks are ignored in those modes. The value is also sent to the procedure as
     ''' icuact.
     ''' </summary>
@@ -48,9 +48,8 @@ Public Class FrmSubProductMaster
 
     Private Sub FrmSubProductMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so the form sees Escape before the focused editor does. The mode is
-        ' set to "R" before the confirmation, so it stays "R" even if the user answers No.
+        ' set to "R" only by frmRefresh, after the user confirms.
         If e.KeyChar = ChrW(Keys.Escape) Then
-            mCucat = "R"
             RaiseEvent frmRefresh()
         End If
     End Sub
@@ -63,8 +62,8 @@ Public Class FrmSubProductMaster
         dtxtStartDate.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
         dtxtEndDate.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
 
-        dtxtEndDate.DateTime = Now.Date.ToString("dd/MM/yyyy")
-        dtxtEndDate.DateTime = Now.Date.ToString("dd/MM/yyyy")
+        dtxtStartDate.DateTime = Now.Date
+        dtxtEndDate.DateTime = Now.Date
 
         moLdcommFunc.LD_DisableCloseButton(Me.Handle)
 
@@ -415,6 +414,7 @@ Public Class FrmSubProductMaster
             If moDataTable.Rows.Count > 0 Then
                 DNFillDisplay.Enabled = True
                 DisplayRecords(moDataTable.Rows(0).Item(0).ToString)
+                FillGrid()
             End If
         End If
     End Sub
@@ -511,11 +511,11 @@ Public Class FrmSubProductMaster
             moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "R"
         ElseIf (lcResult) = Windows.Forms.DialogResult.No Then
             ' No returns to editing, and the code stays editable only for a new entry.
             moLdcommFunc.LD_EnableChange(Me, True)
             ctxtSubProductcode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
         ElseIf (lcResult) = Windows.Forms.DialogResult.Cancel Then
             ' Cancel discards the edits, reloads the table, and shows the grid's focused row if
             ' there is one, otherwise the first row.
@@ -613,7 +613,7 @@ Public Class FrmSubProductMaster
             If dtxtEndDate.Text.Trim = "" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("End Date cannot be Left Empty", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 dtxtEndDate.Focus()
-            ElseIf CDate(dtxtEndDate.Text) < CDate(dtxtStartDate.Text) Then
+            ElseIf dtxtStartDate.Text.Trim <> "" AndAlso CDate(dtxtEndDate.Text) < CDate(dtxtStartDate.Text) Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("End Date cannot be less than Start date", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
                 dtxtEndDate.Focus()
             End If
@@ -809,7 +809,7 @@ Public Class FrmSubProductMaster
             FrmSpreadSheet.ShowDocument(dtgrid, Me, True, Nothing, "Sub-Product Master", False, True, False)
         Finally
             ' Runs even when the spreadsheet call throws.
-            dtgrid.Dispose()
+            If dtgrid IsNot Nothing Then dtgrid.Dispose()
         End Try
     End Sub
 
