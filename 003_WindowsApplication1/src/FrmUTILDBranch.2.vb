@@ -32,7 +32,7 @@ Public Class FrmUTILDBranch
     ''' time. The close is queued with BeginInvoke so it runs after this handler returns.
     ''' </summary>
     Private Sub FrmLDBranch_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        If (CheckProfile()) Then
+        If (Not CheckProfile()) Then
             Me.BeginInvoke(New MethodInvoker(AddressOf FormCloseIt))
         End If
     End Sub
@@ -197,6 +197,8 @@ Public Class FrmUTILDBranch
 
             Catch ex As Exception
                 CatchOperations(ex, Me)
+            Finally
+                FileOut.Close()
             End Try
         End If
 
@@ -209,8 +211,9 @@ Public Class FrmUTILDBranch
         If LdDetailsTable.Rows.Count > 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Profile is not set properly", "ZENSATRO - " & Me.Text, MessageBoxButtons.OK)
             ProfileCreated = False
+        Else
+            ProfileCreated = True
         End If
-        ProfileCreated = True
 
         Return ProfileCreated
 
