@@ -40,9 +40,9 @@ Public Class FrmUTILDBranch
     End Sub
 
     Private Sub FrmUTILDBranch_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        If CheckProfile() Then
-            ' BeginInvoke defers Close until the Activated handler has returned. FormClosing still
-            ' cancels it unless FcanCloseForm is set.
+        If Not CheckProfile() Then
+            ' BeginInvoke defers the close until the Activated handler has returned. It goes
+            ' through Exit, which sets FcanCloseForm, so FormClosing lets it through.
             Me.BeginInvoke(New MethodInvoker(AddressOf CloseThisForm))
         End If
 
@@ -50,12 +50,12 @@ Public Class FrmUTILDBranch
 
     Private Sub CloseThisForm()
 
-        Me.Close()
+        cmdExit_Click(cmdExit, EventArgs.Empty)
     End Sub
 
     Private Sub FrmUTILDBranch_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' This also catches the system close and the deferred Close from Activated. Exit is the
-        ' only path that sets the flag and re-enables the parent menus.
+        ' This also catches the system close. Exit, which the deferred close from Activated also
+        ' takes, is the only path that sets the flag and re-enables the parent menus.
         If Not FcanCloseForm Then e.Cancel = True
     End Sub
 
@@ -106,10 +106,16 @@ Public Class FrmUTILDBranch
         Dim FirmROw As DataRow
         FLDFIRMNAME = ccboFirmName.Text
 
-        FirmROw = DT_FirmDetails.Rows.Find(FLDFIRMNAME)
+        Dim FoundRows() As DataRow = DT_FirmDetails.Select("CFIRMNAME = '" + FLDFIRMNAME.Replace("'", "''") + "'")
+        If FoundRows.Length > 0 Then
+            FirmROw = FoundRows(0)
+        Else
+            FirmROw = Nothing
+        End If
 
         If FirmROw Is Nothing Then
             XtraMessageBox.Show("Firm details not found....", "<" + Me.Text, MessageBoxButtons.OK)
+            Exit Sub
         Else
             FLDBRANCHNAME = FirmROw("CFIRMCODE").ToString
         End If
@@ -184,6 +190,10 @@ Public Class FrmUTILDBranch
 
             Catch ex As Exception
                 WriteErrorLog(ex, Me)
+                WaitForm.Instance.ShowLoadpage() = False
+                XtraMessageBox.Show(ex.Message, "<" + Me.Text + ">", MessageBoxButtons.OK)
+            Finally
+                sWriter.Dispose()
             End Try
         End If
 
@@ -194,7 +204,7 @@ Public Class FrmUTILDBranch
         Dim dt As DataTable = CryptingEngine.GetProfileDetails()
         If dt.Rows.Count > 0 Then
             Dim STRMSG As DialogResult = XtraMessageBox.Show("no access to open this profile, properaccess is not provided...", "<" + Me.Text, MessageBoxButtons.OK)
-            CheckProfile = False
+            Return False
         End If
         Return True
     End Function
