@@ -268,7 +268,10 @@ Public Class FrmUserRole
             ' The navigator position is kept so it can be restored after the save.
             rowpos = DNFillDisplay.Position
             ' If the upload fails, the procedure is not called.
-            If Not Ftptransfer(gcLocalOutPutFolder, "\" & mocsvFileName) Then Exit Sub
+            If Not Ftptransfer(gcLocalOutPutFolder, "\" & mocsvFileName) Then
+                WaitForm.Instance("Loading...", Nothing) = False
+                Exit Sub
+            End If
             Alist = New ArrayList
             Alist.Add("oresult¥O¥C¥")
             Alist.Add("icuact¥I¥C¥" & mucat)
@@ -414,6 +417,7 @@ Public Class FrmUserRole
             DisplayRecords(modatatable.Rows(rowpos).Item(1).ToString())
             If e.Button.ButtonType.ToString() = "Prev" Then
                 DNFillDisplay.Position = leUserRole.ItemIndex + 1
+                ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Navigate, frmMenu.mnuuserrole)
                 Exit Sub
             Else
                 DNFillDisplay.Position = leUserRole.ItemIndex - 1
