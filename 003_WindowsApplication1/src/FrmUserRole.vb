@@ -117,7 +117,7 @@ Public Class FrmUserRole
             FillData()
             ' Needs FillData to have loaded at least one role. Column 1 of the first row is the
             ' role name passed to Fill_Grid.
-            Fill_Grid(dtbusiness.Rows(0)(1).ToString())
+            If dtbusiness.Rows.Count > 0 Then Fill_Grid(dtbusiness.Rows(0)(1).ToString())
             ' Checked maps to decimal 1 and unchecked, grayed and null all map to 0, so nselected
             ' only ever holds 1 or 0 for the save file.
             RepoItemCheckEdit.ValueChecked = 1D
@@ -255,7 +255,7 @@ Public Class FrmUserRole
 
                 ' The file is overwritten, not appended, and is written in the system default
                 ' encoding.
-                Dim objWriter As New System.IO.StreamWriter(gcFilePath & "\" & FullName, False, System.Text.Encoding.Default)
+                Using objWriter As New System.IO.StreamWriter(gcFilePath & "\" & FullName, False, System.Text.Encoding.Default)
                 TextLine = ""
 
                 For i As Integer = 0 To dtmod.Rows.Count - 1
@@ -268,6 +268,7 @@ Public Class FrmUserRole
                 ' The file always ends with an empty line.
                 objWriter.WriteLine("")
                 objWriter.Close()
+                End Using
 
                 Dim intPos As Integer
                 ' The navigator position is captured here so it can be restored after a successful
@@ -275,7 +276,10 @@ Public Class FrmUserRole
                 intPos = DNFillDisplay.Position
 
                 ' Stops when the exported file cannot be found.
-                If LD_FilesExist(gcFilePath, "\" & FileName) = False Then Exit Sub
+                If LD_FilesExist(gcFilePath, "\" & FileName) = False Then
+                    WaitForm.Instance("Loading...", Nothing) = False
+                    Exit Sub
+                End If
 
                 Dim objArrayListtext As ArrayList
                 objArrayListtext = New ArrayList()
@@ -316,6 +320,7 @@ Public Class FrmUserRole
                     leUserRole.Focus()
                     DNFillDisplay.Enabled = True
                     DNFillDisplay.Position = intPos
+                    strseltransaction = ""
                     grVwUserRole.OptionsBehavior.Editable = False
                     grVwUserRole.Columns(0).OptionsColumn.AllowEdit = False
                     grVwUserRole.Columns(1).OptionsColumn.AllowEdit = False
@@ -326,6 +331,7 @@ Public Class FrmUserRole
 
             End If
         Catch ex As Exception
+            WaitForm.Instance("Loading...", Nothing) = False
             ShowErrorInfo(ex, Me)
         End Try
 
@@ -429,9 +435,9 @@ Public Class FrmUserRole
                 Case "PrevPage"
                     intpos = dtbusiness.Rows.Count - 1
                 Case "Prev"
-                    intpos = intpos + 1
-                Case "Next"
                     intpos = intpos - 1
+                Case "Next"
+                    intpos = intpos + 1
             End Select
             ' Keeps intpos inside the rows of dtbusiness before it is used as an index.
             If intpos >= 0 And intpos < dtbusiness.Rows.Count Then
