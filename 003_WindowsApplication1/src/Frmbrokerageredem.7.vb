@@ -404,7 +404,7 @@ Public Class FrmBrokerageRedem
 
             lccommandText &= "  Select cBrokcode"
             lccommandText &= "    from tblstockbrokeragedetails"
-            lccommandText &= "   Where cbrokeragetype = 'DELIVERY  '"
+            lccommandText &= "   Where cbrokeragetype = 'DELIVERY'"
             ' Val reads the leading number whatever the regional settings. Formatting with the
             ' invariant culture keeps '.' as the decimal mark in the SQL; for example "0.25" gives
             ' 0.25, not "0,25".
@@ -523,25 +523,25 @@ Public Class FrmBrokerageRedem
                 lccommandText &= "   '" & gcUserId.ToUpper() & "',"
                 ' Commas are stripped because Val stops at the first one. For example,
                 ' Val("1,234.50") is 1, while Val("1234.50") is 1234.5.
-                lccommandText &= "   " & Val(cTxtDpHold.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtFinBal.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtClearBal.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtLastTurn.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtLastBrok.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtCurrTurn.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtCurrBrok.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtNoOfChqSub.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtValueOfChqSub.Text.Replace(",", "")) & ","
-                lccommandText &= "   " & Val(cTxtBounceChq.Text.Replace(",", "")) & ","
+                lccommandText &= "   " & Val(cTxtDpHold.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtFinBal.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtClearBal.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtLastTurn.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtLastBrok.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtCurrTurn.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtCurrBrok.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtNoOfChqSub.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtValueOfChqSub.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(cTxtBounceChq.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' Converts dd/MM/yyyy to dd/MMM/yyyy with English month names; for example
                 ' "01/01/1900" becomes "01/Jan/1900".
-                lccommandText &= "   '" & Date.ParseExact(cTxtBounceDate.Text, "dd/MM/yyyy", New System.Globalization.CultureInfo("en-US")).ToString("dd/MMM/yyyy") & "',"
-                lccommandText &= "   " & Val(nTxtCurDelPer.Text) & ","
-                lccommandText &= "   " & Val(nTxtCurJobPer.Text) & ","
+                lccommandText &= "   '" & Date.ParseExact(cTxtBounceDate.Text, "dd/MM/yyyy", New System.Globalization.CultureInfo("en-US")).ToString("dd/MMM/yyyy", New System.Globalization.CultureInfo("en-US")) & "',"
+                lccommandText &= "   " & Val(nTxtCurDelPer.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                lccommandText &= "   " & Val(nTxtCurJobPer.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 ' A delivery row carries only the delivery proposal. The jobbing proposal is
                 ' stored as 0 in the next value, which is what the modify check in the validation
                 ' relies on.
-                lccommandText &= "   " & Val(lePropDelPer.Text) & ","
+                lccommandText &= "   " & Val(lePropDelPer.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                 lccommandText &= "   0,"
                 ' The remark has its quotes doubled. The blank ' ' values fill the branch,
                 ' approver and status columns between CREMARK and the proposed codes, in column
@@ -594,23 +594,23 @@ Public Class FrmBrokerageRedem
                     lccommandText &= "   '" & gcdefaultfirm & "',"
                     lccommandText &= "   " & moDataTableClient.Rows(0).Item("ncommonclientnumber") & ","
                     lccommandText &= "   '" & gcUserId.ToUpper() & "',"
-                    lccommandText &= "   " & Val(cTxtDpHold.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtFinBal.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtClearBal.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtLastTurn.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtLastBrok.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtCurrTurn.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtCurrBrok.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtNoOfChqSub.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtValueOfChqSub.Text.Replace(",", "")) & ","
-                    lccommandText &= "   " & Val(cTxtBounceChq.Text.Replace(",", "")) & ","
-                    lccommandText &= "   '" & Date.ParseExact(cTxtBounceDate.Text, "dd/MM/yyyy", New System.Globalization.CultureInfo("en-US")).ToString("dd/MMM/yyyy") & "',"
-                    lccommandText &= "   " & Val(nTxtCurDelPer.Text) & ","
-                    lccommandText &= "   " & Val(nTxtCurJobPer.Text) & ","
+                    lccommandText &= "   " & Val(cTxtDpHold.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtFinBal.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtClearBal.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtLastTurn.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtLastBrok.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtCurrTurn.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtCurrBrok.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtNoOfChqSub.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtValueOfChqSub.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(cTxtBounceChq.Text.Replace(",", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   '" & Date.ParseExact(cTxtBounceDate.Text, "dd/MM/yyyy", New System.Globalization.CultureInfo("en-US")).ToString("dd/MMM/yyyy", New System.Globalization.CultureInfo("en-US")) & "',"
+                    lccommandText &= "   " & Val(nTxtCurDelPer.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
+                    lccommandText &= "   " & Val(nTxtCurJobPer.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     ' Mirror of the delivery insert: 0 for the delivery proposal, then the jobbing
                     ' proposal.
                     lccommandText &= "   0,"
-                    lccommandText &= "   " & Val(lePropJoblPer.Text) & ","
+                    lccommandText &= "   " & Val(lePropJoblPer.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
                     lccommandText &= "   '" & cTxtRemark.Text.Replace("'", "''") & "',' ','" & gcUserId.ToUpper().Trim() & "',' ',' ',' ',' ',' ',' ',' ',' ',"
                     lccommandText &= "   ' ',"
                     lccommandText &= "   '" & cTxtPropJobCode.Text & "',"
