@@ -104,8 +104,8 @@ Partial Public Class frmidbiagentmast
         Dim pcformname As String = "Agent Master"
         Dim pbretmodi As Boolean = LD_Validate_RecordFound_or_Not(pcrecord, pcformname)
         If pbretmodi = False Then Exit Sub
-        ' Save refuses while the table holds no rows, even for a record typed in under New.
-        If tblNORBENOAgent.Rows.Count = 0 Then
+        ' Save refuses while the table holds no rows, unless a record is being typed in under New.
+        If tblNORBENOAgent.Rows.Count = 0 AndAlso Not ctxtAgentCode.Enabled Then
             Dim pcres As DialogResult = XtraMessageBox.Show("No Agent Master details found to save", Me.Text, MessageBoxButtons.OK)
             Exit Sub
         End If
