@@ -73,7 +73,7 @@ Partial Public Class frmImpData
                 Case A.MC(5071129)
                     ' An empty code stops the browse before the dialog opens, so a file is never
                     ' chosen for this type without one.
-                    If ledpcode.EditValue.ToString = "" Then
+                    If Convert.ToString(ledpcode.EditValue) = "" Then
                         Dim result As DialogResult = XtraMessageBox.Show(Me, A.MC(5074173), A.MC(1127371) & Me.Text, MessageBoxButtons.OK)
                         Return
                     End If
@@ -517,8 +517,9 @@ Partial Public Class frmImpData
                         ' until BackGroundImportData returns.
                         CA = New System.Threading.Thread(AddressOf BackGroundImportData)
                         CA.Start()
+                    Case Else
+                        lblLoading.Visible = False
                 End Select
-                lblLoading.Visible = False
             End If
         Catch ex As Exception
             ' Any error from the checks, the dialog or starting the thread is handed to
