@@ -193,7 +193,7 @@ Partial Public Class frmNomineeDetails
                         End If
 
                         ' The minor flag is recalculated only when a date is present. When the
-                        ' date is blank, the checkbox keeps whatever state it already had.
+                        ' date is blank, the checkbox is cleared.
                         If ddpnsdl2ndminornomdob.Text <> "" Then
                             ' CDate reads the editor's text back using the current culture's date
                             ' format.
@@ -207,6 +207,8 @@ Partial Public Class frmNomineeDetails
                             Else
                                 chknsdl2ndnomminorflag.CheckState = CheckState.Unchecked
                             End If
+                        Else
+                            chknsdl2ndnomminorflag.CheckState = CheckState.Unchecked
                         End If
 
                         If IsDBNull(dtnsdlquery.Rows(0)(123)) Then
@@ -225,6 +227,8 @@ Partial Public Class frmNomineeDetails
                             Else
                                 chknsdl3rdnomminorflag.CheckState = CheckState.Unchecked
                             End If
+                        Else
+                            chknsdl3rdnomminorflag.CheckState = CheckState.Unchecked
                         End If
                         ctxtnsdl1stnomrelid.Text = dtnsdlquery.Rows(0)(124).ToString.Trim
                         ctxtnsdl2ndnomRelId.Text = dtnsdlquery.Rows(0)(125).ToString.Trim
