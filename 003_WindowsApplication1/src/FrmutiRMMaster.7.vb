@@ -138,9 +138,9 @@ Partial Public Class FrmutiRmmaster
             If Trim(ctxtPANNumber.Text) <> "" Then
 
                 Dim i As Integer = 0
-                ' i runs from 1 to 11 because it is incremented before use, and only positions 1
-                ' to 10 match a branch. The pattern is five letters, four digits and one letter,
-                ' e.g. "ABCDE1234F".
+                ' i runs from 1 to 11 because it is incremented before use, and a non-blank
+                ' character at position 11 means the value is too long. The pattern is five
+                ' letters, four digits and one letter, e.g. "ABCDE1234F".
                 Do Until i > 10
                     i = i + 1
                     Dim [cChar] As String = Mid(Trim(ctxtPANNumber.Text), i, 1)
@@ -184,6 +184,10 @@ Partial Public Class FrmutiRmmaster
                                 e.Cancel = True
                                 Exit Do
                             End If
+                        ElseIf i > 10 Then
+                            Dim d As DialogResult = XtraMessageBox.Show("Invalid PAN Number...!!!", "Errors", MessageBoxButtons.OK)
+                            e.Cancel = True
+                            Exit Do
                         End If
                     End If
                 Loop
@@ -248,7 +252,7 @@ Partial Public Class FrmutiRmmaster
                     Dim d As DialogResult = XtraMessageBox.Show("Joining Date Cannot be blank...!!!", Me.Text, MessageBoxButtons.OK)
                     dtxtJoiningDate.Focus()
                     Exit Sub
-                ElseIf CType(dtxtJoiningDate.Text, Date) < Date.Today Then
+                ElseIf EditFlag = "New" AndAlso CType(dtxtJoiningDate.Text, Date) < Date.Today Then
                     Dim d As DialogResult = XtraMessageBox.Show("Joining Date cannot be less then Today...!!!", Me.Text, MessageBoxButtons.OK)
                     dtxtJoiningDate.Focus()
                     Exit Sub
