@@ -13,6 +13,11 @@ Partial Public Class FrmutiRmmaster
     Private Sub FrmutiRmmaster_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Escape leads to the same clear-form prompt as Refresh.
         If e.KeyChar = Chr(Keys.Escape) Then
+            For Each loitem As Object In brMainMenu.Items
+                If (loitem.name = "Refresh" Or loitem.name = "Exit") AndAlso loitem.enabled = False Then
+                    Exit Sub
+                End If
+            Next
             mCucat = "R"
             RaiseEvent frmRefresh()
         End If
@@ -171,14 +176,19 @@ Partial Public Class FrmutiRmmaster
             lcerror = ""
 
             lcErrStr = ""
-            lcErrStr = lcErrStr + "select max(tblrmutimaster.crmcode) as ""Employee code"" from tblrmutimaster"
+            lcErrStr = lcErrStr + "select tblrmutimaster.crmcode as ""Employee code"" from tblrmutimaster"
             Rmdetail = ModDataCall.LD_DataTable(lcErrStr, gcUserId, gcUserPass, gcDataString(0), lcerror)
             If Rmdetail.Rows.Count > 0 Then
-                Empcode = Rmdetail.Rows(0)("Employee code").ToString.Trim
+                Empcode = ""
+                For Each loRow As DataRow In Rmdetail.Rows
+                    Dim lcCode As String = loRow("Employee code").ToString.Trim
+                    If lcCode <> "" AndAlso (Empcode = "" OrElse Val(lcCode) > Val(Empcode)) Then
+                        Empcode = lcCode
+                    End If
+                Next
                 If Empcode = "" Then
                     ' Empcode is a String, so + converts it to a number and adds. A highest code
-                    ' of "41" gives "42". An empty table makes MAX return one null row, which
-                    ' ToString turns into "", so numbering starts at 1.
+                    ' of "41" gives "42". If no stored code is non-blank, numbering starts at 1.
                     Empcode = 1
                 Else
                     Empcode = Empcode + 1
