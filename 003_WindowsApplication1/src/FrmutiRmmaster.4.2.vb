@@ -7,14 +7,15 @@ Partial Public Class FrmutiRmmaster
     Implements IMenuDetails
 
     ''' <summary>
-    ''' Checks required fields first. Yes saves through the procedure and reloads, Cancel keeps the
+    ''' Yes checks required fields, then saves through the procedure and reloads, Cancel keeps the
     ''' entries editable, and No discards them and returns to browsing.
     ''' </summary>
     Private Sub FrmutiRmmaster_frmSave() Handles Me.frmSave
         Dim lnResponse As String
-        ' The answer is taken before the empty-field checks. A failed check exits without acting
-        ' on Yes, No or Cancel.
+        ' The answer is taken before the empty-field checks, which run only for Yes. A failed
+        ' check exits without saving.
         lnResponse = DevExpress.XtraEditors.XtraMessageBox.Show("Do You Want To Save", "ZENSATRO - " & Text, MessageBoxButtons.YesNoCancel)
+        If lnResponse = vbYes Then
         If ctxtEmployeeType.Text = "" Then
             XtraMessageBox.Show("Employee Type cannot be Left Empty", "ZENSATRO - " + (Me.Text), MessageBoxButtons.OK)
             ctxtEmployeeType.Focus()
@@ -55,6 +56,7 @@ Partial Public Class FrmutiRmmaster
             dtxtRelievingdate.Focus()
             Exit Sub
         End If
+        End If
 
         If lnResponse = vbYes Then
             If Code_NoJunk(ctxtEmployeeCode.Text) = True Then
@@ -85,9 +87,8 @@ Partial Public Class FrmutiRmmaster
                 ' carries no value.
                 .Add("oresult¥O¥C¥")
                 .Add("icuact¥I¥C¥" + mCucat)
-                ' Val keeps only the leading number, so "00123" is sent as "123", "12AB" as "12"
-                ' and an empty code as "0".
-                .Add("icrmcode¥I¥C¥" & Val(ctxtEmployeeCode.Text.ToString.Trim))
+                ' The code is sent as the trimmed text, the same value the form displays.
+                .Add("icrmcode¥I¥C¥" & ctxtEmployeeCode.Text.ToString.Trim)
                 .Add("icrmname¥I¥C¥" + ctxtEmployeeName.Text.Trim)
                 .Add("icrmtype¥I¥C¥" + ctxtEmployeeType.Text.Trim)
                 .Add("icpannumber¥I¥C¥" + ctxtPANNumber.Text.Trim)
@@ -130,13 +131,12 @@ Partial Public Class FrmutiRmmaster
             moLDToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
             moLdcommFunc.LD_EnableChange(Me, False)
             DNFillDisplay.Enabled = True
+            mCucat = "R"
 
         ElseIf lnResponse = vbCancel Then
             moLdcommFunc.LD_EnableChange(Me, True)
-            ' This reads mCucat before the next line resets it, so the code field stays editable
-            ' only when the mode was "I".
+            ' The mode is kept, so the code field stays editable only when the mode is "I".
             ctxtEmployeeCode.Enabled = IIf(mCucat = "I", True, False)
-            mCucat = "X"
 
         ElseIf lnResponse = vbNo Then
             mCucat = "X"
@@ -191,9 +191,9 @@ Partial Public Class FrmutiRmmaster
                 XtraMessageBox.Show(error_g.Substring(2).Trim, "ZENSATRO - " + (Me.Text), MessageBoxButtons.OK)
                 Exit Sub
             End If
-            ' An empty result leaves the navigator bound to its previous view, not cleared.
+            ' The navigator is bound to the new view even when the result is empty.
+            DNFillDisplay.DataSource = moDataTable.DefaultView
             If (moDataTable.Rows.Count > 0) Then
-                DNFillDisplay.DataSource = moDataTable.DefaultView
                 DNFillDisplay.Refresh()
             End If
         Catch ex As Exception
@@ -265,12 +265,12 @@ Partial Public Class FrmutiRmmaster
         End If
     End Sub
     ''' <summary>
-    ''' An empty or missing table leaves the grid bound to whatever it showed before.
+    ''' A missing table leaves the grid bound to whatever it showed before.
     ''' </summary>
     Private Sub FillGrid()
         If moDataTable IsNot Nothing Then
+            GrConRmMaster.DataSource = moDataTable.DefaultView
             If moDataTable.Rows.Count > 0 Then
-                GrConRmMaster.DataSource = moDataTable.DefaultView
                 GrVwRmMaster.OptionsBehavior.Editable = False
                 SetGridFeatures(GrVwRmMaster)
             End If
