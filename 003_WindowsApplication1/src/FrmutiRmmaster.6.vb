@@ -92,6 +92,7 @@ Partial Public Class FrmutiRmmaster
             DNFillDisplay.Position = frmSearch.pnNetPosition
             GrVwRmMaster.FocusedRowHandle = frmSearch.pnNetPosition
         End If
+        frmSearch.Dispose()
 
     End Sub
 
@@ -220,10 +221,14 @@ Partial Public Class FrmutiRmmaster
             Dim pnRes As DialogResult = .ShowDialog(Me)
             ' An empty return string means nothing was chosen, and the current record and position
             ' stay as they are.
-            If .pcBrowRetString = String.Empty Then Exit Sub
+            If .pcBrowRetString = String.Empty Then
+                .Dispose()
+                Exit Sub
+            End If
             DisplayEmployeeRecord(frmSearch.pcBrowRetString)
             DNFillDisplay.Position = .pnNetPosition
             GrVwRmMaster.FocusedRowHandle = .pnNetPosition
+            .Dispose()
         End With
     End Sub
 
@@ -247,7 +252,12 @@ Partial Public Class FrmutiRmmaster
                         ptSQlstring = CommonCryptoEngine.EncryptSql(ptSQlstring, TRACEKEY)
                         Logger.WriteLog(LogCategory.Information, "After Encrypt : " + ptSQlstring)
                     End If
-                    .Properties.DataSource = MsData.msDataTable(ptSQlstring, gOraConfigFile, gOraSchemaName, gOraConnStrings(0), pcErrMsg, msUtilities.msDatabaseType).DefaultView
+                    Dim dtBranch As DataTable = MsData.msDataTable(ptSQlstring, gOraConfigFile, gOraSchemaName, gOraConnStrings(0), pcErrMsg, msUtilities.msDatabaseType)
+                    If pcErrMsg.Trim.Substring(0, 2) <> "OK" Then
+                        XtraMessageBox.Show(pcErrMsg.Substring(2).Trim, Application.ProductName & " - " & Text, MessageBoxButtons.OK)
+                        Exit Sub
+                    End If
+                    .Properties.DataSource = dtBranch.DefaultView
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("branch_ldc_code", 20, "branch_ldc_code"))
                     .Properties.DisplayMember = "branch_ldc_code"
                     .Properties.ValueMember = "branch_ldc_code"
@@ -278,7 +288,12 @@ Partial Public Class FrmutiRmmaster
                         ptSQlstring = CommonCryptoEngine.EncryptSql(ptSQlstring, TRACEKEY)
                         Logger.WriteLog(LogCategory.Information, "After Encrypt : " + ptSQlstring)
                     End If
-                    .Properties.DataSource = MsData.msDataTable(ptSQlstring, gOraConfigFile, gOraSchemaName, gOraConnStrings(0), pcErrMsg, msUtilities.msDatabaseType).DefaultView
+                    Dim dtZone As DataTable = MsData.msDataTable(ptSQlstring, gOraConfigFile, gOraSchemaName, gOraConnStrings(0), pcErrMsg, msUtilities.msDatabaseType)
+                    If pcErrMsg.Trim.Substring(0, 2) <> "OK" Then
+                        XtraMessageBox.Show(pcErrMsg.Substring(2).Trim, Application.ProductName & " - " & Text, MessageBoxButtons.OK)
+                        Exit Sub
+                    End If
+                    .Properties.DataSource = dtZone.DefaultView
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("zone_ldc_code", 20, "zone_ldc_code"))
                     .Properties.DisplayMember = "zone_ldc_code"
                     .Properties.ValueMember = "zone_ldc_code"
