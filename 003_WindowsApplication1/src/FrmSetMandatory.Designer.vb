@@ -373,7 +373,7 @@ Partial Class FrmSetMandatory
         Me.XtraTabPage3.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.XtraTabPage3.Name = "XtraTabPage3"
         Me.XtraTabPage3.Size = New System.Drawing.Size(514, 308)
-        Me.XtraTabPage3.Text = "&2. NSDL POA Fields"
+        Me.XtraTabPage3.Text = "&3. NSDL POA Fields"
         '
         'nchkNSDLSelectAll
         '
