@@ -220,17 +220,19 @@ Partial Module generalmodule
         Dim lcWritestring As String = ""
         ' The file is overwritten on every call and written in the system ANSI code page.
         Dim fs As StreamWriter = New StreamWriter(gcLocalOutPutFolder + "/ProcParam.txt", False, System.Text.Encoding.Default)
-        lcWritestring = ""
-        ' No separator follows the name, and each parameter is followed by "|". "spX" with 1 and
-        ' "A" gives "procedure - spX1|A|".
-        lcWritestring = lcWritestring + "procedure - " + lcprocname
-        For lnCount As Integer = 0 To loarrylist.Count - 1
-            lcWritestring = lcWritestring + loarrylist(lnCount).ToString + "|"
-        Next
-        fs.WriteLine(lcWritestring)
-        fs.WriteLine("||||||")
-
-        fs.Close()
+        Try
+            lcWritestring = ""
+            ' No separator follows the name, and each parameter is followed by "|". "spX" with 1 and
+            ' "A" gives "procedure - spX1|A|".
+            lcWritestring = lcWritestring + "procedure - " + lcprocname
+            For lnCount As Integer = 0 To loarrylist.Count - 1
+                lcWritestring = lcWritestring + loarrylist(lnCount).ToString + "|"
+            Next
+            fs.WriteLine(lcWritestring)
+            fs.WriteLine("||||||")
+        Finally
+            fs.Close()
+        End Try
     End Sub
 
     Public Sub ShowGridSummary(ByVal grvwmain As DevExpress.XtraGrid.Views.Grid.GridView)
@@ -378,9 +380,9 @@ Partial Module generalmodule
                 ftpRequest.Credentials = New NetworkCredential(lcFtpUsername, lcFtpUserPwd)
                 ftpRequest.Method = WebRequestMethods.Ftp.DownloadFile
                 ftpRequest.Proxy = Nothing
-                Dim ftpResponse As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
-                Dim responseStream As IO.Stream = ftpResponse.GetResponseStream()
-                Dim fs As New IO.FileStream(localFileFullName, IO.FileMode.Create, IO.FileAccess.ReadWrite)
+                Using ftpResponse As FtpWebResponse = CType(ftpRequest.GetResponse, FtpWebResponse)
+                Using responseStream As IO.Stream = ftpResponse.GetResponseStream()
+                Using fs As New IO.FileStream(localFileFullName, IO.FileMode.Create, IO.FileAccess.ReadWrite)
                 Dim buffer(2047) As Byte
                 Dim readCount As Integer
                 Do
@@ -393,6 +395,9 @@ Partial Module generalmodule
                 fs.Flush()
                 fs.Close()
                 ftpResponse.Close()
+                End Using
+                End Using
+                End Using
             Catch ftpload As WebException
                 Dim statusCode As FtpStatusCode
                 Dim statusDescr As String = ftpload.Message
