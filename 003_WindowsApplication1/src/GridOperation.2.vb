@@ -104,10 +104,11 @@ Public Class GridOperation
                 pStartInfo = "Winword.exe"
             ElseIf PExtension = "xml" Then
                 ldsDataSet = New DataSet("DATA")
-                ' Only a DataView source works here; any other source gives Nothing and the .Table
-                ' call throws into CatchOperations. Tables.Add also throws if the table already
-                ' belongs to another DataSet.
-                ldsDataSet.Tables.Add(TryCast(CType(Grid, Object).DataSource, DataView).Table)
+                ' A DataView or DataTable source is exported; the table is copied so it can be added
+                ' even when it already belongs to another DataSet.
+                Dim loSource As Object = CType(Grid, Object).DataSource
+                Dim ldtTable As DataTable = If(TypeOf loSource Is DataView, CType(loSource, DataView).Table, TryCast(loSource, DataTable))
+                ldsDataSet.Tables.Add(ldtTable.Copy())
                 lobjWriter = New System.IO.StreamWriter(PFileName)        'The file is now open for our writing.
                 lobjWriter.Write(ldsDataSet.GetXml)
                 lobjWriter.Dispose()
