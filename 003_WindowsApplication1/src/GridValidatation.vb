@@ -19,14 +19,14 @@ Class GridValidation
         Dim MingrdTbl As DataTable = TryCast(pGridView.DataSource, DataView).ToTable()
         Dim MinGridRows = pGridView.RowCount - 1
 
-        ' Only the row at index RowCount - 1 passes this filter, so the minimum is that row's
-        ' value.
+        ' Rows up to index RowCount - 1 pass this filter, so the minimum is taken over those
+        ' rows.
         rwMinValue = (From Minrow As DataRow In MingrdTbl.Rows
-                      Where (MingrdTbl.Rows.IndexOf(Minrow) = MinGridRows)
+                      Where (MingrdTbl.Rows.IndexOf(Minrow) <= MinGridRows)
                       Select item = CheckForNull(Of Double)(Minrow.Item(pcMinColName))).Min()
 
         pnMinValue = rwMinValue
-        pMinRow = (From row As DataRow In MingrdTbl.AsEnumerable() Where CheckForNull(Of Double)(row.Item(pcMinColName)).Equals(rwMinValue) And MingrdTbl.Rows.IndexOf(row) = MinGridRows).First()
+        pMinRow = (From row As DataRow In MingrdTbl.AsEnumerable() Where CheckForNull(Of Double)(row.Item(pcMinColName)).Equals(rwMinValue) And MingrdTbl.Rows.IndexOf(row) <= MinGridRows).First()
         pnRowIndex = MingrdTbl.Rows.IndexOf(pMinRow)
         ' A null result gives 0 and False.
         If pnMinValue.Equals(System.DBNull.Value) Then
