@@ -3,7 +3,7 @@ Option Strict Off
 ''' Help texts for the subgroup master. The branch code is required along with firm, code and name;
 ''' the interest account and address are optional.
 ''' </summary>
-Public Class LDSubgroupMaster
+Partial Public Class LDSubgroupMaster
 
     Private chkCboEditFirmNo As String = " ( Required Field ) Firm Name . "
     Private ctxtSubGrpCode As String = " ( Required Field ) SubGroup Code. "
