@@ -18,7 +18,7 @@ Partial Public Class LDcommonFunctions
     ''' Run against exception stack traces in the handlers below. It matches only frames that carry
     ''' file and line information.
     ''' </summary>
-    Public lcStringLine As String = "at \S+\.(\S+) in .*:line (\d)"
+    Public lcStringLine As String = "at \S+\.(\S+) in .*:line (\d+)"
     ''' <summary>
     ''' Section and key names for GetSetting/SaveSetting under Application.ProductName. SknNmnew
     ''' holds the chosen skin caption, and FormSkin is non-empty while form title bars are skinned.
@@ -43,7 +43,7 @@ Partial Public Class LDcommonFunctions
     Private lcCheckValue As Boolean
 #End Region
 
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
     Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
     Private Declare Function DrawMenuBar Lib "user32" (ByVal hwnd As IntPtr) As Boolean
@@ -111,7 +111,7 @@ Partial Public Class LDcommonFunctions
             Dim lnNumber As Integer
             If matches.Success Then
                 If (matches.Index > 0) Then
-                    lnNumber = ex.StackTrace.Substring(matches.Index + matches.Length)
+                    lnNumber = CInt(matches.Groups(2).Value)
                 End If
             End If
             pStrError = "Error- " & ex.Message & " in " & lcFrmName & System.Reflection.MethodBase.GetCurrentMethod().Name & " at Line No. " & lnNumber
@@ -155,7 +155,7 @@ Partial Public Class LDcommonFunctions
             Dim lnNumber As Integer
             If matches.Success Then
                 If (matches.Index > 0) Then
-                    lnNumber = ex.StackTrace.Substring(matches.Index + 6)
+                    lnNumber = CInt(matches.Groups(2).Value)
                 End If
             End If
             pStrError = "Error- " & ex.Message & " in " & lcFrmName & System.Reflection.MethodBase.GetCurrentMethod().Name & " at Line No. " & lnNumber
@@ -217,7 +217,7 @@ Partial Public Class LDcommonFunctions
 
             SkinMenu.AddItem(wSkn)
 
-            For Each skin As String In New String() {"Ultra Flat", lcUltraFlat, lcStyle3D, lcOffice2003, "Visual Studio 2013 Dark"}
+            For Each skin As String In New String() {"Flat", lcUltraFlat, lcStyle3D, lcOffice2003, "Visual Studio 2013 Dark"}
                 SkinMenu.AddItem(createButton(skin, 2))
             Next skin
 
@@ -247,9 +247,11 @@ Partial Public Class LDcommonFunctions
 
 
             ' Skins added by BonusSkins.Register appear only in submenus built after this call.
-            ' The first two submenus are filled before it.
+            ' The first two submenus are filled before it. "Additional Skins" lists only those
+            ' added skins, past the number registered before the call.
+            Dim standardSkinCount As Long = DevExpress.Skins.SkinManager.Default.Skins.Count
             BonusSkins.Register()
-            appendSeparator("Additional Skins", customItemOffset)
+            appendSeparator("Additional Skins", standardSkinCount)
 
             ' Starts a new group at the second link, separating "Default" from the skin list.
             SkinMenu.ItemLinks(1).BeginGroup = True
@@ -309,13 +311,14 @@ Partial Public Class LDcommonFunctions
                 End If
                 cSkinName = GetSetting(Application.ProductName, lcChangeSkin, lcSknNmnew, "")
                 DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = cSkinName
+                ApplyPaintStyle(cSkinName)
 
             Else
 
                 DevExpress.LookAndFeel.UserLookAndFeel.Default.SkinName = cSkinName
 
 
-                If cSkinName = "Ultra Flat" Then
+                If cSkinName = "Flat" Then
                     DevExpress.LookAndFeel.UserLookAndFeel.Default.SetFlatStyle()
                 End If
                 If cSkinName = lcStyle3D Then
@@ -343,6 +346,18 @@ Partial Public Class LDcommonFunctions
         Catch ex As Exception
             ProcessException(ex, Me)
         End Try
+    End Sub
+
+    Private Sub ApplyPaintStyle(ByVal cStyleName As String)
+        If cStyleName = "Flat" Then
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SetFlatStyle()
+        ElseIf cStyleName = lcStyle3D Then
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SetStyle3D()
+        ElseIf cStyleName = lcUltraFlat Then
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SetUltraFlatStyle()
+        ElseIf cStyleName = lcOffice2003 Then
+            DevExpress.LookAndFeel.UserLookAndFeel.Default.SetOffice2003Style()
+        End If
     End Sub
 
     'Function used for Remove the Close items from the System Menu
@@ -459,17 +474,17 @@ Partial Public Class LDcommonFunctions
 
             cStrStatus = lcClsValidate.GetRecord(cStrSql, DbSecurityFlag)
 
-            ' A zero status fails. An empty or non-numeric status makes Convert.ToInt32 throw, and
-            ' the catch below also returns False. A database error therefore reaches the user as
-            ' an invalid number.
-            If Convert.ToInt32(cStrStatus) = 0 Then
+            ' A zero or empty status fails. A non-numeric status makes Convert.ToInt32 throw, and
+            ' the catch below passes it, like a database error, to ProcessException and returns
+            ' False.
+            If cStrStatus = "" OrElse Convert.ToInt32(cStrStatus) = 0 Then
                 Dim lcDxres = DevExpress.XtraEditors.XtraMessageBox.Show("Invalid Mobile number", "Status")
                 Return False
             End If
 
         Catch ex As Exception
 
-            Dim lcDxres = DevExpress.XtraEditors.XtraMessageBox.Show("Invalid Mobile number", "Status")
+            ProcessException(ex, Me)
             Return False
         End Try
 
@@ -543,7 +558,7 @@ Partial Public Class LDcommonFunctions
 
             SkinMenu.AddItem(wSknsSub)
             Dim wSkntst As BarButtonItem = New BarButtonItem()
-            wSkntst.Caption = "Ultra Flat"
+            wSkntst.Caption = "Flat"
             wSkntst.ButtonStyle = BarButtonStyle.Check
             wSkntst.GroupIndex = 2
             wSknsSub = wSkntst
@@ -552,7 +567,7 @@ Partial Public Class LDcommonFunctions
             wSknsSub.AppearanceDisabled.Font = New Font(pFntNm, pFontSize)
             wSknsSub.AppearanceDisabled.Options.UseFont = True
 
-            If GetSetting(Application.ProductName, lcChangeSkin, lcSknNmnew, "") = "Ultra Flat" Then
+            If GetSetting(Application.ProductName, lcChangeSkin, lcSknNmnew, "") = "Flat" Then
                 wSknsSub.Down = True
             End If
 
