@@ -198,7 +198,7 @@ Public Class FrmSetMandatory
 
     Private Sub hleExcel_OpenLink(sender As System.Object, e As DevExpress.XtraEditors.Controls.OpenLinkEventArgs) Handles hleExcel.OpenLink
         ' Views and sheet titles are matched by position.
-        LD_ExportToExcel(New DevExpress.XtraGrid.Views.Grid.GridView() {grVwLDBackOffice, grVwLDCDSL, grVwLDNSDL}, Me, True, Nothing, New String() {"BACKOFFICE FIELDS", "CENTRALA NSDL POA", "CENTRAL DSL POA"}, False, True)
+        LD_ExportToExcel(New DevExpress.XtraGrid.Views.Grid.GridView() {grVwLDBackOffice, grVwLDCDSL, grVwLDNSDL}, Me, True, Nothing, New String() {"BACKOFFICE FIELDS", "CENTRAL DSL POA", "CENTRALA NSDL POA"}, False, True)
 
         ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Excel, frmMain.mnumandatory)
     End Sub
@@ -231,8 +231,8 @@ Public Class FrmSetMandatory
 
                 ' Encoding.Default writes in the machine's ANSI code page, not UTF-8.
                 Dim sw As StreamWriter = New StreamWriter(gstrFilePath & Path.AltDirectorySeparatorChar & strPath, False, System.Text.Encoding.Default)
-                Dim sw1 As StreamWriter = New StreamWriter(gstrFilePath & Path.AltDirectorySeparatorChar & strPath1, False, System.Text.Encoding.Default)
-                Dim sw2 As StreamWriter = New StreamWriter(gstrFilePath & Path.AltDirectorySeparatorChar & strPath2, False, System.Text.Encoding.Default)
+                Dim sw1 As StreamWriter = New StreamWriter(gstrFilePath & Path.AltDirectorySeparatorChar & strPath2, False, System.Text.Encoding.Default)
+                Dim sw2 As StreamWriter = New StreamWriter(gstrFilePath & Path.AltDirectorySeparatorChar & strPath1, False, System.Text.Encoding.Default)
                 ' Commits the grid edits to the tables before they are read for output.
                 dtBackOffice.AcceptChanges()
                 dtCDSL.AcceptChanges()
@@ -344,6 +344,7 @@ Public Class FrmSetMandatory
             ' Reached for Yes, No and Cancel alike, except when an earlier Exit Sub returns first.
             ActionAudit.Instance.RegisterAction(ActionAudit.UserAction.Save, frmMain.mnumandatory)
         Catch ex As Exception
+            WaitForm.Instance(Me) = False
             ShowErrorMessage(ex, Me)
         End Try
     End Sub
