@@ -72,7 +72,7 @@ Partial Friend Class FrmSpreadSheet
 
             ' When FormName is Nothing, poParentFrm must be set because its caption is used
             ' instead.
-            frmObj.mcFormName = IIf(FormName Is Nothing, poParentFrm.Text, FormName)
+            frmObj.mcFormName = If(FormName Is Nothing, poParentFrm.Text, FormName)
             frmObj.mcFileName = frmObj.GetProperFileName(frmObj.mcFormName, FileName)
 
             ' Today's error log name, for example "ErrorLog" plus day, month and year digits plus
@@ -147,7 +147,7 @@ Partial Friend Class FrmSpreadSheet
                 If FormName IsNot Nothing Then
                     ' FormName needs at least one entry per table; a Nothing entry falls back to
                     ' the parent form's caption.
-                    frmObj.mcFormName = IIf(FormName(lnAt) Is Nothing, poParentFrm.Text, FormName(lnAt))
+                    frmObj.mcFormName = If(FormName(lnAt) Is Nothing, poParentFrm.Text, FormName(lnAt))
                 Else
                     frmObj.mcFormName = poParentFrm.Text
                 End If
