@@ -124,17 +124,20 @@ Partial Friend Class FrmSpreadSheet
             generalmodule.SetCompanydetails()
             Me.SpreadsheetCtrl.Document.History.IsEnabled = False
             Me.SpreadsheetCtrl.Document.BeginUpdate()
-            Me.AddHeaderRows(pbExternalSpreadsht)
-            Me.ApplyDataTblHdrFormatting()
-            Me.ApplyOddEvenColor()
-            Me.InsertOneColumn()
-            Me.ApplyHeaderFormatting(pbExternalSpreadsht)
-            Me.AppplyDateFormat(dtData)
-            ' Autofits from column index 2 onward, so the inserted column A and column B keep
-            ' their widths.
-            Me.currentWorkSheet.Columns.AutoFit(2, CInt(Me.ActualLastColumn))
-            Me.SpreadsheetCtrl.Document.EndUpdate()
-            Me.SpreadsheetCtrl.Document.History.IsEnabled = True
+            Try
+                Me.AddHeaderRows(pbExternalSpreadsht)
+                Me.ApplyDataTblHdrFormatting()
+                Me.ApplyOddEvenColor()
+                Me.InsertOneColumn()
+                Me.ApplyHeaderFormatting(pbExternalSpreadsht)
+                Me.AppplyDateFormat(dtData)
+                ' Autofits from column index 2 onward, so the inserted column A and column B keep
+                ' their widths.
+                Me.currentWorkSheet.Columns.AutoFit(2, CInt(Me.ActualLastColumn))
+            Finally
+                Me.SpreadsheetCtrl.Document.EndUpdate()
+                Me.SpreadsheetCtrl.Document.History.IsEnabled = True
+            End Try
         Catch ex As Exception
             generalmodule.CatchOperations(ex, Me)
         End Try
@@ -181,7 +184,7 @@ Partial Friend Class FrmSpreadSheet
         cs("A6").Value = "City  : " & gcCompanyCity & CheckForBlank("  |  Pin  : " & Trim(gcCompanypin), gcCompanypin) & CheckForBlank("  |  State  : " & Trim(gcCompanyState), gcCompanyState)
         cs("A7").Value = CheckForBlank("Tel. Phone : " & Trim(gcCompanyTele), gcCompanyTele) & CheckForBlank("  |  Fax  : " & Trim(gcCompanyFax), gcCompanyFax) & CheckForBlank("  |  Email  : " & Trim(gcCompanyEmail), gcCompanyEmail)
         If System.IO.File.Exists("C:\logo\logo.png") = True Then
-            Dim myRectangle As DevExpress.Spreadsheet.Range = currentWorkSheet.Range("B2:B5")
+            Dim myRectangle As DevExpress.Spreadsheet.Range = currentWorkSheet.Range("A2:A5")
             currentWorkSheet.Shapes.AddPicture("C:\logo\logo.png", myRectangle)
         End If
     End Sub
@@ -397,7 +400,7 @@ Partial Friend Class FrmSpreadSheet
             ' A filtered grid is exported as a copy holding only the rows that pass the grid's
             ' filter, with the criteria turned into a DataView row filter.
             If poGrv.ActiveFilter IsNot Nothing AndAlso poGrv.ActiveFilterEnabled AndAlso poGrv.ActiveFilter.Expression <> "" Then
-                Dim lotbl As DataTable = DirectCast(poGrv.DataSource, DataView).Table
+                Dim lotbl As DataTable = loDtDataTbl
                 Dim lodv As New DataView(lotbl)
                 lodv.RowFilter = DevExpress.Data.Filtering.CriteriaToWhereClauseHelper.GetDataSetWhere(poGrv.ActiveFilterCriteria)
                 loDtDataTbl = lodv.ToTable
@@ -406,7 +409,7 @@ Partial Friend Class FrmSpreadSheet
             ' Grid captions replace the table captions only where the grid caption is not blank.
             If changeCaption Then
                 For lncnt As Integer = 0 To loDtDataTbl.Columns.Count - 1
-                    If Trim(poGrv.Columns(lncnt).Caption) <> "" Then
+                    If lncnt < poGrv.Columns.Count AndAlso poGrv.Columns(lncnt).FieldName = loDtDataTbl.Columns(lncnt).ColumnName AndAlso Trim(poGrv.Columns(lncnt).Caption) <> "" Then
                         loDtDataTbl.Columns(lncnt).Caption = poGrv.Columns(lncnt).Caption
                     End If
                 Next
@@ -459,6 +462,7 @@ Partial Friend Class FrmSpreadSheet
             End If
             ShowDocument(LoSPrdSht, poParentFrm, ApplyCompanyHeaderFormatting, FileName, FormName, ShowExportToPdf, True)
         Finally
+            If LoSPrdSht IsNot Nothing Then LoSPrdSht.Tables.Clear()
             If LoSPrdSht IsNot Nothing Then LoSPrdSht.Dispose()
             LoSPrdSht = Nothing
         End Try
