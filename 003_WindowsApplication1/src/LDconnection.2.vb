@@ -52,9 +52,14 @@ Public Class LDconnection
                 End With
                 ' This passes the global login, not the p_ arguments. LD_ExecProcedure only uses
                 ' it when the shared connection is closed.
-                oDt = LD_ExecProcedure("Zensatro.Sp_ExecuteQuery", list, gcUserId, gcUserPass, gcDataString(0), 3,
+                Dim resultSet As Object = LD_ExecProcedure("Zensatro.Sp_ExecuteQuery", list, gcUserId, gcUserPass, gcDataString(0), 3,
                                        p_ErrorMessage)
-                ' p_ErrorMessage now holds the procedure's "oresult" text. The loop stops at the
+                ' An error comes back as text instead of a table.
+                If TypeOf resultSet Is String Then
+                    p_ErrorMessage = DirectCast(resultSet, String)
+                End If
+                oDt = TryCast(resultSet, DataTable)
+                ' p_ErrorMessage now holds the procedure's "oresult" text, or the error text. The loop stops at the
                 ' first query whose result lacks "99~" and returns the tables gathered so far.
                 If p_ErrorMessage.Contains("99~") = False Then
                     Return oDs
@@ -152,8 +157,8 @@ Public Class LDconnection
                     End If
                     Dim lncounter As Integer
                     Dim lcString As String = String.Empty
+                    tran.Commit()
                     For lncounter = 0 To lncursorpos.Length - 1
-                        tran.Commit()
                         lcString &= .Parameters(lncursorpos(lncounter)).Value.ToString()
                     Next
                     Return lcString
@@ -259,11 +264,11 @@ Public Class LDconnection
             CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.ERROR, "Proc Error:" & p_SPName & ",Parameter:" & lcparam_val)
             tran.Rollback()
             Dim lnLine As Integer = 0
-            ' Takes the text after ":line " (6 characters) as the line number. The value stays 0
+            ' Takes the number after ":line " (6 characters) as the line number. The value stays 0
             ' when the trace carries no line information.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, ":line") Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index) > 0 Then
-                    lnLine = CInt(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6))
+                    lnLine = CInt(Val(ex.StackTrace.Substring(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, ":line").Index + 6)))
                 End If
             End If
             Return "Error Description : " & ex.Message & vbNewLine &
@@ -344,7 +349,9 @@ Public Class LDconnection
                             dtAdp = New OracleDataAdapter(strTemp(0), gConnectionOpen)
                             dtAdp.Fill(oDs, strTemp(1))
                         Next
-                        CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.ERROR, "Count:" & oDs.Tables(0).Rows.Count)
+                        If oDs.Tables.Count > 0 Then
+                            CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.ERROR, "Count:" & oDs.Tables(0).Rows.Count)
+                        End If
                         Return oDs
                     ElseIf (.Parameters(0).Value.ToString().Substring(0, 2) = "98") Then
                         If (.Parameters(0).Value.ToString().Substring(2, 5) <> "Error") Then
@@ -387,7 +394,9 @@ Public Class LDconnection
                 Return Nothing
             End With
         Catch ex As Exception
-            ' Returns Nothing. p_ErrorMessage keeps whatever value it had before the call.
+            ' Returns Nothing, with the error text in p_ErrorMessage.
+            p_ErrorMessage = "01~" & "Error Description : " & ex.Message & vbNewLine &
+                       "Method : " & MethodBase.GetCurrentMethod.Name
             CatchOperations(ex, Nothing)
             If gConnectionOpen.State = ConnectionState.Open Then
                 tran.Rollback()
@@ -448,11 +457,12 @@ Public Class LDconnection
         End Try
     End Function
     Public Function LD_Disconnect() As Boolean
-        ' Returns False on every path, because the function's return value is never set.
+        ' Returns False when the connection is already closed.
         If gConnectionOpen.State = ConnectionState.Closed Then Exit Function
         gConnectionOpen.Close()
         gConnectionOpen.Dispose()
         gConnectionOpen.ConnectionString = ""
+        Return True
     End Function
     Public Function LD_Connect(ByVal p_UserName As String, ByVal p_Password As String, ByVal p_DataString As String, ByRef p_ErrorMessage As String) As Boolean
         Try
@@ -606,14 +616,14 @@ Public Class LDconnection
         End Try
     End Function
     ''' <summary>
-    ''' OpenWithNewPassword logs on with the connection string from the last LD_Connect (user and
-    ''' old password) and sets the new password. The connection must be closed first. On success it
-    ''' is left open.
+    ''' OpenWithNewPassword logs on with the given user, old password and data source, and sets the
+    ''' new password. The previous connection is closed first. On success the new one is left open.
     ''' </summary>
     Public Function LD_ChangePassword(ByVal UserID As String, ByVal OldPassword As String, ByVal NewPassword As String, ByVal DataString As String) As String
         Try
             Dim p_ErrorMessage As String = String.Empty
             If gConnectionOpen.State <> ConnectionState.Closed Then gConnectionOpen.Close()
+            gConnectionOpen = New OracleConnection("Data Source=" & DataString & ";User Id=" & UserID & ";Password=" & OldPassword & ";Pooling=False;")
             gConnectionOpen.OpenWithNewPassword(NewPassword)
             Return "99"
         Catch ex As Exception
@@ -674,12 +684,12 @@ Public Class LDconnection
                 lcSoftwarehome = "LDNSDLBOHOME"
                 lcSoftwareout = "LDNSDLBOOUT"
                 lcSoftwarehome = Environment.GetEnvironmentVariable(lcSoftwarehome)
-                If lcSoftwarehome.Trim() = "" Then
+                If String.IsNullOrWhiteSpace(lcSoftwarehome) Then
                     p_ErrorMessage = ("01~NSDL Home Path Not Set")
                     Return ("01~NSDL Home Path Not Set")
                 End If
                 lcSoftwareout = Environment.GetEnvironmentVariable(lcSoftwareout)
-                If lcSoftwareout.Trim() = "" Then
+                If String.IsNullOrWhiteSpace(lcSoftwareout) Then
                     p_ErrorMessage = ("02~NSDL Output Path Not Set")
                     Return ("02~NSDL Output Path Not Set")
                 End If
@@ -693,8 +703,8 @@ Public Class LDconnection
                 ' "03~".
                 If serverVersion <> localVersion Then
                     p_ErrorMessage = "03~Software is Updated on Server." & vbCrLf
-                    p_ErrorMessage &= "Server Version : " & serverVersion.Major & "." & serverVersion.MajorRevision & "." & serverVersion.Minor & "." & serverVersion.MinorRevision & vbCrLf
-                    p_ErrorMessage &= "Local Version : " & localVersion.Major & "." & localVersion.MajorRevision & "." & localVersion.Minor & "." & localVersion.MinorRevision & vbCrLf
+                    p_ErrorMessage &= "Server Version : " & serverVersion.Major & "." & serverVersion.Minor & "." & serverVersion.Build & "." & serverVersion.Revision & vbCrLf
+                    p_ErrorMessage &= "Local Version : " & localVersion.Major & "." & localVersion.Minor & "." & localVersion.Build & "." & localVersion.Revision & vbCrLf
                     Return p_ErrorMessage
                 Else
                     Return "99~" & lcSoftwareout
@@ -703,14 +713,14 @@ Public Class LDconnection
                 lcSoftwarehome = "LDCDSLBOHOME"
                 lcSoftwareout = "LDCDSLBOOUT"
                 lcSoftwarehome = Environment.GetEnvironmentVariable(lcSoftwarehome)
-                If lcSoftwarehome.Trim() = "" Then
+                If String.IsNullOrWhiteSpace(lcSoftwarehome) Then
                     p_ErrorMessage = ("01~CDSL Home Path Not Set")
                     Return ("01~CDSL Home Path Not Set")
                 End If
                 lcSoftwareout = Environment.GetEnvironmentVariable(lcSoftwareout)
-                If lcSoftwareout.Trim() = "" Then
+                If String.IsNullOrWhiteSpace(lcSoftwareout) Then
                     p_ErrorMessage = ("02~CDSL Output Path Not Set")
-                    Check_Version = ("02~CDSL Output Path Not Set")
+                    Return ("02~CDSL Output Path Not Set")
                 End If
                 Dim asm As [Assembly] = [Assembly].GetExecutingAssembly()
                 Dim localVersion As System.Version = asm.GetName().Version
@@ -718,8 +728,8 @@ Public Class LDconnection
                 Dim serverVersion As System.Version = asm.GetName().Version
                 If serverVersion <> localVersion Then
                     p_ErrorMessage = "03~Software is Updated on Server." & vbCrLf
-                    p_ErrorMessage &= "Server Version : " & serverVersion.Major & "." & serverVersion.MajorRevision & "." & serverVersion.Minor & "." & serverVersion.MinorRevision & vbCrLf
-                    p_ErrorMessage &= "Local Version : " & localVersion.Major & "." & localVersion.MajorRevision & "." & localVersion.Minor & "." & localVersion.MinorRevision & vbCrLf
+                    p_ErrorMessage &= "Server Version : " & serverVersion.Major & "." & serverVersion.Minor & "." & serverVersion.Build & "." & serverVersion.Revision & vbCrLf
+                    p_ErrorMessage &= "Local Version : " & localVersion.Major & "." & localVersion.Minor & "." & localVersion.Build & "." & localVersion.Revision & vbCrLf
                     Return p_ErrorMessage
                 Else
                     Return "99~" & lcSoftwareout
@@ -728,14 +738,14 @@ Public Class LDconnection
                 lcSoftwarehome = "LDBOHOME"
                 lcSoftwareout = "LDBOOUT"
                 lcSoftwarehome = Environment.GetEnvironmentVariable(lcSoftwarehome)
-                If lcSoftwarehome.Trim() = "" Then
+                If String.IsNullOrWhiteSpace(lcSoftwarehome) Then
                     p_ErrorMessage = ("01~LD Home Path Not Set")
                     Return ("01~LD Home Path Not Set")
                 End If
                 lcSoftwareout = Environment.GetEnvironmentVariable(lcSoftwareout)
-                If lcSoftwareout.Trim() = "" Then
+                If String.IsNullOrWhiteSpace(lcSoftwareout) Then
                     p_ErrorMessage = ("02~LD Output Path Not Set")
-                    Check_Version = ("02~LD Output Path Not Set")
+                    Return ("02~LD Output Path Not Set")
                 End If
                 Dim asm As [Assembly] = [Assembly].GetExecutingAssembly()
                 Dim localVersion As System.Version = asm.GetName().Version
@@ -743,8 +753,8 @@ Public Class LDconnection
                 Dim serverVersion As System.Version = asm.GetName().Version
                 If serverVersion <> localVersion Then
                     p_ErrorMessage = "03~Software is Updated on Server." & vbCrLf
-                    p_ErrorMessage &= "Server Version : " & serverVersion.Major & "." & serverVersion.MajorRevision & "." & serverVersion.Minor & "." & serverVersion.MinorRevision & vbCrLf
-                    p_ErrorMessage &= "Local Version : " & localVersion.Major & "." & localVersion.MajorRevision & "." & localVersion.Minor & "." & localVersion.MinorRevision & vbCrLf
+                    p_ErrorMessage &= "Server Version : " & serverVersion.Major & "." & serverVersion.Minor & "." & serverVersion.Build & "." & serverVersion.Revision & vbCrLf
+                    p_ErrorMessage &= "Local Version : " & localVersion.Major & "." & localVersion.Minor & "." & localVersion.Build & "." & localVersion.Revision & vbCrLf
                     Return p_ErrorMessage
                 Else
                     Return "99~" & lcSoftwareout
