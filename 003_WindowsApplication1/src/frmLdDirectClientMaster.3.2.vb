@@ -377,9 +377,11 @@ Partial Public Class FrmLdDirectClientMaster
             ' the save.
             FillDataNavigator()
             GetAllDataGrid()
-            ' An empty table makes Rows(0) throw, and CatchOperations handles it.
-            DisplayRecord(moDtDataNavigtor.Rows(0)("oowncode").ToString())
-            GetFirmNumberGrid(moDtDataNavigtor.Rows(0)("oowncode").ToString(), Nothing)
+            ' With an empty table, as after the last client is deleted, no record is shown.
+            If moDtDataNavigtor.Rows.Count > 0 Then
+                DisplayRecord(moDtDataNavigtor.Rows(0)("oowncode").ToString())
+                GetFirmNumberGrid(moDtDataNavigtor.Rows(0)("oowncode").ToString(), Nothing)
+            End If
             dnFillDisplay.Position = 0
             grVwFirm.OptionsBehavior.Editable = False
         Catch ex As Exception
