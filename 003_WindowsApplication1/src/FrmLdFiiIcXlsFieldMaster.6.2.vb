@@ -101,7 +101,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
             .pcBrowseInputString = "firmnumber,cclientcode,fibsacct,csegment,cfieldname,nordernumber,cheadervalue,cprefixvalue,csuffixvalue,cformatvalue,cretrivefield,cgroupfieldname,nformatnumber,nexcelcolumn"
             .mbmultivalue = True
             .ShowDialog(Me)
-            If .pcBrowRetString Is Nothing Then Exit Sub
+            If .pcBrowRetString Is Nothing Then .Dispose() : Exit Sub
         End With
         ' The parts follow the input order: 0 is the firm number and 1 is the client code.
         Dim strSplit() As String = Split(pcBrowseForm.pcBrowRetString, ",")
@@ -109,6 +109,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
             Dim pcReplaceString As String = " ClientCode = '" + strSplit(1) + "'"
             FindIndex(pcReplaceString, strSplit(0), True, False)
         End If
+        pcBrowseForm.Dispose()
     End Sub
     ' Code for positioning the cursor to given record. Passing condition Where
     Private Sub OnFind()
@@ -132,6 +133,7 @@ Partial Public Class FrmLdFiiIcXlsFieldMaster
             Dim pcReplaceString As String = " ClientCode = '" + strSplit(1) + "'"
             FindIndex(pcReplaceString, strSplit(0), True, False)
         End If
+        pcSearchForm.Dispose()
     End Sub
     Private Sub OnDelete()
         Dim pcErrMsg As String = String.Empty
