@@ -134,7 +134,7 @@ Public Class LDconnection
 
         Dim cmd As New OracleCommand()
 
-        Dim transaction As OracleTransaction
+        Dim transaction As OracleTransaction = Nothing
         Dim paramIndexArray() As Integer = Nothing
 
         Dim pCrdlusrNmEncrypt As String = ""
@@ -153,10 +153,14 @@ Public Class LDconnection
             ' throws while one is still open, and the Catch then returns that text.
             transaction = gConnectionOpen.BeginTransaction()
             SetupOracleParameters(cmd, spName, parameters, paramIndexArray)
-            cmd.ExecuteNonQuery()
+            ' Call type 3 runs the procedure through Fill in ProcessExecuteResults3.
+            If calledFrom <> 3 Then cmd.ExecuteNonQuery()
             Return ProcessExecuteResults(cmd, transaction, paramIndexArray, calledFrom, errMsg)
         Catch ex As Exception
             errMsg = ex.Message ' append error message
+            If transaction IsNot Nothing AndAlso transaction.Connection IsNot Nothing Then
+                transaction.Rollback()
+            End If
             Dim line As Integer = ExtractLineNumber(ex.StackTrace)
             ' ExtractLineNumber yields -1 when its pattern is not found in the stack trace.
             Return String.Format("{0}{1}{2} Function: {3}{4} Line: {5}", ex.Message, Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C"), MessError, MethodBase.GetCurrentMethod().Name, Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C"), line)
@@ -173,9 +177,9 @@ Public Class LDconnection
         ' Cari kecocokan menggunakan timeout untuk menghindari DoS
         Dim match As Match = Regex.Match(pcStackTrace, lineNumberStr, RegexOptions.None, TimeSpan.FromSeconds(1))
         ' A match at position 0 is ignored. The number is read from 6 characters past the
-        ' match start, and Convert.ToInt32 needs that remaining text to be all digits.
+        ' match start, and Val stops at the first character it cannot use.
         If match.Success AndAlso match.Index > 0 Then
-            lineNumber = Convert.ToInt32(pcStackTrace.Substring(match.Index + 6))
+            lineNumber = CInt(Val(pcStackTrace.Substring(match.Index + 6)))
         End If
         Return lineNumber
     End Function
@@ -268,8 +272,8 @@ Public Class LDconnection
 
         ' Handle case where parameters should be read
         Dim errMsg As New StringBuilder()
+        transaction.Commit()
         For Each index As Integer In paramIndexArray
-            transaction.Commit()
             errMsg.Append(cmd.Parameters(index).Value.ToString())
 
         Next
@@ -297,17 +301,15 @@ Public Class LDconnection
     ''' </summary>
     Private Function ProcessExecuteResults3(cmd As OracleCommand, transaction As OracleTransaction, ByRef errMsg As String) As Object
 
+        Dim dsResult As New DataTable()
+        Using oraAdapter As New OracleDataAdapter(cmd)
+            ' Fill is the only run of the procedure for call type 3, so the table and errMsg
+            ' below come from the same run.
+            oraAdapter.Fill(dsResult)
+        End Using
         If cmd.Parameters.Count = 4 Then
             errMsg = cmd.Parameters(3).Value.ToString
         End If
-
-        Dim dsResult As New DataTable()
-        Using oraAdapter As New OracleDataAdapter(cmd)
-            ' OracleDataAdapter.Fill executes cmd again, so the procedure runs a second time
-            ' in the same transaction. The table comes from that second run, while errMsg
-            ' above holds the first run's output.
-            oraAdapter.Fill(dsResult)
-        End Using
         transaction.Commit()
         Return dsResult
     End Function
@@ -421,7 +423,7 @@ Public Class LDconnection
         If poracleconnection.State = ConnectionState.Closed Then
             pCrdlusrNmEncrypt = CryptingEngine.Encrypt(pCrdlusrNm)
             pCrdlpsdEncrypt = CryptingEngine.Encrypt(pCrdlpsd)
-            pdataoutput = LD_Connect(pCrdlusrNmEncrypt, pCrdlpsdEncrypt, pDataString, pConnectMessage, "")
+            pdataoutput = OpenGivenConnection(poracleconnection, pCrdlusrNmEncrypt, pCrdlpsdEncrypt, pDataString, pConnectMessage)
             If pdataoutput = False Then
                 Return ERR_MSG0 & pConnectMessage
             End If
@@ -435,7 +437,8 @@ Public Class LDconnection
             cmd.CommandText = pSPName
 
             SetupOracleParameters(cmd, pParameter, paramIndexArray)
-            Dim pretValue As Integer = cmd.ExecuteNonQuery()
+            Dim pretValue As Integer
+            If pCalledFrom <> 3 Then pretValue = cmd.ExecuteNonQuery()
 
             ' Menangani hasil dari prosedur tersimpan dan operasi transaksional
             Return ProcessExecuteResultsAsync(cmd, transaction, paramIndexArray, pCalledFrom, pErrMsg)
@@ -706,7 +709,7 @@ Public Class LDconnection
                                      ByVal pCalledFrom As Long, ByVal pTempTables As ArrayList, ByRef pErrorMessage As String,
                                      ByVal poracleconnection As OracleConnection) As DataSet
         Dim pcmd As New OracleCommand()
-        Dim pTrans As OracleTransaction
+        Dim pTrans As OracleTransaction = Nothing
         Dim pDataSet As New DataSet
         Dim pdataoutput As Boolean
 
@@ -717,7 +720,7 @@ Public Class LDconnection
             If poracleconnection.State = ConnectionState.Closed Then
                 pCrdlusrNmEncrypt = CryptingEngine.Encrypt(pCrdlusrNm)
                 pCrdlpsdEncrypt = CryptingEngine.Encrypt(pCrdlpsd)
-                pdataoutput = LD_Connect(pCrdlusrNmEncrypt, pCrdlpsdEncrypt, pDataString, pErrorMessage, "")
+                pdataoutput = OpenGivenConnection(poracleconnection, pCrdlusrNmEncrypt, pCrdlpsdEncrypt, pDataString, pErrorMessage)
                 If pdataoutput = False Then
                     Return Nothing
                 End If
@@ -741,6 +744,9 @@ Public Class LDconnection
 
         Catch ex As Exception
             pErrorMessage = ex.Message
+            If pTrans IsNot Nothing AndAlso pTrans.Connection IsNot Nothing Then
+                pTrans.Rollback()
+            End If
             Return Nothing
         Finally
             pcmd?.Dispose()
@@ -797,6 +803,7 @@ Public Class LDconnection
                     pErrorMessage = pValue
                     Return ProcessExecuteResultsTA0(pDataSet, pTempTables, pTrans, pConn)
                 End If
+                pErrorMessage = pValue
                 Return ProcessExecuteResultsTAElse(pTrans, pValue)
             Case 3
                 Return ProcessExecuteResultsTA3(pcmd, pDataSet, pTrans, pTempTables, pErrorMessage, pConn)
@@ -813,6 +820,7 @@ Public Class LDconnection
         ' characters, or fewer than 7 for the warning check. LDExecProcedureTempAsync then
         ' returns Nothing with the exception text.
         Dim pSubError As String = pValue.Substring(0, 2)
+        pErrorMessage = pValue
         If {ERR_MSG1, GOOD_ERROR1, GOOD_ERROR2, GOOD_ERROR3}.Contains(pSubError) Then
             pErrorMessage = pValue
             Return ProcessExecuteResultsTA0(pDataSet, pTempTables, pTrans, pConn)
@@ -961,7 +969,7 @@ Public Class LDconnection
             If poracleconnection.State = ConnectionState.Closed Then
                 pcrdlusrNmEncrypt = CryptingEngine.Encrypt(pCrdlusrNm)
                 pcrdlpsdEncrypt = CryptingEngine.Encrypt(pCrdlpsd)
-                If LD_Connect(pcrdlusrNmEncrypt, pcrdlpsdEncrypt, pDataString, pErrorMessage, "") = False Then
+                If OpenGivenConnection(poracleconnection, pcrdlusrNmEncrypt, pcrdlpsdEncrypt, pDataString, pErrorMessage) = False Then
                     Return Nothing
                 End If
             End If
@@ -1046,8 +1054,8 @@ Public Class LDconnection
 
     ''' <summary>
     ''' LD_Connect always creates a fresh OracleConnection, so the disposed object is replaced
-    ''' rather than reopened. Clearing ConnectionString leaves Ldchangepassword nothing to
-    ''' reopen until the next connect.
+    ''' rather than reopened. Clearing ConnectionString leaves nothing to reopen until the next
+    ''' connect.
     ''' </summary>
     Public Function LD_Disconnect() As Boolean
         If gConnectionOpen.State <> ConnectionState.Closed Then
@@ -1055,6 +1063,7 @@ Public Class LDconnection
             gConnectionOpen.Dispose()
             gConnectionOpen.ConnectionString = ""
         End If
+        Return True
 
     End Function
     ''' <summary>
@@ -1099,6 +1108,22 @@ Public Class LDconnection
 
     Private Function DecryptCredential(ByVal pCrdl As String, ByVal pcFieldname As String) As String
         Return CCMService.Common.CommonCryptoEngine.Decrypt(pCrdl, pcFieldname)
+    End Function
+
+    Private Function OpenGivenConnection(ByVal pConnection As OracleConnection, ByVal pCrdlusrNm As String, ByVal pCrdlpsd As String,
+                                         ByVal pDataString As String, ByRef pErrorMessage As String) As Boolean
+        Try
+            pConnection.ConnectionString = BuildConnectionString(DecryptCredential(pCrdlusrNm, ""), DecryptCredential(pCrdlpsd, ""), pDataString)
+            pConnection.Open()
+            pErrorMessage = ERR_MSG1
+            Return True
+        Catch orcEx As OracleException
+            HandleOracleException(orcEx, pErrorMessage)
+            Return False
+        Catch ex As Exception
+            pErrorMessage = ConnectionError & ex.Message & Cryption.decrypt("66A05F3B0DEADAEF48F30F6C0CC19E65", "23A900EF5F6C952C") & MethodBase.GetCurrentMethod().Name
+            Return False
+        End Try
     End Function
 
     Private Function BuildConnectionString(ByVal pCrdlusrNm As String, ByVal pCrdlpsd As String, ByVal pDataString As String) As String
@@ -1221,7 +1246,7 @@ Public Class LDconnection
             If poracleconnection.State = ConnectionState.Closed Then
                 Dim pcrdlusrNmEncrypt As String = CryptingEngine.Encrypt(pCrdlusrNm)
                 Dim pcrdlpsdEncrypt As String = CryptingEngine.Encrypt(pCrdlpsd)
-                If LD_Connect(pcrdlusrNmEncrypt, pcrdlpsdEncrypt, pDataString, pErrorMessage, "") = False Then
+                If OpenGivenConnection(poracleconnection, pcrdlusrNmEncrypt, pcrdlpsdEncrypt, pDataString, pErrorMessage) = False Then
                     Return SettingConfig.Secure("CONN_RESPON") & pErrorMessage
                 End If
             End If
@@ -1311,8 +1336,9 @@ Public Class LDconnection
                 gConnectionOpen.Close()
             End If
 
-            ' OpenWithNewPassword reuses the current ConnectionString, so it needs the user
-            ' and old password from the last LD_Connect.
+            ' OpenWithNewPassword uses a ConnectionString built from userid, oldcrdlps and
+            ' datastring.
+            gConnectionOpen = New OracleConnection(BuildConnectionString(userid, oldcrdlps, datastring))
             gConnectionOpen.OpenWithNewPassword(newcrdlps)
 
             Return ERR_MSG1
@@ -1399,13 +1425,13 @@ Public Class LDconnection
                     pErrorMessage = SettingConfig.Secure("UV_0")
 
                     pErrorMessage &= SettingConfig.Secure("UV_1") & uc.Major & "."
-                    pErrorMessage &= uc.MajorRevision & "."
                     pErrorMessage &= uc.Minor & "."
-                    pErrorMessage &= uc.MinorRevision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
+                    pErrorMessage &= uc.Build & "."
+                    pErrorMessage &= uc.Revision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
                     pErrorMessage &= SettingConfig.Secure("UV_3") & runningucv.Major & "."
-                    pErrorMessage &= runningucv.MajorRevision & "."
                     pErrorMessage &= runningucv.Minor & "."
-                    pErrorMessage &= runningucv.MinorRevision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
+                    pErrorMessage &= runningucv.Build & "."
+                    pErrorMessage &= runningucv.Revision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
 
                     Return pErrorMessage
                 End If
@@ -1429,7 +1455,7 @@ Public Class LDconnection
                     pErrorMessage = SettingConfig.Secure("ENVM_3")
 
                     CheckVersion = SettingConfig.Secure("ENVM_3")
-
+                    Return ""
                 End If
 
 
@@ -1445,13 +1471,13 @@ Public Class LDconnection
                     pErrorMessage = SettingConfig.Secure("UV_0")
 
                     pErrorMessage &= SettingConfig.Secure("UV_1") & ccm.Major & "."
-                    pErrorMessage &= ccm.MajorRevision & "."
                     pErrorMessage &= ccm.Minor & "."
-                    pErrorMessage &= ccm.MinorRevision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
+                    pErrorMessage &= ccm.Build & "."
+                    pErrorMessage &= ccm.Revision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
                     pErrorMessage &= SettingConfig.Secure("UV_3") & runnccmvsn.Major & "."
-                    pErrorMessage &= runnccmvsn.MajorRevision & "."
                     pErrorMessage &= runnccmvsn.Minor & "."
-                    pErrorMessage &= runnccmvsn.MinorRevision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
+                    pErrorMessage &= runnccmvsn.Build & "."
+                    pErrorMessage &= runnccmvsn.Revision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
 
                     Return pErrorMessage
                 End If
@@ -1473,7 +1499,7 @@ Public Class LDconnection
                     pErrorMessage = SettingConfig.Secure("ENVM_4")
 
                     CheckVersion = SettingConfig.Secure("ENVM_4")
-
+                    Return ""
                 End If
 
 
@@ -1489,13 +1515,13 @@ Public Class LDconnection
                     pErrorMessage = SettingConfig.Secure("UV_0")
 
                     pErrorMessage &= SettingConfig.Secure("UV_1") & ccmauthvsn.Major & "."
-                    pErrorMessage &= ccmauthvsn.MajorRevision & "."
                     pErrorMessage &= ccmauthvsn.Minor & "."
-                    pErrorMessage &= ccmauthvsn.MinorRevision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
+                    pErrorMessage &= ccmauthvsn.Build & "."
+                    pErrorMessage &= ccmauthvsn.Revision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
                     pErrorMessage &= SettingConfig.Secure("UV_3") & runnccmauth.Major & "."
-                    pErrorMessage &= runnccmauth.MajorRevision & "."
                     pErrorMessage &= runnccmauth.Minor & "."
-                    pErrorMessage &= runnccmauth.MinorRevision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
+                    pErrorMessage &= runnccmauth.Build & "."
+                    pErrorMessage &= runnccmauth.Revision & Cryption.decrypt("12AECBA7587803BE4C75CBB43E74EA6959D01C4EEDDBFB48", "23A900EF5F6C952C")
 
                     Return pErrorMessage
                 End If
