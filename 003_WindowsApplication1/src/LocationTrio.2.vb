@@ -273,7 +273,7 @@ Public Class LocationTrio
         If lcCommonValues.Length > 1 Then 'This means it is LD
             Call AssignText(Me.mctxtCity.Text, lcCommonValues(0), lcCommonValues(1))
         Else
-            Call AssignText(pcState:=lcCommonValues(0))
+            Call AssignText(Me.mctxtCity.Text, pcState:=lcCommonValues(0))
         End If
     End Sub
 
@@ -464,7 +464,9 @@ Public Class LocationTrio
             .OrderBy = pcOrderBy
             .ShowDialog()
         End With
-        Return Split(objfrmCommonSearch.pcSearchRetString, "¥")
+        Dim lcRetValues As String() = Split(objfrmCommonSearch.pcSearchRetString, "¥")
+        objfrmCommonSearch.Dispose()
+        Return lcRetValues
     End Function
 
     'Dispose
@@ -476,8 +478,8 @@ Public Class LocationTrio
         If Not Me.disposedValue Then
             If disposing Then
                 Me.movalidation = Nothing
-                moCCMTooltip.Dispose()
-                Call RemoveHandlers()
+                If moCCMTooltip IsNot Nothing Then moCCMTooltip.Dispose()
+                If mctxtCity IsNot Nothing Then Call RemoveHandlers()
                 mctxtCity = Nothing
                 mctxtState = Nothing
                 mctxtCountry = Nothing
