@@ -295,7 +295,7 @@ Public Class LocationTrio
         End If
 
         ' Single quotes are doubled for the SQL literal, so O'NEIL is sent as O''NEIL.
-        Dim lcQuery As String = "Select CTPS_CITY_NAME , CTPS_STATE_NAME, CTPS_CNTY_NAME from LD_CITY_MASTER where CTPS_CITY_NAME ='" & sender.Text.Trim.Replace("'", "''") & "'"
+        Dim lcQuery As String = " where CTPS_CITY_NAME ='" & sender.Text.Trim.Replace("'", "''") & "'"
 
         AddValidationResult(sender,
                              GetCityQuery(),
@@ -393,20 +393,20 @@ Public Class LocationTrio
             ' the country, while in CDSL mode the typed country stays. A country match touches
             ' only the country.
             If sender.Equals(mctxtCity) Then
-                ReplaceAllValues(CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtCity))),
-                                 CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtState))),
-                                 CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtCountry))), Nothing)
+                ReplaceAllValues(CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)("CTPS_CITY_NAME")),
+                                 CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)("CTPS_STATE_NAME")),
+                                 CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)("CTPS_CNTY_NAME")), Nothing)
             ElseIf sender.Equals(mctxtState) Then
                 If mLocationPurpose.Equals(CCMDPBase.Depository.LD) Then
                     ReplaceAllValues(mctxtCity.Text, CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtState))),
                                      CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtCountry))), Nothing)
                 Else
-                    ReplaceAllValues(mctxtCity.Text, CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtState))),
+                    ReplaceAllValues(mctxtCity.Text, CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)("CTPS_STATE_NAME")),
                                      mctxtCountry.Text, Nothing)
                 End If
             ElseIf sender.Equals(mctxtCountry) Then
                 ReplaceAllValues(mctxtCity.Text, mctxtState.Text,
-                                 CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(NameOf(mctxtCountry))), Nothing)
+                                 CommonFunctions.NullToEmpty(Of String)(ldCity.Rows(0)(CStr(NameOfTextBox(NameOf(mctxtCountry), "CTPS_CNTY_NAME")))), Nothing)
             End If
         Else
             sender.Text = String.Empty
@@ -430,6 +430,7 @@ Public Class LocationTrio
         ' Split of an empty or Nothing string yields one empty element, so an empty retString(0)
         ' means nothing was chosen. A value containing a comma splits into extra parts.
         Dim retString() As String = Split(frmSearch.pcSearchRetString, ",", -1, CompareMethod.Text)
+        frmSearch.Dispose()
         Return retString
     End Function
 
@@ -625,8 +626,13 @@ Public Class LocationTrio
 
             ' The result must hold a column named pcValColName with no NULLs, because Cast(Of
             ' String) throws on DBNull.
+            Dim lcColName As String = pcValColName
+            If pcValColName = NameOf(mctxtCity) Then lcColName = "CTPS_CITY_NAME"
+            If pcValColName = NameOf(mctxtState) Then lcColName = CStr(NameOfTextBox(pcValColName, "CTPS_STATE_NAME"))
+            If pcValColName = NameOf(mctxtCountry) Then lcColName = CStr(NameOfTextBox(pcValColName, "CTPS_CNTY_NAME"))
+            If pcValColName = NameOf(mctxtReason) Then lcColName = "CTRS_REASON_DP"
             Dim data() As String = Enumerable.Cast(Of Object)(orecords.Rows).Select(Function(x) CType(x, System.Data.DataRow)) _
-            .Select(Function(x) x(pcValColName)).Cast(Of String).ToArray
+            .Select(Function(x) x(lcColName)).Cast(Of String).ToArray
 
             srcCollection.AddRange(data)
             pTxtEdit.MaskBox.AutoCompleteCustomSource = srcCollection
