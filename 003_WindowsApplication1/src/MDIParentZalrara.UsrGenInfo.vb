@@ -147,7 +147,7 @@ Partial Public Class UsrGenInfo
 
                     ' UNION drops duplicate rows and "order by 1" sorts on cDesc, so codes 001 to
                     ' 004 come out in that order.
-                    ssql = "Select nvl(05018,'') cDesc, nvl(05018,'') codeDesc1  from dual  union select '001' cDesc, '(F)' codeDesc1 from dual"
+                    ssql = "Select to_char(nvl(05018,'')) cDesc, to_char(nvl(05018,'')) codeDesc1  from dual  union select '001' cDesc, '(F)' codeDesc1 from dual"
                     ssql &= " union select '002' cDesc, '(H)' codeDesc1 from dual union select '003' cDesc, '(S)' codeDesc1 from dual union select '004' cDesc, '(W)' codeDesc1 from dual order by 1"
                     If CDbl(gEncryptSqlFlag) = 1 Then
                         gSqlSalt = CStr(Rnd())
