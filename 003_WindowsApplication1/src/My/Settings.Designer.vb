@@ -56,7 +56,7 @@ Namespace My
     End Class
 End Namespace
 
-Namespace Global.A
+Namespace My
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
