@@ -311,6 +311,7 @@ Public Class RadialMnuQuickLauch
     End Sub
     Protected Overrides Sub OnManagerChanged(prev As BarManager)
         MyBase.OnManagerChanged(prev)
+        If Me.Manager Is Nothing OrElse Me.rdlMnuClMast IsNot Nothing Then Exit Sub
         InitializeComponent()
         Me.Manager.Items.AddRange(New BarItem() {rdlMnuClMast, rdlMnuVerify, rdlMnuUnVerify, rdlMnuTransmit, rdlMnuReTransmit, BarSubItem1, rdlMnuSetting_Display, rdlMnuSetting_Profile, rdlMnuSetting_ComBranch, BarSubItem3, rdlMnuUserSetting_NewUser, rdlMnuUserSetting_MnuLevel, rdlMnuUserSetting_ChangePwd, BarSubItem4, rdlMnuReport_Master, rdlMnuReport_Verify, rdlMnuReport_UnVerify, BarSubItem5, rdlMnuScanning_Sign, rdlMnuScanning_Doc})
         CreateMenu()
@@ -348,11 +349,12 @@ Public Class RadialMnuQuickLauch
         Dim activeMdiChild = Me.ParentForm.ActiveMdiChild
         If Not (activeMdiChild Is Nothing) Then
             Dim CheckAddList = From frm In ActiveFormList
-                               Where frm.Text.ToUpper.Equals(activeMdiChild.Text.ToUpper)
+                               Where frm Is activeMdiChild
                                Select frm
             If CheckAddList.Count = 0 Then
                 ActiveFormList.Add(activeMdiChild)
             End If
+            RemoveHandler activeMdiChild.FormClosing, AddressOf MdiChild_FormClosing
             AddHandler activeMdiChild.FormClosing, AddressOf MdiChild_FormClosing
         End If
 
@@ -371,7 +373,7 @@ Public Class RadialMnuQuickLauch
 
         RemoveHandler TryCast(sender, Form).FormClosing, AddressOf MdiChild_FormClosing
         Dim CheckAddList = From frm In ActiveFormList
-                           Where frm.Text.ToUpper.Equals(TryCast(sender, Form).Text.ToUpper)
+                           Where frm Is sender
                            Select frm
         If CheckAddList.Count > 0 Then ActiveFormList.Remove(CheckAddList.First)
 
@@ -563,9 +565,11 @@ Public Class RadialMnuQuickLauch
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
+                If components IsNot Nothing Then components.Dispose()
                 _ParentForm = Nothing
                 MenuForm = Nothing
             End If
+            MyBase.Dispose(disposing)
         End If
         Me.disposedValue = True
     End Sub
