@@ -88,10 +88,11 @@ Public Class RadialMnuQuickLauch
         Dim vcMdichild As Form = ParentForm.ActiveMdiChild
         If Not vcMdichild Is Nothing Then
 
-            Dim ArrForm = From frm As Form In FormMnuIDSet Where frm.Text.ToUpper.Equals(vcMdichild.Text.ToUpper) Select frm
+            Dim ArrForm = From frm As Form In FormMnuIDSet Where frm Is vcMdichild Select frm
             If ArrForm.Count() = 0 Then
                 FormMnuIDSet.Add(vcMdichild)
             End If
+            RemoveHandler vcMdichild.FormClosing, AddressOf _FormClosing
             AddHandler vcMdichild.FormClosing, AddressOf _FormClosing
 
         End If
@@ -104,11 +105,14 @@ Public Class RadialMnuQuickLauch
     End Sub
 
     Private Sub _FormClosing(ByVal sender As Object, e As FormClosingEventArgs)
+        If e.Cancel Then
+            Exit Sub
+        End If
 
         Dim vcform As Object = sender
         RemoveHandler TryCast(vcform, Form).FormClosing, AddressOf _FormClosing
 
-        Dim arrToBeRemove = From frm As Form In FormMnuIDSet Where frm.Text.ToUpper.Equals(TryCast(vcform, Form).Text.ToUpper) Select frm
+        Dim arrToBeRemove = From frm As Form In FormMnuIDSet Where frm Is vcform Select frm
         If arrToBeRemove.Count() > 0 Then
             Dim delres As Boolean = FormMnuIDSet.Remove(arrToBeRemove.First)
         End If
@@ -408,6 +412,9 @@ Public Class RadialMnuQuickLauch
 #Region "Radial Menu Overrides"
     Protected Overrides Sub OnManagerChanged(ByVal prev As BarManager)
         MyBase.OnManagerChanged(prev)
+        If Me.Manager Is Nothing OrElse Me.rdlMnuClMast IsNot Nothing Then
+            Exit Sub
+        End If
         Me.InitializeRadialMenuItemImg()
         ' add your items here
         Me.Manager.Items.AddRange(New BarItem() {
@@ -645,9 +652,13 @@ Public Class RadialMnuQuickLauch
         If Not Me.isDisposed Then
             If disposing Then
                 ' Free managed resources.
+                If components IsNot Nothing Then
+                    components.Dispose()
+                End If
                 Me._ParentForm = Nothing
                 Me.ParentFrm = Nothing
             End If
+            MyBase.Dispose(disposing)
         End If
         Me.isDisposed = True
     End Sub
