@@ -35,15 +35,16 @@ Friend Class RejectionDetailList : Implements IDisposable
     End Sub
 
     ''' <summary>
-    ''' The first entry supplies the schema, so if it has no rejection table the result is an empty
-    ''' table without columns, even when later entries have rows.
+    ''' The first entry with a rejection table supplies the schema; if no entry has one the result
+    ''' is an empty table without columns.
     ''' </summary>
     Private Sub CombineRejectionDatatable()
         CompleteRejectionData = New DataTable
-        If RejectionList.Count > 0 AndAlso RejectionList(0).RejectionData IsNot Nothing Then
+        Dim loFirstRej As RejectionDetail = RejectionList.Find(Function(r) r.RejectionData IsNot Nothing)
+        If loFirstRej IsNot Nothing Then
             ' Clone copies only the structure; the loop then merges the first entry's rows like
             ' everyone else's.
-            CompleteRejectionData = RejectionList(0).RejectionData.Clone
+            CompleteRejectionData = loFirstRej.RejectionData.Clone
 
             For Each lSingleRej As RejectionDetail In RejectionList
                 If lSingleRej.RejectionData Is Nothing Then Continue For
