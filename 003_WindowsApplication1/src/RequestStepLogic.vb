@@ -38,7 +38,7 @@ Friend Class RequestStepLogic
             ' Group Tags must be numeric and line up with the StatusNo values from the queries
             ' (A=1, S/R=2, D=3, U=4, V/E=5, C/F=6, T=7).
             objGrp.Visible = (Convert.ToInt16(objGrp.Tag) <= lnCurrentLevel) 'only tags upto current group should be visible
-            objGrp.Expanded = (Convert.ToInt16(objGrp.Tag) = lnCurrentLevel - 1) ' Group for next action should be expanded
+            objGrp.Expanded = (Convert.ToInt16(objGrp.Tag) = lnCurrentLevel) ' Group for next action should be expanded
 
         Next
 
@@ -61,7 +61,7 @@ Friend Class RequestStepLogic
                 ' Rows are only filtered here. Each Count and index runs the filter over the rows
                 ' again.
                 lodrSelectedRow = From row As DataRow In lodtData.Rows
-                                  Where CType(row, DataRow)("Status") = "A" And CType(row, DataRow)("StatusNo") = -1
+                                  Where CType(row, DataRow)("Status") = "A" And CType(row, DataRow)("StatusNo") = 1
                                   Select row
 
                 lsStatusMessage = String.Empty
