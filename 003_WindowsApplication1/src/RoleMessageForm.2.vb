@@ -150,7 +150,7 @@ Public Class RoleMessageForm
     End Sub
 
     ''' <summary>
-    ''' Uses only the owner's size, not its position. Example: owner 1024 x 768 gives (281.5, 315),
+    ''' Centres the alert over the owner's position. Example: owner 1024 x 768 at (0, 0) gives (281.5, 315),
     ''' and CInt rounds half to even, giving (282, 315).
     ''' </summary>
     Private Function GetLocation() As Point
@@ -165,7 +165,7 @@ Public Class RoleMessageForm
         If lnFormHt <= 0 Then
             lnFormHt = 10
         End If
-        Return New Point(CInt(lnFormWt), CInt(lnFormHt))
+        Return New Point(moOwnerFrm.Location.X + CInt(lnFormWt), moOwnerFrm.Location.Y + CInt(lnFormHt))
     End Function
 
     ''' <summary>
