@@ -91,7 +91,7 @@ Partial Public Class frmScanSignature
                     ScanDate = Format(Now, "YYYY-MM-DD HH:MM:SS")
                     Orifile = ldAppPath & "SIG" & grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "ClientNo").ToString.Trim & ".mdv"
                     Dim Decfile As String = "SIG" & grViewClient.GetRowCellValue(grViewClient.FocusedRowHandle, "ClientNo").ToString.Trim & ".mdv"
-                    Dim sw As New System.IO.StreamWriter(ldAppPath & "Ctl\" & Decfile, False, System.Text.Encoding.Default)
+                    Using sw As New System.IO.StreamWriter(ldAppPath & "Ctl\" & Decfile, False, System.Text.Encoding.Default)
                     Dim scon As String = ""
                     If System.IO.File.Exists(Orifile) Then
                         Kill(Orifile)
@@ -109,7 +109,7 @@ Partial Public Class frmScanSignature
                         sw.WriteLine(scon)
                     Next
                     sw.WriteLine("9999999999")
-                    sw.Close()
+                    End Using
 
                     If LdPre(16) <> "Y" Then
                         If FileLen(Realpath) > 41000 Then
