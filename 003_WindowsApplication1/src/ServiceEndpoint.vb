@@ -68,7 +68,7 @@ Friend Class ServiceEndpoint
     End Function
 
     Private Function GetFileUploadUri() As String
-        Return IIf(String.IsNullOrEmpty(CCMServiceUri), GetAppSetting("UploadFile"), CCMServiceUri.Substring(0, CCMServiceUri.LastIndexOf("/")) & "/Upload.aspx")
+        Return If(String.IsNullOrEmpty(CCMServiceUri), GetAppSetting("UploadFile"), CCMServiceUri.Substring(0, CCMServiceUri.LastIndexOf("/")) & "/Upload.aspx")
     End Function
 
 End Class
