@@ -82,6 +82,7 @@ Public Class XMLOperation
         Finally
             '--Need To Delete the temp File
             If CheckFileExists(_FileName) Then
+                File.SetAttributes(_FileName, FileAttributes.Normal)
                 File.Delete(_FileName)
             End If
         End Try
@@ -192,7 +193,7 @@ Public Class XMLOperation
         request.Proxy = Nothing
         Try
             request.Method = WebRequestMethods.Ftp.MakeDirectory
-            request.GetResponse()
+            request.GetResponse().Close()
         Catch ex As WebException
             Dim response As FtpWebResponse = TryCast(ex.Response, FtpWebResponse)
             ' The server's status text, when available, is wrapped as the message so that
@@ -233,11 +234,13 @@ Public Class XMLOperation
             ' A directory listing serves as the existence probe. It succeeds for an existing
             ' directory even when that directory is empty.
             request.Method = WebRequestMethods.Ftp.ListDirectory
-            Dim response = TryCast(request.GetResponse(), FtpWebResponse)
-            Dim stream = New StreamReader(response.GetResponseStream())
-            ' The listing is read to the end so that the transfer completes before success is
-            ' reported.
-            stream.ReadToEnd()
+            Using response = TryCast(request.GetResponse(), FtpWebResponse)
+                Using stream = New StreamReader(response.GetResponseStream())
+                    ' The listing is read to the end so that the transfer completes before success is
+                    ' reported.
+                    stream.ReadToEnd()
+                End Using
+            End Using
             Return New Tuple(Of Boolean, Boolean)(True, False)
         Catch ex As WebException
             Dim errorResponse = TryCast(ex.Response, FtpWebResponse)
@@ -332,8 +335,8 @@ Public Class TBLCLIENTEMAILFAXMASTER : Inherits XPLiteObject
         End Get
         Set(ByVal value As String)
             ' String.Equals ignores Option Compare Text and is case-sensitive. Only the exact "N"
-            ' becomes "No"; every other value, including "No" itself, is stored as "Yes".
-            If value.Equals("N") Then
+            ' or "No" becomes "No"; every other value, including Nothing, is stored as "Yes".
+            If String.Equals(value, "N") OrElse String.Equals(value, "No") Then
                 _CEMAIL = "No"
             Else
                 _CEMAIL = "Yes"
