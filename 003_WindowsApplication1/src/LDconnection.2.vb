@@ -147,7 +147,7 @@ Public Class LDconnection
                         End If
                     End If
                 Next
-                .ExecuteNonQuery()
+                If p_CalledFrom <> 3 Then .ExecuteNonQuery()
                 ' Mode 0 joins the text of every "C" output in order. With no "C" outputs it
                 ' commits and returns "99".
                 If p_CalledFrom = 0 Then  'sprint.
@@ -244,15 +244,14 @@ Public Class LDconnection
                 ElseIf p_CalledFrom = 3 Then
                     ' Four parameters matches the list that LD_DataSet and LD_DataTable build,
                     ' whose fourth entry is "oresult".
+                    Dim dt As New DataTable
+                    Dim adp As New OracleDataAdapter(cmd)
+                    ' Fill is the only run of the procedure here, so the table and p_ErrMsg come
+                    ' from the same run.
+                    adp.Fill(dt)
                     If .Parameters.Count = 4 Then
                         p_ErrMsg = .Parameters(3).Value.ToString()
                     End If
-                    Dim dt As New DataTable
-                    Dim adp As New OracleDataAdapter(cmd)
-                    ' Fill runs the command again, so the procedure executes a second time. The
-                    ' table comes from that run's ref cursor, while p_ErrMsg holds the first run's
-                    ' result.
-                    adp.Fill(dt)
                     tran.Commit()
                     adp.Dispose()
                     Return dt
