@@ -112,7 +112,7 @@ Public Class LanbeDexCarrybrok_Helper
             .Height = 348
             .SearchSQL = lcQuery
             .OrderBy = GetOrderBy_Helper()
-            .SearchFiledsList = "LD-Firm Number§CFIRMNUMBER¥LD-Brok Code§CBROKCODE¥LD-Brok Name§CBROKNAME¥LD-Min Brok§CBROKMIN "
+            .SearchFiledsList = "LD-Firm Number§CFIRMNUMBER¥LD-Brok Code§CBROKCODE¥LD-Brok Name§CBROKNAME¥LD-Min Brok§NBROKMIN "
             .ShowDialog(moFrmDisplayCarryBrok)
         End With
 
