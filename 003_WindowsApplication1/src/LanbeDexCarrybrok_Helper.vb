@@ -41,7 +41,7 @@ Public Class LanbeDexCarrybrok_Helper
 
     Function GetOrderBy_Helper() As String
 
-        Return "[FIRM NO.], [BROKER CODE]"
+        Return " ORDER BY [FIRM NO.], [BROKER CODE]"
 
     End Function
 
@@ -106,7 +106,7 @@ Public Class LanbeDexCarrybrok_Helper
 
         lcColumnList = Split(lrecBrowser.pcBrowRetString, gcRecordSeparator)
         If lcColumnList.Count > 1 Then
-            Dim lccriteria As String = "[Firm No.]='" & Replace(lcColumnList(1), "'", "''") & "'"
+            Dim lccriteria As String = "[Firm No.]='" & Replace(lcColumnList(0), "'", "''") & "'"
             m_Form.FindIndex(lccriteria, lcColumnList(0), True, False)
         End If
 
@@ -145,7 +145,7 @@ Public Class LanbeDexCarrybrok_Helper
 
         lcColumnList = Split(lrecSearcher.pcSearchRetString, ";")
         If lcColumnList.Count > 1 Then
-            m_Form.FindIndex(String.Format("[Firm No.]='{0}'", Replace(lcColumnList(1), "'", "''")), lcColumnList(0), True, False)
+            m_Form.FindIndex(String.Format("[Firm No.]='{0}'", Replace(lcColumnList(0), "'", "''")), lcColumnList(0), True, False)
         End If
 
     End Sub
@@ -154,7 +154,7 @@ Public Class LanbeDexCarrybrok_Helper
 
         Dim lccommandList As Object
 
-        lccommandList = GetProperValue_FillAndDisplay(getQuery___for_FillAndDisplay_0(), "select 0 trn_seq,trn_seq,* ")
+        lccommandList = GetProperValue_FillAndDisplay("select * ", "select 0 trn_seq,trn_seq,* ")
 
         lccommandList = lccommandList & "fRom (select Distinct [FIRM NO.],[BROKER CODE],[Cr. Desc]" & _
                            ",'[DR DESC]'=Case when [broker Code]=introducer" & _
