@@ -168,7 +168,7 @@ Friend Class LanbeDexConScripBrok_Helper
             .SearchFiledsList = "LD-Firm Number§" & GetProperValue("FIRMNUMBER", "CFIRMNUMBER") & "¥" & _
                                     "LD-Brok Code§" & GetProperValue("BROKCODE", "CBROKCODE") & "¥" & _
                                     "LD-Brok Name§" & GetProperValue("BROKNAME", "CBROKNAME") & "¥" & _
-                                    "LD-Min Brok§" & GetProperValue("BROKMIN", "CBROKMIN") & " "
+                                    "LD-Min Brok§" & GetProperValue("BROKMIN", "NBROKMIN") & " "
             .ShowDialog(moFrmDisplayConScripBrok)
         End With
         ' Element 0 is the firm and element 1 the brokerage code.
