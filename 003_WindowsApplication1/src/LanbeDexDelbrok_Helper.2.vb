@@ -89,7 +89,7 @@ Public Class LanbeDexDelbrok_Helper
             .pcBrowFormCap = "Browse : " & moFrmDisplayDelBrok.Text
             .pcColWidth = "80,80,120,70"
             .pcBrowQuery = lcBrowseQuery
-            .pcBrowseInputString = GetProperValue("FIRMNUMBER", "CFIRMNUMBER") & GetProperValue("BROKCODE", "CBROKCODE") & GetProperValue("BROKNAME", "CBROKNAME") & GetProperValue("BROKMIN", "NBROKMIN")
+            .pcBrowseInputString = GetProperValue("FIRMNUMBER", "CFIRMNUMBER") & "," & GetProperValue("BROKCODE", "CBROKCODE") & "," & GetProperValue("BROKNAME", "CBROKNAME") & "," & GetProperValue("BROKMIN", "NBROKMIN")
             .mbmultivalue = True
             .ShowDialog(moFrmDisplayDelBrok)
 
