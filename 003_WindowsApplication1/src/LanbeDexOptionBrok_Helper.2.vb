@@ -65,7 +65,7 @@ Public Class LanbeDexOptionBrok_Helper
     ''' record. Quotes in firm and brok code are doubled, so O'K becomes O''K.
     ''' </summary>
     Public Function FillOptionBrok_Helper(Optional ByVal pcBrokCode As String = Nothing, Optional ByVal pcFirmNo As String = Nothing) As String
-        Return If(pcBrokCode Is Nothing, " SELECT 0.01 STARTRS,  0 as ENDRS, 0 as BROKRATE, '%  ' as BROKRS, '' as CROWID,  '' as CCCMROWID  FROM DUAL ", GetProperValue(" SELECT STARTRS,ENDRS,BROKRATE,BROKRS,ROWID as CROWID " &
+        Return If(pcBrokCode Is Nothing, " SELECT 0.01 STARTRS,  0 as ENDRS, 0 as BROKRATE, '%  ' as BROKRS, '' as CROWID,  '' as CCCMROWID  FROM DUAL ", GetProperValue(" SELECT STARTRS,ENDRS,BROKRATE,BROKRS,ROWID as CROWID, '' as CCCMROWID " &
                               " FROM FOWRITDETL@CMLDLINK " &
                               " WHERE FIRMNUMBER = '" & Replace(pcFirmNo, "'", "''") & "' " &
                               " AND BROKCODE='" & Replace(pcBrokCode, "'", "''") & "' " &
