@@ -115,7 +115,7 @@ Public Class LanbeDexOptionBrok_Helper
         End With
 
         laCommonBrowse = Split(loBrowseFrm.pcBrowRetString, LD.FIELD_SEPERATOR)
-        If (laCommonBrowse.Count > 0) Then
+        If (laCommonBrowse.Count > 1) Then
             Dim lcFind As String
             lcFind = "ST_CODE = '" & laCommonBrowse(1) & "'"
             ' The first returned field goes to FindIndex alongside the ST_CODE filter.
