@@ -74,7 +74,7 @@ Public Class LanbeDexTeminalBrok_Helper
         Dim lcDisplay As String
 
         lcDisplay = Me.GetDisplayQuery_Helper(2)
-        lcDisplay = lcDisplay + Me.GetOrderBy_Helper
+        lcDisplay = lcDisplay + Me.GetProperValue(" Order By cs_code", Me.GetOrderBy_Helper)
 
         Dim loBrowseFrm As New FrmCommonBrowse
         Dim laCommonBrowse As String()
@@ -103,7 +103,7 @@ Public Class LanbeDexTeminalBrok_Helper
     Public Sub OnFind_Helper()
         Dim lcFind As String
 
-        lcFind = Me.GetProperValue(" Select TR_NO, TR_DESC, TR_FI_NO, TR_BK_CODE from FIBE ", " Order By TR_FI_NO, TR_BK_CODE ")
+        lcFind = Me.GetProperValue(" Select TR_NO, TR_DESC, TR_FI_NO, TR_BK_CODE from FIBE ", " Select TR_NO, TR_DESC, TR_FI_NO, TR_BK_CODE from FIBE ")
 
         Dim loSearchFrm As New frmCommonSearch
         With loSearchFrm
