@@ -157,6 +157,7 @@ Public Class LanbeDexTurnover_Helper
 
             ' A Nothing return means the browse was closed without a choice.
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
@@ -165,6 +166,7 @@ Public Class LanbeDexTurnover_Helper
         Dim lcFindString As String
 
         lcSplit = Split(loFrmCommonBrowse.pcBrowRetString, ",")
+        loFrmCommonBrowse.Dispose()
         If lcSplit.Count > 0 Then
 
             ' The returned values follow the select order: index 0 is the firm number and index 1
@@ -212,6 +214,7 @@ Public Class LanbeDexTurnover_Helper
 
         End With
         lcSearchRow = Split(loFrmCommonSearch.pcSearchRetString, "¥")
+        loFrmCommonSearch.Dispose()
         ' At least two parts are needed, because index 0 is the firm number and index 1 is the
         ' brokerage code.
         If lcSearchRow.Count > 1 Then
