@@ -36,7 +36,7 @@ Public Class LanbeDexTurnover_Helper
         If pcBrokCode Is Nothing Then
             lcStrSQL = ""
         Else
-            lcStrSQL = GetProperValue("SELECT * FROM KCV_TURNOVER_CRITERIA_MASTER X WHERE X.firm_no=" & pcFirmNo & " AND BROK_CODE=" & pcBrokCode & "", "SELECT * FROM KC_TURNOVER_CRIT_MASTER X WHERE X.firm_no=" & pcFirmNo & " AND BROK_CODE=" & pcBrokCode & "")
+            lcStrSQL = GetProperValue("SELECT * FROM KCV_TURNOVER_CRITERIA_MASTER X WHERE X.firm_no='" & Replace(pcFirmNo, "'", "''") & "' AND BROK_CODE='" & Replace(pcBrokCode, "'", "''") & "'", "SELECT * FROM KC_TURNOVER_CRIT_MASTER X WHERE X.firm_no='" & Replace(pcFirmNo, "'", "''") & "' AND BROK_CODE='" & Replace(pcBrokCode, "'", "''") & "'")
         End If
         Return lcStrSQL
     End Function
