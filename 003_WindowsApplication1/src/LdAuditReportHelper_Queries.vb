@@ -21,7 +21,7 @@ Public Class LdAuditReportHelper_Queries
     ''' </summary>
     Private ReadOnly Property FromDateCondn(ByVal lctabColumn As String) As String
         Get
-            If dtefromdate.Equals(Date.MinValue) Then Return String.Empty
+            If String.IsNullOrEmpty(dtefromdate) Then Return String.Empty
             ' The column and the bound both go through to_date with the same mask, so they compare
             ' as dates rather than as text. Compared as strings, "05/01/24" would sort before
             ' "31/12/23". With the 'yy' mask, Oracle places a two-digit year in the current
@@ -37,7 +37,7 @@ Public Class LdAuditReportHelper_Queries
     ''' </summary>
     Private ReadOnly Property ToDateCondn(ByVal lctabColumn As String) As String
         Get
-            If dtetodate.Equals(Date.MinValue) Then Return String.Empty
+            If String.IsNullOrEmpty(dtetodate) Then Return String.Empty
             Return " and to_date(" & lctabColumn & ",'dd/MM/yy') <= to_date('" & dtetodate.Replace("'", "''") & "','dd/MM/yy')"
         End Get
     End Property
@@ -106,6 +106,8 @@ Public Class LdAuditReportHelper_Queries
                   "        tblBranchcodediff.ccmbranch as ""CcmBranchCode"", " &
                   "        tbldealercodediff.lddealercode as ""LdDealerCode"", " &
                   "        tbldealercodediff.ccmdealer as ""CcmDealerCode"", " &
+                  "        tblchargemtmdiff.nchargemtmmargin as ""LdChargeMtm"", " &
+                  "        tblchargemtmdiff.ccmchargemtm as ""CcmChargeMtm"", " &
                   "        tblpayoutstatuquodiff.ldpayoutstatusquo        as ""LdPayoutStatus"", " &
                   "        tblpayoutstatuquodiff.ccmpayoutstatus          as ""CcmPayoutStatus"", " &
                   "        tblinternettrdgcldiff.ldinternettradingclient  as ""LdInternetTradingClient"", " &
@@ -365,22 +367,26 @@ Public Class LdAuditReportHelper_Queries
                   "                                                                                             coalesce(tblmargindiff.ldfirm, " &
                   "                                                                                                      tblpostmargintomargin.ldfirm, " &
                   "                                                                                                      tblOwncodediff.ldfirm, " &
-                  "                                                                                                      tblBranchcodediff.ldfirm) " &
+                  "                                                                                                      tblBranchcodediff.ldfirm, " &
+                  "                                                                                                      tbldealercodediff.ldfirm) " &
                   "                                                                                         and tblchargemtmdiff.ccmfirm = " &
                   "                                                                                             coalesce(tblmargindiff.ccmfirm, " &
                   "                                                                                                      tblpostmargintomargin.ccmfdirm, " &
                   "                                                                                                      tblOwncodediff.ccmfirm, " &
-                  "                                                                                                      tblBranchcodediff.ccmfirm) " &
+                  "                                                                                                      tblBranchcodediff.ccmfirm, " &
+                  "                                                                                                      tbldealercodediff.ccmfirm) " &
                   "                                                                                         and tblchargemtmdiff.ldterminalid = " &
                   "                                                                                             coalesce(tblmargindiff.ldtermcode, " &
                   "                                                                                                      tblpostmargintomargin.ldtermcode, " &
                   "                                                                                                      tblOwncodediff.ldtermcode, " &
-                  "                                                                                                      tblBranchcodediff.ctermcode) " &
+                  "                                                                                                      tblBranchcodediff.ctermcode, " &
+                  "                                                                                                      tbldealercodediff.ctermcode) " &
                   "                                                                                         and tblchargemtmdiff.ccmterminal = " &
                   "                                                                                             coalesce(tblmargindiff.ccmtermcode, " &
                   "                                                                                                      tblpostmargintomargin.ccmterminalid, " &
                   "                                                                                                      tblOwncodediff.ccmterminalid, " &
-                  "                                                                                                      tblBranchcodediff.ccmterminalid) " &
+                  "                                                                                                      tblBranchcodediff.ccmterminalid, " &
+                  "                                                                                                      tbldealercodediff.ccmterminalid) " &
                   "   full outer join (select ldfibs.firmnumber         as ldfirm, " &
                   "                           ldfibs.ctermcode          as ldtermcode, " &
                   "                           temp.cfirmnumber          as ccmfirm, " &
