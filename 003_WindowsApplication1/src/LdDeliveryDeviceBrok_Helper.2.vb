@@ -84,6 +84,7 @@ Public Class LdDeliveryDeviceBrok_Helper
             .mbmultivalue = True
             .ShowDialog(mofrmDeliveryDeviceBrok)
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
@@ -91,6 +92,7 @@ Public Class LdDeliveryDeviceBrok_Helper
         ' The browse result is comma-separated: the first field is the firm number and the second
         ' is the broker code.
         laStr = Split(obrow.pcBrowRetString, ",")
+        obrow.Dispose()
         If laStr.Count > 0 Then
             lcCriteria = "BrokCode = '" & laStr(1) & "'"
             mofrmDeliveryDeviceBrok.FindIndex(lcCriteria, laStr(0), True, False)
@@ -114,13 +116,14 @@ Public Class LdDeliveryDeviceBrok_Helper
             .SearchFiledsList = "LD-Firm Number§" & GetProperValue("FIRMNUMBER", "CFIRMNUMBER") & _
                                    "¥" & "LD-Brok Code§" & GetProperValue("BROKCODE", "CBROKCODE") & _
                                    "¥" & "LD-Brok Name§" & GetProperValue("BROKNAME", "CBROKNAME") & _
-                                   "¥" & "LD-Min Brok§" & GetProperValue("BROKMIN", "CBROKMIN") & " "
+                                   "¥" & "LD-Min Brok§" & GetProperValue("BROKMIN", "NBROKMIN") & " "
             .ShowDialog(mofrmDeliveryDeviceBrok)
         End With
 
         ' Split turns an empty result into one empty element. So Count > 1 both skips navigation
         ' when nothing was chosen and guarantees that laStr(1) exists.
         laStr = Split(obj.pcSearchRetString, "¥")
+        obj.Dispose()
         If laStr.Count > 1 Then
             lcCriteria = String.Format("BrokCode='{0}'", laStr(1))
             mofrmDeliveryDeviceBrok.FindIndex(lcCriteria, laStr(0), True, False)
