@@ -38,7 +38,7 @@ Public Class LdDeliveryDeviceBrok_Helper
     End Function
 
     Function GetOrderBy_Helper() As String
-        Return GetProperValue("[Firm No.], [Broker Code]", "[FIRM NO.], [BROKER CODE]")
+        Return GetProperValue(" order by [Firm No.], [Broker Code]", " order by [FIRM NO.], [BROKER CODE]")
     End Function
 
     Function GetDisplayQuery_Helper(Optional lnQuerySeq As Integer = 2) As String
@@ -146,7 +146,7 @@ Public Class LdDeliveryDeviceBrok_Helper
     Public Sub FillDNFillDisplay_Helper()
         Dim lccommandList As Object
 
-        lccommandList = GetProperValue_FillAndDisplay(getQuery___for_FillAndDisplay_0(), "select 0 trn_seq,trn_seq,* ")
+        lccommandList = GetProperValue_FillAndDisplay("select 0 trn_seq,* ", "select 0 trn_seq,trn_seq,* ")
 
         lccommandList = lccommandList & GetProperValue_FillAndDisplay(" from (select Distinct [FIRM NO.],[BROKER CODE],[Cr. Desc]" & _
                            ",'[DR DESC]'=Case when [broker Code]=introducer" & _
