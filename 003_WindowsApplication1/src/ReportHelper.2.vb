@@ -70,11 +70,11 @@ Public Class ReportHelper
     End Sub
 
     ''' <summary>
-    ''' moGridOp stays Nothing here; InitStyles only exits safely because StyleCombo is also
-    ''' Nothing.
+    ''' Builds a GridOperation with no grid yet; a grid assigned later through GridViewToExport
+    ''' is passed on to it.
     ''' </summary>
     Sub New()
-        OnInitiliase()
+        Me.New(Nothing, Nothing, Nothing, Nothing)
     End Sub
 
 
@@ -300,11 +300,11 @@ Public Class ReportHelper
                 lcExtension = pcExportInfo(2)
             End If
         Else
-            ' IIf evaluates both branches, so the ExportData lookup runs even when an override is
-            ' passed, and lnExportType must be a valid row.
-            lcTitle = IIf(String.IsNullOrEmpty(pcTitle), ExportData.GetValue(lnExportType, 0).ToString, pcTitle)
-            lcFilter = IIf(String.IsNullOrEmpty(pcFilter), ExportData.GetValue(lnExportType, 1).ToString, pcFilter)
-            lcExtension = IIf(String.IsNullOrEmpty(pcExtension), ExportData.GetValue(lnExportType, 2).ToString, pcExtension)
+            ' The ExportData lookup runs only when no override is passed, and then lnExportType
+            ' must be a valid row.
+            lcTitle = If(String.IsNullOrEmpty(pcTitle), ExportData.GetValue(lnExportType, 0).ToString, pcTitle)
+            lcFilter = If(String.IsNullOrEmpty(pcFilter), ExportData.GetValue(lnExportType, 1).ToString, pcFilter)
+            lcExtension = If(String.IsNullOrEmpty(pcExtension), ExportData.GetValue(lnExportType, 2).ToString, pcExtension)
         End If
 
         Dim lStartInfoFileName As String = String.Empty
