@@ -89,8 +89,8 @@ Public Class ReportHelper : Implements IDisposable
     End Sub
 
     ''' <summary>
-    ''' No GridOperation is created here, so the GridOperation property stays Nothing for this
-    ''' instance.
+    ''' No GridOperation is created here, so the GridOperation property stays Nothing until
+    ''' ExportFile creates one.
     ''' </summary>
     Public Sub New()
         'Load defaults
@@ -186,6 +186,7 @@ Public Class ReportHelper : Implements IDisposable
         ' Selection is used as a row of _arrExportStyle. This works because FillExportItems adds
         ' the rows in array order. Without an export combo, row 0 (HTML) is used.
         If Not Me.ExportCombo Is Nothing Then Selection = ExportCombo.SelectedIndex
+        If Selection < 0 Then Selection = 0
         Dim cTitle As String = String.Empty
         Dim cFilter As String = String.Empty
         Dim cExtension As String = String.Empty
@@ -224,6 +225,7 @@ Public Class ReportHelper : Implements IDisposable
         ' "C:\out\Report.xls". Trailing spaces in the chosen name never reach the exported file.
         _confExportFile = New FileInfo(sDirectoryName & "\" & Name.Trim & Ext & "")
         ' OpenFile later launches whatever StartInformationFileName holds after this call.
+        If _GridOperation Is Nothing Then _GridOperation = New GridOperation(GridViewToExport, WindowsApplication1.GridOperation.GridType.VGridControl)
         GridOperation.ExportToFormat(_confExportFile.FullName, cExtension, StartInformationFileName)
 
 
@@ -268,6 +270,7 @@ Public Class ReportHelper : Implements IDisposable
     ''' </summary>
     Private Sub FreezeCloseUp(ByVal sender As Object, ByVal e As CloseUpEventArgs)
         Dim xColumn As GridColumn
+        If GridViewToExport Is Nothing Then Exit Sub
         For Each xColumn In GridViewToExport.Columns
             xColumn.Fixed = FixedStyle.None
         Next
