@@ -95,7 +95,7 @@ Public Class LdDeliveryDeviceBrok_Helper
 
         lcColumnList = Split(lrecBrowser.pcBrowRetString, gcRecordSeparator)
         If lcColumnList.Count > 1 Then
-            Dim lccriteria As String = "[Firm No.]='" & Replace(lcColumnList(1), "'", "''") & "'"
+            Dim lccriteria As String = "[Firm No.]='" & Replace(lcColumnList(0), "'", "''") & "'"
             m_Form.FindIndex(lccriteria, lcColumnList(0), True, False)
         End If
 
@@ -138,7 +138,7 @@ Public Class LdDeliveryDeviceBrok_Helper
 
         lcColumnList = Split(lrecSearcher.pcSearchRetString, ";")
         If lcColumnList.Count > 1 Then
-            m_Form.FindIndex(String.Format("[Firm No.]='{0}'", Replace(lcColumnList(1), "'", "''")), lcColumnList(0), True, False)
+            m_Form.FindIndex(String.Format("[Firm No.]='{0}'", Replace(lcColumnList(0), "'", "''")), lcColumnList(0), True, False)
         End If
 
     End Sub
