@@ -80,7 +80,7 @@ Public Class LdDeliveryDeviceBrok_Helper
             .pcBrowFormCap = "Browse : " & mofrmDeliveryDeviceBrok.Text
             .pcColWidth = "80,80,120,70"
             .pcBrowQuery = lcQuery
-            .pcBrowseInputString = GetProperValue("FIRMNUMBER", "CFIRMNUMBER") & GetProperValue("BROKCODE", "CBROKCODE") & GetProperValue("BROKNAME", "CBROKNAME") & GetProperValue("BROKMIN", "NBROKMIN")
+            .pcBrowseInputString = GetProperValue("FIRMNUMBER", "CFIRMNUMBER") & "," & GetProperValue("BROKCODE", "CBROKCODE") & "," & GetProperValue("BROKNAME", "CBROKNAME") & "," & GetProperValue("BROKMIN", "NBROKMIN")
             .mbmultivalue = True
             .ShowDialog(mofrmDeliveryDeviceBrok)
             If .pcBrowRetString Is Nothing Then
