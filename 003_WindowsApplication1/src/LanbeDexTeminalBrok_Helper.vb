@@ -94,7 +94,7 @@ Public Class LanbeDexTeminalBrok_Helper
         End With
 
         laCommonBrowse = Split(loBrowseFrm.pcBrowRetString, LD.FIELD_SEPERATOR)
-        If (laCommonBrowse.Count > 0) Then
+        If (laCommonBrowse.Count > 1) Then
             Dim lcFind As String
             lcFind = "ST_CODE = '" & laCommonBrowse(1) & "'"
             mopFrmTeminalBrok.FindIndex(lcFind, laCommonBrowse(0), True, False)
