@@ -89,11 +89,13 @@ Public Class LanbeDexCarrybrok_Helper
             .mbmultivalue = True
             .ShowDialog(moFrmDisplayCarryBrok)
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
 
         laStr = Split(obrow.pcBrowRetString, ",")
+        obrow.Dispose()
         If laStr.Count > 0 Then
             lcCriteria = "BrokCode = '" & laStr(1) & "'"
             moFrmDisplayCarryBrok.FindIndex(lcCriteria, laStr(0), True, False)
@@ -118,6 +120,7 @@ Public Class LanbeDexCarrybrok_Helper
 
         ' An empty search result splits into a single element, so Count > 1 skips navigation.
         laStr = Split(obj.pcSearchRetString, "¥")
+        obj.Dispose()
         If laStr.Count > 1 Then
             lcCriteria = String.Format("BrokCode='{0}'", laStr(1))
             moFrmDisplayCarryBrok.FindIndex(lcCriteria, laStr(0), True, False)
