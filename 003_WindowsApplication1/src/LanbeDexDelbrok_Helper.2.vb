@@ -94,6 +94,7 @@ Public Class LanbeDexDelbrok_Helper
             .ShowDialog(moFrmDisplayDelBrok)
 
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
@@ -101,6 +102,7 @@ Public Class LanbeDexDelbrok_Helper
         ' The browse returns comma-separated values. Element 0 is the firm number and element 1 is
         ' the brokerage code matched against BrokCode.
         lcRetString = Split(lFrmBrowse.pcBrowRetString, ",")
+        lFrmBrowse.Dispose()
 
         If lcRetString.Count > 0 Then
             lcFindExpr = "BrokCode = '" & lcRetString(1) & "'"
@@ -133,6 +135,7 @@ Public Class LanbeDexDelbrok_Helper
 
         ' The row is located only when both firm and code come back.
         lcRetString = Split(lobjFrmSearch.pcSearchRetString, "¥")
+        lobjFrmSearch.Dispose()
         If lcRetString.Count > 1 Then
             lcFindExpr = String.Format("BrokCode='{0}'", lcRetString(1))
             moFrmDisplayDelBrok.FindIndex(lcFindExpr, lcRetString(0), True, False)
