@@ -96,10 +96,12 @@ Public Class LanbeDexOptionBrok_Helper
             .ShowDialog(moFrmOptionBrok)
             ' No return string means nothing was picked, so there is nothing to locate.
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
         lcBrow = Split(lFrmBrowse.pcBrowRetString, ",")
+        lFrmBrowse.Dispose()
         If lcBrow.Count > 0 Then
             ' The first returned field is passed as firm number and the second as brok code.
             lcCnd = "BrokCode = '" & lcBrow(1) & "'"
@@ -136,6 +138,7 @@ Public Class LanbeDexOptionBrok_Helper
             .ShowDialog(moFrmOptionBrok)
         End With
         lcSrch = Split(lFrmSrch.pcSearchRetString, "¥")
+        lFrmSrch.Dispose()
         ' Both firm number and brok code must be returned before the record can be located.
         If lcSrch.Count > 1 Then
             moFrmOptionBrok.FindIndex(String.Format("BrokCode='{0}'", lcSrch(1)), lcSrch(0), True, False)
