@@ -97,10 +97,12 @@ Public Class LanbeDexTeminalBrok_Helper
             .mbmultivalue = True
             .ShowDialog(moFrmTerminalBrok)
             If .pcBrowRetString Is Nothing Then
+                .Dispose()
                 Exit Sub
             End If
         End With
         lcBrow = Split(lFrmBrowse.pcBrowRetString, ",")
+        lFrmBrowse.Dispose()
         If lcBrow.Count > 0 Then
             ' The first returned field is taken as firm number and the second as brok code.
             lcCnd = "BrokCode = '" & lcBrow(1) & "'"
@@ -140,6 +142,7 @@ Public Class LanbeDexTeminalBrok_Helper
             .ShowDialog(moFrmTerminalBrok)
         End With
         lcSrch = Split(lFrmSrch.pcSearchRetString, "¥")
+        lFrmSrch.Dispose()
         ' A match needs at least firm number and brok code in the ¥-separated result.
         If lcSrch.Count > 1 Then
             moFrmTerminalBrok.FindIndex(String.Format("BrokCode='{0}'", lcSrch(1)), lcSrch(0), True, False)
