@@ -265,7 +265,7 @@ Partial Class ReportComClient
         Me.PageHeader.HeightF = 131.2101!
         Me.PageHeader.Name = "PageHeader"
         Me.PageHeader.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         Me.PageHeader.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
         '
         'XrLabel13
@@ -593,7 +593,7 @@ Partial Class ReportComClient
         'XrPageInfo2
         '
         Me.XrPageInfo2.Font = New DevExpress.Drawing.DXFont("Calibri", 7.8!, CType((DevExpress.Drawing.DXFontStyle.Regular), DevExpress.Drawing.DXFontStyle), DevExpress.Drawing.DXGraphicsUnit.Point, New DevExpress.Drawing.DXFontAdditionalProperty() {New DevExpress.Drawing.DXFontAdditionalProperty("GdiCharSet", CType(0, Byte))})
-        Me.XrPageInfo2.Format = "function pageno(){" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "return (" & Global.Microsoft.VisualBasic.ChrW(34) & "{0" & Global.Microsoft.VisualBasic.ChrW(58) & "yyyy-MMM-dd" & Global.Microsoft.VisualBasic.ChrW(125) & Global.Microsoft.VisualBasic.ChrW(34) & ", Date.Now() );" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "};"
+        Me.XrPageInfo2.Format = "{0:hh:mm tt}"
         Me.XrPageInfo2.LocationFloat = New DevExpress.Utils.PointFloat(328.4999!, 10.00001!)
         Me.XrPageInfo2.Name = "XrPageInfo2"
         Me.XrPageInfo2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 2, 0, 100.0!)
@@ -619,7 +619,7 @@ Partial Class ReportComClient
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New DevExpress.Drawing.DXFont("Calibri", 7.8!)
-        Me.XrPageInfo1.Format = "function asd(){" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & " return (" & Global.Microsoft.VisualBasic.ChrW(34) & "{0" & Global.Microsoft.VisualBasic.ChrW(58) & "MMM-dd-yyyy" & Global.Microsoft.VisualBasic.ChrW(125) & Global.Microsoft.VisualBasic.ChrW(34) & ", Date.Now() );" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "};"
+        Me.XrPageInfo1.Format = "{0:MMM-dd-yyyy}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(78.49998!, 10.00001!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 2, 0, 100.0!)
@@ -942,7 +942,7 @@ Partial Class ReportComClient
         'dtxtReportRunDate
         '
         Me.dtxtReportRunDate.Font = New DevExpress.Drawing.DXFont("Calibri", 7.8!)
-        Me.dtxtReportRunDate.Format = "function asd(){" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & " return (""{0:MMM-dd-yyyy}"", Date.Now() );" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "};"
+        Me.dtxtReportRunDate.Format = "{0:MMM-dd-yyyy}"
         Me.dtxtReportRunDate.LocationFloat = New DevExpress.Utils.PointFloat(75.50002!, 10.00001!)
         Me.dtxtReportRunDate.Name = "dtxtReportRunDate"
         Me.dtxtReportRunDate.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -966,7 +966,7 @@ Partial Class ReportComClient
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New DevExpress.Drawing.DXFont("Calibri", 7.8!, CType((DevExpress.Drawing.DXFontStyle.Regular), DevExpress.Drawing.DXFontStyle), DevExpress.Drawing.DXGraphicsUnit.Point, New DevExpress.Drawing.DXFontAdditionalProperty() {New DevExpress.Drawing.DXFontAdditionalProperty("GdiCharSet", CType(0, Byte))})
-        Me.ntxtReportRunTime.Format = "function pageno(){" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "return (" & Global.Microsoft.VisualBasic.ChrW(34) & "{0" & Global.Microsoft.VisualBasic.ChrW(58) & "yyyy-MMM-dd" & Global.Microsoft.VisualBasic.ChrW(125) & Global.Microsoft.VisualBasic.ChrW(34) & ", Date.Now() );" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "};"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(324.1667!, 10.00001!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
