@@ -496,7 +496,7 @@ Partial Class ReportUtirptIV
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel18, Me.XrLabel17, Me.XrLabel16, Me.XrLabel15, Me.XrLabel14, Me.XrLabel13, Me.XrLabel7, Me.XrLabel6, Me.XrLabel5, Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.logoPageHeader, Me.XrPageInfo2, Me.XrLabel4, Me.XrPageInfo1, Me.XrLabel3, Me.dtxtPageRunDate, Me.ntxtPageRepNo, Me.XrLabel20, Me.XrShape2})
         Me.PageHeader.HeightF = 134.7915!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel18
         '
