@@ -565,7 +565,7 @@ Partial Class ReportUtirptPOA
         'XrPageInfo2
         '
         Me.XrPageInfo2.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo2.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo2.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo2.LocationFloat = New DevExpress.Utils.PointFloat(268.3333!, 12.5!)
         Me.XrPageInfo2.Name = "XrPageInfo2"
         Me.XrPageInfo2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -731,7 +731,7 @@ Partial Class ReportUtirptPOA
         'ntxtPageRunTime
         '
         Me.ntxtPageRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtPageRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtPageRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtPageRunTime.LocationFloat = New DevExpress.Utils.PointFloat(268.3334!, 10.0!)
         Me.ntxtPageRunTime.Name = "ntxtPageRunTime"
         Me.ntxtPageRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -774,7 +774,7 @@ Partial Class ReportUtirptPOA
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.pagepanel, Me.LogoPageHeader, Me.ntxtPagePageno, Me.ctxtPageRunTime, Me.XrLabel7, Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.dtxtPageRunDate, Me.ctxtPageRunDate, Me.ntxtPageRepNo, Me.ctxtPagePageNo, Me.ntxtPageRunTime})
         Me.PageHeader.HeightF = 143.3333!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'pagepanel
         '
