@@ -547,7 +547,7 @@ Partial Class ReportUtirptPOA
         Me.XrLabel3.SizeF = New System.Drawing.SizeF(60.0!, 15.5!)
         Me.XrLabel3.StylePriority.UseBorderColor = False
         Me.XrLabel3.StylePriority.UseFont = False
-        Me.XrLabel3.Text = "Run Time "
+        Me.XrLabel3.Text = "Run Date : "
         '
         'XrPageInfo2
         '
@@ -761,7 +761,7 @@ Partial Class ReportUtirptPOA
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.pagepanel, Me.LogoPageHeader, Me.ntxtPagePageno, Me.ctxtPageRunTime, Me.XrLabel7, Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.dtxtPageRunDate, Me.ctxtPageRunDate, Me.ntxtPageRepNo, Me.ctxtPagePageNo, Me.ntxtPageRunTime})
         Me.PageHeader.HeightF = 143.3333!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'pagepanel
         '
