@@ -378,7 +378,7 @@ Partial Class ReportUtirptV
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel21, Me.logoPageHeader, Me.XrLabel20, Me.XrLabel18, Me.XrLabel17, Me.XrLabel16, Me.XrLabel15, Me.XrLabel7, Me.XrLabel6, Me.XrLabel5, Me.XrLabel4, Me.XrLabel3, Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.ntxtPagePageno, Me.ctxtPagePageNo, Me.XrPageInfo1, Me.ctxtPageRunTime, Me.dtxtPageRunDate, Me.ntxtPageRepNo, Me.XrLabel22, Me.XrShape2})
         Me.PageHeader.HeightF = 137.2917!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = CType((DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader Or DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter), DevExpress.XtraReports.UI.PrintOnPages)
         '
         'XrLabel21
         '
@@ -634,7 +634,7 @@ Partial Class ReportUtirptV
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo1.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo1.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(286.0!, 6.0!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -819,7 +819,7 @@ Partial Class ReportUtirptV
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(286.0!, 6.0!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
