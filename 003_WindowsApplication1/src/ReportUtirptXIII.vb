@@ -453,7 +453,7 @@ Public Class ReportUtirptXIII
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel25, Me.XrLabel24, Me.XrLabel23, Me.XrLabel22, Me.XrLabel21, Me.XrLabel20, Me.XrLabel18, Me.XrLabel17, Me.XrLabel7, Me.XrLabel6, Me.XrLabel5, Me.XrLabel4, Me.XrLabel3, Me.ctxtPageCompanyName, Me.ctxtPageHeader, Me.ctxtPageRunTime, Me.ctxtPagePageNo, Me.ntxtPagePageno, Me.dtxtPageRunDate, Me.XrPageInfo1, Me.logoPageHeader, Me.XrLabel26, Me.ntxtPageRepNo, Me.XrShape2})
         Me.PageHeader.HeightF = 130.0!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel25
         '
@@ -773,7 +773,7 @@ Public Class ReportUtirptXIII
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo1.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo1.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(260.0!, 6.0!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -971,7 +971,7 @@ Public Class ReportUtirptXIII
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(260.0!, 5.0!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -1087,7 +1087,7 @@ Public Class ReportUtirptXIII
     Friend WithEvents XrTableCell12 As DevExpress.XtraReports.UI.XRTableCell
     ''' <summary>
     ''' The page header repeats the column titles at height 80.83 but is not printed on the page
-    ''' that carries the report footer.
+    ''' that carries the report header.
     ''' </summary>
     Friend WithEvents PageHeader As DevExpress.XtraReports.UI.PageHeaderBand
     ''' <summary>
