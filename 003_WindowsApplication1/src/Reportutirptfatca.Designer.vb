@@ -660,7 +660,7 @@ Partial Class Reportutirptfatca
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel15, Me.ctxtPageHeader, Me.ctxtPageRunTime, Me.LogoPageHeader, Me.ntxtPagePageno, Me.ctxtPageCompanyName, Me.ctxtPagePageNo, Me.ntxtPageRunTime, Me.ntxtPageRepNo, Me.dtxtPageRunDate, Me.ctxtPageRunDate, Me.pagepanel})
         Me.PageHeader.HeightF = 144.375!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel15
         '
