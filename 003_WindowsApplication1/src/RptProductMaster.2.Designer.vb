@@ -234,7 +234,7 @@ Partial Class RptProductMaster
         Me.PageHeader.HeightF = 116.9167!
         Me.PageHeader.Name = "PageHeader"
         Me.PageHeader.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         Me.PageHeader.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
         '
         'ctxtPageHeader
@@ -332,7 +332,7 @@ Partial Class RptProductMaster
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo1.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo1.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(257.0!, 5.0!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -716,7 +716,7 @@ Partial Class RptProductMaster
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(257.0!, 5.0!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
