@@ -235,7 +235,7 @@ Partial Class RptProductMaster
         Me.PageHeader.HeightF = 116.9167!
         Me.PageHeader.Name = "PageHeader"
         Me.PageHeader.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         Me.PageHeader.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
         '
         'ctxtPageHeader
