@@ -265,7 +265,7 @@ Partial Class RptQueryClient
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.ntxtPagePageno, Me.ctxtPagePageNo, Me.ctxtPageRunDate, Me.ctxtPageNo, Me.dtxtPageRunDate, Me.ntxtPageRepNo, Me.ntxtPageRunTime, Me.ctxtPageRunTime, Me.ctxtPageCompanyName, Me.ctxtPageHeader, Me.logoPageHeader})
         Me.PageHeader.HeightF = 79.16666!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'ntxtPagePageno
         '
