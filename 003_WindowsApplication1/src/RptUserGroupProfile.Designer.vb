@@ -430,7 +430,7 @@ Partial Class RptUserGroupProfile
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.cTxtPageState, Me.cTxtPageRptPinCity, Me.cTxtPageRptAdress123, Me.XrLine2, Me.XrLabel11, Me.XrPageInfo7, Me.cTxtPageComapnyName, Me.XrLabelReportID, Me.XrLabel16, Me.XrLabel5, Me.XrLabel14, Me.XrLabel7, Me.XrLabel13, Me.XrLabel18, Me.XrLabelUserID, Me.LogoPageHeader, Me.XrLabel2, Me.XrPageInfo2, Me.XrLabel9, Me.XrPageInfo3})
         Me.PageHeader.HeightF = 160.4687!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'cTxtPageState
         '
