@@ -503,7 +503,7 @@ Partial Class RptUtiOracleAudit
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel13, Me.XrPageInfo2, Me.XrLabel29, Me.XrLabel28, Me.XrLabel27, Me.XrLabel26, Me.XrLabel25, Me.XrLine4, Me.LogoPageHeader, Me.XrLabel30, Me.cTxtPageState, Me.cTxtPageRptPinCity, Me.cTxtPageRptAdress123, Me.XrLine2, Me.cTxtPageComapnyName, Me.XrPageInfo3, Me.XrLabel15, Me.XrLabel14, Me.XrPageInfo1, Me.XrLabel31})
         Me.PageHeader.HeightF = 142.8334!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel29
         '
