@@ -838,7 +838,7 @@ Partial Class RptUtiUserList
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel41, Me.XrLabel36, Me.XrLabel37, Me.XrLabel38, Me.XrLabel39, Me.XrLabel40, Me.cTxtPageState, Me.cTxtRptPagePinCity, Me.cTxtRptPageAdress123, Me.XrLabel12, Me.XrLabel10, Me.XrLabel7, Me.XrLine2, Me.LogoPageHeader, Me.XrLabel6, Me.XrLabel5, Me.XrLabel2, Me.cTxtPageComapnyName, Me.XrLabel13, Me.XrLabel15, Me.XrLabel16, Me.XrLabel17, Me.XrLabel29, Me.XrLabel30, Me.XrLabel32, Me.XrLabel18, Me.XrPageInfo1, Me.XrPageInfo2, Me.XrPageInfo3, Me.ctxtPageHeader})
         Me.PageHeader.HeightF = 155.8332!
         Me.PageHeader.Name = Global.A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6624489)
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         'cTxtPageState
         Me.cTxtPageState.BackColor = System.Drawing.Color.WhiteSmoke
         Me.cTxtPageState.Font = New DevExpress.Drawing.DXFont(Global.A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1330238), 7.8!, CType(0, DevExpress.Drawing.DXFontStyle), CType(3, DevExpress.Drawing.DXGraphicsUnit), New DevExpress.Drawing.DXFontAdditionalProperty() {New DevExpress.Drawing.DXFontAdditionalProperty(Global.A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5069259), CType(0, Byte))})
