@@ -120,7 +120,7 @@ Partial Class ReportIDBIREGIONMAST
         Me.PageHeader.HeightF = 123.0834!
         Me.PageHeader.Name = "PageHeader"
         Me.PageHeader.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         Me.PageHeader.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
         '
         'ctxtPageHeader
@@ -220,7 +220,7 @@ Partial Class ReportIDBIREGIONMAST
         'ntxtPageRunTime
         '
         Me.ntxtPageRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtPageRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtPageRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtPageRunTime.LocationFloat = New DevExpress.Utils.PointFloat(310.0!, 10.0!)
         Me.ntxtPageRunTime.Name = "ntxtPageRunTime"
         Me.ntxtPageRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -373,7 +373,7 @@ Partial Class ReportIDBIREGIONMAST
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(310.0!, 12.91669!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
