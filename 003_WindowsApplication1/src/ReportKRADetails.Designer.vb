@@ -350,7 +350,7 @@ Partial Class ReportKRADetails
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(278.3333!, 10.0!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -557,7 +557,7 @@ Partial Class ReportKRADetails
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel13, Me.XrLabel9, Me.XrLabel10, Me.XrLabel11, Me.XrLabel3, Me.XrLabel4, Me.XrLabel6, Me.ctxtPageRunTime, Me.XrLabel2, Me.ctxtPageHeader, Me.LogoPageHeader, Me.ntxtPagePageno, Me.ntxtPageRepNo, Me.ctxtPagePageNo, Me.ntxtPageRunTime, Me.ctxtPageCompanyName, Me.dtxtPageRunDate, Me.ctxtPageRunDate, Me.XrLabel15})
         Me.PageHeader.HeightF = 151.6666!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel13
         '
@@ -783,7 +783,7 @@ Partial Class ReportKRADetails
         'ntxtPageRunTime
         '
         Me.ntxtPageRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtPageRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtPageRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtPageRunTime.LocationFloat = New DevExpress.Utils.PointFloat(278.3333!, 10.33335!)
         Me.ntxtPageRunTime.Name = "ntxtPageRunTime"
         Me.ntxtPageRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
