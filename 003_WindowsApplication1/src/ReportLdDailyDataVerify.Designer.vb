@@ -191,7 +191,7 @@ Partial Class ReportLdDailyDataVerify
         Me.ctxtReportNo.SizeF = New System.Drawing.SizeF(41.0!, 15.5!)
         Me.ctxtReportNo.StylePriority.UseBorderColor = False
         Me.ctxtReportNo.StylePriority.UseFont = False
-        Me.ctxtReportNo.Text = "Page No:"
+        Me.ctxtReportNo.Text = "Report ID:"
         '
         'ctxtReportPageNo
         '
@@ -246,7 +246,7 @@ Partial Class ReportLdDailyDataVerify
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrPictureBox1, Me.ntxtPagePageno, Me.ctxtPagePageNo, Me.ctxtPageRunDate, Me.ctxtPageNo, Me.dtxtPageRunDate, Me.ntxtPageRepNo, Me.ntxtPageRunTime, Me.ctxtPageRunTime, Me.ctxtPageCompanyName, Me.ctxtPageHeader})
         Me.PageHeader.HeightF = 79.16666!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrPictureBox1
         '
@@ -302,7 +302,7 @@ Partial Class ReportLdDailyDataVerify
         Me.ctxtPageNo.SizeF = New System.Drawing.SizeF(41.0!, 15.5!)
         Me.ctxtPageNo.StylePriority.UseBorderColor = False
         Me.ctxtPageNo.StylePriority.UseFont = False
-        Me.ctxtPageNo.Text = "Page No:"
+        Me.ctxtPageNo.Text = "Report ID:"
         '
         'dtxtPageRunDate
         '
