@@ -412,7 +412,7 @@ Partial Public Class ReportUtirptVI
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel22, Me.XrLabel21, Me.XrLabel20, Me.XrLabel18, Me.XrLabel17, Me.XrLabel16, Me.XrLabel15, Me.XrLabel7, Me.XrLabel6, Me.XrLabel5, Me.XrLabel4, Me.logoPageHeader, Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.ntxtPagePageno, Me.ctxtPagePageNo, Me.XrPageInfo1, Me.XrLabel3, Me.dtxtPageRunDate, Me.ntxtPageRepNo, Me.XrLabel23, XrShape2})
         Me.PageHeader.HeightF = 135.8334!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel22
         '
@@ -668,7 +668,7 @@ Partial Public Class ReportUtirptVI
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo1.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo1.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(234.5964!, 6.999995!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -837,7 +837,7 @@ Partial Public Class ReportUtirptVI
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(234.5964!, 5.0!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
