@@ -484,7 +484,7 @@ Partial Class ReportUtirptVII
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(263.7637!, 10.00001!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -534,7 +534,7 @@ Partial Class ReportUtirptVII
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel21, Me.XrLabel20, Me.XrLabel18, Me.XrLabel17, Me.XrLabel16, Me.XrLabel15, Me.XrLabel7, Me.XrLabel6, Me.XrLabel5, Me.XrLabel4, Me.XrLabel3, Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.logoPageHeader, Me.ntxtPagePageno, Me.ctxtPagePageNo, Me.XrPageInfo1, Me.ctxtPageRunTime, Me.dtxtPageRunDate, Me.XrLabel22, Me.ntxtPageRepNo, Me.XrShape2})
         Me.PageHeader.HeightF = 132.5!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel21
         '
@@ -790,7 +790,7 @@ Partial Class ReportUtirptVII
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo1.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo1.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(263.7636!, 6.00001!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
