@@ -238,7 +238,7 @@ Public Class Reportutirptfatca
         'XrPageInfo2
         '
         Me.XrPageInfo2.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo2.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo2.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo2.LocationFloat = New DevExpress.Utils.PointFloat(289.6667!, 23.43747!)
         Me.XrPageInfo2.Name = "XrPageInfo2"
         Me.XrPageInfo2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -669,7 +669,7 @@ Public Class Reportutirptfatca
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel15, Me.ctxtPageHeader, Me.ctxtPageRunTime, Me.LogoPageHeader, Me.ntxtPagePageno, Me.ctxtPageCompanyName, Me.ctxtPagePageNo, Me.ntxtPageRunTime, Me.ntxtPageRepNo, Me.dtxtPageRunDate, Me.ctxtPageRunDate, Me.pagepanel})
         Me.PageHeader.HeightF = 144.375!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel15
         '
@@ -752,7 +752,7 @@ Public Class Reportutirptfatca
         'ntxtPageRunTime
         '
         Me.ntxtPageRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtPageRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtPageRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtPageRunTime.LocationFloat = New DevExpress.Utils.PointFloat(258.5417!, 10.33338!)
         Me.ntxtPageRunTime.Name = "ntxtPageRunTime"
         Me.ntxtPageRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -878,8 +878,8 @@ Public Class Reportutirptfatca
     Friend WithEvents XrLabel4 As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents ctxtReportHeader As DevExpress.XtraReports.UI.XRLabel
     ''' <summary>
-    ''' PrintOn is NotWithReportFooter, so this header is left off the page that carries the report
-    ''' footer.
+    ''' PrintOn is NotWithReportHeader, so this header is left off the page that carries the report
+    ''' header.
     ''' </summary>
     Friend WithEvents PageHeader As DevExpress.XtraReports.UI.PageHeaderBand
     Friend WithEvents XrLabel15 As DevExpress.XtraReports.UI.XRLabel
