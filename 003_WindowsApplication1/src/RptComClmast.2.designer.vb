@@ -184,7 +184,7 @@ Partial Class RptComClmast
         'dtxtReportTime
         '
         Me.dtxtReportTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.dtxtReportTime.Format = "{0:HH:mm:ss tt}"
+        Me.dtxtReportTime.Format = "{0:hh:mm:ss tt}"
         Me.dtxtReportTime.LocationFloat = New DevExpress.Utils.PointFloat(311.3334!, 5.0!)
         Me.dtxtReportTime.Name = "dtxtReportTime"
         Me.dtxtReportTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -282,7 +282,7 @@ Partial Class RptComClmast
         'dtxtPageTime
         '
         Me.dtxtPageTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.dtxtPageTime.Format = "{0:HH:mm:ss tt}"
+        Me.dtxtPageTime.Format = "{0:hh:mm:ss tt}"
         Me.dtxtPageTime.LocationFloat = New DevExpress.Utils.PointFloat(310.8334!, 10.0!)
         Me.dtxtPageTime.Name = "dtxtPageTime"
         Me.dtxtPageTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -309,7 +309,7 @@ Partial Class RptComClmast
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.logoPageHeader, Me.ntxtPagePageno, Me.ctxtPagePageno, Me.dtxtPageTime, Me.ctxtPageTime, Me.dtxtPageDate, Me.ctxtPageDate, Me.ntxtPageRepNo, Me.XrLabel5})
         Me.PageHeader.HeightF = 90.83334!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'ctxtPageHeader
         '
