@@ -308,7 +308,7 @@ Partial Class RptComClmast
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.ctxtPageHeader, Me.ctxtPageCompanyName, Me.logoPageHeader, Me.ntxtPagePageno, Me.ctxtPagePageno, Me.dtxtPageTime, Me.ctxtPageTime, Me.dtxtPageDate, Me.ctxtPageDate, Me.ntxtPageRepNo, Me.XrLabel5})
         Me.PageHeader.HeightF = 90.83334!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'ctxtPageHeader
         '
