@@ -256,7 +256,7 @@ Partial Class RptFormTracker
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.ntxtPageRunTime, Me.ctxtPagePageNo, Me.ntxtPagePageno, Me.ctxtPageRunDate, Me.dtxtPageRunDate, Me.ctxtPageRunTime, Me.ctxtPageHeader, Me.LogoPageHeader, Me.ctxtPageCompanyName, Me.ntxtPageRepNo, Me.XrLabel5, Me.PagePanel})
         Me.PageHeader.HeightF = 140.8334!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'PagePanel
         '
@@ -446,7 +446,7 @@ Partial Class RptFormTracker
         'ntxtPageRunTime
         '
         Me.ntxtPageRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtPageRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtPageRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtPageRunTime.LocationFloat = New DevExpress.Utils.PointFloat(264.2634!, 10.00001!)
         Me.ntxtPageRunTime.Name = "ntxtPageRunTime"
         Me.ntxtPageRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -780,7 +780,7 @@ Partial Class RptFormTracker
         'XrPageInfo2
         '
         Me.XrPageInfo2.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo2.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo2.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo2.LocationFloat = New DevExpress.Utils.PointFloat(264.2634!, 10.00001!)
         Me.XrPageInfo2.Name = "XrPageInfo2"
         Me.XrPageInfo2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
