@@ -260,7 +260,7 @@ Partial Class RptFormTracker
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.ntxtPageRunTime, Me.ctxtPagePageNo, Me.ntxtPagePageno, Me.ctxtPageRunDate, Me.dtxtPageRunDate, Me.ctxtPageRunTime, Me.ctxtPageHeader, Me.LogoPageHeader, Me.ctxtPageCompanyName, Me.ntxtPageRepNo, Me.XrLabel5, Me.PagePanel})
         Me.PageHeader.HeightF = 140.8334!
         Me.PageHeader.Name = ""
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'PagePanel
         '
