@@ -703,7 +703,7 @@ Partial Class rptstatusforbranch
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel12, Me.XrLabel11, Me.XrLabel13, Me.XrLabel15, Me.XrLabel14, Me.XrLabel10, Me.XrLabel6, Me.XrLabel4, Me.XrLabel7, Me.XrLabel9, Me.XrLabel8, Me.XrLabel2, Me.XrPageInfo2, Me.XrLabel3, Me.logoPageHeader, Me.ntxtPageRepNo, Me.XrLabel1, Me.ctxtPagePageNo, Me.ntxtPagePageno, Me.ctxtPageCompanyName, Me.XrPageInfo1, Me.ctxtPageHeader})
         Me.PageHeader.HeightF = 135.0!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel12
         '
