@@ -592,7 +592,7 @@ Partial Class rptstatusforbranch
         'ntxtReportRunTime
         '
         Me.ntxtReportRunTime.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ntxtReportRunTime.Format = "{0:HH:mm:ss tt}"
+        Me.ntxtReportRunTime.Format = "{0:hh:mm:ss tt}"
         Me.ntxtReportRunTime.LocationFloat = New DevExpress.Utils.PointFloat(311.5964!, 15.06257!)
         Me.ntxtReportRunTime.Name = "ntxtReportRunTime"
         Me.ntxtReportRunTime.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
@@ -715,7 +715,7 @@ Partial Class rptstatusforbranch
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel12, Me.XrLabel11, Me.XrLabel13, Me.XrLabel15, Me.XrLabel14, Me.XrLabel10, Me.XrLabel6, Me.XrLabel4, Me.XrLabel7, Me.XrLabel9, Me.XrLabel8, Me.XrLabel2, Me.XrPageInfo2, Me.XrLabel3, Me.logoPageHeader, Me.ntxtPageRepNo, Me.XrLabel1, Me.ctxtPagePageNo, Me.ntxtPagePageno, Me.ctxtPageCompanyName, Me.XrPageInfo1, Me.ctxtPageHeader})
         Me.PageHeader.HeightF = 135.0!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'XrLabel12
         '
@@ -981,7 +981,7 @@ Partial Class rptstatusforbranch
         'XrPageInfo2
         '
         Me.XrPageInfo2.Font = New System.Drawing.Font("Times New Roman", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.XrPageInfo2.Format = "{0:HH:mm:ss tt}"
+        Me.XrPageInfo2.Format = "{0:hh:mm:ss tt}"
         Me.XrPageInfo2.LocationFloat = New DevExpress.Utils.PointFloat(311.5964!, 10.0!)
         Me.XrPageInfo2.Name = "XrPageInfo2"
         Me.XrPageInfo2.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 2, 0, 100.0!)
