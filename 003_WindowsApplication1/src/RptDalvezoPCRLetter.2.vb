@@ -1,5 +1,6 @@
 Option Compare Text
 
+Imports System.Collections.Generic
 Imports System.Drawing.Printing
 Imports CCMService.Entity
 Imports DevExpress.XtraGrid.Views.Base
@@ -9,13 +10,18 @@ Imports DevExpress.XtraReports.UI
 Partial Public Class RptDalvezoPCRLetter
     Inherits DevExpress.XtraReports.UI.XtraReport
 
+    Private mGridTop As New Dictionary(Of Object, Integer)
+
     Private Sub XrTableRow1_BeforePrint(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles XrTableRow1.BeforePrint, XrTableRow43.BeforePrint
         Try
-            ' The clearing and refilling of the status sections happen only in the Else branch. A
-            ' row cancelled for an empty name leaves the sections as the previous request set
-            ' them.
+            ' The refilling of the status sections happens only in the Else branch. A row
+            ' cancelled for an empty name unbinds and hides the sections.
             If XrTableCellName.Text.ToString.Trim = String.Empty Then
                 e.Cancel = True
+                For Each gv As CardView In New CardView() {grvwstatus1, grvwstatus2, grvwstatus3, grvwstatus4, grvwstatus5, grvwstatus6, grvwstatus7, grvwstatus8, grvwstatus9, grvwstatus10, grvwstatus11, grvwstatus12, grvwstatus13, grvwstatus14, grvwstatus15, grvwstatus16, grvwstatus17, grvwstatus18, grvwstatus19, grvwstatus20, grvwstatus21, grvwstatus22}
+                    gv.GridControl.DataSource = Nothing
+                    gv.GridControl.Visible = False
+                Next
             Else
                 ' Only leading and trailing colons are removed, and they go before the whitespace.
                 ' "Name :" becomes "Name", but " :Name" keeps its colon because the leading space
@@ -148,10 +154,11 @@ Partial Public Class RptDalvezoPCRLetter
     Private Sub fillDetails(ByVal cv As CardView, ByVal _dt As DataTable, ByVal lblName As String)
         Try
             If _dt.Rows.Count > 0 Then
-                ' The shift is relative to the grid's current position, so each request that has
-                ' rows moves this grid a further 10 units down. For example, a grid at Y = 100
-                ' reaches Y = 130 after three such requests.
-                cv.GridControl.Location = New Point(cv.GridControl.Location.X, cv.GridControl.Location.Y + 10)
+                ' The shift is relative to the grid's first recorded position, so each request
+                ' that has rows places this grid 10 units below it. For example, a grid at Y = 100
+                ' stays at Y = 110 after any number of such requests.
+                If Not mGridTop.ContainsKey(cv.GridControl) Then mGridTop(cv.GridControl) = cv.GridControl.Location.Y
+                cv.GridControl.Location = New Point(cv.GridControl.Location.X, mGridTop(cv.GridControl) + 10)
 
 
                 cv.GridControl.DataSource = _dt
