@@ -41,7 +41,7 @@ Partial Public Class RptDalvezoPCRLetter
         If CStr(XrTableCellCorCountry.Text.ToString.Trim) = String.Empty Or dds(13) = 0 Then
             e.Cancel = True
         Else
-            XrTableCellCorCountry.Text = "State" & " : " & XrTableCellCorCountry.Text.ToString.Trim
+            XrTableCellCorCountry.Text = "Country" & " : " & XrTableCellCorCountry.Text.ToString.Trim
             label15.Text = "Address :"
 
 
@@ -121,9 +121,9 @@ Partial Public Class RptDalvezoPCRLetter
             e.Cancel = True
         Else
             XrTableCellDOB.Text = XrTableCellDOB.Text.ToString.Trim(":")
-            ' The trimmed value must have at least ten characters, or Substring throws. A date
-            ' followed by a time keeps only its first ten characters.
-            XrTableCellDOB.Text = "Phone" & " : " & XrTableCellDOB.Text.ToString.Trim.Substring(0, 10)
+            ' A trimmed value shorter than ten characters is kept whole. A date followed by a
+            ' time keeps only its first ten characters.
+            XrTableCellDOB.Text = "Phone" & " : " & XrTableCellDOB.Text.ToString.Trim.Substring(0, Math.Min(10, XrTableCellDOB.Text.ToString.Trim.Length))
             label22.Text = "Date Of Birth"
         End If
     End Sub
@@ -209,8 +209,8 @@ Partial Public Class RptDalvezoPCRLetter
             e.Cancel = True
         Else
             XrTableCell54.Text = XrTableCell54.Text.ToString.Trim(":")
-            ' As with the birth date, the value needs at least ten characters or Substring throws.
-            XrTableCell54.Text = "Phone" & " : " & XrTableCell54.Text.ToString.Trim.Substring(0, 10)
+            ' As with the birth date, a value shorter than ten characters is kept whole.
+            XrTableCell54.Text = "Phone" & " : " & XrTableCell54.Text.ToString.Trim.Substring(0, Math.Min(10, XrTableCell54.Text.ToString.Trim.Length))
             label53.Text = "Complain Date"
         End If
     End Sub
