@@ -39,7 +39,7 @@ Partial Public Class RptDalvezoPCRLetter
                         If strLine Is Nothing Then
                             Exit Do
                         End If
-                        If strLine.Substring(0, 1) = "" Then
+                        If strLine.Length = 0 Then
                             Exit Do
                         End If
                         ' Line i of the file sets flag i, but only when it reads as 0 or 1; any
