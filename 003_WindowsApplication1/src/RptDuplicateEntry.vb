@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Report with duplicate header sets: ReportHeader prints once at the start, and PageHeader is set
-''' to NotWithReportFooter, so it skips any page that carries the report footer.
+''' to NotWithReportHeader, so it skips the page that carries the report header.
 ''' </summary>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Public Class RptDuplicateEntry
@@ -224,7 +224,7 @@ Public Class RptDuplicateEntry
         Me.PageHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.PagePanel, Me.ntxtPageRunTime, Me.ctxtPagePageNo, Me.ntxtPagePageno, Me.ctxtPageRunDate, Me.dtxtPageRunDate, Me.ctxtPageRunTime, Me.ctxtPageHeader, Me.LogoPageHeader, Me.ctxtPageCompanyName, Me.ntxtPageRepNo, Me.XrLabel5})
         Me.PageHeader.HeightF = 124.1667!
         Me.PageHeader.Name = "PageHeader"
-        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter
+        Me.PageHeader.PrintOn = DevExpress.XtraReports.UI.PrintOnPages.NotWithReportHeader
         '
         'PagePanel
         '
