@@ -41,10 +41,10 @@ Partial Public Class RptElmevexWelcome
                     Do While True
                         temp = objReader.ReadLine()
                         If Not temp Is Nothing Then
-                            ' Reading stops at the footer marker. An empty line makes Substring
-                            ' throw, which jumps to the Catch, so the share and remain files are
-                            ' then not loaded.
-                            If temp.Substring(0, 2) = LNC & "FOOTER" & RNC Then
+                            ' Reading stops at the footer marker. An empty line makes the record
+                            ' number comparison throw, which jumps to the Catch, so the share and
+                            ' remain files are then not loaded.
+                            If temp.StartsWith(LNC & "FOOTER" & RNC) Then
                                 Exit Do
                             End If
                             If Not temp Is Nothing Then
@@ -148,7 +148,7 @@ Partial Public Class RptElmevexWelcome
                     Loop
                 End Using
             Else
-                mnerbdy = mnndispbir = mnerbdy2 = mnitemheader = mndtlhead = mnitemhead = mndtlimg1 = mndtlimg2 = mndtlfooter = mnNetamtbrok = mnFooterInfor = mnLIMG2 = mnAmountAdd = mnTcom_Chk = 0
+                mnerbdy = 0 : mnndispbir = 0 : mnerbdy2 = 0 : mnitemheader = 0 : mndtlhead = 0 : mnitemhead = 0 : mndtlimg1 = 0 : mndtlimg2 = 0 : mndtlfooter = 0 : mnNetamtbrok = 0 : mnFooterInfor = 0 : mnLIMG2 = 0 : mnAmountAdd = 0 : mnTcom_Chk = 0
 
             End If
 
@@ -286,7 +286,7 @@ Partial Public Class RptElmevexWelcome
             ' stays 0. The one-second timeout limits how long matching can run on a long trace.
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line \d+", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d+", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    chk = ex.StackTrace.Substring((System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d+", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) + 6)
+                    chk = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line (\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
             ClsMain.LogError(chk, ex.Message, MyBase.Name, System.Reflection.MethodBase.GetCurrentMethod().Name, PubLogStatus, Nothing)
@@ -350,7 +350,7 @@ Partial Public Class RptElmevexWelcome
         Catch ex As Exception
             If System.Text.RegularExpressions.Regex.IsMatch(ex.StackTrace, "line \d+", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)) = True Then
                 If Val(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d+", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then
-                    chk = ex.StackTrace.Substring((System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line \d+", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index) + 6)
+                    chk = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line (\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
             ClsMain.LogError(chk, ex.Message, MyBase.Name, System.Reflection.MethodBase.GetCurrentMethod().Name, PubLogStatus, Nothing)
