@@ -116,7 +116,6 @@ Partial Public Class RptElmevexWelcome
                         CType(tblBackoff.Rows(0).Cells(0), DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = "Account Number : " & gstrAccountNumber
                     End If
 
-                    CType(tblBackoff.Rows(0).Cells(0), DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = "Account Number : " & gstrAccountNumber
                     ' Rows 0, 2, 3 and 4 are filled here, and row 1 keeps its designed content.
                     CType(tblBackoff.Rows(2).Cells(0), DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = "Username"
                     CType(tblBackoff.Rows(2).Cells(1), DevExpress.XtraReports.UI.XRFieldEmbeddableControl).Text = ": " & gstrUserName
@@ -531,11 +530,11 @@ Partial Public Class RptElmevexWelcome
                 dt.Columns("Intermediary Address line2").Caption = "Address Line 2"
                 dt.Columns("Intermediary Address line3").Caption = "Address Line 3"
                 dt.Columns("Email ID").Caption = "EmailId"
-                dt.Columns("Intermediary Phone").Caption = "Address Line 3"
+                dt.Columns("Intermediary Phone").Caption = "Phone"
                 dt.Columns("Intermediary Mobile").Caption = "Mobile"
-                dt.Columns("Feild Extra 4").Caption = "Address Line 3"
+                dt.Columns("Feild Extra 4").Caption = "Extra Field"
                 dt.Columns("Sebino").Caption = "Sebi No:"
-                dt.Columns("Website").Caption = "Address Line 3"
+                dt.Columns("Website").Caption = "Website"
                 dt.Columns("firmname").Caption = "Firmname"
                 dt.Columns("exchange Segment").Caption = "Exchange Segment"
                 If rows.Length > 0 Then
@@ -708,7 +707,7 @@ Partial Public Class RptElmevexWelcome
             ' "letter:line n" pattern. Otherwise lnLineNo stays 0 when passed on. Each regex call
             ' is limited to one second.
             If Regex.IsMatch(ex.StackTrace, "[a-zA-Z]:line ([0-9]+)", RegexOptions.None, TimeSpan.FromSeconds(1)) Then
-                If Val(Regex.Match(ex.StackTrace, "[a-zA-Z]:line ([0-9]+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then lnLineNo = ex.StackTrace.Substring(Regex.Match(ex.StackTrace, "[a-zA-Z]:line ([0-9]+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 6)
+                If Val(Regex.Match(ex.StackTrace, "[a-zA-Z]:line ([0-9]+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Index) > 0 Then lnLineNo = CInt(Regex.Match(ex.StackTrace, "[a-zA-Z]:line ([0-9]+)", RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
             End If
             ' The error is handed on with the report and method names rather than rethrown. The
             ' row still prints with whatever the sections held when the failure occurred.
