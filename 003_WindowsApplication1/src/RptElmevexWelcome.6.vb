@@ -157,7 +157,7 @@ Partial Public Class RptElmevexWelcome
         If XrTableCellResno.Text.ToString.Trim = String.Empty Or ds(17) = 0 Then
             e.Cancel = True
         Else
-            XrTableCellResno.Text = "Address: " & XrTableCellResno.Text.ToString.Trim
+            XrTableCellResno.Text = XrTableCellResno.Text.ToString.Trim
             label16.Text = "Residence Number:"
         End If
     End Sub
@@ -169,7 +169,7 @@ Partial Public Class RptElmevexWelcome
             ' Edge colons are removed first so the trimmed value is not printed with a leftover
             ' colon.
             XrTableCellPAN.Text = XrTableCellPAN.Text.ToString.Trim(":"c)
-            XrTableCellPAN.Text = "Address: " & XrTableCellPAN.Text.ToString.Trim
+            XrTableCellPAN.Text = XrTableCellPAN.Text.ToString.Trim
             label17.Text = "GSTIN / UIN:"
         End If
     End Sub
@@ -178,7 +178,7 @@ Partial Public Class RptElmevexWelcome
         If XrTableCellOffice.Text.ToString.Trim = String.Empty Or ds(2) = 0 Then
             e.Cancel = True
         Else
-            XrTableCellOffice.Text = "Address: " & XrTableCellOffice.Text.ToString.Trim
+            XrTableCellOffice.Text = XrTableCellOffice.Text.ToString.Trim
             label18.Text = "Office Number:"
         End If
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class RptElmevexWelcome
         If XrTableCellFax.Text.ToString.Trim = String.Empty Or ds(3) = 0 Then
             e.Cancel = True
         Else
-            XrTableCellFax.Text = "Address: " & XrTableCellFax.Text.ToString.Trim
+            XrTableCellFax.Text = XrTableCellFax.Text.ToString.Trim
             label19.Text = "FAX Number:"
         End If
     End Sub
@@ -199,7 +199,7 @@ Partial Public Class RptElmevexWelcome
             ' Colons at the edges are stripped before whitespace, in the same order as the other
             ' colon-trimmed rows.
             XrTableCellMobile.Text = XrTableCellMobile.Text.ToString.Trim(":"c)
-            XrTableCellMobile.Text = "Address: " & XrTableCellMobile.Text.ToString.Trim
+            XrTableCellMobile.Text = XrTableCellMobile.Text.ToString.Trim
             label20.Text = "Mobile:"
         End If
     End Sub
@@ -211,7 +211,7 @@ Partial Public Class RptElmevexWelcome
         Else
             ' Colons at the edges are stripped before whitespace, so ": x" prints as "x".
             XrTableCellEmail.Text = XrTableCellEmail.Text.ToString.Trim(":"c)
-            XrTableCellEmail.Text = "Address: " & XrTableCellEmail.Text.ToString.Trim
+            XrTableCellEmail.Text = XrTableCellEmail.Text.ToString.Trim
             label21.Text = "E-Mail:"
         End If
     End Sub
@@ -223,10 +223,9 @@ Partial Public Class RptElmevexWelcome
             ' Colons are stripped before the length-dependent Substring, so they are not counted
             ' in the first 10 characters.
             XrTableCellDOB.Text = XrTableCellDOB.Text.ToString.Trim(":"c)
-            ' Substring(0, 10) throws if the value left after trimming has fewer than 10
-            ' characters, so the bound date text must be at least that long. For example,
-            ' "15/08/1990 00:00:00" keeps only "15/08/1990".
-            XrTableCellDOB.Text = "Address: " & XrTableCellDOB.Text.ToString.Trim.Substring(0, 10)
+            ' Only the first 10 characters are kept, and a shorter value after trimming is kept
+            ' whole. For example, "15/08/1990 00:00:00" keeps only "15/08/1990".
+            XrTableCellDOB.Text = XrTableCellDOB.Text.ToString.Trim.Substring(0, Math.Min(10, XrTableCellDOB.Text.ToString.Trim.Length))
             label22.Text = "DOB:"
         End If
     End Sub
