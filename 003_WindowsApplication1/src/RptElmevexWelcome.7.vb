@@ -186,10 +186,11 @@ Partial Public Class RptElmevexWelcome
             e.Cancel = True
         Else
             Me.XrTableCell54.Text = Me.XrTableCell54.Text.ToString.Trim(":")
-            ' This expects at least 10 characters after trimming, and shorter text makes Substring
-            ' throw. Longer text is cut to its first 10 characters, so a date followed by a time
+            ' This expects at least 10 characters after trimming, and shorter text prints whole.
+            ' Longer text is cut to its first 10 characters, so a date followed by a time
             ' keeps only the date part.
-            Me.XrTableCell54.Text = "" + Me.XrTableCell54.Text.ToString.Trim.Substring(0, 10)
+            Dim strValid As String = Me.XrTableCell54.Text.ToString.Trim
+            Me.XrTableCell54.Text = "" + If(strValid.Length > 10, strValid.Substring(0, 10), strValid)
             Me.label53.Text = "VALID UPTO  :"
         End If
     End Sub
