@@ -106,12 +106,20 @@ Partial Public Class RptKsSpecialBrokDet
                 If Me.dtClientMaster.Rows.Count > 0 Then
                     Dim drClientdtl() As DataRow
                     drClientdtl = Me.dtClientMaster.Select("commonclientcode='" + commonclientcode + "'")
-                    Me.dtClientMaster = drClientdtl.CopyToDataTable
+                    If drClientdtl.Length > 0 Then
+                        Me.dtClientMaster = drClientdtl.CopyToDataTable
+                    Else
+                        Me.dtClientMaster = Me.dtClientMaster.Clone()
+                    End If
                 End If
                 If Me.dtexhange.Rows.Count > 0 Then
                     Dim drClientdtl() As DataRow
                     drClientdtl = Me.dtexhange.Select("commonclientcode='" + commonclientcode + "'")
-                    Me.dtexhange = drClientdtl.CopyToDataTable
+                    If drClientdtl.Length > 0 Then
+                        Me.dtexhange = drClientdtl.CopyToDataTable
+                    Else
+                        Me.dtexhange = Me.dtexhange.Clone()
+                    End If
                 End If
                 If Me.dtTrdDetails.Rows.Count > 0 Then
                     Dim drClientdtl() As DataRow
