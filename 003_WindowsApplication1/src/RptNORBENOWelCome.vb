@@ -731,7 +731,7 @@ Public Class RptNORBENOWelCome
         'XrPageInfo1
         '
         Me.XrPageInfo1.Font = New System.Drawing.Font("Times New Roman", 8.0!)
-        Me.XrPageInfo1.Format = "Page {0} of {1}"
+        Me.XrPageInfo1.Format = "{0:dd/MM/yyyy}"
         Me.XrPageInfo1.LocationFloat = New DevExpress.Utils.PointFloat(0.0!, 0.8333333!)
         Me.XrPageInfo1.Name = "XrPageInfo1"
         Me.XrPageInfo1.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
