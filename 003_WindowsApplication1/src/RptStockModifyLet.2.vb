@@ -12,6 +12,8 @@ Imports System.Linq
 Partial Public Class RptStockModifyLet
     Inherits DevExpress.XtraReports.UI.XtraReport
 
+    Private ReadOnly moGridBaseLocation As New System.Collections.Generic.Dictionary(Of DevExpress.XtraGrid.GridControl, Point)
+
 
     ''' <summary>
     ''' Loads the footer flags from a per-firm file and the two footer parameter lists. Line n of
@@ -54,11 +56,11 @@ Partial Public Class RptStockModifyLet
                         End If
 
                         ' A line that starts with CNTSTRST1 ends the flag list.
-                        If oReadline.Substring(0, 1) = modStrConstants.CNTSTRST1 Then
+                        If oReadline.Length > 0 AndAlso oReadline.Substring(0, 1) = modStrConstants.CNTSTRST1 Then
                             Exit Do
                         End If
 
-                        If Not oReadline Is Nothing Then
+                        If oReadline <> String.Empty Then
                             ' Only 0 or 1 is stored. Any other number keeps the seeded 0 but still
                             ' uses up its column, because the index advances for every line read.
                             If CDbl(oReadline) = 0 Or CDbl(oReadline) = 1 Then
@@ -217,9 +219,12 @@ Partial Public Class RptStockModifyLet
         Try
 
             If pdtcontent.Rows.Count > 0 Then
-                ' The grid moves 10 units down from its current position, so the offset adds up on
-                ' every bind that has rows.
-                pogridview.GridControl.Location = New Point(pogridview.GridControl.Location.X, pogridview.GridControl.Location.Y + 10)
+                ' The grid sits 10 units below its first recorded position, so repeated binds do not
+                ' add up the offset.
+                If Not moGridBaseLocation.ContainsKey(pogridview.GridControl) Then
+                    moGridBaseLocation.Add(pogridview.GridControl, pogridview.GridControl.Location)
+                End If
+                pogridview.GridControl.Location = New Point(moGridBaseLocation(pogridview.GridControl).X, moGridBaseLocation(pogridview.GridControl).Y + 10)
                 pogridview.GridControl.DataSource = pdtcontent
 
                 pogridview.GridControl.Visible = True
