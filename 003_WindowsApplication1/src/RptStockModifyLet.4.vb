@@ -77,9 +77,9 @@ Private Sub XrTableCell54_BeforePrint(ByVal sender As Object, ByVal e As System.
         e.Cancel = True
     Else
         XrTableCell54.Text = XrTableCell54.Text.ToString.Trim(":"c)
-        ' Only the first ten characters are kept. Text shorter than ten after trimming throws
-        ' ArgumentOutOfRangeException.
-        XrTableCell54.Text = LangResourceManager.GetString(CONTROLSText.ResKey_Label) & XrTableCell54.Text.ToString.Trim.Substring(0, 10)
+        ' Only the first ten characters are kept. Text shorter than ten after trimming is kept
+        ' whole.
+        XrTableCell54.Text = LangResourceManager.GetString(CONTROLSText.ResKey_Label) & XrTableCell54.Text.ToString.Trim.Substring(0, Math.Min(10, XrTableCell54.Text.ToString.Trim.Length))
         label53.Text = LangResourceManager.GetString(CONTROLSText.EmbargoDate_Label)
     End If
 End Sub
