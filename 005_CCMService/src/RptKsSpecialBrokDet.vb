@@ -107,15 +107,16 @@ Partial Public Class RptKsSpecialBrokDet
 
                 If Not dtCur.Rows.Count > 0 Then
                 Else
-                    ' CopyToDataTable throws when Select matches no rows. The row-count check only
-                    ' covers an empty source. If the source has rows but none for this client, the
-                    ' catch ends the constructor and every later table and subreport stays unset.
-                    dtCur = dtCur.Select("ACNo='" & commonclientcode & "'").CopyToDataTable
+                    ' CopyToDataTable throws when Select matches no rows, so a source with rows but
+                    ' none for this client is narrowed to an empty copy of its columns instead.
+                    Dim drfindtCur As DataRow() = dtCur.Select("ACNo='" & commonclientcode & "'")
+                    If drfindtCur.Length > 0 Then dtCur = drfindtCur.CopyToDataTable() Else dtCur = dtCur.Clone()
                 End If
 
                 If Not dtEq.Rows.Count > 0 Then
                 Else
-                    dtEq = dtEq.Select("ACNo='" & commonclientcode & "'").CopyToDataTable
+                    Dim drfindtEq As DataRow() = dtEq.Select("ACNo='" & commonclientcode & "'")
+                    If drfindtEq.Length > 0 Then dtEq = drfindtEq.CopyToDataTable() Else dtEq = dtEq.Clone()
                 End If
 
                 If mdtOpn.Rows.Count > 0 Then
