@@ -134,9 +134,10 @@ Public Class UCAddressContactRequest
         AddressContStruct.PermState = ucCorrAddress.LocationCombo.TxtEditState.Text
         AddressContStruct.PermCity = ucCorrAddress.LocationCombo.TxtEditCity.Text
         AddressContStruct.PermPinCode = ucCorrAddress.ntxtPinCode.Text
+        AddressContStruct.PermProofCode = ucCorrAddress.leAddDocProof.EditValue
         AddressContStruct.PermProofId = ucCorrAddress.ctxtProofId.Text
-        AddressContStruct.PermProofDateOfIssue = ucCorrAddress.dteProofIssueDt.Text
-        AddressContStruct.PermProofDateOfExpiry = ucCorrAddress.dteProofExpiryDt.Text
+        If ucCorrAddress.dteProofIssueDt.Text.Trim() = "" Then AddressContStruct.PermProofDateOfIssue = Nothing Else AddressContStruct.PermProofDateOfIssue = ucCorrAddress.dteProofIssueDt.Text
+        If ucCorrAddress.dteProofExpiryDt.Text.Trim() = "" Then AddressContStruct.PermProofDateOfExpiry = Nothing Else AddressContStruct.PermProofDateOfExpiry = ucCorrAddress.dteProofExpiryDt.Text
     End Sub
 
     ''' <summary>
@@ -152,11 +153,11 @@ Public Class UCAddressContactRequest
         AddressContStruct.CorrPinCode = ucPermAddress.ntxtPinCode.Text
         AddressContStruct.CorrProofCode = ucPermAddress.leAddDocProof.EditValue
         AddressContStruct.CorrProofId = ucPermAddress.ctxtProofId.Text
-        AddressContStruct.CorrProofDateOfIssue = ucPermAddress.dteProofIssueDt.Text
-        AddressContStruct.CorrProofDateOfExpiry = ucPermAddress.dteProofExpiryDt.Text
+        If ucPermAddress.dteProofIssueDt.Text.Trim() = "" Then AddressContStruct.CorrProofDateOfIssue = Nothing Else AddressContStruct.CorrProofDateOfIssue = ucPermAddress.dteProofIssueDt.Text
+        If ucPermAddress.dteProofExpiryDt.Text.Trim() = "" Then AddressContStruct.CorrProofDateOfExpiry = Nothing Else AddressContStruct.CorrProofDateOfExpiry = ucPermAddress.dteProofExpiryDt.Text
     End Sub
     Private Sub UCAddressContactRequest_HandleDestroyed(sender As Object, e As EventArgs) Handles MyBase.HandleDestroyed
-        Finalize()
+        If Not Me.RecreatingHandle Then Finalize()
     End Sub
 
     ''' <summary>
@@ -216,8 +217,8 @@ Public Class UCAddressContactRequest
   " cldetail.coccupationothers as ""KraOccupationOther"" , " & _
   " cldetail.cdocsubmissioncode as ""KraDocProof"", " & _
   " cldetail.cnameofpersondoingipv as ""KraIPVPersonName"", " & _
-  " cldetail.corgpersonipv as ""KraIpvDesignation"", " & _
-  " cldetail.cipvpersondesignation as ""KraIpvOrganization"", " & _
+  " cldetail.cipvpersondesignation as ""KraIpvDesignation"", " & _
+  " cldetail.corgpersonipv as ""KraIpvOrganization"", " & _
   " to_char(cldetail.cmobilerelation) as ""MobileRelation"" ," & _
   " to_char(cldetail.cemailrelation) as ""EmailRelation"" ," & _
   " cldetail.cnomobile as ""NoMobile"", " & _
@@ -271,10 +272,9 @@ Public Class UCAddressContactRequest
         ' The loop walks every item of the checked combo, matching each against the loaded text.
         For i As Integer = 0 To ucContact.ctxtSubContactDetails.Properties.Items.Count - 1
             strtmp = ucContact.ctxtSubContactDetails.Properties.Items(i).ToString
-            ' This is a case-insensitive substring test, not an exact match. If the stored text is
-            ' "Mobile,Email", the item "Email" gets checked, and so does any item whose text
-            ' appears inside another value.
-            If InStr(strmain, strtmp, CompareMethod.Text) > 0 Then
+            ' Matching is by whole item and ignores case, so "Mobile No1" does not also check
+            ' "Mobile No".
+            If Array.Exists(Split(strmain, ucContact.ctxtSubContactDetails.Properties.SeparatorChar), Function(p) StrComp(Trim(p), strtmp, CompareMethod.Text) = 0) Then
                 ' Items are only ever checked here, never unchecked, so existing check states
                 ' survive a reload.
                 ucContact.ctxtSubContactDetails.Properties.Items(i).CheckState = CheckState.Checked
