@@ -161,8 +161,16 @@ Public Partial Class UCAddressContactRequest
         RequestInfo.CorrPinCode = ucPermAddress.ntxtPinCode.Text
         RequestInfo.CorrProofCode = CStr(ucPermAddress.leAddDocProof.EditValue)
         RequestInfo.CorrProofId = ucPermAddress.ctxtProofId.Text
-        RequestInfo.CorrProofDateOfIssue = CDate(ucPermAddress.dteProofIssueDt.Text)
-        RequestInfo.CorrProofDateOfExpiry = CDate(ucPermAddress.dteProofExpiryDt.Text)
+        If ucPermAddress.dteProofIssueDt.Text.Trim() = "" Then
+            RequestInfo.CorrProofDateOfIssue = Nothing
+        Else
+            RequestInfo.CorrProofDateOfIssue = CDate(ucPermAddress.dteProofIssueDt.Text)
+        End If
+        If ucPermAddress.dteProofExpiryDt.Text.Trim() = "" Then
+            RequestInfo.CorrProofDateOfExpiry = Nothing
+        Else
+            RequestInfo.CorrProofDateOfExpiry = CDate(ucPermAddress.dteProofExpiryDt.Text)
+        End If
     End Sub
 
     Private Sub CopyCorrAddressToPermAddress()
@@ -173,13 +181,22 @@ Public Partial Class UCAddressContactRequest
         RequestInfo.PermState = ucCorrAddress.LocationCombo.TxtEditState.Text
         RequestInfo.PermCity = ucCorrAddress.LocationCombo.TxtEditCity.Text
         RequestInfo.PermPinCode = ucCorrAddress.ntxtPinCode.Text
+        RequestInfo.PermProofCode = CStr(ucCorrAddress.leAddDocProof.EditValue)
         RequestInfo.PermProofId = ucCorrAddress.ctxtProofId.Text
-        RequestInfo.PermProofDateOfIssue = CDate(ucCorrAddress.dteProofIssueDt.Text)
-        RequestInfo.PermProofDateOfExpiry = CDate(ucCorrAddress.dteProofExpiryDt.Text)
+        If ucCorrAddress.dteProofIssueDt.Text.Trim() = "" Then
+            RequestInfo.PermProofDateOfIssue = Nothing
+        Else
+            RequestInfo.PermProofDateOfIssue = CDate(ucCorrAddress.dteProofIssueDt.Text)
+        End If
+        If ucCorrAddress.dteProofExpiryDt.Text.Trim() = "" Then
+            RequestInfo.PermProofDateOfExpiry = Nothing
+        Else
+            RequestInfo.PermProofDateOfExpiry = CDate(ucCorrAddress.dteProofExpiryDt.Text)
+        End If
     End Sub
 
     Private Sub Disposed_(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Me.Finalize()
+        If Not Me.RecreatingHandle Then Me.Finalize()
     End Sub
 
 #End Region
