@@ -51,9 +51,10 @@ Partial Public Class UCBankDPExposRequest
 
             Dim dtApp As New DataTable()
             dtApp = GlobalConst.FillDataTable(strQuery, GlobalConst.cExchangeCcms)
-            ' Rows(0) throws when the setting query returns no rows. The Catch then skips every
-            ' later step, including creating the request record and filling the lookups.
-            Dim strApp As String = dtApp.Rows(0).Item(0).ToString()
+            ' When the setting query returns no rows the value stays empty, and the later steps
+            ' still create the request record and fill the lookups.
+            Dim strApp As String = ""
+            If dtApp.Rows.Count > 0 Then strApp = dtApp.Rows(0).Item(0).ToString()
             ' Option Compare Text makes this comparison case-insensitive. When it does not match,
             ' the two items keep their designer labels.
             If strApp = DBFunctionString.PiecewiseQuerySelection(1283307) Then
