@@ -162,32 +162,32 @@ Partial Public Class UCBankDPExposRequest
 
             'The below is done as if the user presses deletes the existing row, if there are 0 rows it was returning this function true.
             If Not grVwBankDetail.DataSource Is Nothing Then
-                ' The loop uses the view's RowCount, and the same index is used both into the data
-                ' source and as the tooltip row handle.
-                For iRows As Integer = 0 To grVwBankDetail.RowCount - 1
+                ' The loop runs over every data-source item, and the tooltip uses the view's row
+                ' handle for that item.
+                For iRows As Integer = 0 To TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)().Count() - 1
                     If String.IsNullOrEmpty(TryCast(TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)()(iRows), BankDetail _
                                             ).BankCode) Then
-                        moCcmTooltip.ShowToolTip("Bank Code needs to be entered. Alternatively Delete flag could be selected", grVwBankDetail, iRows, colBkName, System.Drawing.SystemIcons.Information.ToBitmap)
+                        moCcmTooltip.ShowToolTip("Bank Code needs to be entered. Alternatively Delete flag could be selected", grVwBankDetail, grVwBankDetail.GetRowHandle(iRows), colBkName, System.Drawing.SystemIcons.Information.ToBitmap)
                         Return False
                     End If
                 Next
 
-                For iRows As Integer = 0 To grVwBankDetail.RowCount - 1
+                For iRows As Integer = 0 To TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)().Count() - 1
                     If String.IsNullOrEmpty(TryCast(TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)()(iRows), BankDetail _
                                             ).ACNo) Then
-                        moCcmTooltip.ShowToolTip("A/c No needs to be entered. Alternatively Delete flag could be selected", grVwBankDetail, iRows, colACNo, System.Drawing.SystemIcons.Information.ToBitmap)
+                        moCcmTooltip.ShowToolTip("A/c No needs to be entered. Alternatively Delete flag could be selected", grVwBankDetail, grVwBankDetail.GetRowHandle(iRows), colACNo, System.Drawing.SystemIcons.Information.ToBitmap)
                         Return False
                     End If
                 Next
 
-                For iRows As Integer = 0 To grVwBankDetail.RowCount - 1
+                For iRows As Integer = 0 To TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)().Count() - 1
                     ' A blank IFSC code passes. A non-blank code shorter than 11 characters fails,
                     ' for example a 10-character code. Longer codes are not rejected here.
                     If Not String.IsNullOrEmpty(TryCast(TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)()(iRows), BankDetail _
                                             ).IFSCCode) Then
                         If TryCast(TryCast(grVwBankDetail.DataSource, IEnumerable).Cast(Of Object)()(iRows), BankDetail _
                                             ).IFSCCode.Length < 11 Then
-                            moCcmTooltip.ShowToolTip("I/BC Code must be 11 character positions. Alternatively Delete flag could be selected", grVwBankDetail, iRows, colIFSCCode, System.Drawing.SystemIcons.Information.ToBitmap)
+                            moCcmTooltip.ShowToolTip("I/BC Code must be 11 character positions. Alternatively Delete flag could be selected", grVwBankDetail, grVwBankDetail.GetRowHandle(iRows), colIFSCCode, System.Drawing.SystemIcons.Information.ToBitmap)
                             Return False
                         End If
                     End If
