@@ -21,7 +21,7 @@ Partial Public Class UCBankDPExposRequest
             butDelRow.Enabled = Not gr.Equals(grConDpDetail)
 
             gr.Focus()
-            Dim PopupLoc As Object = sender.PointToClient(New Point(e.X, e.Y))
+            Dim PopupLoc As Object = gr.PointToScreen(New Point(e.X, e.Y))
             Me.PopupMenu1.ShowPopup(CType(PopupLoc, Point))
         Catch ex As Exception
             RecordException(ex, Me)
@@ -29,7 +29,7 @@ Partial Public Class UCBankDPExposRequest
 
     End Sub
     Private Sub UCBankDPExposRequest_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        Finalize()
+        If Not Me.RecreatingHandle Then Finalize()
     End Sub
     Public Function GetDisplayQuery(Optional queryType As Integer = -1) As String Implements IDataOperations.GetDisplayQuery
         Try
@@ -142,7 +142,7 @@ Partial Public Class UCBankDPExposRequest
             BankDPExposureRequest.AssignValue(DpDt, BankDPExposureRequest)
 
 
-            Dim ScenarioDt As DataTable = GetDataTable(GetDisplayQuery(3), IsEncrypted)
+            Dim ScenarioDt As DataTable = GetDataTable(GetDisplayQuery(4), IsEncrypted)
             Dim ScenarioCodeCol = ScenarioDt.Columns.Add(Constants.CONST_SCENARIO_DESC_DROPDOWN_TEXT)
             Dim ScenarioTypeCol = ScenarioDt.Columns.Add(Constants.CONST_SCENARIO_TYPE_DROPDOWN_TEXT)
 
@@ -176,6 +176,7 @@ Partial Public Class UCBankDPExposRequest
 
 
             ScenarioDt.Dispose()
+            Return True
 
         Catch ex As Exception
             RecordException(ex, Me)
