@@ -49,7 +49,7 @@ Partial Public Class UCBankDPExposRequest
         Try
             ' Only F2 opens the search; other keys pass through unchanged.
             If e.KeyCode = Keys.F2 Then
-                Dim lvCommonSearchScreen As New frmCommonSearch
+                Using lvCommonSearchScreen As New frmCommonSearch
                 Dim SQL As String = ""
                 SQL += pcCommonQueries.EquitySearchQry
                 With lvCommonSearchScreen
@@ -74,6 +74,7 @@ Partial Public Class UCBankDPExposRequest
                     ctxtEquityDesc.Focus()
                     ctxtEquityDesc.Text = SearchResult(1).ToString.Trim
                 End With
+                End Using
             End If
         Catch ex As Exception
             LogException(ex, Me)
@@ -82,7 +83,7 @@ Partial Public Class UCBankDPExposRequest
     Private Sub ctxtCurrencyCode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtCurrencyCode.KeyDown
         Try
             If e.KeyCode = Keys.F2 Then
-                Dim lvCommonSearchScreen As New frmCommonSearch
+                Using lvCommonSearchScreen As New frmCommonSearch
                 Dim SQL As String = ""
                 SQL += pcCommonQueries.CurrencySearchQry
                 With lvCommonSearchScreen
@@ -102,6 +103,7 @@ Partial Public Class UCBankDPExposRequest
                     ctxtCurrencyDesc.Focus()
                     ctxtCurrencyDesc.Text = SearchResult(1).ToString.Trim
                 End With
+                End Using
             End If
         Catch ex As Exception
             LogException(ex, Me)
@@ -156,7 +158,7 @@ Partial Public Class UCBankDPExposRequest
                         e.Appearance.BackColor = Color.Beige
                         e.Column.OptionsColumn.AllowEdit = True
                     ElseIf mdtBank.Rows(e.RowHandle)("DefaultFlag").ToString = "R" Then
-                        e.Column.OptionsColumn.AllowEdit = True
+                        e.Column.OptionsColumn.AllowEdit = False
                     End If
                 End If
 
