@@ -83,12 +83,12 @@ Public Class UCContactRequest
     Private Sub ctxtSubContactDetails_CloseUp(sender As Object, e As DevExpress.XtraEditors.Controls.CloseUpEventArgs) Handles ctxtSubContactDetails.CloseUp
         Dim lstrInput As String = ""
         Dim lstrIndicator As String = ""
-        lstrInput = ctxtSubContactDetails.Text.ToString
+        lstrInput = Convert.ToString(e.Value)
+        Dim lstrParts() As String = Split(lstrInput, ctxtSubContactDetails.Properties.SeparatorChar)
         For lnCount As Integer = 0 To ctxtSubContactDetails.Properties.Items.Count - 1
             lstrIndicator = ctxtSubContactDetails.Properties.Items.Item(lnCount).ToString
-            ' Matching is by substring and ignores case. Ticking only "Mobile No. 1" therefore
-            ' also enables Mobile No., and ticking only "Email Id CC" also enables Email Id.
-            If InStr(lstrInput, lstrIndicator, CompareMethod.Text) > 0 Then
+            ' Matching is by whole item and ignores case.
+            If Array.Exists(lstrParts, Function(p) StrComp(Trim(p), lstrIndicator, CompareMethod.Text) = 0) Then
                 Select Case lstrIndicator
                     Case "STD Code"
                         Me.cTxtStdCode.Enabled = True
