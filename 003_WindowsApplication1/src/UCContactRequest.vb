@@ -112,7 +112,7 @@ Public Class UCContactRequest
         For lsCounter As Integer = 0 To ((ctxtSubContactDetails.Properties.Items.Count) - 1)
 
             loItem = ctxtSubContactDetails.Properties.Items(lsCounter).ToString()
-            If InStr(loText, loItem, CompareMethod.Text) > 0 Then
+            If Array.Exists(loText.Split(ctxtSubContactDetails.Properties.SeparatorChar), Function(s) String.Equals(s.Trim(), loItem, StringComparison.OrdinalIgnoreCase)) Then
 
                 ' Fields are only switched on here. Clearing a tick and closing the list leaves an
                 ' enabled field enabled.
