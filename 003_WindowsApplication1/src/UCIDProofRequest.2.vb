@@ -51,7 +51,7 @@ Public Class UCIDProofRequest
     Private Sub dteDateofExpiry_EditValueChanging(sender As Object, e As ChangingEventArgs) Handles dteDateofExpiry.EditValueChanging
         ' Only checked when the expiry date changes, so a later change to the issue date is not
         ' rechecked against it.
-        If e.NewValue < dteDateofIssue.EditValue Then
+        If e.NewValue IsNot Nothing AndAlso Not IsDBNull(e.NewValue) AndAlso e.NewValue < dteDateofIssue.EditValue Then
             moCcmTooltip.ShowToolTip(dteDateofExpiry, "Date of Expiry cannot be less than Date of Issue.", SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             e.Cancel = True
         End If
