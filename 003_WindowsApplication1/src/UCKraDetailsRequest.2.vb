@@ -99,6 +99,7 @@ Public Class UCKraDetailsRequest
         ' Adding 216 months (18 years) to the birth date gives the day the applicant turns 18.
         ' Example: 15/03/2010 gives 15/03/2028. The text must parse as dd/mm/yyyy, and single
         ' quotes are doubled before it goes into the SQL.
+        If Not IsDate(ddpDob.Text) Then Exit Sub
         strsql = strsql & "Select to_char(sysdate,'dd/mm/yyyy') as ""SYSDATE"", Add_months((to_date('" & Replace(ddpDob.Text, "'", "''") & "' , 'dd/mm/yyyy')),216) as ""DOB"" from dual "
         dat = ModDataCall.LD_DataTable(strsql, gcUserId, gcUserPass, gcDataString(0), strError)
 
@@ -116,7 +117,7 @@ Public Class UCKraDetailsRequest
 
             ' The minor check only warns and never sets e.Cancel, so focus can still leave. It
             ' applies only when gCompanyinfo(16) is "0022".
-            If CDate(dat.Rows(0).Item("DOB")) > CDate(dat.Rows(0).Item("SYSDATE")) Then
+            If Not IsDBNull(dat.Rows(0).Item("DOB")) AndAlso CDate(dat.Rows(0).Item("DOB")) > CDate(dat.Rows(0).Item("SYSDATE")) Then
                 If gCompanyinfo(16) = "0022" Then
                     XtraMessageBox.Show("Applicant is Minor", "ZENSATRO -  DOB Validation")
                     ddpDob.Focus()
