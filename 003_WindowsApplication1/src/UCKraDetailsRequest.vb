@@ -145,16 +145,16 @@ Public Class UCKraDetailsRequest
             If oRes.Rows().Count > 0 Then
                 ' Row 0's VAL is the latest allowed birth date; a later date cancels validation
                 ' and keeps focus in the date editor.
-                If CDate(ddpDob.Text) > CDate(oRes.Rows()(0).Item("VAL")) Then
+                If IsDate(ddpDob.Text) AndAlso CDate(ddpDob.Text) > CDate(oRes.Rows()(0).Item("VAL")) Then
                     XtraMessageBox.Show("Application to be refused as per 'UC03 Requirements -  Applicant's date of birth cannot be greater than current date ", "Dob")
                     e.Cancel = True
                     ddpDob.Focus()
                     Exit Sub
                 End If
             End If
-            ' This check reads row 0 outside the row-count test. It only warns when rights(16) is
+            ' This check reads row 0 only when the table has rows. It only warns when rights(16) is
             ' "True" and does not set e.Cancel, so focus can still leave the editor.
-            If CDate(oRes.Rows()(0).Item("VAL1")) > CDate(oRes.Rows()(0).Item("VAL")) Then
+            If oRes.Rows().Count > 0 AndAlso CDate(oRes.Rows()(0).Item("VAL1")) > CDate(oRes.Rows()(0).Item("VAL")) Then
 
                 If CCMClass.rights(16) = "True" Then
                     Dim res = XtraMessageBox.Show("Application to be refused as per 'UC03 Requirements - Future date cannot  be mentioned as applicant's date of birth", "Dob")
