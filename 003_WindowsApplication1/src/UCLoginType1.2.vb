@@ -19,9 +19,9 @@ Public Class UCLoginType1
     Private ReadOnly Property TxtUrlForeColor As Color
         Get
             If RadioGroup1.EditValue = 0 Then
-                Return MessageForeColor
-            Else
                 Return NormalForeColor
+            Else
+                Return MessageForeColor
             End If
 
         End Get
