@@ -39,6 +39,7 @@ Public Class UCLoginType2
         End Get
         Set(ByVal value As Object)
             gLoginType = CInt(value)
+            togSwitchLoginType.IsOn = (CInt(value) = CInt(generalmodule.LoginType.Branch))
         End Set
     End Property
 
