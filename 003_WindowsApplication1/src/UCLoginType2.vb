@@ -43,10 +43,10 @@ Public Class UCLoginType2
 
     Public Property LoginType As Object
         Set(value As Object)
-            VariableGlobal.LoginID = value
+            togSwitchLoginType.IsOn = (value = VariableGlobal.LoginType.ApplicationLogin)
         End Set
         Get
-            ' The result depends only on the toggle, not on what the setter stored.
+            ' The result depends only on the toggle, which the setter sets.
             Return If(togSwitchLoginType.IsOn, VariableGlobal.LoginType.ApplicationLogin, VariableGlobal.LoginType.StandardLogin)
         End Get
     End Property
@@ -176,6 +176,10 @@ Public Class UCLoginType2
         SetPopupConSize()
         popConEditLoginType.Text = LoginTypeDefaults
 
+    End Sub
+
+    Private Sub UCLoginType2_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        txtServiceUrl.Dispose()
     End Sub
 
     Private Sub popCon_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles popConEditLoginType.Closed
