@@ -8,15 +8,16 @@ Partial Public Class UCNomineeRequest
     Inherits UCRequestModuleBase
 
     Private Sub UCNomineeRequest_HandleDestroyed(sender As Object, e As System.EventArgs) Handles Me.HandleDestroyed
-        Finalize()
+        If Not Me.RecreatingHandle Then Finalize()
     End Sub
 
     Private Sub dteGuarDOB_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles dteGuarDOB.EditValueChanging
         Dim getdata As Double
 
-        ' DateDiff counts month boundaries crossed and ignores the day, so the age here reaches 18
-        ' on the first day of the birth month.
-        getdata = Math.Floor(DateDiff(DateInterval.Month, CDate(e.NewValue), Now) / 12)
+        ' DateDiff counts year boundaries crossed and ignores the day, so one year is taken off
+        ' when this year's birthday has not yet been reached.
+        getdata = DateDiff(DateInterval.Year, CDate(e.NewValue), Now)
+        If CDate(e.NewValue).AddYears(CInt(getdata)) > Now Then getdata -= 1
 
         If getdata < 18 Then
             moCcmTooltip.ShowToolTip(dteGuarDOB, msgerror_birthdate, SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, False)
