@@ -72,6 +72,12 @@ Public Class UCNomineeTradingDPRequest
 
     End Sub
 
+    Private Function AgeInYears(ByVal pDob As Date) As Integer
+        Dim years As Integer = Now.Year - pDob.Year
+        If pDob.AddYears(years) > Now.Date Then years -= 1
+        Return years
+    End Function
+
     Private Sub ConvertNumToBool(ByVal sender As Object, ByVal e As ConvertEventArgs)
         ' Only 1 shows as checked; any other source value, including 0, shows unchecked.
         e.Value = IIf(e.Value = 1, True, False)
@@ -232,14 +238,17 @@ Public Class UCNomineeTradingDPRequest
 
                 If (Not ValidateOnSave_Common(UcNomineeRequest1.ctxtGuarRelation, "Nominee's Guardian Relation cannot be left Blank.", UcNomineeRequest1.AccountType, 0)) Then Return False
 
-                ' Whole months divided by 12 and floored: 215 months gives 17.92, floored to 17
-                ' and rejected; 216 months gives 18 and passes. This check runs before the
-                ' guardian address checks, so an underage guardian is reported first.
-                myage = Math.Floor(DateDiff(DateInterval.Month, CDate(UcNomineeRequest1.dteGuarDOB.EditValue), Now) / 12)
+                ' The guardian's age in completed years must be at least 18. This check runs before
+                ' the guardian address checks, so an underage guardian is reported first. It is
+                ' skipped in Trading-only mode, where DP details are not validated.
+                If (Not OnlyTrading) Then
+                    myage = If(IsNothing(UcNomineeRequest1.dteGuarDOB.EditValue) OrElse IsDBNull(UcNomineeRequest1.dteGuarDOB.EditValue), 0, AgeInYears(CDate(UcNomineeRequest1.dteGuarDOB.EditValue)))
 
-                If (myage < 18) Then
-                    moCcmTooltip.ShowToolTip(UcNomineeRequest1.dteGuarDOB, "Guardian cannot minor. ", SystemIcons.Information.ToBitmap, , False)
-                    Return False
+                    If (myage < 18) Then
+                        XtraTabControl1.SelectedTabPageIndex = 0
+                        moCcmTooltip.ShowToolTip(UcNomineeRequest1.dteGuarDOB, "Guardian cannot minor. ", SystemIcons.Information.ToBitmap, , False)
+                        Return False
+                    End If
                 End If
 
                 If (Not ValidateOnSave_Common(UcNomineeRequest1.ctxtGuarAdd1, "Nominee's Guardian Address1 cannot be left Blank.", UcNomineeRequest1.AccountType, 0)) Then Return False
@@ -280,10 +289,11 @@ Public Class UCNomineeTradingDPRequest
 
                 If (Not ValidateOnSave_Common(UcNomineeRequest2.ctxtGuarRelation, "Nominee's Guardian Relation cannot be left Blank.", UcNomineeRequest2.AccountType, 1)) Then Return False
 
-                ' Same age rule as the DP tab: floor(months / 12) must be at least 18.
-                Dim age As Double = Math.Floor(DateDiff(DateInterval.Month, CDate(UcNomineeRequest2.dteGuarDOB.EditValue), Now) / 12)
+                ' Same age rule as the DP tab: completed years must be at least 18; an empty date fails.
+                Dim age As Double = If(IsNothing(UcNomineeRequest2.dteGuarDOB.EditValue) OrElse IsDBNull(UcNomineeRequest2.dteGuarDOB.EditValue), 0, AgeInYears(CDate(UcNomineeRequest2.dteGuarDOB.EditValue)))
 
-                If (age < 18) Then
+                If (Not OnlyDP) AndAlso (age < 18) Then
+                    XtraTabControl1.SelectedTabPageIndex = 1
                     moCcmTooltip.ShowToolTip(UcNomineeRequest2.dteGuarDOB, "Guardian cannot minor. ", SystemIcons.Information.ToBitmap, , False)
                     Return False
                 End If
