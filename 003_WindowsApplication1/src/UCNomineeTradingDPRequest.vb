@@ -214,11 +214,11 @@ Public Class UCNomineeTradingDPRequest
                 If ValidateforSave(UcNomineeRequest1.ctxtGuarName, "Please enter nominee guardian name.", UcNomineeRequest1.AccountType, 0) = False Then Return False
                 If ValidateforSave(UcNomineeRequest1.ctxtGuarPan, "Please enter nominee guardian PAN.", UcNomineeRequest1.AccountType, 0) = False Then Return False
                 If ValidateforSave(UcNomineeRequest1.ctxtGuarRelation, "Please enter guardian relation code.", UcNomineeRequest1.AccountType, 0) = False Then Return False
-                ' DateDiff with DateInterval.Month counts calendar month boundaries and ignores
-                ' the day. For example, a birth date of 25 Mar 2006 checked on 2 Mar 2024 gives
-                ' 216 months, and 216 / 12 floored is 18, so this check passes. Results from 204
-                ' to 215 months floor to 17 and are rejected.
-                Dim tot_yr As Double = Math.Floor((DateDiff(DateInterval.Month, UcNomineeRequest1.dteGuarDOB.EditValue, Now)) / 12)
+                ' DateDiff with DateInterval.Month counts calendar month boundaries, so one month
+                ' is taken off when today's day is before the birth day. For example, a birth date
+                ' of 25 Mar 2006 checked on 2 Mar 2024 gives 215 months, which floors to 17 and is
+                ' rejected. Results from 204 to 215 months floor to 17 and are rejected.
+                Dim tot_yr As Double = Math.Floor((DateDiff(DateInterval.Month, UcNomineeRequest1.dteGuarDOB.EditValue, Now) - If(Now.Day < CDate(UcNomineeRequest1.dteGuarDOB.EditValue).Day, 1, 0)) / 12)
                 If tot_yr < 18 Then
                     ' This tooltip does not change the selected tab, unlike the checks done
                     ' through ValidateforSave.
@@ -246,9 +246,9 @@ Public Class UCNomineeTradingDPRequest
                 If ValidateforSave(UcNomineeRequest2.ctxtGuarName, "Please enter nominee guardian name.", UcNomineeRequest2.AccountType, 1) = False Then Return False
                 If ValidateforSave(UcNomineeRequest2.ctxtGuarPan, "Please enter nominee guardian PAN.", UcNomineeRequest2.AccountType, 1) = False Then Return False
                 If ValidateforSave(UcNomineeRequest2.ctxtGuarRelation, "Please enter guardian relation code.", UcNomineeRequest2.AccountType, 1) = False Then Return False
-                ' Same month-based age rule as the demat tab. 216 months or more passes, whatever
-                ' the day of the month.
-                Dim tot_yr As Double = Math.Floor((DateDiff(DateInterval.Month, UcNomineeRequest2.dteGuarDOB.EditValue, Now)) / 12)
+                ' Same month-based age rule as the demat tab. 216 completed months or more passes,
+                ' counting a month only once its day has been reached.
+                Dim tot_yr As Double = Math.Floor((DateDiff(DateInterval.Month, UcNomineeRequest2.dteGuarDOB.EditValue, Now) - If(Now.Day < CDate(UcNomineeRequest2.dteGuarDOB.EditValue).Day, 1, 0)) / 12)
                 If tot_yr < 18 Then
                     moCcmTooltip.ShowToolTip(UcNomineeRequest2.dteGuarDOB, "Enter Age Above 18 Years", System.Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, False)
                     Return False
@@ -278,7 +278,7 @@ Public Class UCNomineeTradingDPRequest
         If gblnAuditLog = 1 Then
             gstrRandom = Rnd()
             strQuery = strQuery & " Union All select c.*,a.xviewno from nomineerequest c,admintrackview a " & _
-                    "where c.xrandomno= '" & gstrRandom
+                    "where c.xrandomno= '" & gstrRandom & "'"
             CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.CPCRLOG, "Ucnomineetradingdp " & strQuery)
             strQuery = CCMService.Common.CommonCryptoEngine.EncryptSql(strQuery, "SQL_ENCRYPTION_KEY_PLACEHOLDER")
         End If
