@@ -91,7 +91,7 @@ Public Class UCRequestModuleBase
     End Sub
 
     Private Sub UCRequestModuleBase_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
-        Finalize()
+        If Not Me.RecreatingHandle Then Finalize()
     End Sub
 
     Private Sub UCRequestModuleBase_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -174,7 +174,7 @@ Public Class UCRequestModuleBase
         "             3,2,4,2,19,2, " & _
         "             1,3,10,3,2,3, " & _
         "             5,4,6,4,7,4,9,4,18,4,17,4,21,4, " & _
-        "             11,5,14,5,16,5,8,5,22,40,5)   as ""OptionNo""," & _
+        "             11,5,14,5,16,5,8,5,22,5,40,5,5)   as ""OptionNo""," & _
         "              cldetail.noptionno   as ""DocOptionNo""," & _
         "              decode(cldetail.noptionno,13,'Signature',15,'Name', 23,'Delinking'," & _
         "              12,'Nominee',20,'DP Nominee'," & _
@@ -285,6 +285,7 @@ Public Class UCRequestModuleBase
         ' uncommitted.
         If ZensatroShowMessage("Do you want to delete ? ", "Delete Current Row    ", MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, Nothing) = DialogResult.No Then Return
         grVw.PostEditor()
+        If grVw.GetDataSourceRowIndex(grVw.FocusedRowHandle) < 0 Then Return
 
         ' Unlike the add validators, BeforeDelete is optional.
         If BeforeDelete IsNot Nothing Then
