@@ -93,7 +93,7 @@ Public Class UCRequestModuleBase
     Public ListRequest As List(Of ProfileRequestType)
 
     Private Sub FServeyForm2_FormClosing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
-        Me.Finalize()
+        If Not Me.RecreatingHandle Then Me.Finalize()
     End Sub
 
     Private Sub UCCCMRequest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -275,6 +275,9 @@ Public Class UCRequestModuleBase
                 Exit Sub
             End If
 
+        End If
+        If grVw.GetDataSourceRowIndex(grVw.FocusedRowHandle) < 0 Then
+            Exit Sub
         End If
         If IsBank Then
             Dim bankDetails As ObservableCollection(Of BankDetail) = TryCast(grVw.DataSource, IEnumerable(Of BankDetail))
