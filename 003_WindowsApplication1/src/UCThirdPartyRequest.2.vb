@@ -28,7 +28,7 @@ Partial Public Class UCThirdPartyRequest
 
     Private Sub UCThirdPartyRequest_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleDestroyed
 
-        Me.Finalize()
+        If Not Me.RecreatingHandle Then Me.Finalize()
     End Sub
 
     Private Sub InitializeVariables()
@@ -94,7 +94,7 @@ Partial Public Class UCThirdPartyRequest
                                           .PoaId = CastTo(Of String)(dr(ColConstPoaId)), _
                                           .ActivationDt = CastTo(Of Date)(dr(ColConstActivationDt)), _
                                           .DeActivationDt = CastTo(Of Date)(dr(ColConstDeActivationDt)), _
-                                          .PoaOptionType = CastTo(Of Date)(dr(ColConstPoaOptionType))})
+                                          .PoaOptionType = CastTo(Of String)(dr(ColConstPoaOptionType))})
         Next
 
         mooTPR.PoaDetails = ocCP
@@ -204,7 +204,7 @@ Partial Public Class UCThirdPartyRequest
                 Dim dataofrow As PoaDetail = TryCast(TryCast(grVwPoa.DataSource, System.Collections.IEnumerable).Cast(Of Object)().ElementAtOrDefault(rowcount), PoaDetail)
                 ' A date equal to Date.MinValue counts as not entered.
                 If String.IsNullOrEmpty(dataofrow.ActivationDt) Or dataofrow.ActivationDt.Equals(Date.MinValue) Then
-                    moCcmTooltip.ShowToolTip(CommonConstants.ACTIVE_DATE, grVwPoa, rowcount, colPoaId, SystemIcons.Information.ToBitmap())
+                    moCcmTooltip.ShowToolTip(CommonConstants.ACTIVE_DATE, grVwPoa, rowcount, colActivationDt, SystemIcons.Information.ToBitmap())
                     Return False
                 End If
             Next
