@@ -275,7 +275,7 @@ Partial Class UCThirdPartyRequest
         Me.repImgCboPoaType.AutoHeight = False
         Me.repImgCboPoaType.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.repImgCboPoaType.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.Space)
-        Me.repImgCboPoaType.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("", "Full", -1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Limited", "TwoWay", -1)})
+        Me.repImgCboPoaType.Items.AddRange(New DevExpress.XtraEditors.Controls.ImageComboBoxItem() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Full", "Full", -1), New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Limited", "TwoWay", -1)})
         Me.repImgCboPoaType.Name = "repImgCboPoaType"
         Me.repImgCboPoaType.NullText = ""
         '
