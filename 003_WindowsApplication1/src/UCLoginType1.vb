@@ -23,7 +23,7 @@ Public Class UCLoginType1
 
     Private ReadOnly Property ServiceTypeColor As Color
         Get
-            If RadioGroup1.EditValue = 0 Then Return focusColor Else Return backColor
+            If RadioGroup1.EditValue = 0 Then Return backColor Else Return focusColor
         End Get
     End Property
 
