@@ -42,6 +42,7 @@ Partial Public Class UsrCDSLDetails
                     Exit Try
                 End If
                 Dim frmK1 As New frmCommonSearch
+                frmK.Dispose()
                 strsql = String.Empty
                 strsql = strsql & "Select mspincityd.mspincode,mspincityd.mspinstate,mspincityd.mspincity,"
                 strsql = strsql & "decode(mspincityd.mspincountry,'IND','INDIA','NOT AVAILABLE') from mspincityd"
@@ -116,10 +117,13 @@ Partial Public Class UsrCDSLDetails
                     End If
                 End If
 
+                frmK.Dispose()
                 frmK = Nothing
 
             Catch ex As Exception
                 MessageBox(ex, Nothing)
+            Finally
+                If frmK IsNot Nothing Then frmK.Dispose()
             End Try
         Catch ex As Exception
             MessageBox(ex, Nothing)
@@ -158,7 +162,7 @@ Partial Public Class UsrCDSLDetails
                     Exit Try
                 End If
             ElseIf Me.lecdslsex.Text = "Female" Then
-                If frmMainScreen.loUsrGenInfo.leGenprefix.Text <> "MRS." And frmMainScreen.loUsrGenInfo.leGenprefix.Text <> "MS." Then
+                If frmMainScreen.loUsrGenInfo.leGenprefix.Text.Trim <> "MRS." And frmMainScreen.loUsrGenInfo.leGenprefix.Text.Trim <> "MS." Then
                     Dim aa2 As DialogResult
                     aa2 = XtraMessageBox.Show("Please check gender with salutation", "Validation Check")
                     e.Cancel = True
@@ -208,8 +212,8 @@ Partial Public Class UsrCDSLDetails
                     ctxtcdslpermanentaddr2.Text = frmMainScreen.loUsrGenInfo.ctxtGencorreline2.Text
                     ctxtcdslpermanentaddr3.Text = frmMainScreen.loUsrGenInfo.ctxtGencorreline3.Text
                     ctxtcdslpermanentcity.Text = frmMainScreen.loUsrGenInfo.ctxtGencorrecity.Text
-                    lecdslcorrcountry.EditValue = frmMainScreen.loUsrGenInfo.ctxtGencorrecountry.Text.ToUpper
-                    lecdslcorrcountry.Text = frmMainScreen.loUsrGenInfo.ctxtGencorrecountry.Text.ToUpper
+                    lecdslpermanentcountry.EditValue = frmMainScreen.loUsrGenInfo.ctxtGencorrecountry.Text.ToUpper
+                    lecdslpermanentcountry.Text = frmMainScreen.loUsrGenInfo.ctxtGencorrecountry.Text.ToUpper
 
                     ctxtcdslpermanentstate.Text = frmMainScreen.loUsrGenInfo.leGencorrestate.Text.Trim
                     ctxtcdslpermanentpin.Text = frmMainScreen.loUsrGenInfo.ctxtGencorrepin.Text
