@@ -180,9 +180,8 @@ Partial Public Class UsrCDSLDetails
                 lecdslnomineecountry.EditValue = loUsrMain.loUsrGenInfo.ctxtGenpermcountry.Text.ToUpper
                 lecdslnomineecountry.Text = loUsrMain.loUsrGenInfo.ctxtGenpermcountry.Text.ToUpper
                 ' This reads EditValue rather than Text. If the state lookup has no value,
-                ' ToString throws and the catch reports it, while the fields set above keep the
-                ' copied values.
-                ctxtcdslnomineestate.Text = loUsrMain.loUsrGenInfo.leGenpermstate.EditValue.ToString.Trim
+                ' the state is left blank.
+                ctxtcdslnomineestate.Text = Convert.ToString(loUsrMain.loUsrGenInfo.leGenpermstate.EditValue).Trim
             Else
                 ctxtcdslnomineeaddress1.Text = ""
                 ctxtcdslnomineeaddress2.Text = ""
