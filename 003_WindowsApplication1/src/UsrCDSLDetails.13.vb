@@ -58,7 +58,7 @@ Partial Public Class UsrCDSLDetails
                     Me.grvwcdslholder.OptionsBehavior.Editable = False
                 Case Else
                     Me.grpcdslpoadetails.Enabled = True
-                    Me.ctxtcdslsetuppoaid.Text = CStr(sender.Name)
+                    Me.ctxtcdslsetuppoaid.Text = Me.ctxtcdslpoaid.Text
                     Me.ddpcdslpoaeffectivefrom.Enabled = False
                     Me.ddpcdslpoasetupdate.Enabled = False
                     Me.ddpcdslpoaeffectiveupto.Enabled = False
@@ -72,8 +72,12 @@ Partial Public Class UsrCDSLDetails
                     ' A holder grid that is already bound is reloaded only when its first row has
                     ' no account holder type. Otherwise the existing holder rows are kept.
                     If Not (Me.grvwcdslholder.DataSource Is Nothing) Then
-                        If grvwcdslholder.GetRowCellValue(0, "accountholdertype").ToString.Trim = "" Then
-                            lstrSql = "and a.accountholdertype = 'MH'"
+                        If Convert.ToString(grvwcdslholder.GetRowCellValue(0, "accountholdertype")).Trim = "" Then
+                            lstrSql = "Select rownum, '' as CDSLMemberID, a.*, '' as CDSLPOAID, " & _
+                                            "'MH' as AccountHolderType," & _
+                                            "'' as CDSLPOAExpiryDate, '' as depositoryname, " & _
+                                            "'' as cdsllanholderid, '' as cdslfamilycode   " & _
+                                            "from clientmember a where rownum < 1  "
 
                             If lintclientchange = 1 Then
                                 lgint2 = Rnd()
@@ -159,7 +163,7 @@ Partial Public Class UsrCDSLDetails
                         If (Me.grvwcdslmasterpoa.RowCount) > 0 Then
                             For lintcount2 = 0 To Me.grvwcdslmasterpoa.RowCount - 1
                                 If grvwcdslmasterpoa.GetRowCellValue(lintcount2, "CDSLPOAID").ToString.Trim = "" Then
-                                    Me.grvwcdslmasterpoa.SetRowCellValue(lintcount2, "CDSLPOAID", sender.Name)
+                                    Me.grvwcdslmasterpoa.SetRowCellValue(lintcount2, "CDSLPOAID", Me.ctxtcdslpoaid.Text)
                                 End If
                             Next
                         End If
@@ -198,7 +202,7 @@ Partial Public Class UsrCDSLDetails
             ' group and reloads templates even when the id was just cleared.
             If lgarrclientflags(16) = "Black" Then
                 Me.grpcdslpoadetails.Enabled = True
-                Me.ctxtcdslsetuppoaid.Text = CStr(sender.Name)
+                Me.ctxtcdslsetuppoaid.Text = Me.ctxtcdslpoaid.Text
                 Me.ddpcdslpoaeffectivefrom.Enabled = False
                 Me.ddpcdslpoasetupdate.Enabled = False
                 Me.ddpcdslpoaeffectiveupto.Enabled = False
@@ -210,7 +214,7 @@ Partial Public Class UsrCDSLDetails
                 Me.grvwcdslholder.OptionsBehavior.Editable = False
                 ' Unlike the check before the first holder load, this reads row 0 without first
                 ' checking that the holder grid is bound.
-                If Me.grvwcdslholder.GetRowCellValue(0, "accountholdertype").ToString.Trim = "" Then
+                If Convert.ToString(Me.grvwcdslholder.GetRowCellValue(0, "accountholdertype")).Trim = "" Then
                     lstrSql = ""
                     lstrSql = "Select rownum, '' as CDSLMemberID, a.*, '' as CDSLPOAID, " & _
                                     "'MH' as AccountHolderType," & _
