@@ -28,13 +28,13 @@ Partial Public Class UsrCDSLDetails
                             ' When the previous row ended before today, this row starts the day
                             ' after it. For example, a previous till date on the 31st gives a
                             ' start on the 1st of the next month.
-                            If .GetRowCellValue(inRow - 1, grvdfeetillcfc5).ToString < Now.Date Then
+                            If inRow > 0 AndAlso .GetRowCellValue(inRow - 1, grvdfeetillcfc5).ToString < Now.Date Then
                                 .OptionsBehavior.Editable = True
                                 strdate = .GetRowCellValue(inRow - 1, grvdfeetillcfc5)
                                 strdate = strdate.AddDays(1)
-                                ' The first ten characters of the date text keep only the date
-                                ' part and drop the time.
-                                .SetRowCellValue(inRow, grvndatecfc24, strdate.ToString.Substring(0, 10))
+                                ' The short date text keeps only the date part and drops the
+                                ' time.
+                                .SetRowCellValue(inRow, grvndatecfc24, strdate.ToShortDateString())
                             End If
                         End If
 
@@ -87,6 +87,7 @@ Partial Public Class UsrCDSLDetails
                         If .GetRowCellValue(inRow, grvdfeetillcfc5).ToString = "" Then
                             Dim dr As DialogResult = XtraMessageBox.Show("Please enter, Start from date", "Start from date")
                             .Focus()
+                            e.Valid = False
                             Exit Sub
                         End If
                         If e.RowHandle - 1 >= 0 Then
@@ -95,10 +96,12 @@ Partial Public Class UsrCDSLDetails
                             ' third column.
                             If Not ValueCDSLValidation(">", CDate(.GetRowCellValue(e.RowHandle, grvdfeetillcfc5).ToString), CDate(.GetRowCellValue(e.RowHandle - 1, grvdfeetillcfc5).ToString), "Start from Date") Then
                                 .FocusedColumn = .Columns(2)
+                                e.Valid = False
                                 Exit Sub
                             End If
                             If Not ValueCDSLValidation(">", CDate(.GetRowCellValue(e.RowHandle, grvdfeetillcfc5).ToString), CDate(.GetRowCellValue(e.RowHandle, grvndatecfc24).ToString), "Start from Date") Then
                                 .FocusedColumn = .Columns(2)
+                                e.Valid = False
                                 Exit Sub
                             End If
                         End If
@@ -112,7 +115,6 @@ Partial Public Class UsrCDSLDetails
                                 .AddNewRow()
                                 .UpdateCurrentRow()
                                 .FocusedRowHandle = .RowCount - 1
-                            End If
                             Dim strdate As Date
                             strdate = .GetRowCellValue(e.RowHandle, grvdfeetillcfc5)
                             strdate = strdate.AddDays(1)
@@ -131,9 +133,10 @@ Partial Public Class UsrCDSLDetails
 
                             ' The new row starts the day after this row's till date and runs to
                             ' today.
-                            .SetRowCellValue(e.RowHandle + 1, grvndatecfc24, strdate.ToString.Substring(0, 10))
+                            .SetRowCellValue(e.RowHandle + 1, grvndatecfc24, strdate.ToShortDateString())
                             .SetRowCellValue(e.RowHandle + 1, grvdfeetillcfc5, Now.Date)
                             .Columns(1).OptionsColumn.AllowEdit = False
+                            End If
 
                         End If
                     End With
@@ -189,7 +192,7 @@ Partial Public Class UsrCDSLDetails
                 ElseIf cTxtcdsltitle.Text.Trim() = "Miss" Or cTxtcdsltitle.Text.Trim() = "MISS" Then
                     lecdslsex.EditValue = "F"
                     lecdslsex.Text = "Female"
-                ElseIf cTxtcdsltitle.Text.Trim() = "M/s" Or cTxtcdsltitle.Text.Trim() = "MR" Then
+                ElseIf cTxtcdsltitle.Text.Trim() = "M/s" Or cTxtcdsltitle.Text.Trim() = "MRS" Then
                     lecdslsex.EditValue = "L"
                     lecdslsex.Text = "Ladies"
                 End If
@@ -209,12 +212,12 @@ Partial Public Class UsrCDSLDetails
         strQuery += "from Transaction_DP_" & FinancialYear
         ' Single quotes are doubled so the date text stays inside its SQL literal.
         strQuery = strQuery & " where edate_fees_fromdate >= '" & Replace(fromdate, "'", "''") & "'"
-        strQuery = strQuery & " and edate_fees_fromdate <= '" & Replace(todate, "'", "''") & "')"
+        strQuery = strQuery & " and edate_fees_fromdate <= '" & Replace(todate, "'", "''") & "'"
         strQuery += " and table_name='Holding_CDSL_Fees'"
         strQuery += " union Select to_date(max(edate_fees_fromdate),'DD-MM-YYYY') maxfromdate "
         strQuery = strQuery & "from Holding_CDSL_Fees_" & FinancialYear & " "
         strQuery = strQuery & " where edate_fees_fromdate >= '" & Replace(fromdate, "'", "''") & "'"
-        strQuery = strQuery & " and edate_fees_fromdate <= '" & Replace(todate, "'", "''") & "')"
+        strQuery = strQuery & " and edate_fees_fromdate <= '" & Replace(todate, "'", "''") & "'"
         ' When the flag is 1, a random SQL comment is added. It changes the query text on each
         ' call but not the result. The plain query is logged before it is encrypted.
         If CDbl(strSqlEncrypt) = 1 Then
