@@ -117,10 +117,9 @@ Partial Public Class UsrCDSLDetails
                             ' so POA IDs differing only in letter case count as duplicates.
                             If dgov.GetRowCellValue(i, gFFPOAID).ToString = poaid And dgov.GetRowCellValue(i, gFFPOAGPABPAFlag).ToString = perentryid Then
                                 Dim dig As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("POAは重複データーです。", "CDSL警告")
-                                ' After a duplicate, the current row is committed, focus jumps to
-                                ' the last row and that row is blanked.
+                                ' After a duplicate, the current row is committed, focus stays on
+                                ' that row and that row is blanked.
                                 Dim didcs As Boolean = dgov.UpdateCurrentRow
-                                dgov.FocusedRowHandle = dgov.RowCount - 1
                                 dgov.SetRowCellValue(dgov.FocusedRowHandle, gFFPOAID, gBlank)
                                 dgov.SetRowCellValue(dgov.FocusedRowHandle, gFFPOASetupID, cpoaid)
                                 dgov.SetRowCellValue(dgov.FocusedRowHandle, gFFPOAOperatorACFlag, gBlank)
@@ -166,7 +165,7 @@ Partial Public Class UsrCDSLDetails
                     If IsDBNull(dgov.GetRowCellValue(0, gFFPOAEffectiveUpto)) = False Then
                         ddpcdslpoaeffectiveupto.Text = dgov.GetRowCellValue(0, gFFPOAEffectiveUpto)
                     End If
-                    ctxtcdslpoaoremarks.Text = dgov.GetRowCellValue(0, gFFPOARemarks)
+                    ctxtcdslpoaoremarks.Text = Convert.ToString(dgov.GetRowCellValue(0, gFFPOARemarks))
 
                 End If
 
@@ -185,7 +184,6 @@ Partial Public Class UsrCDSLDetails
                             If dgov.GetRowCellValue(i, gFFPOAID).ToString = poaid And dgov.GetRowCellValue(i, gFFPOAGPABPAFlag).ToString = perentryid Then
                                 Dim dig As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("POAは重複データーです。", "CDSL警告")
                                 Dim didcs As Boolean = dgov.UpdateCurrentRow
-                                dgov.FocusedRowHandle = dgov.RowCount - 1
                                 dgov.SetRowCellValue(dgov.FocusedRowHandle, gFFPOAID, gBlank)
                                 dgov.SetRowCellValue(dgov.FocusedRowHandle, gFFPOAOperatorACFlag, gBlank)
                                 dgov.SetRowCellValue(dgov.FocusedRowHandle, gFFPOAGPABPAFlag, gBlank)
@@ -203,7 +201,7 @@ Partial Public Class UsrCDSLDetails
                     ctxtcdslpoagpabpaflag.Text = dgov.GetRowCellValue(0, gFFPOAGPABPAFlag)
                 End If
             ElseIf e.PrevFocusedColumn.FieldName = gFFPOARemarks Then
-                If dgov.FocusedRowHandle = 0 Then ctxtcdslpoaoremarks.Text = dgov.GetRowCellValue(0, gFFPOARemarks)
+                If dgov.FocusedRowHandle = 0 Then ctxtcdslpoaoremarks.Text = Convert.ToString(dgov.GetRowCellValue(0, gFFPOARemarks))
             ElseIf e.PrevFocusedColumn.FieldName = gFFPOAEffectiveFrom Then
                 If dgov.RowCount <> 0 Then
                     Me.ddpcdslpoaeffectivefrom.Text = dgov.GetRowCellValue(0, gFFPOAEffectiveFrom)
