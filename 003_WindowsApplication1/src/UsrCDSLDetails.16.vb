@@ -5,6 +5,8 @@ Imports DevExpress.XtraEditors
 Partial Public Class UsrCDSLDetails
     Inherits DevExpress.XtraEditors.XtraUserControl
 
+    Private mv_SecondHolderRowSource As Object = Nothing
+
     ''' <summary>
     ''' Typing in the occupation box runs the same logic as picking a value from its list.
     ''' </summary>
@@ -19,7 +21,7 @@ Partial Public Class UsrCDSLDetails
     ''' Offers to copy a row's mobile number (sms_id) down to the later rows of the SMS grid.
     ''' </summary>
     Private Sub grVwcdslsmsinfo_ValidateRow(sender As Object, e As DevExpress.XtraGrid.Views.Base.ValidateRowEventArgs) Handles grVwcdslsmsinfo.ValidateRow
-        Dim lv_RowHandle, lv_i As Integer
+        Dim lv_RowHandle, lv_i, lv_Start As Integer
         Dim lv_Dpid As String = ""
 
         Try
@@ -29,10 +31,11 @@ Partial Public Class UsrCDSLDetails
             If fls Then
                 Exit Sub
             End If
-            ' A negative handle, such as the new-item row, is read as row 0.
+            ' A negative handle, such as the new-item row, is read as is and has no later rows.
             lv_RowHandle = CType(e, DevExpress.XtraGrid.Views.Base.RowEventArgs).RowHandle
+            lv_Start = lv_RowHandle + 1
             If lv_RowHandle < 0 Then
-                lv_RowHandle = 0
+                lv_Start = grVwcdslsmsinfo.RowCount
             End If
             ' Only rows with a non-blank sms_serial take part. If a cell holds Nothing, ToString
             ' throws and the exception goes to ErrorLog.
@@ -43,7 +46,7 @@ Partial Public Class UsrCDSLDetails
                         ' Only rows below the validated row change, and any sms_id they already
                         ' hold is overwritten. With 5 rows and row 1 validated, rows 2 to 4 get
                         ' the number.
-                        For lv_i = lv_RowHandle + 1 To grVwcdslsmsinfo.RowCount - 1
+                        For lv_i = lv_Start To grVwcdslsmsinfo.RowCount - 1
                             If grVwcdslsmsinfo.GetRowCellValue(lv_i, "sms_serial").ToString().Trim() <> "" Then
                                 grVwcdslsmsinfo.SetRowCellValue(lv_i, "sms_id", lv_Dpid.ToString())
                             End If
@@ -78,7 +81,10 @@ Partial Public Class UsrCDSLDetails
             ObjFrmClientMaster.lecdsltitle.Items.AddRange(New Object() {
                          New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Select", "Select", 0),
                          New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Mr.", "Mr.", 1)})
-            ' Each validation with non-blank text appends one more row to each grid.
+            ' The first validation with non-blank text appends one row to each grid, once for each
+            ' holder list bound to the holder grid (a client loaded or set up anew binds another).
+            If grvwcdslholder.DataSource Is mv_SecondHolderRowSource Then Exit Sub
+            mv_SecondHolderRowSource = grvwcdslholder.DataSource
             grvwcdslholder.AddNewRow()
             grvwcdslholder.FocusedRowHandle = grvwcdslholder.RowCount - 1
             ' The editor is assigned before AddNewRow, so the new row's first column uses the
@@ -97,11 +103,11 @@ Partial Public Class UsrCDSLDetails
 
             If sender.Text.ToString.Trim = "" Then Exit Sub
             ' The joint holder's entry needs the second holder's first name. Without it, no rows
-            ' are added and the field text is replaced.
+            ' are added and the field text is cleared if the user cancels.
             If ctxtcdslshfirstname.Text.Trim = "" Then
                 Dim DR As Windows.Forms.DialogResult
-                DR = XtraMessageBox.Show("Joint Holder1 mandate under CDSL. Do you want to cancel ?", "CDSL mandate Info")
-                sender.Text = "Y"
+                DR = XtraMessageBox.Show("Joint Holder1 mandate under CDSL. Do you want to cancel ?", "CDSL mandate Info", MessageBoxButtons.YesNo)
+                If DR = DialogResult.Yes Then sender.Text = ""
 
                 Exit Sub
             Else
@@ -131,6 +137,7 @@ Partial Public Class UsrCDSLDetails
                 If ctxtcdslnomineelastname.Text.Trim = "" Then
                     Dim DR As DialogResult
                     DR = XtraMessageBox.Show("Please Enter Lastname !!", "Mandatory Field")
+                    e.Cancel = True
                     ctxtcdslnomineelastname.Focus()
                     Exit Sub
                 End If
@@ -195,11 +202,13 @@ Partial Public Class UsrCDSLDetails
             If sender.EditValue.IndexOf("X") < 0 Then
                 Dim lc_objcheck As New LDcommonFunctions
                 If sender.Text <> "" Then
-                    ' A failed LD_MobileCheck only moves focus back. The number is still stored
-                    ' and masked.
+                    ' A failed LD_MobileCheck cancels validation and moves focus back. The number
+                    ' is not stored or masked.
                     If lc_objcheck.LD_MobileCheck(sender.EditValue) = False Then
+                        e.Cancel = True
                         sender.Focus()
                         lc_objcheck = Nothing
+                        Exit Sub
                     End If
                 End If
                 ' Tag must be set before masking, because masking replaces EditValue.
