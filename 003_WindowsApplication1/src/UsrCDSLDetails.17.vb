@@ -68,7 +68,7 @@ Partial Public Class UsrCDSLDetails
             GOstrValidate = GOobjValidate.GetRecord(istrsqlstring, CInt(gint_chkconnected))
             ' Either "1" or "SUCCESS" counts as a found record.
             If GOstrValidate = "1" Or GOstrValidate = "SUCCESS" Then
-                If (ntxtcdslproduct.Text <> "CDSL" Or ntxtcdslproduct.Text <> "1") And (ntxtcdslproduct.Text <> "TH" Or ntxtcdslproduct.Text <> "SUCCESS") Then
+                If (ntxtcdslproduct.Text <> "CDSL" And ntxtcdslproduct.Text <> "1") And (ntxtcdslproduct.Text <> "TH" And ntxtcdslproduct.Text <> "SUCCESS") Then
                     Dim myresult As DialogResult = XtraMessageBox.Show("Enter the Valid Product Code!  Is it CDSL or NSDL or UCC !", Me.Text)
                     Dim blnfocused As Boolean = ntxtcdslproduct.Focus()
                 End If
@@ -77,7 +77,7 @@ Partial Public Class UsrCDSLDetails
     End Sub
     Private Sub ntxtcdslproduct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ntxtcdslproduct.KeyDown
         Try
-            Dim pfrmsearch As frmCommonSearch = New frmCommonSearch()
+            Using pfrmsearch As frmCommonSearch = New frmCommonSearch()
             If gobjCommon.gstrclientno = "" Then
                 Exit Sub
             End If
@@ -103,6 +103,7 @@ Partial Public Class UsrCDSLDetails
                     ntxtcdslproduct.Text = stringHandlingstring(1).ToString
                 End If
             End If
+            End Using
         Catch ex As Exception
             WriteToErrorLog(ex, Nothing)
         End Try
