@@ -92,7 +92,7 @@ Partial Public Class UsrCDSLDetails
 
             If grvwcdsldividendbankdetails.GetRowCellValue(intkeyrowhandle, "bankname").ToString() <> "" Then
                 If e.KeyCode = Keys.F2 Then
-                    Dim Asch As New frmCommonSearch()
+                    Using Asch As New frmCommonSearch()
                     gblPcFrmName = "FRMACCOUNTMASTER"
                     pubpcSearchString = UCase(IIf(IsDBNull(grvwcdsldividendbankdetails.EditingValue), "", grvwcdsldividendbankdetails.EditingValue))
                     Dim AschResult As DialogResult = Asch.ShowDialog(Me)
@@ -114,6 +114,7 @@ Partial Public Class UsrCDSLDetails
                             ctxtcdsldivibankid.Text = grvwcdsldividendbankdetails.GetRowCellValue(0, grvwcdsldividendbankdetails.Columns(6)).ToString()
                         End If
                     End If
+                    End Using
                 End If
             End If
         Catch ex As Exception
