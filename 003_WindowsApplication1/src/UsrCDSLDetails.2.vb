@@ -44,7 +44,7 @@ Partial Public Class UsrCDSLDetails
                     .Properties.Columns("a_status_id").Visible = False
                     .Properties.DisplayMember = "a_status_name"
                     .Properties.ValueMember = "a_status_id"
-                    lecdslcustsubstatus.ItemIndex = 0
+                    .ItemIndex = 0
 
 
                 End If
