@@ -85,6 +85,8 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             pub_ErrorRoutine(ex, Nothing)
+        Finally
+            oCommonSearch.Dispose()
         End Try
     End Sub
 
@@ -204,7 +206,7 @@ Partial Public Class UsrCDSLDetails
                 ' exits before asking.
                 If .FocusedRowHandle = 0 Then Exit Sub
                 If .FocusedColumn.FieldName = "CHK_DEL" Then
-                    If repochkcdslfeedel.ValueChecked = True Then
+                    If CType(sender, CheckEdit).Checked = True Then
                         If XtraMessageBox.Show("Are you sure want to delete the Row ?", gc_cAppName, MessageBoxButtons.YesNo) = DialogResult.Yes Then
                             .DeleteRow(.FocusedRowHandle)
                             .RefreshData()
@@ -244,6 +246,8 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             pub_ErrorRoutine(ex, Nothing)
+        Finally
+            oCommonSearch.Dispose()
         End Try
 
     End Sub
@@ -266,6 +270,8 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             pub_ErrorRoutine(ex, Nothing)
+        Finally
+            oCommonSearch.Dispose()
         End Try
     End Sub
 
