@@ -47,6 +47,7 @@ Partial Public Class UsrCDSLDetails
             If grvwcdslexchCMID.FocusedRowHandle < 0 Then Exit Sub
             ' This runs when focus leaves a column, so PrevFocusedColumn is the cell just edited.
             ' Only the client code and name columns are checked against TBLCLIENTMSTR.
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             If e.PrevFocusedColumn.FieldName = ccsConCdslClientId Then
                 If grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, ccsConCdslClientId).ToString.Trim <> "" Then
                     strSql = String.Empty
@@ -143,7 +144,7 @@ Partial Public Class UsrCDSLDetails
                 Exit Sub
             Else
                 If e.KeyCode = Keys.F2 Then
-                    Dim frmSearch As New frmCommonSearch
+                    Using frmSearch As New frmCommonSearch
                     Dim strValues() As String
                     Dim strSql As String = ""
                     strSql &= " select PCLIENTID,PTRADINGAC  "
@@ -181,6 +182,7 @@ Partial Public Class UsrCDSLDetails
                             grvwcdslexchCMID.SetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, ccsConCdslClientId, strValues(1))
                         End If
                     End With
+                    End Using
                 End If
             End If
         Catch ex As Exception
@@ -196,10 +198,10 @@ Partial Public Class UsrCDSLDetails
                 Exit Sub
             Else
                 If e.KeyCode = Keys.F2 Then
-                    Dim frmSearch As New frmCommonSearch
+                    Using frmSearch As New frmCommonSearch
                     Dim strValues() As String
                     Dim strSql As String = ""
-                    strSql &= " select PCLIENTID,PTRADINGAC  "
+                    strSql &= " select CLIENTNAME,PTRADINGAC  "
                     strSql &= " from accmims.TBLCLIENTMSTR  "
                     ' This lookup lists only the client whose id is already in the row.
                     strSql = strSql & " where  PCLIENTID  = '" & grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, ccsConCdslId).ToString.Trim.Replace("'", "''") & "' "
@@ -215,7 +217,7 @@ Partial Public Class UsrCDSLDetails
                         g_KeyCode = ""
                         .pcSearchFormCap = "CDSL Client ID"
                         .StartPosition = FormStartPosition.CenterParent
-                        .SearchFiledsList = "PCLIENTID,PTRADINGAC"
+                        .SearchFiledsList = "CLIENTNAME,PTRADINGAC"
                         .SearchSQL = strSql
                         Dim filterText As String = .ctxtSreachText.Text.ToUpper()
                         .OrderBy = ""
@@ -230,6 +232,7 @@ Partial Public Class UsrCDSLDetails
                             grvwcdslexchCMID.SetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, ccsConCdslCMID, strValues(1))
                         End If
                     End With
+                    End Using
                 End If
             End If
         Catch ex As Exception
