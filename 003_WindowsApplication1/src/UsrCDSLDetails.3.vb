@@ -69,8 +69,14 @@ Partial Public Class UsrCDSLDetails
 
 
                         ' Substring(3, 1) reads the fourth character, so "XYZH123456" gives "H". A
-                        ' value shorter than four characters throws here, and the Catch below ends
-                        ' the handler.
+                        ' value shorter than four characters sends the user back to the basic
+                        ' details first.
+                        If lfrmclientmaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Length < 4 Then
+                            Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("You Not Selected Client Id Then Confirm  & Save Basic Info ", "Information")
+                            lfrmclientmaster.TabControl.SelectedTabPage = lfrmclientmaster.tabgeneralinfo
+                            lfrmclientmaster.loUsrGenInfo.ctxtGenpan.Focus()
+                            Exit Sub
+                        End If
                         lgenpan = lfrmclientmaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Substring(3, 1)
 
                         If ntxtcdslproduct.Text.Trim = "DEPOSITORY PARTICIPANT" Or ntxtcdslproduct.Text.Trim = "TRADING MEMBER" Then
