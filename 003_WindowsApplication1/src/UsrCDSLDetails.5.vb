@@ -172,12 +172,13 @@ Partial Public Class UsrCDSLDetails
                         QCdsl = CommonCryptoEngine.EncryptSql(QCdsl, "PTCCDSL")
                     End If
                     Dim dsresult As DataTable = DataAccessGetDataRequestEngine(QCdsl, ClsCustomerScreen.GCcode, ClsCustomerScreen.GLcode, ClsCustomerScreen.gconnection(0), strerror, ClsCustomerScreen.entpdeployed)
-                    dsresult.Dispose()
                     If dsresult IsNot Nothing Then
                         ' With no rows, DataSource stays Nothing, so the check above passes again
                         ' on the next HandleCreated.
                         If dsresult.Rows.Count > 0 Then
                             .Properties.DataSource = dsresult.DefaultView
+                        Else
+                            dsresult.Dispose()
                         End If
                     End If
                     Dim ilookid As New DevExpress.XtraEditors.Controls.LookUpColumnInfo("DPID", 8, "Code")
