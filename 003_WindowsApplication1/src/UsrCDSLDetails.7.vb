@@ -207,6 +207,8 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            gSearch.Dispose()
         End Try
 
     End Sub
@@ -221,7 +223,7 @@ Partial Public Class UsrCDSLDetails
 
             If e.KeyCode = Keys.F2 Then
                 gSearchType = "commoncollectiondetailsfamily"
-                gSearchText = UCase(ctxtcdslbranchcode.Text)
+                gSearchText = UCase(ctxtcdslfamilycode.Text)
                 gResult = gSearch.ShowDialog(Me)
                 gSearchType = ""
 
@@ -233,6 +235,8 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            gSearch.Dispose()
         End Try
     End Sub
 
@@ -273,6 +277,8 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            gSearch.Dispose()
         End Try
     End Sub
 End Class
