@@ -25,13 +25,14 @@ Partial Public Class UsrCDSLDetails
         Try
             If gobjCDSLPOA.gstrCDSLPOASearchClass = "" Then Exit Sub
             ' DP id comes from the lookup's value and client id from its displayed text. Both must
-            ' be numeric, or the cast throws and ErrorHandler reports it without cancelling.
+            ' be numeric, or the cast throws, ErrorHandler reports it and validation is cancelled.
             gintcdslpoaDPId = CInt(lecdsldpid.EditValue.ToString.Trim)
             gintcdslpoaClientId = CLng(lecdsldpid.Text.ToString.Trim)
             ' Grids refresh only in Edit mode.
             If gobjCDSLPOA.gstrCDSLPOASearchClass = "Edit" Then gobjCDSLPOA.setCDSLGrids("FillEmployeeDetails")
         Catch ex As Exception
             ErrorHandler(ex, Nothing)
+            e.Cancel = True
         End Try
     End Sub
 
