@@ -89,7 +89,7 @@ Partial Public Class UsrCDSLDetails
         If chkcdslnomineeminorflag.Checked = True Then
             grpcdslnomineeguardian.Enabled = True
         Else
-            grpcdslnomineeguardian.Enabled = True
+            grpcdslnomineeguardian.Enabled = False
         End If
     End Sub
     ''' <summary>
