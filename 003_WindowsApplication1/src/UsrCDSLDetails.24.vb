@@ -136,12 +136,14 @@ Partial Public Class UsrCDSLDetails
             ldsResult.Dispose()
             If CDate(ldsResult.Rows(0)(StringTable.GetString(1366390))) > CDate(ldsResult.Rows(0)(StringTable.GetString(1099578))) Then
                 Dim De As DialogResult = XtraMessageBox.Show(StringTable.GetString(2915969), StringTable.GetString(1248294))
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
 
             If CDate(ddpcdslReceivedDate.Text) < CDate(ddpcdslaccountopeningdate.Text) Then
                 Dim De As DialogResult = XtraMessageBox.Show(StringTable.GetString(2916062), StringTable.GetString(1248294))
+                e.Cancel = True
                 sender.Focus()
 
                 Exit Sub
