@@ -258,6 +258,7 @@ Partial Public Class UsrCDSLDetails
                 ctxtcdsl3rdnmguaraddress3.Text = loCommon.loUsrGenInfo.ctxtGenpermline3.Text
                 ctxtcdsl3rdnmguarcity.Text = loCommon.loUsrGenInfo.ctxtGenpermcity.Text
                 ctxtcdsl3rdnmguarpin.Text = loCommon.loUsrGenInfo.ctxtGenpermpin.Text
+                lecdsl3rdnmguarcountry.EditValue = loCommon.loUsrGenInfo.ctxtGenpermcountry.Text
                 lecdsl3rdnmguarcountry.Text = loCommon.loUsrGenInfo.ctxtGenpermcountry.Text
                 ctxtcdsl3rdnmguardianstate.Text = loCommon.loUsrGenInfo.leGenpermstate.Text.Trim
             Else
