@@ -63,7 +63,7 @@ Partial Public Class UsrCDSLDetails
     End Sub
 
     Private Sub ctxtcdslReasoncode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtcdslReasoncode.KeyDown, ctxtcdslthReasoncode.KeyDown, ctxtcdsl3rdnomReasoncode.KeyDown, ctxtcdslshReasoncode.KeyDown, ctxtcdslnomReasoncode.KeyDown, ctxtcdslnmguarReasoncode.KeyDown, ctxtcdsl3rdnmguarReasoncode.KeyDown, ctxtcdslguarReasoncode.KeyDown, ctxtcdsl2ndnomReasoncode.KeyDown, ctxtcdsl2ndnmguarReasoncode.KeyDown
-        Dim dlgCommonSearch As frmCommonSearch = New frmCommonSearch
+        Dim dlgCommonSearch As frmCommonSearch = Nothing
         Try
             ' No search is offered until the client has a serial number.
             If mypubvar.pfrmClientMaster.ClientSrNo = "" Then
@@ -71,6 +71,7 @@ Partial Public Class UsrCDSLDetails
             End If
             If e.KeyCode = Keys.F2 Then
                 mypubvar.RetVal = "ReasonCode"
+                dlgCommonSearch = New frmCommonSearch
                 Dim dlgResult As DialogResult = dlgCommonSearch.ShowDialog(Me)
                 ' RetVal is cleared right after the dialog, so later searches do not see
                 ' "ReasonCode".
@@ -85,6 +86,10 @@ Partial Public Class UsrCDSLDetails
             End If
         Catch ex As Exception
             mypubvar.ShowException(ex, Nothing)
+        Finally
+            If dlgCommonSearch IsNot Nothing Then
+                dlgCommonSearch.Dispose()
+            End If
         End Try
     End Sub
 
