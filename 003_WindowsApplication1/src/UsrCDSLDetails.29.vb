@@ -551,8 +551,8 @@ Partial Public Class UsrCDSLDetails
                     Call gfrmClientMaster.ValidatePan(CType(gfrmClientMaster.loUsrLDDetails.ctxtldthpan.Properties, RepositoryItem).AccessibleDescription.ToString.Trim, "TH", gfrmClientMaster.loUsrLDDetails.ctxtldthname.Text.ToString.Trim)
                 ElseIf sender.Name = "ctxtcdslthpannumber" Then
                     ' The third-holder call is skipped when the LD tab's stored third-holder PAN
-                    ' matches this field's display Text.
-                    If CType(gfrmClientMaster.loUsrLDDetails.ctxtldthpan.Properties, RepositoryItem).AccessibleDescription.Trim <> ctxtcdslthpannumber.Text.Trim Then
+                    ' matches this field's stored unmasked PAN.
+                    If CType(gfrmClientMaster.loUsrLDDetails.ctxtldthpan.Properties, RepositoryItem).AccessibleDescription.Trim <> CType(ctxtcdslthpannumber.Properties, RepositoryItem).AccessibleDescription.Trim Then
                         Call gfrmClientMaster.ValidatePan(CType(ctxtcdslthpannumber.Properties, RepositoryItem).AccessibleDescription.ToString.Trim, "TH", ctxtcdslthfirstname.Text.ToString.Trim)
                     End If
                 ElseIf sender.Name = "ctxtnsdlthpan" Then
