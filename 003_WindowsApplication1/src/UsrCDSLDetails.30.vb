@@ -152,7 +152,7 @@ Partial Public Class UsrCDSLDetails
 
         ' The message and clearing of the BOID happen only when instant KYC is checked. e.Cancel
         ' is never set, so focus still moves on.
-        If (dt.Rows.Count = 0 And chkcdslinstakyc.Checked) Then
+        If (Convert.ToInt32(dt.Rows(0)(0)) > 0 And chkcdslinstakyc.Checked) Then
             Dim ErrMsg As DialogResult
             ErrMsg = XtraMessageBox.Show("BOID already present.Please Enter Change CDSL or Enter Manual KYC Entry.", "alert", MessageBoxButtons.OK)
             ctxtcdslboid.Text = ""
