@@ -64,7 +64,7 @@ Partial Public Class UsrCDSLDetails
         strsql = ""
 
 
-        strsql &= " SELECT STATUS FROM CCMS_RELATIONALMASTERS WHERE MASTERCODE='BNKSTS'"
+        strsql &= " SELECT COUNTRY_NAME COUNTRY FROM CCMS_COUNTRYLOOKUP WHERE STATUS='A' ORDER BY DISPORDER"
         strsql &= ""
         If gDebugMode = 1 Then
             gQueryTag = Rnd()
@@ -125,7 +125,7 @@ Partial Public Class UsrCDSLDetails
             Dim dTable As DataTable = Nothing
             ' Where Sno or STATUS is null, nvl gives 0 and '9' instead. Only countries with STATUS
             ' 'A' are read, in DISPORDER order.
-            strsql &= " SELECT CCML.COUNTRY_NAME COUNTRY,nvl(Sno,0) Sno, nvl(STATUS,'9') STATUS FROM CCMS_RELATIONALMASTERS CRL"
+            strsql &= " SELECT CCML.COUNTRY_NAME COUNTRY,nvl(Sno,0) Sno, nvl(CRL.STATUS,'9') STATUS FROM CCMS_RELATIONALMASTERS CRL"
             strsql &= " RIGHT JOIN CCMS_COUNTRYLOOKUP CCML ON CRL.CMVALUE=CCML.COUNTRY_CODE WHERE MASTERCODE='BNKSTS'"
             strsql &= " AND CCML.STATUS='A'"
             strsql &= " ORDER BY CCML.DISPORDER"
@@ -149,19 +149,19 @@ Partial Public Class UsrCDSLDetails
                 If ctxtcdslIsdNo1.Text.Trim = "" Or ctxtcdslIsdNo1.Text.Trim = "" Then
                     ctxtcdslIsdNo1.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtshcdslisdno" Then
+            ElseIf CType(sender, Object).Name = "lecdslshcountry" Then
                 If ctxtshcdslisdno.Text.Trim = "" Or ctxtshcdslisdno.Text.Trim = "" Then
                     ctxtshcdslisdno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtthcdslisdno" Then
+            ElseIf CType(sender, Object).Name = "lecdslthcountry" Then
                 If ctxtthcdslisdno.Text.Trim = "" Or ctxtthcdslisdno.Text.Trim = "" Then
                     ctxtthcdslisdno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtcdslguardianISDno" Then
+            ElseIf CType(sender, Object).Name = "lecdslguardiancountry" Then
                 If ctxtcdslguardianISDno.Text.Trim = "" Or ctxtcdslguardianISDno.Text.Trim = "" Then
                     ctxtcdslguardianISDno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtcdslnomISDno" Then
+            ElseIf CType(sender, Object).Name = "lecdslnomineecountry" Then
                 If ctxtcdslnomISDno.Text.Trim = "" Or ctxtcdslnomISDno.Text.Trim = "" Then
                     ctxtcdslnomISDno.Text = iscnt
                 End If
@@ -169,23 +169,23 @@ Partial Public Class UsrCDSLDetails
                 If ctxtcdslNomGuarIsdno1.Text.Trim = "" Or ctxtcdslNomGuarIsdno1.Text.Trim = "" Then
                     ctxtcdslNomGuarIsdno1.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtcdsl2ndnomIsdno" Then
+            ElseIf CType(sender, Object).Name = "lecdsl2ndnomcountry" Then
                 If ctxtcdsl2ndnomIsdno.Text.Trim = "" Or ctxtcdsl2ndnomIsdno.Text.Trim = "" Then
                     ctxtcdsl2ndnomIsdno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtcdsl2ndnomgurisdno" Then
+            ElseIf CType(sender, Object).Name = "lecdsl2ndnmguarcountry" Then
                 If ctxtcdsl2ndnomgurisdno.Text.Trim = "" Or ctxtcdsl2ndnomgurisdno.Text.Trim = "" Then
                     ctxtcdsl2ndnomgurisdno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtcdsl3rdnomISDno" Then
+            ElseIf CType(sender, Object).Name = "lecdsl3rdnomcountry" Then
                 If ctxtcdsl3rdnomISDno.Text.Trim = "" Or ctxtcdsl3rdnomISDno.Text.Trim = "" Then
                     ctxtcdsl3rdnomISDno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtcdsl3rdnomgurISDno" Then
+            ElseIf CType(sender, Object).Name = "lecdsl3rdnmguarcountry" Then
                 If ctxtcdsl3rdnomgurISDno.Text.Trim = "" Or ctxtcdsl3rdnomgurISDno.Text.Trim = "" Then
                     ctxtcdsl3rdnomgurISDno.Text = iscnt
                 End If
-            ElseIf CType(sender, Object).Name = "ctxtpmsisd" Then
+            ElseIf CType(sender, Object).Name = "lepmscountry" Then
                 If ctxtpmsisd.Text.Trim = "" Or ctxtpmsisd.Text.Trim = "" Then
                     ctxtpmsisd.Text = iscnt
                 End If
