@@ -181,9 +181,9 @@ Partial Public Class UsrCDSLDetails
 
                         lds_1.Dispose()
 
-                        ' On zero rows the PAN cell is cleared and focus returns to the PAN
+                        ' When a matching row is found the PAN cell is cleared and focus returns to the PAN
                         ' column, so the user must re-enter it.
-                        If lds_1.Rows.Count = 0 Then
+                        If lds_1.Rows.Count > 0 Then
                             XtraMessageBox.Show("This Pan Number is already present", "Client Master")
                             grvwUCCDetails.SetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(4), "")
                             grvwUCCDetails.FocusedColumn = grvwUCCDetails.VisibleColumns(4)
@@ -216,7 +216,7 @@ Partial Public Class UsrCDSLDetails
 
                         lds_2.Dispose()
 
-                        If lds_2.Rows.Count = 0 Then
+                        If lds_2.Rows.Count > 0 Then
                             Dim response As DialogResult = XtraMessageBox.Show("This Pan Number is already present", "Client Master")
                             grvwUCCDetails.SetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(5), "")
                             grvwUCCDetails.FocusedColumn = grvwUCCDetails.VisibleColumns(5)
