@@ -11,18 +11,16 @@ Partial Public Class UsrCDSLDetails
 
     Private Sub repolecdslCMID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles repolecdslCMID.KeyDown
         Try
-            Dim frmcomsearch As New frmCommonSearch
+            Dim frmcomsearch As frmCommonSearch
             Dim strsearchQuery As String
             Dim strgridcolvalue As String
             Dim indexval As Integer
             Dim temp_str() As String
             Dim strsearchfield As String
             ' The search term is the text before the first "-" in column 1, so "12345 - NAME"
-            ' gives "12345". This parse runs on every key press, before the F2 and client checks.
+            ' gives "12345". This parse runs only after F2 on the C/M ID column.
             ' With no "-" in the cell, IndexOf returns -1, Substring throws, and the Catch passes
             ' that to HandleException.
-            indexval = grvwUCCDetails.GetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(1)).ToString().IndexOf("-")
-            strgridcolvalue = grvwUCCDetails.GetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(1)).ToString().Substring(0, indexval).Trim()
             ' With no client loaded, F2 does nothing.
             If clientlevel.gstrClientIntCode = "" Then
                 Exit Sub
@@ -36,12 +34,15 @@ Partial Public Class UsrCDSLDetails
                         If grvwUCCDetails.FocusedColumn.Caption = "C/M ID" Then
 
                             strsearchQuery = ""
+                            indexval = grvwUCCDetails.GetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(1)).ToString().IndexOf("-")
+                            strgridcolvalue = grvwUCCDetails.GetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(1)).ToString().Substring(0, indexval).Trim()
                             strsearchQuery += " SELECT G.CM_INTERNAL_CODE ""C/M ID"",L0.LONG_TXT "
                             ' Doubling single quotes keeps the grid text inside the SQL literal.
                             ' The '%...%' pattern matches the code anywhere, and only rows with
                             ' ACTIVE_STATUS 'Y' are offered.
                             strsearchQuery = strsearchQuery & " FROM GENERAL_TABLES G LEFT OUTER JOIN GENERAL_IDENTIFIER I ON  ""CM ID"" = ""TM ID"" AND I.""TABLE_NO""  = G.TABLE_NO AND I.HIERARCHY=G.HIERARCHY WHERE  G.TABLE_NO = 4080 AND G.HIERARCHY IN (0,1) AND G.CM_INTERNAL_CODE LIKE '%" + strgridcolvalue.Replace("'", "''") + "%' AND G.ACTIVE_STATUS='Y' "
                             pubSearchString = ""
+                            frmcomsearch = New frmCommonSearch
                             frmcomsearch.pcSearchFormCap = "Search Results"
                             frmcomsearch.StartPosition = FormStartPosition.CenterParent
                             frmcomsearch.SearchFiledsList = "nolvcdslcmid:C/M ID,ltxtdescription:Description"
@@ -52,12 +53,14 @@ Partial Public Class UsrCDSLDetails
                             ' A blank ResultList means nothing was picked, so the cell keeps its
                             ' value.
                             If frmcomsearch.ResultList.Trim() = "" Then
+                                frmcomsearch.Dispose()
                                 Exit Sub
                             Else
                                 ' The second ":"-separated field of the return string is written
                                 ' into the cell. A return string without ":" makes temp_str(1)
                                 ' throw, which goes to HandleException.
                                 temp_str = Split(frmcomsearch.pcSearchRetString, ":")
+                                frmcomsearch.Dispose()
                                 Me.grvwUCCDetails.SetRowCellValue(Me.grvwUCCDetails.FocusedRowHandle, "nolvcdslcmid", temp_str(1))
                             End If
                             frmcomsearch = Nothing
@@ -71,7 +74,7 @@ Partial Public Class UsrCDSLDetails
     End Sub
     Private Sub repolecdslTMID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles repolecdslTMID.KeyDown
         Try
-            Dim frmcomsearch As New frmCommonSearch
+            Dim frmcomsearch As frmCommonSearch
             Dim strsearchQuery As String
             Dim strgridcolvalue As String
             Dim indexval As Integer
@@ -85,7 +88,7 @@ Partial Public Class UsrCDSLDetails
                     Case 1
                         If grvwUCCDetails.FocusedColumn.Caption = "T/M ID" Then
                             strsearchQuery = ""
-                            ' Unlike the C/M handler, this parses column 1 only after F2 on the
+                            ' Like the C/M handler, this parses column 1 only after F2 on the
                             ' T/M ID column, so other keys never hit the "-" parse.
                             indexval = grvwUCCDetails.GetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(1)).ToString().IndexOf("-")
                             strgridcolvalue = grvwUCCDetails.GetRowCellValue(grvwUCCDetails.FocusedRowHandle, grvwUCCDetails.Columns(1)).ToString().Substring(0, indexval).Trim()
@@ -93,6 +96,7 @@ Partial Public Class UsrCDSLDetails
                             strsearchQuery = strsearchQuery & " FROM GENERAL_TABLES G LEFT OUTER JOIN GENERAL_IDENTIFIER I ON  ""CM ID"" = ""TM ID"" AND I.""TABLE_NO""  = G.TABLE_NO AND I.HIERARCHY=G.HIERARCHY WHERE  G.TABLE_NO = 4080 AND G.HIERARCHY IN (0,1) AND G.CM_INTERNAL_CODE LIKE '%" + strgridcolvalue.Replace("'", "''") + "%' AND G.ACTIVE_STATUS='Y' "
 
                             pubSearchString = ""
+                            frmcomsearch = New frmCommonSearch
                             frmcomsearch.pcSearchFormCap = "Search Results"
                             frmcomsearch.StartPosition = FormStartPosition.CenterParent
                             frmcomsearch.SearchFiledsList = "nolvcdsltmid:T/M ID,ltxtdescription:Description"
@@ -102,9 +106,11 @@ Partial Public Class UsrCDSLDetails
                             Dim dlgresult As DialogResult
                             dlgresult = frmcomsearch.ShowDialog()
                             If frmcomsearch.ResultList.Trim() = "" Then
+                                frmcomsearch.Dispose()
                                 Exit Sub
                             Else
                                 temp_str = Split(frmcomsearch.pcSearchRetString, ":")
+                                frmcomsearch.Dispose()
 
                                 Me.grvwUCCDetails.SetRowCellValue(Me.grvwUCCDetails.FocusedRowHandle, "nolvcdsltmid", temp_str(1))
                             End If
