@@ -50,6 +50,7 @@ Partial Public Class UsrCDSLDetails
         Dim lf_mysql As String = ""
         Dim lf_password As String = ""
         Try
+            If sender.Properties.DataSource IsNot Nothing Then Exit Sub
             lf_mysql = " " & "SELECT  "
             lf_mysql = lf_mysql & " " & "commupfreference COMMUPFREFERENCE_DATA, cudesc CUDISC_Data"
             lf_mysql = lf_mysql & " " & "FROM lcommupfrctl"
@@ -81,6 +82,7 @@ Partial Public Class UsrCDSLDetails
         Dim lf_mysql As String = ""
         Dim lf_password As String = ""
         Try
+            If sender.Properties.DataSource IsNot Nothing Then Exit Sub
             lf_mysql = " SELECT   uidflag UIDFLAG_DATA, uidflagdesc UIDDISC_Data FROM lcddlaccinform"
             If CrypAllowed = 1 Then
                 Seed = Rnd()
@@ -90,7 +92,7 @@ Partial Public Class UsrCDSLDetails
             End If
             With sender
                 .Properties.DataSource = LoadData(lf_mysql, DbUserId, DbPassword, DbServers(0), lf_password, CrypAllowed).DefaultView
-                .Properties.Columns.Add(New LookUpColumnInfo("UIDFLAG_DATA", 10, "COMMUPFREFERENCE_DATA"))
+                .Properties.Columns.Add(New LookUpColumnInfo("UIDFLAG_DATA", 10, "UIDFLAG_DATA"))
                 .Properties.ValueMember = "UIDFLAG_DATA"
                 .Properties.DisplayMember = "UIDDISC_Data"
                 .Properties.TextEditStyle = TextEditStyles.HideTextEditor
