@@ -18,6 +18,7 @@ Partial Public Class UsrCDSLDetails
         Dim sSQL As String = ""
         Dim sErrorDescription As String = ""
         Try
+            If sender.Properties.DataSource IsNot Nothing Then Exit Sub
             ' The appended code picks which description list the shared select returns.
             sSQL = AppMessages.GetMessageString(AppMessages.enApplicationMessages.SELECT_QRY_FOR_DESC) & "2023033"
             ' With app code on, a random number goes on the query before encryption. The log line
@@ -49,6 +50,7 @@ Partial Public Class UsrCDSLDetails
         Dim sSQL As String = ""
         Dim sErrorDescription As String = ""
         Try
+            If sender.Properties.DataSource IsNot Nothing Then Exit Sub
             ' The same setup as the other lookup, with a different list code.
             sSQL = AppMessages.GetMessageString(AppMessages.enApplicationMessages.SELECT_QRY_FOR_DESC) & "2023034"
             If gnAppcodeEnabled = 1 Then
@@ -76,7 +78,7 @@ Partial Public Class UsrCDSLDetails
             Dim sSQL As String = String.Empty
             Dim sErrorDescription As String = ""
             ' Nothing is checked until a customer is loaded and a date is entered.
-            If popupPanLevel.cusNoId = "" Or sender.EditValue.ToString = "" Then Exit Sub
+            If popupPanLevel.cusNoId = "" OrElse sender.EditValue Is Nothing OrElse sender.EditValue.ToString = "" Then Exit Sub
 
             ' Single quotes in the date text are doubled so the text stays inside the SQL string
             ' literal.
@@ -92,18 +94,21 @@ Partial Public Class UsrCDSLDetails
             ' date is rejected. The checks run in order and stop at the first failure, so only one
             ' message is shown.
             If CDate(odt.Rows(0).Item(AppMessages.GetMessageString(AppMessages.enApplicationMessages.MAX_OF_DATE))) > CDate(odt.Rows(0).Item(AppMessages.GetMessageString(AppMessages.enApplicationMessages.DB_RUN_DATE))) Then
-                ' e.Cancel is never set, so each failure switches to the CDSL tab and moves focus
+                ' e.Cancel is set, and each failure switches to the CDSL tab and moves focus
                 ' back to the field itself.
+                e.Cancel = True
                 XtraMessageBox.Show(AppMessages.GetMessageString(AppMessages.enApplicationMessages.VALD_CDSL_Demise_INTIM_DATE), AppMessages.GetMessageString(AppMessages.enApplicationMessages.LOAF_CDSL_CAPT_VALID))
                 popupPanLevel.TabControl.SelectedTabPage = popupPanLevel.tabcdsldetails
                 popupPanLevel.loUsrCDSLDetails.ddpcdslDemiseIntimationDate.Focus()
                 Exit Sub
-            ElseIf CDate(ddpcdsldob.Text) >= CDate(ddpcdslDemiseIntimationDate.Text) Then 'PCT-18
+            ElseIf ddpcdsldob.Text <> "" AndAlso CDate(ddpcdsldob.Text) >= CDate(ddpcdslDemiseIntimationDate.Text) Then 'PCT-18
+                e.Cancel = True
                 XtraMessageBox.Show(AppMessages.GetMessageString(AppMessages.enApplicationMessages.VALD_CDSL_Demise_INTIM_DATE_DOB), AppMessages.GetMessageString(AppMessages.enApplicationMessages.LOAF_CDSL_CAPT_VALID))
                 popupPanLevel.TabControl.SelectedTabPage = popupPanLevel.tabcdsldetails
                 popupPanLevel.loUsrCDSLDetails.ddpcdslDemiseIntimationDate.Focus()
                 Exit Sub
-            ElseIf CDate(ddpcdslaccountopeningdate.Text) >= CDate(ddpcdslDemiseIntimationDate.Text) Then 'PCT-20
+            ElseIf ddpcdslaccountopeningdate.Text <> "" AndAlso CDate(ddpcdslaccountopeningdate.Text) >= CDate(ddpcdslDemiseIntimationDate.Text) Then 'PCT-20
+                e.Cancel = True
                 XtraMessageBox.Show(AppMessages.GetMessageString(AppMessages.enApplicationMessages.VALD_CDSL_Demise_INTIM_DATE_acc_open), AppMessages.GetMessageString(AppMessages.enApplicationMessages.LOAF_CDSL_CAPT_VALID))
                 popupPanLevel.TabControl.SelectedTabPage = popupPanLevel.tabcdsldetails
                 popupPanLevel.loUsrCDSLDetails.ddpcdslDemiseIntimationDate.Focus()
