@@ -149,18 +149,18 @@ Partial Public Class UsrCDSLDetails
             ' Only "Y", in any case, acts. Nominee 2 is checked before 3 and 3 before 1, and the
             ' first match wins.
             If lcsender.EditValue.ToString.ToUpper = "Y" Then
-                If lecdsl2ndnomIncapInd.EditValue.ToString.ToUpper = "Y" Then
+                If Convert.ToString(lecdsl2ndnomIncapInd.EditValue).ToUpper = "Y" Then
                     ctxtcdslnomno.Text = "Nominee 2 is marked as Incapacitated."
                     lecdsl3rdnomIncapInd.EditValue = "Nominee"
                     lecdsl1stNomIncapInd.EditValue = "Nominee"
 
 
-                ElseIf lecdsl3rdnomIncapInd.EditValue.ToString.ToUpper = "Y" Then
+                ElseIf Convert.ToString(lecdsl3rdnomIncapInd.EditValue).ToUpper = "Y" Then
                     ctxtcdslnomno.Text = "Nominee 3 is marked as Incapacitated."
                     lecdsl2ndnomIncapInd.EditValue = "Nominee"
                     lecdsl1stNomIncapInd.EditValue = "Nominee"
 
-                ElseIf lecdsl1stNomIncapInd.EditValue.ToString.ToUpper = "Y" Then
+                ElseIf Convert.ToString(lecdsl1stNomIncapInd.EditValue).ToUpper = "Y" Then
                     ctxtcdslnomno.Text = "1"
                     lecdsl2ndnomIncapInd.EditValue = "Nominee"
                     lecdsl3rdnomIncapInd.EditValue = "Nominee"
@@ -265,7 +265,7 @@ Partial Public Class UsrCDSLDetails
 
         Catch ex As Exception
             modMain.PublicErrorHandler(ex.StackTrace, Me)
-            modMain.PublicErrorHandler(ex.InnerException, Me)
+            modMain.PublicErrorHandler(ex, Me)
 
         End Try
     End Function
