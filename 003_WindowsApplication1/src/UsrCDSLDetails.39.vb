@@ -21,12 +21,12 @@ Partial Public Class UsrCDSLDetails
         If sender.Name = "NomineeRelation1" Then
             ' Option Compare Text makes this comparison case-insensitive, so "others" also unlocks
             ' the box.
-            If sender.selectedText = "Others" Then
+            If sender.Text = "Others" Then
                 ctxtNomOtherRelation.ReadOnly = False
                 ctxtNomOtherRelation.Enabled = True
                 ' Focus moves into the box as the lookup is left, so the custom relation is typed
                 ' next.
-                ctxtNomOtherRelation.Focus()
+                BeginInvoke(New Action(Sub() ctxtNomOtherRelation.Focus()))
             Else
                 ctxtNomOtherRelation.Enabled = False
                 ctxtNomOtherRelation.ReadOnly = True
@@ -37,10 +37,10 @@ Partial Public Class UsrCDSLDetails
 
 
         If sender.Name = "NomineeRelation2" Then
-            If sender.selectedText = "Others" Then
+            If sender.Text = "Others" Then
                 ctxt2ndNomOtherRelation.ReadOnly = False
                 ctxt2ndNomOtherRelation.Enabled = True
-                ctxt2ndNomOtherRelation.Focus()
+                BeginInvoke(New Action(Sub() ctxt2ndNomOtherRelation.Focus()))
             Else
                 ctxt2ndNomOtherRelation.ReadOnly = True
                 ctxt2ndNomOtherRelation.Enabled = False
@@ -50,10 +50,10 @@ Partial Public Class UsrCDSLDetails
 
 
         If sender.Name = "NomineeRelation3" Then
-            If sender.selectedText = "Others" Then
+            If sender.Text = "Others" Then
                 ctxt3rdNomOtherRelation.ReadOnly = False
                 ctxt3rdNomOtherRelation.Enabled = True
-                ctxt3rdNomOtherRelation.Focus()
+                BeginInvoke(New Action(Sub() ctxt3rdNomOtherRelation.Focus()))
             Else
                 ctxt3rdNomOtherRelation.ReadOnly = True
                 ctxt3rdNomOtherRelation.Enabled = False
