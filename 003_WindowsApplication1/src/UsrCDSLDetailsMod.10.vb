@@ -122,6 +122,7 @@ Partial Public Class UsrCDSLDetailsMod
                 End If
 
                 lcdstable = GetDataTable(lcqstr, gcDSN)
+            End If
 
 
                 If lcdstable.Rows.Count > 0 Then
@@ -192,7 +193,6 @@ Partial Public Class UsrCDSLDetailsMod
                     Dim result = XtraMessageBox.Show("Multiple rows found based on Pincode, Kindly enter details for City and State manually")
                     Exit Function
                 End If
-            End If
         Catch ex As Exception
             funsendingerror(ex, Nothing)
         End Try
