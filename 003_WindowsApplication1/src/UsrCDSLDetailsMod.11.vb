@@ -28,7 +28,7 @@ Partial Public Class UsrCDSLDetailsMod
                     Exit Function
                 End If
 
-                Dim lofrmcmnsearch As New frmCommonSearch
+                Dim lofrmcmnsearch As frmCommonSearch = lfrmcmnsearch
 
                 lostatesql = ""
                 lostatesql = lostatesql & "Select citymn_cityname citycode, " & vbCrLf
@@ -115,10 +115,10 @@ Partial Public Class UsrCDSLDetailsMod
                         gloClientMaster.repolenomCity.NullText = lostatecity
                     End If
                 End If
-                gloClientMaster.repolenomState.Name = lostatecode
-                gloClientMaster.repolenomCity.NullText = lostatecity
             Catch ex As Exception
                 ShowErrorMessage(ex, Nothing)
+            Finally
+                lfrmcmnsearch.Dispose()
             End Try
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
@@ -143,7 +143,7 @@ Partial Public Class UsrCDSLDetailsMod
                         Return
                     End If
                 ElseIf lecdslsex.Text = "MALE" Then
-                    If (gloClientMaster.loUsrGenInfo.leGenprefix.Text = "MR") = False And (gloClientMaster.loUsrGenInfo.leGenprefix.Text = "DR") = False Then
+                    If (gloClientMaster.loUsrGenInfo.leGenprefix.Text.Trim = "MR") = False And (gloClientMaster.loUsrGenInfo.leGenprefix.Text.Trim = "DR") = False Then
                         Dim lomessageboxtest As DialogResult = XtraMessageBox.Show("Prefix does not match with the Sex", "Client Details")
                         e.Cancel = True
                         lecdslsex.Focus()
