@@ -172,9 +172,8 @@ Partial Public Class UsrCDSLDetailsMod
                 lecdslnomineecountry.EditValue = UCase(CCMAdapter.CCMApp.loUsrGenInfo.ctxtGenpermcountry.Text)
                 lecdslnomineecountry.Text = UCase(CCMAdapter.CCMApp.loUsrGenInfo.ctxtGenpermcountry.Text)
                 ' This branch reads EditValue, unlike the others, which read Text. If the
-                ' permanent state lookup has no value, ToString throws. The Catch reports the
-                ' error, and the lines, city, pin and country set above stay filled.
-                ctxtcdslnomineestate.Text = CCMAdapter.CCMApp.loUsrGenInfo.leGenpermstate.EditValue.ToString().Trim
+                ' permanent state lookup has no value, the nominee state is left empty.
+                ctxtcdslnomineestate.Text = Convert.ToString(CCMAdapter.CCMApp.loUsrGenInfo.leGenpermstate.EditValue).Trim
             Else
                 ctxtcdslnomineeaddress1.Text = ""
                 ctxtcdslnomineeaddress2.Text = ""
