@@ -155,7 +155,7 @@ Partial Public Class UsrCDSLDetailsMod
                 ' Only row 0 is read. When its setup id is blank, every holder is loaded with its
                 ' id also exposed as clmsetupid2, and row 0 is then seeded with 1 and the main
                 ' form's name.
-                If grvwcdslholder.GetRowCellValue(0, mdlGeneral.clmsetupid2).ToString.Trim = "" Then
+                If Convert.ToString(grvwcdslholder.GetRowCellValue(0, mdlGeneral.clmsetupid2)).Trim = "" Then
 
                     dttable = mdlDataAccess.GetDetailsdata("select cdslholder_accountholder_id as clmsetupid2,cdslholder_accountholder_id,cdslholder_branchcode,cdslholder_accountholder_desc,cdslholder_refcode,cdslholder_accountgroupcode from cdslholder", mdlGeneral.gblConnString, mdlGeneral.gblTimeOut, mdlGeneral.gblEncryptkeys(0), errormsg, Nothing)
 
@@ -306,16 +306,15 @@ Partial Public Class UsrCDSLDetailsMod
                         ' strings. Under Option Compare Text that is a case-insensitive text
                         ' ordering, not a date ordering. Rows whose previous to-date is futureyear
                         ' get no from-date.
-                        If .GetRowCellValue(rowHandle - 1, mdlGeneral.clmccmcurrenttodate).ToString < mdlGeneral.futureyear Then
+                        If .IsValidRowHandle(rowHandle - 1) AndAlso .GetRowCellValue(rowHandle - 1, mdlGeneral.clmccmcurrenttodate).ToString < mdlGeneral.futureyear Then
 
                             .OptionsBehavior.Editable = True
                             sdate = .GetRowCellValue(rowHandle - 1, mdlGeneral.clmccmcurrenttodate)
                             sdate = sdate.AddDays(1)
                             ' The new from-date is the previous to-date plus one day, so a period
                             ' ending on the 31st is followed by one starting on the 1st. Only the
-                            ' first ten characters of the current-culture text are stored, which
-                            ' is the date part when the short date is ten characters long.
-                            .SetRowCellValue(rowHandle, mdlGeneral.clmccmcurrentfromdate, sdate.ToString.Substring(0, 10))
+                            ' current-culture short date text is stored.
+                            .SetRowCellValue(rowHandle, mdlGeneral.clmccmcurrentfromdate, sdate.ToShortDateString)
 
                         End If
                     End If
