@@ -70,11 +70,10 @@ Partial Public Class UsrCDSLDetailsMod
                                 If .GetRowCellValue(bmrow, _CdslBOID).ToString = entbo And _
                                     .GetRowCellValue(bmrow, _CdslBpaGpabpaFlag).ToString = strBpaFlag Then
                                     Dim m = XtraMessageBox.Show("Duplicate BOID", "Ledger")
-                                    ' Commits the pending edit before focus moves. The blanking
-                                    ' that follows then applies to the last row, whichever row
-                                    ' held the duplicate.
+                                    ' Commits the pending edit. The blanking that follows then
+                                    ' applies to the row that held the duplicate.
                                     Dim rc = .UpdateCurrentRow
-                                    .FocusedRowHandle = .RowCount - 1
+                                    If .FocusedRowHandle < 0 Then .FocusedRowHandle = .RowCount - 1
                                     .SetRowCellValue(.FocusedRowHandle, _CdslBOID, "")
                                     .SetRowCellValue(.FocusedRowHandle, _PoaIdMstid, sCdslPoaMstId)
                                     .SetRowCellValue(.FocusedRowHandle, _CdslPoaOpedeactflag, "")
@@ -108,7 +107,7 @@ Partial Public Class UsrCDSLDetailsMod
                     ddpcdslpoasetupdate.Text = .GetRowCellValue(0, _CdslPoaSetupDt)
                     If Not IsDBNull(.GetRowCellValue(0, _CdslEffectiveFrom)) Then ddpcdslpoaeffectivefrom.Text = .GetRowCellValue(0, _CdslEffectiveFrom)
                     If Not IsDBNull(.GetRowCellValue(0, _PoaUptoDt)) Then ddpcdslpoaeffectiveupto.Text = .GetRowCellValue(0, _PoaUptoDt)
-                    ctxtcdslpoaoremarks.Text = .GetRowCellValue(0, _CdslPoaOremarks)
+                    ctxtcdslpoaoremarks.Text = Convert.ToString(.GetRowCellValue(0, _CdslPoaOremarks))
                 ElseIf e.PrevFocusedColumn.FieldName = _CdslBpaGpabpaFlag Then
                     strBpaFlag = .GetRowCellValue(.FocusedRowHandle, _CdslBpaGpabpaFlag).ToString
                     For bmrow = 0 To .RowCount - 1
@@ -122,7 +121,7 @@ Partial Public Class UsrCDSLDetailsMod
                                     .GetRowCellValue(bmrow, _CdslBpaGpabpaFlag).ToString = strBpaFlag Then
                                     Dim m = XtraMessageBox.Show("Duplicate BOID", "Ledger")
                                     Dim rc = .UpdateCurrentRow
-                                    .FocusedRowHandle = .RowCount - 1
+                                    If .FocusedRowHandle < 0 Then .FocusedRowHandle = .RowCount - 1
                                     .SetRowCellValue(.FocusedRowHandle, _CdslBOID, "")
                                     .SetRowCellValue(.FocusedRowHandle, _CdslPoaOpedeactflag, "")
                                     .SetRowCellValue(.FocusedRowHandle, _CdslBpaGpabpaFlag, "")
@@ -146,7 +145,7 @@ Partial Public Class UsrCDSLDetailsMod
                     End If
                 ElseIf e.PrevFocusedColumn.FieldName = _CdslEffectiveFrom Then
                     If .RowCount = 0 Then Exit Sub
-                    ddpcdslpoaeffectivefrom.Text = .GetRowCellValue(0, _CdslEffectiveFrom)
+                    If Not IsDBNull(.GetRowCellValue(0, _CdslEffectiveFrom)) Then ddpcdslpoaeffectivefrom.Text = .GetRowCellValue(0, _CdslEffectiveFrom)
                 End If
             End With
         Catch ex As Exception
