@@ -23,16 +23,16 @@ Partial Public Class UsrCDSLDetailsMod
             End If
 
 
-            ' A negative handle, such as the new-item row, is read as row 0. The text is then
-            ' taken from the first data row.
+            ' A negative handle, such as the new-item row, is read as it is. Copying then
+            ' starts at the first data row.
             nrow = e.RowHandle
             If nrow < 0 Then
-                nrow = 0
+                nrow = -1
             End If
 
-            If grVwcdslsmsinfo.GetRowCellValue(nrow, "csl_mobile_no").ToString.Trim <> "" Then
-                If RTrim(grVwcdslsmsinfo.GetRowCellValue(nrow, "csl_sms_text").ToString) <> "" Then
-                    lblsmsmsg = grVwcdslsmsinfo.GetRowCellValue(nrow, "csl_sms_text").ToString
+            If grVwcdslsmsinfo.GetRowCellValue(e.RowHandle, "csl_mobile_no").ToString.Trim <> "" Then
+                If RTrim(grVwcdslsmsinfo.GetRowCellValue(e.RowHandle, "csl_sms_text").ToString) <> "" Then
+                    lblsmsmsg = grVwcdslsmsinfo.GetRowCellValue(e.RowHandle, "csl_sms_text").ToString
                     Dim rpsmsmsg = XtraMessageBox.Show("Do you wish to copy this sms text for all mobile customers ?", "Confirm", MessageBoxButtons.YesNo)
                     If rpsmsmsg = Windows.Forms.DialogResult.Yes Then
                         ' Only rows below the edited one are filled, and only where a mobile
@@ -142,7 +142,10 @@ Partial Public Class UsrCDSLDetailsMod
                 If ctxtcdslnomineelastname.Text.Trim = "" Then
                     ' Asked only when a first name exists and the last name is blank. Focus then
                     ' returns to the last name.
-                    Dim nomres As DialogResult = XtraMessageBox.Show("Do You Want To Copy Last Name from First Name?........", "Information")
+                    Dim nomres As DialogResult = XtraMessageBox.Show("Do You Want To Copy Last Name from First Name?........", "Information", MessageBoxButtons.YesNo)
+                    If nomres = Windows.Forms.DialogResult.Yes Then
+                        ctxtcdslnomineelastname.Text = ctxtcdslnomineefirstname.Text
+                    End If
                     ctxtcdslnomineelastname.Focus()
 
                 End If
@@ -207,6 +210,8 @@ Partial Public Class UsrCDSLDetailsMod
                     If nuser.LD_MobileCheck(sender.text) = False Then
                         sender.focus()
                         nuser = Nothing
+                        e.Cancel = True
+                        Exit Sub
                     End If
                 End If
                 ' The raw entry goes into Tag before Text is replaced by the formatted display, so
@@ -226,9 +231,9 @@ Partial Public Class UsrCDSLDetailsMod
                 Exit Sub
             End If
             If sender.Text.Trim <> "" Then
-                ' Runs on every keystroke. Any non-blank first name marks the nominee city field
+                ' Runs on every keystroke. Any non-blank first name marks the nominee last name field
                 ' mandatory.
-                frmcdslholdermove.Setmandatory("CDSL Nominee Last Name cannot be Null", ctxtcdslnomineecity)
+                frmcdslholdermove.Setmandatory("CDSL Nominee Last Name cannot be Null", ctxtcdslnomineelastname)
             End If
         Catch ex As Exception
             LogException(ex, Nothing)
