@@ -24,6 +24,12 @@ Partial Public Class UsrCDSLDetailsMod
                 ' and last "Kumar" give "Ravi  Kumar" with two spaces.
                 grvwcdslholder.SetRowCellValue(1, "clmholderdp", ctxtcdslshfirstname.Text.Trim & " " & ctxtcdslshmiddlename.Text.Trim & " " & ctxtcdslshlastname.Text.Trim)
                 grvwcdslholder.OptionsBehavior.Editable = False
+            Else
+                grvwcdslholder.OptionsBehavior.Editable = True
+                grvwcdslholder.SetRowCellValue(1, "clmprimary", "")
+                grvwcdslholder.SetRowCellValue(1, "clmholderdp", "")
+                grvwcdslholder.SetRowCellValue(1, "clmrelation", "")
+                grvwcdslholder.OptionsBehavior.Editable = False
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
@@ -51,6 +57,7 @@ Partial Public Class UsrCDSLDetailsMod
         End Try
     End Sub
     Private Sub ntxtcdslproduct_EditValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles ntxtcdslproduct.EditValueChanging
+        Try
         If pobjClient.clockkey = "" Then
             Exit Sub
         End If
@@ -76,21 +83,25 @@ Partial Public Class UsrCDSLDetailsMod
                     Dim eErrorDialog As New DialogResult
                     eErrorDialog = Global.DevExpress.XtraEditors.XtraMessageBox.Show(DpProductNotExists, Me.Text)
                     Dim bresult As New Boolean
-                    ' Focus goes back to the product box, but e.Cancel is never set, so the new
-                    ' value is still accepted.
+                    ' Focus goes back to the product box and e.Cancel is set, so the new
+                    ' value is not accepted.
                     bresult = ntxtcdslproduct.Focus()
+                    e.Cancel = True
                 End If
             End If
         End If
+        Catch ex As Exception
+            HandleException(ex, Nothing)
+        End Try
     End Sub
 
     Private Sub ntxtcdslproduct_KeyDown(sender As Object, e As KeyEventArgs) Handles ntxtcdslproduct.KeyDown
         Try
-            Dim gobjCommonSearch As New frmCommonSearch
             If pobjClient.clockkey = "" Then
                 Exit Sub
             End If
             If e.KeyCode = System.Windows.Forms.Keys.F2 Then
+                Using gobjCommonSearch As New frmCommonSearch
                 ' These globals are set just before ShowDialog and gstrSQL is cleared right after.
                 gstrSQL = "Select dp_name,DPProductId,AccountMasterId  [SELECT * FROM T_ACC_MASTER] "
                 gstrCondition = UCase(ntxtcdslproduct.Text)
@@ -108,6 +119,7 @@ Partial Public Class UsrCDSLDetailsMod
                     End If
                     ntxtcdslproduct.Text = strRetVal(1).ToString
                 End If
+                End Using
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
