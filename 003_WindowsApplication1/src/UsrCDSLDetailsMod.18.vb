@@ -92,9 +92,9 @@ Partial Public Class UsrCDSLDetailsMod
                         ' The guardian group is switched only when the minor flag is checked and
                         ' the account type is 2, 3, 6 or 7. In every other case it keeps its
                         ' current state.
-                        If (ntxtcdslproduct.Text <> ScreenCDSLProductName.crcDPSegment Or ntxtcdslproduct.Text <> ScreenCDSLProductName.crcModifiedIII) And
-                       (ntxtcdslproduct.Text <> ScreenCDSLProductName.crcMinor Or ntxtcdslproduct.Text <> ScreenCDSLProductName.crcNRIIPIS) And
-                       (ntxtcdslproduct.Text <> ScreenCDSLProductName.crcModifiedIV Or ntxtcdslproduct.Text <> ScreenCDSLProductName.crcOCINH) Then
+                        If (ntxtcdslproduct.Text <> ScreenCDSLProductName.crcDPSegment And ntxtcdslproduct.Text <> ScreenCDSLProductName.crcModifiedIII) And
+                       (ntxtcdslproduct.Text <> ScreenCDSLProductName.crcMinor And ntxtcdslproduct.Text <> ScreenCDSLProductName.crcNRIIPIS) And
+                       (ntxtcdslproduct.Text <> ScreenCDSLProductName.crcModifiedIV And ntxtcdslproduct.Text <> ScreenCDSLProductName.crcOCINH) Then
                             loFrmCDSLHolderMove.loUsrCDSLDetails.grpcdslguardiandetails.Enabled = True
                         Else
                             loFrmCDSLHolderMove.loUsrCDSLDetails.grpcdslguardiandetails.Enabled = False
@@ -146,7 +146,7 @@ Partial Public Class UsrCDSLDetailsMod
                     strquery = strquery + strFrom + strCCMconsumer & "M_ConsumerBank" & strCempty
                     ' Each single quote in the entered code is doubled so it stays inside the
                     ' string literal.
-                    strquery = strquery + strwhere + "A_Ifsc" + strequal + "'" + fieldValue.Replace("'", "''") + "'" + strSingleQuote
+                    strquery = strquery + strwhere + "A_Ifsc" + strequal + "'" + fieldValue.Replace("'", "''") + strSingleQuote
                     If strSourceEncrypt = SourceDBEncrptFlag Then
                         ' The random value is placed after a SQL comment marker, so it changes the
                         ' text that gets encrypted without changing what the query returns.
