@@ -90,7 +90,7 @@ Partial Public Class UsrCDSLDetailsMod
                     .Properties.DisplayMember = "lov_name"
                     .Properties.ValueMember = "lov_id"
 
-                    lecdslcustsubstatus.ItemIndex = 0
+                    .ItemIndex = 0
                 End If
             End With
         Catch ex As Exception
