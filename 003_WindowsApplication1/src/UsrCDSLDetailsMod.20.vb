@@ -29,12 +29,14 @@ Partial Public Class UsrCDSLDetailsMod
             If sender.Text.Trim <> "" Then
                 If ctxtcdslnriindianaddr2.Text.Trim = "" Then
                     Dim pcBlankRes As DialogResult
-                    pcBlankRes = XtraMessageBox.Show("Delete the Address. Are you sure?", MsgBoxTitle)
+                    pcBlankRes = XtraMessageBox.Show("Delete the Address. Are you sure?", MsgBoxTitle, MessageBoxButtons.YesNo)
 
-                    ctxtcdslnriindianaddr2.Text = sender.Text
-                    sender.Text = ""
-                    ' Focus returns to the second line so the moved text can be checked at once.
-                    ctxtcdslnriindianaddr2.Focus()
+                    If pcBlankRes = DialogResult.Yes Then
+                        ctxtcdslnriindianaddr2.Text = sender.Text
+                        sender.Text = ""
+                        ' Focus returns to the second line so the moved text can be checked at once.
+                        ctxtcdslnriindianaddr2.Focus()
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -55,11 +57,13 @@ Partial Public Class UsrCDSLDetailsMod
             If sender.Text.Trim <> "" Then
                 If ctxtcdslshaddress2.Text.Trim = "" Then
                     Dim pcBlankRes As DialogResult
-                    pcBlankRes = XtraMessageBox.Show("Delete the Address. Are you sure?", MsgBoxTitle)
+                    pcBlankRes = XtraMessageBox.Show("Delete the Address. Are you sure?", MsgBoxTitle, MessageBoxButtons.YesNo)
 
-                    ctxtcdslshaddress2.Text = sender.Text
-                    sender.Text = ""
-                    ctxtcdslshaddress2.Focus()
+                    If pcBlankRes = DialogResult.Yes Then
+                        ctxtcdslshaddress2.Text = sender.Text
+                        sender.Text = ""
+                        ctxtcdslshaddress2.Focus()
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -83,11 +87,13 @@ Partial Public Class UsrCDSLDetailsMod
             If sender.Text.Trim <> "" Then
                 If ctxtcdslthaddress2.Text.Trim = "" Then
                     Dim pcBlankRes As DialogResult
-                    pcBlankRes = XtraMessageBox.Show("Delete the Address. Are you sure?", MsgBoxTitle)
+                    pcBlankRes = XtraMessageBox.Show("Delete the Address. Are you sure?", MsgBoxTitle, MessageBoxButtons.YesNo)
 
-                    ctxtcdslthaddress2.Text = sender.Text
-                    sender.Text = ""
-                    ctxtcdslthaddress2.Focus()
+                    If pcBlankRes = DialogResult.Yes Then
+                        ctxtcdslthaddress2.Text = sender.Text
+                        sender.Text = ""
+                        ctxtcdslthaddress2.Focus()
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -181,6 +187,8 @@ Partial Public Class UsrCDSLDetailsMod
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            pcSearchFrom.Dispose()
         End Try
     End Sub
 
@@ -275,6 +283,8 @@ Partial Public Class UsrCDSLDetailsMod
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            pcSearchFrom.Dispose()
         End Try
     End Sub
 
