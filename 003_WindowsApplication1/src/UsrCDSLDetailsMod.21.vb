@@ -78,7 +78,7 @@ Partial Public Class UsrCDSLDetailsMod
                 ' The row with handle 0 is never deleted from here.
                 If .FocusedRowHandle = 0 Then Exit Sub
                 If .FocusedColumn.FieldName = "CHECKBOX" Then
-                    Select Case repochkcdslfeedel.ValueChecked
+                    Select Case CType(sender, CheckEdit).Checked
                         Case True
                             ' Yes removes the row and then sets FEESCODE to "50" on the last
                             ' remaining row. No resets the checkbox and commits the editor.
@@ -104,10 +104,10 @@ Partial Public Class UsrCDSLDetailsMod
     ''' the first one goes into the box. An empty result leaves the text unchanged.
     ''' </summary>
     Private Sub ctxtcdslremissischmcode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtcdslremissischmcode.KeyDown
-        Dim loCommonSearch As New frmCommonSearch
         Try
             If frmmain.pcMode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
+                Using loCommonSearch As New frmCommonSearch
                 Select Case 1
                     Case Else
                         pcSearchString = "SELECTREMMISSCHM"
@@ -118,6 +118,7 @@ Partial Public Class UsrCDSLDetailsMod
                             Me.ctxtcdslremissischmcode.Text = larrsearvalue(0).ToString
                         End If
                 End Select
+                End Using
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
@@ -129,10 +130,10 @@ Partial Public Class UsrCDSLDetailsMod
     ''' use the same key.
     ''' </summary>
     Private Sub ctxtcdslremmisschm_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtcdslremmisschm.KeyDown
-        Dim loCommonSearch As New frmCommonSearch
         Try
             If frmmain.pcMode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
+                Using loCommonSearch As New frmCommonSearch
                 Select Case 1
                     Case Else
                         pcSearchString = "SELECTREMMISCHM"
@@ -143,6 +144,7 @@ Partial Public Class UsrCDSLDetailsMod
                             Me.ctxtcdslremmisschm.Text = larrsearvalue(0).ToString
                         End If
                 End Select
+                End Using
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
