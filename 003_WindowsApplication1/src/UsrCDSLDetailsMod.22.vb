@@ -46,7 +46,7 @@ Partial Public Class UsrCDSLDetailsMod
                         sqlstring = ""
                         sqlstring = sqlstring & "Select * From CMBDETAILS"
                         sqlstring = sqlstring & "/nwhere CmCmid ='" & grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, "cdslCmid").ToString.Trim.Replace("'", "''") & "'"
-                        sqlstring = sqlstring & "/nand CmDpId ='" & grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, "cdslexchDPID").ToString.Trim.Replace("'", "''")
+                        sqlstring = sqlstring & "/nand CmDpId ='" & grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, "cdslexchDPID").ToString.Trim.Replace("'", "''") & "'"
                         If Usergroup = "##ADMINGROUP##" Then
                             gRndNum = Rnd()
                             sqlstring = sqlstring & " and 1=" & gRndNum
@@ -87,14 +87,14 @@ Partial Public Class UsrCDSLDetailsMod
 
     Private Sub repoctxtcdslexch_KeyDown(sender As Object, e As KeyEventArgs) Handles repoctxtcdslexch.KeyDown
         If grvwcdslexchCMID.FocusedRowHandle < 0 Then Exit Sub
-        Dim frm As New frmCommonSearch
+        Dim frm As frmCommonSearch = Nothing
         Try
 
             If gCustInfo.CmCmmbId = "" Then
                 Exit Sub
             End If
             If e.KeyCode = Keys.F2 Then
-                Dim frm1 As New frmCommonSearch
+                Using frm1 As New frmCommonSearch
                 Dim s As String = ""
                 s = s & "select gen1.cexccode as CMID,gen1.CEXCNAME as NAME  "
                 s = s & " from CDSLEXCHANGE gen1"
@@ -124,6 +124,7 @@ Partial Public Class UsrCDSLDetailsMod
                     grvwcdslexchCMID.SetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, "cdslexchCMID", customerstring(0))
 
                 End With
+                End Using
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
@@ -132,17 +133,17 @@ Partial Public Class UsrCDSLDetailsMod
 
     Private Sub repoctxtcdslCMID_KeyDown(sender As Object, e As KeyEventArgs) Handles repoctxtcdslCMID.KeyDown
         If grvwcdslexchCMID.FocusedRowHandle < 0 Then Exit Sub
-        Dim frm As New frmCommonSearch
+        Dim frm As frmCommonSearch = Nothing
         Try
             If gCustInfo.CmCmmbId = "" Then
                 Exit Sub
             End If
             If e.KeyCode = Keys.F2 Then
-                Dim frm1 As New frmCommonSearch
+                Using frm1 As New frmCommonSearch
                 Dim s As String = ""
                 s = s & "select gen1.CMCMID as CMID,gen1.CMFNAME as NAME "
                 s = s & " from CMBDETAILS gen1 where gen1.recactflg ='Y' "
-                s = s & "/nand gen1.cmlacktdmat='NA' and trim(gen1.CMBROKERCODE)='" & grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, "cdslexchDPID").ToString.Trim.Replace("'", "''")
+                s = s & "/nand gen1.cmlacktdmat='NA' and trim(gen1.CMBROKERCODE)='" & grvwcdslexchCMID.GetRowCellValue(grvwcdslexchCMID.FocusedRowHandle, "cdslexchDPID").ToString.Trim.Replace("'", "''") & "'"
                 If Usergroup = "##ADMINGROUP##" Then
                     gRndNum = Rnd()
                     s = s & " and 1=" & gRndNum
@@ -169,6 +170,7 @@ Partial Public Class UsrCDSLDetailsMod
 
 
                 End With
+                End Using
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
@@ -185,10 +187,11 @@ Partial Public Class UsrCDSLDetailsMod
 
     Private Sub email_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxtcdslEmailforSMS.Validating, ctxtcdslCustPMSEmail.Validating
         Try
-            If sender.Text.IndexOf("@") < 0 Then
+            If sender.Text.Trim <> "" Then
                 Dim reg As New LDcommonFunctions
                 If sender.text.Trim = "" Then Exit Sub
                 If reg.LD_EmailCheck(sender.Text, True) = False Then
+                    e.Cancel = True
                     sender.Focus()
                     reg = Nothing
                     Exit Sub
