@@ -22,9 +22,9 @@ Partial Public Class UsrCDSLDetailsMod
                 If sender.Text <> "" Then
                     Dim f As New LDcommonFunctions
                     If f.LD_EmailCheck(sender.Text, True) = False Then
-                        ' When the check fails, focus returns to the field and the text is left
-                        ' untouched. The event is not cancelled.
-                        sender.Focus()
+                        ' When the check fails, the event is cancelled so focus stays in the field
+                        ' and the text is left untouched.
+                        e.Cancel = True
                         f = Nothing
                         Exit Sub
                     End If
