@@ -30,9 +30,9 @@ Partial Public Class UsrCDSLDetailsMod
                 loSender.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                 loSender.Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
                 loSender.Properties.ShortcutToggleChecking = New DevExpress.Utils.KeyShortcut(Keys.Space)
-                loSender.Properties.Columns.Add(New LookUpColumnInfo("EmailID", 30, "Email ID"))
-                loSender.Properties.DisplayMember = "EmailID"
-                loSender.Properties.ValueMember = "EmailID"
+                loSender.Properties.Columns.Add(New LookUpColumnInfo(If(sender Is lecdslmobilefamily, "Mobile", "EmailID"), 30, If(sender Is lecdslmobilefamily, "Mobile", "Email ID")))
+                loSender.Properties.DisplayMember = If(sender Is lecdslmobilefamily, "Mobile", "EmailID")
+                loSender.Properties.ValueMember = If(sender Is lecdslmobilefamily, "Mobile", "EmailID")
             End If
             loSender = Nothing
         Catch ex As Exception
@@ -61,13 +61,15 @@ Partial Public Class UsrCDSLDetailsMod
                 Logger.WriteLog(LogCategory.WriteLog, "lecdslEmailFamily_HandleCreated/291 " + winSQLstring)
             End If
             cdslEcurrDate = ImportDataTable(winSQLstring, DBConnString, DBProvider, DBServers(0), loERR, EncrFlag)
-            If Date.Compare(CDate(cdslEcurrDate.Rows(0)("cdslechfwddate")), CDate(cdslEcurrDate.Rows(0)("cdslreceiveddate"))) > 0 Then
+            If Not IsDBNull(cdslEcurrDate.Rows(0)("cdslechfwddate")) AndAlso Date.Compare(CDate(cdslEcurrDate.Rows(0)("cdslechfwddate")), CDate(cdslEcurrDate.Rows(0)("cdslreceiveddate"))) > 0 Then
                 Dim cdslEchfwdrr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("CDSL CHF ID cannot be forwarded without receiving the Signed Client Signature page!!", "CDSL-eCAF")
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
             If Date.Compare(CDate(ddpcdslReceivedDate.Text), CDate(ddpcdslaccountopeningdate.Text)) < 0 Then
                 Dim cdslIFwdErr As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("CDSL Signature Received Date cannot be less than Freeze Date", "CDSL-eCAF")
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
