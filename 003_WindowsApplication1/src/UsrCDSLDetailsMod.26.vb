@@ -82,7 +82,11 @@ Partial Public Class UsrCDSLDetailsMod
             ' The name check comes before both branches, so unticking also does nothing while the
             ' name is empty.
             If ctxtcdsl3rdnomfirstname.Text.Trim = "" Then
-                XtraMessageBox.Show("First Nominee's Name Need to be Entered", "CDSL")
+                If chkcdsl3rdnomcorreadd.CheckState = 1 Then
+                    chkcdsl3rdnomcorreadd.CheckState = 0
+                Else
+                    XtraMessageBox.Show("First Nominee's Name Need to be Entered", "CDSL")
+                End If
                 Exit Sub
             End If
             ' CheckState 1 is Checked.
@@ -124,7 +128,11 @@ Partial Public Class UsrCDSLDetailsMod
                 Exit Sub
             End If
             If ctxtcdsl3rdnomfirstname.Text.Trim = "" Then
-                XtraMessageBox.Show("First Nominee's Name Need to be Entered", "CDSL")
+                If chkcdsl3rdnomperadd.CheckState = 1 Then
+                    chkcdsl3rdnomperadd.CheckState = 0
+                Else
+                    XtraMessageBox.Show("First Nominee's Name Need to be Entered", "CDSL")
+                End If
                 Exit Sub
             End If
 
@@ -188,6 +196,7 @@ Partial Public Class UsrCDSLDetailsMod
             If chk2ndnmguardiancorreadd.CheckState = 1 Then
                 If ctxtcdsl2ndnmguarfirstname.Text.Trim = "" Then
                     Dim ldlgResult As DialogResult = XtraMessageBox.Show("First Nominee's Minor Guardian's Name Need to be Entered", "CDSL")
+                    chk2ndnmguardiancorreadd.CheckState = 0
                     Exit Sub
                 End If
                 ' Unticking the permanent box first lets its handler clear the fields before the
