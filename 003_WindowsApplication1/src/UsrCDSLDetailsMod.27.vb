@@ -11,9 +11,10 @@ Partial Public Class UsrCDSLDetailsMod
             End If
             If chk2ndnmguardianpermeadd.CheckState = CheckState.Checked Then
                 If ctxtcdsl2ndnmguarfirstname.Text.Trim = "" Then
-                    ' If the guardian has no first name, the address is not copied. The box stays
-                    ' checked and the fields are left unchanged.
+                    ' If the guardian has no first name, the address is not copied and the box is
+                    ' unchecked again.
                     Dim lopBox As DialogResult = XtraMessageBox.Show(ApplicationMessage.EnterGuardianNameMsg, GSTitleMessage.MandatoryTitle)
+                    chk2ndnmguardianpermeadd.CheckState = CheckState.Unchecked
                     Exit Sub
                 Else
                     ' This box is unchecked before the copy because unchecking it runs its own
@@ -56,6 +57,7 @@ Partial Public Class UsrCDSLDetailsMod
             If chk3rdnmguardiancorreadd.CheckState = CheckState.Checked Then
                 If ctxtcdsl3rdnmguarfirstname.Text.Trim = "" Then
                     Dim lopBox As DialogResult = XtraMessageBox.Show(ApplicationMessage.EnterGuardianNameMsg, GSTitleMessage.MandatoryTitle)
+                    chk3rdnmguardiancorreadd.CheckState = CheckState.Unchecked
                     Exit Sub
                 Else
                     ' This box is unchecked first for the same reason. Its handler clears the
@@ -94,6 +96,7 @@ Partial Public Class UsrCDSLDetailsMod
             If chk3rdnmguardianpermeadd.CheckState = CheckState.Checked Then
                 If ctxtcdsl3rdnmguarfirstname.Text.Trim = "" Then
                     Dim lopBox As DialogResult = XtraMessageBox.Show(ApplicationMessage.EnterGuardianNameMsg, GSTitleMessage.MandatoryTitle)
+                    chk3rdnmguardianpermeadd.CheckState = CheckState.Unchecked
                     Exit Sub
                 Else
                     ' This box is unchecked before copying, because its handler blanks the same
@@ -104,6 +107,7 @@ Partial Public Class UsrCDSLDetailsMod
                     ctxtcdsl3rdnmguaraddress3.Text = goMainForm.loUsrGenInfo.ctxtGenpermline3.Text
                     ctxtcdsl3rdnmguarcity.Text = goMainForm.loUsrGenInfo.ctxtGenpermcity.Text
                     ctxtcdsl3rdnmguarpin.Text = goMainForm.loUsrGenInfo.ctxtGenpermpin.Text
+                    lecdsl3rdnmguarcountry.EditValue = goMainForm.loUsrGenInfo.ctxtGenpermcountry.Text
                     lecdsl3rdnmguarcountry.Text = goMainForm.loUsrGenInfo.ctxtGenpermcountry.Text
                     ctxtcdsl3rdnmguardianstate.Text = goMainForm.loUsrGenInfo.leGenpermstate.Text.Trim
                 End If
@@ -164,6 +168,7 @@ Partial Public Class UsrCDSLDetailsMod
                     ' When the check fails, the editor takes focus back and the text stays as
                     ' typed.
                     If Not (loCom.LD_EmailCheck(sender.Text, True)) Then
+                        e.Cancel = True
                         sender.Focus()
                         loCom = Nothing
                         Exit Sub
