@@ -105,9 +105,8 @@ Partial Public Class UsrCDSLDetailsMod
                             Me.grvwcdslfeesdetails.SetRowCellValue(e.RowHandle + 1, "FeeMode", "FIXED")
                         End If
                     End If
-                    ' The first 10 characters of the date's string form are kept, which drops the
-                    ' time part when the culture prints a 10-character date.
-                    Me.grvwcdslfeesdetails.SetRowCellValue(e.RowHandle + 1, "FromDate", strtodate.ToString.Substring(0, 10))
+                    ' The date's short date text is kept, without the time part.
+                    Me.grvwcdslfeesdetails.SetRowCellValue(e.RowHandle + 1, "FromDate", strtodate.ToShortDateString)
                     ' The next period is left open-ended with the 12/12/9999 To Date, and only
                     ' rows with an earlier To Date trigger this block.
                     Me.grvwcdslfeesdetails.SetRowCellValue(e.RowHandle + 1, "Todate", "12/12/9999")
