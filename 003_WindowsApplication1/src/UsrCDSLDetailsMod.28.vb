@@ -66,7 +66,10 @@ Partial Public Class UsrCDSLDetailsMod
                                     Dim bolist() As String = CLO.ClientLevelPanel.z_selectedbo.Replace(" ", "").Split(",")
                                     Dim result As Boolean = bolist.Contains(status)
                                     If (result) Then
-                                        DevExpress.XtraEditors.XtraMessageBox.Show("This HOLDER is PAN EXEMPTED. Do you wish to Verify the PAN?", "StarMF")
+                                        If (DevExpress.XtraEditors.XtraMessageBox.Show("This HOLDER is PAN EXEMPTED. Do you wish to Verify the PAN?", "StarMF", System.Windows.Forms.MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes) Then
+                                            CLO.ClientLevelPanel.CCMClient1.VerifyPAN(tholdernum)
+                                            Exit Sub
+                                        End If
                                         If (tholdernum = constShareholder) Then
                                             ctxtcdslshpannumber.Focus()
                                         Else
@@ -76,7 +79,10 @@ Partial Public Class UsrCDSLDetailsMod
                                     End If
 
                                 Else
-                                    DevExpress.XtraEditors.XtraMessageBox.Show("This HOLDER is PAN EXEMPTED. Do you wish to Verify the PAN?", "StarMF")
+                                    If (DevExpress.XtraEditors.XtraMessageBox.Show("This HOLDER is PAN EXEMPTED. Do you wish to Verify the PAN?", "StarMF", System.Windows.Forms.MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes) Then
+                                        CLO.ClientLevelPanel.CCMClient1.VerifyPAN(tholdernum)
+                                        Exit Sub
+                                    End If
                                     If (tholdernum = constShareholder) Then
                                         ctxtcdslshpannumber.Focus()
                                     Else
