@@ -31,7 +31,7 @@ Partial Public Class UsrCDSLDetailsMod
                 Logger.WriteLog(LogCategory.Debug, "encrypt log" + strSql)
             End If
 
-            sender.Properties.SetCriteriaSql = GetDataTable(strSql, gcLoggedStation)
+            sender.Properties.DataSource = GetDataTable(strSql, gcLoggedStation)
             sender.Properties.BeepOnError = False
             sender.Properties.SearchMode = SearchMode.AutoComplete
             sender.Properties.ShowDropDown = ShowDropDown.Never
@@ -94,6 +94,8 @@ Partial Public Class UsrCDSLDetailsMod
         Catch ex As Exception
             Dim en As Exception = ex
             WriteErrorLog(en, Nothing)
+        Finally
+            frmCommonSearch.Dispose()
         End Try
     End Sub
 
