@@ -55,9 +55,14 @@ Partial Public Class UsrCDSLDetailsMod
                 ' Tax ID rules apply only to account type 2 whose party type is not VdtPartyType.
                 If frmMain.loFrmHolderMov.lnAccounttype = 2 Then
                     If frmMain.loFrmHolderMov.strtexst <> CCMString.VdtPartyType Then
-                        ' Takes the fourth character, e.g. "D" from "ABCDE1234F". This branch has
-                        ' no length test, so a stored value under four characters throws and goes
-                        ' to ErrorHandler.
+                        ' Takes the fourth character, e.g. "D" from "ABCDE1234F". A stored value
+                        ' under four characters prompts for a tax ID instead.
+                        If CType(frmMain.loFrmHolderMov.loUsrGenInfo.ctxtGenpan.Properties, RepositoryItemTextEdit).AccessibleDescription.Length < 4 Then
+                            Dim ilMsg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(CCMMessage.NoPanGiven, CCMCaption.Confirm)
+                            frmMain.loFrmHolderMov.tbcontrol.SelectedTabPage = frmMain.loFrmHolderMov.tbpagegeneralinfo
+                            frmMain.loFrmHolderMov.loUsrGenInfo.ctxtGenpan.Focus()
+                            Exit Sub
+                        End If
                         strPan = CType(frmMain.loFrmHolderMov.loUsrGenInfo.ctxtGenpan.Properties, RepositoryItemTextEdit).AccessibleDescription.Substring(3, 1)
                         ' DepoIndia and SingleLegAccClosed need JointI, Discount and DepoTrans
                         ' need JointA, JointF or JointT, and Common and DepoPlus need JointT.
