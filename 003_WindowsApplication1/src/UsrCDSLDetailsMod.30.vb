@@ -42,6 +42,7 @@ Partial Public Class UsrCDSLDetailsMod
 
             If Not sender.EditValue.Trim.ToString.Length = 10 Then
                 Dim res As DialogResult = XtraMessageBox.Show("Please Enter the Valid Pan", Me.Text)
+                e1.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
@@ -52,6 +53,7 @@ Partial Public Class UsrCDSLDetailsMod
             If sender.Text.IndexOf("*") < 0 Then
                 If Not LDcommonFunctions.LD_PANCheck(sender.Text.ToUpper) Then
                     Dim res As DialogResult = XtraMessageBox.Show("Please Enter the Valid Pan", "PAN Check")
+                    e1.Cancel = True
                     sender.Focus()
                     Exit Sub
                 End If
