@@ -50,7 +50,7 @@ Partial Public Class UsrCDSLDetailsMod
 
     Private Sub chkcdsldeletepoa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkcdsldeletepoa.CheckedChanged
         Try
-            If ctxtcdslboid.Text = "" Then
+            If ctxtcdslboid.Text <> "" Then
                 If (chkcdsldeletepoa.CheckState = CheckState.Checked) Then
                     ctxtcdslsetuppoaid.Text = ""
                     ddpcdslpoaeffectivefrom.Text = ""
