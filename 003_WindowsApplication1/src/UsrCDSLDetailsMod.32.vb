@@ -122,8 +122,8 @@ Partial Public Class UsrCDSLDetailsMod
     Private Sub CDSL_validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles lecdslcorrcountry.Validating, lecdslpermanentcountry.Validating, lecdslshcountry.Validating, lecdslthcountry.Validating, lecdslguardiancountry.Validating, lecdslnomineecountry.Validating _
         , lecdsl3rdnomcountry.Validating, lecdsl2ndnomcountry.Validating, lecdslnmguardiancountry.Validating, lecdsl2ndnmguarcountry.Validating, lecdsl3rdnmguarcountry.Validating, lepmscountry.Validating
         ' Late-bound on sender. The query and fill run only when the lookup's trimmed text is
-        ' empty; otherwise nothing happens.
-        If sender.text.trim = "" Then
+        ' not empty; otherwise nothing happens.
+        If sender.text.trim <> "" Then
             Dim strSql As String = ""
             Dim strMsg As String = ""
             Dim dtmstrcountry As DataTable = Nothing
