@@ -70,6 +70,8 @@ Partial Public Class UsrCDSLDetailsMod
             End Select
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
 
     End Sub
@@ -191,7 +193,7 @@ Partial Public Class UsrCDSLDetailsMod
                             Dim res As DialogResult
                             res = DevExpress.XtraEditors.XtraMessageBox.Show("Invalid Month.", "Invalid Date")
                         End If
-                        If CDate(dt.Rows(0).Item("gd_customer_dob")) > CDate(dt.Rows(0).Item("sysdate")) Then
+                        If DateAdd(DateInterval.Year, 18, CDate(dt.Rows(0).Item("gd_customer_dob"))) > CDate(dt.Rows(0).Item("sysdate")) Then
                             If gfrmCustomer.lnAccounttype = 2 Or gfrmCustomer.lnAccounttype = 3 Or gfrmCustomer.lnAccounttype = 6 Or gfrmCustomer.lnAccounttype = 7 Then
                                 ' The product text is compared to numbers through late binding.
                                 ' Non-numeric text throws, and the error reaches ShowErrorMessage.
