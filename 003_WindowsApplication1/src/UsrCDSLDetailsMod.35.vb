@@ -20,7 +20,7 @@ Partial Public Class UsrCDSLDetailsMod
 
     Private Sub repolecdslCMID_KeyDown(sender As Object, e As KeyEventArgs) Handles repolecdslCMID.KeyDown
         Try
-            Dim frm As New frmCommonSearch
+            Using frm As New frmCommonSearch
             Dim Strsql As String
             Dim RetArray() As String
 
@@ -70,13 +70,14 @@ Partial Public Class UsrCDSLDetailsMod
                     End With
                 End If
             End If
+            End Using
         Catch ex As Exception
             HandleException(ex, Nothing)
         End Try
     End Sub
     Private Sub repolecdslTMID_KeyDown(sender As Object, e As KeyEventArgs) Handles repolecdslTMID.KeyDown
         Try
-            Dim frm As New frmCommonSearch
+            Using frm As New frmCommonSearch
             Dim Strsql As String
             Dim RetArray() As String
 
@@ -121,6 +122,7 @@ Partial Public Class UsrCDSLDetailsMod
 
 
             End If
+            End Using
         Catch ex As Exception
             HandleException(ex, Nothing)
         End Try
