@@ -92,15 +92,15 @@ Partial Public Class UsrCDSLDetailsMod
             strQry = "SELECT COMM_UPD_PREF_DESC TXT, COMM_UPD_PREF_CD FROM TAL_COMM_UPDATE_PREF_CD"
             strQry &= " WHERE FLAG_ACTIVE = '1'  " &
                       " ORDER BY COMM_UPD_PREF_DESC DESC "
-            ' Here the key and encryption apply when the flag converts to 1; a non-numeric flag
-            ' throws InvalidCastException, which goes to HandleError.
-            If CDbl(clsGridClickFlag.gGridFlag) = 1 Then
+            ' Here the key and encryption apply when the flag is "0", as in the other lookups.
+            If clsGridClickFlag.gGridFlag = "0" Then
                 clsGridClickFlag.gRndKey = CStr(Rnd())
                 strQry = strQry & " --" & clsGridClickFlag.gRndKey
                 Logger.WriteLog(LogCategory.DEBUG, "Encrypt calling" & strQry)
                 strQry = CommonCryptoEngine.EncryptSql(strQry, "CCMGrid")
             End If
             With sender
+                If .Properties.DataSource Is Nothing Then
                 .Properties.DataSource = clsGeneric.fnGetDataSet(strQry, clsGridClickFlag.gConnStr, clsGridClickFlag.gDbUser, clsGridClickFlag.gLoginInfo(0), strErr, clsGridClickFlag.gGridFlag).DefaultView
                 .Properties.Columns.Add(New LookUpColumnInfo("TXT", 10, "TXT"))
                 .Properties.DisplayMember = "TXT"
@@ -108,6 +108,7 @@ Partial Public Class UsrCDSLDetailsMod
                 .Properties.TextEditStyle = TextEditStyles.HideTextEditor
                 .Properties.ShowClearButton = False
                 .Properties.SearchMode = SearchMode.AutoComplete
+                End If
             End With
         Catch ex As Exception
             clsGridClickFlag.HandleError(ex, Nothing)
