@@ -15,6 +15,7 @@ Partial Public Class UsrCDSLDetailsMod
         errors = "KEY1"
 
         With sender
+            If .Properties.DataSource IsNot Nothing Then Exit Sub
             If But2 = 1 Then
 
 
