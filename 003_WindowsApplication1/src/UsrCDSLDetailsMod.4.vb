@@ -165,8 +165,8 @@ Partial Public Class UsrCDSLDetailsMod
                         strquery = CommonCryptoEngine.EncryptSql(strquery, "CDSL")
                     End If
                     .Properties.DataSource = GetDataSQL(strquery, GstrConnectionString, GstrDbUser, GstrDbName(0), strcondition, GstrDebugOnOff).DefaultView
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CURRENCY_NAME", 10, "Code"))
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CURRENCY_CODE", 10, "Description"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CURRENCY_NAME", 10, "Description"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CURRENCY_CODE", 10, "Code"))
                     .Properties.Columns("CURRENCY_CODE").Visible = False
                     .Properties.DisplayMember = "CURRENCY_NAME"
                     .Properties.ValueMember = "CURRENCY_CODE"
