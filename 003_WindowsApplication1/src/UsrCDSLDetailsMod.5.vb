@@ -170,9 +170,11 @@ Ending:
                 ' The data source is set only when rows come back. With no rows it stays Nothing,
                 ' so the guard lets the query run again on the next handle creation.
                 If Not dt_Branch Is Nothing Then If dt_Branch.Rows.Count > 0 Then .Properties.DataSource = dt_Branch.DefaultView
-                Dim colbranch_cd As Integer, coldp_id As Integer
-                colbranch_cd = .Properties.Columns.Add(New Controls.LookUpColumnInfo("branch_cd", 8, " B.O. ID "))
-                coldp_id = .Properties.Columns.Add(New Controls.LookUpColumnInfo("dp_id", 8, "DP Id"))
+                If .Properties.Columns.Count = 0 Then
+                    Dim colbranch_cd As Integer, coldp_id As Integer
+                    colbranch_cd = .Properties.Columns.Add(New Controls.LookUpColumnInfo("branch_cd", 8, " B.O. ID "))
+                    coldp_id = .Properties.Columns.Add(New Controls.LookUpColumnInfo("dp_id", 8, "DP Id"))
+                End If
                 ' The box shows the branch code, and the selected value is the DP id from the same
                 ' row.
                 .Properties.DisplayMember = "branch_cd"
