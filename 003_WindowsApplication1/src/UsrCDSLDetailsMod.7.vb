@@ -329,6 +329,8 @@ Partial Public Class UsrCDSLDetailsMod
 
         Catch ex As Exception
             CmnMod.ErrorMsgBox(ex, Nothing)
+        Finally
+            searchForm.Dispose()
         End Try
     End Sub
 
