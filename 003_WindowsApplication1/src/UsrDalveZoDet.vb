@@ -70,7 +70,7 @@ Partial Public Class UsrDalveZoDet
                         Logger.WriteLog(LogCategory.Info, "Tran SQL: " & lsSql)
                         lsSql = CommonCryptoEngine.EncryptSql(lsSql, "YOUR_SQL_ENCRYPTION_KEY")
                     End If
-                    .Properties.DataSource = fnGetDataset(lsSql, pubConstr, pubSystemParam, pubDefaultLocationCode(0), lsErrMsg, Nothing).DefaultView
+                    .Properties.DataSource = fnGetDataset(lsSql, pubConstr, pubSystemParam, pubDefaultLocationCode(0), lsErrMsg, pubDBCon).DefaultView
                     .Properties.ShowPopupShadow = False
                     .Properties.SearchMode = SearchMode.AutoComplete
                     .Properties.ShowDropDown = ShowDropDown.Never
@@ -90,14 +90,13 @@ Partial Public Class UsrDalveZoDet
     End Sub
 
     Private Sub cTxtRgServiceBranch_KeyDown(sender As Object, e As KeyEventArgs) Handles cTxtRgServiceBranch.KeyDown
-        Dim loSearchForm As New frmCommonSearch
         Try
             ' With no record loaded (pubrecid empty), F2 does nothing.
             If pubMainForm.pubrecid = "" Then
                 Exit Sub
             Else
                 If e.KeyCode = Keys.F2 Then
-                    Dim loServiceForm As New frmCommonSearch
+                    Using loServiceForm As New frmCommonSearch
                     Dim lstSpltArrData() As String
                     Dim lsServiceSql As String = ""
                     lsServiceSql = "SELECT sbu.branch_code Branch_Code,sbu.branch_description Branch_Name from s_branch_unit sbu Where sbu.branch_level = '0' And sbu.stop_billing_ind <> 'Y'"
@@ -106,7 +105,7 @@ Partial Public Class UsrDalveZoDet
                     lsServiceSql = lsServiceSql + " And sbu.brand_code = Nvl(" & Global.Microsoft.VisualBasic.ChrW(39) & pubMainForm.loUsrLDDetails.ctxtldbranchcode.Text.Trim().Replace("'", "''") & Global.Microsoft.VisualBasic.ChrW(39) & ",sbu.brand_code)"
                     ' The firm EditValue goes through Convert.ToString, so Nothing gives an
                     ' empty string instead of throwing.
-                    lsServiceSql &= " And sbu.firm_code = Nvl(" & Global.Microsoft.VisualBasic.ChrW(39) & Convert.ToString(pubMainForm.loUsrLDDetails.leldfirmname.EditValue).Replace("'", "''") & Global.Microsoft.VisualBasic.ChrW(39) & ",sbu.brand_code)"
+                    lsServiceSql &= " And sbu.firm_code = Nvl(" & Global.Microsoft.VisualBasic.ChrW(39) & Convert.ToString(pubMainForm.loUsrLDDetails.leldfirmname.EditValue).Replace("'", "''") & Global.Microsoft.VisualBasic.ChrW(39) & ",sbu.firm_code)"
                     If pubDBCon = 1 Then
                         pubRandomValue = Rnd()
                         lsServiceSql = lsServiceSql & "-" & pubRandomValue
@@ -132,6 +131,7 @@ Partial Public Class UsrDalveZoDet
                     ' Only the first DeliValue-separated field of the result goes into the
                     ' box.
                     sender.Text = lstSpltArrData(0)
+                    End Using
                 End If
             End If
         Catch ex As Exception
@@ -221,19 +221,19 @@ Partial Public Class UsrDalveZoDet
 
     Private Sub cTxtRgDealercode2_KeyDown(sender As Object, e As KeyEventArgs) Handles cTxtRgDealercode2.KeyDown
         Try
-            Dim loSearchForm As New frmCommonSearch
             If pubMainForm.pubrecid = "" Then
                 Exit Sub
             Else
                 If e.KeyCode = Keys.F2 Then
-                    ' pubformaction is "DEALERSERCH" only while the dialog is open and is
-                    ' cleared once it closes. It is set before ShowDialog so it is in place
-                    ' when the search form runs.
-                    pubformaction = "DEALERSERCH"
+                    Using loSearchForm As New frmCommonSearch
                     ' If no firm is selected, EditValue is Nothing and ToString throws. The
                     ' exception is logged and no search opens.
                     pubLDFirmName = pubMainForm.loUsrLDDetails.leldfirmname.EditValue.ToString
                     pubLDBranchCode = UCase(pubMainForm.loUsrLDDetails.ctxtldbranchcode.Text)
+                    ' pubformaction is "DEALERSERCH" only while the dialog is open and is
+                    ' cleared once it closes. It is set just before ShowDialog so it is in
+                    ' place when the search form runs.
+                    pubformaction = "DEALERSERCH"
                     Dim lsResult As DialogResult = loSearchForm.ShowDialog(Me)
                     pubformaction = ""
                     If loSearchForm.pcSearchRetString <> "" Then
@@ -250,6 +250,7 @@ Partial Public Class UsrDalveZoDet
                             pubMainForm.loUsrLDDetails.ctxtlddealername.Text = lstSpltArrData(0).ToString
                         End If
                     End If
+                    End Using
                 End If
             End If
         Catch ex As Exception
