@@ -121,6 +121,7 @@ Partial Public Class UsrCDSLDetails
         lcSql = ""
         ' sender is an Object, so these Properties calls are late-bound.
         With sender
+            If .Properties.DataSource IsNot Nothing Then Exit Sub
             If frmMDI.gsEncryptFlag = 1 Then
                 ' The query text is logged before it is encrypted. The same gsEncryptFlag is
                 ' passed to GetDataTable.
