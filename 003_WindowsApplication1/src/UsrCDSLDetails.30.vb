@@ -65,12 +65,12 @@ Partial Public Class UsrCDSLDetails
     End Sub
 
     ''' <summary>
-    ''' Acts only while the BOID is empty. Otherwise it shows a message and changes nothing, though
+    ''' Acts only while a BOID is entered. Otherwise it shows a message and changes nothing, though
     ''' the checkbox keeps its new state.
     ''' </summary>
     Private Sub chkcdsldeletepoa_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkcdsldeletepoa.CheckedChanged
         Try
-            If ctxtcdslboid.Text = "" Then
+            If ctxtcdslboid.Text <> "" Then
                 If chkcdsldeletepoa.CheckState = CheckState.Checked Then
                     ' Checking clears every POA field and locks them and both grids. Unchecking
                     ' re-enables them but does not restore the cleared values.
