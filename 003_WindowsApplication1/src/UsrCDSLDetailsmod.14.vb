@@ -79,7 +79,7 @@ Partial Public Class UsrCDSLDetailsMod
                         Exit Sub
                     End If
                 End If
-                If .GetRowCellValue(e.RowHandle, "Todate").ToString < "12/12/9999" Then
+                If CDate(.GetRowCellValue(e.RowHandle, "Todate").ToString) < New Date(9999, 12, 12) Then
                     grvwcdslfeesdetails.OptionsBehavior.Editable = True
                     ' A new row is added only when the validated row is the last one, so closing
                     ' an earlier period reuses the row after it.
@@ -136,7 +136,7 @@ Partial Public Class UsrCDSLDetailsMod
         Try
             If gfrmcdslholdermove.gstrmanaloc = "" Then Exit Sub
             ' A blank date of birth is not validated, so the field may be left empty.
-            If sender.datetime = "" Then Exit Sub
+            If CStr(sender.Text).Trim = "" Then Exit Sub
             If Not gfrmcdslholdermove.ValidDOB(sender.datetime, sender.text) Then
                 ' Cancelling keeps focus on the date field until a valid date of birth is entered.
                 e.Cancel = True
