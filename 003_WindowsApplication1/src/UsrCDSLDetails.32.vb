@@ -34,6 +34,8 @@ Partial Public Class UsrCDSLDetails
         Catch ex As Exception
             ' Exceptions are logged and swallowed, so a failed search never interrupts typing.
             objclsGlobal.ErrorLog(ex, Nothing)
+        Finally
+            obj.Dispose()
         End Try
     End Sub
 
