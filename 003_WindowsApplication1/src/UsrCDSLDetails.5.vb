@@ -181,10 +181,12 @@ Partial Public Class UsrCDSLDetails
                             dsresult.Dispose()
                         End If
                     End If
-                    Dim ilookid As New DevExpress.XtraEditors.Controls.LookUpColumnInfo("DPID", 8, "Code")
-                    Dim icol As Integer = .Properties.Columns.Add(ilookid)
-                    Dim ilookdesc As New DevExpress.XtraEditors.Controls.LookUpColumnInfo("DEFDESC", 8, "DPID")
-                    Dim icol1 As Integer = .Properties.Columns.Add(ilookdesc)
+                    If .Properties.Columns.Count = 0 Then
+                        Dim ilookid As New DevExpress.XtraEditors.Controls.LookUpColumnInfo("DPID", 8, "Code")
+                        Dim icol As Integer = .Properties.Columns.Add(ilookid)
+                        Dim ilookdesc As New DevExpress.XtraEditors.Controls.LookUpColumnInfo("DEFDESC", 8, "DPID")
+                        Dim icol1 As Integer = .Properties.Columns.Add(ilookdesc)
+                    End If
                     .Properties.DisplayMember = "DPID"
                     .Properties.ValueMember = "DEFDESC"
                     .Properties.Columns("DEFDESC").Visible = False
