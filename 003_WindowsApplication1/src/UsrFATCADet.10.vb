@@ -82,7 +82,7 @@ Partial Public Class UsrFATCADet
             Handles leTaxPayReason1.Validating, leTaxPayReason2.Validating, leTaxPayReason3.Validating, leTaxPayReason4.Validating, leSHTaxPayReason1.Validating, leSHTaxPayReason2.Validating, leSHTaxPayReason3.Validating, leSHTaxPayReason4.Validating, leTHTaxPayReason1.Validating, leTHTaxPayReason2.Validating, leTHTaxPayReason3.Validating, leTHTaxPayReason4.Validating
         ' Only the code "False" enables the remark box. Every other code clears the box and
         ' disables it.
-        If sender.EditValue.ToString = "False" Then
+        If sender.EditValue IsNot Nothing AndAlso sender.EditValue.ToString = "False" Then
 
             ' Each lookup is matched to its remark box by control Name, so renaming a control
             ' breaks the link without any error.
