@@ -25,7 +25,7 @@ Partial Public Class UsrFATCADet
                     End If
                     .Properties.DataSource = DbDAL.DoSqlRequest(ldSql, lcSource, CdbUsr, CnxParams(0), ldTmp, OraCryMode).DefaultView
                     Dim lncolumni As Integer = .Properties.Columns.Add(New LookUpColumnInfo(UC.CFldCODE, 20, UC.CFldLIBELLE))
-                    .Properties.Columns.Add(New LookUpColumnInfo(UC.CFldCODE, 20, UC.CFldLIBELLE))
+                    .Properties.Columns.Add(New LookUpColumnInfo(UC.CFldLIBELLE, 20, UC.CFldLIBELLE))
                     .Properties.ValueMember = UC.CFldCODE
                     ' Displaying CODE means Text holds the code, which is what the Validating
                     ' handlers compare against.
