@@ -2,19 +2,20 @@ Option Compare Text
 
 Imports DevExpress.XtraEditors
 Imports System.ComponentModel
+Imports System.Globalization
 
 Partial Public Class UsrFATCADet
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     ''' <summary>
     ''' One handler serves all twelve tax-number boxes. It picks the slot by the sending control's
-    ''' Name, not by which handler clause fired.
+    ''' Name (the third-holder boxes by the control itself), not by which handler clause fired.
     ''' </summary>
     Private Sub ctxtFatcaTaxPayID1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxtFatcaTaxPayID1.Validating, ctxtFatcaTaxPayID2.Validating, ctxtFatcaTaxPayID3.Validating, ctxtFatcaTaxPayID4.Validating, ctxtFatcaSHTaxPayID1.Validating, ctxtFatcaSHTaxPayID2.Validating, ctxtFatcaSHTaxPayID3.Validating, ctxtFatcaSHTaxPayID4.Validating, ctxtFatcaTHTaxPayID1.Validating, ctxtFatcaTHTaxPayID2.Validating, ctxtFatcaTHTaxPayID3.Validating, ctxtFatcaTHTaxPayID4.Validating
 
         ' Only a non-empty number clears a slot. Emptying the box later leaves the reason as it is
         ' and the remark disabled, because nothing here enables it again.
-        If sender.EditValue.ToString <> "" Then
+        If Convert.ToString(sender.EditValue) <> "" Then
 
             ' Names "902" to "905" map to slots 1 to 4 of the main set of reasons and remarks.
             If sender.Name = "902" Then
@@ -39,8 +40,8 @@ Partial Public Class UsrFATCADet
                 ctxtFatcaTaxpay4remark.Enabled = False
             End If
 
-            ' The SH block and the TH block test the same names. So a box named "IL02", "IL04",
-            ' "IL06" or "IL09" clears that slot in both sets.
+            ' The SH block tests the names "IL02", "IL04", "IL06" and "IL09". The TH block tests
+            ' the third-holder boxes themselves.
             If sender.Name = "IL02" Then
                 leSHTaxPayReason1.EditValue = ""
                 leSHTaxPayReason1.Text = ""
@@ -63,22 +64,22 @@ Partial Public Class UsrFATCADet
                 ctxtSHFatcaTaxpay4remark.Enabled = False
             End If
 
-            If sender.Name = "IL02" Then
+            If sender Is ctxtFatcaTHTaxPayID1 Then
                 leTHTaxPayReason1.EditValue = ""
                 leTHTaxPayReason1.Text = ""
                 ctxtTHFatcaTaxpay1remark.Text = ""
                 ctxtTHFatcaTaxpay1remark.Enabled = False
-            ElseIf sender.Name = "IL04" Then
+            ElseIf sender Is ctxtFatcaTHTaxPayID2 Then
                 leTHTaxPayReason2.EditValue = ""
                 leTHTaxPayReason2.Text = ""
                 ctxtTHFatcaTaxpay2remark.Text = ""
                 ctxtTHFatcaTaxpay2remark.Enabled = False
-            ElseIf sender.Name = "IL06" Then
+            ElseIf sender Is ctxtFatcaTHTaxPayID3 Then
                 leTHTaxPayReason3.EditValue = ""
                 leTHTaxPayReason3.Text = ""
                 ctxtTHFatcaTaxpay3remark.Text = ""
                 ctxtTHFatcaTaxpay3remark.Enabled = False
-            ElseIf sender.Name = "IL09" Then
+            ElseIf sender Is ctxtFatcaTHTaxPayID4 Then
                 leTHTaxPayReason4.EditValue = ""
                 leTHTaxPayReason4.Text = ""
                 ctxtTHFatcaTaxpay4remark.Text = ""
@@ -99,7 +100,7 @@ Partial Public Class UsrFATCADet
         Try
 
             Dim sSQL As String = ""
-            If CLIENT_NO = "" Or sender.EditValue.ToString = "" Then Exit Sub
+            If CLIENT_NO = "" Or Convert.ToString(sender.EditValue) = "" Then Exit Sub
             Dim dt As DataTable
             Dim sWhere As String = ""
             If sender.Name = "ddpCRSDeclaration" Then
@@ -118,10 +119,9 @@ Partial Public Class UsrFATCADet
                     sSQL = CCMService.Common.CommonCryptoEngine.EncryptSql(sSQL, "<SQL_ENCRYPTION_KEY>")
                 End If
                 dt = FnReturnDatatable(sSQL, CONNECTION_STRING, CONNECTION_STRING_AUTHEN, XML_PATH(0), sWhere, CLIENT_VERSION)
-                ' Only the first returned row is compared. To_Char gives DD/MM/YYYY text, and
-                ' CDate parses it with the current culture, so "03/04/2024" means 3 April only
-                ' under a day-first culture.
-                If CDate(dt.Rows(0)("CRS_DECLARATION_DATE")) > CDate(dt.Rows(0)("CRS_EXPIRED_DATE")) Then
+                ' Only the first returned row is compared. To_Char gives DD/MM/YYYY text, which is
+                ' parsed with that exact pattern whatever the current culture.
+                If DateTime.ParseExact(CStr(dt.Rows(0)("CRS_DECLARATION_DATE")), "dd/MM/yyyy", CultureInfo.InvariantCulture) > DateTime.ParseExact(CStr(dt.Rows(0)("CRS_EXPIRED_DATE")), "dd/MM/yyyy", CultureInfo.InvariantCulture) Then
                     Dim WC As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("บันทึกะกัดวันหมดอายุ", "คำเตือน")
                     ' Reset reverts the editor that raised the event. Exit Sub then skips the
                     ' remaining name checks.
@@ -139,7 +139,7 @@ Partial Public Class UsrFATCADet
                     sSQL = CCMService.Common.CommonCryptoEngine.EncryptSql(sSQL, "<SQL_ENCRYPTION_KEY>")
                 End If
                 dt = FnReturnDatatable(sSQL, CONNECTION_STRING, CONNECTION_STRING_AUTHEN, XML_PATH(0), sWhere, CLIENT_VERSION)
-                If CDate(dt.Rows(0)("CRS_DECLARATION_DATE")) > CDate(dt.Rows(0)("CRS_EXPIRED_DATE")) Then
+                If DateTime.ParseExact(CStr(dt.Rows(0)("CRS_DECLARATION_DATE")), "dd/MM/yyyy", CultureInfo.InvariantCulture) > DateTime.ParseExact(CStr(dt.Rows(0)("CRS_EXPIRED_DATE")), "dd/MM/yyyy", CultureInfo.InvariantCulture) Then
                     Dim WC As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("บันทึกะกัดวันหมดอายุ", "คำเตือน")
                     sender.Reset()
                     Exit Sub
@@ -155,7 +155,7 @@ Partial Public Class UsrFATCADet
                     sSQL = CCMService.Common.CommonCryptoEngine.EncryptSql(sSQL, "<SQL_ENCRYPTION_KEY>")
                 End If
                 dt = FnReturnDatatable(sSQL, CONNECTION_STRING, CONNECTION_STRING_AUTHEN, XML_PATH(0), sWhere, CLIENT_VERSION)
-                If CDate(dt.Rows(0)("CRS_DECLARATION_DATE")) > CDate(dt.Rows(0)("CRS_EXPIRED_DATE")) Then
+                If DateTime.ParseExact(CStr(dt.Rows(0)("CRS_DECLARATION_DATE")), "dd/MM/yyyy", CultureInfo.InvariantCulture) > DateTime.ParseExact(CStr(dt.Rows(0)("CRS_EXPIRED_DATE")), "dd/MM/yyyy", CultureInfo.InvariantCulture) Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("บันทึกะกัดวันหมดอายุ", "คำเตือน")
                     sender.Reset()
                     Exit Sub
