@@ -43,7 +43,7 @@ Partial Public Class UsrFATCADetMOD
             ' Handles must expose the same Properties members.
             With sender
                 If .Properties.DataSource Is Nothing Then
-                    S_Select += "SELECT CAST(SEQ_NO AS VARCHAR(20)) AS DESCRIPTION "
+                    S_Select += "SELECT CAST(SEQ_NO AS VARCHAR(20)) AS DESCRIPTION, CUSTOMER_ID "
                     S_Select += " FROM bas_sgx.vw_Select_fatca_type"
                     S_Select += " Where fatca_type='FHCOCC' and short_desc not in('111','000','999','998')"
                     S_Select += " order by DESCRIPTION"
