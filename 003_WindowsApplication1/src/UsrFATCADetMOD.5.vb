@@ -20,8 +20,7 @@ Partial Public Class UsrFATCADetMOD
             ' misspelled member fails only when this runs and goes to HandleException.
             With sender
                 If .Properties.DataSource Is Nothing Then
-                    sSQL = "create or replace view v_fatca_sourcewealth as"
-                    sSQL &= " select codevalue,shortdesccode,longdesccode,dataelement"
+                    sSQL = "select codevalue,shortdesccode,longdesccode,dataelement"
                     sSQL &= " from lookupdata where dataelement = 'fatcasourcewealth'"
                     If sqlEncryptMode = "Y" Then
                         ' The trailing "--" comment leaves the statement's meaning unchanged while
@@ -39,7 +38,7 @@ Partial Public Class UsrFATCADetMOD
                     .Properties.popuponly = False
                     .Properties.searchmode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                     .Properties.showdropdown = DevExpress.XtraEditors.Controls.ShowDropDown.SingleClick
-                    .Properties.autogeneratecode = New DevExpress.Utils.KeyShortcut(Keys.Space)
+                    .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
                     ' The order of the columns here sets their order in the popup.
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("shortdesccode", 8, "Description"))
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("codevalue", 8, "codevalue"))
@@ -48,7 +47,7 @@ Partial Public Class UsrFATCADetMOD
                     ' codevalue must stay in Columns because it is the ValueMember. It is only
                     ' hidden from the popup.
                     .Properties.Columns("codevalue").visible = False
-                    .Properties.textsize = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+                    .Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                 End If
             End With
         Catch ex As Exception
@@ -68,8 +67,7 @@ Partial Public Class UsrFATCADetMOD
         Try
             With sender
                 If .Properties.DataSource Is Nothing Then
-                    sSQL = "create or replace view v_fatca_taxexemptcode as"
-                    sSQL &= " select codevalue,shortdesccode,longdesccode,dataelement"
+                    sSQL = "select codevalue,shortdesccode,longdesccode,dataelement"
                     sSQL &= " from lookupdata where dataelement = 'fatcataxexemptc'"
                     If sqlEncryptMode = "Y" Then
                         randomToken = CStr(Rnd())
@@ -82,13 +80,13 @@ Partial Public Class UsrFATCADetMOD
                     .Properties.popuponly = False
                     .Properties.searchmode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                     .Properties.showdropdown = DevExpress.XtraEditors.Controls.ShowDropDown.SingleClick
-                    .Properties.autogeneratecode = New DevExpress.Utils.KeyShortcut(Keys.Space)
+                    .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("shortdesccode", 8, "Description"))
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("codevalue", 8, "codevalue"))
                     .Properties.DisplayMember = "shortdesccode"
                     .Properties.ValueMember = "codevalue"
                     .Properties.Columns("codevalue").visible = False
-                    .Properties.textsize = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
+                    .Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                 End If
             End With
         Catch ex As Exception
