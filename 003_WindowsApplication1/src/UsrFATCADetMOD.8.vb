@@ -114,6 +114,7 @@ Partial Public Class UsrFATCADetMOD
                 If CDate(datCltIdent.Rows(0)("CRSD")) > CDate(datCltIdent.Rows(0)("FROM_DATE")) Then
                     Dim result As System.Windows.Forms.DialogResult
                     result = DevExpress.XtraEditors.XtraMessageBox.Show("CRS Declaration date cann't be later than TIN issue date", "Warning")
+                    e.Cancel = True
                     sender.focus()
                     Exit Sub
                 End If
@@ -132,6 +133,7 @@ Partial Public Class UsrFATCADetMOD
                 If CDate(datCltIdent.Rows(0)("CRSD")) > CDate(datCltIdent.Rows(0)("FROM_DATE")) Then
                     Dim result As System.Windows.Forms.DialogResult
                     result = DevExpress.XtraEditors.XtraMessageBox.Show("CRS Declaration date cann't be later than TIN issue date", "Warning")
+                    e.Cancel = True
                     sender.focus()
                     Exit Sub
                 End If
@@ -150,6 +152,7 @@ Partial Public Class UsrFATCADetMOD
                 If CDate(datCltIdent.Rows(0)("CRSD")) > CDate(datCltIdent.Rows(0)("FROM_DATE")) Then
                     Dim result As System.Windows.Forms.DialogResult
                     result = DevExpress.XtraEditors.XtraMessageBox.Show("CRS Declaration date cann't be later than TIN issue date", "Warning")
+                    e.Cancel = True
                     sender.focus()
                     Exit Sub
                 End If
