@@ -157,12 +157,12 @@ Partial Public Class UsrFATCADetMOD
 
                 If .Properties.Columns.Count = 0 Then
                     Dim xColumn As Integer = .Properties.Columns.Add(New LookUpColumnInfo("CODE", 20, "CODE"))
-                    .Properties.Columns.Add(New LookUpColumnInfo("Description", 100, "Description"))
+                    .Properties.Columns.Add(New LookUpColumnInfo("Descr", 100, "Description"))
                 End If
-                ' Both members point to Description, so the edit value is the description text,
+                ' Both members point to Descr, so the edit value is the description text,
                 ' not the hidden code.
-                .Properties.DisplayMember = "Description"
-                .Properties.ValueMember = "Description"
+                .Properties.DisplayMember = "Descr"
+                .Properties.ValueMember = "Descr"
                 ' This line needs the CODE column added above, or the lookup by name fails.
                 .Properties.Columns("CODE").Visible = False
                 .Properties.TextEditStyle = TextEditStyles.HideTextEditor
@@ -199,10 +199,10 @@ Partial Public Class UsrFATCADetMOD
 
                 If .Properties.Columns.Count = 0 Then
                     .Properties.Columns.Add(New LookUpColumnInfo("CODE", 20, "CODE"))
-                    .Properties.Columns.Add(New LookUpColumnInfo("Description", 100, "Description"))
+                    .Properties.Columns.Add(New LookUpColumnInfo("Descr", 100, "Description"))
                 End If
-                .Properties.DisplayMember = "Description"
-                .Properties.ValueMember = "Description"
+                .Properties.DisplayMember = "Descr"
+                .Properties.ValueMember = "Descr"
                 .Properties.Columns("CODE").Visible = False
                 .Properties.TextEditStyle = TextEditStyles.HideTextEditor
             End With
@@ -238,10 +238,10 @@ Partial Public Class UsrFATCADetMOD
 
                 If .Properties.Columns.Count = 0 Then
                     .Properties.Columns.Add(New LookUpColumnInfo("CODE", 20, "CODE"))
-                    Dim xColumn As Integer = .Properties.Columns.Add(New LookUpColumnInfo("Description", 100, "Description"))
+                    Dim xColumn As Integer = .Properties.Columns.Add(New LookUpColumnInfo("Descr", 100, "Description"))
                 End If
-                .Properties.DisplayMember = "Description"
-                .Properties.ValueMember = "Description"
+                .Properties.DisplayMember = "Descr"
+                .Properties.ValueMember = "Descr"
                 .Properties.Columns("CODE").Visible = False
                 .Properties.TextEditStyle = TextEditStyles.HideTextEditor
             End With
