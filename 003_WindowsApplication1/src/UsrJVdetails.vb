@@ -213,7 +213,7 @@ Public Class UsrJVDetails
     ''' Pressing F2 in the exchange editor opens the common search, but only on a selected row.
     ''' </summary>
     Private Sub grVwJVfirmexch_KeyDown(sender As Object, e As KeyEventArgs) Handles Repoldjvexch.KeyDown
-        Dim Frm As New frmCommonSearch
+        Dim Frm As frmCommonSearch = Nothing
         If frmLDMaster.loginid = "" Then Exit Sub
         Try
             If grVwJVfirmexch.FocusedColumn.FieldName = "SJVEXCHG" Then
@@ -224,6 +224,7 @@ Public Class UsrJVDetails
                     End If
                     pcSearchString = "SELECT DISTINCT A.SJVEXCHG,A.SJVEXCHG FROM LDJVEXCH A"
                     pcSearchParam = grVwJVfirmexch.GetRowCellValue(grVwJVfirmexch.FocusedRowHandle, "SPARTI").ToString.Trim
+                    Frm = New frmCommonSearch
                     Frm.ShowDialog(Me)
                     ' The search query is cleared once the dialog closes. pcSearchParam keeps the
                     ' firm code.
@@ -241,6 +242,8 @@ Public Class UsrJVDetails
 
         Catch ex As Exception
             ShowError(ex, Nothing)
+        Finally
+            If Frm IsNot Nothing Then Frm.Dispose()
         End Try
     End Sub
 
