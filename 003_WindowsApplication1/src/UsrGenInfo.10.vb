@@ -46,14 +46,14 @@ Partial Public Class UsrGenInfo
                     ctxtGenpermline1.Text = "TEST"
                     ctxtGenpermline2.Text = "TEST"
                     ctxtGenpermline3.Text = "TEST"
-                    ' EditValue must not be Nothing here, or ToString throws and the Catch below
-                    ' reports it. Fields already set above keep their values. A state that is
+                    ' An EditValue of Nothing is treated as blank here. Fields already set above
+                    ' keep their values. A state that is
                     ' already chosen is kept, and "1" is used only when the box is blank.
-                    If leGencorrestate.EditValue.ToString.Trim = "" Then
+                    If Convert.ToString(leGencorrestate.EditValue).Trim = "" Then
                         leGencorrestate.EditValue = "1"
                         leGencorrestate.Text = "1"
                     End If
-                    If leGenpermstate.EditValue.ToString.Trim = "" Then
+                    If Convert.ToString(leGenpermstate.EditValue).Trim = "" Then
                         leGenpermstate.EditValue = "1"
                         leGenpermstate.Text = "1"
                     End If
@@ -251,7 +251,7 @@ Partial Public Class UsrGenInfo
                 Else
                     chkselectdummyrecord.Enabled = True
                     ' Unticking clears the name, PAN, mobile, date of birth and permanent address,
-                    ' and unlocks those fields.
+                    ' and unlocks those fields and the correspondence fields.
                     loaduserfrmNG.banyschemereg = "0"
                     ctxtGenfirstname.Text = ""
                     ctxtGenmiddlename.Text = ""
@@ -280,6 +280,12 @@ Partial Public Class UsrGenInfo
                     ctxtGenpermcity.Enabled = True
                     ctxtGenpermcountry.Enabled = True
                     ctxtGenpermpin.Enabled = True
+                    ctxtGencorreline1.Enabled = True
+                    ctxtGencorreline2.Enabled = True
+                    ctxtGencorreline3.Enabled = True
+                    ctxtGencorrecity.Enabled = True
+                    ctxtGencorrecountry.Enabled = True
+                    ctxtGencorrepin.Enabled = True
 
                     ' Entity, income, occupation, country, nationality and marital status are set
                     ' to the same values the tick branch uses. Only the two reference ids are
