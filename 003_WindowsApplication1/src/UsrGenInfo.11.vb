@@ -101,6 +101,7 @@ Partial Public Class UsrGenInfo
             grVwDummy.HideFindPanel()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             HNDSRException(ex, Nothing)
         End Try
     End Sub
