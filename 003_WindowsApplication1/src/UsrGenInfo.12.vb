@@ -75,9 +75,10 @@ Partial Public Class UsrGenInfo
                             End If
                         End If
                     End If
-                    ' This rejection shows the message but does not set e.Cancel.
+                    ' This rejection shows the message and sets e.Cancel.
                     If IsNumeric(sender.EditValue.ToString.Trim.Replace("5403", "")) Then
                         XtraMessageBox.Show("Please enter a valid permanent address line 1.", "Information")
+                        e.Cancel = True
                         sender.Focus()
                         Exit Sub
                     End If
@@ -148,9 +149,9 @@ Partial Public Class UsrGenInfo
                 End If
                 If ctxtGenfirstname.Text <> "" Then
                     ' String.Contains compares ordinally and ignores Option Compare Text, so the
-                    ' name match is case-sensitive. The = comparison on the correspondence line is
+                    ' name match is case-sensitive. The = comparison on the permanent line is
                     ' not.
-                    If ctxtGenpermline1.Text.Contains(sg) Or ctxtGencorreline1.Text = ctxtGenfirstname.Text Then
+                    If ctxtGenpermline1.Text.Contains(sg) Or ctxtGenpermline1.Text = ctxtGenfirstname.Text Then
                         Dim result As DialogResult = XtraMessageBox.Show("Permanent address line 1 cannot contain the holder name.", "Information")
                         ctxtGenpermline1.Focus()
                         Exit Sub
