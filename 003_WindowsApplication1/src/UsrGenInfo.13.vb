@@ -38,7 +38,7 @@ Partial Public Class UsrGenInfo
 
                 Dim ctrNumeric As Integer = 0
 
-                ' Counts characters other than "-" and "/" that meet the range test below, and
+                ' Counts characters other than "-" and "/", letters of either case included, and
                 ' stops once 8 are found because more cannot change the result.
                 For I = 0 To sender.Text.Trim.ToString().Length - 1
                     If Not ctrNumeric < 8 Then
@@ -46,7 +46,7 @@ Partial Public Class UsrGenInfo
                     End If
                     InvalChar = sender.Text.Trim.ToString().Substring(I, 1)
                     If InvalChar <> "-" And InvalChar <> "/" Then
-                        If InvalChar < "A" Or InvalChar > "z" Or InvalChar >= "Z" Or InvalChar <= "a" Then
+                        If InvalChar < "A" Or InvalChar > "z" Or InvalChar >= "a" Or InvalChar <= "Z" Then
                             ctrNumeric += 1
                         End If
                     End If
@@ -71,9 +71,10 @@ Partial Public Class UsrGenInfo
                     Exit Sub
                 End If
                 ' Spaces are removed before the numeric test, so "12 34" is treated as numeric.
-                ' Validation is not cancelled here, so focus can still leave.
+                ' Validation is cancelled here, so focus stays on the line.
                 If IsNumeric(sender.Text.ToString().Trim().Replace(" ", "")) Then
                     XtraMessageBox.Show("Street Address cannot be alphabet only.", "KYC")
+                    e.Cancel = True
                     sender.Select()
                     Exit Sub
                 End If
@@ -94,7 +95,7 @@ Partial Public Class UsrGenInfo
         End Try
     End Sub
     Private Sub ctxtGencorrepin_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtGencorrepin.KeyDown
-        Dim objShow As New frmCommonSearch
+        Dim objShow As frmCommonSearch = Nothing
         Try
             If gobjClientMaster.Uid = "" Then
                 Exit Sub
@@ -110,6 +111,7 @@ Partial Public Class UsrGenInfo
                         gcSearchCriteria = UCase(leGencorrestate.Text)
                         gcSearchKey = UCase(ctxtGencorrecity.Text)
 
+                        objShow = New frmCommonSearch
                         Dim Result As DialogResult = objShow.ShowDialog(Me)
                         gcSearchType = ""
                         If objShow.pcSearchRetString <> "" Then
@@ -123,6 +125,7 @@ Partial Public Class UsrGenInfo
             Else
                 If e.KeyCode = Keys.F2 Then
                     gcSearchType = "KRA PIN Code State"
+                    objShow = New frmCommonSearch
                     Dim result As DialogResult = objShow.ShowDialog(Me)
                     If objShow.pcSearchRetString <> "" Then
                         Dim ArrStr() As String = Split(objShow.pcSearchRetString, "@@", -1, CompareMethod.Text)
@@ -138,6 +141,10 @@ Partial Public Class UsrGenInfo
             End If
         Catch ex As Exception
             ExceptionHand(ex, Nothing)
+        Finally
+            If objShow IsNot Nothing Then
+                objShow.Dispose()
+            End If
         End Try
     End Sub
 
