@@ -41,7 +41,7 @@ Partial Public Class UsrGenInfo
                 ' address already filled in.
                 ctxtGenpermpin.Text = ctxtGencorrepin.Text
 
-                ctxtGenpermpin_validating(sender, e)
+                ctxtGenpermpin_validating(sender, New System.ComponentModel.CancelEventArgs())
                 ' The KRA panel is validated after its country fields are set just above.
                 gfrmClientMaster.loUsrKRADetails.ValidateCorrespondenceAddress(sender, e)
 
@@ -116,10 +116,10 @@ Partial Public Class UsrGenInfo
 
             If garrParameters(16) = "ADDINDIV" Then
 
-                If sender.ctxtGenpermline2.Text = "" Then Exit Sub
+                If ctxtGenpermline2.Text = "" Then Exit Sub
 
-                If Not (sender.ctxtGenpermline2.Text.ToString.Length > 7) Then
-                    If sender.ctxtGenpermline2.Text = " " Then
+                If Not (ctxtGenpermline2.Text.ToString.Length > 7) Then
+                    If ctxtGenpermline2.Text = " " Then
 
                         Dim dresults As DialogResult
                         dresults = XtraMessageBox.Show("Invalid Address Length", "Northwind Depository")
@@ -129,7 +129,7 @@ Partial Public Class UsrGenInfo
                     End If
                 End If
                 ' The early exit above for empty text keeps this one-character Substring in range.
-                If sender.ctxtGenpermline2.Text.ToString.Substring(0, 1) = " " Or sender.ctxtGenpermline2.Text.ToString.Substring(0, 1) = "'" Then
+                If ctxtGenpermline2.Text.ToString.Substring(0, 1) = " " Or ctxtGenpermline2.Text.ToString.Substring(0, 1) = "'" Then
 
                     Dim dresults As DialogResult
                     dresults = XtraMessageBox.Show("Invalid Address Length", "Northwind Depository")
@@ -137,18 +137,19 @@ Partial Public Class UsrGenInfo
                     sender.Focus()
                     Exit Sub
                 End If
-                ' Spaces and apostrophes never count. Counting stops at 8, since only "at least 8"
-                ' matters. For example, "A B C D" counts 4 and is rejected.
+                ' Only letters and digits count; spaces, apostrophes and other symbols never do.
+                ' Counting stops at 8, since only "at least 8" matters. For example, "A B C D"
+                ' counts 4 and is rejected.
                 Dim count As Integer = 0
-                For i As Integer = 0 To sender.ctxtGenpermline2.Text.ToString.Length - 1
+                For i As Integer = 0 To ctxtGenpermline2.Text.ToString.Length - 1
                     If count >= 8 Then
                         Exit For
                     End If
-                    pstr = sender.ctxtGenpermline2.Text.ToString.Substring(i, 1)
+                    pstr = ctxtGenpermline2.Text.ToString.Substring(i, 1)
 
                     'Checking Special Characters
                     If pstr <> " " And pstr <> "'" Then
-                        If pstr < "A" Or pstr > "Z" Or pstr >= "0" Or pstr <= "9" Then
+                        If (pstr >= "A" And pstr <= "Z") Or (pstr >= "0" And pstr <= "9") Then
                             count += 1
                         End If
                     End If
