@@ -97,7 +97,7 @@ Partial Public Class UsrGenInfo
                 Exit Sub
             End If
             If gaBoolean_flag(16) = ClientDetailMsg.msg1186813 Then
-                If UCase(Trim(leGencorrestate.EditValue.ToString)) <> ClientDetailMsg.msg1248416 Then
+                If UCase(Trim(leGenpermstate.EditValue.ToString)) <> ClientDetailMsg.msg1248416 Then
                     If e.KeyCode = Keys.F2 Then
                         pubPopupCall = ClientDetailMsg.msg1206684
                         pubPopupIdentity = UCase(leGenpermstate.Text)
@@ -125,6 +125,8 @@ Partial Public Class UsrGenInfo
             End If
         Catch ex As Exception
             ExceptionPublish(ex, Nothing)
+        Finally
+            loCommonSearch.Dispose()
         End Try
 
     End Sub
