@@ -24,17 +24,17 @@ Partial Public Class UsrGenInfo
             ' overwritten, and is asked only if it differs. Otherwise it is overwritten without
             ' asking.
             If cloading = My.Resources.Resource.String217 Then
-                ' The value compared and copied is the STD number followed by the text of the
-                ' sender's parent, not the residence field.
-                If frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text.Trim <> ctxtGenisdstdno.Text.Trim & sender.Parent.Text Then
+                ' The value compared and copied is the STD number followed by the residence
+                ' number.
+                If frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text.Trim <> ctxtGenisdstdno.Text.Trim & ctxtGenresidence.Text.Trim Then
                     If DevExpress.XtraEditors.XtraMessageBox.Show(My.Resources.Resource.String547, Me.Text, MessageBoxButtons.YesNo) = DialogResult.Yes Then
-                        frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text = CStr(ctxtGenisdstdno.Text.Trim & sender.Parent.Text)
+                        frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text = CStr(ctxtGenisdstdno.Text.Trim & ctxtGenresidence.Text.Trim)
                     End If
 
                 End If
             Else
-                If frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text <> sender.Parent.Text Then
-                    frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text = CStr(sender.Parent.Text)
+                If frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text <> ctxtGenresidence.Text.Trim Then
+                    frmCustMaster.loUsrNSDLDetails.ctxtnsdltelephone.Text = CStr(ctxtGenresidence.Text.Trim)
                 End If
 
                 Exit Sub
@@ -58,7 +58,7 @@ Partial Public Class UsrGenInfo
                     frmCustMaster.loUsrLDDetails.ctxtincomiingno1.Properties.AccessibleDescription = ""
                     frmCustMaster.loUsrLDDetails.ctxtincomiingno2.Properties.AccessibleDescription = ""
                     frmCustMaster.loUsrLDDetails.ctxtincomiingno3.Properties.AccessibleDescription = ""
-                    ' String065 matches here first, so the ElseIf never clears the NSDL mobile for
+                    ' String065 matches both checks below, so both sets of copies are cleared for
                     ' that account type.
                     If frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String068 Or _
                     frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String065 Or _
@@ -68,9 +68,11 @@ Partial Public Class UsrGenInfo
                         frmCustMaster.loUsrLDDetails.ctxtldcontactinfomobile.Text = ""
                         frmCustMaster.loUsrLDDetails.ctxtldcontactinfomobile.Properties.AccessibleDescription = ""
                         frmCustMaster.loUsrCDSLDetails.chkcdslallwsms.CheckState = CheckState.Unchecked
-                    ElseIf frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String064 Or _
+                    End If
+                    If frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String064 Or _
                  frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String065 Or _
-                 frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String066 Then
+                 frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String066 Or _
+                 frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String067 Then
                         frmCustMaster.loUsrNSDLDetails.ctxtnsdlmobile.Text = ""
                         frmCustMaster.loUsrNSDLDetails.ctxtnsdlmobile.Properties.AccessibleDescription = ""
                     End If
@@ -91,8 +93,8 @@ Partial Public Class UsrGenInfo
                     frmCustMaster.loUsrLDDetails.ctxtldcontactinfomobile.Properties.AccessibleDescription = ctxtGenmobileno.Properties.AccessibleDescription
 
 
-                    ' String065 and String067 also match this first branch, so the NSDL branch
-                    ' below never runs for them: their NSDL mobile and SMS flag stay unchanged.
+                    ' String065 and String067 match both checks below, so their CDSL and NSDL
+                    ' copies are both updated.
                     If frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String068 Or _
                     frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String065 Or _
                     frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String069 Or _
@@ -114,7 +116,8 @@ Partial Public Class UsrGenInfo
                         End If
                         ' This is checked even when the length test above copied nothing.
                         frmCustMaster.loUsrCDSLDetails.chkcdslallwsms.CheckState = CheckState.Checked
-                    ElseIf frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String064 Or _
+                    End If
+                    If frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String064 Or _
                     frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String065 Or _
                     frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String066 Or _
                     frmCustMaster.leAcType.Text.Trim = My.Resources.Resource.String067 Then
