@@ -100,11 +100,11 @@ Partial Public Class UsrGenInfo
     Private Sub leGencorrestate_EditValueChanging(sender As Object, e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles leGencorrestate.EditValueChanging
         Try
             If gfrmClientMaster.gcMode = "Add" Or gfrmClientMaster.gcMode = "Modify" Then
-                If e.OldValue <> "" Then
-                    If leGencorrestate.EditValue <> "" Then
-                        ' The CDSL panel's permanent state takes this editor's text before the
+                If Not IsDBNull(e.OldValue) AndAlso e.OldValue <> "" Then
+                    If Not IsDBNull(e.NewValue) AndAlso e.NewValue <> "" Then
+                        ' The CDSL panel's permanent state takes the newly chosen state before the
                         ' city is cleared.
-                        gfrmClientMaster.loUsrCDSLDetails.ctxtcdslpermanentstate.Text = leGencorrestate.Text
+                        gfrmClientMaster.loUsrCDSLDetails.ctxtcdslpermanentstate.Text = e.NewValue.ToString
                         ctxtGencorrecity.Text = ""
                     End If
                 End If
@@ -175,6 +175,8 @@ Partial Public Class UsrGenInfo
 
         Catch ex As Exception
             Msgbox1(ex, Nothing)
+        Finally
+            lofrmsrch.Dispose()
         End Try
     End Sub
 
@@ -204,6 +206,8 @@ Partial Public Class UsrGenInfo
 
         Catch ex As Exception
             Msgbox1(ex, Nothing)
+        Finally
+            lofrmsrch.Dispose()
         End Try
     End Sub
 
