@@ -28,6 +28,7 @@ Partial Public Class UsrGenInfo
                     If ctxtGenlastname.Text.Trim() = "" Then
                         XtraMessageBox.Show(mysMyLoader(1383134), Me.Text)
                         ctxtGenlastname.Focus()
+                        e.Cancel = True
                         Return
                     End If
                 End If
@@ -75,6 +76,7 @@ Partial Public Class UsrGenInfo
                     If ctxtGenlastname.Text.Length > 20 Then
                         Dim lodr As DialogResult = XtraMessageBox.Show(mysMyLoader(1383357), Me.Text)
                         Dim lob As Boolean = ctxtGenlastname.Focus()
+                        e.Cancel = True
                         Return
                     End If
 
@@ -98,8 +100,8 @@ Partial Public Class UsrGenInfo
             End If
 
         Catch ex As Exception
-            ' Exceptions are only logged, and e.Cancel is never set, so focus is never held by
-            ' this handler.
+            ' Exceptions are only logged, and e.Cancel is not set for them, so focus is not held
+            ' on an exception.
             LogErrorMessage(ex, Nothing)
         End Try
 
@@ -136,6 +138,10 @@ Partial Public Class UsrGenInfo
 
                     ' A minor cannot have a nominee, so the CDSL nominee group is locked.
                     objatsgcdsl.loUsrCDSLDetails.grpcdslnomineedetails.Enabled = False
+                    If intClientTypeVC = 7 Then
+                        objatsgcdsl.loUsrNSDLDetails.grpnsdlnomineedetails.Enabled = False
+                        objatsgcdsl.loUsrLDDetails.grpldnomineedetails.Enabled = False
+                    End If
                 ElseIf intClientTypeVC = 4 Or intClientTypeVC = 5 Then
                     objatsgcdsl.loUsrNSDLDetails.grpnsdlnomineedetails.Enabled = False
                     ' Inside this branch only type 5 can match this test.
