@@ -31,9 +31,9 @@ Partial Public Class UsrGenInfo
 
                 If ddpgendob.Text <> "" Then
                     lcsql = String.Empty
-                    lcsql += "Select Clclage"
-                    lcsql += ",trunc(Months_Between(" + If(IsDate(ddpgendob.Text), ddpgendob.Text, "NULL") + ",clclDOBInc),0) Year ,Clclminorflag "
-                    lcsql += " from ClClientMinor where Clclcid="
+                    lcsql += "Select Clclage,clclbecome18"
+                    lcsql += ",trunc(Months_Between(" + If(IsDate(ddpgendob.Text), "TO_DATE('" + CDate(ddpgendob.Text).ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) + "','YYYY-MM-DD')", "NULL") + ",clclDOBInc),0) Year ,Clclminorflag "
+                    lcsql += " from ClClientMinor where Clclcid='" + ucustomerbasic.Lccustomerid.Replace("'", "''") + "'"
                     If gImporttransaction = 1 Then
                         gSerialNumberUpload = Rnd()
                         lcsql = lcsql + " BEGIN DBMS_LOCK.SLEEP(" + gSerialNumberUpload
@@ -78,6 +78,7 @@ Partial Public Class UsrGenInfo
                                     If leGenprefix.Text.Trim <> "Unlock" Then
 
                                         rc = XtraMessageBox.Show("Based on the Age of the Client Only Unlock Lien Flag is Allowed, Kindly change the Lien Flag Earlier", "Message")
+                                        e.Cancel = True
                                         ddpgendob.Focus()
                                         Exit Sub
 
@@ -149,6 +150,7 @@ Partial Public Class UsrGenInfo
                 Else
                     If Not (glusrrle = "11_ADMIN" Or chkInstitutionClient.Checked) Then
                         rc = XtraMessageBox.Show("Date of Birth..Cant null", "Message")
+                        e.Cancel = True
                         ddpgendob.Focus()
                         Exit Sub
                     End If
@@ -161,7 +163,7 @@ Partial Public Class UsrGenInfo
                 'CDSL Updation of gender
                 If lnaccounttype = 2 Or lnaccounttype = 3 Or lnaccounttype = 6 Or lnaccounttype = 7 Then
 
-                    ucustomerbasic.loUsrCDSLDetails.ddpcdsldob.DateTime = CDate(ddpgendob.Text)
+                    If ddpgendob.Text <> "" Then ucustomerbasic.loUsrCDSLDetails.ddpcdsldob.DateTime = CDate(ddpgendob.Text)
                     ucustomerbasic.loUsrCDSLDetails.ddpcdsldob.Enabled = False
 
                 End If
@@ -171,6 +173,7 @@ Partial Public Class UsrGenInfo
 
                         Dim alDOB As Date = Date.Parse(ddpgendob.Text)
                         Claclage = DateDiff(DateInterval.Year, alDOB, Date.Parse(Now.ToString("dd-MMM-yyyy")))
+                        If alDOB.AddYears(Claclage) > Now.Date Then Claclage -= 1
                         ucustomerbasic.loUsrSpecDetails.grVwUTISAdetails.SetRowCellValue(0, "Age", Claclage)
 
                         If Claclage > 65 Then
