@@ -118,6 +118,8 @@ Partial Public Class UsrGenInfo
             End If
         Catch ex As Exception
             Call ShowErrorLog(ex, Nothing)
+        Finally
+            GetFrm.Dispose()
         End Try
     End Sub
 
@@ -139,7 +141,7 @@ Partial Public Class UsrGenInfo
                 If gArrClientInfo(16) = "NON INDIVIDUAL" Then
                     ' City is checked against the state only for non-individual, non-NRI clients.
                     ' On failure the field is cleared, focused, and the lookup below is skipped.
-                    If (Me.ctxtGenpermcity.Text.Trim <> "" And UCase(Trim(leGenpermstate.EditValue.ToString)) <> "NRI") Then
+                    If (Me.ctxtGenpermcity.Text.Trim <> "" AndAlso leGenpermstate.EditValue IsNot Nothing AndAlso UCase(Trim(leGenpermstate.EditValue.ToString)) <> "NRI") Then
                         Dim result As Boolean
                         Dim value As String = "732025"
 
@@ -158,7 +160,7 @@ Partial Public Class UsrGenInfo
                 pcSql = pcSql & "select cod_allfieldcode,cod_alltable,cod_fieldname,cod_longdesc from icod_allfieldcodes"
                 pcSql = pcSql & " where cod_alltable='ICOD_CITY'"
                 ' Single quotes are doubled so a name such as O'Hara stays inside the SQL literal.
-                pcSql = pcSql & " and upper(cod_fieldname)='" & Replace(Me.ctxtGenpermcity.Text.Trim, "'", "''") & "'"
+                pcSql = pcSql & " and upper(cod_fieldname)='" & Replace(Me.ctxtGenpermcity.Text.Trim.ToUpper, "'", "''") & "'"
 
                 If gFLAG = 1 Then
                     glseqNo = Rnd()
@@ -217,8 +219,8 @@ Partial Public Class UsrGenInfo
     ''' raised the key. The KRA copies below run on every key press, not only after F2.
     ''' </summary>
     Private Sub ctxtGenpermcountry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtGencorrecountry.KeyDown, ctxtGenpermcountry.KeyDown
+        Dim GetFrm As New frmCommonSearch
         Try
-            Dim GetFrm As New frmCommonSearch
             If frmClientMaster_New.usrname = "" Then
                 Exit Sub
             End If
@@ -250,6 +252,8 @@ Partial Public Class UsrGenInfo
             End If
         Catch ex As Exception
             Call ShowErrorLog(ex, Nothing)
+        Finally
+            GetFrm.Dispose()
         End Try
     End Sub
 End Class
