@@ -17,8 +17,8 @@ Partial Public Class UsrGenInfo
             ' The CASE picks which expiry column bounds the branch's validity, switching to
             ' newEXPirydate from a fixed cutover day. A null expiry counts as no expiry, so only
             ' effectivefromdate limits the branch.
-            strCriteria1 &= " case when trunc(sysdate) >=to_date('13-07-2024','DD/MM/RRRR')  then trunc(sysdate)>=effectivefromdate and trunc(sysdate)<=Nvl(newEXPirydate,to_date('01/01/3999','DD/MM/RRRR'))"
-            strCriteria1 &= " else trunc(sysdate)>=effectivefromdate and trunc(sysdate)<=Nvl(expirydate,to_date('01/01/3999','DD/MM/RRRR'))"
+            strCriteria1 &= " trunc(sysdate)>=effectivefromdate and trunc(sysdate)<=case when trunc(sysdate) >=to_date('13-07-2024','DD/MM/RRRR')  then Nvl(newEXPirydate,to_date('01/01/3999','DD/MM/RRRR'))"
+            strCriteria1 &= " else Nvl(expirydate,to_date('01/01/3999','DD/MM/RRRR'))"
             strCriteria1 &= " end"
             ' Apostrophes are doubled so that a code containing one stays inside the SQL string
             ' literal.
@@ -33,7 +33,7 @@ Partial Public Class UsrGenInfo
                 strCriteria1 = CommonCryptoEngine.EncryptSql(strCriteria1, "SQL_ENCRYPTION_KEY")
             End If
             dt = CommonBL.GetBranchListFromBranchMaster(strCriteria1, gblDBName, gblDBUser, gblDBConnection(0), strRetMsg, CDblDPType)
-            dt.Dispose()
+            If dt IsNot Nothing Then dt.Dispose()
 
 
             If Not dt Is Nothing Then
