@@ -50,7 +50,7 @@ Partial Public Class UsrGenInfo
                         End If
                         sAddress = sender.Text.ToString().Substring(Index, 1)
                         If sAddress <> "." And sAddress <> " " Then
-                            If sAddress < "A" Or sAddress > "Z" Or sAddress >= "a" Or sAddress <= "z" Then
+                            If (sAddress >= "A" And sAddress <= "Z") Or (sAddress >= "a" And sAddress <= "z") Then
                                 count = count + 1
                             End If
                         End If
@@ -65,6 +65,7 @@ Partial Public Class UsrGenInfo
                         If IsNumeric(sender.Text.ToString().Trim.Replace(" ", "")) Then
                             ' Spaces are removed first, so "12 34" is judged as the number 1234.
                             Dim Result = XtraMessageBox.Show("Invalid Address", "ABE Validation")
+                            e.Cancel = True
                             sender.Focus()
                             Return
                         End If
@@ -112,7 +113,7 @@ Partial Public Class UsrGenInfo
                         End If
                         sAddress = sender.Text.ToString().Substring(Index, 1)
                         If sAddress <> "." And sAddress <> " " Then
-                            If sAddress < "A" Or sAddress > "Z" Or sAddress >= "a" Or sAddress <= "z" Then
+                            If (sAddress >= "A" And sAddress <= "Z") Or (sAddress >= "a" And sAddress <= "z") Then
                                 count = count + 1
                             End If
                         End If
