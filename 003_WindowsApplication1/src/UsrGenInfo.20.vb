@@ -132,6 +132,7 @@ Partial Public Class UsrGenInfo
             btngenreloaddata.Enabled = False
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             ErrorLogger(ex, Nothing)
         End Try
     End Sub
