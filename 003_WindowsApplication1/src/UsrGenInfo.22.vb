@@ -38,9 +38,9 @@ Partial Public Class UsrGenInfo
             Dim strRetMsg As String
 
             If gobjClientParams(16) = CyraLor Then
-                ' EditValue.ToString() throws when no state is chosen. That exception goes to the
-                ' Catch below, which also skips the city lookup.
-                If ctxtGencorrecity.Text.Trim <> "" And UCase(Trim(leGencorrestate.EditValue.ToString())) <> "" Then
+                ' When no state is chosen, the state match is skipped and the city lookup below
+                ' still runs.
+                If ctxtGencorrecity.Text.Trim <> "" AndAlso leGencorrestate.EditValue IsNot Nothing AndAlso UCase(Trim(leGencorrestate.EditValue.ToString())) <> "" Then
                     ' If the city does not match the chosen state, the city is cleared and the
                     ' database lookup is skipped.
                     If Not FrmObj.ValidateEntry("", ctxtGencorrecity.Text.Trim, leGencorrestate.EditValue, "", "") Then
@@ -199,7 +199,7 @@ Partial Public Class UsrGenInfo
         End If
 
         If gobjClientParams(16) = OBLANOR Then
-            If IsNumeric(sender.Text.ToString.Trim.Replace("0", "")) Then
+            If sender.Text.ToString.Trim <> "" AndAlso sender.Text.ToString.Trim.Replace("0", "") = "" Then
                 Dim result As DialogResult = XtraMessageBox.Show("Registration No. Can not be Zero.Please Enter Again!", "Confirmation")
                 sender.Focus()
                 Exit Sub
