@@ -28,6 +28,7 @@ Partial Public Class UsrGenInfo
                     lo = New LDcommonFunctions
                     If lo.LD_EmailCheck(sender.Text, True) = True Then
                     Else
+                        e.Cancel = True
                         sender.Focus()
                         lo = Nothing
                         Exit Sub
@@ -62,18 +63,19 @@ Partial Public Class UsrGenInfo
 
             If sender.Tag = "INDIVIDUAL" Then
                 If sender.Text.Trim <> "" And gsProduct = "CBM" Then
-                    Dim ba As New frmReconfirmData
+                    Using ba As New frmReconfirmData
 
-                    ba.mcoption = "EMAIL"
-                    ba.mcvalue = ctxtGencorreemail.Properties.AccessibleDescription.ToString.Trim
+                        ba.mcoption = "EMAIL"
+                        ba.mcvalue = ctxtGencorreemail.Properties.AccessibleDescription.ToString.Trim
 
-                    Dim dlgResult As DialogResult = ba.ShowDialog(Me)
-                    If ba.pbverified = False Then
-                        With ctxtGencorreemail
-                            .Focus()
-                        End With
-                        Exit Sub
-                    End If
+                        Dim dlgResult As DialogResult = ba.ShowDialog(Me)
+                        If ba.pbverified = False Then
+                            With ctxtGencorreemail
+                                .Focus()
+                            End With
+                            Exit Sub
+                        End If
+                    End Using
                 End If
                 If gssScrplineno = "07" Then
                     If clientmaster2.leAcType.Text.Trim = "OSA" Or
@@ -144,6 +146,7 @@ Partial Public Class UsrGenInfo
                         fd.grConClient.DataSource = ltab6
                         fd.StartPosition = FormStartPosition.CenterParent
                         Dim dlgrepprev As DialogResult = fd.ShowDialog(Me)
+                        fd.Dispose()
                         If XtraMessageBox.Show("You still want to proceed ?", "Alert " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
                             ctxtGencorreemail.Focus()
                             Exit Sub
@@ -174,6 +177,7 @@ Partial Public Class UsrGenInfo
                         fd.grConClient.DataSource = ltab6
                         fd.StartPosition = FormStartPosition.CenterParent
                         Dim dlgrepprev As DialogResult = fd.ShowDialog(Me)
+                        fd.Dispose()
                         If XtraMessageBox.Show("You still want to proceed ?", "Alert " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
                             ctxtGencorreemail.Focus()
                             Exit Sub
@@ -204,6 +208,7 @@ Partial Public Class UsrGenInfo
                         fd.grConClient.DataSource = ltab6
                         fd.StartPosition = FormStartPosition.CenterParent
                         fd.ShowDialog(Me)
+                        fd.Dispose()
                         If XtraMessageBox.Show("You still want to proceed ?", "Alert " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
                             ctxtGencorreemail.Focus()
                             Exit Sub
