@@ -37,8 +37,9 @@ Partial Public Class UsrGenInfo
                 If sender.Properties.AccessibleDescription = "" Then Exit Sub
             End If
 
-            ' The stored value in AccessibleDescription is checked here, not the typed Text. The
-            ' message and refocus do not set e.Cancel, so focus can still leave the editor.
+            ' The stored value in AccessibleDescription is checked here, not the typed Text. It is
+            ' stored only below, after this check, so e.Cancel is not set: typing could not clear it
+            ' and focus would be held in the editor for good.
             If Not sender.Properties.AccessibleDescription.ToString().Length = 10 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Invalid PAN !! ", "CCM")
                 sender.Focus()
@@ -52,13 +53,14 @@ Partial Public Class UsrGenInfo
             Else
                 If Not cpan.LD_PANCheck(ctxtGenpan.Text.Trim()) Then
                     Dim dlgResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Invalid PAN !! ", "CCM")
+                    e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 Else
                     ' A value that passes becomes the stored PAN. Later steps, such as the
                     ' holder-type letter and the KRA and FATCA copies, read this property rather
                     ' than the editor text.
-                    DirectCast(ctxtGenpan.Properties, DevExpress.XtraEditors.Repository.RepositoryItem).AccessibleDescription = ctxtGenpan.Text
+                    DirectCast(ctxtGenpan.Properties, DevExpress.XtraEditors.Repository.RepositoryItem).AccessibleDescription = ctxtGenpan.Text.Trim()
                 End If
             End If
 
@@ -86,10 +88,10 @@ Partial Public Class UsrGenInfo
                 If frmclientmaster_new.loUsrCDSLDetails.ctxtcdslshfirstname.Text.Trim() = "" Then
                     If sender.Properties.AccessibleDescription = "" Then Exit Sub
                     Dim dlgResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("", "Client Master ")
-                    ' The first two branches show the message, set Cancel and move focus, but do
-                    ' not exit. Validation and copying continue below.
+                    ' The first two branches show the message, set Cancel, move focus and exit.
                     e.Cancel = True
                     frmclientmaster_new.loUsrCDSLDetails.ctxtcdslshfirstname.Focus()
+                    Exit Sub
                 End If
             ElseIf sender.Name = "" Then
                 If frmclientmaster_new.loUsrSpecDetails.ctxtutipoaname.Text.Trim() = "" Then
@@ -97,6 +99,7 @@ Partial Public Class UsrGenInfo
                     Dim dlgResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("", "Client Master ")
                     e.Cancel = True
                     frmclientmaster_new.loUsrSpecDetails.ctxtutipoaname.Focus()
+                    Exit Sub
                 End If
             ElseIf sender.Name = "" Then
                 If frmclientmaster_new.loUsrLDDetails.ctxtldnonindividualclientname.Text.Trim() = "" Then
