@@ -30,7 +30,9 @@ ctxtGenofficeno.KeyPress, ctxtGenfax.KeyPress, ctxtcdslfirmnameforld.KeyPress, n
             ' still reaches VerifyPAN below.
             If sender.Text = "Verified" Then
                 Stid = "VS902"
-                CdslEntryForm.loUsrCDSLDetails.ntxtcdsluserdifineddata5.Text = 1
+                If Not (InvestorCategory = "Others" And ctxtGenpan.Properties.AccessibleDescription.Trim().Length = 10) Then
+                    CdslEntryForm.loUsrCDSLDetails.ntxtcdsluserdifineddata5.Text = 1
+                End If
             ElseIf sender.Text = "Not Verified" Then
                 Stid = "VS002"
             ElseIf sender.Text = "Not Available" Then
