@@ -68,10 +68,10 @@ Partial Public Class UsrGenInfo
     End Sub
     ''' <summary>
     ''' DrawRectangle covers Width+1 by Height+1 pixels. Shrinking by one on each side keeps the
-    ''' right and bottom edges inside the clip.
+    ''' right and bottom edges inside the control.
     ''' </summary>
     Private Sub DrawBorder_Paint(sender As Object, e As PaintEventArgs)
-        Dim rect As RectangleF = e.Graphics.ClipBounds
+        Dim rect As RectangleF = DirectCast(sender, Control).ClientRectangle
         rect.Inflate(-1.0F, -1.0F)
         e.Graphics.DrawRectangle(Pens.OrangeRed, rect.Left, rect.Top, rect.Width, rect.Height)
     End Sub
