@@ -90,6 +90,8 @@ Partial Public Class UsrGenInfoMOD
             End If
         Catch ex As Exception
             Errorlog_Report(ex, Nothing)
+        Finally
+            LfrmCOmmonSearch.Dispose()
         End Try
     End Sub
 
@@ -108,7 +110,7 @@ Partial Public Class UsrGenInfoMOD
             End If
             If gblCompanyCode(16) = "True" Then
 
-                If ctxtGenpermcity.Text.Trim <> "" And UCase(Trim(leGenpermstate.EditValue.ToString)) <> "MP" Then
+                If ctxtGenpermcity.Text.Trim <> "" AndAlso leGenpermstate.EditValue IsNot Nothing AndAlso UCase(Trim(leGenpermstate.EditValue.ToString)) <> "MP" Then
                     ' A city the state rejects is cleared and refocused. It exits before the
                     ' server lookup, so no second message is shown.
                     If gfrmCdslHolderMove.ValidateEntry("CITY", ctxtGenpermcity.Text.Trim, leGenpermstate.EditValue, "", "") = False Then
@@ -183,8 +185,8 @@ Partial Public Class UsrGenInfoMOD
     ''' late-bound, so the result goes back to whichever box raised F2.
     ''' </summary>
     Private Sub Country_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtGenpermcountry.KeyDown, ctxtGencorrecountry.KeyDown
+        Dim LfrmCOmmonSearch As New frmCommonSearch
         Try
-            Dim LfrmCOmmonSearch As New frmCommonSearch
             If gfrmCdslHolderMove.sClientCode = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
                 gCSelected = "COUNTRY"
@@ -199,6 +201,8 @@ Partial Public Class UsrGenInfoMOD
 
         Catch ex As Exception
             Errorlog_Report(ex, Nothing)
+        Finally
+            LfrmCOmmonSearch.Dispose()
         End Try
     End Sub
 
