@@ -70,15 +70,15 @@ Partial Public Class usrAddressDetails
                 sender.Focus()
                 Exit Sub
             End If
-            ' Every character other than "0" or a space adds one to the count. Counting stops at
-            ' five, so "12 3" counts 3 and is rejected.
+            ' Each letter adds one to the count. Counting stops at five, so "12-345" counts 0 and
+            ' is rejected.
             For LoopCntr = 0 To sender.text.ToString.Length - 1
                 If chk_AddressString >= 5 Then
                     Exit For
                 End If
                 strMessage = sender.text.ToString.Substring(LoopCntr, 1)
                 If strMessage <> "0" And strMessage <> " " Then
-                    If strMessage < "A" Or strMessage > "Z" Or strMessage >= "a" Or strMessage <= "z" Then
+                    If (strMessage >= "A" And strMessage <= "Z") Or (strMessage >= "a" And strMessage <= "z") Then
                         chk_AddressString = chk_AddressString + 1
                     Else
                     End If
@@ -96,6 +96,7 @@ Partial Public Class usrAddressDetails
             ' numeric.
             If IsNumeric(sender.text.ToString.Trim().Replace(" ", "")) = True Then
                 Dim result As DialogResult = XtraMessageBox.Show("Address should not 0 (zero) ahead", MessageCaption)
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
