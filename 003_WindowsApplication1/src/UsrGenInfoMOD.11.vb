@@ -101,7 +101,7 @@ Partial Public Class UsrGenInfoMOD
 
             If gaScreenInfo(16) = phMsg1186813 Then
 
-                If UCase(Trim(leGencorrestate.EditValue.ToString)) = phMsg1248416 Then
+                If UCase(Trim(leGenpermstate.EditValue.ToString)) = phMsg1248416 Then
 
                     Exit Sub
 
