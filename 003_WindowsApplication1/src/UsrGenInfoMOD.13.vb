@@ -98,7 +98,7 @@ Partial Public Class UsrGenInfoMOD
                 End Select
             End If
 
-            If cFormMode = "ADD" And mInfo.cUsercode = "" Then
+            If cFormMode = "ADD" And mInfo.cUsercode <> "" Then
 
                 ' Type 4 fills only NSDL, types 6 and 7 fill both panels, and other types fill
                 ' neither.
@@ -117,7 +117,7 @@ Partial Public Class UsrGenInfoMOD
                 End If
 
             Else
-                If (oFormState(16) = "DUPLICAT" Or oFormState(16) = "EDIT") And mInfo.cUsercode = "" Then
+                If (oFormState(16) = "DUPLICAT" Or oFormState(16) = "EDIT") And mInfo.cUsercode <> "" Then
 
                     If mInfo.lnAccounttype = 2 Then
                         mInfo.loUsrCDSLDetails.ctxtcdslbranchcode.Text = loDs.Rows(0)("branch_code").ToString()
