@@ -43,10 +43,8 @@ Partial Class UsrGenInfoMOD
                     End If
 
                     If Lvartemp <> "" And Lvartemp <> " " Then
-                        If Lvartemp < "a" _
-                        Or Lvartemp > "z" _
-                        Or Lvartemp >= "A" _
-                        Or Lvartemp <= "Z" Then
+                        If (Lvartemp >= "a" And Lvartemp <= "z") _
+                        Or (Lvartemp >= "A" And Lvartemp <= "Z") Then
                             liwithnum = liwithnum + 1
                         End If
                     End If
@@ -61,6 +59,7 @@ Partial Class UsrGenInfoMOD
                 ' Spaces are removed first, so an address such as "12 34" is treated as a number.
                 If IsNumeric(sender.Text.ToString.Trim.Replace(" ", "")) Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Correspondence Address is invalid.", "CDSL")
+                    e.Cancel = True
                     sender.Focus()
 
                     Exit Sub
@@ -109,10 +108,8 @@ Partial Class UsrGenInfoMOD
                     End If
 
                     If Lvartemp <> "" And Lvartemp <> " " Then
-                        If Lvartemp < "a" _
-                        Or Lvartemp > "z" _
-                        Or Lvartemp >= "A" _
-                        Or Lvartemp <= "Z" Then
+                        If (Lvartemp >= "a" And Lvartemp <= "z") _
+                        Or (Lvartemp >= "A" And Lvartemp <= "Z") Then
                             liwithnum = liwithnum + 1
                         End If
                     End If
