@@ -71,6 +71,7 @@ Partial Public Class UsrGenInfoMOD
             btngenreloaddata.Enabled = False
         Catch ex As Exception
             ' Failures are logged only, with no message to the user.
+            Me.Cursor = Cursors.Arrow
             modGlobal.LogException(ex, Nothing)
         End Try
     End Sub
