@@ -54,8 +54,8 @@ Partial Public Class UsrGenInfoMOD
                     lcQuery &= StrCon.LcstrAddQW2
                     lcQuery &= StrCon.LcstrAddQW3
                     lcQuery &= StrCon.LcstrAddQW4
-                    lcQuery &= StrCon.LcstrAddQX1 & ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim & StrCon.LcstrAddZY4
-                    lcQuery &= StrCon.LcstrAddQX2 & AccInfo.loForm.Ctxtclientcode.Text.Trim & StrCon.LcstrAddZY4
+                    lcQuery &= StrCon.LcstrAddQX1 & ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim.Replace("'", "''") & StrCon.LcstrAddZY4
+                    lcQuery &= StrCon.LcstrAddQX2 & AccInfo.loForm.Ctxtclientcode.Text.Trim.Replace("'", "''") & StrCon.LcstrAddZY4
                     If AccInfo.dbccms = ConstantsManager.OraDB Then
                         AccInfo.ldGuidRan = Rnd()
                         lcQuery &= StrCon.LcstrAddGXRND & AccInfo.ldGuidRan
@@ -85,8 +85,8 @@ Partial Public Class UsrGenInfoMOD
                     lcQuery &= StrCon.LcstrAddQW2
                     lcQuery &= StrCon.LcstrAddQW4
                     lcQuery &= StrCon.LcstrAddQV3
-                    lcQuery &= StrCon.LcstrAddQX1 & ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim & StrCon.LcstrAddZY4
-                    lcQuery &= StrCon.LcstrAddQX6 & AccInfo.loForm.Ctxtclientcode.Text.Trim.Trim & StrCon.LcstrAddZY4
+                    lcQuery &= StrCon.LcstrAddQX1 & ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim.Replace("'", "''") & StrCon.LcstrAddZY4
+                    lcQuery &= StrCon.LcstrAddQX6 & AccInfo.loForm.Ctxtclientcode.Text.Trim.Trim.Replace("'", "''") & StrCon.LcstrAddZY4
                     If AccInfo.dbccms = ConstantsManager.OraDB Then
                         AccInfo.ldGuidRan = Rnd()
                         lcQuery &= StrCon.LcstrAddGXRND & AccInfo.ldGuidRan
@@ -117,8 +117,8 @@ Partial Public Class UsrGenInfoMOD
                     lcQuery &= StrCon.LcstrAddQV5
                     lcQuery &= StrCon.LcstrAddQV6
                     lcQuery &= StrCon.LcstrAddQW4
-                    lcQuery &= StrCon.LcstrAddQX1 & ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim & StrCon.LcstrAddZY4
-                    lcQuery &= StrCon.LcstrAddQX6 & AccInfo.loForm.Ctxtclientcode.Text.Trim & StrCon.LcstrAddZY4
+                    lcQuery &= StrCon.LcstrAddQX1 & ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim.Replace("'", "''") & StrCon.LcstrAddZY4
+                    lcQuery &= StrCon.LcstrAddQX6 & AccInfo.loForm.Ctxtclientcode.Text.Trim.Replace("'", "''") & StrCon.LcstrAddZY4
                     If AccInfo.dbccms = ConstantsManager.OraDB Then
                         AccInfo.ldGuidRan = Rnd()
                         lcQuery &= StrCon.LcstrAddGXRND & AccInfo.ldGuidRan
