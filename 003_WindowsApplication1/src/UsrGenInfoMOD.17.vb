@@ -12,7 +12,7 @@ Partial Public Class UsrGenInfoMOD
         Try
             If gfrmHolderMove.lcMode = "" Then Exit Sub
             If garrAccountDetails(16) = gclsConstant.CDSL_ACCOUNT_TYPE_ENTITY Then
-                If ctxtGencorrecity.Text.Trim <> "" And UCase(Trim(leGencorrestate.EditValue.ToString())) <> "UNVERIFIED" Then
+                If ctxtGencorrecity.Text.Trim <> "" AndAlso leGencorrestate.EditValue IsNot Nothing AndAlso UCase(Trim(leGencorrestate.EditValue.ToString())) <> "UNVERIFIED" Then
                     If gfrmHolderMove.ValidateEntry(gclsConstant.CDSL_ADDRESS_VALID_CITY, ctxtGencorrecity.Text.Trim, leGencorrestate.EditValue, "", "") = False Then
                         ctxtGencorrecity.Text = String.Empty
                         ctxtGencorrecity.Focus()
@@ -27,7 +27,7 @@ Partial Public Class UsrGenInfoMOD
             End If
             Dim query As String = ""
             Dim par3 As String = ""
-            query += "select t.APPLNTCITY as "
+            query += "select t.APPLNTCITY as APPLNTCITY "
             query += "from cmsmain5.TBLJOINTAPPPERSONLOCALDETLS t where "
             query += "APPLNTCITY='" + ctxtGencorrecity.Text.Trim.Replace("'", "''") + "'"
             If gcServerType = "" Then
