@@ -34,7 +34,7 @@ Partial Public Class UsrGenInfoMOD
             ' AccessibleDescription keeps the real address and Text shows the masked form. The
             ' reconfirmation, the depository copies and the duplicate query all read
             ' AccessibleDescription for the real value.
-            If sender.Text.IndexOf("@") < 0 Then
+            If sender.Text.IndexOf("*") < 0 Then
                 ' An empty value skips the format check but still reaches the masking below.
                 If sender.EditValue <> "" Then
                     Dim LDCOMMON As New LDcommonFunctions
@@ -80,15 +80,17 @@ Partial Public Class UsrGenInfoMOD
                     ' Only pbverified decides whether to go on; the dialog result is not used.
                     ' Unverified input skips the copies and the duplicate check.
                     If frmreemail.pbverified = False Then
+                        frmreemail.Dispose()
                         ctxtGencorreemail.Focus()
                         Exit Sub
                     End If
+                    frmreemail.Dispose()
                 End If
                 ' In this mode the NSDL email is overwritten only when the user confirms. The
-                ' comparison is on the masked Text of both fields.
+                ' comparison is on the real values of both fields.
                 If mcIdentifycode = "CAMASTER_COMPLIANCEDOCS" Then
                     If ldLgn.lnAccounttype = 5 Or ldLgn.lnAccounttype = 7 Or ldLgn.lnAccounttype = 4 Or ldLgn.lnAccounttype = 6 Then          ' for depository account type
-                        If ldLgn.loUsrNSDLDetails.ctxtnsdlemail.Text.Trim <> ctxtGencorreemail.Text.Trim Then
+                        If Trim(ldLgn.loUsrNSDLDetails.ctxtnsdlemail.Properties.AccessibleDescription) <> Trim(ctxtGencorreemail.Properties.AccessibleDescription) Then
                             If XtraMessageBox.Show("Email id of NSDL/CDSL will get changed as per Email id as provided" + vbCrLf + "Are you sure to continue?", Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                                 ' Text and AccessibleDescription are copied as a pair so the
                                 ' masked display and the real value stay in step.
@@ -130,7 +132,7 @@ Partial Public Class UsrGenInfoMOD
                     strsql += " ) c1 WHERE 1=1 "
                     strsql &= " and replace(replace(Email1,' ',''),'-','')='" & ctxtGencorreemail.Properties.AccessibleDescription.ToString.Trim.ToUpper.Replace("'", "''") & "'"
                     strsql &= " and clcdcltcode <> '" & ctxtGenpan.Text.Trim.Replace("'", "''") & "'"
-                    strsql &= " and clcdcltcode ='" & ldLgn.ctxtclientcode.Text.Trim.Replace("'", "''") & "'"
+                    strsql &= " and clcdcltcode <> '" & ldLgn.ctxtclientcode.Text.Trim.Replace("'", "''") & "'"
                     ' With encryption on, the query gets a random suffix and is logged before and
                     ' after encryption at debug level. The same flag is passed on to
                     ' psFuncGetDatatable.
@@ -152,6 +154,7 @@ Partial Public Class UsrGenInfoMOD
                         oGrid.grConClient.DataSource = dtcontra
                         oGrid.StartPosition = FormStartPosition.CenterParent
                         Dim dr As DialogResult = oGrid.ShowDialog(Me)
+                        oGrid.Dispose()
                         If XtraMessageBox.Show("Do you want to save details now?", "Confirm - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                             ctxtGencorreemail.Focus()
                             Exit Sub
@@ -170,7 +173,7 @@ Partial Public Class UsrGenInfoMOD
                     strsql += " and clstatus<>'P' "
                     strsql &= " and replace(replace(Email1,' ',''),'-','')='" & ctxtGencorreemail.Properties.AccessibleDescription.ToString.Trim.ToUpper.Replace("'", "''") & "'"
                     strsql &= " and clcdcltcode <> '" & ctxtGenpan.Text.Trim.Replace("'", "''") & "'"
-                    strsql &= " and clcdcltcode ='" & ldLgn.ctxtclientcode.Text.Trim.Replace("'", "''") & "'"
+                    strsql &= " and clcdcltcode <> '" & ldLgn.ctxtclientcode.Text.Trim.Replace("'", "''") & "'"
                     If GFOR_Encrypt_Sql = "Y" Then
                         CDataGen = Rnd()
                         strsql &= " ; Code:" & CDataGen
@@ -186,6 +189,7 @@ Partial Public Class UsrGenInfoMOD
                         oGrid.grConClient.DataSource = dtcontra
                         oGrid.StartPosition = FormStartPosition.CenterParent
                         oGrid.ShowDialog(Me)
+                        oGrid.Dispose()
                         If XtraMessageBox.Show("Do you want to save details now?", "Confirm - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                             ctxtGencorreemail.Focus()
                             Exit Sub
@@ -200,7 +204,7 @@ Partial Public Class UsrGenInfoMOD
                     strsql += " ) c1 WHERE 1=1 "
                     strsql &= " and replace(replace(Email1,' ',''),'-','')='" & ctxtGencorreemail.Properties.AccessibleDescription.ToString.Trim.ToUpper.Replace("'", "''") & "'"
                     strsql &= " and clcdcltcode <> '" & ctxtGenpan.Text.Trim.Replace("'", "''") & "'"
-                    strsql &= " and clcdcltcode ='" & ldLgn.ctxtclientcode.Text.Trim.Replace("'", "''") & "'"
+                    strsql &= " and clcdcltcode <> '" & ldLgn.ctxtclientcode.Text.Trim.Replace("'", "''") & "'"
                     If GFOR_Encrypt_Sql = "Y" Then
                         CDataGen = Rnd()
                         strsql &= " ; Code:" & CDataGen
@@ -216,6 +220,7 @@ Partial Public Class UsrGenInfoMOD
                         oGrid.grConClient.DataSource = dtcontra
                         oGrid.StartPosition = FormStartPosition.CenterParent
                         Dim dr As DialogResult = oGrid.ShowDialog(Me)
+                        oGrid.Dispose()
                         If XtraMessageBox.Show("Do you want to save details now?", "Confirm - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                             ctxtGencorreemail.Focus()
                             Exit Sub
