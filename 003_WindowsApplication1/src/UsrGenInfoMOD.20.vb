@@ -80,14 +80,15 @@ Partial Public Class UsrGenInfoMOD
             ' filled. Only CH and CR set e.Cancel. The other branches just move focus to the empty
             ' name field and exit.
             If sender.LatestCdsl = "CH" Then
-                ' This branch has no Exit Sub after the message, so a blank first name still lets
-                ' the remaining PAN checks run.
+                ' This branch exits after the message, so a blank first name stops the remaining
+                ' PAN checks.
                 If CDSLFormvb.loUsrCDSLDetails.ctxtcdslshfirstname.Text.Trim = "" Then
                     If sender.LatestTrasnCode.Text = "" Then Exit Sub
                     Dim diares1 As DialogResult
                     diares1 = XtraMessageBox.Show("First Holder First Name Lastname Cannot be blank " + Chr(13) + " You have to change this also under Change of Name ", "Validation Error")
                     e.Cancel = True
                     CDSLFormvb.loUsrCDSLDetails.ctxtcdslshfirstname.Focus()
+                    Exit Sub
                 End If
 
             ElseIf sender.LatestCdsl = "CR" Then
@@ -392,7 +393,7 @@ Partial Public Class UsrGenInfoMOD
                     CDSLFormvb.loUsrFATCADet.leFatcaSHIDProof1.Text = "1.PAN"
                 End If
 
-            ElseIf sender.text = "CR" Then
+            ElseIf sender.LatestCdsl = "CR" Then
 
                 panResult = "CR"
                 CDSLFormvb.VerifyPAN(panResult)
