@@ -35,8 +35,8 @@ Partial Public Class UsrGenInfoMOD
                         Dim NAME = ctxtGenfirstname.Text.Trim + """" + ctxtGenmiddlename.Text.Trim + """" + ctxtGenlastname.Text.Trim
                         Dim PAN As String = CLEAN_PAN(ctxtGenpan.Properties.AccessibleDescription.Trim, NAME, ctxtGenfathername.Text.Trim, ddpgendob.Text.Trim.ToString, intCDSLAuthCode, False, strcusttype)
                         If strResponseStatus = RC_SUCCESS And strResponseMessage = "VALIDATION_SUCCESS" Then
-                            ' A blank KYC_NUMBER falls to the Else branch, which shows the same
-                            ' CKYC message and stops, just like a match.
+                            ' A blank KYC_NUMBER falls to the Else branch, which flags the record
+                            ' as having no CKYC entry.
                             If KYC_NUMBER.Trim <> "" Then
                                 Dim parts() As String
                                 ' Quotes are stripped and the list is split on commas. The
@@ -57,10 +57,7 @@ Partial Public Class UsrGenInfoMOD
 
                             Else
 
-                                Dim other As DialogResult
-                                other = DevExpress.XtraEditors.XtraMessageBox.Show("CKYC Exist for this PAN, You can Download CKYC ", MsgBoxTitle)
-                                ctxtGenpan.Focus()
-                                Exit Sub
+                                frmcdsl.loUsrCDSLDetails.ntxtcdsluserdifineddata5.Text = 1
 
                             End If
 
