@@ -28,8 +28,7 @@ Partial Public Class UsrGenInfoMOD
                     lcqueryemptytxt += "Select BRANCH_ID as branchid,branch_name as Branchname from CCM_BRANCH_MASTER "
 
                     If LoggedInusersdetails.LoggedInusertype = "R" Then
-                        LoggedInusersdetails.LoggedInuserregionid = Rnd()
-                        lcqueryemptytxt += " WHERE REGION_ID='" & LoggedInusersdetails.LoggedInuserregionid
+                        lcqueryemptytxt += " WHERE REGION_ID='" & LoggedInusersdetails.LoggedInuserregionid & "'"
 
                         Logger.WriteLog(LogCategory.Queries, "Queries " + lcqueryemptytxt)
                         lcqueryemptytxt = CommonCryptoEngine.EncryptSql(lcqueryemptytxt, "UsrGenInfoMOD -> leservicebranch_HandleCreated")
@@ -66,8 +65,8 @@ Partial Public Class UsrGenInfoMOD
     End Sub
 
     Private Sub BorderPanel_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs)
-        Dim rect As System.Drawing.RectangleF = e.Graphics.ClipBounds
-        ' Shrinking by one pixel keeps the right and bottom edges of the outline inside the clip
+        Dim rect As System.Drawing.RectangleF = CType(sender, Control).ClientRectangle
+        ' Shrinking by one pixel keeps the right and bottom edges of the outline inside the panel
         ' area, where they would otherwise be cut off.
         rect.Inflate(-1.0F, -1.0F)
         e.Graphics.DrawRectangle(System.Drawing.Pens.OrangeRed, rect.Left, rect.Top, rect.Width, rect.Height)
@@ -117,12 +116,9 @@ Partial Public Class UsrGenInfoMOD
                 If .Properties.DataSource Is Nothing Then
                     lcqueryemptytxt += "Select CDSL_NEW_DESIGNATION as NEWDES from CCM_DESIGNATION_MAP "
                     lcqueryemptytxt += " WHERE CDSL_DESIGNATION IS NOT NULL"
-                    ' CDbl raises an error for a non-numeric user type. The Catch logs it and
-                    ' leaves DataSource empty, so the load is tried again on the next handle
-                    ' creation.
-                    If CDbl(LoggedInusersdetails.LoggedInusertype) = 1 Then
-                        LoggedInusersdetails.LoggedInuserregionid = Rnd()
-                        lcqueryemptytxt += " WHERE REGION_ID='" & LoggedInusersdetails.LoggedInuserregionid
+                    ' A non-numeric user type counts as 0, so no region filter is added for it.
+                    If Val(LoggedInusersdetails.LoggedInusertype) = 1 Then
+                        lcqueryemptytxt += " AND REGION_ID='" & LoggedInusersdetails.LoggedInuserregionid & "'"
                         Logger.WriteLog(LogCategory.Queries, "Queries " + lcqueryemptytxt)
                         lcqueryemptytxt = CommonCryptoEngine.EncryptSql(lcqueryemptytxt, "UsrGenInfoMOD -> leservicebranch_HandleCreated")
                     End If
