@@ -44,7 +44,8 @@ Partial Public Class UsrGenInfoMOD
                     If frmmain.lnAccounttype = 3 Or frmmain.lnAccounttype = 7 Or frmmain.lnAccounttype = 2 Or frmmain.lnAccounttype = 6 Then
                         frmmain.loUsrCDSLDetails.ctxtcdslmobile1.Text = ""
                         frmmain.loUsrCDSLDetails.chkcdslallwsms.CheckState = CheckState.Unchecked
-                    ElseIf frmmain.lnAccounttype = 5 Or frmmain.lnAccounttype = 7 Or frmmain.lnAccounttype = 4 Then
+                    End If
+                    If frmmain.lnAccounttype = 5 Or frmmain.lnAccounttype = 7 Or frmmain.lnAccounttype = 4 Or frmmain.lnAccounttype = 6 Then
                         frmmain.loUsrNSDLDetails.ctxtnsdlmobile.Text = ""
                         frmmain.loUsrNSDLDetails.ctxtnsdlmobile.Properties.AccessibleDescription = ""
                     End If
@@ -65,7 +66,8 @@ Partial Public Class UsrGenInfoMOD
                             frmmain.loUsrCDSLDetails.ctxtcdslmobile1.Properties.AccessibleDescription = ctxtGenmobileno.Properties.AccessibleDescription.Trim
                         End If
                         frmmain.loUsrCDSLDetails.chkcdslallwsms.CheckState = CheckState.Checked
-                    ElseIf frmmain.lnAccounttype = 5 Or frmmain.lnAccounttype = 7 Or frmmain.lnAccounttype = 4 Or frmmain.lnAccounttype = 6 Then
+                    End If
+                    If frmmain.lnAccounttype = 5 Or frmmain.lnAccounttype = 7 Or frmmain.lnAccounttype = 4 Or frmmain.lnAccounttype = 6 Then
                         If gAppName = "CCMNSDL" Then
                             ' The NSDL mobile is compared by its AccessibleDescription, not its
                             ' text, so a change that alters only the text is not copied.
