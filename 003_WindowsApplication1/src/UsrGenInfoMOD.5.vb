@@ -52,8 +52,8 @@ Partial Public Class UsrGenInfoMOD
         Try
             If SSUSerControl.pcAccsysCode = "AOD" Or SSUSerControl.pcAccsysCode = "TOD" Then
                 If e.OldValue <> "" Then
-                    If leGencorrestate.EditValue <> "" Then
-                        SSUSerControl.loUsrCDSLDetails.ctxtcdslpermanentstate.Text = leGencorrestate.Text
+                    If e.NewValue <> "" Then
+                        SSUSerControl.loUsrCDSLDetails.ctxtcdslpermanentstate.Text = Convert.ToString(e.NewValue)
                         ' Clears the city so one picked for the previous state is not kept.
                         ctxtGencorrecity.Text = ""
                     End If
@@ -122,6 +122,8 @@ Partial Public Class UsrGenInfoMOD
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            frmSearchString.Dispose()
         End Try
     End Sub
 
@@ -131,7 +133,7 @@ Partial Public Class UsrGenInfoMOD
         Try
             If SSUSerControl.pcAccsysCode = "" Then Exit Sub
             ' Option Compare Text already makes this comparison case-insensitive.
-            If UCase(Trim(leGencorrestate.EditValue.ToString)) = "CORRESP" Then Exit Sub
+            If UCase(Trim(Convert.ToString(leGencorrestate.EditValue))) = "CORRESP" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
                 gcSearchSpecifier = "BCC"
                 ' Passes the chosen state's text to the search through gcBSMCode.
@@ -146,6 +148,8 @@ Partial Public Class UsrGenInfoMOD
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            frmSearchString.Dispose()
         End Try
     End Sub
 
