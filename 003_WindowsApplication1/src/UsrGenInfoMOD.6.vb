@@ -36,7 +36,6 @@ Partial Public Class UsrGenInfoMOD
                             For Each lonsdlgurd As Object In gfrmHolderMove.loUsrNSDLDetails.grpnsdlnmguardiandetails.Items
                                 ' Empty space items hold no editor, so they are skipped.
                                 If Not TypeOf (lonsdlgurd) Is EmptySpaceItem Then
-                                    lonsdlgurd.CustomizationFormText._isnotmandatory = True
                                     Call gfrmHolderMove.Setmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianname)
                                     Call gfrmHolderMove.Setmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianaddress1)
                                 End If
@@ -51,7 +50,6 @@ Partial Public Class UsrGenInfoMOD
                             For Each lonsdlgrd As Object In gfrmHolderMove.loUsrNSDLDetails.grpnsdlnmguardiandetails.Items
 
                             If Not TypeOf (lonsdlgrd) Is EmptySpaceItem Then
-                                lonsdlgrd.CustomizationFormText._isnotmandatory = True
                                 Call gfrmHolderMove.Setmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianname)
                                 Call gfrmHolderMove.Setmandatory("In Guardian Details,", (gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianaddress1))
 
@@ -74,7 +72,8 @@ Partial Public Class UsrGenInfoMOD
                         gfrmHolderMove.loUsrNSDLDetails.grpnsdlnmguardiandetails.Enabled = False
                             For Each lonsdl As Object In gfrmHolderMove.loUsrNSDLDetails.grpnsdlnmguardiandetails.Items
                                 If Not TypeOf (lonsdl) Is EmptySpaceItem Then
-                                    lonsdl.CustomizationFormText._isnotmandatory = False
+                                    Call gfrmHolderMove.Resetmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianname)
+                                    Call gfrmHolderMove.Resetmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianaddress1)
                                 End If
                             Next
                     ' Both panels are restored here, including the NSDL nominee group, which the
@@ -86,7 +85,8 @@ Partial Public Class UsrGenInfoMOD
                         gfrmHolderMove.loUsrNSDLDetails.grpnsdlnmguardiandetails.Enabled = False
                             For Each lonsdlminor As Object In gfrmHolderMove.loUsrNSDLDetails.grpnsdlnmguardiandetails.Items
                                 If Not TypeOf (lonsdlminor) Is EmptySpaceItem Then
-                                    lonsdlminor.CustomizationFormText._isnotmandatory = False
+                                    Call gfrmHolderMove.Resetmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianname)
+                                    Call gfrmHolderMove.Resetmandatory("In Guardian Details,", gfrmHolderMove.loUsrNSDLDetails.ctxtnsdlnmguardianaddress1)
                                 End If
                             Next
                 End Select
