@@ -32,13 +32,13 @@ Partial Public Class UsrGenInfoMOD
             If ddpgendob.Text <> "" Then
 
                 lc = ""
-                lc = lc + "select String_Agg(gi_dob, ',') as DOB from dbo.genclinfo_t where gi_pan='" + ddpgendob.Text.Replace("'", "''") + "' and gi_client_id<>'"
+                lc = lc + "select gi_dob as DOB, gi_min from dbo.genclinfo_t where gi_pan='" + ClientOld.loaccmst.loUsrGenInfo.ctxtGenpan.Text.Replace("'", "''") + "' and gi_client_id<>''"
 
                 ' Only modify calls ("M") get the sequence-number exclusion and the encryption
                 ' step. cModifySeed is replaced on every validation.
                 If ClientOld.strCalltype = "M" Then
-                    ClientOld.cModifySeed = CStr(Rnd())
-                    lc = lc + "' and gi_seq_no<>" + ClientOld.cModifySeed
+                    ClientOld.cModifySeed = CStr(ClientOld.cOldSeqno)
+                    lc = lc + " and gi_seq_no<>" + ClientOld.cModifySeed
                     Logger.WriteLog(LogCategory.DEBUG_LEVEL1, "Modify seed is " + lc)
                     lc = CCMService.Common.CommonCryptoEngine.EncryptSql(lc, "<SQL_ENCRYPTION_KEY>")
                     Logger.WriteLog(LogCategory.DEBUG_LEVEL1, "Encrypted SQL is " + lc)
@@ -50,7 +50,7 @@ Partial Public Class UsrGenInfoMOD
                 If ldtcheckdob IsNot Nothing Then
                     If ldtcheckdob.Rows.Count > 0 Then
                         ' Only the first row is read.
-                        If CDate(ddpgendob.Text) > CDate(ldtcheckdob.Rows(0)("DOB")) Then
+                        If CDate(ddpgendob.Text) > Date.Today Then
                             Dim dlgpranga As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("DOB/DOI cannot be future date.", "Information")
                             e.Cancel = True
                             ddpgendob.Focus()
@@ -158,7 +158,11 @@ Partial Public Class UsrGenInfoMOD
             ' For CDSL account types, the CDSL DOB mirrors this date and is locked against
             ' separate editing.
             If ClientOld.loaccmst.lnAccounttype = 2 Or ClientOld.loaccmst.lnAccounttype = 3 Or ClientOld.loaccmst.lnAccounttype = 6 Or ClientOld.loaccmst.lnAccounttype = 7 Then
-                ClientOld.loaccmst.loUsrCDSLDetails.ddpcdsldob.DateTime = CDate(ddpgendob.Text)
+                If ddpgendob.Text <> "" Then
+                    ClientOld.loaccmst.loUsrCDSLDetails.ddpcdsldob.DateTime = CDate(ddpgendob.Text)
+                Else
+                    ClientOld.loaccmst.loUsrCDSLDetails.ddpcdsldob.EditValue = Nothing
+                End If
                 ClientOld.loaccmst.loUsrCDSLDetails.ddpcdsldob.Enabled = False
             End If
 
