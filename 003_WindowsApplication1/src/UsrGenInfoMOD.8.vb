@@ -81,6 +81,7 @@ Partial Public Class UsrGenInfoMOD
                     ' digits.
                     If IsNumeric(sender.Text.ToString.Trim.Replace(" ", "")) = True Then
                         Dim result As DialogResult = XtraMessageBox.Show("Permanant Address Line-1 starting with Characters is not allowed", "Information")
+                        e.Cancel = True
                         sender.focus()
                         Exit Sub
                     End If
@@ -150,7 +151,7 @@ Partial Public Class UsrGenInfoMOD
                 ' String.Contains is case-sensitive even under Option Compare Text, while the "="
                 ' against the first name is not. The check only runs when a first name exists, so
                 ' strtradd never starts with a space.
-                If ctxtGenpermline1.Text.Contains(strtradd) = True Or ctxtGencorreline1.Text = ctxtGenfirstname.Text Then
+                If ctxtGenpermline1.Text.Contains(strtradd) = True Or ctxtGenpermline1.Text = ctxtGenfirstname.Text Then
                     Dim result As DialogResult = XtraMessageBox.Show("Pls fill the Existing Customer's Address for Party in Address Line 1 ", "Information")
                     ctxtGenpermline1.Focus()
 
