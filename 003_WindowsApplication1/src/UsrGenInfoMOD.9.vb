@@ -130,6 +130,8 @@ Partial Public Class UsrGenInfoMOD
 
         Catch ex As Exception
             mlogerror(ex, Nothing)
+        Finally
+            frmCommonSearch.Dispose()
         End Try
     End Sub
 
