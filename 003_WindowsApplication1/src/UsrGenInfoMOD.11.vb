@@ -154,6 +154,8 @@ Partial Public Class UsrGenInfoMOD
 
         Catch ex As Exception
             GenShowError(ex, Nothing)
+        Finally
+            frmGCommsrch.Dispose()
         End Try
 
     End Sub
