@@ -32,9 +32,11 @@ Partial Public Class UsrGenInfoMOD
                 lfReconfirm.mcvalue = ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim
                 Dim dig = lfReconfirm.ShowDialog(Me)
                 If lfReconfirm.pbverified = False Then
+                    lfReconfirm.Dispose()
                     ctxtGenmobileno.Focus()
                     Exit Sub
                 End If
+                lfReconfirm.Dispose()
             End If
             If AccInfo.loForm.lnAccounttype = 2 Or AccInfo.loForm.lnAccounttype = 3 Or AccInfo.loForm.lnAccounttype = 6 Or AccInfo.loForm.lnAccounttype = 7 Then                    'if trading only account..set mobileno, else no
                 If ctxtGenmobileno.Properties.AccessibleDescription.ToString.Trim <> "" Then
@@ -71,6 +73,7 @@ Partial Public Class UsrGenInfoMOD
                         frmshchgclt.grConClient.DataSource = llres
                         frmshchgclt.StartPosition = FormStartPosition.CenterParent
                         Dim lResult = frmshchgclt.ShowDialog(Me)
+                        frmshchgclt.Dispose()
                         Dim mcVal2 = XtraMessageBox.Show(StrCon.lcclichgeclt, StrCon.LcstrMsgConf & Me.Text, MessageBoxButtons.YesNo)
                         If mcVal2 = System.Windows.Forms.DialogResult.No Then
                             ctxtGenmobileno.Focus()
@@ -103,6 +106,7 @@ Partial Public Class UsrGenInfoMOD
                             frmshchgclt.grConClient.DataSource = llres
                             frmshchgclt.StartPosition = FormStartPosition.CenterParent
                             Dim lResult = frmshchgclt.ShowDialog(Me)
+                            frmshchgclt.Dispose()
                             Dim mcVal2 = XtraMessageBox.Show(StrCon.lcclichgeclt, StrCon.LcstrMsgConf & Me.Text, MessageBoxButtons.YesNo)
                             If mcVal2 = System.Windows.Forms.DialogResult.No Then
                                 Dim mcfoc = ctxtGenmobileno.Focus()
@@ -134,6 +138,7 @@ Partial Public Class UsrGenInfoMOD
                         frmshchgclt.grConClient.DataSource = llres
                         frmshchgclt.StartPosition = FormStartPosition.CenterParent
                         frmshchgclt.ShowDialog(Me)
+                        frmshchgclt.Dispose()
                         Dim mcVal2 = XtraMessageBox.Show(StrCon.lcclichgeclt, StrCon.LcstrMsgConf & Me.Text, MessageBoxButtons.YesNo)
                         If mcVal2 = System.Windows.Forms.DialogResult.No Then
                             ctxtGenmobileno.Focus()
