@@ -49,9 +49,11 @@ Partial Public Class UsrGenInfo
                 ' If the number is not verified, focus returns and the copy and duplicate checks
                 ' below do not run.
                 If ReconfirmData.pbverified = False Then
+                    ReconfirmData.Dispose()
                     ctxtGenmobileno.Focus()
                     Exit Sub
                 End If
+                ReconfirmData.Dispose()
             End If
 
 
@@ -131,6 +133,7 @@ Partial Public Class UsrGenInfo
                         frm.grConClient.DataSource = CheckDuplicate
                         frm.StartPosition = FormStartPosition.CenterParent
                         frm.ShowDialog(Me)
+                        frm.Dispose()
                         ' Answering No sends focus back and skips the all-client check below.
                         ' Answering Yes lets validation continue.
                         If XtraMessageBox.Show("Details saved are not proper. Do you still want to proceed " & vbCrLf & "& take the risk of marking the client Inactive? ", gblMessageCaption & " : " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
@@ -171,6 +174,7 @@ Partial Public Class UsrGenInfo
                             frm.grConClient.DataSource = CheckDuplicate
                             frm.StartPosition = FormStartPosition.CenterParent
                             Dim result1 As DialogResult = frm.ShowDialog(Me)
+                            frm.Dispose()
                             If XtraMessageBox.Show("Details saved are not proper. Do you still want to proceed " & vbCrLf & "& take the risk of marking the client Inactive? ", gblMessageCaption & " : " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
                                 ctxtGenmobileno.Focus()
                                 Exit Sub
@@ -208,6 +212,7 @@ Partial Public Class UsrGenInfo
                         frm.grConClient.DataSource = CheckDuplicate
                         frm.StartPosition = FormStartPosition.CenterParent
                         frm.ShowDialog(Me)
+                        frm.Dispose()
                         If XtraMessageBox.Show("Details saved are not proper. Do you still want to proceed " & vbCrLf & "& take the risk of marking the client Inactive? ", gblMessageCaption & " : " & Me.Text, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
                             ctxtGenmobileno.Focus()
                             Exit Sub
