@@ -59,7 +59,6 @@ Partial Public Class UsrKRADetails
     Private Sub lethkragender_HandleCreated(sender As Object, e As EventArgs) Handles lethkragender.HandleCreated
         Dim Sql As String = ""
         Dim ErrMsg As String = ""
-        lethkragender.Properties.DataSource = Nothing
         Try
             If lethkragender.Properties.DataSource Is Nothing Then
                 ' The query is two resource fragments joined in this order, with the second
