@@ -21,10 +21,10 @@ Partial Public Class UsrKRADetails
 			' stays Nothing and the next handle creation tries again.
 			If lethkraresproof.Properties.DataSource Is Nothing Then
 				lstrSqlStatement = "SELECT * FROM (" & _
-					"SELECT flg_kratype, dsc_kratype " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
-					" SELECT * FROM (" & _
-					"SELECT flg_kratype, dsc_kratype " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
-					" AND CHR_STATUS <> '06' ORDER BY seq_id"
+					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
+					" UNION ALL SELECT * FROM (" & _
+					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG'" & _
+					" AND CHR_STATUS <> '06' ORDER BY seq_id" & ")"
 
 				' Only when gintEDType is 1 is the statement salted and encrypted before FillData
 				' gets it. For any other value it is sent as plain text.
@@ -77,8 +77,8 @@ Partial Public Class UsrKRADetails
 					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER, 'A' AS STATUSTYPE " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
 					"UNION ALL " & _
 					"SELECT * FROM (" & _
-					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER, 'C' AS STATUSTYPE " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
-					" AND CHR_STATUS <> '06'"
+					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER, 'C' AS STATUSTYPE " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG'" & _
+					" AND CHR_STATUS <> '06' ORDER BY seq_id" & ")"
 
 				If gintEDType = 1 Then
 					gstrSQLCode = CStr(Rnd())
@@ -118,8 +118,8 @@ Partial Public Class UsrKRADetails
 					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER, 'A' AS STATUSTYPE " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
 					"UNION ALL " & _
 					"SELECT * FROM (" & _
-					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER, 'C' AS STATUSTYPE " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG' ORDER BY seq_id" & ") " & _
-					" AND CHR_STATUS <> '06'"
+					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER, 'C' AS STATUSTYPE " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'NAM_UCICCATEG'" & _
+					" AND CHR_STATUS <> '06' ORDER BY seq_id" & ")"
 
 				If gintEDType = 1 Then
 					gstrSQLCode = CStr(Rnd())
@@ -154,9 +154,9 @@ Partial Public Class UsrKRADetails
 			If lethkraipvflag.Properties.DataSource Is Nothing Then
 				lstrSqlStatement = "SELECT * FROM (" & _
 					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER" & " " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'FLG_IPV_STS' ORDER BY seq_id" & ") " & _
-					" SELECT * FROM (" & _
-					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER" & " " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'FLG_IPV_STS' ORDER BY seq_id" & ") " & _
-					" AND CHR_STATUS <> '06' ORDER BY seq_id"
+					" UNION ALL SELECT * FROM (" & _
+					"SELECT flg_kratype AS KEY, dsc_kratype AS DISPLAYMEMBER" & " " & "FROM tbl_system_format_mst WHERE flg_mastertype = 'HKRA' AND nam_fieldname = 'FLG_IPV_STS'" & _
+					" AND CHR_STATUS <> '06' ORDER BY seq_id" & ")"
 
 				If gintEDType = 1 Then
 					gstrSQLCode = CStr(Rnd())
