@@ -20,27 +20,27 @@ Partial Public Class UsrKRADetails
 
 
             If sender.EditValue.ToString = "01-Resident Individual" Then
-                If sender.EditValue = "01-Resident Individual" Then
+                If sender Is lefhkraresstatus Then
                     ' Both the value and the displayed text are set to "NA" before the lookup is
                     ' disabled, so the proof field is locked showing NA.
                     lefhkraresproof.EditValue = "NA"
                     lefhkraresproof.Text = "NA"
                     lefhkraresproof.Enabled = False
-                ElseIf sender.EditValue = "02-Minor" Then
+                ElseIf sender Is leshkraresstatus Then
                     leshkraresproof.EditValue = "NA"
                     leshkraresproof.Text = "NA"
                     leshkraresproof.Enabled = False
-                ElseIf sender.EditValue = "15-Foreign National" Then
+                ElseIf sender Is lethkraresstatus Then
                     lethkraresproof.EditValue = "NA"
                     lethkraresproof.Text = "NA"
                     lethkraresproof.Enabled = False
                 End If
             Else
-                If sender.EditValue = "01-Resident Individual" Then
+                If sender Is lefhkraresstatus Then
                     lefhkraresproof.Enabled = True
-                ElseIf sender.EditValue = "02-Minor" Then
+                ElseIf sender Is leshkraresstatus Then
                     leshkraresproof.Enabled = True
-                ElseIf sender.EditValue = "15-Foreign National" Then
+                ElseIf sender Is lethkraresstatus Then
                     lethkraresproof.Enabled = True
                 End If
             End If
