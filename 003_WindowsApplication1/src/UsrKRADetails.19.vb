@@ -57,10 +57,9 @@ Partial Public Class UsrKRADetails
             MainScreen.loUsrLDDetails.ctxtldgasserviceprovider.Text = String.Empty
 
             ' Under Option Compare Text this comparison ignores case, so any casing of the
-            ' placeholder counts as unset. And evaluates both sides, so a Nothing EditValue on
-            ' either lookup throws here and goes to the Catch. The fields above are already
-            ' cleared by then, but the expiry date is left alone.
-            If (lefhkracorraddressproof.EditValue).ToString.Trim <> "-Select-" And (lefhkraPFRAddproof.EditValue).ToString.Trim <> "-Select-" Then
+            ' placeholder counts as unset. And evaluates both sides, and a Nothing EditValue on
+            ' either lookup reads as an empty string.
+            If Convert.ToString(lefhkracorraddressproof.EditValue).Trim <> "-Select-" And Convert.ToString(lefhkraPFRAddproof.EditValue).Trim <> "-Select-" Then
                 MainScreen.loUsrLDDetails.ddpldpassportexpirydate.Text = String.Empty
 
             End If
