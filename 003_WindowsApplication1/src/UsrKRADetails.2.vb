@@ -86,6 +86,7 @@ Partial Public Class UsrKRADetails
             lefhkracorraddressstate.Properties.SearchMode = SearchMode.AutoComplete
             lefhkracorraddressstate.Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.SingleClick
             lefhkracorraddressstate.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
+            lefhkracorraddressstate.Properties.Columns.Clear()
             lefhkracorraddressstate.Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("kra_state_code", 20, "KRASTATECODE"))
             lefhkracorraddressstate.Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("kra_state_desc", 20, "KRASTATEDESC"))
             lefhkracorraddressstate.Properties.DisplayMember = "kra_state_desc"
