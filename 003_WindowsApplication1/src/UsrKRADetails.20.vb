@@ -20,9 +20,9 @@ Partial Public Class UsrKRADetails
            Or LdApplicationObj.SelectedLdCocoonId = 5 Or LdApplicationObj.SelectedLdCocoonId = 7 Then
 
 
-                ' If EditValue is Nothing, ToString throws here. The Catch below logs it, and the
-                ' permanent address block is then skipped as well.
-                If Not String.IsNullOrEmpty(lefhkracorraddressproof.EditValue.ToString.Trim) Then
+                ' If EditValue is Nothing, the correspondence block is skipped and the permanent
+                ' address block still runs.
+                If lefhkracorraddressproof.EditValue IsNot Nothing AndAlso Not String.IsNullOrEmpty(lefhkracorraddressproof.EditValue.ToString.Trim) Then
 
                     ' EditValue is compared against eAdd_ProofID members and raw lookup ids. Any
                     ' proof id not listed falls through to the "other bill" fields under Case
@@ -106,10 +106,8 @@ Partial Public Class UsrKRADetails
                             End If
                     End Select
                 End If
-                ' The same check as for the correspondence proof. A Nothing EditValue here also
-                ' ends in the Catch, but only after the correspondence fields were already
-                ' written.
-                If Not String.IsNullOrEmpty(lefhkraPFRAddproof.EditValue.ToString.Trim) Then
+                ' As with the correspondence check, a Nothing EditValue here skips the block.
+                If lefhkraPFRAddproof.EditValue IsNot Nothing AndAlso Not String.IsNullOrEmpty(lefhkraPFRAddproof.EditValue.ToString.Trim) Then
 
                     ' The same mapping as the correspondence block, except that it reads the PFR
                     ' reference, date and state controls. Because this block runs second, its
