@@ -66,7 +66,7 @@ Partial Public Class UsrKRADetails
             ElseIf e.PrevFocusedColumn.FieldName = "txtKYCNo" Then
                 ' The length check must stay ahead of Substring(3, 1), which throws on a string
                 ' shorter than 4 characters.
-                If objMainForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Length = 10 And grvwkradirector.GetRowCellValue(rowIdx, "txtKYCNo").ToString.Trim <> "" And gblClientSettings(16) = "<setting-b>" Then
+                If Len(objMainForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription) = 10 And grvwkradirector.GetRowCellValue(rowIdx, "txtKYCNo").ToString.Trim <> "" And gblClientSettings(16) = "<setting-b>" Then
                     If objMainForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Substring(3, 1) = "P" And (UCase(grvwkradirector.GetRowCellValue(rowIdx, "txtKYCNo").ToString) <> "<kra-status>") = True Then
                         DevExpress.XtraEditors.XtraMessageBox.Show("For Individual Applicant, KRA PAN and Trade Pan should be same. Please enter proper pan", "Info")
                         grvwkradirector.FocusedColumn = e.PrevFocusedColumn
@@ -197,7 +197,7 @@ Partial Public Class UsrKRADetails
 
                 If gblClientSettings(16) = "<setting-b>" Then
                     ' The bank account is compared with the PAN control's AccessibleDescription.
-                    If grvwkradirector.GetRowCellValue(rowIdx, "txtBankAC").ToString.Trim = objMainForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.ToString.Trim Then
+                    If grvwkradirector.GetRowCellValue(rowIdx, "txtBankAC").ToString.Trim = Trim(objMainForm.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription) Then
                         Dim result11 As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Old Bank Acc and new Bank Acc should not be same.", "Info")
                         grvwkradirector.FocusedColumn = e.PrevFocusedColumn
                         Exit Sub
