@@ -23,8 +23,8 @@ Partial Public Class UsrKRADetails
 
         If e.KeyCode = Keys.Enter Then
             If grvwkradirector.FocusedColumn.FieldName = "fhkradirectordin" Then
-                ' A row is appended only when the focused handle differs from RowCount.
-                If grvwkradirector.RowCount <> grvwkradirector.FocusedRowHandle Then
+                ' A row is appended only when the last row is focused.
+                If grvwkradirector.FocusedRowHandle = grvwkradirector.RowCount - 1 Then
                     grvwkradirector.AddNewRow()
                     grvwkradirector.UpdateCurrentRow()
                     grvwkradirector.FocusedRowHandle = grvwkradirector.RowCount - 1
@@ -43,8 +43,8 @@ Partial Public Class UsrKRADetails
         If grvwkradirector.FocusedColumn.FieldName = "fhkradclno" Then
             Exit Sub
         Else
-            If IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString().Trim()) Then
-                If grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString().Trim() = "" Then
+            If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim() = "" Then
+                If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim() = "" Then
                     e.Cancel = True
                 End If
                 e.Cancel = True
@@ -57,10 +57,10 @@ Partial Public Class UsrKRADetails
         If UC.SharedDetails.GMNLoginuser = "" Then
             Exit Sub
         End If
-        ' Leaving validation on the director name column appends a new row and focuses the last
-        ' row.
+        ' Leaving validation on the director name column of the last row appends a new row and
+        ' focuses it.
         If grvwkradirector.FocusedColumn.FieldName = "fhkradirectorname" Then
-            If grvwkradirector.RowCount <> grvwkradirector.FocusedRowHandle Then
+            If grvwkradirector.FocusedRowHandle = grvwkradirector.RowCount - 1 Then
                 grvwkradirector.AddNewRow()
                 Dim valid As Boolean = grvwkradirector.UpdateCurrentRow()
                 grvwkradirector.FocusedRowHandle = grvwkradirector.RowCount - 1
@@ -212,7 +212,7 @@ Partial Public Class UsrKRADetails
             End If
             ' Each proof type writes the number into its field on the main customer form. Values
             ' not listed copy nothing.
-            Select Case lefhkraPFRAddproof.EditValue.ToString.Trim
+            Select Case Convert.ToString(lefhkraPFRAddproof.EditValue).Trim
                 Case "PASSPORT"
                     UC.SharedDetails.loUsrLDDetails.ctxtldpassportnumber.Text = ctxtfhkraPFRrefid.Text
                 Case "DRIVING LICENSE"
