@@ -23,7 +23,7 @@ Partial Public Class UsrKRADetails
         If fomain.loc_applicantid = "" Then : Exit Sub : End If
         If sender.editvalue = "Y" Then
 
-            If ddpfhkraipvdate.Text = "" Then
+            If (sender.name = "lefhkraipvflag" AndAlso ddpfhkraipvdate.Text = "") OrElse (sender.name = "leshkraipvflag" AndAlso ddpshkraipvdate.Text = "") OrElse (sender.name = "lethkraipvflag" AndAlso ddpthkraipvdt.Text = "") Then
                 ' Format turns the current date into a dd-MMM-yyyy string, which converts back
                 ' into a DateTime with no time part.
                 If sender.name = "lefhkraipvflag" Then ddpfhkraipvdate.DateTime = Format(gCurrentDate, "dd-MMM-yyyy")
@@ -50,10 +50,24 @@ Partial Public Class UsrKRADetails
                 End If
             End If
         ElseIf sender.editvalue = "N" Then
-            ddpfhkraipvdate.Text = String.Empty
-            ctxtfhkraIPVPersonname.Text = String.Empty
-            ctxtfhkraIPVDesignation.Text = String.Empty
-            ctxtfhkraIPVOrgname.Text = String.Empty
+            If sender.name = "lefhkraipvflag" Then
+                ddpfhkraipvdate.Text = String.Empty
+                ctxtfhkraIPVPersonname.Text = String.Empty
+                ctxtfhkraIPVDesignation.Text = String.Empty
+                ctxtfhkraIPVOrgname.Text = String.Empty
+            End If
+            If sender.name = "leshkraipvflag" Then
+                ddpshkraipvdate.Text = String.Empty
+                ctxtshkraIPVPersonname.Text = String.Empty
+                ctxtshkraIPVDesignation.Text = String.Empty
+                ctxtshkraIPVOrgname.Text = String.Empty
+            End If
+            If sender.name = "lethkraipvflag" Then
+                ddpthkraipvdt.Text = String.Empty
+                ctxtthkraIPVPersonname.Text = String.Empty
+                ctxtthkraIPVDesignation.Text = String.Empty
+                ctxtthkraIPVOrgname.Text = String.Empty
+            End If
         End If
     End Sub
 
@@ -89,7 +103,7 @@ Partial Public Class UsrKRADetails
 
         ' The permanent address reference ID follows the correspondence one only while both proof
         ' types hold the same value.
-        If lefhkraPFRAddproof.EditValue.ToString().Trim() = lefhkracorraddressproof.EditValue.ToString().Trim() Then
+        If Convert.ToString(lefhkraPFRAddproof.EditValue).Trim() = Convert.ToString(lefhkracorraddressproof.EditValue).Trim() Then
             ctxtfhkraPFRrefid.Text = ctxtfhkracorrrefid.Text
         End If
         ' This test uses the display text, not the EditValue. When the proof is "Aadhar", the
@@ -114,7 +128,7 @@ Partial Public Class UsrKRADetails
                 DxValidationProvider1.SetValidationRule(ddpfhkracorrproofdt, oDXValidationProvider)
             End If
 
-            If lefhkraPFRAddproof.EditValue.ToString().Trim() = lefhkracorraddressproof.EditValue.ToString().Trim() Then
+            If Convert.ToString(lefhkraPFRAddproof.EditValue).Trim() = Convert.ToString(lefhkracorraddressproof.EditValue).Trim() Then
                 ddpfhkrapfrproofdt.DateTime = ddpfhkracorrproofdt.DateTime
             End If
         End If
