@@ -77,6 +77,7 @@ Partial Public Class UsrKRADetails
         ' The other-state text is copied to the permanent address only when its address proof and
         ' state both match the correspondence address. ToString needs all four lookups to hold a
         ' value.
+        If lefhkraPFRAddproof.EditValue Is Nothing OrElse lefhkracorraddressproof.EditValue Is Nothing OrElse lefhkrapfrstate.EditValue Is Nothing OrElse lefhkracorraddressstate.EditValue Is Nothing Then Exit Sub
         If lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
             If lefhkrapfrstate.EditValue.ToString.Trim = lefhkracorraddressstate.EditValue.ToString.Trim Then
                 ctxtfhkrapfrstateother.Text = ctxtfhkracorrstateother.Text
@@ -88,6 +89,7 @@ Partial Public Class UsrKRADetails
     ''' Same rule as the first holder, for the second holder.
     ''' </summary>
     Private Sub ctxtshkracorrstateother_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxtshkracorrstateother.Validated
+        If leshkrapfraddproof.EditValue Is Nothing OrElse leshkracorraddproof.EditValue Is Nothing OrElse leshkrapfrstate.EditValue Is Nothing OrElse leshkracorrstate.EditValue Is Nothing Then Exit Sub
         If leshkrapfraddproof.EditValue.ToString.Trim = leshkracorraddproof.EditValue.ToString.Trim Then
             If leshkrapfrstate.EditValue.ToString.Trim = leshkracorrstate.EditValue.ToString.Trim Then
                 ctxtshkrapfrstateother.Text = ctxtshkracorrstateother.Text
@@ -100,6 +102,7 @@ Partial Public Class UsrKRADetails
     ''' Same rule as the first holder, for the third holder.
     ''' </summary>
     Private Sub ctxtthkracorrstateother_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxtthkracorrstateother.Validated
+        If lethkrapfraddproof.EditValue Is Nothing OrElse lethkracorraddproof.EditValue Is Nothing OrElse lethkrapfrstate.EditValue Is Nothing OrElse lethkracorrstate.EditValue Is Nothing Then Exit Sub
         If lethkrapfraddproof.EditValue.ToString.Trim = lethkracorraddproof.EditValue.ToString.Trim Then
             If lethkrapfrstate.EditValue.ToString.Trim = lethkracorrstate.EditValue.ToString.Trim Then
                 ctxtthkrapfrstateother.Text = ctxtthkracorrstateother.Text
