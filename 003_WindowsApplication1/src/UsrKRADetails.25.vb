@@ -78,18 +78,18 @@ Partial Public Class UsrKRADetails
 
 #Region "Nationality Tab"
     Private Sub lethkraothernationality_Validated(ByVal sender As Object, ByVal e As System.EventArgs) _
-        Handles lefhkraothernationality.Validated, leshkraothernationality.Validated
+        Handles lefhkraothernationality.Validated, leshkraothernationality.Validated, lethkraothernationality.Validated
         Try
             ' This runs only during creation. In modify mode the FATCA nationality fields are left
             ' untouched.
             If createmodify = ADD Then
-                If sender.Name = "leshkranationality" Then
+                If sender.Name = "leshkraothernationality" Then
                     If UCase(leshkranationality.Text) = "INDIAN" Then
                         gloUsrKRA.loUsrFATCADet.lefatcaSHNationality.EditValue = leshkraothernationality.EditValue
                         ' The FATCA display text is upper-cased.
                         gloUsrKRA.loUsrFATCADet.lefatcaSHNationality.Text = UCase(leshkraothernationality.Text)
                     End If
-                ElseIf sender.Name = "lethkranationality" Then
+                ElseIf sender.Name = "lethkraothernationality" Then
                     If UCase(lethkranationality.Text) = "INDIAN" Then
                         gloUsrKRA.loUsrFATCADet.lefatcaTHNationality.EditValue = lethkraothernationality.EditValue
                         gloUsrKRA.loUsrFATCADet.lefatcaTHNationality.Text = UCase(lethkraothernationality.Text)
