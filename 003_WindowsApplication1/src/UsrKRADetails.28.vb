@@ -22,9 +22,6 @@ Partial Public Class UsrKRADetails
     Private Sub leCountryofIncorporation_HandleCreated(sender As Object, e As EventArgs) Handles leCountryofIncorporation.HandleCreated, leCountryofResidence.HandleCreated, leTINIssuingCountry.HandleCreated, leshCountryofIncorporation.HandleCreated, leshCountryofResidence.HandleCreated, leshTINIssuingCountry.HandleCreated, lethCountryofIncorporation.HandleCreated, lethCountryofResidence.HandleCreated, lethTINIssuingCountry.HandleCreated, leckpoaCountryofIncorporation.HandleCreated, leckpoaCountryofResidence.HandleCreated, leckpoaTINIssuingCountry.HandleCreated, leckgurCountryofIncorporation.HandleCreated, leckgurCountryofResidence.HandleCreated, leckgurTINIssuingCountry.HandleCreated
         Dim strSqlString As String = ""
         Dim strError As String = ""
-        ' Clearing the source first makes the check below always pass, so the list is queried
-        ' again each time a handle is created.
-        sender.Properties.DataSource = Nothing
         Try
             If sender.Properties.DataSource Is Nothing Then
                 ' The blank first row gives the user an empty choice ahead of the real countries.
@@ -66,7 +63,7 @@ Partial Public Class UsrKRADetails
         Dim strError As String = ""
         Try
             With sender
-                ' Unlike the country lists, a lookup that already has data is not queried again.
+                ' As with the country lists, a lookup that already has data is not queried again.
                 If .Properties.DataSource Is Nothing Then
                     ' The blank row with value '0' lets a holder have no risk category.
                     strSqlString = "SELECT  '' ""RISK_CATEGORY"", '0' ""VALUE"" FROM DUAL "
