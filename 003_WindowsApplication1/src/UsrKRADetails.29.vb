@@ -111,9 +111,9 @@ Partial Public Class UsrKRADetails
                 strSql = CommonCryptoEngine.EncryptSql(strSql, "YOUR_SQL_ENCRYPTION_KEY")
             End If
             ldtTable = CommonFuncsDLL.GetData(strSql, gDBUserName, gDBPassword, gDBServerNames(0), strErr, gConnectionForEncryption)
-            ' An empty result makes Rows(0) throw, and that is logged without a message. Equal
-            ' values also show the warning, because only a Compare result below zero passes.
-            If Not (DateTime.Compare(CDate(ldtTable.Rows(0)("S")), CDate(ldtTable.Rows(0)("U"))) < 0) Then
+            ' An empty result makes Rows(0) throw, and that is logged without a message. A
+            ' negative day difference means the declaration date is later than now.
+            If CDbl(ldtTable.Rows(0)("LDCDateDiff")) < 0 Then
                 Dim ldrRes As DialogResult
                 ldrRes = XtraMessageBox.Show(" Declaration Date is Greater than Today Date. ", "KRA")
                 sender.Focus()
