@@ -139,9 +139,6 @@ Partial Public Class UsrKRADetails
     Private Sub lefhkragender_HandleCreated(sender As Object, e As EventArgs) Handles lefhkragender.HandleCreated
         Dim lcQuery As String = ""
         Dim lcWhere As String = ""
-        ' The data source is cleared first, so the check below always passes and the list reloads
-        ' on every handle creation.
-        lefhkragender.Properties.DataSource = Nothing
 
         Try
             If lefhkragender.Properties.DataSource Is Nothing Then
