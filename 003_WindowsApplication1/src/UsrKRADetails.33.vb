@@ -59,7 +59,7 @@ Partial Class UsrKRADetails
         Dim lindex As Integer
 
 
-        If gaSelectionValues(16) <> gloSettings.DesktopMessage.Instance.GetMessage(1389142) Or gaSelectionValues(16) <> gloSettings.DesktopMessage.Instance.GetMessage(1486886) Then
+        If gaSelectionValues(16) <> gloSettings.DesktopMessage.Instance.GetMessage(1389142) And gaSelectionValues(16) <> gloSettings.DesktopMessage.Instance.GetMessage(1486886) Then
             If CallByName(sender.Text, gloSettings.DesktopMessage.Instance.GetMessage(1366179), CallType.Get) = "" Then
                 Exit Sub
             End If
@@ -67,17 +67,17 @@ Partial Class UsrKRADetails
             ' CompareMethod.Text finds either "a" or "A".
             lindex = InStr(CStr(sender.Text), "a", CompareMethod.Text)
             If lindex > 0 Then
-                ' Each rejection in this block only shows a message and calls Focus. e.Cancel is
-                ' never set here.
+                ' Each rejection in this block shows a message and sets e.Cancel, which keeps the
+                ' focus in the editor.
                 Dim reply As DialogResult = XtraMessageBox.Show(gloSettings.DesktopMessage.Instance.GetMessage(1500817), gloSettings.DesktopMessage.Instance.GetMessage(1500876))
-                sender.Focus()
+                e.Cancel = True
                 Exit Sub
             Else
                 ' Values under 12 characters are rejected. Exactly 12 characters gets the repeat
                 ' check below. Longer values reach the empty Else and this handler accepts them.
                 If CallByName(sender.Text, gloSettings.DesktopMessage.Instance.GetMessage(1366179), CallType.Get).ToString.Length < 12 Then
                     Dim reply As DialogResult = XtraMessageBox.Show(gloSettings.DesktopMessage.Instance.GetMessage(1500937), gloSettings.DesktopMessage.Instance.GetMessage(1500998))
-                    sender.Focus()
+                    e.Cancel = True
                     Exit Sub
                 ElseIf CallByName(sender.Text, gloSettings.DesktopMessage.Instance.GetMessage(1366179), CallType.Get).ToString.Length = 12 Then
                     ' Removes every occurrence of the piece returned for arguments 0 and 1. If
@@ -85,7 +85,7 @@ Partial Class UsrKRADetails
                     ' rejected.
                     If Replace(CStr(sender.Text), CallByName(sender.Text, gloSettings.DesktopMessage.Instance.GetMessage(742805), CallType.Get, 0, 1), "").Trim().Length = 0 Then
                         Dim reply As DialogResult = XtraMessageBox.Show(gloSettings.DesktopMessage.Instance.GetMessage(1485495), gloSettings.DesktopMessage.Instance.GetMessage(1500998))
-                        sender.Focus()
+                        e.Cancel = True
                         Exit Sub
                     End If
                 Else
