@@ -134,8 +134,6 @@ Partial Public Class UsrKRADetails
     End Sub
     Private Sub leCKYCGender_HandleCreated(sender As Object, e As EventArgs) Handles leCKYCGender.HandleCreated
         Dim ls_SQL As String = "", ls_err As String = ""
-        ' Clearing first makes the list reload from the server every time the handle is created.
-        leCKYCGender.Properties.DataSource = Nothing
         Try
             If Me.leCKYCGender.Properties.DataSource Is Nothing Then
                 ls_SQL = ls_SQL & " select rcm_id as rcm_fer_id, rcm_name as rcm_pgr_id"
@@ -169,8 +167,6 @@ Partial Public Class UsrKRADetails
 
     Private Sub leRiskAssessmenttype_HandleCreated(sender As Object, e As EventArgs) Handles leRiskAssessmenttype.HandleCreated
         Dim ls_SQL As String = "", ls_err As String = ""
-        ' Clearing first makes the list reload from the server every time the handle is created.
-        leRiskAssessmenttype.Properties.DataSource = Nothing
         Try
             If Me.leRiskAssessmenttype.Properties.DataSource Is Nothing Then
                 ' UNION merges five reference groups and drops identical id/name pairs. With no
