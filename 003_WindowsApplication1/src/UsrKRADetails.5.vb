@@ -168,8 +168,8 @@ Partial Public Class UsrKRADetails
                     BOKRAAddress.loUsrLDDetails.leldmaritalstatus.EditValue = "Married"
                     BOKRAAddress.loUsrLDDetails.leldmaritalstatus.Text = "Married"
                 ElseIf sender.text.Trim = "Single" Then
-                    BOKRAAddress.loUsrLDDetails.leldmaritalstatus.EditValue = "Married Filled"
-                    BOKRAAddress.loUsrLDDetails.leldmaritalstatus.Text = "Married Filled"
+                    BOKRAAddress.loUsrLDDetails.leldmaritalstatus.EditValue = "Single"
+                    BOKRAAddress.loUsrLDDetails.leldmaritalstatus.Text = "Single"
                 ElseIf sender.text.Trim = "" Then
                     BOKRAAddress.loUsrLDDetails.leldmaritalstatus.EditValue = "--Select--"
                     BOKRAAddress.loUsrLDDetails.leldmaritalstatus.Text = "--Select--"
