@@ -50,7 +50,7 @@ Partial Public Class UsrKRADetails
 
                 stQry = "Select Slab_Not_In_Rs, DESCRIPTION" &
                         " FROM PARAM_MF_INCOME_MASTER" &
-                        " WHERE ActiveSW=''Y''" &
+                        " WHERE ActiveSW='Y'" &
                         " ORDER BY DESCRIPTION"
 
                 ' In this environment the query is logged in readable form first and then
