@@ -13,14 +13,13 @@ Partial Public Class UsrKRADetails
 
 #Region "Maintenance"
     ''' <summary>
-    ''' Gender list. The source is cleared just below, so the guard always passes here and the load
-    ''' runs on every handle creation.
+    ''' Gender list. The guard keeps a recreated handle from querying again and adding the same
+    ''' column a second time.
     ''' </summary>
     Private Sub leshkragender_HandleCreated(sender As Object, e As EventArgs) Handles leshkragender.HandleCreated
         Dim qry As String = ""
         Dim err As String = ""
 
-        leshkragender.Properties.DataSource = Nothing
         Try
             If leshkragender.Properties.DataSource Is Nothing Then
                 ' Chr(34) wraps each name in double quotes, which the aliases with spaces need.
@@ -123,9 +122,9 @@ Partial Public Class UsrKRADetails
                 leshkranationality.Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                 leshkranationality.Properties.ShowDropDown = False
                 leshkranationality.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
-                Dim c = leshkranationality.Properties.Columns.Add(New LookUpColumnInfo("Code", 20, "Description"))
+                Dim c = leshkranationality.Properties.Columns.Add(New LookUpColumnInfo("Code", 20, "Code"))
 
-                Dim code = leshkranationality.Properties.Columns.Add(New LookUpColumnInfo("Description", 20, "Code"))
+                Dim code = leshkranationality.Properties.Columns.Add(New LookUpColumnInfo("Description", 20, "Description"))
                 ' EditValue holds the code, while the user sees the description.
                 leshkranationality.Properties.DisplayMember = "Description"
                 leshkranationality.Properties.ValueMember = "Code"
@@ -192,8 +191,8 @@ Partial Public Class UsrKRADetails
                 leshkrapanexmpcatg.Properties.ShowDropDown = False
                 leshkrapanexmpcatg.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
 
-                Dim code = leshkrapanexmpcatg.Properties.Columns.Add(New LookUpColumnInfo("Code", 20, "Description"))
-                leshkrapanexmpcatg.Properties.Columns.Add(New LookUpColumnInfo("Description", 20, "Code"))
+                Dim code = leshkrapanexmpcatg.Properties.Columns.Add(New LookUpColumnInfo("Code", 20, "Code"))
+                leshkrapanexmpcatg.Properties.Columns.Add(New LookUpColumnInfo("Description", 20, "Description"))
                 ' EditValue holds the code, while the user sees the description.
                 leshkrapanexmpcatg.Properties.DisplayMember = "Description"
                 leshkrapanexmpcatg.Properties.ValueMember = "Code"
@@ -228,8 +227,8 @@ Partial Public Class UsrKRADetails
                 leshkrapanid.Properties.ShowDropDown = False
                 leshkrapanid.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
 
-                Dim code = leshkrapanid.Properties.Columns.Add(New LookUpColumnInfo("Code", 20, "Description"))
-                Dim c = leshkrapanid.Properties.Columns.Add(New LookUpColumnInfo("Description", 20, "Code"))
+                Dim code = leshkrapanid.Properties.Columns.Add(New LookUpColumnInfo("Code", 20, "Code"))
+                Dim c = leshkrapanid.Properties.Columns.Add(New LookUpColumnInfo("Description", 20, "Description"))
                 ' EditValue holds the code, while the user sees the description.
                 leshkrapanid.Properties.DisplayMember = "Description"
                 leshkrapanid.Properties.ValueMember = "Code"
