@@ -40,11 +40,11 @@ Partial Public Class UsrKRADetails
                     Dim ncurcol As Integer = lethkraannualincome.Properties.Columns.Add(New LookUpColumnInfo("id_annualincome", 20, LD.sLblName(1468108, "t_br_branch")))
                     Dim ncurcol1 As Integer = lethkraannualincome.Properties.Columns.Add(New LookUpColumnInfo("desc_annualincome", 20, LD.sLblName(1468131, "t_br_branch")))
                 End If
-                lethkraannualincome.Properties.DisplayMember = "id_annualincome"
-                lethkraannualincome.Properties.ValueMember = "desc_annualincome"
+                lethkraannualincome.Properties.DisplayMember = "desc_annualincome"
+                lethkraannualincome.Properties.ValueMember = "id_annualincome"
                 ' The column stays in the list so its field can be bound, but it is not shown in
                 ' the popup.
-                lethkraannualincome.Properties.Columns("desc_annualincome").Visible = False
+                lethkraannualincome.Properties.Columns("id_annualincome").Visible = False
                 lethkraannualincome.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
             End If
 
@@ -91,12 +91,11 @@ Partial Public Class UsrKRADetails
         Dim sMsg As String = ""
         Try
             If lethkracorraddproof.Properties.DataSource Is Nothing Then
-                sSQL = sSQL & "select ID_KRAadd_proof,Desc_KRAadd_proof  from T_MAS_KRA_ADD_PROOF"
+                sSQL = sSQL & "select ID_KRAadd_proof,Desc_KRAadd_proof  from T_MAS_KRA_ADD_PROOF where Code_Status = 1"
                 ' Rows are limited to rnflag '1' unless sRNFlagValue is exactly "1".
                 If GC.sRNFlagValue <> "1" Then
-                    sSQL = sSQL & " where rnflag='1'"
+                    sSQL = sSQL & " and rnflag='1'"
                 End If
-                sSQL = sSQL & " and Code_Status = 1"
                 If GC.s_int_enc_var_for_query = 1 Then
                     GC.s_rnd_key = Rnd()
                     sSQL = sSQL & GC.sMD5SPVar(38018) & GC.s_rnd_key
