@@ -145,9 +145,11 @@ Partial Public Class UsrKRADetails
                     .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
                     ' listcountriescodetext is fetched but given no popup column, so it is not
                     ' shown.
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("listcountries_id", 20, "Counrty Id"))
+                    If .Properties.Columns.Count = 0 Then
+                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("listcountries_id", 20, "Counrty Id"))
 
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("listcountriesdesc", 20, "Country"))
+                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("listcountriesdesc", 20, "Country"))
+                    End If
                     .Properties.DisplayMember = "listcountriesdesc"
                     .Properties.ValueMember = "listcountries_id"
                     .Properties.Columns("listcountries_id").Visible = False
