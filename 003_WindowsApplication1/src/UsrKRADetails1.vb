@@ -86,7 +86,7 @@ Partial Public Class UsrKRADetails
                                 ModGlobal.gobjApp.frmRegistration.loUsrNSDLDetails.lensdlannualincome.EditValue = "04"
                                 ModGlobal.gobjApp.frmRegistration.loUsrNSDLDetails.lensdlannualincome.Text = "Rs.5 to 10 Lakhs"
                             Case "10 to 25 Lacs"
-                                ModGlobal.gobjApp.frmRegistration.loUsrNSDLDetails.lensdlannualincome.EditValue = "04"
+                                ModGlobal.gobjApp.frmRegistration.loUsrNSDLDetails.lensdlannualincome.EditValue = "05"
                                 ModGlobal.gobjApp.frmRegistration.loUsrNSDLDetails.lensdlannualincome.Text = "Rs.10 to 25 Lakhs"
                             Case "Above 25 Lacs"
                                 ModGlobal.gobjApp.frmRegistration.loUsrNSDLDetails.lensdlannualincome.EditValue = "06"
@@ -188,7 +188,7 @@ Partial Public Class UsrKRADetails
                     ModGlobal.gobjApp.frmRegistration.loUsrCDSLDetails.lecdslaicode.EditValue = "12"
                     ModGlobal.gobjApp.frmRegistration.loUsrCDSLDetails.lecdslaicode.Text = "1 to 5 Cr."
                 Case "Above 5 Cr"
-                    ModGlobal.gobjApp.frmRegistration.loUsrCDSLDetails.lecdslaicode.EditValue = ""
+                    ModGlobal.gobjApp.frmRegistration.loUsrCDSLDetails.lecdslaicode.EditValue = "13"
                     ModGlobal.gobjApp.frmRegistration.loUsrCDSLDetails.lecdslaicode.Text = "Above 25 Cr."
                 Case Else
                     ' As in the other branches, an unrecognised band clears the code and shows NA.
