@@ -18,7 +18,7 @@ Partial Public Class UsrKRADetailsMOD
             ' HandleCreated can fire again if the handle is recreated. Skipping a filled control
             ' avoids a second query and a second set of added columns.
             If lethkracorrstate.Properties.DataSource Is Nothing Then
-                lsSql = "SELECT -1 LCITY_CODE ,'' LCITY_DESC FROM DUAL UNION ALL SELECT LCITY_CODE || '' LCITY_CODE,LCITY_DESC FROM LOOKUP_CITY ORDER BY LCITY_DESC"
+                lsSql = "SELECT '-1' LCITY_CODE ,'' LCITY_DESC FROM DUAL UNION ALL SELECT LCITY_CODE || '' LCITY_CODE,LCITY_DESC FROM LOOKUP_CITY ORDER BY LCITY_DESC"
                 ' Only ORACLE mode changes the query text. Other modes send the plain SQL
                 ' unchanged.
                 If CA = "ORACLE" Then
@@ -67,7 +67,7 @@ Partial Public Class UsrKRADetailsMOD
         Try
 
             If lethkradocsubproof.Properties.DataSource Is Nothing Then
-                lsSql = "SELECT -1 RMRKS_CODE ,'' RMRKS_DESC FROM DUAL UNION ALL SELECT RMRKS_CODE || '' RMRKS_CODE,RMRKS_DESC FROM LOOKUP_REMARKS ORDER BY RMRKS_DESC"
+                lsSql = "SELECT '-1' RMRKS_CODE ,'' RMRKS_DESC FROM DUAL UNION ALL SELECT RMRKS_CODE || '' RMRKS_CODE,RMRKS_DESC FROM LOOKUP_REMARKS ORDER BY RMRKS_DESC"
                 If CA = "ORACLE" Then
                     _SQL_RANDOM = CStr(Rnd())
                     lsSql = lsSql & " --" & _SQL_RANDOM
@@ -121,6 +121,7 @@ Partial Public Class UsrKRADetailsMOD
                     .Properties.DataSource = CreateAccessDataSource(lsSql, _CCM_CONN_STRING, _CCM_CONN, _CCM_DATABASE_LIST(0), msg, CA).DefaultView
                     ' Gender shows and stores the code itself. LGNDR_DESC is used only for
                     ' sorting.
+                    .Properties.Columns.Clear()
                     Dim n As Integer = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("LGNDR_CODE", 10, "Gender"))
                     .Properties.DisplayMember = "LGNDR_CODE"
                     .Properties.ValueMember = "LGNDR_CODE"
