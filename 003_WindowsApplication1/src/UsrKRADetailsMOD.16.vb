@@ -144,7 +144,7 @@ Partial Public Class UsrKRADetailsMOD
                 End If
             End If
             ' The free-text occupation field is enabled only for this one choice.
-            If lefhkraoccupation.Text = "Retired" Then
+            If lefhkraoccupation.Text = "Others" Then
                 ctxtfhkraoccupationother.Enabled = True
             Else
                 ctxtfhkraoccupationother.Enabled = False
