@@ -28,7 +28,7 @@ Partial Public Class UsrKRADetailsMOD
                 End If
             ElseIf sender.Text = "Aadhaar" Then
                 If lefhkraPFRAddproof.Text.ToString.Trim = "02" Then
-                    Dim index As Integer = InStr(sender.parent, "Aadhar", CompareMethod.Text)
+                    Dim index As Integer = InStr(ctxtfhkraPFRrefid.Text, "Aadhar", CompareMethod.Text)
                     ' InStr is 1-based, so any match gives an index above 0.
                     If index > 0 Then
                         Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter Only Aadhar Number", "BRIMELIN")
@@ -37,7 +37,7 @@ Partial Public Class UsrKRADetailsMOD
                     End If
                     ' These three user codes skip the minimum-length check.
                     If GL_USERINFO(16) <> "ZALVENOR" And GL_USERINFO(16) <> "USER2" And GL_USERINFO(16) <> "USER3" Then
-                        If sender.parent.text.ToString.Length < 12 Then
+                        If ctxtfhkraPFRrefid.Text.ToString.Length < 12 Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter Valid Aadhar Number.", "BRIMELIN")
                             sender.focus()
                             Exit Sub
@@ -46,7 +46,7 @@ Partial Public Class UsrKRADetailsMOD
                     If GL_USERINFO(16) = "SYSADM" Then
                         ' Strips every copy of the first character, so "111111111111" leaves an
                         ' empty string and is rejected.
-                        If Replace(ctxtfhkraPFRrefid.Text, ctxtfhkraPFRrefid.Text.Substring(0, 1), "").Trim.Length = 0 Then
+                        If ctxtfhkraPFRrefid.Text.Length = 0 OrElse Replace(ctxtfhkraPFRrefid.Text, ctxtfhkraPFRrefid.Text.Substring(0, 1), "").Trim.Length = 0 Then
                             Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter Valid Aadhar Number", "BRIMELIN")
                             ctxtfhkraPFRrefid.Focus()
                             Exit Sub
