@@ -82,7 +82,7 @@ Partial Public Class UsrKRADetailsMOD
                     grvwkradirector.Columns("DIS_PPT").OptionsColumn.AllowEdit = False
                 End If
                 sSQL = ""
-                sSQL = "SELECT SN_NO,KRA_PNO,DIS_PPT,DIS_FNME,DIS_ENME,DIS_PNO,DIS_ENME,saltkey FROM DMSKRADTLS"
+                sSQL = "SELECT SN_NO,KRA_PNO,DIS_PPT,DIS_FNME,DIS_ENME,DIS_PNO,DIS_ENME,saltkey,KRA_COMAPNY,DIS_ADR1,DIS_ADR2,DIS_ADR3,DIS_TELNOO,DIS_MAILID,DIS_NEMP,DIS_RELATI,DIS_CELLNO,DIS_OCC,DIS_POCC FROM DMSKRADTLS"
                 ' The director lookup key is chosen in this order: DIS_PPT when it holds a real
                 ' value, otherwise DIS_PNO when DIS_PPT is empty or "NEW", otherwise the literal
                 ' "NEW" in DIS_PPT.
@@ -92,6 +92,8 @@ Partial Public Class UsrKRADetailsMOD
                     sSQL = sSQL & " WHERE DIS_PNO='" & UCase(grvwkradirector.GetRowCellValue(iRowhandle, "DIS_PNO").ToString.Trim).Replace("'", "''") & "'"
                 ElseIf grvwkradirector.GetRowCellValue(iRowhandle, "DIS_PPT").ToString.Trim = "NEW" Then
                     sSQL = sSQL & " WHERE DIS_PPT='" & UCase(grvwkradirector.GetRowCellValue(iRowhandle, "DIS_PPT").ToString.Trim).Replace("'", "''") & "'"
+                Else
+                    Exit Sub
                 End If
                 ' The match is narrowed further to rows whose USER_REF_NO equals the upper-cased
                 ' DIS_PNO, and to the current firm when one is set.
@@ -178,6 +180,7 @@ Partial Public Class UsrKRADetailsMOD
                 If Len(grvwkradirector.GetRowCellValue(iRowhandle, "DIS_PPT").ToString.Trim) < 10 Or Len(grvwkradirector.GetRowCellValue(iRowhandle, "DIS_PPT").ToString.Trim) > 10 Then
                     Dim dialogresult11 As DialogResult
                     dialogresult11 = DevExpress.XtraEditors.XtraMessageBox.Show("Pin Number Cannot Be Less Than 10 And More Than 10 Digits", pub_ApplicationName)
+                    grvwkradirector.FocusedColumn = e.PrevFocusedColumn
                     Exit Sub
                 End If
                 ' Under user right "4", a director PIN equal to the general-info PIN is refused
