@@ -42,6 +42,7 @@ Partial Public Class UsrKRADetailsMOD
                 .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
                 ' The first column holds the code and is hidden further down. The second column is
                 ' what the user sees and picks from.
+                .Properties.Columns.Clear()
                 .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(CKT.EnDeCrypt.GetSQL(1445276), 20, CKT.EnDeCrypt.GetSQL(34742)))
                 Dim c As Int32 = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(CKT.EnDeCrypt.GetSQL(1469379), 20, CKT.EnDeCrypt.GetSQL(1244141)))
                 ' These field names must match the column names the query returns. Otherwise no
