@@ -34,7 +34,7 @@ Partial Public Class UsrKRADetailsMOD
         ' The directorposition column stays editable, because this empty branch leaves e.Cancel at
         ' its default.
         If grvwkradirector.FocusedColumn.FieldName = "directorposition" Then
-        ElseIf IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim) Then
+        ElseIf IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))) OrElse grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim = "" Then
             If grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim = "" Then
                 e.Cancel = True
             End If
@@ -112,7 +112,7 @@ Partial Public Class UsrKRADetailsMOD
                 Exit Sub
             End If
 
-            If sender.Name = "DevExpress.XtraEditors.LookUpEdit" Then
+            If sender.GetType.FullName = "DevExpress.XtraEditors.LookUpEdit" Then
                 ' An Aadhaar Card proof limits the reference ID to 12 characters, and any other
                 ' proof allows 100.
                 If lefhkracorraddressproof.Text.ToString.Trim = "Aadhaar Card" Then
@@ -124,7 +124,7 @@ Partial Public Class UsrKRADetailsMOD
                 End If
 
 
-            ElseIf sender.Name = "DevExpress.XtraEditors.TextEdit" Then
+            ElseIf sender.GetType.FullName = "DevExpress.XtraEditors.TextEdit" Then
 
                 If lefhkracorraddressproof.Text.ToString.Trim = "Aadhaar Card" Then
                     Dim Slngt As Integer
@@ -173,12 +173,14 @@ Partial Public Class UsrKRADetailsMOD
         End If
 
         ' For non-individual entities, the address proof must not be blank. This handler adds that
-        ' rule and never removes it.
+        ' rule and removes it for individuals.
         If ctxtfhkraentity.Text.Trim <> "Individual" Then
             Dim bd As New ConditionValidationRule
             bd.ConditionOperator = ConditionOperator.IsNotBlank
             bd.ErrorText = "Identity Type is not valid."
             DxValidationProvider1.SetValidationRule(lefhkracorraddressproof, bd)
+        Else
+            DxValidationProvider1.SetValidationRule(lefhkracorraddressproof, Nothing)
         End If
         ' A non-empty correspondence proof is copied to the permanent proof, and an empty one
         ' leaves the permanent proof unchanged.
@@ -213,13 +215,13 @@ Partial Public Class UsrKRADetailsMOD
         ' and the format step drops the time part.
         If sender.Text = "N" Then
             If ddpfhkraipvdate.Text = "" Then
-                If sender.Name = "DevExpress.XtraEditors.LookUpEdit" Then
+                If sender.GetType.FullName = "DevExpress.XtraEditors.LookUpEdit" Then
                     ddpfhkraipvdate.DateTime = Format(middlewarevariables.gblcurdate2, "dd-MMM-yyyy")
                 End If
-                If sender.Name = "DevExpress.XtraEditors.LookUpEdit" Then
+                If sender.GetType.FullName = "DevExpress.XtraEditors.LookUpEdit" Then
                     ddpshkraipvdate.DateTime = Format(middlewarevariables.gblcurdate2, "dd-MMM-yyyy")
                 End If
-                If sender.Name = "DevExpress.XtraEditors.LookUpEdit" Then
+                If sender.GetType.FullName = "DevExpress.XtraEditors.LookUpEdit" Then
                     ddpthkraipvdt.DateTime = Format(middlewarevariables.gblcurdate2, "dd-MMM-yyyy")
                 End If
             End If
@@ -240,8 +242,9 @@ Partial Public Class UsrKRADetailsMOD
         End If
         If CDate(ddpfhkraipvdate.Text) > Now.Date Then
             Dim obyMsg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("IPV date can not be greater than current date.", "Validation Message")
-            ' Cancelling keeps focus on the field, but the date copies below still run.
+            ' Cancelling keeps focus on the field, and the date copies below are skipped.
             e.Cancel = True
+            Exit Sub
         End If
         ' Under MF, the IPV date is copied to both other IPV dates and to the KYC declaration
         ' date.
