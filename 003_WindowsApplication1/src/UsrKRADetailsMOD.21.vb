@@ -16,9 +16,9 @@ Partial Public Class UsrKRADetailsMOD
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     Private Sub cc1c00678c6f85dd17ce788956ca761ec(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtfhkracorrrefid.Validating
-        ' ToString is called on both EditValues, so both proof lookups must already hold a value.
-        ' If either is Nothing, an exception is thrown before anything is copied.
-        If lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
+        ' The reference id is copied only when both proof lookups already hold a value.
+        ' If either is Nothing, nothing is copied.
+        If lefhkraPFRAddproof.EditValue IsNot Nothing AndAlso lefhkracorraddressproof.EditValue IsNot Nothing AndAlso lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
             ctxtfhkraPFRrefid.Text = ctxtfhkracorrrefid.Text
         End If
         ' This test uses the displayed Text, while the test above uses EditValue. It only matches
@@ -48,7 +48,7 @@ Partial Public Class UsrKRADetailsMOD
                 DxValidationProvider1.SetValidationRule(ddpfhkracorrproofdt, ValidationRule)
             End If
 
-            If lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
+            If lefhkraPFRAddproof.EditValue IsNot Nothing AndAlso lefhkracorraddressproof.EditValue IsNot Nothing AndAlso lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
                 ddpfhkrapfrproofdt.DateTime = ddpfhkracorrproofdt.DateTime
             End If
         End If
@@ -193,24 +193,24 @@ Partial Public Class UsrKRADetailsMOD
     ''' Otherwise the permanent text could describe a different state.
     ''' </summary>
     Private Sub cb521261d32f4f952cebba45a9758a0cc(sender As Object, e As EventArgs) Handles ctxtfhkracorrstateother.Validated
-        If lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
-            If lefhkrapfrstate.EditValue.ToString.Trim = lefhkracorraddressstate.EditValue.ToString.Trim Then
+        If lefhkraPFRAddproof.EditValue IsNot Nothing AndAlso lefhkracorraddressproof.EditValue IsNot Nothing AndAlso lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
+            If lefhkrapfrstate.EditValue IsNot Nothing AndAlso lefhkracorraddressstate.EditValue IsNot Nothing AndAlso lefhkrapfrstate.EditValue.ToString.Trim = lefhkracorraddressstate.EditValue.ToString.Trim Then
                 ctxtfhkrapfrstateother.Text = ctxtfhkracorrstateother.Text
             End If
         End If
     End Sub
 
     Private Sub cca41a96963b952bbc8de0142f90450c8(sender As Object, e As EventArgs) Handles ctxtshkracorrstateother.Validated
-        If leshkrapfraddproof.EditValue.ToString.Trim = leshkracorraddproof.EditValue.ToString.Trim Then
-            If leshkrapfrstate.EditValue.ToString.Trim = leshkracorrstate.EditValue.ToString.Trim Then
+        If leshkrapfraddproof.EditValue IsNot Nothing AndAlso leshkracorraddproof.EditValue IsNot Nothing AndAlso leshkrapfraddproof.EditValue.ToString.Trim = leshkracorraddproof.EditValue.ToString.Trim Then
+            If leshkrapfrstate.EditValue IsNot Nothing AndAlso leshkracorrstate.EditValue IsNot Nothing AndAlso leshkrapfrstate.EditValue.ToString.Trim = leshkracorrstate.EditValue.ToString.Trim Then
                 ctxtshkrapfrstateother.Text = ctxtshkracorrstateother.Text
             End If
         End If
     End Sub
 
     Private Sub c1e9bee1642306a451029b370812d05be(sender As Object, e As EventArgs) Handles ctxtthkracorrstateother.Validated
-        If lethkrapfraddproof.EditValue.ToString.Trim = lethkracorraddproof.EditValue.ToString.Trim Then
-            If lethkrapfrstate.EditValue.ToString.Trim = lethkracorrstate.EditValue.ToString.Trim Then
+        If lethkrapfraddproof.EditValue IsNot Nothing AndAlso lethkracorraddproof.EditValue IsNot Nothing AndAlso lethkrapfraddproof.EditValue.ToString.Trim = lethkracorraddproof.EditValue.ToString.Trim Then
+            If lethkrapfrstate.EditValue IsNot Nothing AndAlso lethkracorrstate.EditValue IsNot Nothing AndAlso lethkrapfrstate.EditValue.ToString.Trim = lethkracorrstate.EditValue.ToString.Trim Then
                 ctxtthkrapfrstateother.Text = ctxtthkracorrstateother.Text
             End If
 
