@@ -150,7 +150,7 @@ Partial Public Class UsrKRADetailsMOD
     ''' Copies a holder's other nationality into the FATCA section, only for combination accounts
     ''' and only when that holder's nationality is India.
     ''' </summary>
-    Private Sub lethkraothernationality_Validated(sender As Object, e As EventArgs) Handles lefhkraothernationality.Validated, leshkraothernationality.Validated
+    Private Sub lethkraothernationality_Validated(sender As Object, e As EventArgs) Handles lethkraothernationality.Validated, leshkraothernationality.Validated
         Try
             If gcAccountCombinationCode = "Y" Then
                 ' A sender matching neither name changes nothing.
