@@ -95,6 +95,7 @@ Partial Public Class UsrKRADetailsMOD
                     .Properties.DataSource = GetData(strCriteria, gstrDataSource, gstrDBSchema, gstrLookupTables(0), msginfo, strGlobalEK).DefaultView
                     ' Space closes the popup.
                     .Properties.CloseUpKey = New KeyShortcut(Keys.Space)
+                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New LookUpColumnInfo("description", 20, "Description"))
                     .Properties.Columns.Add(New LookUpColumnInfo("code", 20, "Code"))
                     .Properties.ValueMember = "code"
