@@ -39,6 +39,7 @@ Partial Public Class UsrKRADetailsMOD
             dtSeldata = DataAccess.MasterSelectData(sKyc, clsGlobal.gfilterkey, clsGlobal.gFilterText, clsGlobal.gGOauthToken(0), sDecres, clsGlobal.gFormName)
             If CDate(dtSeldata.Rows(0)("Deffered")) >= CDate(dtSeldata.Rows(0)("DeffInitialized")) Then
                 Dim dr As DialogResult = XtraMessageBox.Show("The declaration date is not valid.", "Validation")
+                e.Cancel = True
 
 
                 sender.Focus()
