@@ -179,6 +179,7 @@ Partial Public Class UsrKRADetailsMOD
                 End If
                 With lefhkragender
                     .Properties.DataSource = ZENSATRO.GetData(strSql, gConnectiondetails, gUsername, gUserpassword(0), strFilter, gDatabaseType).DefaultView
+                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New LookUpColumnInfo("Default", 10, "Default"))
                     .Properties.DisplayMember = "Default"
                     .Properties.ValueMember = "Default"
