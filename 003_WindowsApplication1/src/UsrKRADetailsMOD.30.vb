@@ -47,16 +47,16 @@ Partial Public Class UsrKRADetailsMOD
 
 
     Private Sub ctxtfhkraadharno_Validating1(sender As Object, e As CancelEventArgs) Handles ctxtfhkraadharno.Validating
-        If gRights(16) <> "FLOW_CODE_1" Or gRights(16) <> "FLOW_CODE_2" Then
+        If gRights(16) <> "FLOW_CODE_1" And gRights(16) <> "FLOW_CODE_2" Then
             If sender.Text.Trim = "" Then
                 Exit Sub
             End If
 
-            ' Option Compare Text and CompareMethod.Text make this a plain character search, so a
-            ' 0 anywhere in the entry is rejected.
+            ' Option Compare Text and CompareMethod.Text make this a plain character search; an
+            ' entry made only of zeros is rejected.
             Dim position As Integer = InStr(sender.Text, "0", CompareMethod.Text)
 
-            If position > 0 Then
+            If position > 0 AndAlso Replace(sender.Text.Trim, "0", "").Length = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Zeros cannot be entered as an Aadhaar Number. Please Enter Valid Aadhaar Number", "Information")
                 sender.Focus()
                 Exit Sub
