@@ -153,7 +153,7 @@ Partial Public Class UsrKRADetailsMOD
         Try
             If leshkracorrstate.Properties.DataSource Is Nothing Then
 #Region "Where"
-                lsSqlWhere = "(select rtrim(statecode)statecode,rtrim(statename)statename from state"
+                lsSqlWhere = "(select rtrim(statecode)statecode,rtrim(statename)statename from state)A"
 
 #End Region
                 If gsCentralDbOpt = "ORACLE" Then
@@ -204,7 +204,7 @@ Partial Public Class UsrKRADetailsMOD
                 leshkradocsubproof.Properties.ShowDropDown = ShowDropDown.SingleClick
                 leshkradocsubproof.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.Space)
                 leshkradocsubproof.Properties.Columns.Add(New LookUpColumnInfo("IDOrgTypecd", 20, "SL.No"))
-                leshkradocsubproof.Properties.Columns.Add(New LookUpColumnInfo("IDOrgType", 20, "STATE_R"))
+                leshkradocsubproof.Properties.Columns.Add(New LookUpColumnInfo("IDOrgType", 20, "DOCUMENT_PROOF"))
                 leshkradocsubproof.Properties.DisplayMember = "IDOrgType"
                 leshkradocsubproof.Properties.ValueMember = "IDOrgTypecd"
                 leshkradocsubproof.Properties.Columns("IDOrgTypecd").Visible = False
