@@ -122,8 +122,10 @@ Partial Public Class UsrKRADetailsMOD
                 With lefhkracorraddresscountry
                     .Properties.DataSource = clskrauiDBconn.GetAllData(query, Pmode, Pconntype, dlgdata.orclconstr(0), relatedfields, slbcoperation).DefaultView
                     .Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(Keys.Space)
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("ctrycode", 20, "ctrycode"))
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("ctrydesc", 20, "ctrydesc"))
+                    If .Properties.Columns.Count = 0 Then
+                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("ctrycode", 20, "ctrycode"))
+                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("ctrydesc", 20, "ctrydesc"))
+                    End If
                     ' Countries show their description and store ctrycode as the value.
                     .Properties.DisplayMember = "ctrydesc"
                     .Properties.ValueMember = "ctrycode"
