@@ -39,6 +39,7 @@ Partial Public Class UsrKRADetailsMOD
                 ' EnDecrytSQCODE travels with the query so the call gets the same flag that
                 ' decided above whether the string was encrypted.
                 leshkragender.Properties.DataSource = CCMUserControl.getDataTable(strnotpassed, SqlconXtraKRA, SqlcasheXtarKRA, SessionValues(0), strerrorID, EnDecrytSQCODE).DefaultView
+                leshkragender.Properties.Columns.Clear()
                 Dim indexer1 As Integer =
   leshkragender.Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("[CODE]", 10, "_ccm_KRA_gender_code"))
                 ' Gender has a single column, so the stored value and the shown text are both the
