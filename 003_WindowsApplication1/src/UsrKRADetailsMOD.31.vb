@@ -101,6 +101,7 @@ Partial Public Class UsrKRADetailsMOD
                 End If
                 With leCKYCGender
                     .Properties.DataSource = DataAccess.GetDataTable(sql, GlobalModule.ConnectionString, GlobalModule.ServerName, GlobalModule.DatabaseSettings(0), errMsg, GlobalModule.DatabaseType).DefaultView
+                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New LookUpColumnInfo(StringStore.GetString(1475854), 10, StringStore.GetString(1245508)))
                     ' Display and value use the same field, so the stored value is the text
                     ' shown.
