@@ -134,8 +134,8 @@ Partial Public Class UsrKRADetails
                 End If
 
                 ' This reads the lookup's own Text untrimmed, not the trimmed sender text used
-                ' above. Every value except AGRICULTURE disables the other-occupation box.
-                If lefhkraoccupation.Text = "AGRICULTURE" Then
+                ' above. Every value except OTHERS disables the other-occupation box.
+                If lefhkraoccupation.Text = "OTHERS" Then
                     ctxtfhkraoccupationother.Enabled = True
                 Else
                     ctxtfhkraoccupationother.Enabled = False

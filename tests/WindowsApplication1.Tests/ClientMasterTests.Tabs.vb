@@ -315,7 +315,7 @@ Partial Public Class ClientMasterTests
     ''' <summary>The KRA tab's first holder's look-ups (UsrKRADetails.3) list their lists as the tab comes up: the
     ''' occupation and nationality show the name and keep the code, the PAN copy and exemption lists their values. The
     ''' occupation chosen is copied, as the user leaves it (UsrKRADetails.16), to the L&amp;D, CDSL and NSDL tabs that
-    ''' the account type names, each in its own terms; only agriculture frees the other-occupation box.</summary>
+    ''' the account type names, each in its own terms; only others frees the other-occupation box.</summary>
     <Fact>
     Public Sub KraTabLooksUpItsListsAndCopiesTheOccupation()
         LogIn()
@@ -345,14 +345,14 @@ Partial Public Class ClientMasterTests
             Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
             Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
             Assert.False(other.Enabled)
-            ' A CDSL account (2) takes agriculture on its CDSL tab only, and the other-occupation box is freed.
+            ' A CDSL account (2) takes agriculture on its CDSL tab only, and the other-occupation box stays locked.
             Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 2
             occupation.EditValue = "04"
             Assert.Empty(Leave(occupation))
             Assert.Equal(7, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
             Assert.Equal("BUSINESS", CStr(ldOccupation.EditValue))
             Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
-            Assert.True(other.Enabled)
+            Assert.False(other.Enabled)
             ' The look-up hides its text: its list, opened again, marks the occupation chosen.
             occupation.ShowPopup()
             Dim list = CType(GetType(DevExpress.XtraEditors.LookUpEditBase).GetField("_list", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(occupation), DataGridView)
