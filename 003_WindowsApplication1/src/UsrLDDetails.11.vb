@@ -150,6 +150,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtldbranchcode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtldbranchcode.KeyDown
@@ -180,12 +182,14 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtlddealercode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtlddealercode.KeyDown, cTxtLdCurrDealCode.KeyDown
+        Dim frm As frmCommonSearch
+        frm = New frmCommonSearch
         Try
-            Dim frm As frmCommonSearch
-            frm = New frmCommonSearch
 
             If objUserRights.pcNomineeUpdate = "" Then
                 Exit Sub
@@ -219,6 +223,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtldintroducercode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtldintroducercode.KeyDown
@@ -252,6 +258,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtldsubgroup_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtldsubgroup.KeyDown
@@ -283,6 +291,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtldteamleadercode_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtldteamleadercode.KeyDown
@@ -315,6 +325,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -350,6 +362,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
     Private Sub ctxtldsubcode4_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtldsubcode4.KeyDown
@@ -382,6 +396,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             SetErrorLog(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 End Class
