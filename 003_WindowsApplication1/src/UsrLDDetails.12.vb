@@ -50,6 +50,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            ofrmCommonSearch.Dispose()
         End Try
 
     End Sub
@@ -93,6 +95,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            ofrmCommonSearch.Dispose()
         End Try
     End Sub
 
