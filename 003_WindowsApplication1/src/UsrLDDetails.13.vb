@@ -57,6 +57,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then grConldincome.DataSource = pdataTable.DefaultView
                 pdataTable = Nothing
                 loFrmClntMaster.UpdateLoadedTab("")
@@ -72,6 +73,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable IsNot Nothing Then
                     If pdataTable.Rows.Count > 0 Then
                         grConFirmname.DataSource = pdataTable.DefaultView
@@ -81,7 +83,7 @@ Partial Public Class UsrLDDetails
                 loFrmClntMaster.UpdateLoadedTab("")
                 pRowHandle = grVwfirmdetails.LocateByValue(0, grVwfirmdetails.Columns(2), pClntCode)
                 If Not pRowHandle < 0 Then grVwfirmdetails.SetRowCellValue(pRowHandle, grVwfirmdetails.Columns(""), 1)
-                pNameInitial = loFrmClntMaster.loUsrGenInfo.ctxtGenfirstname.Text.Substring(0, 1) & ""
+                pNameInitial = Microsoft.VisualBasic.Left(loFrmClntMaster.loUsrGenInfo.ctxtGenfirstname.Text, 1) & ""
 
                 pSQL = String.Empty
                 pSQL += ""
@@ -101,6 +103,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then grConDebarredEntity.DataSource = pdataTable.DefaultView
                 pdataTable = Nothing
                 loFrmClntMaster.UpdateLoadedTab("")
@@ -117,6 +120,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then grconldreportdetails.DataSource = pdataTable.DefaultView
                 If gUserRights(16) = "" Then
                     grvwldreportinfo.SetRowCellValue(2, "", "")
@@ -142,6 +146,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconexchangerelatedsettings.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -166,6 +171,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconldsegmentinformation.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -185,6 +191,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grConldexchbase.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -204,6 +211,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconldproductinformation.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -222,6 +230,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then pBrokerageType = pdataTable.Rows(0)("").ToString.Trim
                 pdataTable = Nothing
 
@@ -251,6 +260,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconlddeliverybrokerage.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -284,6 +294,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconldjobbingbrokerage.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -315,6 +326,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconldextrabrokerage.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -347,6 +359,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconldturnoverbrokerage.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -381,6 +394,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grconldcarryforwardbrokerage.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -399,6 +413,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable.Rows.Count > 0 Then
                     grConldnristatus.DataSource = pdataTable.DefaultView
                     loFrmClntMaster.UpdateLoadedTab("")
@@ -428,6 +443,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable IsNot Nothing Then
                     If pdataTable.Rows.Count > 0 Then grconldsubbrk1and2.DataSource = pdataTable.DefaultView
                 End If
@@ -451,6 +467,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable IsNot Nothing Then
                     If pdataTable.Rows.Count > 0 Then grConldsubbrk3and4.DataSource = pdataTable.DefaultView
                 End If
@@ -468,6 +485,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable IsNot Nothing Then
                     If pdataTable.Rows.Count > 0 Then
                         grconldreference.DataSource = pdataTable.DefaultView
@@ -488,6 +506,7 @@ Partial Public Class UsrLDDetails
                     pSQL = CommonCryptoEngine.EncryptSql(pSQL, "")
                 End If
                 pdataTable = gFetchDataTable(pSQL, gConnectionString, gDBProvider, gDBSchema(0), pErrMsg, gEncryptSqlFlag)
+                If pErrMsg <> "" Then errMsg = pErrMsg
                 If pdataTable IsNot Nothing Then
                     If pdataTable.Rows.Count > 0 Then
                         grconldcommoditydet.DataSource = pdataTable.DefaultView
