@@ -37,7 +37,7 @@ Partial Public Class UsrLDDetails
 
                 ' Row 0 holds the default entry, so a new DP code or id is detected by comparing
                 ' against it; both sides of Or are always evaluated.
-                If Me.ctxtdpcode.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(0, "gccdpcode").ToString().Trim Or Me.ctxtdpid.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(0, "gcdpid").ToString().Trim Then
+                If Me.grVwdpdetails.RowCount > 0 AndAlso (Me.ctxtdpcode.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(0, "gccdpcode").ToString().Trim Or Me.ctxtdpid.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(0, "gcdpid").ToString().Trim) Then
                     strsql = String.Empty
                     strsql = strsql & " SELECT BENEFICIARY_ID,SCHEME_CODE,IWELL_CODE,CONTRACT_NUMBER,PARTY_CODE,EXCH_SEG_NAME, "
                     strsql = strsql & " DP_TYPE,DP_CODE,DPID,CLIENT_ID,BO_SBA,BO_NAME,CONTRACT_DATE,CONTRACT_EXCH_PDF_ID,CONTRACT_CDSL_PDF_ID,"
@@ -84,10 +84,10 @@ Partial Public Class UsrLDDetails
                     drnewrow(18) = ""
                     drnewrow(19) = ""
                     drnewrow(20) = ""
-                    drnewrow(21) = ""
-                    drnewrow(22) = ""
-                    drnewrow(23) = ""
-                    drnewrow(24) = ""
+                    If dtdetails.Columns.Count > 21 Then drnewrow(21) = ""
+                    If dtdetails.Columns.Count > 22 Then drnewrow(22) = ""
+                    If dtdetails.Columns.Count > 23 Then drnewrow(23) = ""
+                    If dtdetails.Columns.Count > 24 Then drnewrow(24) = ""
                     ' Inserting at 0 keeps the typed DP code and id in row 0, which the comparison
                     ' above reads on the next validation.
                     dtdetails.Rows.InsertAt(drnewrow, 0)
@@ -112,20 +112,20 @@ Partial Public Class UsrLDDetails
                             drnewrow(3) = gvView.GetRowCellValue(i, "gcbeneficiaryid")
                             drnewrow(4) = gvView.GetRowCellValue(i, "gcclientname").ToString().Trim
                             drnewrow(5) = gvView.GetRowCellValue(i, "gcdpname").ToString().Trim
-                            ' Column 6 is the inverse of the client name cell: blank when it reads
-                            ' "Yes", otherwise "Yes".
-                            If gvView.GetRowCellValue(i, "gcclientname").ToString().Trim = "Yes" Then
-                                drnewrow(6) = ""
-                            Else
+                            ' Column 6 copies the order-type cell: "Yes" when it reads "Yes",
+                            ' otherwise blank.
+                            If gvView.GetRowCellValue(i, "gcstordertype").ToString().Trim = "Yes" Then
                                 drnewrow(6) = "Yes"
+                            Else
+                                drnewrow(6) = ""
                             End If
                             drnewrow(7) = gvView.GetRowCellValue(i, "gcdpcdsldpid").ToString().Trim
                             drnewrow(8) = gvView.GetRowCellValue(i, "gcpoa").ToString().Trim
                             drnewrow(9) = gvView.GetRowCellValue(i, "gcRepayAmnt").ToString().Trim
                             drnewrow(10) = gvView.GetRowCellValue(i, "gcDisbursalAmnt").ToString().Trim
                             drnewrow(11) = gvView.GetRowCellValue(i, "gccdsldpstatus").ToString().Trim
-                            ' Every copied row gets the same id, c_dpindex + 1.
-                            drnewrow(12) = FrmClientMaster.c_dpindex + 1
+                            ' Each copied row gets its own id, c_dpindex + i + 1.
+                            drnewrow(12) = FrmClientMaster.c_dpindex + i + 1
                             drnewrow(13) = ""
                             drnewrow(14) = ""
                             drnewrow(15) = ""
@@ -156,7 +156,7 @@ Partial Public Class UsrLDDetails
                         ' The index is reset so row 0 is the one overwritten; afterwards it is 1,
                         ' matching the gcrowid of 1 written to row 0.
                         FrmClientMaster.c_dpindex = 0
-                        If Me.ctxtdpcode.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(FrmClientMaster.c_dpindex, "gccdpcode").ToString().Trim Or Me.ctxtdpid.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(FrmClientMaster.c_dpindex, "gcdpid").ToString().Trim Then
+                        If Me.grVwdpdetails.RowCount > 0 AndAlso (Me.ctxtdpcode.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(FrmClientMaster.c_dpindex, "gccdpcode").ToString().Trim Or Me.ctxtdpid.Text.Trim <> Me.grVwdpdetails.GetRowCellValue(FrmClientMaster.c_dpindex, "gcdpid").ToString().Trim) Then
                             With grVwdpdetails
                                 .SetRowCellValue(FrmClientMaster.c_dpindex, "gccdpcode", Me.ctxtdpcode.Text.ToString())
                                 .SetRowCellValue(FrmClientMaster.c_dpindex, "gcdpid", Me.ctxtdpid.Text.ToString())
