@@ -20,10 +20,11 @@ Partial Public Class UsrLDDetails
             End If
 
 
-            ' A failed check only cancels the focus change; it does not leave the handler, so
-            ' every lookup below still runs for the rejected entry.
+            ' A failed check cancels the focus change and leaves the handler, so no lookup
+            ' below runs for the rejected entry.
             If Not loFrmClientMaster.ValidateEntry("LD Branch Code", "", "", "", "") Then
                 e.Cancel = True
+                Exit Sub
             End If
 
             If gstrscreenstatus(16) = gcReadOnly Then
@@ -123,8 +124,8 @@ Partial Public Class UsrLDDetails
             If ldtData IsNot Nothing Then
 
 
-                ' If no master row matches, the region and zone fields keep their earlier values
-                ' and their enabled state.
+                ' If no master row matches, values locked from an earlier branch's master row are
+                ' cleared (ones the user typed stay) and the fields are unlocked.
                 If ldtData.Rows.Count > 0 Then
                     ctxtldregioncode.Text = ldtData.Rows(0)("regioncode").ToString.Trim
                     ctxtldregionname.Text = ldtData.Rows(0)("regionname").ToString.Trim
@@ -135,6 +136,17 @@ Partial Public Class UsrLDDetails
                     ' match.
                     ctxtldregioncode.Enabled = False
                     ctxtldzonalcode.Enabled = False
+                Else
+                    If Not ctxtldregioncode.Enabled Then
+                        ctxtldregioncode.Text = ""
+                        ctxtldregionname.Text = ""
+                    End If
+                    If Not ctxtldzonalcode.Enabled Then
+                        ctxtldzonalcode.Text = ""
+                        ctxtldzonalname.Text = ""
+                    End If
+                    ctxtldregioncode.Enabled = True
+                    ctxtldzonalcode.Enabled = True
                 End If
             End If
             ldtData = Nothing
