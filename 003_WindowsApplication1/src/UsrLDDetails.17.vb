@@ -276,13 +276,15 @@ Partial Public Class UsrLDDetails
                             objMainForm.loUsrMultiFirm.grConMFExchbase.DataSource = dcustodianbranchcode.DefaultView
                         End If
                         grVwldexchbase.OptionsBehavior.Editable = False
-                        ctxtldcashsegment.Text = dcustodianbranchcode.Rows(0).Item("LDCashsement").ToString.Trim
-                        ctxtldfuturestrades.Text = dcustodianbranchcode.Rows(0).Item("LDFutur&Optiontrades").ToString.Trim
-                        ctxtldoptiontrades.Text = dcustodianbranchcode.Rows(0).Item("LDOptiontrades").ToString.Trim
-                        ctxtNiftyRules.Text = dcustodianbranchcode.Rows(0).Item("NiftyRules").ToString.Trim
-                        ctxtBankRules.Text = dcustodianbranchcode.Rows(0).Item("BankRules").ToString.Trim
-                        ctxtStockRules.Text = dcustodianbranchcode.Rows(0).Item("StockRules").ToString.Trim
-                        ctxtLDSLBMTrade.Text = dcustodianbranchcode.Rows(0).Item("LDMSLBMTrade").ToString.Trim
+                        If pvalue = leldfirmname.EditValue Then
+                            ctxtldcashsegment.Text = dcustodianbranchcode.Rows(0).Item("LDCashsement").ToString.Trim
+                            ctxtldfuturestrades.Text = dcustodianbranchcode.Rows(0).Item("LDFutur&Optiontrades").ToString.Trim
+                            ctxtldoptiontrades.Text = dcustodianbranchcode.Rows(0).Item("LDOptiontrades").ToString.Trim
+                            ctxtNiftyRules.Text = dcustodianbranchcode.Rows(0).Item("NiftyRules").ToString.Trim
+                            ctxtBankRules.Text = dcustodianbranchcode.Rows(0).Item("BankRules").ToString.Trim
+                            ctxtStockRules.Text = dcustodianbranchcode.Rows(0).Item("StockRules").ToString.Trim
+                            ctxtLDSLBMTrade.Text = dcustodianbranchcode.Rows(0).Item("LDMSLBMTrade").ToString.Trim
+                        End If
                     End If
                 End If
                 dcustodianbranchcode = Nothing
