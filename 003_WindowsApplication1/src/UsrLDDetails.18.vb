@@ -26,6 +26,8 @@ Partial Public Class UsrLDDetails
         Try
             Dim sSQL, sErrMsg As String
             Dim hf As DataTable
+            Dim hfCur, hfMF, hfMF34 As DataTable
+            Dim bCurFirm As Boolean
             Dim sFirmName As String
             sSQL = String.Empty : sErrMsg = String.Empty : sSQL = String.Empty
             ' With no firm name nothing is queried, and the grids and text boxes keep whatever
@@ -91,8 +93,10 @@ Partial Public Class UsrLDDetails
                                 If sFirmName = leldfirmname.EditValue Then
                                     grconldsubbrk1and2.DataSource = hf.DefaultView
                                     grVwldsubbrk1and2.OptionsBehavior.Editable = False
+                                    hfCur = hf
                                 Else
-                                    gMainForm.loUsrMultiFirm.grconmfSubbrk1and2.DataSource = hf.DefaultView
+                                    If hfMF Is Nothing Then hfMF = hf.Copy Else hfMF.Merge(hf)
+                                    gMainForm.loUsrMultiFirm.grconmfSubbrk1and2.DataSource = hfMF.DefaultView
                                 End If
                             End If
                         End If
@@ -100,8 +104,10 @@ Partial Public Class UsrLDDetails
                 Next
             End With
 
-            ' After the loop, hf and sFirmName hold only the last selected firm's result. The text
-            ' boxes below are filled only when that last firm is the one shown in leldfirmname.
+            ' After the loop, hf and sFirmName hold the current firm's result when it was selected,
+            ' else the last selected firm's result. The text boxes below are filled only for the
+            ' firm shown in leldfirmname.
+            If hfCur IsNot Nothing Then hf = hfCur : sFirmName = CStr(leldfirmname.EditValue)
             If hf IsNot Nothing Then
                 If hf.Rows.Count > 0 Then
                     If sFirmName = leldfirmname.EditValue Then
@@ -138,7 +144,7 @@ Partial Public Class UsrLDDetails
                         ctxtldsubcode3.Enabled = True
                         ctxtldsubcode4.Enabled = True
                     Else
-                        gMainForm.loUsrMultiFirm.grconmfSubbrk1and2.DataSource = hf.DefaultView
+                        gMainForm.loUsrMultiFirm.grconmfSubbrk1and2.DataSource = hfMF.DefaultView
                     End If
                     grVwldsubbrk1and2.OptionsBehavior.Editable = False
                 End If
@@ -146,6 +152,7 @@ Partial Public Class UsrLDDetails
             ' Clearing hf keeps the first block's result from being taken as the result of the
             ' sub-broker 3 and 4 query.
             hf = Nothing
+            hfCur = Nothing
             sSQL = String.Empty
 
             'Sub-broker details 3 and 4 for every selected firm
@@ -154,6 +161,7 @@ Partial Public Class UsrLDDetails
                     If .GetRowCellValue(iRow, StrTable.GetString(1546969)).ToString = 1 Then
                         sFirmName = .GetRowCellValue(iRow, StrTable.GetString(4259)).ToString
                         If sFirmName = leldfirmname.EditValue Then
+                            bCurFirm = True
                             sSQL = String.Empty
                             sSQL &= StrTable.GetString(1662740)
                             sSQL &= StrTable.GetString(1662900)
@@ -193,14 +201,17 @@ Partial Public Class UsrLDDetails
                                 If sFirmName = leldfirmname.EditValue Then
                                     grConldsubbrk3and4.DataSource = hf.DefaultView
                                     grVwldsubbrk3and4.OptionsBehavior.Editable = False
+                                    hfCur = hf
                                 Else
-                                    gMainForm.loUsrMultiFirm.grconMFSubbrk3and4.DataSource = hf.DefaultView
+                                    If hfMF34 Is Nothing Then hfMF34 = hf.Copy Else hfMF34.Merge(hf)
+                                    gMainForm.loUsrMultiFirm.grconMFSubbrk3and4.DataSource = hfMF34.DefaultView
                                 End If
                             End If
                         End If
                     End If
                 Next
             End With
+            If hfCur IsNot Nothing Then hf = hfCur : sFirmName = CStr(leldfirmname.EditValue)
 
             If hf IsNot Nothing Then
                 If hf.Rows.Count > 0 Then
@@ -212,8 +223,8 @@ Partial Public Class UsrLDDetails
                             ' an exception into the handler.
                             If .Rows(0)(StrTable.GetString(1526467)).ToString.Trim <> "" Then ddpldsubbrokvaliddate.DateTime = CDate(.Rows(0)(StrTable.GetString(1526467)).ToString.Trim)
 
-                            ' As above, these boxes are filled only when the last selected firm is
-                            ' the current one.
+                            ' As above, these boxes are filled only when the current firm was
+                            ' selected.
                             ctxtldsubcode3.Text = .Rows(0)(StrTable.GetString(1525076)).ToString.Trim
                             ntxtjobbing3.Text = IIf(Trim(.Rows(0)(StrTable.GetString(1525164)).ToString) = "", StrTable.GetString(38878), .Rows(0)(StrTable.GetString(1525164)).ToString)
                             ntxtfutures3.Text = IIf(Trim(.Rows(0)(StrTable.GetString(1525408)).ToString) = "", StrTable.GetString(38878), .Rows(0)(StrTable.GetString(1525408)).ToString)
@@ -232,7 +243,7 @@ Partial Public Class UsrLDDetails
                             ctxtvolbrokcode4.Text = .Rows(0)(StrTable.GetString(1526427)).ToString.Trim
                         End With
                     Else
-                        gMainForm.loUsrMultiFirm.grconMFSubbrk3and4.DataSource = hf.DefaultView
+                        gMainForm.loUsrMultiFirm.grconMFSubbrk3and4.DataSource = hfMF34.DefaultView
                     End If
                     grVwldsubbrk3and4.OptionsBehavior.Editable = False
                 End If
@@ -240,6 +251,7 @@ Partial Public Class UsrLDDetails
             ' Cleared so a stale sub-broker result cannot be used if the exchange base fetch
             ' returns nothing.
             hf = Nothing
+            If bCurFirm Then sFirmName = CStr(leldfirmname.EditValue)
 
             'Exchange base
             sSQL = String.Empty
@@ -247,7 +259,7 @@ Partial Public Class UsrLDDetails
             sSQL &= StrTable.GetString(1664086)
             sSQL &= StrTable.GetString(1664296)
             ' The exchange base and trade rule queries run once, not per firm. They use the
-            ' sFirmName left by the previous loop, which is the last selected firm.
+            ' current firm when it was selected, else the last selected firm.
             sSQL = sSQL & StrTable.GetString(1661684) & Replace(sClientID, "'", "''") & StrTable.GetString(14452)
             If sLevel = StrTable.GetString(1661759) Then sSQL = sSQL & StrTable.GetString(1661772) & Replace(sBranchID, "'", "''") & StrTable.GetString(1124398)
             sSQL = sSQL & StrTable.GetString(1661841) & Replace(sFirmName, "'", "''") & StrTable.GetString(14452)
