@@ -175,10 +175,10 @@ Partial Public Class UsrLDDetails
                     e.Cancel = True
                     ctxtdpcode.Focus()
                 Else
-                    ' If the code differs from the dpcode in the first row of the depository grid,
+                    ' If the code matches the dpcode in the first row of the depository grid,
                     ' the duplicate and DP-name checks below are skipped. A code shorter than 8
                     ' characters is cancelled above but still falls through to them.
-                    If ctxtdpcode.Text.Trim() <> grVwdpdetails.GetRowCellValue(0, "dpcode") Then
+                    If ctxtdpcode.Text.Trim() = grVwdpdetails.GetRowCellValue(0, "dpcode") Then
                         Exit Sub
                     End If
 
