@@ -134,7 +134,7 @@ Partial Public Class UsrLDDetails
                                 grConldbankdetails.DataSource = oDataTableForLDWrite.DefaultView
                                 oDataTableForLDWrite = Nothing
                             Else
-                                If grVwldbankdetails.GetRowCellValue(0, StringTable.GetString(1437779)) IsNot Nothing Then
+                                If grVwldbankdetails.RowCount = 0 OrElse grVwldbankdetails.GetRowCellValue(0, StringTable.GetString(1437779)) IsNot Nothing Then
                                     If grVwldbankdetails.RowCount = 0 Then
                                         grVwldbankdetails.AddNewRow()
                                     End If
@@ -159,6 +159,7 @@ Partial Public Class UsrLDDetails
                                     Dim resulDialog As System.Windows.Forms.DialogResult = XtraMessageBox.Show(StringTable.GetString(1669056), StringTable.GetString(1127371) + Me.Text)
                                     e.Cancel = True
                                     Me.ctxtldbankacno.Focus()
+                                    Exit Sub
                                 End If
 
                                 If leldbankname.Text.ToString().Trim() <> "" Then
@@ -211,11 +212,11 @@ Partial Public Class UsrLDDetails
                             dg = glbFrmClientMaster.loUsrMultiFirm.grVwMFBankDetails
                             If Not glbFrmClientMaster.blNSDLInsertFlg Then
                                 If XtraMessageBox.Show(StringTable.GetString(1669192), "Information", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                                    glbFrmClientMaster.blNSDLInsertFlg = True
                                     If (glbFrmClientMaster.loUsrMultiFirm.grVwMFJobbing.RowCount = 0) Then
                                         Call XtraMessageBox.Show(StringTable.GetString(1669281), StringTable.GetString(1669348))
                                         Exit Sub
                                     End If
+                                    glbFrmClientMaster.blNSDLInsertFlg = True
 
                                     glbFrmClientMaster.SetRepoGridLookupEdit(StringTable.GetString(1646466), glbFrmClientMaster.strMultiFirmIfsc, StringTable.GetString(2193), "")
                                     glbFrmClientMaster.loUsrMultiFirm.leMFbankname.EditValue = leldbankname.EditValue
