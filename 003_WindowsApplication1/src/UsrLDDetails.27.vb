@@ -124,9 +124,10 @@ Partial Public Class UsrLDDetails
                 If gFrmClientMaster.cdslresicountry <> "IN" Then
                     If gUserCategory = 1 Or gUserCategory = 3 Or gUserCategory = 5 Or gUserCategory = 7 Then 'NRI
                         ' This reads the fourth character of the stored PAN (index 3). For "ABCDE"
-                        ' it gives "D". A value shorter than four characters makes Substring
-                        ' throw, and the Catch logs it, so none of the checks below run.
-                        lcpannoninddownerchk = DirectCast(gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties, DevExpress.XtraEditors.Repository.RepositoryItem).AccessibleDescription.Substring(3, 1)
+                        ' it gives "D". A value shorter than four characters leaves it empty, so
+                        ' the checks below reject it.
+                        Dim lcgenpanvalue As String = DirectCast(gFrmClientMaster.loUsrGenInfo.ctxtGenpan.Properties, DevExpress.XtraEditors.Repository.RepositoryItem).AccessibleDescription
+                        If Len(lcgenpanvalue) > 3 Then lcpannoninddownerchk = lcgenpanvalue.Substring(3, 1)
 
 
                         If lelduccclientcategory.Text = "1" Or lelduccclientcategory.Text = "2" Or lelduccclientcategory.Text = "18" Then 'Individual
@@ -207,9 +208,10 @@ Partial Public Class UsrLDDetails
                     End If
                 End If
             Catch ex As Exception
-                ' Exceptions are only logged; no message is shown, and any field changes made
+                ' Exceptions are logged and shown to the user; any field changes made
                 ' before the failure remain.
                 Writeerrorlogtotextfile(ex, Nothing)
+                XtraMessageBox.Show(ex.Message, "Information")
             End Try
         End If
     End Sub
