@@ -78,7 +78,7 @@ Partial Public Class UsrLDDetails
             ' so the refreshes that follow are skipped.
             If leldfirmname.EditValue.ToString.Trim <> "" Then
 
-                If loFrmClientMaster.lcEntryLevel = "" Then
+                If loFrmClientMaster.lcEntryLevel <> "" Then
 
 
 
