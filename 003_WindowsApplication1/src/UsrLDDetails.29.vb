@@ -143,7 +143,7 @@ Partial Public Class UsrLDDetails
             Me.grVwldbankdetails.OptionsBehavior.Editable = True
             objclsGRACeGeneral.loUsrCli.mcbankcode = Me.leldbankname.EditValue
 
-            If Not IsNothing(grVwldbankdetails.GetRowCellValue(0, "actype")) Then
+            If grVwldbankdetails.RowCount = 0 OrElse Not IsNothing(grVwldbankdetails.GetRowCellValue(0, "actype")) Then
                 If grVwldbankdetails.RowCount = 0 Then grVwldbankdetails.AddNewRow()
             End If
         Catch ex As Exception
