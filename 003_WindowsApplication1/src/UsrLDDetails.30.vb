@@ -103,8 +103,8 @@ Partial Public Class UsrLDDetails
                     End If
                 End If
             Else
-                ' lnRow is still 0 on this path, so these checks read the first row whatever row
-                ' has focus.
+                ' These checks read the row that has focus.
+                lnRow = grVwldbankdetails.FocusedRowHandle
                 If Not IsDBNull(grVwldbankdetails.GetRowCellValue(lnRow, ReturnRS(1437779))) Then
                     If e.PrevFocusedColumn.FieldName = ReturnRS(1538955) Then
                         If grVwldbankdetails.GetRowCellValue(lnRow, ReturnRS(1538955)).ToString.Trim <> "" Then
