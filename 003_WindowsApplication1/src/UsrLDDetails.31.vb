@@ -343,13 +343,14 @@ Partial Public Class UsrLDDetails
                             .SetRowCellValue(lnrow, "Alias_Code", clsenv.FrmClientMaster_New.firmnamealiascode)
                             If clsenv.FrmClientMaster_New.firmnamealiascode = "N" Then
                                 ' With defaultdepository set to Y, non-alias rows must have a CPID
-                                ' under NSDL. This exit leaves lbRetval False and skips every
+                                ' under NSDL. This exit sets lbRetval True and skips every
                                 ' later default.
                                 If clsenv.defaultdepository = "Y" Then
                                     Dim lssql As String = GetNsdlCdslCpid(.GetRowCellValue(lnrow, "DP_Bank_Ac_no").ToString.Trim, .GetRowCellValue(lnrow, "POA_Code").ToString.Trim)
                                     If UCase(lssql.Trim) <> "NSDL" Then
                                         Dim lb As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Selected CPID - " & lssql & " is not under NSDL.  Please select those under NSDL.", Me.Text)
                                         .FocusedColumn = .Columns("POA_Code")
+                                        lbRetval = True
                                         Exit Sub
                                     End If
                                 End If
@@ -451,7 +452,7 @@ Partial Public Class UsrLDDetails
                                     End If
                                 Else
                                     .SetRowCellValue(lnrow, .Columns.Item("colIsJointAccount"), "Y")
-                                    .Columns.Item("colIsJointAccount").OptionsColumn.AllowEdit = False
+                                    .Columns.Item("colIsJointAccount").OptionsColumn.AllowEdit = True
                                 End If
                             End If
                         End If
