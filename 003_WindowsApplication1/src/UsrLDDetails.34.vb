@@ -105,6 +105,7 @@ Partial Public Class UsrLDDetails
                 ntxtoptions4.Enabled = True
                 ntxtfutures4.Enabled = True
                 ntxtdelivery4.Enabled = True
+                ntxtSLBM4.Enabled = True
                 ntxtjobbing4.Focus()
             Else
                 For j As Integer = 0 To grVwldsubbrk3and4.RowCount - 1
@@ -134,7 +135,7 @@ Partial Public Class UsrLDDetails
     End Sub
 #End Region
     Private Sub ctxtldregioncode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtldregioncode.KeyDown
-        Dim objfrmcmnSearch As frmCommonSearch
+        Dim objfrmcmnSearch As frmCommonSearch = Nothing
         Try
             objfrmcmnSearch = New frmCommonSearch
             If oUserConfig.UserId = "" Then Exit Sub
@@ -159,10 +160,12 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            If objfrmcmnSearch IsNot Nothing Then objfrmcmnSearch.Dispose()
         End Try
     End Sub
     Private Sub ctxtldzonalcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtldzonalcode.KeyDown
-        Dim objfrmcmnSearch As frmCommonSearch
+        Dim objfrmcmnSearch As frmCommonSearch = Nothing
         Try
             objfrmcmnSearch = New frmCommonSearch
             If oUserConfig.UserId = "" Then Exit Sub
@@ -184,6 +187,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            If objfrmcmnSearch IsNot Nothing Then objfrmcmnSearch.Dispose()
         End Try
     End Sub
     Private Sub ctxtldsmsconfirmpassword_Validating(sender As Object, e As CancelEventArgs) Handles ctxtldsmsconfirmpassword.Validating
