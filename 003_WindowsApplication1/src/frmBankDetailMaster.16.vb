@@ -170,7 +170,7 @@ Partial Public Class frmBankDetailMaster
                     ' its DefaultView.
                     bankDTL = Nothing
                 Else
-                    If grVwldbankdetails.GetRowCellValue(0, "BankName") IsNot Nothing Then
+                    If grVwldbankdetails.RowCount = 0 OrElse grVwldbankdetails.GetRowCellValue(0, "BankName") IsNot Nothing Then
                         If grVwldbankdetails.RowCount = 0 Then
                             grVwldbankdetails.AddNewRow()
                         End If
