@@ -157,6 +157,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            frmCS2.Dispose()
         End Try
     End Sub
 
