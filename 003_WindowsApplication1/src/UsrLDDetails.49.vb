@@ -41,6 +41,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             clsCommon.DisplayError(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
