@@ -112,6 +112,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             ErrorLogH(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
