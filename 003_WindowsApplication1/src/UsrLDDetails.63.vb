@@ -84,6 +84,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             WriteErrorLog(ex, Nothing)
+        Finally
+            locommon.Dispose()
         End Try
     End Sub
     Private Sub ctxtldrelationshipcode_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtldrelationshipcode.Validating
@@ -174,8 +176,8 @@ Partial Public Class UsrLDDetails
 
 
     Private Sub repoldrefcode_KeyDown(sender As Object, e As KeyEventArgs) Handles repoldrefcode.KeyDown
+        Dim locommon As frmCommonSearch = New frmCommonSearch
         Try
-            Dim locommon As frmCommonSearch = New frmCommonSearch
             If gloUsrLDDetails.gcBoxTaxApplicable = "" Then
                 Exit Sub
             End If
@@ -202,6 +204,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             WriteErrorLog(ex, Nothing)
+        Finally
+            locommon.Dispose()
         End Try
     End Sub
     Private Sub grvwldreference_FocusedColumnChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvwldreference.FocusedColumnChanged
