@@ -112,7 +112,6 @@ Partial Public Class UsrLDDetails
 
             If e.KeyCode = Windows.Forms.Keys.F2 Then
 
-                Dim frmCommonSearch As New frmCommonSearch
                 Dim lcResult As String()
                 Dim lcSQLQuery As String = String.Empty
 
@@ -130,7 +129,7 @@ Partial Public Class UsrLDDetails
                     CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.DebugInfo, "Query in objects " & lcSQLQuery)
                     lcSQLQuery = CommonCryptoEngine.EncryptSql(lcSQLQuery, "SQLSCRIPT")
                 End If
-                With frmCommonSearch
+                With loCommonSearch
                     pcSearchFormCap = ""
                     .pcSearchFormCap = "Investor Group Details"
                     .StartPosition = FormStartPosition.CenterParent
@@ -145,13 +144,15 @@ Partial Public Class UsrLDDetails
                     ' Otherwise the first element of the delimited return string becomes the group
                     ' ID.
                     If .ResultList.Trim = "" Then Exit Sub
-                    lcResult = Split(frmCommonSearch.pcSearchRetString, pcSearchDelimeter)
+                    lcResult = Split(loCommonSearch.pcSearchRetString, pcSearchDelimeter)
                     ctxtldInvestorgroupid.Text = lcResult(0)
                 End With
 
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            loCommonSearch.Dispose()
         End Try
     End Sub
     ''' <summary>
