@@ -186,6 +186,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleException(ex, Nothing)
+        Finally
+            ofrmCommonSearch.Dispose()
         End Try
     End Sub
 
