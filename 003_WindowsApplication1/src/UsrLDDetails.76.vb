@@ -34,8 +34,8 @@ Partial Public Class UsrLDDetails
     ''' matching code and name pair.
     ''' </summary>
     Private Sub ctxtldreferencecode_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles ctxtldreferencecode2.KeyDown, ctxtldreferencecode3.KeyDown, ctxtldreferencecode1.KeyDown
+        Dim lofrmcommonsearch As New frmCommonSearch
         Try
-            Dim lofrmcommonsearch As New frmCommonSearch
             ' Without a sponsor id, every key is ignored, not just F2.
             If FrmACMasterEntryCorp.mcSponsorId = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
@@ -68,6 +68,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             ErrorHandler(ex, Nothing)
+        Finally
+            lofrmcommonsearch.Dispose()
         End Try
     End Sub
 
@@ -111,6 +113,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             ErrorHandler(ex, Nothing)
+        Finally
+            lofrmcommonsearch.Dispose()
         End Try
     End Sub
 
