@@ -126,6 +126,8 @@ Partial Public Class UsrLDDetails
             ' Errors are logged and not rethrown, so a failed lookup never interrupts typing in
             ' the grid.
             ErrorLog(ex, Nothing)
+        Finally
+            loCommSearch.Dispose()
         End Try
     End Sub
 
@@ -149,6 +151,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             ErrorLog(ex, Nothing)
+        Finally
+            loCommSearch.Dispose()
         End Try
     End Sub
 
