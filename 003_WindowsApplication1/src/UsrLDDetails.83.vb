@@ -95,13 +95,15 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            lcForm.Dispose()
         End Try
     End Sub
 
 
     Private Sub txtRealFamilyCode_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtRealFamilyCode.KeyDown
+        Dim lcForm As New frmCommonSearch
         Try
-            Dim lcForm As New frmCommonSearch
             If e.KeyCode = Keys.F2 Then
 
                 Dim lcItemSql As String = String.Empty
@@ -136,6 +138,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            lcForm.Dispose()
         End Try
     End Sub
 
@@ -237,6 +241,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            lcForm.Dispose()
         End Try
     End Sub
 
@@ -265,6 +271,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            lcForm.Dispose()
         End Try
     End Sub
 
@@ -293,6 +301,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
+        Finally
+            lcForm.Dispose()
         End Try
     End Sub
 
