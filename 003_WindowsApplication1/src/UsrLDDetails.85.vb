@@ -169,6 +169,8 @@ Partial Public Class UsrLDDetails
             End If
         Catch loExcp As Exception
             cmDisplayAndLogError(loExcp, Nothing)
+        Finally
+            loCmnHelpNom.Dispose()
         End Try
     End Sub
 
