@@ -94,6 +94,8 @@ Partial Public Class UsrLDDetails
 
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            mcfrmsr1.Dispose()
         End Try
     End Sub
 
