@@ -38,17 +38,15 @@ Partial Public Class UsrGenInfo
 
                 Dim ctrNumeric As Integer = 0
 
-                ' Counts characters other than "-" and "/", letters of either case included, and
-                ' stops once 8 are found because more cannot change the result.
+                ' Counts characters other than "-" and "/", and stops once 8 are found because more
+                ' cannot change the result.
                 For I = 0 To sender.Text.Trim.ToString().Length - 1
                     If Not ctrNumeric < 8 Then
                         Exit For
                     End If
                     InvalChar = sender.Text.Trim.ToString().Substring(I, 1)
                     If InvalChar <> "-" And InvalChar <> "/" Then
-                        If InvalChar < "A" Or InvalChar > "z" Or InvalChar >= "a" Or InvalChar <= "Z" Then
-                            ctrNumeric += 1
-                        End If
+                        ctrNumeric += 1
                     End If
                 Next
                 ' Fewer than 8 counted characters cancels validation and keeps focus on the line.

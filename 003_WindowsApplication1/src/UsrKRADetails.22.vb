@@ -44,9 +44,6 @@ Partial Public Class UsrKRADetails
             Exit Sub
         Else
             If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim() = "" Then
-                If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim() = "" Then
-                    e.Cancel = True
-                End If
                 e.Cancel = True
             Else
                 e.Cancel = False
