@@ -345,8 +345,13 @@ Partial Public Class ClientMasterTests
             Assert.Equal(3, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
             Assert.Equal(5, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrNSDLDetails", "lensdloccupation").EditValue))
             Assert.False(other.Enabled)
-            ' A CDSL account (2) takes agriculture on its CDSL tab only, and the other-occupation box stays locked.
+            ' On a CDSL account (2), others frees the other-occupation box; agriculture, taken on the CDSL tab only,
+            ' locks it again.
             Member(Of DevExpress.XtraEditors.LookUpEdit)(screen, "leAcType").EditValue = 2
+            occupation.EditValue = "08"
+            Assert.Equal("OTHERS", occupation.Text)
+            Assert.Empty(Leave(occupation))
+            Assert.True(other.Enabled)
             occupation.EditValue = "04"
             Assert.Empty(Leave(occupation))
             Assert.Equal(7, CInt(Field(Of DevExpress.XtraEditors.LookUpEdit)(screen, "loUsrCDSLDetails", "lecdsloccupation").EditValue))
