@@ -113,9 +113,6 @@ Partial Public Class UsrLDDetails
                                 lint_rowcount = lint_rowcount + 1
                             End If
                         Next
-                        ' The count of rows with a batch number is used as the row handle for
-                        ' the new row; for example, 3 rows with 2 batch numbers writes the new
-                        ' row's values at handle 2.
                         Call checkvatrule(lint_rowcount)
                         ' Runs after checkvatrule, whether or not a row was added or only the
                         ' message was shown.
@@ -145,7 +142,7 @@ Partial Public Class UsrLDDetails
         strsql = String.Empty
         ' Branch code is the first three characters of the company VAT code, or '001' when
         ' that code is null.
-        strsql = "Select isnull(substr(company_vat_code,1,3),'001') AS branchcode from ld_company where company_code='" & If(lcstockdummy, "").Replace("'", "''") & "'"
+        strsql = "Select nvl(substr(company_vat_code,1,3),'001') AS branchcode from ld_company where company_code='" & If(lcstockdummy, "").Replace("'", "''") & "'"
 
         strspcode = objclsval.GetRecord(strsql, 0)
         ' When the company row is missing, the common client number is used instead.
@@ -213,35 +210,36 @@ Partial Public Class UsrLDDetails
 
             If isDataPresent = False Then
 
-                ' The new row is committed before its values are written at pintcount.
+                ' The values are written to the new row, which is committed afterwards.
                 grVwdpdetails.AddNewRow()
-                grVwdpdetails.UpdateCurrentRow()
+                pintcount = grVwdpdetails.FocusedRowHandle
                 With grVwdpdetails
                     .SetRowCellValue(pintcount, "itemcode", dt.Rows(0)("itemcode").ToString.Trim)
                     .SetRowCellValue(pintcount, "strbatchnumber", dt.Rows(0)("strbatchnumber").ToString.Trim)
                     .SetRowCellValue(pintcount, "doc_no", dt.Rows(0)("doc_no").ToString.Trim)
                     .SetRowCellValue(pintcount, "mrp", dt.Rows(0)("mrp").ToString)
                     .SetRowCellValue(pintcount, "rate", dt.Rows(0)("rate").ToString().Trim)
-                    .SetRowCellValue(pintcount, "strcompvat", dt.Rows(0)("strcompvat").ToString().Trim)
+                    If dt.Columns.Contains("strcompvat") Then .SetRowCellValue(pintcount, "strcompvat", dt.Rows(0)("strcompvat").ToString().Trim)
                     .SetRowCellValue(pintcount, "eancode", dt.Rows(0)("eancode").ToString().Trim)
                     .SetRowCellValue(pintcount, "strexpdate", dt.Rows(0)("strexpdate").ToString())
-                    .SetRowCellValue(pintcount, "strvatstatus", dt.Rows(0)("strvatstatus").ToString().Trim)
-                    .SetRowCellValue(pintcount, "strstock", dt.Rows(0)("strstock"))
-                    .SetRowCellValue(pintcount, "chkprop", dt.Rows(0)("chkprop"))
-                    .SetRowCellValue(pintcount, "strStatus", dt.Rows(0)("strStatus").ToString().Trim)
+                    If dt.Columns.Contains("strvatstatus") Then .SetRowCellValue(pintcount, "strvatstatus", dt.Rows(0)("strvatstatus").ToString().Trim)
+                    If dt.Columns.Contains("strstock") Then .SetRowCellValue(pintcount, "strstock", dt.Rows(0)("strstock"))
+                    If dt.Columns.Contains("chkprop") Then .SetRowCellValue(pintcount, "chkprop", dt.Rows(0)("chkprop"))
+                    If dt.Columns.Contains("strStatus") Then .SetRowCellValue(pintcount, "strStatus", dt.Rows(0)("strStatus").ToString().Trim)
                     .SetRowCellValue(pintcount, "strfirmprice", dt.Rows(0)("strfirmprice"))
                     .SetRowCellValue(pintcount, "batchnumber", dt.Rows(0)("batchnumber").ToString().Trim)
                     .SetRowCellValue(pintcount, "itemname", dt.Rows(0)("itemname").ToString.Trim)
-                    .SetRowCellValue(pintcount, "ctxtccminvno", dt.Rows(0)("ctxtccminvno"))
-                    .SetRowCellValue(pintcount, "genratedate", dt.Rows(0)("genratedate"))
-                    .SetRowCellValue(pintcount, "strfirmname", dt.Rows(0)("strfirmname").ToString().Trim)
-                    .SetRowCellValue(pintcount, "strldqty", dt.Rows(0)("strldqty"))
-                    .SetRowCellValue(pintcount, "stroffers", dt.Rows(0)("stroffers"))
-                    .SetRowCellValue(pintcount, "strselect", dt.Rows(0)("strselect"))
-                    .SetRowCellValue(pintcount, "chkldprop", dt.Rows(0)("chkldprop"))
-                    .SetRowCellValue(pintcount, "chkdpldprop", dt.Rows(0)("chkdpldprop"))
-                    .SetRowCellValue(pintcount, "strremarks", dt.Rows(0)("strremarks"))
+                    If dt.Columns.Contains("ctxtccminvno") Then .SetRowCellValue(pintcount, "ctxtccminvno", dt.Rows(0)("ctxtccminvno"))
+                    .SetRowCellValue(pintcount, "genratedate", dt.Rows(0)("generateddate"))
+                    If dt.Columns.Contains("strfirmname") Then .SetRowCellValue(pintcount, "strfirmname", dt.Rows(0)("strfirmname").ToString().Trim)
+                    If dt.Columns.Contains("strldqty") Then .SetRowCellValue(pintcount, "strldqty", dt.Rows(0)("strldqty"))
+                    If dt.Columns.Contains("stroffers") Then .SetRowCellValue(pintcount, "stroffers", dt.Rows(0)("stroffers"))
+                    If dt.Columns.Contains("strselect") Then .SetRowCellValue(pintcount, "strselect", dt.Rows(0)("strselect"))
+                    If dt.Columns.Contains("chkldprop") Then .SetRowCellValue(pintcount, "chkldprop", dt.Rows(0)("chkldprop"))
+                    If dt.Columns.Contains("chkdpldprop") Then .SetRowCellValue(pintcount, "chkdpldprop", dt.Rows(0)("chkdpldprop"))
+                    If dt.Columns.Contains("strremarks") Then .SetRowCellValue(pintcount, "strremarks", dt.Rows(0)("strremarks"))
                 End With
+                grVwdpdetails.UpdateCurrentRow()
 
             End If
         Else
