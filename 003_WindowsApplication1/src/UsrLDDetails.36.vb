@@ -14,8 +14,8 @@ Partial Public Class UsrLDDetails
 
     Dim MEmpCode As String
     ''' <summary>
-    ''' Only Add mode runs a lookup. Any other mode, a Nothing table or a caught exception leaves
-    ''' the result at its default of False. MEmpCode is cleared and then receives the fer_id of the
+    ''' Only Add mode runs a lookup. Any other mode or a Nothing table leaves the result at its
+    ''' default of False; a caught exception returns True. MEmpCode is cleared and then receives the fer_id of the
     ''' first matching row, not an emp_code.
     ''' </summary>
     Private Function MCheckFilerNameDuplication_BANKDETAIL(ByVal AOpMode As String, Optional ByVal AEmpcode As String = "", Optional ByRef AFerId As String = "", Optional ByVal AFerName As String = "", Optional ByVal AOldFerName As String = "") As Boolean
@@ -60,6 +60,7 @@ Partial Public Class UsrLDDetails
             End Select
         Catch ex As Exception
             AppInfo.LogException(ex, Nothing)
+            MCheckFilerNameDuplication_BANKDETAIL = True
         End Try
 
     End Function
