@@ -75,7 +75,7 @@ Partial Class UsrLDDetails
                 End If
 
                 'ldownlocationcode
-                strSql = StringTable.GetText(1690441) & SqlText(Me.ctxtldterminalID.Text.Trim()) & StringTable.GetText(1690566) & SqlText(Me.leldfirmname.EditValue.ToString().Trim()) & StringTable.GetText(14452)
+                strSql = StringTable.GetText(1690441) & SqlText(Me.ctxtldterminalID.Text.Trim()) & StringTable.GetText(1690566) & SqlText(Convert.ToString(Me.leldfirmname.EditValue).Trim()) & StringTable.GetText(14452)
                 ' VB And/Or do not short-circuit, so all three fields are read. This condition
                 ' is repeated in two more places below and all copies must stay in step. The
                 ' own-code filter applies only for this company when the status is 1 or 3, or
@@ -116,7 +116,7 @@ Partial Class UsrLDDetails
                 End If
 
                 'ldterminalid  ONLY OR EDIT OR -4 OR UJPP TOLEG
-                strSql = StringTable.GetText(1691187) & SqlText(Me.ctxtldterminalID.Text.Trim()) & StringTable.GetText(1691314) & SqlText(Me.leldfirmname.EditValue.ToString().Trim()) & StringTable.GetText(14452)
+                strSql = StringTable.GetText(1691187) & SqlText(Me.ctxtldterminalID.Text.Trim()) & StringTable.GetText(1691314) & SqlText(Convert.ToString(Me.leldfirmname.EditValue).Trim()) & StringTable.GetText(14452)
                 If modGlobal.CompanyCode = StringTable.GetText(1384340) And (modGlobal.objCurrent.StatusId = 1 Or modGlobal.objCurrent.StatusId = 3 Or modGlobal.objCurrent.TypeId = 5) Then
                     strSql = strSql & StringTable.GetText(1690619) & SqlText(Me.ctxtldowncode.Text.ToString().Trim()) & StringTable.GetText(4414)
                 End If
