@@ -57,9 +57,8 @@ Partial Public Class UsrLDDetails
             End If
 
             Dim mrsResult As DialogResult
-            ' Both sides are trimmed, and Option Compare Text makes <> ignore case, so "Abc "
-            ' matches "abc".
-            If ctxtreconfirmwappassword.Text.Trim <> ctxtwappassword.Text.Trim Then
+            ' Both values are compared exactly, so letter case and outer spaces must match.
+            If Not String.Equals(ctxtreconfirmwappassword.Text, ctxtwappassword.Text, StringComparison.Ordinal) Then
                 mrsResult = DevExpress.XtraEditors.XtraMessageBox.Show("Password doesn't match. Please re-try !!!", "Warning")
                 ctxtreconfirmwappassword.Text = ""
                 ' Cancelling keeps focus in this field until the values match or it is cleared.
@@ -74,7 +73,7 @@ Partial Public Class UsrLDDetails
 
     Private Sub grVwldsegmentinformation_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles grVwldsegmentinformation.CellValueChanged
         If grVwldsegmentinformation.GetRowCellValue(e.RowHandle, "Segmentcode").ToString.Trim = "N" Then
-            If grVwldsegmentinformation.GetRowCellValue(e.RowHandle, "Segmentcode").ToString.Trim = "Y" Then
+            If Convert.ToString(grVwldsegmentinformation.GetRowCellValue(e.RowHandle, "ContractF")).Trim = "Y" Then
                 grVwldsegmentinformation.SetRowCellValue(e.RowHandle, "ContractF", "N")
             End If
         End If
@@ -130,7 +129,7 @@ Partial Public Class UsrLDDetails
                 Return
             End If
 
-            If leldfirmname.EditValue.ToString.Trim <> "" Then
+            If Convert.ToString(leldfirmname.EditValue).Trim <> "" Then
                 lnfocusedrowindex = e.RowHandle
                 ' A negative row handle is not a data row, so the first data row is used.
                 If lnfocusedrowindex < 0 Then
@@ -160,18 +159,17 @@ Partial Public Class UsrLDDetails
 
             If frmMain.cApplicationStartUpPath(16) = "ShareCheck" Then
                 ' lcModCell is filled only by the copy step above and is empty otherwise.
-                ' Substring(0, 1) on an empty string throws, and the Catch below handles it.
-                If grVwldsegmentinformation.GetRowCellValue(lnfocusedrowindex, "CMRefID").ToString.Trim = "Y" And lcModCell.ToString.Substring(0, 1) = "Y" Then
+                ' An empty value is skipped before Substring(0, 1) is taken.
+                If grVwldsegmentinformation.GetRowCellValue(lnfocusedrowindex, "CMRefID").ToString.Trim = "Y" AndAlso lcModCell <> "" AndAlso lcModCell.ToString.Substring(0, 1) = "Y" Then
                     Dim ndob As Date = Date.Parse(frmMain.loUsrGenInfo.ddpgendob.Text)
                     Dim noage As Integer = 0
                     ' DateDiff with DateInterval.Month counts month boundaries crossed, not whole
                     ' months. Formatting Now as yyyy-MM-dd and parsing it back drops the time of
                     ' day.
                     noage = DateDiff(DateInterval.Month, ndob, Date.Parse(Now.ToString("yyyy-MM-dd")))
-                    ' Dividing gives a Double, and assigning it to an Integer rounds to the
-                    ' nearest whole number. For example, 779 months gives 64.92, which becomes 65
-                    ' and shows the warning.
-                    noage = noage / 12
+                    ' Integer division drops the remainder, so 779 months gives 64 and no
+                    ' warning is shown.
+                    noage = noage \ 12
                     ' This only shows a message; the cell value is still changed.
                     If noage >= 65 Then
                         Dim lcResult As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("DOB is greater than 65 age.We cant modify'Y' to 'N'.", "Warning")
@@ -201,7 +199,7 @@ Partial Public Class UsrLDDetails
                 Return
             End If
 
-            If leldfirmname.EditValue.ToString.Trim <> "" Then
+            If Convert.ToString(leldfirmname.EditValue).Trim <> "" Then
                 lnfocusedrowindex = e.RowHandle
                 If lnfocusedrowindex < 0 Then
                     lnfocusedrowindex = 0
