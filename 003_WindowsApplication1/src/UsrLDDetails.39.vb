@@ -161,9 +161,10 @@ Partial Public Class UsrLDDetails
             If grvwldjobbingbrokerage.FocusedColumn.FieldName = "ldb_enddate" Then
 
                 If IsDBNull(grvwldjobbingbrokerage.GetRowCellValue(rowHandle, "ldb_enddate")) Then
-                    ' Showing this message is the only effect; e.Allow is not changed, so focus
-                    ' still leaves the row.
+                    ' The message is shown and e.Allow is set to False, so focus stays on the
+                    ' row.
                     XtraMessageBox.Show("Enter Active till Date below Minimum Length of Rule 5.5.1 (3 Months)", "Below Minimum Stipulated period")
+                    e.Allow = False
                     Exit Sub
                 Else
                     Dim rateStipulated As String
@@ -201,6 +202,7 @@ Partial Public Class UsrLDDetails
             Dim frmDisplayJobBrok As New frmDisplayJobBrok(amgnid)
             ' ShowDialog blocks until the dialog closes.
             Dim ree As DialogResult = frmDisplayJobBrok.ShowDialog(Me)
+            frmDisplayJobBrok.Dispose()
             frmDisplayJobBrok = Nothing
         End If
     End Sub
