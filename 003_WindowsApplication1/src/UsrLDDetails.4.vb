@@ -52,7 +52,7 @@ Partial Public Class UsrLDDetails
           If Not recs Is Nothing Then
             If recs.Rows.Count <> 0 Then
               XtraMessageBox.Show("Entity Code already exists.", "LDC - " & Me.Text)
-              sender.Invoke()
+              ctxtldowncode.Focus()
               Exit Sub
             End If
           End If
@@ -187,9 +187,9 @@ Partial Public Class UsrLDDetails
         ' Linked account numbers are listed only when form setting 16 equals constCommon.
         If g_objformsetObject(16) = constCommon Then
           strTmp = ""
-          strTmp = strTmp & " Select cldes, cldowncode,cmaacctno,cmacustomerID,ccussstatus "
+          strTmp = strTmp & " Select cldes, cldowncode,cmaacctno,m.cmacustomerID,ccussstatus "
           strTmp = strTmp & " From ccm.mnpcustomerlist m "
-          strTmp = strTmp & " Inner join mnpcustomeraccount a on cmaCustomerID = cmacustomerid "
+          strTmp = strTmp & " Inner join mnpcustomeraccount a on a.cmaCustomerID = m.cmacustomerid "
           strTmp = strTmp & " Where cmcldowncode = '" & ctxtldowncode.Text.Trim.Replace("'", "''") & "'"
           strTmp = strTmp & " and cmcldowndesc='" & Convert.ToString(Me.leldfirmname.EditValue).Replace("'", "''") & "'"
           If g_L2gsaveinterbank = 1 Then
