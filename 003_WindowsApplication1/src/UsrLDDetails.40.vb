@@ -20,12 +20,12 @@ Partial Public Class UsrLDDetails
             If grvwldjobbingbrokerage.DataSource Is Nothing Then
                 Exit Sub
             End If
-            If leldfirmname.EditValue.ToString.Trim = "" Then
+            If Convert.ToString(leldfirmname.EditValue).Trim = "" Then
                 Exit Sub
             End If
             lRow = grvwldjobbingbrokerage.FocusedRowHandle
-            ' A negative handle, such as the new-item row, is read as row 0.
-            If lRow < 0 Then
+            ' A negative handle other than the new-item row is read as row 0.
+            If lRow < 0 AndAlso Not grvwldjobbingbrokerage.IsNewItemRow(lRow) Then
                 lRow = 0
             End If
             If grvwldjobbingbrokerage.GetRowCellValue(lRow, "sccode").ToString.Trim = "" Then Exit Sub
@@ -39,7 +39,7 @@ Partial Public Class UsrLDDetails
                     If k = DialogResult.Yes Then
                         ' The copy runs from the focused row to the last row. Rows above it are
                         ' left as they are, and rows with a blank sccode are skipped.
-                        For r = lRow To grvwldjobbingbrokerage.RowCount - 1
+                        For r = If(lRow < 0, grvwldjobbingbrokerage.RowCount, lRow) To grvwldjobbingbrokerage.RowCount - 1
                             If grvwldjobbingbrokerage.GetRowCellValue(r, "sccode").ToString.Trim <> "" Then
                                 grvwldjobbingbrokerage.SetRowCellValue(r, "tuidtime", jvalue.ToString)
                             End If
@@ -83,8 +83,8 @@ Partial Public Class UsrLDDetails
                     Dim focusedRow As Integer = grvwldjobbingbrokerage.FocusedRowHandle
                     grvwldjobbingbrokerage.AddNewRow()
                     Dim result As Boolean = grvwldjobbingbrokerage.UpdateCurrentRow()
-                    ' The row just committed is read back at index RowCount - 1.
-                    Dim i As Integer = grvwldjobbingbrokerage.RowCount - 1
+                    ' The row just committed is read back from the focused handle.
+                    Dim i As Integer = grvwldjobbingbrokerage.FocusedRowHandle
                     grvwldjobbingbrokerage.FocusedRowHandle = focusedRow
                     grvwldjobbingbrokerage.SetRowCellValue(i, "sccode", grvwldjobbingbrokerage.GetRowCellValue(lRow, "sccode"))
                     grvwldjobbingbrokerage.SetRowCellValue(i, "rfirmname", grvwldjobbingbrokerage.GetRowCellValue(lRow, "rfirmname"))
@@ -115,6 +115,7 @@ Partial Public Class UsrLDDetails
             If grvwldcarryforbrokerage.FocusedColumn.FieldName = "tdate" Then
                 If IsDBNull(grvwldcarryforbrokerage.GetRowCellValue(mCurRow, "tdate")) Then
                     XtraMessageBox.Show("Date Cannot be Null", "Warning Carry Forwards Brokerage")
+                    e.Allow = False
                     Exit Sub
                 End If
                 Dim SCCODE1 As String = grvwldcarryforbrokerage.GetRowCellValue(mCurRow, "sccode")
@@ -152,6 +153,7 @@ Partial Public Class UsrLDDetails
                 Dim cal As Object = grvwldcarryforbrokerage.GetRowCellValue(grvwldcarryforbrokerage.FocusedRowHandle, "cuidtime")
                 frm12 = New frmDisplayCarrybrok(cal)
                 Dim result As DialogResult = frm12.ShowDialog(Me)
+                frm12.Dispose()
                 frm12 = Nothing
         End Select
     End Sub
