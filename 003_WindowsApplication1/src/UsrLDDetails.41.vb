@@ -20,10 +20,10 @@ Partial Public Class UsrLDDetails
         Try
             If frmMain.CurrentMainForm.CurrentDataKey = "" Then Return
             If grvwldcarryforbrokerage.DataSource Is Nothing Then Return
-            If leldfirmname.EditValue.ToString.Trim <> "" Then
+            If Convert.ToString(leldfirmname.EditValue).Trim <> "" Then
                 index = grvwldcarryforbrokerage.FocusedRowHandle
-                ' A negative handle falls back to the first row.
-                If index < 0 Then index = 0
+                ' A negative handle (no data row focused) is not checked.
+                If index < 0 Then Return
                 If grvwldcarryforbrokerage.GetRowCellValue(index, "cliccode").ToString.Trim <> "" Then
                     If e.PrevFocusedColumn.FieldName = "brokcode" Then
                         If RTrim(grvwldcarryforbrokerage.GetRowCellValue(index, "brokcode").ToString) <> "" Then
@@ -69,8 +69,8 @@ Partial Public Class UsrLDDetails
                             Dim indexremovebefore As Integer = grvwldcarryforbrokerage.FocusedRowHandle
                             grvwldcarryforbrokerage.AddNewRow()
                             Dim result As Boolean = grvwldcarryforbrokerage.UpdateCurrentRow()
-                            ' The new row is taken to be the last row of the view.
-                            Dim insertrowid As Integer = grvwldcarryforbrokerage.RowCount - 1
+                            ' The new row is the focused row once AddNewRow and UpdateCurrentRow have run.
+                            Dim insertrowid As Integer = grvwldcarryforbrokerage.FocusedRowHandle
                             ' Focus goes back to the edited row, which AddNewRow had moved off.
                             grvwldcarryforbrokerage.FocusedRowHandle = indexremovebefore
                             grvwldcarryforbrokerage.SetRowCellValue(insertrowid, "cliccode", grvwldcarryforbrokerage.GetRowCellValue(index, "cliccode"))
@@ -85,12 +85,12 @@ Partial Public Class UsrLDDetails
                 End If
             End If
         Catch ex As Exception
-            ' Errors are logged, not shown. A Nothing EditValue on the firm lookup ends up here.
+            ' Errors are logged, not shown.
             frmMain.LogException(ex, Nothing)
         End Try
     End Sub
     ''' <summary>
-    ''' e.Allow is never changed, so leaving the row is never blocked. The check only runs when the
+    ''' A blank Delfrm sets e.Allow to False, so the row can't be left. The check only runs when the
     ''' focused column is Delfrm.
     ''' </summary>
     Private Sub grvwlddeliverybrokerage_BeforeLeaveRow(sender As Object, e As RowAllowEventArgs) Handles grvwlddeliverybrokerage.BeforeLeaveRow
@@ -100,6 +100,7 @@ Partial Public Class UsrLDDetails
             If grvwlddeliverybrokerage.FocusedColumn.FieldName = "Delfrm" Then
                 If IsDBNull(grvwlddeliverybrokerage.GetRowCellValue(index, "Delfrm")) Then
                     XtraMessageBox.Show("Pleas enter value into the from date.", "invaliade Date")
+                    e.Allow = False
                     Return
                 End If
                 Dim clientCode As String = grvwlddeliverybrokerage.GetRowCellValue(index, "cliccode")
@@ -128,6 +129,7 @@ Partial Public Class UsrLDDetails
             Try
                 Dim x = New frmDisplayDelbrok(mcbrok)
                 Dim i = x.ShowDialog(Me)
+                x.Dispose()
                 x = Nothing
             Catch ex As Exception
             End Try
