@@ -20,11 +20,11 @@ Partial Public Class UsrLDDetails
                 Exit Sub
             End If
             With grvwlddeliverybrokerage
-                If leldfirmname.EditValue.ToString.Trim <> "" Then
+                If Convert.ToString(leldfirmname.EditValue).Trim <> "" Then
                     i = .FocusedRowHandle
-                    ' A negative handle (no data row focused) falls back to the first row.
+                    ' A negative handle (no data row focused) is not checked.
                     If i < 0 Then
-                        i = 0
+                        Exit Sub
                     End If
                     'Check on Productcode left cell then only go to Validate Financial Activity
                     If .GetRowCellValue(i, "product_code").ToString.Trim <> "" Then
@@ -80,9 +80,9 @@ Partial Public Class UsrLDDetails
                                         pcode = .GetRowCellValue(i, "finance_activity_code").ToString
                                         .AddNewRow()
                                         Dim status As Boolean = .UpdateCurrentRow()
-                                        ' Assumes the added row is the last handle, read after
-                                        ' UpdateCurrentRow has committed it.
-                                        Dim rowcount As Integer = .RowCount - 1
+                                        ' The added row is the focused row once AddNewRow and
+                                        ' UpdateCurrentRow have run.
+                                        Dim rowcount As Integer = .FocusedRowHandle
                                         ' Focus goes back to the edited row, so handle i still
                                         ' points at the source row for the copies below.
                                         .FocusedRowHandle = selectIndex
@@ -116,8 +116,9 @@ Partial Public Class UsrLDDetails
         Try
             If grvwldturnoverbrokerage.FocusedColumn.FieldName = "last_rev_date" Then
                 If IsDBNull(grvwldturnoverbrokerage.GetRowCellValue(i, "last_rev_date")) = True Then
-                    ' Only a message is shown; e.Allow is untouched, so the row can still be left.
+                    ' The message is shown and e.Allow is set to False, so the row can't be left.
                     Dim res As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Revision Date Cannot be blank", "Message")
+                    e.Allow = False
                     Exit Sub
                 Else
                     ' This grid only gets the open-ended date from the first check; it never adds
@@ -148,6 +149,7 @@ Partial Public Class UsrLDDetails
             str = grvwldturnoverbrokerage.GetRowCellValue(grvwldturnoverbrokerage.FocusedRowHandle, grvwldturnoverbrokerage.Columns("finance_activity_code")).ToString
             frmDisp = New frmDisplayTurnover(str)
             Dim dr As DialogResult = frmDisp.ShowDialog
+            frmDisp.Dispose()
         End If
     End Sub
 
