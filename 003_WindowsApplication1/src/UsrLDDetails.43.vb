@@ -20,13 +20,13 @@ Partial Public Class UsrLDDetails
         Try
             If ParentRef.ldtrdate = "" Then Exit Sub
             If grvwldturnoverbrokerage.DataSource Is Nothing Then Exit Sub
-            If Not leldfirmname.EditValue.ToString.Trim = "" Then
+            If Not Convert.ToString(leldfirmname.EditValue).Trim = "" Then
 
                 lirowhand = grvwldturnoverbrokerage.FocusedRowHandle
 
-                ' A negative handle falls back to row 0.
+                ' A negative handle (no data row focused) is not checked.
                 If lirowhand < 0 Then
-                    lirowhand = 0
+                    Exit Sub
                 End If
 
                 ' Rows with a blank Isin are left untouched.
@@ -86,8 +86,8 @@ Partial Public Class UsrLDDetails
                             Dim lifocusedrow As Integer = grvwldturnoverbrokerage.FocusedRowHandle
                             grvwldturnoverbrokerage.AddNewRow()
                             grvwldturnoverbrokerage.UpdateCurrentRow()
-                            ' The added row is taken to be the last one, RowCount - 1.
-                            lnlastcolumnrow = grvwldturnoverbrokerage.RowCount - 1
+                            ' The added row is taken to be the last record of the data source.
+                            lnlastcolumnrow = grvwldturnoverbrokerage.GetRowHandle(grvwldturnoverbrokerage.DataController.ListSourceRowCount - 1)
                             With grvwldturnoverbrokerage
                                 .FocusedRowHandle = lifocusedrow
                                 ' Values are copied from the source row lirowhand, not from the
@@ -123,6 +123,7 @@ Partial Public Class UsrLDDetails
             If grvwextrabrokerage.FocusedColumn.FieldName = "Reportdate" Then
                 If IsDBNull(grvwextrabrokerage.GetRowCellValue(llrowindex, "Reportdate")) = True Then
                     Dim iresult As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Date can not be Blank", "Load Current Client's Exchange Information.")
+                    e.Allow = False
                     Exit Sub
                 End If
                 ' This grid keys the search on Party rather than Clientcode.
@@ -149,6 +150,7 @@ Partial Public Class UsrLDDetails
             Dim lsclientcode As String = grvwextrabrokerage.GetRowCellValue(grvwextrabrokerage.FocusedRowHandle, grvwextrabrokerage.Columns("Party")).ToString
             Dim frmsub As New frmLanbeDexExtracharge(lsclientcode)
             Dim iresult As System.Windows.Forms.DialogResult = frmsub.ShowDialog(Me)
+            frmsub.Dispose()
             frmsub = Nothing
         End If
 
