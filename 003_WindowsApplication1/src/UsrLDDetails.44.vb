@@ -30,17 +30,16 @@ Partial Public Class UsrLDDetails
             If grvwextrabrokerage.DataSource Is Nothing Then
                 Exit Sub
             End If
-            If leldfirmname.EditValue.ToString.Trim = "" Then
+            If Convert.ToString(leldfirmname.EditValue).Trim = "" Then
                 Exit Sub
             End If
 
 
             RowCt = grvwextrabrokerage.FocusedRowHandle
 
-            ' Negative handles, such as the new item row or a group row, fall back to the first
-            ' data row, so the checks below read row 0.
+            ' Negative handles, such as the new item row or a group row, are not checked.
             If RowCt < 0 Then
-                RowCt = 0
+                Exit Sub
             End If
 
 
@@ -88,13 +87,13 @@ Partial Public Class UsrLDDetails
                 ElseIf _spParentform.Searchbrok(re, brok, grvwextrabrokerage, RowCt, "", grvwextrabrokerage.GetRowCellValue(RowCt, "creditdays"), grvwextrabrokerage.GetRowCellValue(RowCt, "brokeragepercent"), "brokeragepercent") = True Then
                     Exit Sub
 
-                ElseIf Format(grvwextrabrokerage.GetRowCellValue(RowCt, "fromdate"), "yyyy/MM/dd").ToString < "" Then
+                ElseIf Format(grvwextrabrokerage.GetRowCellValue(RowCt, "fromdate"), "yyyy/MM/dd").ToString <> "" Then
                     rowbrkr = grvwextrabrokerage.GetRowCellValue(RowCt, "brokeragepercent").ToString
 
                     Dim focusrow As Integer = grvwextrabrokerage.FocusedRowHandle
                     grvwextrabrokerage.AddNewRow()
                     grvwextrabrokerage.UpdateCurrentRow()
-                    Dim lastrow As Integer = grvwextrabrokerage.RowCount - 1
+                    Dim lastrow As Integer = grvwextrabrokerage.FocusedRowHandle
                     With grvwextrabrokerage
                         .FocusedRowHandle = focusrow
                         .SetRowCellValue(lastrow, "subexchcode", .GetRowCellValue(RowCt, "subexchcode"))
@@ -134,11 +133,12 @@ Partial Public Class UsrLDDetails
                     Exit Sub
                 End If
                 ' Val reads only a leading number, so "abc" gives 0 and passes. A value such as
-                ' "150" cancels validation, but the code below still runs.
+                ' "150" cancels validation and leaves the rows as they are.
                 If Val(sender.EditValue) > 100 Then
                     Dim dr As DialogResult
                     dr = XtraMessageBox.Show("Percentage should not be more than 100", "Information")
                     e.Cancel = True
+                    Exit Sub
                 End If
                 Me.grVwldsubbrk1and2.OptionsBehavior.Editable = True
                 For i As Integer = 0 To Me.grVwldsubbrk1and2.RowCount - 1
