@@ -36,9 +36,11 @@ Partial Public Class UsrLDDetails
             ' A negative handle means no data row is focused, so there is no cell to check or
             ' copy.
             If grVwldexchbase.FocusedRowHandle < 0 Then Exit Sub
-            ' If EditValue is Nothing, ToString throws, and the Catch below reports it instead of
-            ' the event failing.
-            If leldfirmname.EditValue.ToString.Trim = "" Then Exit Sub
+            ' The grid's first focused column has no column before it.
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
+            ' With no firm selected (EditValue is Nothing) or a blank one, there is nothing to
+            ' check or copy.
+            If leldfirmname.EditValue Is Nothing OrElse leldfirmname.EditValue.ToString.Trim = "" Then Exit Sub
 
             mFrmRow = grVwldexchbase.FocusedRowHandle
             If mFrmRow < 0 Then mFrmRow = 0
