@@ -54,6 +54,7 @@ Partial Public Class UsrLDDetails
                             ' client code "ABC", handle 0 gives "ABC001" and handle 11 gives
                             ' "ABC0012".
                             lsFolio = gobjFrmClientMaster.ctxtClientCode.Text.Trim & "00" & Val(lnRowHandle + 1)
+                            lnRowHandle = gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.FocusedRowHandle
                             gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.SetRowCellValue(lnRowHandle, gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.Columns(0), gobjFrmClientMaster.ctxtClientCode.Text.Trim)
                             gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.SetRowCellValue(lnRowHandle, gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.Columns(1), lsFolio)
                             gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.SetRowCellValue(lnRowHandle, gobjFrmClientMaster.loUsrCDSLDetails.grvwcdslmultiplereffornri.Columns(3), lsEmail)
@@ -90,7 +91,7 @@ Partial Public Class UsrLDDetails
 
                         If gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.GetRowCellValue(lnRowHandle, "ldnriistatusdesc") Is Nothing Then
                             gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.AddNewRow()
-                            gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.SetRowCellValue(lnRowHandle, "ldnriistatusdesc", lsEmail)
+                            gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.SetRowCellValue(gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.FocusedRowHandle, "ldnriistatusdesc", lsEmail)
                         Else
                             If gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.GetRowCellValue(lnRowHandle, "ldnriistatusdesc").ToString.Trim <> "" Then
                                 gobjFrmClientMaster.loUsrCDSLDetails.grvwcdsldividendbankdetails.AddNewRow()
