@@ -48,9 +48,9 @@ Partial Public Class UsrLDDetails
                     End If
                     '---------------------------------------------------
                     .Properties.DataSource = SqlHelper.ExecuteLookupTable(strSQLQuery, MySession.GlobalApplicationUID, MySession.GlobalConnectionString, MySession.GlobalDatabaseNames(0), strErrorMessage, MySession.GlobalApplicationID).DefaultView
-                    If .Properties.Columns.Count = 0 Then .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Description", 10, "Description"))
-                    .Properties.DisplayMember = "Description"
-                    .Properties.ValueMember = "Description"
+                    If .Properties.Columns.Count = 0 Then .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Status_Description", 10, "Description"))
+                    .Properties.DisplayMember = "Status_Description"
+                    .Properties.ValueMember = "Status_Description"
                     .Properties.ShowPopupShadow = False
                     ' AutoComplete fills the rest of an entry from the list while the user types.
                     .Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
