@@ -73,7 +73,7 @@ Partial Public Class UsrLDDetails
                         If g_User.mnOlddel1 = 0 Then
                             grVwldsubbrk1and2.SetRowCellValue(Ctr, clsLanguage.Val(1502869), sender.Value.ToString.Trim)
                         Else
-                            If grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1502869)) = g_User.mnOlddel1 Then
+                            If Not IsDBNull(grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1502869))) AndAlso grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1502869)) = g_User.mnOlddel1 Then
                                 grVwldsubbrk1and2.SetRowCellValue(Ctr, clsLanguage.Val(1502869), sender.Value.ToString.Trim)
                             End If
                         End If
@@ -129,7 +129,7 @@ Partial Public Class UsrLDDetails
                         If g_User.mnOldfut1 = 0 Then
                             grVwldsubbrk1and2.SetRowCellValue(Ctr, clsLanguage.Val(1502996), CallByName(sender, clsLanguage.Val(1696643), CallType.Get).ToString.Trim)
                         Else
-                            If grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1502996)) = g_User.mnOldfut1 Then
+                            If Not IsDBNull(grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1502996))) AndAlso grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1502996)) = g_User.mnOldfut1 Then
                                 grVwldsubbrk1and2.SetRowCellValue(Ctr, clsLanguage.Val(1502996), CallByName(sender, clsLanguage.Val(1696643), CallType.Get).ToString.Trim)
                             End If
                         End If
@@ -182,7 +182,7 @@ Partial Public Class UsrLDDetails
                         If g_User.mnOldopt1 = 0 Then
                             grVwldsubbrk1and2.SetRowCellValue(Ctr, clsLanguage.Val(1503113), CallByName(sender, clsLanguage.Val(1696643), CallType.Get).ToString.Trim)
                         Else
-                            If grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1503113)) = g_User.mnOldopt1 Then
+                            If Not IsDBNull(grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1503113))) AndAlso grVwldsubbrk1and2.GetRowCellValue(Ctr, clsLanguage.Val(1503113)) = g_User.mnOldopt1 Then
                                 grVwldsubbrk1and2.SetRowCellValue(Ctr, clsLanguage.Val(1503113), CallByName(sender, clsLanguage.Val(1696643), CallType.Get).ToString.Trim)
                             End If
                         End If
