@@ -31,15 +31,14 @@ Partial Public Class UsrLDDetails
                 If isValid = False Then
                     e.Cancel = True
                 End If
-                ' Focus moves to this nominee's PAN box even when the date was rejected.
-                ctxtldshnompan.Focus()
+                If Not e.Cancel Then ctxtldshnompan.Focus()
             ElseIf sender.Name = "ddpldthnomdob" Then
                 '******** For validate Date
                 Dim isValid As Boolean = Cmainform.ValidDOB(Me.ddpldthnomdob.Text, "ddpldthnomdob")
                 If isValid = False Then
                     e.Cancel = True
                 End If
-                ctxtldthnompan.Focus()
+                If Not e.Cancel Then ctxtldthnompan.Focus()
 
             ElseIf sender.Name = "ddpldnomineedob" Then
                 '******** For validate Date
@@ -47,7 +46,7 @@ Partial Public Class UsrLDDetails
                 If isValid = False Then
                     e.Cancel = True
                 End If
-                ctxtldnomineepan.Focus()
+                If Not e.Cancel Then ctxtldnomineepan.Focus()
             End If
         End If
     End Sub
@@ -131,14 +130,14 @@ Partial Public Class UsrLDDetails
             ' 150 and is rejected.
             If Val(sender.EditValue) > 100 Then
                 Dim result As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Sum of Percentage should be less than or equals to 100", "Invalid")
-                ' Cancelling keeps focus here, but the rows below are still updated.
                 e.Cancel = True
+                Exit Sub
             End If
 
             For i As Integer = 0 To grVwldsubbrk3and4.RowCount - 1 Step 1
                 grVwldsubbrk3and4.OptionsBehavior.Editable = True
                 Select Case sender.Name
-                    Case "jobbing3"
+                    Case "ntxtjobbing3"
 
                         ' With no previous order number held, every row takes the new one.
                         ' Otherwise only rows still holding the previous number are renumbered, so
@@ -147,7 +146,7 @@ Partial Public Class UsrLDDetails
                         If Cmainform.mnOldjob3 = 0 Then
                             grVwldsubbrk3and4.SetRowCellValue(i, "sborderanum", sender.EditValue.ToString.Trim)
                         Else
-                            If grVwldsubbrk3and4.GetRowCellValue(i, "sborderanum") = Cmainform.mnOldjob3 Then
+                            If Not IsDBNull(grVwldsubbrk3and4.GetRowCellValue(i, "sborderanum")) AndAlso grVwldsubbrk3and4.GetRowCellValue(i, "sborderanum") = Cmainform.mnOldjob3 Then
                                 grVwldsubbrk3and4.SetRowCellValue(i, "sborderanum", sender.EditValue.ToString.Trim)
                             End If
                         End If
@@ -180,7 +179,7 @@ Partial Public Class UsrLDDetails
                     If Cmainform.mnOlddel3 = 0 Then
                         .SetRowCellValue(i, "delordanum", sender.EditValue.ToString.Trim)
                     Else
-                        If grVwldsubbrk3and4.GetRowCellValue(i, "delordanum") = Cmainform.mnOlddel3 Then
+                        If Not IsDBNull(grVwldsubbrk3and4.GetRowCellValue(i, "delordanum")) AndAlso grVwldsubbrk3and4.GetRowCellValue(i, "delordanum") = Cmainform.mnOlddel3 Then
                             .SetRowCellValue(i, "delordanum", sender.EditValue.ToString.Trim)
                         End If
                     End If
