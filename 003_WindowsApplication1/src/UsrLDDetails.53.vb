@@ -30,7 +30,7 @@ Partial Public Class UsrLDDetails
                 If CCMS5Context.currentemployee.mnOlddel4 = 0 Then
                     grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDdel4", sender.EditValue.ToString.Trim)
                 Else
-                    If grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDdel4") = CCMS5Context.currentemployee.mnOlddel4 Then
+                    If Not IsDBNull(grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDdel4")) AndAlso grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDdel4") = CCMS5Context.currentemployee.mnOlddel4 Then
                         grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDdel4", sender.EditValue.ToString.Trim)
                     End If
                 End If
@@ -66,6 +66,7 @@ Partial Public Class UsrLDDetails
             If Val(sender.EditValue) > 100 Then
                 XtraMessageBox.Show("Cannot input more than 100%", "Invalid Input")
                 e.Cancel = True
+                Return
             End If
 
             For x As Integer = 0 To grVwldsubbrk3and4.RowCount - 1
@@ -78,7 +79,7 @@ Partial Public Class UsrLDDetails
                         If CCMS5Context.currentemployee.mnOldjob4 = 0 Then
                             grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDjob4", sender.EditValue.ToString.Trim)
                         Else
-                            If grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDjob4") = CCMS5Context.currentemployee.mnOldjob4 Then
+                            If Not IsDBNull(grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDjob4")) AndAlso grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDjob4") = CCMS5Context.currentemployee.mnOldjob4 Then
                                 grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDjob4", sender.EditValue)
                             End If
                         End If
@@ -109,6 +110,7 @@ Partial Public Class UsrLDDetails
             If Val(sender.EditValue) > 100 Then
                 XtraMessageBox.Show("Cannot input more than 100%", "Invalid Input")
                 e.Cancel = True
+                Return
             End If
 
             For x As Integer = 0 To grVwldsubbrk3and4.RowCount - 1
@@ -118,7 +120,7 @@ Partial Public Class UsrLDDetails
                 If CCMS5Context.currentemployee.mnOldopt3 = 0 Then
                     grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDopt3", sender.EditValue.ToString.Trim)
                 Else
-                    If grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDopt3") = CCMS5Context.currentemployee.mnOldopt3 Then
+                    If Not IsDBNull(grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDopt3")) AndAlso grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDopt3") = CCMS5Context.currentemployee.mnOldopt3 Then
                         grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDopt3", sender.EditValue.ToString.Trim)
                     End If
                 End If
@@ -148,6 +150,7 @@ Partial Public Class UsrLDDetails
             If Val(sender.EditValue) > 100 Then
                 XtraMessageBox.Show("Cannot input more than 100%", "Invalid Input")
                 e.Cancel = True
+                Return
             End If
 
             For x As Integer = 0 To grVwldsubbrk3and4.RowCount - 1
@@ -155,7 +158,7 @@ Partial Public Class UsrLDDetails
                 If CCMS5Context.currentemployee.mnOldopt4 = 0 Then
                     grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDopt4", sender.EditValue.ToString.Trim)
                 Else
-                    If grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDopt4") = CCMS5Context.currentemployee.mnOldopt4 Then
+                    If Not IsDBNull(grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDopt4")) AndAlso grVwldsubbrk3and4.GetRowCellValue(x, "colLDHDRIDopt4") = CCMS5Context.currentemployee.mnOldopt4 Then
                         grVwldsubbrk3and4.SetRowCellValue(x, "colLDHDRIDopt4", sender.EditValue.ToString.Trim)
                     End If
                 End If
@@ -186,6 +189,7 @@ Partial Public Class UsrLDDetails
             If Val(sender.EditValue) > 100 Then
                 XtraMessageBox.Show("Cannot input more than 100%", "Invalid Input")
                 e.Cancel = True
+                Return
             End If
 
             For x As Integer = 0 To grVwldsubbrk1and2.RowCount - 1
@@ -198,7 +202,7 @@ Partial Public Class UsrLDDetails
                         If CCMS5Context.currentemployee.mnOldjob2 = 0 Then
                             grVwldsubbrk1and2.SetRowCellValue(x, "colLDHDRIDjob2", sender.EditValue.ToString.Trim)
                         Else
-                            If grVwldsubbrk1and2.GetRowCellValue(x, "colLDHDRIDjob2") = CCMS5Context.currentemployee.mnOldjob2 Then
+                            If Not IsDBNull(grVwldsubbrk1and2.GetRowCellValue(x, "colLDHDRIDjob2")) AndAlso grVwldsubbrk1and2.GetRowCellValue(x, "colLDHDRIDjob2") = CCMS5Context.currentemployee.mnOldjob2 Then
                                 grVwldsubbrk1and2.SetRowCellValue(x, "colLDHDRIDjob2", sender.EditValue.ToString.Trim)
                             End If
                         End If
