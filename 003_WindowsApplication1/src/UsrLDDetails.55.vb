@@ -33,9 +33,9 @@ Partial Public Class UsrLDDetails
                     ' The state list is loaded before the value is set, so the copied code has
                     ' rows to match against.
                     FillLookUPState(sender, e)
-                    ' If the permanent state has no value, ToString throws. The catch below then
-                    ' logs it, and city and pin stay uncopied.
-                    Me.leldnomineestate.EditValue = gobjGenInfo.loUsrGenInfo.leGenpermstate.EditValue.ToString
+                    ' If the permanent state has no value, the nominee state is set to an empty
+                    ' string, and city and pin are still copied.
+                    Me.leldnomineestate.EditValue = Convert.ToString(gobjGenInfo.loUsrGenInfo.leGenpermstate.EditValue)
                     Me.leldnomineestate.Text = gobjGenInfo.loUsrGenInfo.leGenpermstate.Text.Trim
                     Me.ctxtldnomineecity.Text = gobjGenInfo.loUsrGenInfo.ctxtGenpermcity.Text
                     Me.ctxtldnomineepin.Text = gobjGenInfo.loUsrGenInfo.ctxtGenpermpin.Text
