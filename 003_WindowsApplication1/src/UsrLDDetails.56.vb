@@ -238,7 +238,9 @@ Partial Public Class UsrLDDetails
                         sSQL = CommonCryptoEngine.EncryptSql(sSQL, "<SQL_ENCRYPTION_KEY>")
                     End If
                     .Properties.DataSource = SQLExecuteQuery(sSQL, connectionString, strConnType, CompCode(0), sEncryptedSql, Logout).DefaultView
-                    .Properties.Columns.Add(New LookUpColumnInfo("gcode", 10, "Gender"))
+                    If .Properties.Columns.Count = 0 Then
+                        .Properties.Columns.Add(New LookUpColumnInfo("gcode", 10, "Gender"))
+                    End If
                     .Properties.DisplayMember = "gcode"
                     .Properties.ValueMember = "gcode"
                     .Properties.ShowPopupShadow = False
