@@ -38,7 +38,9 @@ Partial Public Class UsrLDDetails
                     ' DataSource is assigned. The dropdown then stays empty and the error goes to
                     ' the handler below.
                     .Properties.DataSource = CCMPublic.DataService.GetData(strCondition, CCMPublic.Config.ServiceUrl, CCMPublic.Config.LoginUser, CCMPublic.Config.ConnectionNames(0), strLastUpdate, CCMPublic.Config.RunVer).DefaultView
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("typname", 10, "Name"))
+                    If .Properties.Columns.Count = 0 Then
+                        .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("typname", 10, "Name"))
+                    End If
                     ' The display and value members are the same field, so the stored value is the
                     ' shown name itself.
                     .Properties.DisplayMember = "typname"
@@ -191,7 +193,7 @@ Partial Public Class UsrLDDetails
             With leldoccupation
                 If .Properties.DataSource Is Nothing Then
                     strCondition &= " 1 = 1  and  TYPfORMBUILDER = '' "
-                    strCondition &= " and TYPvALUE = ''  and ORDER BY TYPCNAME ASC "
+                    strCondition &= " and TYPvALUE = ''  ORDER BY TYPCNAME ASC "
 
                     If CCMPublic.Config.RunVer = 1 Then
                         CCMPublic.Config.TestKey = Rnd()
