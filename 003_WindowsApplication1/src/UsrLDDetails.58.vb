@@ -60,10 +60,12 @@ Partial Public Class UsrLDDetails
         If loNormalInputFromCBU.gloAccNo = "" Then Exit Sub
         If sender.EditValue.ToString <> "" Then
             If ctxtldshaddress2.Text.Trim = "" Then
-                Dim MsgResult = XtraMessageBox.Show("Do you want to auto Claculate ?", "Attention")
-                ctxtldshaddress2.Text = ctxtldshaddress3.Text
-                ctxtldshaddress3.Text = ""
-                ctxtldshaddress2.Focus()
+                Dim MsgResult = XtraMessageBox.Show("Do you want to auto Claculate ?", "Attention", System.Windows.Forms.MessageBoxButtons.YesNo)
+                If MsgResult = System.Windows.Forms.DialogResult.Yes Then
+                    ctxtldshaddress2.Text = ctxtldshaddress3.Text
+                    ctxtldshaddress3.Text = ""
+                    ctxtldshaddress2.Focus()
+                End If
             End If
             Select Case gloacdpcode
                 Case 2, 3
@@ -81,16 +83,19 @@ Partial Public Class UsrLDDetails
         If loNormalInputFromCBU.gloAccNo = "" Then Exit Sub
         If sender.EditValue.ToString <> "" Then
             If ctxtldthaddress2.Text.Trim = "" Then
-                Dim MsgResult = XtraMessageBox.Show("Do you want to auto Claculate ?", "Attention")
-                ctxtldthaddress2.Text = ctxtldthaddress3.Text
-                ctxtldthaddress3.Text = ""
-                ctxtldthaddress2.Focus()
+                Dim MsgResult = XtraMessageBox.Show("Do you want to auto Claculate ?", "Attention", System.Windows.Forms.MessageBoxButtons.YesNo)
+                If MsgResult = System.Windows.Forms.DialogResult.Yes Then
+                    ctxtldthaddress2.Text = ctxtldthaddress3.Text
+                    ctxtldthaddress3.Text = ""
+                    ctxtldthaddress2.Focus()
+                End If
             End If
         End If
         Select Case gloacdpcode
             Case 2, 3
                 loNormalInputFromCBU.loUsrCDSLDetails.ctxtcdslthaddress3.Text = ctxtldthaddress3.Text
-            Case 4, 5, loNormalInputFromCBU.loUsrNSDLDetails.ctxtnsdlthaddr3.Text = ctxtldthaddress3.Text
+            Case 4, 5
+                loNormalInputFromCBU.loUsrNSDLDetails.ctxtnsdlthaddr3.Text = ctxtldthaddress3.Text
                 Return
             Case 6, 7
                 loNormalInputFromCBU.loUsrCDSLDetails.ctxtcdslthaddress3.Text = ctxtldthaddress3.Text
@@ -99,15 +104,16 @@ Partial Public Class UsrLDDetails
     End Sub
 
     ''' <summary>
-    ''' The guardian mobile is copied to the CDSL nominee guardian phone for codes 2 and 3, and to
-    ''' both panels for 6 and 7.
+    ''' The guardian mobile is copied to the CDSL nominee guardian phone for codes 2 and 3, to the
+    ''' NSDL nominee mobile for 4 and 5, and to both panels for 6 and 7.
     ''' </summary>
     Private Sub ctxtldguardianmobile_Validated(sender As Object, e As EventArgs) Handles ctxtldguardianmobile.Validated
         If loNormalInputFromCBU.gloAccNo = "" Then Exit Sub
         Select Case gloacdpcode
             Case 2, 3
                 loNormalInputFromCBU.loUsrCDSLDetails.ctxtcdslNomGuarPhone.Text = ctxtldguardianmobile.Text
-            Case 4, 5, loNormalInputFromCBU.loUsrNSDLDetails.ctxtnsdl1stnomnmobileno.Text = ctxtldguardianmobile.Text
+            Case 4, 5
+                loNormalInputFromCBU.loUsrNSDLDetails.ctxtnsdl1stnomnmobileno.Text = ctxtldguardianmobile.Text
                 Return
             Case 6, 7
                 loNormalInputFromCBU.loUsrCDSLDetails.ctxtcdslNomGuarPhone.Text = ctxtldguardianmobile.Text
