@@ -16,6 +16,7 @@ Partial Public Class UsrLDDetails
             If ctxtldgasbillno.Text.Trim <> "" Or ctxtldgasserviceprovider.Text.Trim <> "" Then
                 Dim loResult As DialogResult
                 loResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter Gas Bill Details", gsMessageBoxWindowCaption)
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
@@ -186,6 +187,7 @@ Partial Public Class UsrLDDetails
                 If sender.Text.Trim = "" Then
                     Dim loResult As DialogResult
                     loResult = DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter Common / Joint Infrastructure", gsMessageBoxWindowCaption)
+                    e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 Else
