@@ -108,13 +108,13 @@ Partial Public Class UsrLDDetails
                             gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineemiddlename.Text = SplitStr(1).ToString
                             gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineelastname.Text = SplitStr(2).ToString
                         End If
-                        ' With more than three parts, the third and fourth are joined into the
-                        ' last name and any further parts are dropped. For example, "A B C D
-                        ' E" gives first A, middle B, last "C D".
+                        ' With more than three parts, the third and later parts are joined into
+                        ' the last name. For example, "A B C D E" gives first A, middle B, last
+                        ' "C D E".
                         If SplitStr.Count > 3 Then
                             gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineefirstname.Text = SplitStr(0).ToString
                             gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineemiddlename.Text = SplitStr(1).ToString
-                            gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineelastname.Text = SplitStr(2).ToString & " " & SplitStr(3).ToString
+                            gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineelastname.Text = String.Join(" ", SplitStr, 2, SplitStr.Count - 2)
                         End If
                     End If
                 Case 4, 5
@@ -140,7 +140,7 @@ Partial Public Class UsrLDDetails
                         If SplitStr.Count > 3 Then
                             gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineefirstname.Text = SplitStr(0).ToString
                             gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineemiddlename.Text = SplitStr(1).ToString
-                            gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineelastname.Text = SplitStr(2).ToString & " " & SplitStr(3).ToString
+                            gp_UsrDepository.loUsrCDSLDetails.ctxtcdslnomineelastname.Text = String.Join(" ", SplitStr, 2, SplitStr.Count - 2)
                         End If
                         ' Types 6 and 7 also copy the full, unsplit name into the single
                         ' nominee field.
@@ -216,9 +216,9 @@ Partial Public Class UsrLDDetails
 
             With leldDomicile
 
-                ' ls_sql was just set to empty, so this test always passes and the countries
-                ' are queried again each time the handle is created.
-                If ls_sql = String.Empty Then
+                ' The DataSource check keeps a recreated handle from querying the countries
+                ' again or adding a second column.
+                If .Properties.DataSource Is Nothing Then
                     ls_sql &= "select icou_code,vcou_name FROM countries where vcou_status='1'"
                     If gs_LIVE_FLG = 1 Then
                         gs_RndTokenId = CStr(Rnd())
