@@ -36,9 +36,8 @@ Partial Public Class UsrLDDetails
                 End If
             Case E_TransactionType.e_Delete
             Case E_TransactionType.e_Revise
-                ' This takes the text of whichever box raised the event, so the NSDL phone field
-                ' holds whichever box changed last, not the telephone-first choice made above.
-                gc_frmMain.loUsrNSDLDetails.ctxtnsdl2ndnomntelno.Text = sender.Text
+                ' The NSDL phone field follows the same telephone-first choice made above.
+                gc_frmMain.loUsrNSDLDetails.ctxtnsdl2ndnomntelno.Text = If(ctxtldshnomtel1.Text <> "", ctxtldshnomtel1.Text, ctxtldshnommobile.Text)
             Case E_TransactionType.e_Revoke
             Case E_TransactionType.e_Verify
             Case E_TransactionType.e_Reject
@@ -81,7 +80,7 @@ Partial Public Class UsrLDDetails
                 If strname.Count > 3 Then
                     gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarfirstname.Text = strname(0).ToString()
                     gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarmiddlename.Text = strname(1).ToString()
-                    gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarlastname.Text = strname(2).ToString() + " " + strname(3).ToString()
+                    gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarlastname.Text = String.Join(" ", strname, 2, strname.Length - 2)
                 End If
 
 
@@ -110,7 +109,7 @@ Partial Public Class UsrLDDetails
                 If strname.Count > 3 Then
                     gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarfirstname.Text = strname(0).ToString()
                     gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarmiddlename.Text = strname(1).ToString()
-                    gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarlastname.Text = strname(2).ToString() + " " + strname(3).ToString()
+                    gc_frmMain.loUsrCDSLDetails.ctxtcdsl2ndnmguarlastname.Text = String.Join(" ", strname, 2, strname.Length - 2)
                 End If
                 gc_frmMain.loUsrNSDLDetails.ctxtnsdl2ndnomguarname.Text = sender.Text
             Case E_TransactionType.e_Revoke
