@@ -39,7 +39,7 @@ Partial Public Class UsrLDDetails
                     If words.Count > 3 Then
                         cmain.loUsrCDSLDetails.ctxtcdsl3rdnomfirstname.Text = words(0).ToString
                         cmain.loUsrCDSLDetails.ctxtcdsl3rdnommiddlename.Text = words(1).ToString
-                        cmain.loUsrCDSLDetails.ctxtcdsl3rdnomlastname.Text = words(2).ToString & " " & words(3).ToString
+                        cmain.loUsrCDSLDetails.ctxtcdsl3rdnomlastname.Text = String.Join(" ", words, 2, words.Length - 2)
                     End If
                 End If
             Case 4, 5
@@ -69,7 +69,7 @@ Partial Public Class UsrLDDetails
                     If words.Count > 3 Then
                         cmain.loUsrCDSLDetails.ctxtcdsl3rdnomfirstname.Text = words(0).ToString
                         cmain.loUsrCDSLDetails.ctxtcdsl3rdnommiddlename.Text = words(1).ToString
-                        cmain.loUsrCDSLDetails.ctxtcdsl3rdnomlastname.Text = words(2).ToString & " " & words(3).ToString
+                        cmain.loUsrCDSLDetails.ctxtcdsl3rdnomlastname.Text = String.Join(" ", words, 2, words.Length - 2)
                     End If
                     cmain.loUsrNSDLDetails.ctxtnsdl3rdnomname.Text = sender.Text
                 End If
