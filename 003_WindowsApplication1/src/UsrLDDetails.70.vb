@@ -24,10 +24,9 @@ Partial Public Class UsrLDDetails
                 End If
 
             Case LdSchil.BsType.BsSmEBTxn
-                ' The value comes from whichever landline or mobile box raised the event, so the
-                ' NSDL field holds the last one edited, and it is copied without the
+                ' The NSDL field follows the same landline-first choice, copied without the
                 ' ReplaceWhiteSpace call used in the other branch.
-                ModMain.MainForm.loUsrNSDLDetails.ctxtnsdl3rdnomntelno.Text = sender.Text
+                ModMain.MainForm.loUsrNSDLDetails.ctxtnsdl3rdnomntelno.Text = If(ctxtldthnomtel1.Text <> "", ctxtldthnomtel1.Text, ctxtldthnommobile.Text)
         End Select
     End Sub
 
@@ -65,7 +64,7 @@ Partial Public Class UsrLDDetails
                     ' With four parts the third and fourth are rejoined with the same separator,
                     ' so parts A, B, C and D give first A, middle B and last C plus separator plus
                     ' D.
-                    ModMain.MainForm.loUsrCDSLDetails.ctxtcdsl3rdnmguarlastname.Text = lsname(2).ToString() & BsTypesTrans.bs3rdparty & lsname(3).ToString
+                    ModMain.MainForm.loUsrCDSLDetails.ctxtcdsl3rdnmguarlastname.Text = String.Join(BsTypesTrans.bs3rdparty, lsname, 2, lsname.Count - 2)
                 End If
             Case LdSchil.BsType.BsSmMstr, LdSchil.BsType.BsSmTxn
                 lsname = Split(sender.Text, BsTypesTrans.bs3rdparty)
@@ -87,7 +86,7 @@ Partial Public Class UsrLDDetails
                 If lsname.Count > 3 Then
                     ModMain.MainForm.loUsrCDSLDetails.ctxtcdsl3rdnmguarfirstname.Text = lsname(0).ToString()
                     ModMain.MainForm.loUsrCDSLDetails.ctxtcdsl3rdnmguarmiddlename.Text = lsname(1).ToString()
-                    ModMain.MainForm.loUsrCDSLDetails.ctxtcdsl3rdnmguarlastname.Text = lsname(2).ToString() & BsTypesTrans.bs3rdparty & lsname(3).ToString
+                    ModMain.MainForm.loUsrCDSLDetails.ctxtcdsl3rdnmguarlastname.Text = String.Join(BsTypesTrans.bs3rdparty, lsname, 2, lsname.Count - 2)
                 End If
                 ' For these business types the NSDL guardian name gets the whole unsplit name, in
                 ' addition to the CDSL parts.
@@ -157,10 +156,10 @@ Partial Public Class UsrLDDetails
         ctxtldthguarcountry.EditValueChanged
         Select Case ModMain.CurrentBsType
             Case LdSchil.BsType.BsUpMstr, LdSchil.BsType.BsSmMstr, LdSchil.BsType.BsUpTxn, LdSchil.BsType.BsSmTxn
-                ' Text and EditValue are both set from the sender's description. The EB business
+                ' Text and EditValue are both set from the sender's text. The EB business
                 ' types copy no country.
-                ModMain.MainForm.loUsrCDSLDetails.lecdsl3rdnmguarcountry.Text = sender.Text.Items.Description
-                ModMain.MainForm.loUsrCDSLDetails.lecdsl3rdnmguarcountry.EditValue = sender.Text.Items.Description
+                ModMain.MainForm.loUsrCDSLDetails.lecdsl3rdnmguarcountry.Text = sender.Text
+                ModMain.MainForm.loUsrCDSLDetails.lecdsl3rdnmguarcountry.EditValue = sender.Text
         End Select
     End Sub
 
