@@ -42,10 +42,10 @@ Partial Public Class UsrLDDetails
                     .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
                     .Properties.ShowPopupShadow = False
                     ' This runs again each time the country is validated. The guard stops a second
-                    ' "State" column from being added on later calls.
-                    If .Properties.Columns.Count = 0 Then .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("State", 20, "Nominee"))
-                    .Properties.DisplayMember = "State"
-                    .Properties.ValueMember = "State"
+                    ' "SigningState" column from being added on later calls.
+                    If .Properties.Columns.Count = 0 Then .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("SigningState", 20, "Nominee"))
+                    .Properties.DisplayMember = "SigningState"
+                    .Properties.ValueMember = "SigningState"
                 End If
             End With
 
@@ -105,9 +105,9 @@ Partial Public Class UsrLDDetails
                     .Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
                     .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
                     .Properties.ShowPopupShadow = False
-                    If .Properties.Columns.Count = 0 Then .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("State", 20, "Nominee"))
-                    .Properties.DisplayMember = "State"
-                    .Properties.ValueMember = "State"
+                    If .Properties.Columns.Count = 0 Then .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("SigningState", 20, "Nominee"))
+                    .Properties.DisplayMember = "SigningState"
+                    .Properties.ValueMember = "SigningState"
                 End If
             End With
 
@@ -250,7 +250,7 @@ Partial Public Class UsrLDDetails
             If sender.Text.ToString = "01/01/1800" Then Exit Sub
             ' Cancelling keeps the user in the date editor until ValidDOB accepts the text.
             If Not gblFrmClientMaster.ValidDOB(ddpldthnomdob.Text, "Nominee Date of Birth") Then e.Cancel = True
-            ctxtldthnompan.Focus()
+            If Not e.Cancel Then ctxtldthnompan.Focus()
         End If
     End Sub
 
