@@ -50,7 +50,7 @@ Partial Public Class UsrLDDetails
         ' Under Option Compare Text this product comparison ignores case. For this product the
         ' first tax residency row is prefilled from the tax ID: the country is set to India and
         ' any ID proof chosen earlier is cleared.
-        If strProductCode = objclsClientMaster.Product_NSE And sender.ctxtSHPAN.Text <> "" Then
+        If strProductCode = objclsClientMaster.Product_NSE AndAlso ctxtldshpan.Text <> "" Then
             objClientEntry.loUsrFATCADet.ctxtFatcaSHTaxPayID1.Text = sender.Text
             ' EditValue and Text are both written so the key and the shown caption agree.
             objClientEntry.loUsrFATCADet.leFatcaSHTaxResidence1.EditValue = CCMConst.INDIA
@@ -167,7 +167,7 @@ Partial Public Class UsrLDDetails
                 objClientEntry.loUsrNSDLDetails.ctxtnsdlthpan.Properties.AccessibleDescription = ctxtldthpan.Properties.AccessibleDescription
         End Select
 
-        If strProductCode = objclsClientMaster.Product_NSE And sender.ctxtSHPAN.Text <> "" Then
+        If strProductCode = objclsClientMaster.Product_NSE AndAlso ctxtldthpan.Text <> "" Then
             ' Prefills the third holder's first tax residency row the same way as the first
             ' holder's: India as the country and no ID proof.
             objClientEntry.loUsrFATCADet.ctxtFatcaTHTaxPayID1.Text = sender.Text
