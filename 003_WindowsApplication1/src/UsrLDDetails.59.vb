@@ -172,7 +172,7 @@ Partial Public Class UsrLDDetails
     Private Sub ddpldshpassportexpiredon_Validated(sender As System.Object, e As System.EventArgs) Handles ddpldshpassportexpiredon.Validated
         Try
             If FrmClientMaster_New.pcClientValue = "" Then Exit Sub
-            If sender.Text = "" Then
+            If sender.Text = "" Or sender.Text = "__/__/____" Then
                 Exit Sub
             End If
             Dim objValidate As New clsValidate
