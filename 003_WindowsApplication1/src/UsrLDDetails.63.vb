@@ -33,21 +33,21 @@ Partial Public Class UsrLDDetails
             ' Layout checked in three parts: positions 0-4 against the alpha mask, 5-8 against the
             ' numeric mask, and 9 against the alpha mask. For example, "ABCDE1234F" passes all
             ' three.
-            llret = lclsvalid.Validate(sender, sender.Text.ToString.Substring(0, 5), lcStringMaskAlpha, msgInvalidData, False)
+            llret = lclsvalid.Validate(sender, sender.Text.ToString.Trim.Substring(0, 5), lcStringMaskAlpha, msgInvalidData, False)
             If llret = False Then
                 Dim ldresult As DialogResult = XtraMessageBox.Show(lcMsg_PANName, "Validation : " & Me.Text)
                 e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
-            llret = lclsvalid.Validate(sender, sender.Text.ToString.Substring(5, 4), lcStringMaskNum, msgInvalidData, False)
+            llret = lclsvalid.Validate(sender, sender.Text.ToString.Trim.Substring(5, 4), lcStringMaskNum, msgInvalidData, False)
             If llret = False Then
                 Dim ldresult As DialogResult = XtraMessageBox.Show(lcMsg_PANNum4Chars, "Validation : " & Me.Text)
                 e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
-            llret = lclsvalid.Validate(sender, sender.Text.ToString.Substring(9, 1), lcStringMaskAlpha, "Validation : " & Me.Text, False)
+            llret = lclsvalid.Validate(sender, sender.Text.ToString.Trim.Substring(9, 1), lcStringMaskAlpha, "Validation : " & Me.Text, False)
             If llret = False Then
                 Dim ldresult As DialogResult = XtraMessageBox.Show(lcMsg_PANLastAlphaChar, "Validation : " & Me.Text)
                 e.Cancel = True
