@@ -246,6 +246,7 @@ Partial Public Class UsrLDDetails
     Private Sub ctxtldnomineetel1_Changed(sender As Object, e As EventArgs) Handles ctxtldnomineemobile.EditValueChanged, ctxtldnomineetel1.Validated, ctxtldnomineetel1.EditValueChanged
         Select Case gnimpexptype
             Case 2, 3, 6, 7
+                If gnimpexptype = 6 Or gnimpexptype = 7 Then goClientRegistration.loUsrNSDLDetails.ctxtnsdl1stnomntelno.Text = ctxtldnomineetel1.Text
                 If ctxtldnomineetel1.Text.Trim <> "" Then
                     goClientRegistration.loUsrCDSLDetails.ctxtcdslnomineePhone.Text = DecryptText("CDSL", ctxtldnomineetel1.Text)
                     goClientRegistration.loUsrCDSLDetails.ctxtcdslnomineePhone.Properties.AccessibleDescription = ctxtldnomineetel1.Properties.AccessibleDescription
@@ -253,9 +254,9 @@ Partial Public Class UsrLDDetails
                     goClientRegistration.loUsrCDSLDetails.ctxtcdslnomineePhone.Text = DecryptText("CDSL", ctxtldnomineemobile.Text)
                     goClientRegistration.loUsrCDSLDetails.ctxtcdslnomineePhone.Properties.AccessibleDescription = ctxtldnomineemobile.Properties.AccessibleDescription
                 End If
-            ' Only type 5 copies to the NSDL phone field, and the text is copied without
+            ' Types 4 to 7 copy to the NSDL phone field, and the text is copied without
             ' DecryptText.
-            Case 5
+            Case 4, 5
                 goClientRegistration.loUsrNSDLDetails.ctxtnsdl1stnomntelno.Text = ctxtldnomineetel1.Text
         End Select
     End Sub
