@@ -31,13 +31,12 @@ Partial Public Class UsrLDDetails
                     UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianmiddlename.Text = SplitString(1).ToString
                     UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianlastname.Text = SplitString(2).ToString
                 End If
-                ' The last name is the third and fourth words joined by a space. Words after the
-                ' fourth are not copied, so "A B C D E" gives first "A", middle "B" and last "C
-                ' D".
+                ' The last name is the third and later words joined by a space, so "A B C D E"
+                ' gives first "A", middle "B" and last "C D E".
                 If SplitString.Count > 3 Then
                     UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianfirstname.Text = SplitString(0).ToString
                     UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianmiddlename.Text = SplitString(1).ToString
-                    UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianlastname.Text = SplitString(2).ToString & Chr(32) & SplitString(3).ToString
+                    UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianlastname.Text = String.Join(Chr(32), SplitString, 2, SplitString.Count - 2)
                 End If
 
             Case 4, 5
@@ -68,7 +67,7 @@ Partial Public Class UsrLDDetails
                 If SplitString.Count > 3 Then
                     UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianfirstname.Text = SplitString(0).ToString
                     UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianmiddlename.Text = SplitString(1).ToString
-                    UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianlastname.Text = SplitString(2).ToString & Chr(32) & SplitString(3).ToString
+                    UsrCDSL.loUsrCDSLDetails.ctxtcdslnmguardianlastname.Text = String.Join(Chr(32), SplitString, 2, SplitString.Count - 2)
                 End If
 
                 UsrCDSL.loUsrNSDLDetails.ctxtnsdlnmguardianname.Text = ctxtldguardianname.Text
