@@ -37,12 +37,12 @@ Partial Public Class UsrLDDetails
                         gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnommiddlename.Text = word(1).ToString
                         gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomlastname.Text = word(2).ToString
                     End If
-                    ' Only four parts are used. For example, "A B C D E" gives first A, middle B,
-                    ' last "C D", and E is not copied.
+                    ' The third and later parts form the last name. For example, "A B C D E"
+                    ' gives first A, middle B, last "C D E".
                     If word.Count() > 3 Then
                         gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomfirstname.Text = word(0).ToString
                         gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnommiddlename.Text = word(1).ToString
-                        gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomlastname.Text = word(2).ToString + " " + word(3).ToString
+                        gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomlastname.Text = String.Join(" ", word, 2, word.Count() - 2)
                     End If
                 End If
             ' These variants fill the single NSDL nominee name field with the whole unsplit text.
@@ -76,7 +76,7 @@ Partial Public Class UsrLDDetails
                     If word.Count() > 3 Then
                         gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomfirstname.Text = word(0).ToString
                         gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnommiddlename.Text = word(1).ToString
-                        gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomlastname.Text = word(2).ToString + " " + word(3).ToString
+                        gblFormMDI.loUsrCDSLDetails.ctxtcdsl2ndnomlastname.Text = String.Join(" ", word, 2, word.Count() - 2)
                     End If
 
                     gblFormMDI.loUsrNSDLDetails.ctxtnsdl2ndnomname.Text = sender.Text()
