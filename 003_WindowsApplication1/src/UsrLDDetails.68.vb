@@ -222,7 +222,7 @@ Partial Public Class UsrLDDetails
                 ' Cancelling keeps the user in the date editor until ValidDOB accepts the date.
                 e.Cancel = True
             End If
-            ctxtldshnompan.Focus()
+            If Not e.Cancel Then ctxtldshnompan.Focus()
         End If
     End Sub
 
