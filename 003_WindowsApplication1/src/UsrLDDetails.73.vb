@@ -113,7 +113,7 @@ Partial Public Class UsrLDDetails
             STRSQL = String.Empty
             ' The entered text goes through TO_DATE in the database, so it is read with the
             ' database's date format rather than the client's.
-            STRSQL = STRSQL & "select TO_DATE('" & EscapeSqlValue(ddpoafundsdob.Text) & "') 'DOB' from dual"
+            STRSQL = STRSQL & "select TO_DATE('" & EscapeSqlValue(ddpoafundsdob.Text) & "') 'DOB', SYSDATE 'SystemDate' from dual"
             If gstrEncryptionFlag = 1 Then
                 gstrRandomNo = CStr(Rnd())
                 STRSQL = STRSQL & "##" & gstrRandomNo
@@ -142,7 +142,7 @@ Partial Public Class UsrLDDetails
             Dim str_msg As String = String.Empty
             STRSQL = String.Empty
 
-            STRSQL = STRSQL & "select TO_DATE('" & EscapeSqlValue(ddpoasecuritiesdob.Text) & "') 'DOB' from dual"
+            STRSQL = STRSQL & "select TO_DATE('" & EscapeSqlValue(ddpoasecuritiesdob.Text) & "') 'DOB', SYSDATE 'SystemDate' from dual"
             If gstrEncryptionFlag = 1 Then
                 gstrRandomNo = CStr(Rnd())
                 STRSQL = STRSQL & "##" & gstrRandomNo
