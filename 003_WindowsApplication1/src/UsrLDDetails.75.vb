@@ -15,7 +15,6 @@ Partial Public Class UsrLDDetails
     ''' </summary>
     Private Sub RepositoryItemmicr_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RepositoryItemmicr.KeyDown
         Try
-            Dim oblFind As New FrmCommonBrowse
             Dim lstr As String = String.Empty
 
 
@@ -46,6 +45,7 @@ Partial Public Class UsrLDDetails
                         lstr = CommonCryptoEngine.EncryptSql(lstr, StringTable.GetString(38056))
                     End If
 
+                    Using oblFind As New FrmCommonBrowse
                     oblFind.pcBrowFormCap = StringTable.GetString(1142649)
                     oblFind.Width = 100
                     oblFind.pcBrowQuery = lstr
@@ -66,6 +66,7 @@ Partial Public Class UsrLDDetails
                         grVwldbankdetails.SetRowCellValue(nRow, StringTable.GetString(1437633), oblFind.pcBrowRetString.ToString().Trim())
                         grVwldbankdetails.SetRowCellValue(nRow, StringTable.GetString(1538955), oblFind.pcBrowRetStringifsc.ToString().Trim())
                     End If
+                    End Using
                 End If
             End If
 
