@@ -40,7 +40,7 @@ Partial Public Class UsrLDDetails
                 ' Editability is decided by the column being left, not the one entered. Leaving
                 ' the segment name on a BSE CAPITAL MARKET row unlocks the status column, and
                 ' leaving the status column locks it again.
-                If e.PrevFocusedColumn.FieldName = "ldsegsegmentname" Then
+                If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = "ldsegsegmentname" Then
                     If grVwldsegmentinformation.GetRowCellValue(lnintfocuserow, "ldsegsegmentname").ToString.Trim = "BSE CAPITAL MARKET" Then
                         grVwldsegmentinformation.Columns("ldsegsegmentstatus").OptionsColumn.AllowEdit = True
                     ElseIf grVwldsegmentinformation.GetRowCellValue(lnintfocuserow, "ldsegsegmentname").ToString.Trim = "NSE CURRENCY DERIVATIVES" Then
@@ -48,7 +48,7 @@ Partial Public Class UsrLDDetails
                     Else
                         grVwldsegmentinformation.Columns("ldsegsegmentstatus").OptionsColumn.AllowEdit = False
                     End If
-                ElseIf e.PrevFocusedColumn.FieldName = "ldsegsegmentstatus" Then
+                ElseIf e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = "ldsegsegmentstatus" Then
                     grVwldsegmentinformation.Columns("ldsegsegmentstatus").OptionsColumn.AllowEdit = False
                 End If
             End With
@@ -189,9 +189,9 @@ Partial Public Class UsrLDDetails
             End If
         Catch ex As Exception
             ' Any exception, including a missing closing tag that makes the length negative, is
-            ' shown, and its message is returned as the result.
+            ' shown, and Nothing is returned, as when the marker is missing.
             ShowException(ex, Nothing)
-            Return ex.Message
+            Return Nothing
         End Try
     End Function
 
