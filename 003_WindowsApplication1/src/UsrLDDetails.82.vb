@@ -10,7 +10,7 @@ Partial Public Class UsrLDDetails
             Dim lsCSQLselect As String = String.Empty
             Dim lsCSQLError As String = String.Empty
             lsCSQLselect = String.Empty
-            Dim lsSaudaNo As String = Replace(saudaNo, "'", "''")
+            Dim lsSaudaNo As String = "'" & Replace(saudaNo, "'", "''") & "'"
             Dim lsFirmCode As String = Replace(firmCode, "'", "''")
             Dim lsTransCode As String = Replace(transCode, "'", "''")
 
