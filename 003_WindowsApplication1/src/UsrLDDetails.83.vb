@@ -133,8 +133,8 @@ Partial Public Class UsrLDDetails
 
                 lcItemDet = Split(lcForm.pcSearchRetString, "~~")
 
-                txtRealFamilyCode.Text = lcItemDet(1).ToString
-                txtRealFamilyName.Text = lcItemDet(0).ToString
+                txtRealFamilyCode.Text = lcItemDet(0).ToString
+                txtRealFamilyName.Text = lcItemDet(1).ToString
             End If
         Catch ex As Exception
             HandleError(ex, Nothing)
