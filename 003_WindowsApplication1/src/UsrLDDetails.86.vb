@@ -152,7 +152,7 @@ Partial Public Class UsrLDDetails
                 If .Properties.DataSource Is Nothing Then
                     ActiveFirmID = Me.leldfirmname.EditValue.ToString
                     ' Single quotes in the firm ID are doubled so they cannot end the SQL literal.
-                    strWhere &= "Firm" & Me.leldfirmname.EditValue.ToString.Replace("'", "''") & "'"
+                    strWhere &= "Firm = '" & Me.leldfirmname.EditValue.ToString.Replace("'", "''") & "'"
                     strWhere &= " AND nBusinessPartnerType = 2"
 
                     If CDbl(EncryptFlag) = 1 Then
