@@ -60,8 +60,8 @@ Partial Public Class UsrLDDetails
     Private Sub ctxtNSDLDDPICode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxtNSDLDDPICode.Validating, ctxtCDSLDDPICode.Validating, ctxtNSDLDDPIID.Validating, ctxtCDSLDDPIID.Validating
         ' All of these checks are skipped while strLenValidated is empty.
         If gfrmClientEntry.strLenValidated = "" Then Exit Sub
-        ' This check always reads ctxtNSDLDDPIID, whichever of the four controls raised the event.
-        If ctxtNSDLDDPIID.Text <> "" Then
+        ' This check runs only when ctxtNSDLDDPIID itself raised the event.
+        If sender Is ctxtNSDLDDPIID AndAlso ctxtNSDLDDPIID.Text <> "" Then
             Dim PIMatch As Match
             ' The pattern matches one digit anywhere in the text. The one-second timeout bounds
             ' the match time.
