@@ -134,7 +134,7 @@ Partial Public Class UsrLDDetails
             If objClientMaster.trIndividualCIF = "" Then Exit Sub
             ' An empty date of birth skips the check. An invalid one sets e.Cancel, which keeps
             ' focus on the date.
-            If sender.EditValue.ToString <> "" Then
+            If Convert.ToString(sender.EditValue) <> "" Then
                 If Not objClientMaster.ValidDOB(sender.EditValue, sender.Text) Then
                     e.Cancel = True
                 End If
