@@ -74,7 +74,7 @@ Partial Public Class UsrLDDetails
                         gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "BO"
                     End If
                     If leldshnomrelation.Text = "N/L" Then
-                        gfrmClientDetails.loUsrCDSLDetails.lecdslnomrelation.EditValue = "NL"
+                        gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "NL"
                     End If
                     If leldshnomrelation.Text = "G/W" Then
                         gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "GW"
@@ -92,7 +92,7 @@ Partial Public Class UsrLDDetails
                         gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "BG"
                     End If
                     If leldshnomrelation.Text = "M/O" Then
-                        gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "M/O"
+                        gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "MO"
                     End If
                     If leldshnomrelation.Text = "I/L" Then
                         gfrmClientDetails.loUsrCDSLDetails.lecdslshnomrelation.EditValue = "IL"
@@ -163,7 +163,7 @@ Partial Public Class UsrLDDetails
                         gfrmClientDetails.loUsrCDSLDetails.lecdslthnomrelation.EditValue = "BG"
                     End If
                     If Me.leldthnomrelation.Text = "M/O" Then
-                        gfrmClientDetails.loUsrCDSLDetails.lecdslthnomrelation.EditValue = "M/O"
+                        gfrmClientDetails.loUsrCDSLDetails.lecdslthnomrelation.EditValue = "MO"
                     End If
                     If Me.leldthnomrelation.Text = "I/L" Then
                         gfrmClientDetails.loUsrCDSLDetails.lecdslthnomrelation.EditValue = "IL"
