@@ -36,6 +36,7 @@ Partial Public Class UsrLDDetails
                 XtraMessageBox.Show("Value above 100", "Warning")
                 ' Cancelling keeps focus in the field until the value is changed.
                 e.Cancel = True
+                Exit Sub
             End If
 
 
@@ -47,9 +48,8 @@ Partial Public Class UsrLDDetails
 
                 Dim operationtorule As Object = sender.EditValue
 
-                ' Option Compare Text makes this string comparison case-insensitive, so "true" and
-                ' "TRUE" match as well.
-                If operationtorule = "True" Then
+                ' Only a numeric entry is copied into the rows.
+                If IsNumeric(operationtorule) Then
 
                     ' When no earlier value is stored (0), every row is overwritten. Otherwise
                     ' only rows whose cell still equals the earlier value are updated, so rows
@@ -96,6 +96,7 @@ Partial Public Class UsrLDDetails
             ElseIf Val(sender.EditValue) > 100 Then
                 Dim dlgresults As DialogResult = XtraMessageBox.Show("Value above 100", "Warning")
                 e.Cancel = True
+                Exit Sub
             End If
 
 
@@ -107,7 +108,7 @@ Partial Public Class UsrLDDetails
 
                 Dim operationtorule As Object = sender.EditValue
 
-                If operationtorule = "True" Then
+                If IsNumeric(operationtorule) Then
 
                     If gcActiveMEM.mnOldSLBM2 = 0 Then
                         grVwldsubbrk1and2.SetRowCellValue(i, "ntxtSLBM2", sender.EditValue.ToString.Trim)
@@ -149,6 +150,7 @@ Partial Public Class UsrLDDetails
             ElseIf Val(sender.EditValue) > 100 Then
                 Dim dlgresults As DialogResult = XtraMessageBox.Show("Value above 100", "Warning")
                 e.Cancel = True
+                Exit Sub
             End If
 
             For i As Integer = 0 To grVwldsubbrk3and4.RowCount - 1
@@ -160,7 +162,7 @@ Partial Public Class UsrLDDetails
                 Dim operationtorule As Object = sender.EditValue
 
 
-                If operationtorule = "True" Then
+                If IsNumeric(operationtorule) Then
 
                     If gcActiveMEM.mnOldSLBM3 = 0 Then
 
@@ -205,6 +207,7 @@ Partial Public Class UsrLDDetails
             ElseIf Val(sender.EditValue) > 100 Then
                 Dim dlgresults As DialogResult = XtraMessageBox.Show("Value above 100", "Warning")
                 e.Cancel = True
+                Exit Sub
             End If
 
             For i As Integer = 0 To grVwldsubbrk3and4.RowCount - 1
@@ -216,7 +219,7 @@ Partial Public Class UsrLDDetails
                 Dim operationtorule As Object = sender.EditValue
 
 
-                If operationtorule = "True" Then
+                If IsNumeric(operationtorule) Then
 
 
                     If gcActiveMEM.mnOldSLBM4 = 0 Then
