@@ -54,9 +54,9 @@ Partial Public Class UsrLDDetails
             If sender.EditValue.ToString = "" Then Return
             Dim lcNewSrManagerCode As String = ""
             Dim lbValid As Boolean = gfrmClientMaster.ValidateEntry("USR_LDDetails", ctxtLDSLBMTrade.Text, lcNewSrManagerCode, "", "")
-            ' The entry is cleared only when none of the view, delete, authorize, copy or reject
-            ' modes is active.
-            If gfrmClientMaster.pbViewMode = False And gfrmClientMaster.pbDeleteMode = False And gfrmClientMaster.pbAuthorizeMode = False And gfrmClientMaster.pbCopyMode = False And gfrmClientMaster.pbRejectMode = False Then
+            ' The entry is cleared only when the code is invalid and none of the view, delete,
+            ' authorize, copy or reject modes is active.
+            If lbValid = False And gfrmClientMaster.pbViewMode = False And gfrmClientMaster.pbDeleteMode = False And gfrmClientMaster.pbAuthorizeMode = False And gfrmClientMaster.pbCopyMode = False And gfrmClientMaster.pbRejectMode = False Then
                 Dim msg As DialogResult = XtraMessageBox.Show("Entered Invalid code LDSlbmtrdubw", "Information")
                 ctxtLDSLBMTrade.Text = ""
                 ctxtLDSLBMTrade.Focus()
