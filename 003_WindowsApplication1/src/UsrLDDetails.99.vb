@@ -58,7 +58,7 @@ Partial Public Class UsrLDDetails
                                 dtResponse.Rows(0)("lcAccount_holder_name") = "Success"
                             End If
                             Dim xtraresult = XtraMessageBox.Show("Reason:- " & dtResponse.Rows(0)("lcAccount_holder_name"), "Bank Account Verified", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ElseIf dtResponse.Columns.Contains("lcReason") Then
+                        ElseIf dtResponse.Rows.Count > 0 AndAlso dtResponse.Columns.Contains("lcReason") Then
 
                             ' Any reason other than the invalid-account text is shown as
                             ' "Verified".
