@@ -94,6 +94,7 @@ Partial Public Class UsrLDDetails
                     If e.KeyCode = Keys.Enter Then
 
                         Dim maxId As Integer = 3 ' Change the initial value according to your requirement
+                        If Not IsNumeric(grvwldnominee.GetRowCellValue(i, "i$no$gd")) Then Continue For
                         Dim newId As Integer = CInt(grvwldnominee.GetRowCellValue(i, "i$no$gd").ToString)
                         Dim existingId As String
                         Dim alreadyAdded As Boolean = False
@@ -186,8 +187,8 @@ Partial Public Class UsrLDDetails
         End Try
     End Sub
     ''' <summary>
-    ''' This picker works like the first one but binds "Name2". The third and fourth bind "Name3"
-    ''' and "Name4".
+    ''' This picker works like the first one and also binds "Name". The third and fourth work
+    ''' the same way.
     ''' </summary>
     Private Sub leSLBM2per_HandleCreated(sender As Object, e As EventArgs) Handles leSLBM2per.HandleCreated
         Dim strsql As String = String.Empty
@@ -208,10 +209,10 @@ Partial Public Class UsrLDDetails
                     .Properties.DataSource = CommonClass.GetDataTable(strsql, gv_ConnCCMSIKH, gv_connOraOLEDB, gv_arrConn(0), errmsg, gv_bRnd).DefaultView
 
                     'Make additional column available for use in searching because this column is not in use
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Name2", 10, "Name2"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Name", 10, "Name"))
 
-                    .Properties.DisplayMember = "Name2"
-                    .Properties.ValueMember = "Name2"
+                    .Properties.DisplayMember = "Name"
+                    .Properties.ValueMember = "Name"
 
                     .Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                     .Properties.ShowPopupShadow = False
@@ -241,10 +242,10 @@ Partial Public Class UsrLDDetails
                     .Properties.DataSource = CommonClass.GetDataTable(strsql, gv_ConnCCMSIKH, gv_connOraOLEDB, gv_arrConn(0), errmsg, gv_bRnd).DefaultView
 
                     'Make additional column available for use in searching because this column is not in use
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Name3", 10, "Name3"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Name", 10, "Name"))
 
-                    .Properties.DisplayMember = "Name3"
-                    .Properties.ValueMember = "Name3"
+                    .Properties.DisplayMember = "Name"
+                    .Properties.ValueMember = "Name"
 
                     .Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                     .Properties.ShowPopupShadow = False
@@ -274,10 +275,10 @@ Partial Public Class UsrLDDetails
                     .Properties.DataSource = CommonClass.GetDataTable(strsql, gv_ConnCCMSIKH, gv_connOraOLEDB, gv_arrConn(0), errmsg, gv_bRnd).DefaultView
 
                     'Make additional column available for use in searching because this column is not in use
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Name4", 10, "Name4"))
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Name", 10, "Name"))
 
-                    .Properties.DisplayMember = "Name4"
-                    .Properties.ValueMember = "Name4"
+                    .Properties.DisplayMember = "Name"
+                    .Properties.ValueMember = "Name"
 
                     .Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor
                     .Properties.ShowPopupShadow = False
