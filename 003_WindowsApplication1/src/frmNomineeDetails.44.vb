@@ -73,6 +73,7 @@ Partial Public Class frmNomineeDetails
                     If e.KeyCode = Keys.Enter Then
                         Dim strCellValue As String
                         Dim intMaxGuarNumber As Integer = 3 'initialize max guarantor number from 3
+                        If Not IsNumeric(grvwnsdlnom.GetRowCellValue(i, rsb.SqlStore(1723680))) Then GoTo NextNominee
                         intnomnumber = CInt(grvwnsdlnom.GetRowCellValue(i, rsb.SqlStore(1723680)).ToString)
 
                         'loop through all guarantors
