@@ -24,6 +24,7 @@ Partial Public Class frmNomineeDetails
                         Dim f_Compare As String
                         Dim tmp_Frmnom As Integer
                         Dim f_Integer As Integer = 3
+                        If Not IsNumeric(grvwldnom.GetRowCellValue(i, "NOMINEENO")) Then GoTo next_loop
                         tmp_Frmnom = grvwldnom.GetRowCellValue(i, "NOMINEENO").ToString
                         Dim f_Show As GridColumn
                         For j As Integer = 0 To grvwldguar.RowCount - 1
