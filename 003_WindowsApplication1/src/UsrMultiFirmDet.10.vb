@@ -16,6 +16,7 @@ Partial Public Class UsrMultiFirmDet
         Try
 
             If frmD.mcUser = "" Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             If Not grVwMFTurn.DataSource Is Nothing Then
                 If Not frmD.cbUserID.ToString.Trim = "" Then
@@ -84,7 +85,7 @@ Partial Public Class UsrMultiFirmDet
                                     Exit Sub
                                 End If
 
-                                If Format(grVwMFTurn.GetRowCellValue(rowid_Renamed, "XClientSDate"), "dd/MMM/yyyy").ToString < "01/Jan/1900" Then
+                                If CDate(grVwMFTurn.GetRowCellValue(rowid_Renamed, "XClientSDate")) < CDate("01/Jan/1900") Then
 
                                     strClientName = grVwMFTurn.GetRowCellValue(rowid_Renamed, "XClientName").ToString
                                     Dim Focusedrow As Integer
