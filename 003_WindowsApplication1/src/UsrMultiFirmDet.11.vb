@@ -34,6 +34,7 @@ Partial Public Class UsrMultiFirmDet
             If grVwMFCarry.DataSource Is Nothing Then
                 Exit Sub
             End If
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             'Plaintiff
             If goClientMaster.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim = "" Then
@@ -88,7 +89,7 @@ Partial Public Class UsrMultiFirmDet
 
                     If goClientMaster.Validate_Sernumb(lc_contno, lc_casecatg, grVwMFCarry, lr_row, CDate("01/01/1900"), grVwMFCarry.GetRowCellValue(lr_row, "filing_type"), grVwMFCarry.GetRowCellValue(lr_row, "contdate"), "contdate", grVwMFCarry.GetRowCellValue(lr_row, "lawyerName")) Then Exit Sub
 
-                    If Format(grVwMFCarry.GetRowCellValue(lr_row, "exec_Date"), "dd-MMM-yyyy").ToString < "01/01/1900" Then
+                    If CDate(grVwMFCarry.GetRowCellValue(lr_row, "exec_Date")) < CDate("01/01/1900") Then
                         ' The source row's contdate is read before AddNewRow moves focus, while
                         ' lr_row still points at the source row.
                         lc_Exec_dt_Val = grVwMFCarry.GetRowCellValue(lr_row, "contdate").ToString
@@ -184,7 +185,7 @@ Partial Public Class UsrMultiFirmDet
                 oForm.Show(Me)
                 oForm = Nothing
             Catch ex As Exception
-
+                ErrorFunc(ex, Nothing)
             End Try
 
 
