@@ -24,6 +24,7 @@ Partial Public Class UsrMultiFirmDet
 
         Try
             If grVwMFDelivery.DataSource Is Nothing Then Return
+            If e.PrevFocusedColumn Is Nothing Then Return
 
 
             If Not goClientMaster.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim = "" Then
@@ -76,9 +77,8 @@ Partial Public Class UsrMultiFirmDet
                         ' Second attempt passes 01/01/1901 in place of the row's date.
                         If goClientMaster.OpenLDWindow(lcGroupId, lcLabel, Me.grVwMFDelivery, GetRowHndl, CDate("01/01/1901"), .GetRowCellValue(GetRowHndl, "nlineid"), Me.grVwMFDelivery.GetRowCellValue(GetRowHndl, "dsdate"), "dsdate", Me.grVwMFDelivery.GetRowCellValue(GetRowHndl, "cGroupDesc")) = True Then Return
 
-                        ' This compares two strings as text under Option Compare Text, not as
-                        ' dates.
-                        If Format(.GetRowCellValue(GetRowHndl, "dedate"), "dd/MMM/yyyy").ToString < "01/01/1901" Then
+                        ' This compares the value as a date, not as text.
+                        If CDate(.GetRowCellValue(GetRowHndl, "dedate")) < New Date(1901, 1, 1) Then
                             RefGroupID = .GetRowCellValue(GetRowHndl, "dsdate").ToString
                             ' AddNewRow moves focus to the new row, so the current handle is kept
                             ' and restored afterwards.
