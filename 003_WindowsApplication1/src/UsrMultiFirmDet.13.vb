@@ -17,6 +17,7 @@ Partial Public Class UsrMultiFirmDet
         Try
             If frmClientMaster.msMode = "" Then Exit Sub
             If grVwMFExtra.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             Dim tgrid As GridView = grVwMFExtra
             If frmClientMaster.msClientCode.ToString.Trim <> "" Then
                 lsSeg = tgrid.FocusedRowHandle
@@ -70,7 +71,7 @@ Partial Public Class UsrMultiFirmDet
                         ' An effective date before the cut-off gets a second row that carries the
                         ' same client, exchange, reference, status, serial and SClientCode, dated
                         ' at the cut-off.
-                        If Format(tgrid.GetRowCellValue(lsSeg, "MFEffectDt"), "D").ToString < "2018-01-01" Then
+                        If Format(CDate(tgrid.GetRowCellValue(lsSeg, "MFEffectDt")), "yyyy-MM-dd").ToString < "2018-01-01" Then
                             lsMF = tgrid.GetRowCellValue(lsSeg, "SecurityName").ToString
                             ' AddNewRow moves focus to the new row, so the original focus is saved
                             ' here and restored after the commit.
@@ -105,7 +106,7 @@ Partial Public Class UsrMultiFirmDet
         Try
             ' A branch code is stored only after a bank name is chosen, and it always goes into
             ' row 0 of the bank grid.
-            If leMFbankname.EditValue.ToString.Trim = "" Then
+            If leMFbankname.EditValue Is Nothing OrElse leMFbankname.EditValue.ToString.Trim = "" Then
                 Exit Sub
             End If
             grVwMFBankDetails.SetRowCellValue(0, "BankBranch", ctxtMFbankbrcode.Text)
@@ -117,7 +118,7 @@ Partial Public Class UsrMultiFirmDet
 
     Private Sub ctxtMFDPCode_Validating(sender As Object, e As CancelEventArgs) Handles ctxtMFDPCode.Validating
         Dim lRes As DialogResult
-        If sender.EditValue.ToString = "" Then Exit Sub
+        If sender.EditValue Is Nothing OrElse sender.EditValue.ToString = "" Then Exit Sub
         ' A code shorter than 8 characters after trimming only shows an alert and does not cancel,
         ' so focus can still leave the field. Focus moves to the depository ID only when the
         ' length is accepted.
