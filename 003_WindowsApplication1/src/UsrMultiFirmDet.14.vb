@@ -34,10 +34,10 @@ Partial Public Class UsrMultiFirmDet
                 If grVwMFDpDetails.RowCount > 0 Then
                     gfrmClientMaster.lnrowfind = 0
                     ' LocateByValue returns a negative handle when the firm is not in the grid.
-                    ' Only a handle above zero returns early, so a match on row 0 still falls
-                    ' through.
+                    ' Any handle of zero or above returns early, so a match on row 0 also
+                    ' returns.
                     gfrmClientMaster.lnrowfind = Me.grVwMFDpDetails.LocateByValue("DPCOMPCODE", lemfdpfirmedit.EditValue)
-                    If gfrmClientMaster.lnrowfind > 0 Then Return
+                    If gfrmClientMaster.lnrowfind >= 0 Then Return
                 End If
             End If
 
@@ -45,7 +45,7 @@ Partial Public Class UsrMultiFirmDet
             If ctxtMFDPCode.Text.Trim <> "" And ctxtMFDPID.Text.Trim <> "" Then
 
                 grVwMFDpDetails.OptionsBehavior.Editable = True
-                grVwMFDpDetails.OptionsBehavior.AllowAddRows = CType(-1, DevExpress.Utils.DefaultBoolean)
+                grVwMFDpDetails.OptionsBehavior.AllowAddRows = DevExpress.Utils.DefaultBoolean.True
 
                 ' The power of attorney is set before the grid row is filled or committed.
                 gfrmClientMaster.SetDPPoa(ctxtMFDPCode.Text, ctxtMFDPID.Text, lemfdpfirmedit.EditValue)
@@ -102,29 +102,29 @@ Partial Public Class UsrMultiFirmDet
 
                 End If
 
-                ' An empty grid gets a new row filled with defaults. Row 0 is always the row that
-                ' is written.
+                ' An empty grid gets a new row filled with defaults, written through the new-item
+                ' row handle. Otherwise row 0 is the row that is written.
                 If grVwMFDpDetails.DataRowCount = 0 Then
                     gfrmClientMaster.InitializeMF("1063270524hsr4c")
                     grVwMFDpDetails.AddNewRow()
                     ' The column is made editable before its cell is written.
                     grVwMFDpDetails.Columns("BENACCNO").OptionsColumn.AllowEdit = True
-                    grVwMFDpDetails.SetRowCellValue(0, "DPCODE", ctxtMFDPCode.Text.ToString)
-                    grVwMFDpDetails.SetRowCellValue(0, "DPIDNT", ctxtMFDPID.Text.ToString)
-                    grVwMFDpDetails.SetRowCellValue(0, "BENACCNO", ctxtMFBenaccount.Text.ToString)
-                    grVwMFDpDetails.SetRowCellValue(0, "BENDEFICSTAT", "AC")
-                    grVwMFDpDetails.SetRowCellValue(0, "BENDEFICDESC", "Active")
-                    grVwMFDpDetails.SetRowCellValue(0, "ENTMODE", "Active")
-                    grVwMFDpDetails.SetRowCellValue(0, "DPPOA", "Active")
-                    grVwMFDpDetails.SetRowCellValue(0, "BENPANVERIFIED", "N")
-                    grVwMFDpDetails.SetRowCellValue(0, "BENPANNO", "Active")
-                    grVwMFDpDetails.SetRowCellValue(0, "BENADH", 0)
-                    grVwMFDpDetails.SetRowCellValue(0, "BENCKYC", 0)
-                    grVwMFDpDetails.SetRowCellValue(0, "MFAMC", "0")
-                    grVwMFDpDetails.SetRowCellValue(0, "DPCOMPCODE", gfrmClientMaster.mcdpfirmcode)
-                    grVwMFDpDetails.SetRowCellValue(0, "BENPANADMIN", 1)
-                    grVwMFDpDetails.SetRowCellValue(0, "DPPOTYP", 1)
-                    grVwMFDpDetails.SetRowCellValue(0, "MFOPTION", "Active")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "DPCODE", ctxtMFDPCode.Text.ToString)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "DPIDNT", ctxtMFDPID.Text.ToString)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENACCNO", ctxtMFBenaccount.Text.ToString)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENDEFICSTAT", "AC")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENDEFICDESC", "Active")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "ENTMODE", "Active")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "DPPOA", "Active")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENPANVERIFIED", "N")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENPANNO", "Active")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENADH", 0)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENCKYC", 0)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "MFAMC", "0")
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "DPCOMPCODE", gfrmClientMaster.mcdpfirmcode)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "BENPANADMIN", 1)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "DPPOTYP", 1)
+                    grVwMFDpDetails.SetRowCellValue(GridControl.NewItemRowHandle, "MFOPTION", "Active")
 
                 Else
                     grVwMFDpDetails.Columns("BENACCNO").OptionsColumn.AllowEdit = True
