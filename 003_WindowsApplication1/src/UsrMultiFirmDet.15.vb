@@ -23,6 +23,7 @@ Partial Class UsrMultiFirmDet
                 Exit Sub
             End If
             If grVwMFExchbase.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             If objClientMaster.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim = "" Then Exit Sub
             ln_CurrRowhnd = grVwMFExchbase.FocusedRowHandle
 
@@ -40,7 +41,7 @@ Partial Class UsrMultiFirmDet
                         If Not objClientMaster.blnValid1 And Not objClientMaster.blnValid2 And Not objClientMaster.blnValid3 And Not objClientMaster.blnValid4 Then
                             Dim DialogResult As DialogResult
                             DialogResult = XtraMessageBox.Show("Invalid Value For Depository! Blank Not Allowed", ClientEntryConstants.MsgValidValue)
-                            objClientMaster.loUsrLDDetails.grVwldexchbase.FocusedColumn = e.PrevFocusedColumn
+                            grVwMFExchbase.FocusedColumn = e.PrevFocusedColumn
                             ' The rejected value is cleared so it is not kept in the row.
                             grVwMFExchbase.SetRowCellValue(ln_CurrRowhnd, strDPId, "")
                             Exit Sub
@@ -55,7 +56,7 @@ Partial Class UsrMultiFirmDet
                         If Not objClientMaster.blnValid1 And Not objClientMaster.blnValid2 And Not objClientMaster.blnValid3 And Not objClientMaster.blnValid4 Then
                             Dim DialogResult As DialogResult
                             DialogResult = XtraMessageBox.Show("Invalid Value For Client ID! Blank Not Allowed", ClientEntryConstants.MsgValidValue)
-                            objClientMaster.loUsrLDDetails.grVwldexchbase.FocusedColumn = e.PrevFocusedColumn
+                            grVwMFExchbase.FocusedColumn = e.PrevFocusedColumn
                             grVwMFExchbase.SetRowCellValue(ln_CurrRowhnd, strDPClientId, "")
                             Exit Sub
                         End If
@@ -67,7 +68,7 @@ Partial Class UsrMultiFirmDet
                         objClientMaster.ValidateEntry(ClientEntryConstants.Multifrm_Depos, grVwMFExchbase.GetRowCellValue(ln_CurrRowhnd, strCliTypId).ToString.Trim, strval, "", "")
                         If Not objClientMaster.blnValid1 And Not objClientMaster.blnValid2 And Not objClientMaster.blnValid3 And Not objClientMaster.blnValid4 Then
                             XtraMessageBox.Show("Invalid Value For Client Type. Blank Not Allowed", ClientEntryConstants.MsgValidValue)
-                            objClientMaster.loUsrLDDetails.grVwldexchbase.FocusedColumn = e.PrevFocusedColumn
+                            grVwMFExchbase.FocusedColumn = e.PrevFocusedColumn
                             grVwMFExchbase.SetRowCellValue(ln_CurrRowhnd, strCliTypId, "")
                             Exit Sub
                         End If
@@ -100,7 +101,9 @@ Partial Class UsrMultiFirmDet
                     Logger.WriteLog(LogCategory.DebugMessage, "Print In DocumentMaster SQL String Before Encription" & strSqlString)
                     strSqlString = CommonCryptoEngine.EncryptSql(strSqlString, DefineConstantsNew.strencryptioncode)
                 End If
-                leMFBankdefaultmode.Properties.DataSource = gClsDBCCMCore.FetchTables(strSqlString, pubSettingsXmlFileName, pubServerName, pubDatabaseNames(0), strErrorMsg, pubExeMode).DefaultView
+                Dim dtList = gClsDBCCMCore.FetchTables(strSqlString, pubSettingsXmlFileName, pubServerName, pubDatabaseNames(0), strErrorMsg, pubExeMode)
+                If strErrorMsg <> "" Then Throw New Exception(strErrorMsg)
+                leMFBankdefaultmode.Properties.DataSource = dtList.DefaultView
             End If
             ' The column is added only once, so a recreated handle does not add a second Default
             ' Mode column.
@@ -127,7 +130,7 @@ Partial Class UsrMultiFirmDet
         End If
 
         Try
-            If leMFbankname.EditValue.ToString.Trim = "" Then
+            If leMFbankname.EditValue Is Nothing OrElse leMFbankname.EditValue.ToString.Trim = "" Then
                 Exit Sub
             End If
 
@@ -159,6 +162,7 @@ Partial Class UsrMultiFirmDet
         Try
             If objClientMaster.strIndCode = "" Then Exit Sub
             If objClientMaster.loUsrMultiFirm.grVwMFSubbrk1and2.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             If e.PrevFocusedColumn.FieldName = strTrancheCode Then
                 If objClientMaster.loUsrMultiFirm.grVwMFSubbrk1and2.GetRowCellValue(objClientMaster.loUsrMultiFirm.grVwMFSubbrk1and2.FocusedRowHandle, strTrancheCode).ToString.Trim <> "" Then
