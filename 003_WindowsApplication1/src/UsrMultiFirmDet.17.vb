@@ -143,7 +143,8 @@ Partial Public Class UsrMultiFirmDet
 
             End If
         Catch ex As Exception
-            ' Any failure skips the remaining steps, including the cursor reset.
+            ' Any failure skips the remaining steps; the cursor is reset here.
+            Cursor = System.Windows.Forms.Cursors.Arrow
             CatchException(ex, Nothing)
         End Try
     End Sub
