@@ -34,7 +34,8 @@ Partial Public Class UsrMultiFirmDet
             ' Negative handles are not data rows, so there is nothing to validate.
             If grvwmfotherdet.FocusedRowHandle < 0 Then Exit Sub
             Dim lnRowHandle As Integer = grvwmfotherdet.FocusedRowHandle
-            If Not IsDBNull(grvwbankdetails.GetRowCellValue(lnRowHandle, "empcode")) Then
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
+            If Not IsDBNull(grvwmfotherdet.GetRowCellValue(lnRowHandle, "empcode")) Then
                 lcTemp = UCase(grvwmfotherdet.GetRowCellValue(lnRowHandle, "empcode").ToString.Trim)
                 lcCardCode = UCase(grvwmfotherdet.GetRowCellValue(lnRowHandle, "branchcode").ToString.Trim)
                 lcleavecode = UCase(grvwmfotherdet.GetRowCellValue(lnRowHandle, "paycode").ToString.Trim)
@@ -177,6 +178,8 @@ Partial Public Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             ShowError(ex, Nothing)
+        Finally
+            frmDialog.Dispose()
         End Try
     End Sub
 
