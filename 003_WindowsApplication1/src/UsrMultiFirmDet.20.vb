@@ -94,6 +94,8 @@ Partial Public Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             Commlogger.HandleErrorLogging(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
 
     End Sub
@@ -122,6 +124,8 @@ Partial Public Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             Commlogger.HandleErrorLogging(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
 
     End Sub
