@@ -124,7 +124,7 @@ Partial Class UsrMultiFirmDet
         Try
             If gofrmLdAppLim.mcModuleName = "" Then Exit Sub
             If e.KeyCode = Keys.F2 Then
-                Dim frmcommonSearch As New frmCommonSearch
+                Dim frmcommonSearch As frmCommonSearch = frm
                 Dim pcUserSearch As String, lcarrsearchlist() As String
                 pcUserSearch = ""
                 pcUserSearch += "Select "
@@ -157,6 +157,8 @@ Partial Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             ErrHandler(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -201,6 +203,8 @@ Partial Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             ErrHandler(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -230,6 +234,8 @@ Partial Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             ErrHandler(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -261,6 +267,8 @@ Partial Class UsrMultiFirmDet
 
         Catch ex As Exception
             ErrHandler(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 End Class
