@@ -46,6 +46,8 @@ Partial Public Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             gsbErrHandler(ex, Nothing)
+        Finally
+            cliForm.Dispose()
         End Try
     End Sub
 
@@ -80,7 +82,7 @@ Partial Public Class UsrMultiFirmDet
         If gTopMenu.pcClientCode <> "" Then
             Try
                 ' With no bank selected, the UPI ID is not stored.
-                If Me.leMFbankname.EditValue.ToString.Trim = "" Then
+                If Me.leMFbankname.EditValue Is Nothing OrElse Me.leMFbankname.EditValue.ToString.Trim = "" Then
                     Exit Sub
                 End If
                 ' Only grid row 0 receives the UPI ID.
@@ -147,8 +149,9 @@ Partial Public Class UsrMultiFirmDet
                     clsObj.Width = 100
                     clsObj.pcBrowQuery = pcQuery
                     clsObj.mbmultivalue = True
-                    Dim dg As DialogResult = clsObj.ShowDialog(Me)
+                    clsObj.StartPosition = FormStartPosition.Manual
                     clsObj.Location = New Point(100, 200)
+                    Dim dg As DialogResult = clsObj.ShowDialog(Me)
 
                     Dim larr() = Split(clsObj.pcBrowRetString, gcObjHand.GetString(4386))
                     ' An empty return string means nothing was picked, so both cells stay as they
@@ -163,6 +166,8 @@ Partial Public Class UsrMultiFirmDet
 
         Catch ex As Exception
             gsbErrHandler(ex, Me)
+        Finally
+            If clsObj IsNot Nothing Then clsObj.Dispose()
         End Try
     End Sub
 
@@ -204,6 +209,8 @@ Partial Public Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             gsbErrHandler(ex, Nothing)
+        Finally
+            f.Dispose()
         End Try
 
     End Sub
@@ -213,14 +220,14 @@ Partial Public Class UsrMultiFirmDet
         Dim lnFound As Integer = 0
         Try
             If gTopMenu.pcClientCode <> "" Then
-                If Me.grVwMFSubbrk1and2.FocusedRowHandle < 0 Then
+                If Me.grVwMFSubbrk3and4.FocusedRowHandle < 0 Then
                     Exit Sub
                 End If
                 If e.KeyCode = Keys.F2 Then
                     gcFrmCaption = gcObjHand.GetString(1168029)
 
-                    gcSearchCaption = Me.grVwMFSubbrk3and4.GetRowCellValue(Me.grVwMFSubbrk1and2.FocusedRowHandle, "LBROKERCODE").ToString.Trim
-                    lnFound = Me.grvwmfotherdet.LocateByValue("LBROKERCODE", Me.grVwMFSubbrk1and2.GetRowCellValue(Me.grVwMFSubbrk1and2.FocusedRowHandle, "LBROKERCODE").ToString)
+                    gcSearchCaption = Me.grVwMFSubbrk3and4.GetRowCellValue(Me.grVwMFSubbrk3and4.FocusedRowHandle, "LBROKERCODE").ToString.Trim
+                    lnFound = Me.grvwmfotherdet.LocateByValue("LBROKERCODE", Me.grVwMFSubbrk3and4.GetRowCellValue(Me.grVwMFSubbrk3and4.FocusedRowHandle, "LBROKERCODE").ToString)
 
                     If lnFound >= 0 Then
                         gcBroktransnature = Me.grvwmfotherdet.GetRowCellValue(lnFound, "BROKTRANSNATURE").ToString.Trim
@@ -242,6 +249,8 @@ Partial Public Class UsrMultiFirmDet
             End If
         Catch ex As Exception
             gsbErrHandler(ex, Nothing)
+        Finally
+            f.Dispose()
         End Try
     End Sub
 End Class
