@@ -28,9 +28,12 @@ Partial Public Class UsrMultiFirmDet
                         Logger.WriteLog(LogCategory.Debug, "Query : " & SqlQuer)
                         SqlQuer = CommonCryptoEngine.EncryptSql(SqlQuer, "ENCRYPTION_PASSWORD_PLACEHOLDER")
                     End If
+                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New LookUpColumnInfo("Code", 10, "CCMS_Master"))
                     .Properties.Columns.Add(New LookUpColumnInfo("Description", 10, "CCMS_Master"))
-                    .Properties.DataSource = CCMS.CDataAccess.fillComboBox(SqlQuer, CCMS.CCommon.connString, CCMS.CCommon.dbUser, CCMS.CCommon.dbServers(0), strErr, CCMS.CCommon.dbType).DefaultView
+                    Dim dtList = CCMS.CDataAccess.fillComboBox(SqlQuer, CCMS.CCommon.connString, CCMS.CCommon.dbUser, CCMS.CCommon.dbServers(0), strErr, CCMS.CCommon.dbType)
+                    If strErr <> "" Then Throw New Exception(strErr)
+                    .Properties.DataSource = dtList.DefaultView
                     .Properties.ValueMember = "Code"
                     .Properties.DisplayMember = "Description"
                     .Properties.ShowHeader = False
