@@ -136,13 +136,13 @@ Partial Public Class UsrMultiFirmDet
 
             Dim lodataTable As DataTable
             ' Exchange Related Setting grid details
-            lcQuerystring = "select * from table(ff_clientmaster_multifirm.fn_clientfett(" & lcFirmcode & ")) "
+            lcQuerystring = "select * from table(ff_clientmaster_multifirm.fn_clientfett('" & lcFirmcode & "')) "
 
             If loUsrClientMaster.IsFirmPresent(grConMFExchRelatedsett, ClsObjects.ClientFirmPackage.Column_ClientCode, lcFirmcode) = False Then
 
                 If IsDatabaseCommitted = 1 Then
                     gcSelectedClientCode = Rnd()
-                    lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                    lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                     Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                     lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
                 End If
@@ -214,7 +214,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -230,7 +230,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -244,7 +244,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -261,7 +261,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -276,13 +276,13 @@ Partial Public Class UsrMultiFirmDet
             lcQuerystring = "Select " & ClsObjects.ClientFirmPackage.Column_ClientCode & ", " & ClsObjects.ClientFirmPackage.Column_delyvryflag &
             " From table(ff_clientmaster_multifirm.fn_clientfett('" & lcFirmcode & "'))"
             If lcBankFlag = clsConstants.AgreeNo Then
-                lcQuerystring &= " Where nvl(" & ClsObjects.ClientFirmPackage.Column_delyvryflag & ",'N') = 'Y'"
+                lcQuerystring &= " Where nvl(" & ClsObjects.ClientFirmPackage.Column_Flag & ",'N') = 'Y'"
             End If
             lcQuerystring &= " Order By " & ClsObjects.ClientFirmPackage.Column_delyvryflag
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = AppendCondition(lcQuerystring, "clientcode <> " & gcSelectedClientCode, lcBankFlag = clsConstants.AgreeNo)
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -298,7 +298,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = AppendCondition(lcQuerystring, "clientcode <> " & gcSelectedClientCode, lcBankFlag = clsConstants.AgreeNo)
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -316,7 +316,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = AppendCondition(lcQuerystring, "clientcode <> " & gcSelectedClientCode, lcBankFlag = clsConstants.AgreeNo)
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -332,7 +332,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = AppendCondition(lcQuerystring, "clientcode <> " & gcSelectedClientCode, lcBankFlag = clsConstants.AgreeNo)
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -348,7 +348,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = AppendCondition(lcQuerystring, "clientcode <> " & gcSelectedClientCode, lcBankFlag = clsConstants.AgreeNo)
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -357,11 +357,11 @@ Partial Public Class UsrMultiFirmDet
 
             ' Consolidate Sub-Broker Range 1 & 2
             lcQuerystring = "Select " & ClsObjects.ClientFirmPackage.Column_ClientCode & ", " & ClsObjects.ClientFirmPackage.Column_consolidate_sublimit_1_2 &
-            " From table(ff_clientmaster_multifirm.fn_clientfett(" & lcFirmcode & ")) "
+            " From table(ff_clientmaster_multifirm.fn_clientfett('" & lcFirmcode & "')) "
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -373,7 +373,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -385,7 +385,7 @@ Partial Public Class UsrMultiFirmDet
 
             If IsDatabaseCommitted = 1 Then
                 gcSelectedClientCode = Rnd()
-                lcQuerystring = lcQuerystring & " And clientcode <> " & gcSelectedClientCode
+                lcQuerystring = lcQuerystring & " Where clientcode <> " & gcSelectedClientCode
                 Logger.WriteLog(LogCategory.DebugRefactored, "So Modifing the query " & lcQuerystring)
                 lcQuerystring = CommonCryptoEngine.EncryptSql(lcQuerystring, "2")
             End If
@@ -412,6 +412,15 @@ Partial Public Class UsrMultiFirmDet
             ReportError(ex, Nothing)
         End Try
     End Sub
+
+    Private Shared Function AppendCondition(ByVal lcQuery As String, ByVal lcCondition As String, ByVal lbHasWhere As Boolean) As String
+        Dim liOrderPos As Integer = lcQuery.LastIndexOf(" Order By ", StringComparison.OrdinalIgnoreCase)
+        Dim lcClause As String = If(lbHasWhere, " And ", " Where ") & lcCondition
+        If liOrderPos < 0 Then
+            Return lcQuery & lcClause
+        End If
+        Return lcQuery.Substring(0, liOrderPos) & lcClause & lcQuery.Substring(liOrderPos)
+    End Function
 #End Region
 
 End Class
