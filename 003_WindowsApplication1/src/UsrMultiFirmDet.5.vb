@@ -24,6 +24,7 @@ Partial Public Class UsrMultiFirmDet
 
             ' Negative handles are not data rows.
             If PrevRowInd < 0 Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             If Not grVwMFDpDetails.DataSource Is Nothing Then
                 gr_Table = grVwMFDpDetails
@@ -56,7 +57,7 @@ Partial Public Class UsrMultiFirmDet
 
                             ' Type, dpName and Primary are read from objClientMaster after the
                             ' DPCODE check and SetDPPoa have run.
-                            grVwMFDpDetails.SetRowCellValue(grVwMFDpDetails.FocusedRowHandle, grVwMFDpDetails.Columns("dpName"), "NA")
+                            grVwMFDpDetails.SetRowCellValue(grVwMFDpDetails.FocusedRowHandle, grVwMFDpDetails.Columns("dpName"), "")
                             grVwMFDpDetails.SetRowCellValue(grVwMFDpDetails.FocusedRowHandle, grVwMFDpDetails.Columns("Type"), objClientMaster.DP_Holder)
                             If grVwMFDpDetails.GetRowCellValue(grVwMFDpDetails.FocusedRowHandle, "dpName").ToString.Trim = "" Then
                                 grVwMFDpDetails.SetRowCellValue(grVwMFDpDetails.FocusedRowHandle, grVwMFDpDetails.Columns("dpName"), objClientMaster.HDGP)
@@ -127,7 +128,7 @@ Partial Public Class UsrMultiFirmDet
                             ' AllowEdit applies to the whole column, so this setting covers every
                             ' row until another row leaves offmarkgr.
                             grVwMFDpDetails.Columns("Source").OptionsColumn.AllowEdit = True
-                            grVwMFDpDetails.SetRowCellValue(PrevRowInd, grVwMFDpDetails.Columns("Source"), "PQ")
+                            grVwMFDpDetails.SetRowCellValue(PrevRowInd, grVwMFDpDetails.Columns("prevRowSource"), "PQ")
                         Else
                             grVwMFDpDetails.SetRowCellValue(grVwMFDpDetails.FocusedRowHandle, grVwMFDpDetails.Columns("Source"), "POOL")
                             grVwMFDpDetails.Columns("Source").OptionsColumn.AllowEdit = False
