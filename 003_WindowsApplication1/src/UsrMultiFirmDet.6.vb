@@ -29,7 +29,7 @@ Partial Public Class UsrMultiFirmDet
                     msMFFirmDetbankID = ""
                     lcSqlSelectQuery = ""
                     lcSqlSelectQuery &= " " &
-                        "SELECT coalesce(TA_MULTIFIRMBANKDETAILS.fnBANKDEFAULTMODE,0) as FNBANKDEFAULTMODE  " &
+                        "SELECT coalesce(TA_MULTIFIRMBANKDETAILS.fnBANKDEFAULTMODE,0) as FNBANKDEFAULTMODE, TA_MULTIFIRMBANKDETAILS.fnBANKID as fnBANKID  " &
                         "FROM TA_CLIENTDOCUMENTDETAILS   " &
                         "LEFT OUTER JOIN TA_BANKNAME ON TA_CLIENTDOCUMENTDETAILS.fnBANKID = TA_BANKNAME.FNBANKID    " &
                         "INNER JOIN TA_MULTIFIRMBANKDETAILS ON TA_CLIENTDOCUMENTDETAILS.fnBANKID = TA_MULTIFIRMBANKDETAILS.fnBANKID   " &
@@ -71,7 +71,7 @@ Partial Public Class UsrMultiFirmDet
     Private Sub leMFbankname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles leMFbankname.Validated
         Try
             If gfrmClientMaster.strGroupName = "" Then Exit Sub
-            If sender.EditValue.ToString = "" Then Exit Sub
+            If sender.EditValue Is Nothing OrElse sender.EditValue.ToString = "" Then Exit Sub
             Dim lcSqlSelectQuery As String = ""
             Dim vrtxt As String = ""
             With grVwMFBankDetails
@@ -136,7 +136,7 @@ Partial Public Class UsrMultiFirmDet
     Private Sub ctxtMFbankacno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxtMFbankacno.Validating
         Try
             If gfrmClientMaster.strGroupName = "" Then Exit Sub
-            If leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
+            If leMFbankname.EditValue Is Nothing OrElse leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
             ' An empty account number shows a note and refocuses the box. e.Cancel is not set, so
             ' leaving the field is not blocked.
             If ctxtMFbankacno.Text <> "" Then
@@ -156,7 +156,7 @@ Partial Public Class UsrMultiFirmDet
         'Validate and assign value to fields---MICR, branch code, AC type, account type
         Try
             If gfrmClientMaster.strGroupName = "" Then Exit Sub
-            If leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
+            If leMFbankname.EditValue Is Nothing OrElse leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
 
             With grVwMFBankDetails
 
@@ -209,7 +209,7 @@ Partial Public Class UsrMultiFirmDet
     Private Sub leMFbankproduct_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles leMFbankproduct.Validating
         If gfrmClientMaster.strGroupName = "" Then Exit Sub
         Try
-            If leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
+            If leMFbankname.EditValue Is Nothing OrElse leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
             grVwMFBankDetails.SetRowCellValue(0, "ProductName", leMFbankproduct.Text)
             ' ProductName is written even when empty, but the default-mode cell changes only for a
             ' chosen product.
@@ -265,7 +265,7 @@ Partial Public Class UsrMultiFirmDet
     Private Sub leMFbankactype_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles leMFbankactype.Validating
         If gfrmClientMaster.strGroupName = "" Then Exit Sub
         Try
-            If leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
+            If leMFbankname.EditValue Is Nothing OrElse leMFbankname.EditValue.ToString.Trim = "" Then Exit Sub
         Catch ex As Exception
             ErrHandler(ex, Nothing)
         End Try
