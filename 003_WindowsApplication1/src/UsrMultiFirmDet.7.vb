@@ -46,6 +46,7 @@ Partial Public Class UsrMultiFirmDet
         Try
             ' Negative handles are not data rows, so they are skipped.
             If grVwMFBankDetails.FocusedRowHandle < 0 Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
             gv = grVwMFBankDetails
             With gv
                 ' Nothing is checked until the row has both a linked bank and a firm ID.
@@ -120,7 +121,7 @@ Partial Public Class UsrMultiFirmDet
                                 End If
                             End If
                         Case "SBTR_IFSC_Description"
-                            If Val(gv.GetRowCellValue(lnrowfind, "SBTR_NON_DE").ToString.Trim) = 1 And gv.GetRowCellValue(i, "SBTR_IFSC_Description") = "Y" Then
+                            If Val(gv.GetRowCellValue(.FocusedRowHandle, "SBTR_NON_DE").ToString.Trim) = 1 And gv.GetRowCellValue(.FocusedRowHandle, "SBTR_IFSC_Description") = "Y" Then
                                 Dim dlgResult As System.Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Bank details are  same as NON DEMAT HELD client. So please fill newly", "Information, check", MessageBoxButtons.OK)
                                 Exit Sub
                             End If
