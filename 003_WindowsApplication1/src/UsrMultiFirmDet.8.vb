@@ -70,14 +70,14 @@ Partial Public Class UsrMultiFirmDet
                 If grVwMFProduct.GetRowCellValue(rowindex, ClsMFProduct.Prodcode).ToString.Trim <> "" Then
                     ' e.Value is read because during CellValueChanging the cell still holds its
                     ' old value.
-                    prdname = e.Value
+                    prdname = Convert.ToString(e.Value)
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Would You Like to Change Date for All Products", "Alert", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
                         ' Only rows below the edited one are updated, and rows with a blank
                         ' product code are skipped, so earlier rows keep their dates.
                         For i = rowindex + 1 To grVwMFProduct.RowCount - 1
                             If grVwMFProduct.GetRowCellValue(i, ClsMFProduct.Prodcode).ToString.Trim <> "" Then
-                                grVwMFProduct.SetRowCellValue(i, ClsMFProduct.Changeinddate, prdname.ToString)
+                                grVwMFProduct.SetRowCellValue(i, ClsMFProduct.Changeinddate, e.Value)
                             End If
                         Next
                     End If
@@ -107,13 +107,13 @@ Partial Public Class UsrMultiFirmDet
                 rowindex = e.RowHandle
                 If rowindex < 0 Then rowindex = 0
                 If grVwMFSegment.GetRowCellValue(rowindex, ClsSeg.Seg_Group).ToString.Trim <> "" Then
-                    prdname = e.Value
+                    prdname = Convert.ToString(e.Value)
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Would You Like to Change Date for All Products", "Alert", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
                         ' Only rows below the edited one with a segment group are updated.
                         For i = rowindex + 1 To grVwMFSegment.RowCount - 1
                             If grVwMFSegment.GetRowCellValue(i, ClsSeg.Seg_Group).ToString.Trim <> "" Then
-                                grVwMFSegment.SetRowCellValue(i, ClsMFProduct.Changeinddate, prdname.ToString.Substring(0, 1))
+                                grVwMFSegment.SetRowCellValue(i, ClsMFProduct.Changeinddate, e.Value)
                             End If
                         Next
                     End If
