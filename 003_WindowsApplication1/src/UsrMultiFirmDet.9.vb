@@ -13,6 +13,7 @@ Partial Public Class UsrMultiFirmDet
             ' Nothing runs until a group code, a bound source and a branch code are all present.
             If ClientMasterForm.CMbGroupCode = "" Then Exit Sub
             If grVwMFJobbing.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             If ClientMasterForm.CMbBranchCode = "" Then Exit Sub
             ' A negative handle falls back to row 0 for the reads below.
@@ -78,7 +79,7 @@ Partial Public Class UsrMultiFirmDet
                                                                   CStr(grVwMFJobbing.GetRowCellValue(ii, cRView)), cRView, CStr(grVwMFJobbing.GetRowCellValue(ii, cAgntGrp))) Then Exit Sub
 
 
-                    If Format(grVwMFJobbing.GetRowCellValue(ii, cApplicableFrom), cDFS).ToString < cSysMinDate Then
+                    If CDate(grVwMFJobbing.GetRowCellValue(ii, cApplicableFrom)) < CDate(cSysMinDate) Then
                         'Then Add New Record & Remove Crtin Character From Remark & It Display in Rpt.
                         Send_Remark = grVwMFJobbing.GetRowCellValue(ii, cRView).ToString
                         'New Row Add Code Modify.
