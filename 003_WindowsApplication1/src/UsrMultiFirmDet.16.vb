@@ -79,6 +79,7 @@ Partial Public Class UsrMultiFirmDet
             If objfrmclientMaster.OldClientBackOffice1 = "" Then Exit Sub
 
             If grVwMFSubbrk3and4.DataSource Is Nothing Then Exit Sub
+            If e.PrevFocusedColumn Is Nothing Then Exit Sub
 
             If e.PrevFocusedColumn.FieldName = "subbrk3spr1" Then
 
