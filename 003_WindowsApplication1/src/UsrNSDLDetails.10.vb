@@ -136,7 +136,7 @@ Partial Public Class UsrNSDLDetails
                 GetInstance.loUsrGenInfo.chkGenclminorflag.CheckState = CheckState.Unchecked
             End If
             chknsdlsaral.Enabled = False
-        ElseIf lensdlcategorysubtype.Text.Trim = "Social Infrastructure Bonds " Then
+        ElseIf lensdlcategorysubtype.Text.Trim = "Social Infrastructure Bonds" Then
             chknsdlsaral.Enabled = True
         Else
             chknsdlsaral.Enabled = False
