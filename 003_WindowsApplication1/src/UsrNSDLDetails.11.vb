@@ -40,6 +40,7 @@ Partial Public Class UsrNSDLDetails
             ' than opening the list.
             .properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
             .properties.ShowPopupShadow = False
+            .properties.columns.clear()
             .properties.columns.add(New LookUpColumnInfo("GCPRNAL", 10, "GCPRNAL"))
         End With
     End Sub
@@ -66,6 +67,7 @@ Partial Public Class UsrNSDLDetails
             .Properties.SearchMode = SearchMode.AutoComplete
             .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
             .Properties.ShowPopupShadow = False
+            .Properties.Columns.Clear()
             .Properties.Columns.Add(New LookUpColumnInfo("GNPARID", 10, "NSDL BO name change Rea"))
             .Properties.Columns.Add(New LookUpColumnInfo("GCPRNAL", 20, "name"))
         End With
@@ -91,6 +93,7 @@ Partial Public Class UsrNSDLDetails
             .Properties.SearchMode = SearchMode.AutoComplete
             .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
             .Properties.ShowPopupShadow = False
+            .Properties.Columns.Clear()
             .Properties.Columns.Add(New LookUpColumnInfo("GNPARID", 10, "NSDL BO name change Rea"))
             .Properties.Columns.Add(New LookUpColumnInfo("GCPRNAL", 20, "name"))
         End With
@@ -115,6 +118,7 @@ Partial Public Class UsrNSDLDetails
             .Properties.SearchMode = SearchMode.AutoComplete
             .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
             .Properties.ShowPopupShadow = False
+            .Properties.Columns.Clear()
             .Properties.Columns.Add(New LookUpColumnInfo("GNPARID", 10, "NSDL BO name change Rea"))
             .Properties.Columns.Add(New LookUpColumnInfo("GCPRNAL", 20, "name"))
         End With
@@ -141,6 +145,7 @@ Partial Public Class UsrNSDLDetails
             .Properties.SearchMode = SearchMode.AutoComplete
             .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
             .Properties.ShowPopupShadow = False
+            .Properties.Columns.Clear()
             .Properties.Columns.Add(New LookUpColumnInfo("GNPARID", 3, "NSDL BO name change Rea"))
             .Properties.Columns.Add(New LookUpColumnInfo("GCPRNAM", 10, "name"))
             .Properties.Columns.Add(New LookUpColumnInfo("GCPRNAL", 20, "name"))
@@ -156,6 +161,7 @@ Partial Public Class UsrNSDLDetails
             ' The client number is set before ShowDialog so the dialog has it for its whole run.
             frmNsdlSignatory.pncommonclientnumber = go_CurrentClient.mnpcommonclientnumber
             Dim dialog As Windows.Forms.DialogResult = frmNsdlSignatory.ShowDialog(Me)
+            frmNsdlSignatory.Dispose()
         Else
             XtraMessageBox.Show("Normal rule Dialogue accessed for corporate clients.", Me.Text)
 
