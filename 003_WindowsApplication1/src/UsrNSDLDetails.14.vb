@@ -263,9 +263,9 @@ Partial Public Class UsrNSDLDetails
 
             ' The three segment checks follow the AAAAANNNNA layout: positions 0–4 are letters,
             ' 5–8 are digits and position 9 is a letter. Substring(9, 1) needs at least ten
-            ' characters in EditValue.
+            ' characters in AccessibleDescription.
             If sender.EditValue.ToString <> "" Then
-                lblnvalidate = loclsValidate.Validate(CType(sender, Control), sender.EditValue.ToString.Substring(0, 5), lsPanErrorMsg, UltraConst_PanFieldName, False)
+                lblnvalidate = loclsValidate.Validate(CType(sender, Control), sender.Properties.AccessibleDescription.ToString.Substring(0, 5), lsPanErrorMsg, UltraConst_PanFieldName, False)
 
                 If lblnvalidate = False Then
                     Dim dr As DialogResult = XtraMessageBox.Show("Please enter Correct PAN ", "Invalid PAN")
@@ -275,7 +275,7 @@ Partial Public Class UsrNSDLDetails
                 End If
 
                 ' This check passes lsPancheck where the other two pass lsPanErrorMsg.
-                lblnvalidate = loclsValidate.Validate(CType(sender, Control), sender.EditValue.ToString.Substring(5, 4), lsPancheck, UltraConst_PanFieldName, False)
+                lblnvalidate = loclsValidate.Validate(CType(sender, Control), sender.Properties.AccessibleDescription.ToString.Substring(5, 4), lsPancheck, UltraConst_PanFieldName, False)
                 If lblnvalidate = False Then
                     XtraMessageBox.Show("PAN Format is AAAAANNNNA. Please Re-Check PAN!!! ", "Invalid PAN")
                     e.Cancel = True
@@ -283,7 +283,7 @@ Partial Public Class UsrNSDLDetails
                     Exit Sub
                 End If
 
-                lblnvalidate = loclsValidate.Validate(CType(sender, Control), sender.EditValue.ToString.Substring(9, 1), lsPanErrorMsg, UltraConst_PanFieldName, False)
+                lblnvalidate = loclsValidate.Validate(CType(sender, Control), sender.Properties.AccessibleDescription.ToString.Substring(9, 1), lsPanErrorMsg, UltraConst_PanFieldName, False)
                 If lblnvalidate = False Then
                     Dim dr As DialogResult = XtraMessageBox.Show("PAN Format is AAAAANNNNA. Please Re-Check PAN!!! ", "Invalid PAN")
                     e.Cancel = True
@@ -296,10 +296,9 @@ Partial Public Class UsrNSDLDetails
 
             ' Fourth character of the general-info raw PAN, compared below with the entity and
             ' individual constants. If that raw PAN is Nothing or shorter than four characters,
-            ' this line throws. The Catch then only logs the error, so reuse checks, FATCA
-            ' prefill, ID-proof checks and DP sync are all skipped for every box until a general
-            ' PAN is entered.
-            Dim s As String = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Substring(3, 1)
+            ' s stays empty and the later steps still run.
+            Dim s As String = ""
+            If Convert.ToString(frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription).Length >= 4 Then s = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription.Substring(3, 1)
             If sender.Name = "ctxtcdslshpannumber" Then
                 If mvarAPPID = 3 Then
                     If s <> UltraConst_ConstPanValidationforEntity And s <> UltraConst_ConstPanValidationforIndividual Then
@@ -362,9 +361,9 @@ Partial Public Class UsrNSDLDetails
                 ' blocked.
                 If gParameters(16) = UltraConst_ConstAppNSDL Then
                     If lensdlcategory.Text <> UltraConst_ConstCategoryFinancialInstitutions And s <> UltraConst_ConstPanValidationforIndividual And s <> UltraConst_ConstPanValidationforEntity Then
-                        ' Compares this box's EditValue with the general-info
+                        ' Compares this box's AccessibleDescription with the general-info
                         ' AccessibleDescription; a match cancels leaving the box.
-                        If sender.EditValue = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim dr As DialogResult = XtraMessageBox.Show("GENERAL INFO-PAN CANNOT BE USED FOR OTHER COMPATIBILITY", Text)
                             e.Cancel = True
                             sender.Select()
@@ -373,7 +372,7 @@ Partial Public Class UsrNSDLDetails
                     End If
                 Else
                     If lensdlcategory.Text <> UltraConst_ConstCategoryFinancialInstitutions And s <> UltraConst_ConstPanValidationforIndividual Then
-                        If sender.EditValue = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             XtraMessageBox.Show("GENERAL INFO-PAN CANNOT BE USED FOR OTHER COMPATIBILITY", Text)
                             e.Cancel = True
                             sender.Select()
@@ -386,7 +385,7 @@ Partial Public Class UsrNSDLDetails
                 ' Same reuse rule as the first holder above, applied to the second-holder PAN.
                 If gParameters(16) = UltraConst_ConstAppNSDL Then
                     If lensdlcategory.Text <> UltraConst_ConstCategoryFinancialInstitutions And s <> UltraConst_ConstPanValidationforIndividual And s <> UltraConst_ConstPanValidationforEntity Then
-                        If sender.EditValue = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim dr As DialogResult = XtraMessageBox.Show("GENERAL INFO-PAN CANNOT BE USED FOR OTHER COMPATIBILITY", Text)
                             e.Cancel = True
                             sender.Select()
@@ -395,7 +394,7 @@ Partial Public Class UsrNSDLDetails
                     End If
                 Else
                     If lensdlcategory.Text <> UltraConst_ConstCategoryFinancialInstitutions And s <> UltraConst_ConstPanValidationforIndividual Then
-                        If sender.EditValue = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmClientMaster.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim dr As DialogResult = XtraMessageBox.Show("GENERAL INFO-PAN CANNOT BE USED FOR OTHER COMPATIBILITY", Text)
                             e.Cancel = True
                             sender.Select()
@@ -464,12 +463,12 @@ Partial Public Class UsrNSDLDetails
             End If
 
             ' Only when the KYC flag is set and the box is not blank, the FATCA first-holder tax
-            ' ID 1 takes this box's EditValue. Residence and ID proof are set through both
-            ' EditValue and Text so the lookups show India and PAN at once. Any earlier FATCA
-            ' entry in these fields is overwritten.
+            ' ID 1 takes this box's raw PAN from AccessibleDescription. Residence and ID proof are
+            ' set through both EditValue and Text so the lookups show India and PAN at once. Any
+            ' earlier FATCA entry in these fields is overwritten.
             If sender.Name = "ctxtnsdlshpan" Then
                 If gstrKYCFlag = UltraConst_ConstKYCYes And sender.Text.Trim <> "" Then
-                    frmClientMaster.loUsrFATCADet.ctxtFatcaSHTaxPayID1.Text = sender.EditValue
+                    frmClientMaster.loUsrFATCADet.ctxtFatcaSHTaxPayID1.Text = sender.Properties.AccessibleDescription
                     frmClientMaster.loUsrFATCADet.leFatcaSHTaxResidence1.EditValue = "15"
                     frmClientMaster.loUsrFATCADet.leFatcaSHTaxResidence1.Text = "India"
                     frmClientMaster.loUsrFATCADet.leFatcaSHIDProof1.EditValue = "08"
@@ -478,7 +477,7 @@ Partial Public Class UsrNSDLDetails
             ElseIf sender.Name = "ctxtnsdlthpan" Then
                 ' Same prefill for the second holder into the TH fields of the FATCA panel.
                 If gstrKYCFlag = UltraConst_ConstKYCYes And sender.Text.Trim <> "" Then
-                    frmClientMaster.loUsrFATCADet.ctxtFatcaTHTaxPayID1.Text = sender.EditValue
+                    frmClientMaster.loUsrFATCADet.ctxtFatcaTHTaxPayID1.Text = sender.Properties.AccessibleDescription
                     frmClientMaster.loUsrFATCADet.leFatcaTHTaxResidence1.EditValue = "15"
                     frmClientMaster.loUsrFATCADet.leFatcaTHTaxResidence1.Text = "India"
                     frmClientMaster.loUsrFATCADet.leFatcaTHIDProof1.EditValue = "08"
