@@ -52,10 +52,10 @@ Partial Public Class UsrNSDLDetails
 
     Private Sub ctxtnsdlgstnumber_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles ctxtnsdlgstnumber.Validated
         If sender.Text.Trim <> "" Then
-            ' Only lengths under 15 are rejected. Longer input passes, and inner or trailing
-            ' spaces count toward the length, so 14 characters plus a space pass. Empty or blank
+            ' Any length other than 15, ignoring leading and trailing spaces, is rejected. Inner
+            ' spaces count toward the length. Empty or blank
             ' input is accepted.
-            If sender.Text.Length < 15 Then
+            If sender.Text.Trim.Length <> 15 Then
                 Dim dr = XtraMessageBox.Show("Invalid GST number length!" + vbNewLine + "GST number is 15-digit alpha-numeric number", "clsmsg", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Focus goes back to the field so the user can correct it.
                 Dim oggstnumber = sender.Focus()

@@ -513,7 +513,7 @@ Partial Public Class ClientMasterTests
 
     ''' <summary>The NSDL tab's state boxes and service branch (UsrNSDLDetails.15) list the states of India and the
     ''' depository's active service branches as the tab comes up, keeping the name; its GST number refuses a number short
-    ''' of 15 characters as the user leaves it, with its own message.</summary>
+    ''' of or past 15 characters as the user leaves it, with its own message.</summary>
     <Fact>
     Public Sub NsdlTabLooksUpStatesAndBranchesAndChecksTheGstNumber()
         LogIn()
@@ -530,6 +530,8 @@ Partial Public Class ClientMasterTests
             Assert.Equal("KARNATAKA", state.Text)
             Dim gst = Field(screen, "loUsrNSDLDetails", "ctxtnsdlgstnumber")
             gst.Text = "27AAACZ1234F1Z"
+            Assert.Equal({"Invalid GST number length!" & vbCrLf & "GST number is 15-digit alpha-numeric number"}, Leave(gst))
+            gst.Text = "27AAACZ1234F1Z56"
             Assert.Equal({"Invalid GST number length!" & vbCrLf & "GST number is 15-digit alpha-numeric number"}, Leave(gst))
             gst.Text = "27AAACZ1234F1Z5"
             Assert.Empty(Leave(gst))
