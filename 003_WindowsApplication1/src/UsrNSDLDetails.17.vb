@@ -121,6 +121,7 @@ Partial Public Class UsrNSDLDetails
         cstrSql = cstrSql & "select reason_id,reasondesc from reason  where visible=1 and reasontype = 'NAME'  "
 
         With lensdlhufchangenamereason
+            If .Properties.DataSource IsNot Nothing Then Exit Sub
 
             If gblEncryptString = 1 Then
                 gblRandomstring = CStr(Rnd())
