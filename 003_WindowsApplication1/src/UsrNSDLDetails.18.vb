@@ -107,15 +107,16 @@ Partial Public Class UsrNSDLDetails
                 .Properties.DataSource = Nothing
                 If .Properties.DataSource Is Nothing Then
                     .Properties.Columns.Clear()
-                    squery = squery & "SELECT Trim(INCOME_RANGE_CODE) as Code, trim(INCOME_RANGE_DESC) as Description From tbl_annual_income_code where 1=1 and "
+                    squery = squery & "SELECT Trim(INCOME_RANGE_CODE) as Code, Trim(INCOME_RANGE_CODE) as Income_Range_Code, trim(INCOME_RANGE_DESC) as Description From tbl_annual_income_code where 1=1 and "
                     If AdvFY.loUsrKRADetails.ctxtfhkraentity.Text = "REG" Then
                         squery = squery & " Enty_Type NOT IN ('LP') and "
-                    ElseIf lensdlcategorytype.Text = "LP" Or AdvFY.loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1) = "L" Then
+                    ElseIf lensdlcategorytype.Text = "LP" Or (AdvFY.loUsrGenInfo.ctxtGenpan.Text.Length > 3 AndAlso AdvFY.loUsrGenInfo.ctxtGenpan.Text.Substring(3, 1) = "L") Then
                         squery = squery & " Enty_Type NOT IN ('LP') and "
                     Else
                         ' This condition is always true, so all income ranges are offered.
                         squery = squery & " (1=1 or Enty_Type in ('')) and "
                     End If
+                    squery = squery & " 1=1"
                     .Properties.Columns.Add(New LookUpColumnInfo("Code", 40, "Code"))
                     .Properties.Columns.Add(New LookUpColumnInfo("Income_Range_Code", 2, "Income_Range_Code"))
                     .Properties.Columns.Add(New LookUpColumnInfo("Description", 40, "Description"))
