@@ -86,6 +86,7 @@ Partial Public Class UsrNSDLDetails
 
     Private Sub lensdlcategorytype_Validated(sender As Object, e As EventArgs) Handles lensdlcategorytype.Validated
         Dim gstana As String = ""
+        Dim lostrcattype As String = ""
         Try
             ' An empty tax ID ends the handler here, so neither the category checks nor the
             ' minor-flag reset run until a tax ID is entered.
@@ -106,7 +107,8 @@ Partial Public Class UsrNSDLDetails
                 End If
                 ' Option Compare Text makes these string comparisons case-insensitive, so "p"
                 ' matches "P" as well.
-                If lensdlcategorytype.Text = "Individual" Then
+                lostrcattype = Convert.ToString(lensdlcategorytype.GetColumnValue("DESCRIPTION")).Trim
+                If lostrcattype = "Individual" Then
                     If gstana <> "P" Then
                         XtraMessageBox.Show("Invalid APPLICANT CATEGORY TYPE, only Individual entity can select this Category,Please Recheck.", ClsGlobMod.XtraMsgTitle)
                         MainForm.loUsrCDSLDetails.ntxtcdsluserdifineddata5.Text = ""
@@ -120,7 +122,7 @@ Partial Public Class UsrNSDLDetails
                         Exit Sub
                     End If
                 Else
-                    If lensdlcategorytype.Text = "HUF" Then
+                    If lostrcattype = "HUF" Then
                         If gstana <> "H" Then
                             Dim result As DialogResult = XtraMessageBox.Show("Invalid APPLICANT CATEGORY TYPE, only HUF entity can select this Category,Please Recheck.", ClsGlobMod.XtraMsgTitle)
                             MainForm.loUsrCDSLDetails.ntxtcdsluserdifineddata5.Text = ""
@@ -134,7 +136,7 @@ Partial Public Class UsrNSDLDetails
                 End If
                 ' These three categories cannot carry the minor flag, so a checked flag is
                 ' unchecked whenever one of them is chosen.
-                If lensdlcategorytype.Text = "HUF" Or lensdlcategorytype.Text = "Individual" Or lensdlcategorytype.Text = "Anonymous" Then
+                If lostrcattype = "HUF" Or lostrcattype = "Individual" Or lostrcattype = "Anonymous" Then
                     If MainForm.loUsrGenInfo.chkGenclminorflag.CheckState = CheckState.Checked Then
                         MainForm.loUsrGenInfo.chkGenclminorflag.CheckState = CheckState.Unchecked
                     End If
