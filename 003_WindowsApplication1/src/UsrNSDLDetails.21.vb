@@ -32,10 +32,11 @@ Partial Public Class UsrNSDLDetails
                 lccrestype = CommonCryptoEngine.EncryptSql(lccrestype, "<SQL_ENCRYPTION_KEY>")
             End If
             ' Sender is Object, so these members are resolved late. The handler runs on every
-            ' HandleCreated, and each run adds another RELATION_DESC column.
+            ' HandleCreated, and each run rebuilds the single RELATION_DESC column.
             With sender
                 ' The code is stored and the description is shown, sorted by description.
                 .Properties.DataSource = executereadertabl(lccrestype, CcUserName, CCpwd, MDICpath(0), tempvalu, ISENCRYPQUERY).DefaultView
+                .Properties.Columns.Clear()
                 .Properties.Columns.Add(New LookUpColumnInfo("RELATION_DESC", 10, "Relationship"))
                 .Properties.DisplayMember = "RELATION_DESC"
                 .Properties.ValueMember = "RELATION_CODE"
