@@ -96,8 +96,6 @@ Partial Public Class UsrNSDLDetails
                     ElseIf (dtpennyResponce.Columns.Contains("ErrMsg")) Then
                         If dtpennyResponce.Rows(0)("ErrMsg") = "SystemError" Then
                             dtpennyResponce.Rows(0)("ErrMsg") = "DEBIT RECEIVED AND BSDA MARKED SUCCESS"
-                        Else
-                            dtpennyResponce.Rows(0)("ErrMsg") = "Nothing"
                         End If
                         XtraMessageBox.Show("ERROR : " & dtpennyResponce.Rows(0)("ErrMsg"), "Verify", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
