@@ -8,12 +8,13 @@ Partial Public Class UsrNSDLDetails
 
     ''' <summary>
     ''' Clearing the source first makes the If below always pass, so every handle creation of this
-    ''' picker queries again and appends its columns again.
+    ''' picker queries again and rebuilds its columns.
     ''' </summary>
     Private Sub lensdlcategory_HandleCreated(sender As Object, e As EventArgs) Handles lensdlcategory.HandleCreated
         Dim wlstring As String = ""
         Dim CclDesc As String = ""
         lensdlcategory.Properties.DataSource = Nothing
+        lensdlcategory.Properties.Columns.Clear()
         Try
             With lensdlcategory
                 If .Properties.DataSource Is Nothing Then
