@@ -201,6 +201,8 @@ Partial Public Class UsrNSDLDetails
             End If
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            frmSearch.Dispose()
         End Try
     End Sub
 
@@ -228,6 +230,8 @@ Partial Public Class UsrNSDLDetails
             End If
         Catch ex As Exception
             LogError(ex, Nothing)
+        Finally
+            frmSearch.Dispose()
         End Try
     End Sub
 
