@@ -179,7 +179,6 @@ Partial Public Class UsrNSDLDetails
             End If
 
             dtpoa = ExeFunctions.Fill_DT(lssql, cn, cmd, gsDBType(0), lserrmsg, gsEncryptionOn)
-            dtpoa.Dispose()
             If dtpoa IsNot Nothing Then
                 If dtpoa.Rows.Count > 0 Then
                     Btnnsdlviewpoasign.Enabled = True
@@ -188,6 +187,7 @@ Partial Public Class UsrNSDLDetails
 
                     frmheaderpoa.Show()
                 End If
+                dtpoa.Dispose()
             Else
                 Btnnsdlviewpoasign.Enabled = False
                 Dim rtn As DialogResult
@@ -237,17 +237,15 @@ Partial Public Class UsrNSDLDetails
                 If IsDBNull(.GetRowCellValue(focrowhandle, ClsReadLangSetting.ReadLang("NSDL078"))) Then
                     ' Compares the previous row's NSDL079 with NSDL080 as text, case-insensitively
                     ' under Option Compare Text, not as dates.
-                    If (.GetRowCellValue(focrowhandle - 1, ClsReadLangSetting.ReadLang("NSDL079"))).ToString < ClsReadLangSetting.ReadLang("NSDL080") Then
+                    If focrowhandle > 0 AndAlso (.GetRowCellValue(focrowhandle - 1, ClsReadLangSetting.ReadLang("NSDL079"))).ToString < ClsReadLangSetting.ReadLang("NSDL080") Then
                         .OptionsBehavior.Editable = True
                         ' Starts the new period on the day after the previous row's NSDL079, so
                         ' the periods run on without a gap. A previous end on day N gives a start
                         ' of day N+1.
                         lsdttodate = .GetRowCellValue(focrowhandle - 1, ClsReadLangSetting.ReadLang("NSDL079"))
                         lsdttodate = lsdttodate.AddDays(1)
-                        ' Keeps the first 10 characters of the culture's date text, which drops
-                        ' the time when the date part is 10 characters long. Shorter text throws
-                        ' and is not caught here.
-                        .SetRowCellValue(focrowhandle, ClsReadLangSetting.ReadLang("NSDL078"), lsdttodate.ToString.Substring(0, 10))
+                        ' Keeps the culture's short date text, which drops the time.
+                        .SetRowCellValue(focrowhandle, ClsReadLangSetting.ReadLang("NSDL078"), lsdttodate.ToShortDateString())
                     End If
                 End If
 
