@@ -29,6 +29,7 @@ Partial Public Class UsrNSDLDetails
                 End If
                 If .GetRowCellValue(rowHandle, "TODATE").ToString = "" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Please enter the date.", "Validation")
+                    e.Valid = False
                     .Focus()
                     Exit Sub
                 End If
@@ -39,6 +40,7 @@ Partial Public Class UsrNSDLDetails
                     Dim txtFromDate As Date = CDate(.GetRowCellValue(e.RowHandle, "TODATE").ToString)
                     Dim txtPrevToDate As Date = CDate(.GetRowCellValue(e.RowHandle - 1, "TODATE").ToString)
                     If Not CompareDates(cfrom, txtFromDate, txtPrevToDate, "D") Then
+                        e.Valid = False
                         .FocusedColumn = .Columns(2)
                         Exit Sub
                     End If
@@ -47,6 +49,7 @@ Partial Public Class UsrNSDLDetails
                     txtPrevToDate = CDate(.GetRowCellValue(e.RowHandle, "TODATE").ToString)
                     txtFromDate = CDate(.GetRowCellValue(e.RowHandle, "FROMDATE").ToString)
                     If Not CompareDates(cfrom, txtPrevToDate, txtFromDate, "D") Then
+                        e.Valid = False
                         .FocusedColumn = .Columns(2)
                         Exit Sub
                     End If
@@ -76,7 +79,7 @@ Partial Public Class UsrNSDLDetails
                             .SetRowCellValue(e.RowHandle + 1, "NAME", "Not Applicable")
                         End If
                     End If
-                    .SetRowCellValue(e.RowHandle + 1, "FROMDATE", nextdate.ToString.Substring(0, 10))
+                    .SetRowCellValue(e.RowHandle + 1, "FROMDATE", nextdate.ToShortDateString())
 
                     .SetRowCellValue(e.RowHandle + 1, "TODATE", "31/12/2099")
                     .Columns(1).OptionsColumn.AllowEdit = False
@@ -148,7 +151,6 @@ Partial Public Class UsrNSDLDetails
                     End If
 
                     dt = clucommon.OraDataTable(pcSQLQuery, ClientCode)
-                    dt.Dispose()
                     If Not dt Is Nothing Then
                         ' Only the first matching branch row is used.
                         If dt.Rows.Count > 0 Then
@@ -158,12 +160,15 @@ Partial Public Class UsrNSDLDetails
                             ctxtnsdlbankcity.Text = dt.Rows(0)("City").ToString.Trim
                             ctxtnsdlbankpin.Text = dt.Rows(0)("PIN").ToString.Trim
                         End If
+                        dt.Dispose()
                     End If
 
                 End If
             End If
         Catch ex As Exception
             clucommon.ShowCommonErrorMessage(ex, Nothing)
+        Finally
+            SrForm.Dispose()
         End Try
     End Sub
 
