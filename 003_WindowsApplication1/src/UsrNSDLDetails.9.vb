@@ -22,10 +22,10 @@ Partial Public Class UsrNSDLDetails
 
                 ' Only the first row of the LD bank grid is used, and the IFSC code is cut to 12
                 ' characters. For example, a 15-character code keeps its first 12.
-                If frmclientmaster.loUsrLDDetails.grVwldbankdetails.GetRowCellValue(0, "ldbankifsccode").ToString.Length > 12 Then
+                If Convert.ToString(frmclientmaster.loUsrLDDetails.grVwldbankdetails.GetRowCellValue(0, "ldbankifsccode")).Length > 12 Then
                     ctxtnsdlifsccode.Text = frmclientmaster.loUsrLDDetails.grVwldbankdetails.GetRowCellValue(0, "ldbankifsccode").ToString.Substring(0, 12)
                 Else
-                    ctxtnsdlifsccode.Text = frmclientmaster.loUsrLDDetails.grVwldbankdetails.GetRowCellValue(0, "ldbankifsccode").ToString
+                    ctxtnsdlifsccode.Text = Convert.ToString(frmclientmaster.loUsrLDDetails.grVwldbankdetails.GetRowCellValue(0, "ldbankifsccode"))
                 End If
 
                 ' Option Compare Text makes these comparisons case-insensitive. Any type other
@@ -107,6 +107,7 @@ Partial Public Class UsrNSDLDetails
                     ' stored in Tag and masked.
                     If frmclientmaster.FormMode <> "VIEW" Then
                         If Not ch.LD_MobileCheck(sender.EditValue) Then
+                            e.Cancel = True
                             sender.Focus()
                             ch = Nothing
                             Exit Sub
