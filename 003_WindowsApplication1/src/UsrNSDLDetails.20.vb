@@ -58,8 +58,8 @@ Partial Public Class UsrNSDLDetails
             ctxtnsdlboid.ReadOnly = True
             ctxtNsdlBoId.Text = ""
         Else
-            ctxtnsdlboid.Enabled = False
-            ctxtnsdlboid.ReadOnly = True
+            ctxtnsdlboid.Enabled = True
+            ctxtnsdlboid.ReadOnly = False
             ctxtNsdlBoId.Text = ""
         End If
 
@@ -98,6 +98,7 @@ Partial Public Class UsrNSDLDetails
 
             With sender
                 .Properties.DataSource = DBAccess.FillData(strSelectCommnIdsql, TFMCommonCls.gStrConnString, TFMCommonCls.gStrDbProvider, TFMCommonCls.gArrDbDetails(0), strErrMsg, TFMCommonCls.blnIsRemoteServerUsed).DefaultView
+                .Properties.Columns.Clear()
                 .Properties.Columns.Add(New LookUpColumnInfo("291", 10, "Value"))
                 .Properties.ValueMember = "291"
                 .Properties.DisplayMember = "292"
@@ -133,6 +134,7 @@ Partial Public Class UsrNSDLDetails
 
             With sender
                 .Properties.DataSource = DBAccess.FillData(strSelectCommnIdsql, TFMCommonCls.gStrConnString, TFMCommonCls.gStrDbProvider, TFMCommonCls.gArrDbDetails(0), strErrMsg, TFMCommonCls.blnIsRemoteServerUsed).DefaultView
+                .Properties.Columns.Clear()
                 .Properties.Columns.Add(New LookUpColumnInfo("347", 10, "Value"))
                 .Properties.ValueMember = "347"
                 .Properties.DisplayMember = "348"
