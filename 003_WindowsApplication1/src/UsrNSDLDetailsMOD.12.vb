@@ -171,7 +171,7 @@ Partial Public Class UsrNSDLDetailsMOD
                 ' remaining checks are skipped.
                 If ctxtnsdlnomineename.Text.ToString.Trim = "" Then
                     Dim a As DialogResult = XtraMessageBox.Show("Please enter something to continue ", "Warning")
-                    frmCDSLMOD.loUsrCDSLDetails.ctxtcdslguardianname.Focus()
+                    ctxtnsdlnomineename.Focus()
                     Exit Sub
                 End If
             ElseIf sender.Name = "ctxtnsdl2ndnompan" Then
@@ -198,23 +198,23 @@ Partial Public Class UsrNSDLDetailsMOD
             If sender.Text.ToString <> "" Then
                 ' The positions follow the PAN layout. For "ABCDE1234F", "ABCDE" is checked
                 ' against ALPHA_VALIDATION, "1234" against ALPHANUMERIC_VALIDATION, and "F"
-                ' against ALPHA_VALIDATION. Text shorter than ten characters makes Substring throw
-                ' into the Catch below.
-                blnValidated = objvalidation.Validate(sender, sender.Text.ToString.Substring(0, 5), sAlphaValidation, "Invalid PAN", False)
+                ' against ALPHA_VALIDATION. An unmasked value shorter than ten characters makes
+                ' Substring throw into the Catch below.
+                blnValidated = objvalidation.Validate(sender, Convert.ToString(sender.Properties.AccessibleDescription).Substring(0, 5), sAlphaValidation, "Invalid PAN", False)
                 If Not (blnValidated) Then
                     XtraMessageBox.Show("4th Letter PAN Should Be Capital Alphabet", "Alpha Numeric Error")
                     e.Cancel = True
                     sender.Focus()
                     Exit Sub
                 Else
-                    blnValidated = objvalidation.Validate(sender, sender.Text.ToString.Substring(5, 4), sAlphaNumericValidation, "Invalid PAN", False)
+                    blnValidated = objvalidation.Validate(sender, Convert.ToString(sender.Properties.AccessibleDescription).Substring(5, 4), sAlphaNumericValidation, "Invalid PAN", False)
                     If Not (blnValidated) Then
                         XtraMessageBox.Show("The formate should be like this,5 Alphabets followed by 4 Numeric followed by 1 Alphabet", "Alpha Numeric Error")
                         e.Cancel = True
                         sender.Focus()
                         Exit Sub
                     Else
-                        blnValidated = objvalidation.Validate(sender, sender.Text.ToString.Substring(9, 1), sAlphaValidation, "Invalid PAN", False)
+                        blnValidated = objvalidation.Validate(sender, Convert.ToString(sender.Properties.AccessibleDescription).Substring(9, 1), sAlphaValidation, "Invalid PAN", False)
                         If Not (blnValidated) Then
                             XtraMessageBox.Show("Last Letter PAN Should Be Capital Alphabet", "Alpha Numeric Error")
                             e.Cancel = True
@@ -259,7 +259,7 @@ Partial Public Class UsrNSDLDetailsMOD
                         ' Reuse of the primary PAN in this box is refused unless the category is
                         ' Tracking or the primary PAN's fourth character is P. Setting e.Cancel
                         ' keeps focus here.
-                        If sender.Text = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim str As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Please do not modify the Primary PAN in NSDL Part.", "Warning")
                             e.Cancel = True
                             sender.Focus()
@@ -271,7 +271,7 @@ Partial Public Class UsrNSDLDetailsMOD
                     ' case. So pan1 <> "p" also rules out "P", and the PAN match below ignores
                     ' case too.
                     If lensdlcategory.Text <> "Tracking" And pan1 <> "p" Then
-                        If sender.Text = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim str As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Please do not modify the Primary PAN in NSDL Part.", "Warning")
                             e.Cancel = True
                             sender.Focus()
@@ -282,7 +282,7 @@ Partial Public Class UsrNSDLDetailsMOD
             ElseIf sender.Name = "ctxtnsdlthpan" Then
                 If garrUserInfo(16) = "ZZ0002" Then
                     If lensdlcategory.Text <> "Tracking" And pan1 <> "p" And pan1 <> "P" Then
-                        If sender.Text = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim str As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Please do not modify the Primary PAN in NSDL Part.", "Warning")
                             e.Cancel = True
                             sender.Focus()
@@ -291,7 +291,7 @@ Partial Public Class UsrNSDLDetailsMOD
                     End If
                 Else
                     If lensdlcategory.Text <> "Tracking" And pan1 <> "p" Then
-                        If sender.Text = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
+                        If sender.Properties.AccessibleDescription = frmCDSLMOD.loUsrGenInfo.ctxtGenpan.Properties.AccessibleDescription Then
                             Dim str As System.Windows.Forms.DialogResult = XtraMessageBox.Show("Please do not modify the Primary PAN in NSDL Part.", "Warning")
                             e.Cancel = True
                             sender.Focus()
@@ -361,7 +361,7 @@ Partial Public Class UsrNSDLDetailsMOD
                 ' was last set. The PAN is copied only when that value is "Success" and the box is
                 ' not blank.
                 If g_strverify = "Success" And sender.EditValue.Trim <> "" Then
-                    frmCDSLMOD.loUsrFATCADet.ctxtFatcaSHTaxPayID1.Text = sender.Text
+                    frmCDSLMOD.loUsrFATCADet.ctxtFatcaSHTaxPayID1.Text = sender.Properties.AccessibleDescription
                     frmCDSLMOD.loUsrFATCADet.leFatcaSHTaxResidence1.EditValue = "109"
                     frmCDSLMOD.loUsrFATCADet.leFatcaSHTaxResidence1.Text = "In"
                     frmCDSLMOD.loUsrFATCADet.leFatcaSHIDProof1.EditValue = "244"
@@ -369,7 +369,7 @@ Partial Public Class UsrNSDLDetailsMOD
                 End If
             ElseIf sender.Name = "ctxtnsdlthpan" Then
                 If g_strverify = "Success" And sender.EditValue.Trim <> "" Then
-                    frmCDSLMOD.loUsrFATCADet.ctxtFatcaTHTaxPayID1.Text = sender.Text
+                    frmCDSLMOD.loUsrFATCADet.ctxtFatcaTHTaxPayID1.Text = sender.Properties.AccessibleDescription
                     frmCDSLMOD.loUsrFATCADet.leFatcaTHTaxResidence1.EditValue = "109"
                     frmCDSLMOD.loUsrFATCADet.leFatcaTHTaxResidence1.Text = "In"
                     frmCDSLMOD.loUsrFATCADet.leFatcaTHIDProof1.EditValue = "244"
