@@ -42,16 +42,15 @@ Partial Public Class UsrNSDLDetailsMOD
         ' The masked-value check applies only when config entry 16 is DRADEVIA.
         If BaseForm.gArrConfig(16) = "DRADEVIA" Then
             If sender.Name = "ctxtnsdl1stnomaadhaarid" Then
-                ' StartsWith treats "*" as a literal character, so this matches text that begins
-                ' with eight X's followed by an asterisk. Such a value passes only if it equals
-                ' this nominee's mcnsdl1nmmaskaadharnumber.
-                If BaseForm.Baseui.mcnsdl1nmmaskaadharnumber <> sender.Text And sender.EditValue.StartsWith("XXXXXXXX*") Then
+                ' This matches text that begins with eight X's. Such a value passes only if it
+                ' equals this nominee's mcnsdl1nmmaskaadharnumber.
+                If BaseForm.Baseui.mcnsdl1nmmaskaadharnumber <> sender.Text And sender.EditValue.StartsWith("XXXXXXXX") Then
                     XtraMessageBox.Show("Please Enter Valid Aadhaar", "Valid")
                     sender.Focus()
                     Exit Sub
                 End If
             ElseIf sender.Name = "ctxtnsdl2ndnomaadhaarid" Then
-                If BaseForm.Baseui.mcnsdl2nmmaskaadharnumber <> sender.Text And sender.EditValue.StartsWith("XXXXXXXX*") Then
+                If BaseForm.Baseui.mcnsdl2nmmaskaadharnumber <> sender.Text And sender.EditValue.StartsWith("XXXXXXXX") Then
                     Dim DR As DialogResult
                     DR = XtraMessageBox.Show("Please Enter Valid Aadhaar", "Valid")
                     sender.Focus()
@@ -59,7 +58,7 @@ Partial Public Class UsrNSDLDetailsMOD
                 End If
             ElseIf sender.Name = "ctxtnsdl3rdnomaadhaarid" Then
 
-                If BaseForm.Baseui.mcnsdl3nmmaskaadharnumber <> sender.Text And sender.EditValue.StartsWith("XXXXXXXX*") Then
+                If BaseForm.Baseui.mcnsdl3nmmaskaadharnumber <> sender.Text And sender.EditValue.StartsWith("XXXXXXXX") Then
                     Dim DR As DialogResult
                     DR = XtraMessageBox.Show("Please Enter Valid Aadhaar", "Valid")
                     sender.Focus()
@@ -94,8 +93,8 @@ Partial Public Class UsrNSDLDetailsMOD
                     End If
                     ' Only the ID column is shown and used as both display and value. The name is
                     ' used only for sorting.
-                    .Properties.Columns.Add(New LookUpColumnInfo("BANK_FRZ_TYP_ID", 10, "Code"))
                     .Properties.dataSource = GetDatatable(strsql, BaseForm.gstrConnectionString, BaseForm.gstrProvider, BaseForm.garrDbServer(0), strerror, BaseForm.gstrEncryptSql).DefaultView
+                    .Properties.Columns.Add(New LookUpColumnInfo("BANK_FRZ_TYP_ID", 10, "Code"))
                     .Properties.DisplayMember = "BANK_FRZ_TYP_ID"
                     .Properties.ValueMember = "BANK_FRZ_TYP_ID"
                     .Properties.ShowHeader = False
@@ -134,8 +133,8 @@ Partial Public Class UsrNSDLDetailsMOD
                         Logger.WriteLog(LogCategory.Debug, "Encrypted SQL : " & strsql)
                     End If
 
-                    .Properties.Columns.Add(New LookUpColumnInfo("GNDR_ID", 10, "Code"))
                     .Properties.dataSource = GetDatatable(strsql, BaseForm.gstrConnectionString, BaseForm.gstrProvider, BaseForm.garrDbServer(0), strerror, BaseForm.gstrEncryptSql).DefaultView
+                    .Properties.Columns.Add(New LookUpColumnInfo("GNDR_ID", 10, "Code"))
                     .Properties.DisplayMember = "GNDR_ID"
                     .Properties.ValueMember = "GNDR_ID"
                     .Properties.ShowHeader = False
