@@ -30,10 +30,9 @@ Partial Public Class UsrNSDLDetailsMOD
                         CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Trace, "leNsdlNonuploadedReson_HandleCreated Query Encrypted = " & strQuery)
                     End If
 
-                    .Properties.Columns.Add((New DevExpress.XtraEditors.Controls.LookUpColumnInfo("BANK_RSN_REJ_DSCR", 20, "Name")))
-                    ' The lookup is bound to the DefaultView. The description column must already
-                    ' exist, because only that column is shown.
+                    ' The lookup is bound to the DefaultView. Only the description column is shown.
                     .Properties.DataSource = EntryClient.GetDataSet(strQuery, Common.UserId, Common.BranchCode, Common.ModuleName(0), strError, Common.HostConnectionString).DefaultView
+                    .Properties.Columns.Add((New DevExpress.XtraEditors.Controls.LookUpColumnInfo("BANK_RSN_REJ_DSCR", 20, "Name")))
                     .Properties.DisplayMember = "BANK_RSN_REJ_DSCR"
                     .Properties.ValueMember = "BANK_RSN_REJ_CD"
                     .Properties.ShowPopupShadow = False
@@ -86,6 +85,7 @@ Partial Public Class UsrNSDLDetailsMOD
     Private Sub lensdlhufchangenamereason_HandleCreated(sender As Object, e As EventArgs) Handles lensdlhufchangenamereason.HandleCreated
         Dim strQuery As String = ""
         Dim strError As String = ""
+        If lensdlhufchangenamereason.Properties.DataSource IsNot Nothing Then Exit Sub
         strQuery = "SELECT REASON_CD,REASON_DSCR "
         strQuery += "FROM ZENSATRO.TBL_NSDL_HUF_CHG_NAME_RSN_MST"
         If Common.HostConnectionString = "LOCAL" Then
@@ -149,10 +149,10 @@ Partial Public Class UsrNSDLDetailsMOD
                         CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Trace, "lensdlcountry_HandleCreated Query Encrypted = " & strQuery)
                     End If
 
+                    .Properties.DataSource = EntryClient.GetDataSet(strQuery, Common.UserId, Common.BranchCode, Common.ModuleName(0), strError, Common.HostConnectionString).DefaultView
                     .Properties.Columns.Add((New DevExpress.XtraEditors.Controls.LookUpColumnInfo("COUNTRY_NAME", 40, "Name")))
                     'newchanges
                     .Properties.Columns.Add((New DevExpress.XtraEditors.Controls.LookUpColumnInfo("COUNTRY_CODE", 3, "Code")))
-                    .Properties.DataSource = EntryClient.GetDataSet(strQuery, Common.UserId, Common.BranchCode, Common.ModuleName(0), strError, Common.HostConnectionString).DefaultView
                     .Properties.DisplayMember = "COUNTRY_NAME"
                     .Properties.ValueMember = "COUNTRY_CODE"
                     .Properties.ShowPopupShadow = False
