@@ -111,7 +111,6 @@ Partial Public Class UsrNSDLDetailsMOD
                     End If
                     Dim indexvalue As Integer = .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("acm_incomecode", 40, "COLICODE"))
                     .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("acm_incomedesc", 2, "COLINAME"))
-                    .Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("acm_incomecode", 40, "COLICODE"))
                     .DataSource = GetDetailsAutotab(Sqlqry, strNodeName, strLoadType, arrKeyFields(0), ForCtxt, CLIENT_HOCODE).DefaultView
                     .DisplayMember = "acm_incomecode"
                     .ValueMember = "acm_incomedesc"
