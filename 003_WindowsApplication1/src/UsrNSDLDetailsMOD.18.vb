@@ -40,9 +40,9 @@ Partial Public Class UsrNSDLDetailsMOD
                         Logger.WriteLog(LogCategory.Info, "" + SQL)
                     End If
 
+                    .Properties.DataSource = GetDataTable(SQL, DbConnectionString, DbUserName, DbServers(0), sNSDLTP, Logsql).DefaultView
                     .Properties.Columns.Add(New LookUpColumnInfo("ssl_dlid", 40, "NSDL ID"))
                     .Properties.Columns.Add(New LookUpColumnInfo("ssl_dldesc", 3, "NSDL Description"))
-                    .Properties.DataSource = GetDataTable(SQL, DbConnectionString, DbUserName, DbServers(0), sNSDLTP, Logsql).DefaultView
                     ' EditValue holds the ssl_dlid while the description is shown.
                     .Properties.ValueMember = "ssl_dlid"
                     .Properties.DisplayMember = "ssl_dldesc"
@@ -57,8 +57,8 @@ Partial Public Class UsrNSDLDetailsMOD
     End Sub
 
     ''' <summary>
-    ''' The ID is cleared and left read-only in both states. Only Enabled follows the box: disabled
-    ''' when ticked.
+    ''' The ID is cleared in both states. Unticked leaves it read-only; ticked makes it enabled and
+    ''' editable so the required ID can be entered.
     ''' </summary>
     Private Sub chkNSDlInsta_Click(sender As Object, e As EventArgs) Handles chkNSDlInsta.Click
         If chkNSDlInsta.CheckState = CheckState.Unchecked Then
@@ -67,8 +67,8 @@ Partial Public Class UsrNSDLDetailsMOD
             ctxtnsdlboid.Text = ""
 
         Else
-            ctxtnsdlboid.Enabled = False
-            ctxtnsdlboid.ReadOnly = True
+            ctxtnsdlboid.Enabled = True
+            ctxtnsdlboid.ReadOnly = False
             ctxtnsdlboid.Text = ""
         End If
     End Sub
