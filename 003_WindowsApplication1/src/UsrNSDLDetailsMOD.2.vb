@@ -20,10 +20,10 @@ Partial Public Class UsrNSDLDetailsMOD
                     ' Option Compare Text makes this and the other string tests here
                     ' case-insensitive, so "zalvalin" or a lowercase "y" flag also match.
                     If Cp.cmp_values(16) = "ZALVALIN" Then
-                        sql += " SELECT sysid"
+                        sql += " SELECT sysid,rowid"
                         sql += " FROM fin3"
                     Else
-                        sql += " SELECT sysid"
+                        sql += " SELECT sysid,rowid"
                     End If
 
                     ' With debugging on, a value from Rnd is appended, and the query is logged
@@ -80,8 +80,10 @@ Partial Public Class UsrNSDLDetailsMOD
                     End If
                     .Properties.DataSource = D.GetData(sql, Cp.CMP_CODE, Cp.URL_SYSPARAM, Cp.url_emp(0), ErrorMsg, Cp.cDbg).DefaultView
 
-                    .Properties.Columns.Add(New LookUpColumnInfo("strvalues", 10, "description"))
-                    .Properties.Columns.Add(New LookUpColumnInfo("sysid", 10, "Code"))
+                    If .Properties.Columns.Count = 0 Then
+                        .Properties.Columns.Add(New LookUpColumnInfo("strvalues", 10, "description"))
+                        .Properties.Columns.Add(New LookUpColumnInfo("sysid", 10, "Code"))
+                    End If
                     ' The description is shown and sysid is stored; the hidden sysid column still
                     ' serves as the value member.
                     .Properties.DisplayMember = "strvalues"
