@@ -33,7 +33,7 @@ Partial Public Class UsrNSDLDetailsMOD
             With lensdloccupation
                 If .Properties.DataSource Is Nothing Then
                     lc_lupquery = lc_lupquery & " Select 'Y' code,'YES' ans,'1' srno from dual"
-                    lc_lupquery = lc_lupquery & " Select 'N' code,'NO' ans ,'2' srno from dual"
+                    lc_lupquery = lc_lupquery & " Union Select 'N' code,'NO' ans ,'2' srno from dual"
                     ' The query is salted, logged and encrypted only when M_YearStartDt is exactly
                     ' this text. Otherwise the plain query goes to CreateDataTable.
                     If M_YearStartDt = "01/01/1901" Then
@@ -53,7 +53,7 @@ Partial Public Class UsrNSDLDetailsMOD
                     ' DataSource is assigned only after CreateDataTable returns. If it throws,
                     ' DataSource stays Nothing and the next handle creation retries the load.
                     .Properties.DataSource = CreateDataTable(lc_lupquery, M_ConnectionString, M_DatabaseType, M_SchemaNames(0), lc_Error, M_YearStartDt).DefaultView
-                    .Properties.Columns.Add(New LookUpColumnInfo("ANS", 10, "Speede User Password"))
+                    .Properties.Columns.Add(New LookUpColumnInfo("ANS", 10, "ANS"))
                     .Properties.Columns.Add(New LookUpColumnInfo("code", 10, "Code"))
                     ' The code column stays hidden but remains the ValueMember, so EditValue holds
                     ' the code while the user sees the answer text.
@@ -263,6 +263,8 @@ Partial Public Class UsrNSDLDetailsMOD
             End If
         Catch ex As Exception
             AddErrorHandler(ex, Nothing)
+        Finally
+            lc_dialog_box_for_search.Dispose()
         End Try
 
     End Sub
