@@ -31,6 +31,8 @@ Partial Public Class UsrNSDLDetailsMOD
             End If
         Catch ex As Exception
             CatchException(ex, Nothing)
+        Finally
+            frm.Dispose()
         End Try
     End Sub
 
@@ -55,7 +57,7 @@ Partial Public Class UsrNSDLDetailsMOD
             End If
 
             ' An invalid family code moves focus to the branch box and does not cancel. The user
-            ' can still leave this field, so the pair is checked again from the branch side.
+            ' can still leave this field, so the branch half of the pair can be changed.
             If loHolderMove.ValidateEntry("106", ctxtnsdlfamily.Text, "", "", "") = False Then
                 ctxtnsdlbranch.Focus()
             End If
@@ -88,11 +90,12 @@ Partial Public Class UsrNSDLDetailsMOD
             NSDL_ComboBox_Load(sender, e)
 
             ' Option Compare Text makes these comparisons case-insensitive. INDIVIDUAL forces
-            ' subtype 1/"NA" and leaves the HUF tab's enabled state unchanged. Only HUF enables
+            ' subtype 1/"NA" and disables the HUF tab. Only HUF enables
             ' the tab, and every other category disables it.
             If lensdlcategorytype.Text = "INDIVIDUAL" Then
                 lensdlcategorysubtype.EditValue = 1
                 lensdlcategorysubtype.Text = "NA"
+                tabpagensdlHUFDetails.Enabled = False
             ElseIf lensdlcategorytype.Text.Trim = "HINDU UNDIVIDED FAMILY" Then
                 tabpagensdlHUFDetails.Enabled = True
             Else
