@@ -19,11 +19,11 @@ Partial Public Class UsrNSDLDetailsMOD
             If IsDBNull(.GetRowCellValue(lnRowHandle, "fromvalue")) Then
                 ' A blank from-date is taken from the previous row's to-date plus one day, so the
                 ' range continues even when the row was not added by ValidateRow.
-                If .GetRowCellValue(lnRowHandle - 1, "tovalue").ToString < "01/01/1900" Then
+                If lnRowHandle > 0 AndAlso CType(.GetRowCellValue(lnRowHandle - 1, "tovalue"), Date) > New Date(1900, 1, 1) Then
                     .OptionsBehavior.Editable = True
                     ldtdate = CType(.GetRowCellValue(lnRowHandle - 1, "tovalue"), Date)
                     ldtdate = ldtdate.AddDays(1)
-                    .SetRowCellValue(lnRowHandle, "fromvalue", ldtdate.ToString.Substring(0, 10))
+                    .SetRowCellValue(lnRowHandle, "fromvalue", ldtdate.ToShortDateString)
                 End If
             End If
             If IsDBNull(.GetRowCellValue(lnRowHandle, "tovalue")) Then
@@ -84,6 +84,7 @@ Partial Public Class UsrNSDLDetailsMOD
                         If .GetRowCellValue(rowHandle, "tovalue").ToString = "" Then
                             XtraMessageBox.Show("To Date is required. ", "INFORMATION")
                             .Focus()
+                            e.Valid = False
                             Exit Sub
                         End If
                         ' Both checks need a previous row, so the first row is only checked for a
@@ -91,16 +92,18 @@ Partial Public Class UsrNSDLDetailsMOD
                         If (e.RowHandle - 1 >= 0) Then
                             If Not ValidateFromAndTo("FromAndTo", .GetRowCellValue(e.RowHandle, "tovalue").ToString, .GetRowCellValue(e.RowHandle - 1, "tovalue").ToString, "To Date") Then
                                 .FocusedColumn = .Columns(2)
+                                e.Valid = False
                                 Exit Sub
                             End If
 
                             If Not (ValidateFromAndTo("FromAndTo", .GetRowCellValue(e.RowHandle, "tovalue").ToString, .GetRowCellValue(e.RowHandle, "fromvalue").ToString, "To Date")) Then
                                 .FocusedColumn = .Columns(2)
+                                e.Valid = False
                                 Exit Sub
                             End If
                         End If
                     End If
-                    If .GetRowCellValue(e.RowHandle, "tovalue").ToString < "01/01/1900" Then
+                    If CType(.GetRowCellValue(e.RowHandle, "tovalue"), Date) > New Date(1900, 1, 1) Then
                         .OptionsBehavior.Editable = True
                         ' A new row is added only when the last row is validated. Editing an
                         ' earlier row rewrites the following row's dates instead of inserting
@@ -124,9 +127,9 @@ Partial Public Class UsrNSDLDetailsMOD
                         End If
                         ' Keeps the date ranges consecutive: the next row starts one day after
                         ' this row's to-date, so a row ending 31/03/2024 gives the next row a
-                        ' from-date of 01/04/2024. Substring(0, 10) keeps only the date part of
+                        ' from-date of 01/04/2024. ToShortDateString keeps only the date part of
                         ' the formatted string.
-                        .SetRowCellValue(e.RowHandle + 1, "fromvalue", ldtdate.ToString.Substring(0, 10))
+                        .SetRowCellValue(e.RowHandle + 1, "fromvalue", ldtdate.ToShortDateString)
                         .SetRowCellValue(e.RowHandle + 1, "tovalue", "01/01/1900")
                         ' Column 1 is locked again after the write, so the from-date stays derived
                         ' rather than typed.
@@ -204,6 +207,8 @@ Partial Public Class UsrNSDLDetailsMOD
             End If
         Catch ex As Exception
             LogException(ex, Nothing)
+        Finally
+            frmSearchCode.Dispose()
         End Try
     End Sub
 
