@@ -98,7 +98,7 @@ Partial Public Class UsrNSDLDetailsMOD
             End If
             ' A blank date clears the minor flag and disables guardian details before any other
             ' check.
-            If sender.EditValue.Trim = "" Then
+            If sender.EditValue Is Nothing OrElse sender.EditValue.Trim = "" Then
                 chknsdlnomineeminor.Checked = False
                 grpnsdlnmguardiandetails.Enabled = False
                 Exit Sub
@@ -130,7 +130,7 @@ Partial Public Class UsrNSDLDetailsMOD
         If grvwnsdlpoadet.FocusedColumn.FieldName = "per_rel_code1" Then
             Exit Sub
         End If
-        If grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "per_rel_code1").ToString.Trim = "" Then
+        If Convert.ToString(grvwnsdlpoadet.GetRowCellValue(grvwnsdlpoadet.FocusedRowHandle, "per_rel_code1")).Trim = "" Then
             e.Cancel = True
         Else
             e.Cancel = False
