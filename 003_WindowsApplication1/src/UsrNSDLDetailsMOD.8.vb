@@ -84,7 +84,7 @@ Partial Public Class UsrNSDLDetailsMOD
             Exit Sub
         End If
 
-        If sender.EditValue.ToString = "" Then
+        If sender.EditValue Is Nothing OrElse sender.EditValue.ToString = "" Then
             Exit Sub
         End If
 
