@@ -126,7 +126,7 @@ Partial Class UsrNSDLDetailsMOD
                 End If
                 If .FocusedColumn.FieldName = "Select" Then
 
-                    If Me.repochknsdlfeedel.ValueChecked = True Then
+                    If CType(sender, CheckEdit).Checked = True Then
                         If XtraMessageBox.Show("Are You Sure You Want To Delete this row? ", "melveRo", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                             .DeleteRow(.FocusedRowHandle)
                             .RefreshData()
@@ -186,6 +186,7 @@ Partial Class UsrNSDLDetailsMOD
     Private Sub LeNSDLBONameChangeRea_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles LeNSDLBONameChangeRea.HandleCreated
         Dim lslstr As String = ""
         Dim lsCriStr As String = ""
+        If LeNSDLBONameChangeRea.Properties.DataSource IsNot Nothing Then Exit Sub
 
         lslstr = "select ld_clientclosureclosurereasonnew.* from  ld_clientclosureclosurereasonnew where upper(ld_businesstype)"
         lslstr = lslstr & ("='NSDL' and CLCCL_IS_INTERMEDIARY_CATEGORY = 'N'")
