@@ -20,7 +20,7 @@ Partial Public Class UsrNSDLDetailsMOD
                 ' HandleCreated can fire again if the handle is recreated, so this guard stops a
                 ' second query and duplicate lookup columns.
                 If .Properties.DataSource Is Nothing Then
-                    strsql = "Select clildesc, clilcode"
+                    strsql = "Select clildesc ""User Defined Data 5"", clilcode ""List_value"""
                     ' Oracle Substr is 1-based, so this takes the fourth character of
                     ' clil_useralpha_clil_2, the same position Substring(3, 1) reads in the
                     ' Validated handler.
