@@ -32,8 +32,8 @@ Partial Public Class UsrNSDLDetailsMOD
                     End If
                     ' Value and display both use CODE, so the edit value is the same code the user
                     ' sees.
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 40, "CODE"))
                     .Properties.DataSource = DBFunctions.GetDataTable(QryType, CommonConnection.ConnectionString, CommonConnection.ProviderName, CommonConnection.DataSourceNames(0), ErrorMessage, CommonConnection.DataBaseType).DefaultView
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 40, "CODE"))
                     .Properties.ValueMember = "CODE"
                     .Properties.DisplayMember = "CODE"
                     .Properties.ShowHeader = False
@@ -51,9 +51,8 @@ Partial Public Class UsrNSDLDetailsMOD
     Private Sub ctxtnsdlgstnumber_Validated(sender As Object, e As EventArgs) Handles ctxtnsdlgstnumber.Validated
         ' A blank entry is accepted. Only a non-blank entry is checked.
         If sender.Text.Trim <> "" Then
-            ' The length is taken from the untrimmed text, so surrounding spaces count toward the
-            ' fifteen.
-            If sender.Text.Length < 15 Then
+            ' The trimmed length must be exactly fifteen.
+            If sender.Text.Trim.Length <> 15 Then
                 XtraMessageBox.Show("Sucessfully Updated", "Update Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Validated has already run, so this only returns focus to the field and does not
                 ' cancel leaving it.
@@ -80,8 +79,8 @@ Partial Public Class UsrNSDLDetailsMOD
                         QryType = CommonCryptoEngine.EncryptSql(QryType, "ENCRYPTION_KEY")
                         Logger.WriteLog(LogCategory.DataAccess, "Encrypted Query .  " & QryType)
                     End If
-                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 40, "CODE"))
                     .Properties.DataSource = DBFunctions.GetDataTable(QryType, CommonConnection.ConnectionString, CommonConnection.ProviderName, CommonConnection.DataSourceNames(0), ErrorMessage, CommonConnection.DataBaseType).DefaultView
+                    .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 40, "CODE"))
                     .Properties.ValueMember = "CODE"
                     .Properties.DisplayMember = "CODE"
                     .Properties.ShowHeader = False
