@@ -33,8 +33,8 @@ Partial Public Class UsrNSDLDetailsMOD
                     strSql = CCMService.Common.CommonCryptoEngine.EncryptSql(strSql, "SELECT")
                     CCMService.Common.Logger.WriteLog(LogCategory.DebugLog, "Encrypted Sql : " & strSql)
                 End If
-                .Properties.Columns.Add(New LookUpColumnInfo("isd_cntry_name", 40, "Name"))
                 .Properties.DataSource = CDbUtilities.SelectQuery(strSql, GlobalVariables.ConnectionString, GlobalVariables.DatabaseName, GlobalVariables.ServerNames(0), ds, GlobalVariables.GateWayName).DefaultView
+                .Properties.Columns.Add(New LookUpColumnInfo("isd_cntry_name", 40, "Name"))
                 ' The drop-down list shows only country names, while the closed editor shows and
                 ' stores the dialling code.
                 .Properties.DisplayMember = "isd_cntry_code"
@@ -71,9 +71,9 @@ Partial Public Class UsrNSDLDetailsMOD
                     strSql = CCMService.Common.CommonCryptoEngine.EncryptSql(strSql, "SELECT")
                     CCMService.Common.Logger.WriteLog(LogCategory.DebugLog, "Encrypted Sql : " & strSql)
                 End If
+                .Properties.DataSource = CDbUtilities.SelectQuery(strSql, GlobalVariables.ConnectionString, GlobalVariables.DatabaseName, GlobalVariables.ServerNames(0), ds, GlobalVariables.GateWayName).DefaultView
                 .Properties.Columns.Add(New LookUpColumnInfo("pan_flag_desc", 100, "PAN Flag Name"))
                 .Properties.Columns.Add(New LookUpColumnInfo("pan_flag", 3, "PAN Flag Code"))
-                .Properties.DataSource = CDbUtilities.SelectQuery(strSql, GlobalVariables.ConnectionString, GlobalVariables.DatabaseName, GlobalVariables.ServerNames(0), ds, GlobalVariables.GateWayName).DefaultView
                 .Properties.DisplayMember = "pan_flag_desc"
                 .Properties.ValueMember = "pan_flag"
                 .Properties.ShowHeader = False
@@ -103,9 +103,9 @@ Partial Public Class UsrNSDLDetailsMOD
                     strSql = CCMService.Common.CommonCryptoEngine.EncryptSql(strSql, "SELECT")
                     CCMService.Common.Logger.WriteLog(LogCategory.DebugLog, "Encrypted Sql : " & strSql)
                 End If
+                .Properties.DataSource = CDbUtilities.SelectQuery(strSql, GlobalVariables.ConnectionString, GlobalVariables.DatabaseName, GlobalVariables.ServerNames(0), ds, GlobalVariables.GateWayName).DefaultView
                 .Properties.Columns.Add(New LookUpColumnInfo("fh_mode_name", 40, "Name"))
                 .Properties.Columns.Add(New LookUpColumnInfo("fh_mode_id", 3, "Id"))
-                .Properties.DataSource = CDbUtilities.SelectQuery(strSql, GlobalVariables.ConnectionString, GlobalVariables.DatabaseName, GlobalVariables.ServerNames(0), ds, GlobalVariables.GateWayName).DefaultView
                 .Properties.DisplayMember = "fh_mode_name"
                 ' The selected mode is stored by fh_mode_id, not by its name.
                 .Properties.ValueMember = "fh_mode_id"
