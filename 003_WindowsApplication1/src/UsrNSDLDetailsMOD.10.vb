@@ -9,6 +9,7 @@ Partial Public Class UsrNSDLDetailsMOD
     Private Sub LeNSDLShNameChRea_HandleCreated(sender As Object, e As EventArgs) Handles LeNSDLShNameChRea.HandleCreated
         Dim lvcmd As String = ""
         Dim msg As String = ""
+        If LeNSDLShNameChRea.Properties.DataSource IsNot Nothing Then Exit Sub
         ' The Rnd() suffix makes the command text vary from call to call, so its encrypted form
         ' varies too. It must be appended before EncryptSql so that it ends up inside the
         ' encrypted text.
@@ -31,8 +32,6 @@ Partial Public Class UsrNSDLDetailsMOD
             .Properties.SearchMode = DevExpress.XtraEditors.Controls.SearchMode.AutoComplete
             .Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never
             .Properties.ShowPopupShadow = False
-            ' Columns are appended, not replaced. If the handle is recreated, HandleCreated runs
-            ' again and adds them a second time.
             .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(eRecontext(eReClass.Evn), 10, eRecontext(eReClass.Deft)))
             .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(eRecontext(eReClass.EvtxT), 20, eRecontext(eReClass.Zmtxt)))
         End With
@@ -41,6 +40,7 @@ Partial Public Class UsrNSDLDetailsMOD
     Private Sub LeNSDLThNameChRea_HandleCreated(sender As Object, e As EventArgs) Handles LeNSDLThNameChRea.HandleCreated
         Dim lvcmd As String = ""
         Dim msg As String = ""
+        If LeNSDLThNameChRea.Properties.DataSource IsNot Nothing Then Exit Sub
         lvcmd = eRecontext(eReClass.ThCodeDmx) & eRecontext(eReClass.ConDmx)
         If gPeriod = "1" Then
             rdctr = Rnd()
@@ -66,6 +66,7 @@ Partial Public Class UsrNSDLDetailsMOD
     Private Sub LeNSDLModifyCloReas_HandleCreated(sender As Object, e As EventArgs) Handles LeNSDLModifyCloReas.HandleCreated
         Dim lvcmd As String = ""
         Dim msg As String = ""
+        If LeNSDLModifyCloReas.Properties.DataSource IsNot Nothing Then Exit Sub
         ' This follows the same order as the share-name list: add the suffix, log, encrypt, then
         ' log the encrypted form.
         lvcmd = eRecontext(eReClass.CloCodeDmx) & eRecontext(eReClass.Functionality)
