@@ -153,7 +153,7 @@ Partial Public Class UsrSpecDet
             QrySCPcdel = QrySCPcdel & "SELECT * FROM MNP_TELE_REMARK"
             QrySCPcdel = QrySCPcdel & ""
             QrySCPcdel = QrySCPcdel & " WHERE TR_MNP_PKEY= " & frmSampleReg.mnpcommonclientnumber & ""
-            QrySCPcdel = QrySCPcdel & " and tr_AC_attempt='" & Replace(leAttempt.EditValue.ToString().Trim, "'", "''") & "'"
+            QrySCPcdel = QrySCPcdel & " and tr_AC_attempt='" & Replace(Convert.ToString(leAttempt.EditValue).Trim, "'", "''") & "'"
 
             If gv_Encrypt = "Y" Then
                 gs_Rnd = Rnd()
@@ -168,6 +168,7 @@ Partial Public Class UsrSpecDet
                 If dtcdd.Rows.Count > 0 Then
                     Dim UserResponse As DialogResult = XtraMessageBox.Show("The Attempt is already exists for Client Number you select, Please Enter Another Attempt")
                     Dim reFocus As Boolean = leAttempt.Focus()
+                    e.Cancel = True
                 Else
 
                 End If
