@@ -87,7 +87,7 @@ Partial Public Class UsrSpecDet
             ' A negative handle means no data row is focused, for example the new item row or a
             ' group row.
             If grvwUTIBankdetails.FocusedRowHandle < 0 Then Exit Sub
-            If RepChkChequeBounced.ValueChecked = CheckState.Unchecked Then
+            If CType(sender, CheckEdit).CheckState = CheckState.Unchecked Then
                 grvwUTIBankdetails.SetRowCellValue(grvwUTIBankdetails.FocusedRowHandle, "checkstatus", "Y")
             Else
                 grvwUTIBankdetails.SetRowCellValue(grvwUTIBankdetails.FocusedRowHandle, "checkstatus", "N")
@@ -170,6 +170,7 @@ Partial Public Class UsrSpecDet
                                     End If
                                     grVwRejectionDetails.SetRowCellValue(i, grVwRejectionDetails.Columns(1), EP.grpcode)
                                     grVwRejectionDetails.SetRowCellValue(i, grVwRejectionDetails.Columns(3), str.ToString())
+                                    hn = i
                                     ' When the filled slot was the last row, a new blank row is
                                     ' appended and committed, so the next reason that gets ticked
                                     ' still finds an empty slot.
@@ -183,14 +184,14 @@ Partial Public Class UsrSpecDet
                             Next
                         End If
                         grVwRejectionReason.SetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(4), "Y")
-                        ' Column 5 takes its index from the focused details row, not from the row
-                        ' filled above. The two match only when focus is on that row.
-                        grVwRejectionReason.SetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(5), grVwRejectionDetails.GetRowCellValue(grVwRejectionDetails.FocusedRowHandle, grVwRejectionDetails.Columns(0)))
+                        ' Column 5 takes its index from the details row filled above, or from the
+                        ' row that already held this reason.
+                        grVwRejectionReason.SetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(5), grVwRejectionDetails.GetRowCellValue(hn, grVwRejectionDetails.Columns(0)))
                         ' Every transaction row with a blank first cell gets the same index and
                         ' transaction id, not just one row.
                         For i = 0 To grVwTranNo.RowCount - 1
-                            If grVwTranNo.GetRowCellValue(i, 0).ToString().Trim() = "" Then
-                                grVwTranNo.SetRowCellValue(i, grVwTranNo.Columns(0), grVwRejectionDetails.GetRowCellValue(grVwRejectionDetails.FocusedRowHandle, grVwRejectionDetails.Columns(0)))
+                            If grVwTranNo.GetRowCellValue(i, grVwTranNo.Columns(0)).ToString().Trim() = "" Then
+                                grVwTranNo.SetRowCellValue(i, grVwTranNo.Columns(0), grVwRejectionDetails.GetRowCellValue(hn, grVwRejectionDetails.Columns(0)))
                                 grVwTranNo.SetRowCellValue(i, grVwTranNo.Columns(1), grVwRejectionReason.GetRowCellValue(e.RowHandle, "mnptransid").ToString())
                             End If
                         Next
@@ -200,15 +201,16 @@ Partial Public Class UsrSpecDet
                         Dim rw As Integer
                         Dim str As String = grVwRejectionReason.GetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(2))
                         rw = grVwRejectionDetails.LocateByDisplayText(0, grVwRejectionDetails.Columns(3), str)
+                        Dim rwIdx As Object = grVwRejectionDetails.GetRowCellValue(If(rw >= 0, rw, grVwRejectionDetails.FocusedRowHandle), grVwRejectionDetails.Columns(0))
                         If rw >= 0 Then
                             grVwRejectionDetails.DeleteRow(rw)
                         End If
                         grVwRejectionReason.SetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(4), "N")
-                        grVwRejectionReason.SetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(5), grVwRejectionDetails.GetRowCellValue(grVwRejectionDetails.FocusedRowHandle, grVwRejectionDetails.Columns(0)))
-                        ' Only transaction rows that match both the focused index and this row's
-                        ' mnptransid are removed.
-                        For i As Integer = 0 To grVwTranNo.RowCount - 1
-                            If grVwTranNo.GetRowCellValue(i, grVwTranNo.Columns(0)) = grVwRejectionDetails.GetRowCellValue(grVwRejectionDetails.FocusedRowHandle, grVwRejectionDetails.Columns(0)) And grVwTranNo.GetRowCellValue(i, grVwTranNo.Columns(1)) = grVwRejectionReason.GetRowCellValue(e.RowHandle, "mnptransid").ToString() Then
+                        grVwRejectionReason.SetRowCellValue(e.RowHandle, grVwRejectionReason.Columns(5), rwIdx)
+                        ' Only transaction rows that match both the removed details row's index
+                        ' and this row's mnptransid are removed.
+                        For i As Integer = grVwTranNo.RowCount - 1 To 0 Step -1
+                            If grVwTranNo.GetRowCellValue(i, grVwTranNo.Columns(0)) = rwIdx And grVwTranNo.GetRowCellValue(i, grVwTranNo.Columns(1)) = grVwRejectionReason.GetRowCellValue(e.RowHandle, "mnptransid").ToString() Then
                                 grVwTranNo.DeleteRow(i)
                             End If
                         Next
@@ -226,7 +228,7 @@ Partial Public Class UsrSpecDet
             Exit Sub
         End If
         ' The check runs only when focus leaves the response date column.
-        If e.PrevFocusedColumn.FieldName Is Nothing Then Exit Sub
+        If e.PrevFocusedColumn Is Nothing OrElse e.PrevFocusedColumn.FieldName Is Nothing Then Exit Sub
         If e.PrevFocusedColumn.FieldName = "mnpresponsedate" Then
             ' A response date that is null is not checked.
             If Not IsDBNull(grVwRejectionDetails.GetRowCellValue(grVwRejectionDetails.FocusedRowHandle, "mnpresponsedate")) Then
