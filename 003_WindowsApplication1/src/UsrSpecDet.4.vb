@@ -47,6 +47,7 @@ Partial Public Class UsrSpecDet
             ctxtutipoaisdno.Enabled = chkutipoaflag.Checked
             ctxtutipoabirthplace.Enabled = chkutipoaflag.Checked
             ctxtutipincode.Enabled = chkutipoaflag.Checked
+            ctxtutipoaOtherRelation.Enabled = chkutipoaflag.Checked AndAlso ccboutipoarelation.Text = "Others"
             ctxtutipoaname.Focus()
 
         End If
