@@ -28,6 +28,7 @@ Partial Public Class UsrSpecDet
             If grVwUTISAdetails.FocusedRowHandle < 0 Then
                 Exit Sub
             End If
+            lnRowVisibleIndex = loPasanganCol.FocusedRowHandle
             ' While nmrkn is DBNull, nothing is unlocked or filled, whichever column was left. A
             ' Nothing cell value makes ToString throw, which lands in the Catch.
             If Not IsDBNull(loPasanganCol.GetRowCellValue(loPasanganCol.FocusedRowHandle, cFieldNamesTabPasangan.col_nmrkn)) Then
