@@ -14,15 +14,14 @@ Partial Public Class UsrSpecDet
 #Region "Grid Story"
     ''' <summary>
     ''' Acts on the column focus just left, so a value typed into end_dte or rc_cd is handled once
-    ''' the user moves on. Handle 0, the first row, is skipped here, while KeyDown and ShowingEditor
-    ''' only stop below 0.
+    ''' the user moves on. Like KeyDown and ShowingEditor, it only stops below handle 0.
     ''' </summary>
     Private Sub grvwcdd_FocusedColumnChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvwcdd.FocusedColumnChanged
         Dim strQuery As String = "", dtTmp As DataTable, strErr As String = ""
 
         If gMstrData.Rc_cd = "" Then Exit Sub
         If Not gUserAllow(16) = "True" Then Exit Sub
-        If grvwcdd.FocusedRowHandle <= 0 Then Exit Sub
+        If grvwcdd.FocusedRowHandle < 0 Then Exit Sub
 
         Try
             If e.PrevFocusedColumn.FieldName = "end_dte" Then
@@ -87,6 +86,11 @@ Partial Public Class UsrSpecDet
                     End If
                     dtTmp = GetSQLResults_Mstr(strQuery, gEncr, gKey, gCheckSqlInjection(0), strErr, gServer)
 
+                    If dtTmp.Rows.Count = 0 Then
+                        gMstrData.RepositoryItemCheckedComboBoxEdit2.DataSource = Nothing
+                        MessageBoxShow("Please set Specification No of Mths" & vbCrLf, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                        Exit Sub
+                    End If
                     ' Same D/I rule as above; any other code exits before the dropdown is touched.
                     If grvwcdd.GetRowCellValue(grvwcdd.FocusedRowHandle, "rc_cd").ToString = "D" Then
                         strFormats = dtTmp.Rows(0)("id")
@@ -135,8 +139,8 @@ Partial Public Class UsrSpecDet
     End Sub
 
     ''' <summary>
-    ''' KeyData includes modifier keys, so only an unmodified Enter or D matches; Shift+D or Ctrl+D
-    ''' do nothing.
+    ''' KeyData includes modifier keys, so only an unmodified Enter or Ctrl+D matches; D alone or
+    ''' Shift+D do nothing.
     ''' </summary>
     Private Sub grvwcdd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grvwcdd.KeyDown
         ' 26/8/2021 CRS-014039
@@ -147,7 +151,7 @@ Partial Public Class UsrSpecDet
             ' With 5 rows, that is handle 4.
             If e.KeyData = (Keys.Enter) And grvwcdd.FocusedRowHandle = grvwcdd.RowCount.ToString - 1 Then
                 grvwcdd.AddNewRow()
-            ElseIf e.KeyData = Keys.D Then
+            ElseIf e.KeyData = (Keys.Control Or Keys.D) Then
                 grvwcdd.DeleteSelectedRows()
             End If
         Catch ex As Exception
@@ -182,6 +186,10 @@ Partial Public Class UsrSpecDet
                 End If
                 dtTmp = GetSQLResults_Mstr(strQuery, gEncr, gKey, gCheckSqlInjection(0), strErr, gServer)
 
+                If dtTmp.Rows.Count = 0 Then
+                    gMstrData.RepositoryItemCheckedComboBoxEdit2.DataSource = Nothing
+                    Exit Sub
+                End If
                 If grvwcdd.GetRowCellValue(grvwcdd.FocusedRowHandle, "rc_cd").ToString = "D" Then
                     rc_cd = dtTmp.Rows(0)("id")
                 ElseIf grvwcdd.GetRowCellValue(grvwcdd.FocusedRowHandle, "rc_cd").ToString = "I" Then
@@ -194,9 +202,9 @@ Partial Public Class UsrSpecDet
                 ' 26/11/2020 CRS-012388 & 14/12/2020 SCR-012463
                 strQuery = ""
                 dtTmp = Nothing
+                gMstrData.RepositoryItemCheckedComboBoxEdit2.DataSource = Nothing
                 With gMstrData.RepositoryItemCheckedComboBoxEdit2
-                    ' The list is only loaded here when none is set yet. Otherwise it keeps
-                    ' whatever the last rc_cd change loaded, even if this row has a different
+                    ' The list is cleared above, so it is always loaded here for this row's
                     ' code.
                     If .DataSource Is Nothing Then
                         strQuery = "SELECT sel_ind, rev_seq, spec_no, eff_dte, exp_dte, confidentiality, rem_text, filler_1, filler_3, filler_4, cre_user, cre_date, maint_user, maint_date FROM codspec_r WHERE rc_cd = '" & rc_cd.Replace("'", "''") & "'"
