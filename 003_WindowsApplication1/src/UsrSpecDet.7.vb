@@ -99,8 +99,9 @@ Partial Public Class UsrSpecDet
                         strsql = ""
                         data = Nothing
                         Dim chkedit = objmainform.rpivhcd
-                        ' The checklist source is loaded only while it is empty; after that every
-                        ' row reuses the first list, whatever voucher code the row holds.
+                        ' The checklist source is cleared and reloaded for the voucher code this
+                        ' row holds.
+                        chkedit.DataSource = Nothing
                         If chkedit.DataSource Is Nothing Then
 
                             strsql = "select * from tblhis where voucheractive='T' and hiscd in(" + BuildCodeList(add) + ") "
@@ -147,8 +148,8 @@ Partial Public Class UsrSpecDet
             ' is converted back to a number before the comparison.
             If e.KeyData = Keys.Return And grvwcddother.FocusedRowHandle = grvwcddother.RowCount.ToString - 1 Then
                 grvwcddother.AddNewRow()
-            ElseIf e.KeyData = Keys.D Then
-                ' D deletes every selected row, not just the focused one, and asks for no
+            ElseIf e.KeyData = (Keys.Control Or Keys.D) Then
+                ' Ctrl+D deletes every selected row, not just the focused one, and asks for no
                 ' confirmation.
                 grvwcddother.DeleteSelectedRows()
             End If
@@ -197,8 +198,9 @@ Partial Public Class UsrSpecDet
                 strsql = ""
                 data = Nothing
                 Dim chkedit = objmainform.rpivhcd
-                ' As in the column-change handler, the list is queried only once, while the shared
-                ' checklist has no data source.
+                ' As in the column-change handler, the shared checklist is cleared and queried
+                ' again for the focused row's voucher code.
+                chkedit.DataSource = Nothing
                 If chkedit.DataSource Is Nothing Then
 
                     strsql = "select * from tblhis where voucheractive='T' and hiscd in(" + BuildCodeList(hiscd) + ") "
