@@ -142,7 +142,9 @@ Partial Public Class UsrSpecDet
                     Logger.WriteLog(LogCategory.Query, "UsrSpecDet: enc_ccboAccountCategory-> " & ls_Sql)
                 End If
                 loutDT = DBConnection.ExecuteQuery(ls_Sql, gs_WebService, gs_UserName, gs_DBDetails(0), ins, gs_Encryption)
-                If gco040_Customer_Det.loUsrKRADetails.ctxtfhkraentity.Text = "" Then
+                If loutDT Is Nothing OrElse loutDT.Rows.Count = 0 Then
+                    Exit Sub
+                ElseIf gco040_Customer_Det.loUsrKRADetails.ctxtfhkraentity.Text = "" Then
                     ls_Codes = CStr(loutDT.Rows(0)(""))
                 ElseIf gco040_Customer_Det.loUsrKRADetails.ctxtfhkraentity.Text = "" Then
                     ls_Codes = CStr(loutDT.Rows(0)(""))
