@@ -73,6 +73,7 @@ Partial Public Class UsrSpecDet
                     End If
                     .Properties.DataSource = DAL.GetFillManual(strsql, gblODBCDSN, gblUsername, gblPassword(0), strerr, gblPATH).DefaultView
                     Dim value As Integer
+                    .Properties.Columns.Clear()
                     value = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 10, "Code"))
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODEDESC", 20, "Description"))
                     .Properties.DisplayMember = "CODEDESC"
@@ -108,8 +109,9 @@ Partial Public Class UsrSpecDet
                     End If
                     .Properties.DataSource = DAL.GetFillManual(strsql, gblODBCDSN, gblUsername, gblPassword(0), strerr, gblPATH).DefaultView
                     Dim value As Integer
+                    .Properties.Columns.Clear()
                     value = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 10, "Code"))
-                    value = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODE", 20, "CODEDESC"))
+                    value = .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("CODEDESC", 20, "CODEDESC"))
                     .Properties.DisplayMember = "CODEDESC"
                     .Properties.ValueMember = "CODE"
                     .Properties.TextEditStyle = TextEditStyles.HideTextEditor
@@ -135,7 +137,7 @@ Partial Public Class UsrSpecDet
             ' is 4.
             If e.KeyData = Keys.Enter And grvwutidppoadetails.FocusedRowHandle = grvwutidppoadetails.RowCount.ToString - 1 Then
                 grvwutidppoadetails.AddNewRow()
-            ElseIf e.KeyData = Keys.D Then
+            ElseIf e.KeyData = (Keys.Control Or Keys.D) Then
                 grvwutidppoadetails.DeleteSelectedRows()
             End If
         Catch ex As Exception
