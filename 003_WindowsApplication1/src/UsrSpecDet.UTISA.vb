@@ -49,7 +49,7 @@ Partial Public Class UsrSpecDet
 
     Private Sub grConUTISAdetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grConUTISAdetails.KeyDown
         Try
-            Dim frmSearch As New frmCommonSearch
+            Using frmSearch As New frmCommonSearch
             If moUsrLDDetails.gsLastEnterinDetchange = "" Then
                 Exit Sub
             End If
@@ -72,6 +72,7 @@ Partial Public Class UsrSpecDet
 
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             ExceptionError(ex, Nothing)
