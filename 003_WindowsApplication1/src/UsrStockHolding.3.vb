@@ -22,7 +22,7 @@ Partial Public Class UsrStockHolding
             loFrmBranchClntDet.checkrecieptentry = True
 
             If e.KeyCode = Keys.F2 Then
-                Dim loFrmSearch As New frmCommonSearch
+                Dim loFrmSearch As frmCommonSearch = loFrmCommonSearch
                 Dim pcCompanyName As String = loFrmBranchClntDet.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim
                 Dim lcSearchSQL As String = ""
                 lcSearchSQL = lcSearchSQL & "SELECT TABLEID ID,CHQSTSCMNAME SCHEMENAME, CHQSTSCMCODE SCHEMECODE FROM MWPLSTKINVSTMNTPLANMST WHERE COMPANYSHORTNAME="
@@ -49,6 +49,8 @@ Partial Public Class UsrStockHolding
             End If
         Catch ex As Exception
             CATCHEXCEPTION(ex, Nothing)
+        Finally
+            loFrmCommonSearch.Dispose()
         End Try
     End Sub
 
@@ -95,7 +97,7 @@ Partial Public Class UsrStockHolding
                 UsrBranchClntDet.loUsrStockHolding.cTxtSchemeCode.Focus()
                 Exit Sub
             Else
-                If XtraMessageBox.Show("Do You Want to Select Scheme Code ?", "IFSD Message", MessageBoxButtons.OK) = DialogResult.OK Then
+                If XtraMessageBox.Show("Do You Want to Select Scheme Code ?", "IFSD Message", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                     lcSQLQuery = ""
                     ' trunc drops the time part, so the dates compare by day only.
                     lcSQLQuery = lcSQLQuery & "SELECT CHQSTSCMCMPNYNAME, trunc(CHQSTSCMCDATEFRM) CHQSTSCMCDATEFRM, trunc(CHQSTSCMCDATETO) CHQSTSCMCDATETO FROM MWPLSTKINVSTMNTPLANMST WHERE COMPANYSHORTNAME='" & pcCompanyName.Replace("'", "''") & "'"
@@ -103,7 +105,7 @@ Partial Public Class UsrStockHolding
 
                     ldTableTemp = mintable.GetDataTable(lcSQLQuery, mnpcommOraConn, mnpcommOraCmd, pcTableName(0), lcPopup, Nothing)
                     If ldTableTemp.Rows.Count > 0 Then
-                        If CDate(ldTableTemp.Rows(0)("CHQSTSCMCDATEFRM")) > CDate(ldTableTemp.Rows(0)("CHQSTSCMCDATETO")) Then
+                        If CDate(ldTableTemp.Rows(0)("CHQSTSCMCDATEFRM")) <= CDate(ldTableTemp.Rows(0)("CHQSTSCMCDATETO")) Then
                             If CDate(ldTableTemp.Rows(0)("CHQSTSCMCDATEFRM")) < CDate(ldTableTemp.Rows(0)("CHQSTSCMCDATETO")) Then
                                 ' In EDIT mode the scheme master is updated without looking at
                                 ' nominee records.
