@@ -16,7 +16,7 @@ Partial Public Class UsrStockHolding
         Try
             lvSql = ""
             lvSql &= ResString(3577566) & pAcNo & ResString(14452)
-            lvSql &= ResString(2656812) & cTxtSchemeCode.Text.Trim & ResString(4414)
+            lvSql &= ResString(2656812) & cTxtSchemeCode.Text.Trim.Replace("'", "''") & ResString(4414)
             lvlTable = GetData(lvSql, gConString, gDbProvider, gSchemas(0), lvErrMsg, Nothing)
             If lvlTable.Rows.Count > 0 Then
                 If GrVwBankChgDet.RowCount > 0 Then
