@@ -24,12 +24,16 @@ Partial Public Class UsrNORBENODet
                 sqlQuery += " Select ProfileName  from Profile Where ProfileCode='" & Replace(geProfileCode.Text, "'", "''") & "'"
                 dt = PosDataObject.PopulateWithQuery(sqlQuery, Common.servername, Common.con, Common.g_Tran(0), ErrorMessage, Nothing)
                 If Not dt Is Nothing Then
-                    ' With no match, the name box keeps its old text, and the cursor still moves
+                    ' With no match, the name box is cleared, and the cursor still moves
                     ' on.
                     If dt.Rows.Count > 0 Then
                         ctxtProfileName.Text = dt.Rows(0)("ProfileName").ToString()
+                    Else
+                        ctxtProfileName.Text = ""
                     End If
                 End If
+            Else
+                ctxtProfileName.Text = ""
             End If
             geSourceBranch.Focus()
         Catch ex As Exception
@@ -166,7 +170,7 @@ Partial Public Class UsrNORBENODet
             Dim sqlQuery As String = ""
             Dim dt As DataTable
             Dim ErrorMessage As String = ""
-            If e.PrevFocusedColumn.FieldName = "ProofName" Then
+            If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = "ProofName" Then
                 sqlQuery = ""
                 sqlQuery += ""
                 sqlQuery += " Select ProofCode from proof Where proofname='" & Replace(grvwidbidocumentproof.GetRowCellValue(grvwidbidocumentproof.FocusedRowHandle, "ProofName").ToString(), "'", "''") & "'"

@@ -627,6 +627,7 @@ Partial Public Class ClientMasterTests
             screen = OpenFromMenu(menu, "MastInfo", shown)
             Assert.Equal("", leave("geProfileCode", "NOSUCH", "ctxtProfileName"))
             Assert.Equal("HIGH NET WORTH", leave("geProfileCode", "P22", "ctxtProfileName"))
+            Assert.Equal("", leave("geProfileCode", "NOSUCH", "ctxtProfileName"))
             Assert.Equal("IDBI PUNE CAMP", leave("geSourceBankBranch", "BB22", "ctxtSourceBankBranchName"))
             Assert.Equal("NORBENO SOURCE BRANCH", leave("geSourceBranch", "SB22", "ctxtSourceBranchName"))
             Assert.Equal("TEAM LEAD ONE", leave("geTeamLeaderAgentCode", "TL22", "ctxtTeamLeaderAgentName"))
