@@ -9,9 +9,9 @@ Partial Public Class UsrNORBENODet
     ''' </summary>
     Private Sub grConDocumentProof_KeyDown(sender As Object, e As KeyEventArgs) Handles grConDocumentProof.KeyDown
         Try
-            Dim pcfrmCommonSearch As New frmCommonSearch
+            Dim pcfrmCommonSearch As frmCommonSearch = Nothing
             ' With no company name the handler stops before opening any dialog. The search form is
-            ' still created first.
+            ' created only when F2 opens the dialog.
             If gstrCompanyName = "" Then
                 Exit Sub
             End If
@@ -20,16 +20,19 @@ Partial Public Class UsrNORBENODet
                     ' The global query name is set just before the dialog opens and cleared right
                     ' after it closes, whatever the dialog returns.
                     gstrSQLQuery = "Document Proofs"
-                    Dim pcResult As DialogResult = pcfrmCommonSearch.ShowDialog(Me)
-                    gstrSQLQuery = ""
-                    ' Only the returned string is checked, not the dialog result. An empty string
-                    ' leaves the cell unchanged.
-                    If pcfrmCommonSearch.pcSearchRetString <> "" Then
-                        ' The first "|"-separated field is the value stored. For example, "X|Y|Z"
-                        ' puts "X" in the cell.
-                        Dim pccol() As String = Split(pcfrmCommonSearch.pcSearchRetString, "|")
-                        grvwidbidocumentproof.SetRowCellValue(grvwidbidocumentproof.FocusedRowHandle, "vcdrtxt", pccol(0).ToString)
-                    End If
+                    pcfrmCommonSearch = New frmCommonSearch
+                    Using pcfrmCommonSearch
+                        Dim pcResult As DialogResult = pcfrmCommonSearch.ShowDialog(Me)
+                        gstrSQLQuery = ""
+                        ' Only the returned string is checked, not the dialog result. An empty string
+                        ' leaves the cell unchanged.
+                        If pcfrmCommonSearch.pcSearchRetString <> "" Then
+                            ' The first "|"-separated field is the value stored. For example, "X|Y|Z"
+                            ' puts "X" in the cell.
+                            Dim pccol() As String = Split(pcfrmCommonSearch.pcSearchRetString, "|")
+                            grvwidbidocumentproof.SetRowCellValue(grvwidbidocumentproof.FocusedRowHandle, "vcdrtxt", pccol(0).ToString)
+                        End If
+                    End Using
                 End If
             End If
         Catch pcexp As Exception
