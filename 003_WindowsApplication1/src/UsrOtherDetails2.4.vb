@@ -16,8 +16,8 @@ Partial Public Class UsrOtherDetails2
         Else
             ' Cells in this column are never blocked here, whatever column 3 of the row holds.
             If grvwkradirector.FocusedColumn.FieldName = "<field name>" Then Exit Sub
-            If IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim) Then
-                If grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim = "" Then e.Cancel = True
+            If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim = "" Then
+                If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim = "" Then e.Cancel = True
                 e.Cancel = True
             Else
                 e.Cancel = False
@@ -26,7 +26,7 @@ Partial Public Class UsrOtherDetails2
     End Sub
 
     Private Sub txtBranchcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBranchcode.KeyDown
-        Dim objFrmCommonSearch As New frmCommonSearch
+        Dim objFrmCommonSearch As frmCommonSearch = Nothing
 
         Try
 
@@ -46,6 +46,7 @@ Partial Public Class UsrOtherDetails2
                 CurrentFirmNumber = frmClmastModification.CurrentFirmNumber
                 CurrentIdentifier = UCase(txtBranchcode.Text)
 
+                objFrmCommonSearch = New frmCommonSearch
                 Dim objDialogResult As DialogResult = objFrmCommonSearch.ShowDialog(Me)
                 ' Cleared once the dialog returns, so "Br" is set only while this search is open.
                 strScreenName = ""
@@ -66,6 +67,8 @@ Partial Public Class UsrOtherDetails2
         Catch ex As Exception
 
             ClsExceptionHandler.CorporateExceptionHandler(ex, Nothing)
+        Finally
+            If objFrmCommonSearch IsNot Nothing Then objFrmCommonSearch.Dispose()
         End Try
     End Sub
 
@@ -125,7 +128,7 @@ Partial Public Class UsrOtherDetails2
 
     Private Sub txtFamilycode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFamilycode.KeyDown
 
-        Dim objFrmCommonSearch As New frmCommonSearch
+        Dim objFrmCommonSearch As frmCommonSearch = Nothing
 
         Try
             If mCucat = "" Then
@@ -140,6 +143,7 @@ Partial Public Class UsrOtherDetails2
                 CurrentFirmNumber = frmClmastModification.CurrentFirmNumber
                 CurrentIdentifier = UCase(txtBranchcode.Text)
 
+                objFrmCommonSearch = New frmCommonSearch
                 Dim objDialogResult As DialogResult = objFrmCommonSearch.ShowDialog(Me)
                 strScreenName = ""
 
@@ -156,12 +160,14 @@ Partial Public Class UsrOtherDetails2
         Catch ex As Exception
 
             ClsExceptionHandler.CorporateExceptionHandler(ex, Nothing)
+        Finally
+            If objFrmCommonSearch IsNot Nothing Then objFrmCommonSearch.Dispose()
         End Try
     End Sub
 
     Private Sub txtDealercode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDealercode.KeyDown
 
-        Dim objFrmCommonSearch As New frmCommonSearch
+        Dim objFrmCommonSearch As frmCommonSearch = Nothing
 
         Try
             If mCucat = "" Then Exit Sub
@@ -172,6 +178,7 @@ Partial Public Class UsrOtherDetails2
                 CurrentFirmNumber = frmClmastModification.CurrentFirmNumber
                 CurrentIdentifier = UCase(txtBranchcode.Text)
 
+                objFrmCommonSearch = New frmCommonSearch
                 Dim objDialogResult As DialogResult = objFrmCommonSearch.ShowDialog(Me)
                 strScreenName = ""
 
@@ -182,7 +189,7 @@ Partial Public Class UsrOtherDetails2
                     ' event.
                     sender.Text = arrSplitData(1).ToString
 
-                    If sender.Text = "" Then txtDealername.Text = arrSplitData(0).ToString
+                    If sender.Text <> "" Then txtDealername.Text = arrSplitData(0).ToString
 
                 End If
 
@@ -191,11 +198,13 @@ Partial Public Class UsrOtherDetails2
         Catch ex As Exception
 
             ClsExceptionHandler.CorporateExceptionHandler(ex, Nothing)
+        Finally
+            If objFrmCommonSearch IsNot Nothing Then objFrmCommonSearch.Dispose()
         End Try
     End Sub
     Private Sub txtSubgroup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSubgroup.KeyDown
 
-        Dim objFrmCommonSearch As New frmCommonSearch
+        Dim objFrmCommonSearch As frmCommonSearch = Nothing
 
         Try
             If mCucat = "" Then
@@ -212,6 +221,7 @@ Partial Public Class UsrOtherDetails2
 
                 ' The dialog result is ignored, and only pcSearchRetString decides whether fields
                 ' change.
+                objFrmCommonSearch = New frmCommonSearch
                 objFrmCommonSearch.ShowDialog(Me)
                 strScreenName = ""
 
@@ -228,6 +238,8 @@ Partial Public Class UsrOtherDetails2
         Catch ex As Exception
 
             ClsExceptionHandler.CorporateExceptionHandler(ex, Nothing)
+        Finally
+            If objFrmCommonSearch IsNot Nothing Then objFrmCommonSearch.Dispose()
         End Try
     End Sub
 End Class
