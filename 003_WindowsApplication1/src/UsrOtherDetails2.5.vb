@@ -41,9 +41,8 @@ Public Class UsrOtherDetails2
         Dim lcSql As String = ""
         lcErrMsg = ""
 
-        ' Clearing the source makes the check below always pass, so this lookup is rebuilt from
-        ' the query every time the handle is created, unlike the other two lookups.
-        leStockNriCategory.Properties.DataSource = Nothing
+        ' The check below keeps the query and the column from being added again if the handle is
+        ' recreated, as in the other two lookups.
 
         Try
             If leStockNriCategory.Properties.DataSource Is Nothing Then
@@ -138,8 +137,8 @@ Public Class UsrOtherDetails2
         Dim lcStartPos As Integer
 
         ' Properties.AccessibleDescription holds the unmasked number. Nothing is checked or masked
-        ' while it is blank.
-        If sender.Properties.AccessibleDescription.trim = "" Then
+        ' while both it and the box are blank.
+        If sender.Properties.AccessibleDescription.trim = "" And sender.Text.trim = "" Then
             Return
         End If
         ' A "*" in the text means it is already masked. Otherwise the typed number is moved into
@@ -154,15 +153,18 @@ Public Class UsrOtherDetails2
         If lcStartPos > 0 Then
             XtraMessageBox.Show("Aadhar no. can not have space", "ZENSATRO -  Aadhar No. Validation")
             sender.focus()
+            e.Cancel = True
         ElseIf sender.text.trim().ToString.Length < 12 Then
             XtraMessageBox.Show("Enter 12 digit Aadhar no.     ", "ZENSATRO -  Aadhar no. Validation")
             sender.focus()
+            e.Cancel = True
         ElseIf sender.text.trim().ToString.Length = 12 Then
             ' Removing every occurrence of the first character leaves nothing when all 12
             ' characters are the same. For example, "111111111111" becomes "" and is rejected.
-            If Replace(sender.Text, sender.Text.Substring(0, 1), "", 1, -1, CompareMethod.Text).Trim.Length = 0 Then
+            If Replace(sender.Properties.AccessibleDescription, sender.Properties.AccessibleDescription.Substring(0, 1), "", 1, -1, CompareMethod.Text).Trim.Length = 0 Then
                 XtraMessageBox.Show("Invalid Aadhar Id", "ZENSATRO -  Aadhar no. Validation")
                 sender.focus()
+                e.Cancel = True
             End If
         End If
 
@@ -178,6 +180,7 @@ Public Class UsrOtherDetails2
         If ctxtldinternettradingclient.Text.ToString.Trim <> "Y" And ctxtldinternettradingclient.Text.ToString.Trim <> "N" Then
             XtraMessageBox.Show("Invalid Character", "ZENSATRO - Validation")
             sender.focus()
+            e.Cancel = True
             Return
         End If
 
@@ -212,7 +215,7 @@ Public Class UsrOtherDetails2
 
             lcrowhandle = grvwkradirector.FocusedRowHandle
             ' Negative handles are not data rows, so nothing is looked up for them.
-            If lcrowhandle < 0 Then
+            If lcrowhandle < 0 Or e.PrevFocusedColumn Is Nothing Then
                 Exit Sub
             End If
 
@@ -415,9 +418,8 @@ Public Class UsrOtherDetails2
                     frmClmastModification.ShowAddressContactdetails()
                 End If
 
-                ' No length check precedes Substring here. A client PAN shorter than four
-                ' characters throws into the catch below.
-                If frmClmastModification.lcpannumber.Substring(3, 1) = "C" And grvwkradirector.GetRowCellValue(lcrowhandle, "CDINUID").ToString.Trim = "" Then
+                ' The corporate check runs only when the client PAN has 10 characters.
+                If frmClmastModification.lcpannumber.Length = 10 AndAlso frmClmastModification.lcpannumber.Substring(3, 1) = "C" And grvwkradirector.GetRowCellValue(lcrowhandle, "CDINUID").ToString.Trim = "" Then
                     XtraMessageBox.Show("Please DIN UID for Corporate client", "ZENSATRO -  Error")
                     grvwkradirector.FocusedColumn = e.PrevFocusedColumn
                     Return
@@ -477,7 +479,7 @@ Public Class UsrOtherDetails2
         ' Columns(3) is taken by position in the Columns collection, which is CDINUID in the
         ' designer's AddRange order. Reordering columns in the designer changes which field this
         ' reads.
-        If IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim) Then
+        If IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))) OrElse Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim = "" Then
 
             If grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim = "" Then
                 e.Cancel = True
@@ -497,7 +499,7 @@ Public Class UsrOtherDetails2
         Dim pcSearchRetString As String()
         Dim objSearch As frmCommonSearch
 
-        objSearch = New frmCommonSearch
+        objSearch = Nothing
 
         Try
             If frmClmastModification.mCucat = "" Then
@@ -510,6 +512,7 @@ Public Class UsrOtherDetails2
                 pHelpon = "LDBranchNew"
                 pcLDFirmcode = frmClmastModification.CurrentFirmNumber
                 pSqlQuery = UCase(txtBranchcode.Text)
+                objSearch = New frmCommonSearch
                 objSearch.ShowDialog(Me)
                 pHelpon = ""
 
@@ -522,6 +525,10 @@ Public Class UsrOtherDetails2
             End If
         Catch ex As Exception
             CatchOperations(ex)
+        Finally
+            If objSearch IsNot Nothing Then
+                objSearch.Dispose()
+            End If
         End Try
     End Sub
 
