@@ -41,7 +41,6 @@ Partial Class UsrOtherDetails2
     Private Sub leStockNriCategory_HandleCreated(sender As Object, e As EventArgs) Handles leStockNriCategory.HandleCreated
         Dim wSql As String = ""
         Dim wErr As String = ""
-        leStockNriCategory.Properties.DataSource = Nothing
         Try
             If leStockNriCategory.Properties.DataSource Is Nothing Then
                 wSql = wSql & "Select stocknricategory from lkpstocknricategory"
@@ -121,15 +120,16 @@ Partial Class UsrOtherDetails2
     Private Sub ctxtldadarnumber_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxtldadarnumber.Validating
         ' A blank DAR number is allowed and skips all format and length checks.
         If sender.text.ToUpper.Trim = "" Then Exit Sub
-        If ctxtldadarnumber.Text.IndexOf("dar") < 0 Then
+        If ctxtldadarnumber.Text.IndexOf("dar", StringComparison.OrdinalIgnoreCase) < 0 Then
             ctxtldadarnumber.Properties.AccessibleDescription = ctxtldadarnumber.Text
             ctxtldadarnumber.Text = gf_StuffIntoString("DAR-", ctxtldadarnumber.Properties.AccessibleDescription)
         End If
-        ' Under Option Compare Text this InStr match ignores case, unlike the String.IndexOf call
-        ' above, which is case-sensitive. InStr returns 0 when there is no match.
+        ' Under Option Compare Text this InStr match ignores case, as does the String.IndexOf call
+        ' above, which uses an ordinal case-insensitive comparison. InStr returns 0 when there is no match.
         Dim wPos As Integer = InStr(sender.text.ToUpper, "dar")
-        If wPos > 0 Then
+        If wPos = 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Invalid DAR Format", "Validation")
+            e.Cancel = True
             sender.focus()
             Exit Sub
         End If
@@ -138,6 +138,7 @@ Partial Class UsrOtherDetails2
         If sender.text.Trim.ToString.Length < 12 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Invalid DAR Number. Please correct entry.",
                                "Validation")
+            e.Cancel = True
             sender.focus()
             Exit Sub
         ElseIf sender.text.Trim.ToString.Length = 12 Then
@@ -147,6 +148,7 @@ Partial Class UsrOtherDetails2
             If Replace(sender.text, sender.text.Substring(0, 1), "").Trim.Length = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Invalid DAR Number. Please correct entry.",
                                    "Validation")
+                e.Cancel = True
                 sender.focus()
                 Exit Sub
             End If
