@@ -17,7 +17,7 @@ Partial Public Class UsrOtherDetails2
             Dim lcommonfunctions As New clsValidate, CustName As String = "", strmessage As String = ""
             Dim newrowhandle As Integer = grvwkradirector.FocusedRowHandle
             ' Negative handles are not data rows, so nothing is read or written for them.
-            If newrowhandle < 0 Then
+            If newrowhandle < 0 Or e.PrevFocusedColumn Is Nothing Then
 
                 Exit Sub
             End If
@@ -173,7 +173,7 @@ Partial Public Class UsrOtherDetails2
                     ShowAddressContactdetails()
                 End If
                 ' A name is required only when the character at index 3 of lcpannumber is "P".
-                If lcpannumber.Substring(3, 1) = "P" And grvwkradirector.GetRowCellValue(newrowhandle, DirCustName).ToString().Trim() = "" Then
+                If lcpannumber.Length = 10 AndAlso lcpannumber.Substring(3, 1) = "P" And grvwkradirector.GetRowCellValue(newrowhandle, DirCustName).ToString().Trim() = "" Then
 
                     Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("Director Name cannot be left blank.", "Information")
                     grvwkradirector.FocusedColumn = e.PrevFocusedColumn
