@@ -39,7 +39,7 @@ Partial Public Class UsrLDDetails
                     If CDataTypes.mnOldfut3 = 0 Then
                         Me.grVwldsubbrk3and4.SetRowCellValue(i, "Broker3Code", sender.Text.ToString.Trim)
                     Else
-                        If Me.grVwldsubbrk3and4.GetRowCellValue(i, "Broker3Code") = CDataTypes.mnOldfut3 Then
+                        If Not IsDBNull(Me.grVwldsubbrk3and4.GetRowCellValue(i, "Broker3Code")) AndAlso Me.grVwldsubbrk3and4.GetRowCellValue(i, "Broker3Code") = CDataTypes.mnOldfut3 Then
                             Me.grVwldsubbrk3and4.SetRowCellValue(i, "Broker3Code", sender.Text.ToString.Trim)
                         End If
 
@@ -82,7 +82,7 @@ Partial Public Class UsrLDDetails
                         If CDataTypes.mnOlddel2 = 0 Then
                             Me.grVwldsubbrk1and2.SetRowCellValue(i, "Broker2Code", sender.Text.ToString.Trim)
                         Else
-                            If Me.grVwldsubbrk1and2.GetRowCellValue(i, "Broker2Code") = CDataTypes.mnOlddel2 Then
+                            If Not IsDBNull(Me.grVwldsubbrk1and2.GetRowCellValue(i, "Broker2Code")) AndAlso Me.grVwldsubbrk1and2.GetRowCellValue(i, "Broker2Code") = CDataTypes.mnOlddel2 Then
                                 Me.grVwldsubbrk1and2.SetRowCellValue(i, "Broker2Code", sender.Text.ToString.Trim)
                             End If
                         End If
@@ -128,7 +128,7 @@ Partial Public Class UsrLDDetails
                             If CDataTypes.mnOldfut2 = 0 Then
                                 Me.grVwldsubbrk1and2.SetRowCellValue(i, "Broker1Code", sender.text.ToString.Trim)
                             Else
-                                If Me.grVwldsubbrk1and2.GetRowCellValue(i, "Broker1Code") = CDataTypes.mnOldfut2 Then
+                                If Not IsDBNull(Me.grVwldsubbrk1and2.GetRowCellValue(i, "Broker1Code")) AndAlso Me.grVwldsubbrk1and2.GetRowCellValue(i, "Broker1Code") = CDataTypes.mnOldfut2 Then
                                     Me.grVwldsubbrk1and2.SetRowCellValue(i, "Broker1Code", sender.text.ToString.Trim)
                                 End If
                             End If
@@ -228,7 +228,7 @@ Partial Public Class UsrLDDetails
                     If CDataTypes.mnOldfut4 = 0 Then
                         Me.grVwldsubbrk3and4.SetRowCellValue(i, "Broker4Code", sender.text.ToString.Trim)
                     Else
-                        If Me.grVwldsubbrk3and4.GetRowCellValue(i, "Broker4Code") = CDataTypes.mnOldfut4 Then
+                        If Not IsDBNull(Me.grVwldsubbrk3and4.GetRowCellValue(i, "Broker4Code")) AndAlso Me.grVwldsubbrk3and4.GetRowCellValue(i, "Broker4Code") = CDataTypes.mnOldfut4 Then
                             Me.grVwldsubbrk3and4.SetRowCellValue(i, "Broker4Code", sender.text.ToString.Trim)
                         End If
 
