@@ -85,7 +85,7 @@ Partial Public Class UsrMultiFirmDet
                                     Exit Sub
                                 End If
 
-                                If CDate(grVwMFTurn.GetRowCellValue(rowid_Renamed, "XClientSDate")) < CDate("01/Jan/1900") Then
+                                If CDate(grVwMFTurn.GetRowCellValue(rowid_Renamed, "XClientSDate")) < New Date(1900, 1, 1) Then
 
                                     strClientName = grVwMFTurn.GetRowCellValue(rowid_Renamed, "XClientName").ToString
                                     Dim Focusedrow As Integer

@@ -89,7 +89,7 @@ Partial Public Class UsrMultiFirmDet
 
                     If goClientMaster.Validate_Sernumb(lc_contno, lc_casecatg, grVwMFCarry, lr_row, CDate("01/01/1900"), grVwMFCarry.GetRowCellValue(lr_row, "filing_type"), grVwMFCarry.GetRowCellValue(lr_row, "contdate"), "contdate", grVwMFCarry.GetRowCellValue(lr_row, "lawyerName")) Then Exit Sub
 
-                    If CDate(grVwMFCarry.GetRowCellValue(lr_row, "exec_Date")) < CDate("01/01/1900") Then
+                    If CDate(grVwMFCarry.GetRowCellValue(lr_row, "exec_Date")) < New Date(1900, 1, 1) Then
                         ' The source row's contdate is read before AddNewRow moves focus, while
                         ' lr_row still points at the source row.
                         lc_Exec_dt_Val = grVwMFCarry.GetRowCellValue(lr_row, "contdate").ToString

@@ -71,7 +71,7 @@ Partial Public Class UsrMultiFirmDet
                         ' An effective date before the cut-off gets a second row that carries the
                         ' same client, exchange, reference, status, serial and SClientCode, dated
                         ' at the cut-off.
-                        If Format(CDate(tgrid.GetRowCellValue(lsSeg, "MFEffectDt")), "yyyy-MM-dd").ToString < "2018-01-01" Then
+                        If CDate(tgrid.GetRowCellValue(lsSeg, "MFEffectDt")) < New Date(2018, 1, 1) Then
                             lsMF = tgrid.GetRowCellValue(lsSeg, "SecurityName").ToString
                             ' AddNewRow moves focus to the new row, so the original focus is saved
                             ' here and restored after the commit.

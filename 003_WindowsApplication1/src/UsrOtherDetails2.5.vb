@@ -479,7 +479,7 @@ Public Class UsrOtherDetails2
         ' Columns(3) is taken by position in the Columns collection, which is CDINUID in the
         ' designer's AddRange order. Reordering columns in the designer changes which field this
         ' reads.
-        If IsDBNull(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))) OrElse Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim = "" Then
+        If Convert.ToString(grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3))).Trim = "" Then
 
             If grvwkradirector.GetRowCellValue(grvwkradirector.FocusedRowHandle, grvwkradirector.Columns(3)).ToString.Trim = "" Then
                 e.Cancel = True
