@@ -17,11 +17,11 @@ Partial Public Class UsrStockHolding
                 Exit Sub
             End If
             If GrVwBankChgDet.RowCount > 0 Then
-                If cTxtSchemeCode.Text.Trim <> "" And Val(GrVwBankChgDet.GetRowCellValue(1, "MarginAmt")) > 0 Then
+                If cTxtSchemeCode.Text.Trim <> "" And Val(GrVwBankChgDet.GetRowCellValue(GrVwBankChgDet.FocusedRowHandle, "MarginAmt")) > 0 Then
                     ' PrevFocusedColumn is the cell just left, so each check runs when the user
                     ' tabs out of that column.
                     If e.PrevFocusedColumn.FieldName = "MarginAmt" Then
-                        If OLoUsrLDDetails.checkstockmarginmoney(cTxtSchemeCode.Text.Trim, OLoUsrLDDetails.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim, Val(GrVwBankChgDet.GetRowCellValue(1, "MarginAmt"))) = False Then
+                        If OLoUsrLDDetails.checkstockmarginmoney(cTxtSchemeCode.Text.Trim, OLoUsrLDDetails.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim, Val(GrVwBankChgDet.GetRowCellValue(GrVwBankChgDet.FocusedRowHandle, "MarginAmt"))) = False Then
                             Dim newFocusedRowHandle = GrVwBankChgDet.GetFocusedRow
                             ' If the margin check fails, focus goes back to the first column and
                             ' the handler stops, so no other column logic runs on this move.
@@ -58,7 +58,7 @@ Partial Public Class UsrStockHolding
                     lcSql = lcSql & " and Class_Code = '" & QuoteLiteral(GrVwBankChgDet.GetRowCellValue(rowhd, "stkclasscode").ToString.Trim) & "'"
                     lcSql = lcSql & " and Item_Share_Val = '" & QuoteLiteral(GrVwBankChgDet.GetRowCellValue(rowhd, "itemshareval").ToString.Trim) & "' and Item_Code_1 = '" & QuoteLiteral(GrVwBankChgDet.GetRowCellValue(rowhd, "stkfirmcode").ToString.Trim) & "'"
                     lcRetStr = OClsValidate.GetRecord(lcSql, 0)
-                    If Trim(lcRetStr) <> "" Then
+                    If Val(lcRetStr) = 0 Then
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("Inscheme Class Is Wrong", Me.Text)
                         ' Focus returns to stkfirmcode so the row can be corrected. Exit Sub skips
@@ -138,12 +138,14 @@ Partial Public Class UsrStockHolding
             End If
         Catch ex As Exception
             ErrMsg(ex, Nothing)
+        Finally
+            lvfrmcommonsearch.Dispose()
         End Try
     End Sub
     Private Sub ctxtproxycountry_KeyDown(sender As Object, e As KeyEventArgs) Handles ctxtproxycountry.KeyDown
         Dim newstr() As String
+        Dim lvfrmcommonsearch As New frmCommonSearch
         Try
-            Dim lvfrmcommonsearch As New frmCommonSearch
             If OLoUsrLDDetails.lcscheme = "" Then
                 Exit Sub
             End If
@@ -162,15 +164,15 @@ Partial Public Class UsrStockHolding
             End If
         Catch ex As Exception
             ErrMsg(ex, Nothing)
+        Finally
+            lvfrmcommonsearch.Dispose()
         End Try
     End Sub
 
     Private Sub leproxygender_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles leproxygender.HandleCreated
         Dim lcString As String = ""
         Dim lcerror As String = ""
-        ' Clearing first makes the next test always pass, so the list is queried again each time
-        ' the handle is created.
-        leproxygender.Properties.DataSource = Nothing
+        ' Loads only once, so a recreated handle does not query again or add a second column.
         Try
             If leproxygender.Properties.DataSource Is Nothing Then
                 lcString = lcString & "Select Proxy_Holder_Master_Code  Code,Proxy_Holder_Master_Desc Descr"
@@ -197,7 +199,6 @@ Partial Public Class UsrStockHolding
     Private Sub lestockholdingtype_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles lestockholdingtype.HandleCreated
         Dim lcString As String = ""
         Dim lcerror As String = ""
-        lestockholdingtype.Properties.DataSource = Nothing
         Try
             If lestockholdingtype.Properties.DataSource Is Nothing Then
                 lcString = lcString & "Select Holding_Type Code From Stock_Holding_Type"
@@ -220,7 +221,6 @@ Partial Public Class UsrStockHolding
     Private Sub lestockkaf_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles lestockkaf.HandleCreated
         Dim lcString As String = ""
         Dim lcerror As String = ""
-        lestockkaf.Properties.DataSource = Nothing
         Try
             If lestockkaf.Properties.DataSource Is Nothing Then
                 lcString = lcString & "Select KAF_Code,KAF_Name From KAF"
