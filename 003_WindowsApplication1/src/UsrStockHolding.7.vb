@@ -17,13 +17,12 @@ Partial Public Class UsrStockHolding
     Inherits DevExpress.XtraEditors.XtraUserControl
 
     ''' <summary>
-    ''' Runs each time the handle is created. The source is cleared first, so the test below always
-    ''' passes and the lookup is loaded again from the database.
+    ''' Runs each time the handle is created. The lookup is loaded only once, so a recreated handle
+    ''' does not query the database again.
     ''' </summary>
     Private Sub lestockkrastatus_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles lestockkrastatus.HandleCreated
         Dim lsTemp As String = ""
         Dim lsErrormesg As String = ""
-        lestockkrastatus.Properties.DataSource = Nothing
         Try
             If lestockkrastatus.Properties.DataSource Is Nothing Then
                 ' Only a column name is passed as the query text. The lookup column, display
@@ -66,7 +65,7 @@ Partial Public Class UsrStockHolding
 
             If GrVwBankChgDet.FocusedColumn.FieldName = "particulars" Then
                 If e.KeyCode = Keys.F2 Then
-                    Dim searchform As New frmCommonSearch
+                    Using searchform As New frmCommonSearch
 
                     ' The search form reads this shared query when it opens. It is cleared after
                     ' the dialog closes so a later search does not reuse it.
@@ -85,6 +84,7 @@ Partial Public Class UsrStockHolding
                         Dim strArry As String() = Split(searchform.pcSearchRetString, ",")
                         GrVwBankChgDet.SetRowCellValue(lnFocusedRow, "particulars", strArry(1).ToString().Trim())
                     End If
+                    End Using
                 End If
             End If
         Catch lxEx As Exception
@@ -95,7 +95,6 @@ Partial Public Class UsrStockHolding
     Private Sub leStockNriCategory_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles leStockNriCategory.HandleCreated
         Dim lsTemp As String = ""
         Dim lsErrormesg As String = ""
-        leStockNriCategory.Properties.DataSource = Nothing
         Try
             If leStockNriCategory.Properties.DataSource Is Nothing Then
                 lsTemp += vbCrLf & "    CatLedgName " & vbCrLf
@@ -165,9 +164,6 @@ Partial Public Class UsrStockHolding
             With GrVwBankChgDet
                 For lnTemp = 0 To GrVwBankChgDet.RowCount - 1
                     Dim myval As String = GrVwBankChgDet.RowCount
-                    If lnTemp = 7 Then
-                        GrVwBankChgDet.DeleteRow(lnTemp)
-                    End If
                 Next
             End With
             Dim objbi As New bitools.Bitools
@@ -179,9 +175,6 @@ Partial Public Class UsrStockHolding
             ' Finds the first row with non-blank particulars whose markup lookup returns rows. It
             ' keeps that row's status and particulars for the branch further down.
             For lnROwCount As Integer = 0 To (GrVwBankChgDet.RowCount - 1)
-                If lnROwCount = 7 Then
-                    GrVwBankChgDet.DeleteRow(lnROwCount)
-                End If
                 If (GrVwBankChgDet.GetRowCellValue(lnROwCount, "particulars")).ToString.Trim <> "" Then
                     lblnstmicr = True
                     lstmicr = CType(GrVwBankChgDet.GetRowCellValue(lnROwCount, "particulars"), String)
@@ -251,13 +244,13 @@ Partial Public Class UsrStockHolding
                             If goAppGlobal.boolchkunclear = False Then
                                 Dim mbValue As DialogResult
                                 mbValue = XtraMessageBox.Show("Amount is entered and micr is entered, Availiable only on Unclear Flag. So Changes not saved", "Receipt")
-                                GrVwBankChgDet.Columns(lnROwCount).OptionsColumn.AllowEdit = False
+                                GrVwBankChgDet.Columns("particulars").OptionsColumn.AllowEdit = False
                                 Exit Function
                             Else
                                 If goAppGlobal.boolchkrefundable = False Then
                                     Dim mbValue As DialogResult
                                     mbValue = XtraMessageBox.Show("Amount is entered and micr is entered, Availiable only on Unclear Flag. So Changes not saved", "Receipt")
-                                    GrVwBankChgDet.Columns(lnROwCount).OptionsColumn.AllowEdit = False
+                                    GrVwBankChgDet.Columns("particulars").OptionsColumn.AllowEdit = False
                                     Exit Function
                                 End If
                                 ' Reached only when both the unclear flag and the refundable flag
@@ -291,7 +284,7 @@ Partial Public Class UsrStockHolding
                 For lnROwCount As Integer = 0 To (GrVwBankChgDet.RowCount - 1)
                     ' The particulars are matched against the row that produced the markup result.
                     ' The loop above stopped there, so that row's value is still held.
-                    If (GrVwBankChgDet.GetRowCellValue(lnROwCount, "particulars")).ToString.Trim = lstmicr Then
+                    If (GrVwBankChgDet.GetRowCellValue(lnROwCount, "particulars")).ToString.Trim = lstmicr.Trim Then
                         If goAppGlobal.FlagNavbarClick = "Y" Then
                             GrVwBankChgDet.SetRowCellValue(lnROwCount, "chggroup", "PAYOUT OTHERS")
                         End If
