@@ -132,9 +132,9 @@ Partial Public Class UsrStockHolding
             If DtBounce.Rows.Count = 1 Then
                 If DtBounce.Rows(0).Item("FLG_CHEQUE_BOUNCED_NA").ToString().Trim().ToUpper = "Y" Then
                     loUsrLDDetails.boolchkbounce = True
-                ElseIf DtBounce.Rows(0).Item("FLG_CHEQUE_BOUNCED_NA").ToString().Trim().ToUpper = "Y" Then
+                ElseIf DtBounce.Rows(0).Item("FLG_BANK_HOLIDAYS").ToString().Trim().ToUpper = "Y" Then
                     loUsrLDDetails.boolchkunclear = True
-                ElseIf DtBounce.Rows(0).Item("FLG_CHEQUE_BOUNCED_NA").ToString().Trim().ToUpper = "Y" Then
+                ElseIf DtBounce.Rows(0).Item("FLG_REFUNDABLE_CHQ").ToString().Trim().ToUpper = "Y" Then
                     loUsrLDDetails.boolchkrefundable = True
                 End If
                 ' The flag is stored trimmed and upper-cased, so callers can compare it with "Y".
@@ -179,7 +179,8 @@ Partial Public Class UsrStockHolding
             ' Val turns text that is not a number into 0, so this check can run before the strict
             ' conversion below.
             If loUsrLDDetails.checkstockmarginmoney(cTxtSchemeCode.Text.Trim, loUsrLDDetails.loUsrLDDetails.leldfirmname.EditValue.ToString.Trim, Val(ctxttotalchqamount.Text.ToString.Trim)) = False Then
-                ' e.Cancel is never set. Focus only moves the caret back to the field.
+                ' e.Cancel keeps focus in the field. Focus moves the caret back to the field.
+                e.Cancel = True
                 Dim rst As Boolean = ctxttotalchqamount.Focus
                 Exit Sub
             End If
@@ -196,6 +197,7 @@ Partial Public Class UsrStockHolding
                 minamount = Convert.ToInt64(loMainForm.loUsrLoanDetails.lnminamount) + Convert.ToInt64(acopeningcharges) + Convert.ToInt64(stampdutycharges)
                 If totalchequeamount < minamount Then
                     Dim res As DialogResult = ShowMessage("Cheque Amount Must Be Grater Than Margin Amount (" & minamount & ")", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
+                    e.Cancel = True
                     ctxttotalchqamount.Focus()
                     Exit Sub
                 End If
