@@ -22,10 +22,10 @@ Partial Public Class UsrStockHolding
                 ' literal. Each side of the union checks one amount column, and union drops
                 ' duplicate cheque numbers.
                 loccchqdet = loccchqdet & "select mnpcheqnumber from TrnSDTransactions where MnpCommonClientNumber = '" & Replace(CType(PrjPub.gCurSession.mnpcommonclientnumber, String), "'", "''")
-                loccchqdet = loccchqdet & "' and mnpchequeamount <> 0"
+                loccchqdet = loccchqdet & "' and mnpcheqnumber = '" & Replace(Me.ctxtChequeNumber.Text.Trim, "'", "''") & "' and mnpchequeamount <> 0"
                 loccchqdet = loccchqdet & " union "
                 loccchqdet = loccchqdet & "select mnpcheqnumber from TrnSDTransactions where MnpCommonClientNumber = '" & Replace(CType(PrjPub.gCurSession.mnpcommonclientnumber, String), "'", "''")
-                loccchqdet = loccchqdet & "' and MnpChargeFASTAmount <> 0"
+                loccchqdet = loccchqdet & "' and mnpcheqnumber = '" & Replace(Me.ctxtChequeNumber.Text.Trim, "'", "''") & "' and MnpChargeFASTAmount <> 0"
                 loccchqentered = _validate.GetRecord(loccchqdet, 0)
                 ' Any non-empty first value stops here. The grid is made read-only, and the
                 ' deposit-bank and grid steps are skipped.
@@ -75,7 +75,7 @@ Partial Public Class UsrStockHolding
 
             If e.KeyCode = Keys.F2 Then
 
-                Dim _frmChqInv As New frmCommonSearch
+                Using _frmChqInv As New frmCommonSearch
                 Dim _locsql As String
                 _locsql = ""
 
@@ -104,7 +104,7 @@ Partial Public Class UsrStockHolding
                     PrjPub.gPosttoAccount = ""
                     .pcSearchFormCap = "Stockholding Bank Details for avl.for deposit   "
                     .StartPosition = FormStartPosition.CenterParent
-                    .SearchFiledsList = "Cheque No.|120~Cheque Date}130~ BankName|250~Amount |100~Account|130"
+                    .SearchFiledsList = "Serial No.|120~BankName|250~Cheque No.|120"
                     .SearchSQL = _locsql
                     Dim A = .ctxtSreachText.Text.ToUpper
                     Dim resutl As DialogResult = .ShowDialog()
@@ -119,9 +119,12 @@ Partial Public Class UsrStockHolding
                     _arrstrsplidid = Split(_frmChqInv.pcSearchRetString, gSepChar)
                     Me.ctxtSeriesCode.Text = _arrstrsplidid(0).ToString
                 End With
+                End Using
             End If
         Catch ex As Exception
             SendErrorMail(ex, Nothing)
+        Finally
+            _chqcmnsearch.Dispose()
         End Try
 
     End Sub
@@ -154,16 +157,17 @@ Partial Public Class UsrStockHolding
                 Exit Sub
             End If
 
-            ' The length rule reads Tag, not Text. A Nothing Tag throws into the catch below.
-            If Not (sender.Tag.Trim.ToString.Length = 10) Then
+            ' The length rule reads the trimmed Text.
+            If sender.Text.ToString.Trim <> "" And Not (sender.Text.ToString.Trim.Length = 10) Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("PAN Number should 10 Character.. !!!", Me.Text)
+                e.Cancel = True
                 sender.Focus()
                 Exit Sub
             End If
 
             ' Empty text skips the format checks. A 10-character value is checked in slices of 5,
-            ' 4 and 1 characters. Text shorter than 10 makes Substring throw, the catch below
-            ' runs, and e.Cancel stays False.
+            ' 4 and 1 characters. Text shorter than 10 is already stopped by the length rule
+            ' above.
             If sender.Text.ToString <> "" Then
                 _validateflag = _pblValidate.Validate(sender, sender.Text.ToString.Substring(0, 5), _slsktrnsno, "PAN", False)
                 If _validateflag = False Then
@@ -188,7 +192,7 @@ Partial Public Class UsrStockHolding
                     Exit Sub
                 End If
 
-                Dim _passvalue As String = sender.Text.Substring(3, 1)
+                Dim _passvalue As String = sender.Text.Substring(3, 2)
 
                 If (_passvalue <> "PN") And (_passvalue <> "TR") And (_passvalue <> "SA") And (_passvalue <> "LT") And (_passvalue <> "Co") And (_passvalue <> "AO") And (_passvalue <> "AP") And (_passvalue <> "__") And (_passvalue <> "AL") And (_passvalue <> "HU") Then
                     Dim result1 = DevExpress.XtraEditors.XtraMessageBox.Show(" 4th and 5th Position PAN Invalid.. !", "Investor PopUp")
