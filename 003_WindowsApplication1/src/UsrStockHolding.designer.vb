@@ -455,7 +455,7 @@ Partial Class UsrStockHolding
         Me.ctxtmfclientpan3.Name = "ctxtmfclientpan3"
         Me.ctxtmfclientpan3.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ctxtmfclientpan3.Properties.Mask.EditMask = ">LLLLL0000L"
-        Me.ctxtmfclientpan3.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
+        Me.ctxtmfclientpan3.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Simple
         Me.ctxtmfclientpan3.Properties.MaxLength = 10
         Me.ctxtmfclientpan3.Size = New System.Drawing.Size(157, 20)
         Me.ctxtmfclientpan3.StyleController = Me.LayoutControl1
@@ -477,7 +477,7 @@ Partial Class UsrStockHolding
         Me.ctxtmfclientpan2.Name = "ctxtmfclientpan2"
         Me.ctxtmfclientpan2.Properties.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.ctxtmfclientpan2.Properties.Mask.EditMask = ">LLLLL0000L"
-        Me.ctxtmfclientpan2.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
+        Me.ctxtmfclientpan2.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Simple
         Me.ctxtmfclientpan2.Properties.MaxLength = 10
         Me.ctxtmfclientpan2.Size = New System.Drawing.Size(156, 20)
         Me.ctxtmfclientpan2.StyleController = Me.LayoutControl1
