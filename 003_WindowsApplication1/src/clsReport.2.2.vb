@@ -38,7 +38,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If p_cUdsstr.Trim <> "" Then
-                    lcClcodestr = lcClcodestr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lcClcodestr = lcClcodestr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lcClcodestr = lcClcodestr & " In " & p_cUdsstr.Trim
                 End If
             End If
@@ -87,6 +87,7 @@ Partial Public Class clsReport
         lcCommand = lcCommand & " and tblldcldetails.cfirmnumber=tblldclchqprdet.cfirmnumber "
         lcCommand = lcCommand & " and tblclmast.naccounttype in (1,3,5,7) "
         lcCommand = lcCommand & " and ( to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & p_cFromDate.Replace("'", "''") & "','dd/mm/yyyy') and  to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" & p_cTodate.Replace("'", "''") & "','dd/mm/yyyy') ) " & lcreportcond(0)
+        lcCommand = lcCommand & " and tblclmast.cclientstatus<>'D' "
         lcCommand = lcCommand & " union select "
         lcCommand = lcCommand & " tblclmast.cclientcode  as ""Formno"", "
         lcCommand = lcCommand & " translate(tblclmast.cclientname,'-%~!,""',' ') as ""ClientName"" , " & getmaskstr("EMAIL", "tblcldetails.CEMAILADDRESS") & " as ""EmailId"" ,"
@@ -171,7 +172,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If p_cUdsstr.Trim <> "" Then
-                    lcClcodestr = lcClcodestr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lcClcodestr = lcClcodestr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lcClcodestr = lcClcodestr & " In " & p_cUdsstr.Trim
                 End If
             End If
@@ -204,6 +205,7 @@ Partial Public Class clsReport
         If gLoginType = LoginType.Branch Then
             lcCommand = lcCommand & Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
         End If
+        lcCommand = lcCommand & " and tblclmast.cclientstatus<>'D' "
         lcCommand = lcCommand & " group by tblclmast.DACCOUNTOPENDON,tblclmast.cclientcode,"
         lcCommand = lcCommand & " tblclmast.cclientname,tblcldetails.CEMAILADDRESS,tblcldetails.CPANNUMBER,"
         lcCommand = lcCommand & " tblclmast.naccounttype,tblcdslcldetails.cBranchCode,tblnsdlcldetails.cbranchcode,"
