@@ -47,8 +47,7 @@ Partial Public Class clsReport
         p_bRecordfound = True
         If (m_DtReportData Is Nothing) Then
             p_bRecordfound = False
-        End If
-        If (m_DtReportData.Rows.Count <= 0) Then
+        ElseIf (m_DtReportData.Rows.Count <= 0) Then
             p_bRecordfound = False
         End If
         If (p_bRecordfound = False) Then
@@ -99,14 +98,13 @@ Partial Public Class clsReport
         p_bRecordfound = True
         If (m_DtReportData Is Nothing) Then
             p_bRecordfound = False
-        End If
-        If (m_DtReportData.Rows.Count <= 0) Then
+        ElseIf (m_DtReportData.Rows.Count <= 0) Then
             p_bRecordfound = False
         End If
         If (p_bRecordfound = False) Then
             If (p_cOutputoption = constOutputpdf) Then
                 'This is rerun
-                cSql = oDataObj.getComRptUti9(gConstants.cComputername, 1, p_cdpid, p_nMenuindex,
+                cSql = oDataObj.getComRptUti9(gConstants.cComputername, 2, p_cdpid, p_nMenuindex,
                                       p_cFilename,
                                       p_cOutputoption,
                                       p_cFromDate, p_cTodate,
@@ -158,7 +156,7 @@ Partial Public Class clsReport
             ElseIf (p_cClientSelection = constList) Then
                 'And Clientmaster.Clientcode in ("   "   "   ")
                 If (p_cUdsstr.Trim <> "") Then
-                    cClientCondition = cClientCondition & IIf(p_cUdscond.Trim = "", constIn, IIf(p_cUdscond.Trim = constNotintxt, constNotIn, constNotIn))
+                    cClientCondition = cClientCondition & IIf(p_cUdscond.Trim = "", constIn, IIf(p_cUdscond.Trim = constNotintxt, constNotIn, constIn))
                     cClientCondition = cClientCondition & constOpenedbracket & p_cUdsstr.Trim
                 End If
             End If
@@ -199,8 +197,7 @@ Partial Public Class clsReport
         Me.p_bRecordfound = p_bRecordfound
         If (dtReportData Is Nothing) Then
             p_bRecordfound = False
-        End If
-        If (dtReportData.Rows.Count <= 0) Then
+        ElseIf (dtReportData.Rows.Count <= 0) Then
             p_bRecordfound = False
         End If
 
@@ -279,14 +276,14 @@ Partial Public Class clsReport
                 cSql += " where (commutationsummary.contributionperiod is not null) and     computerinformation.compintype not in (0,1)"
 
                 cSql += constUnion & " Select clientmaster.*,commutationsummary.*,"
-                cSql += "(case when computerinformation.compintype=0 then" & Chr(39) & "Ben" & Chr(39) & " else decode(commutationsummary.retddate,null," & Chr(39) & "Empr" & Chr(39) & ",to_char(commutationsummary.retddate," & Chr(39) & "dd/mm/yyyy" & Chr(39) & ")) end ) as benorempr,o.shares,computerinformation.compintype,departments.description as Deptname,to_char(commutationsummary.retddate," & Chr(39) & "dd/mm/yyyy" & Chr(39) & ") as retirementdate ,Customlookups.description as relation,clientmaster2.clientcode || "
-                cSql += Chr(39) & Chr(39) & " - " & Chr(39) & Chr(39) & " || clientmaster2.clientname as    BeneficiaryName ,beneficiaries.shares,Transid as  Transid ,beneficiaries.line as line ,"
+                cSql += "(case when computerinformation.compintype=0 then" & Chr(39) & "Ben" & Chr(39) & " else decode(commutationsummary.retddate,null," & Chr(39) & "Empr" & Chr(39) & ",to_char(commutationsummary.retddate," & Chr(39) & "dd/mm/yyyy" & Chr(39) & ")) end ) as benorempr,beneficiaries.percentage,computerinformation.compintype,departments.description as Deptname,to_char(commutationsummary.retddate," & Chr(39) & "dd/mm/yyyy" & Chr(39) & ") as retirementdate ,Customlookups.description as relation,clientmaster2.clientcode || "
+                cSql += Chr(39) & " - " & Chr(39) & " || clientmaster2.clientname as    BeneficiaryName ,beneficiaries.shares,Transid as  Transid ,beneficiaries.line as line ,"
                 cSql += Chr(39) & Chr(39) & " as prevClientcode," & Chr(39) & Chr(39) & " as cltotal,.00 as cltotalamount,0.00 as  claimedamounT,0.00 as paidamount from commutationsummary "
                 cSql += " left join clientmaster on clientmaster.clientname=commutationsummary.employeename"
                 cSql += " and clientmaster.seqstatus <3 and clientmaster.seqmembertype = 10 left join beneficiaries on beneficiaries.clientcode=clientmaster.clientcode and   commutationsummary.schemecode=beneficiaries.schemecode left join clientmaster clientmaster2 on clientmaster2.clientcode= beneficiaries.clientcode "
                 cSql += " and clientmaster2.seqstatus <3 left join Customlookups on Customlookups.keyfield= Beneficiaries.seqrelationship "
                 cSql += " left join departments on commutationsummary.deptcode=departments.deptcode  inner join computerinformation on  commutationsummary.computername=computerinformation.computername "
-                cSql += " inner join (select commutationsummary.* from commutationsummary"
+                cSql += " inner join (select commutationsummary.* from commutationsummary inner join clientmaster on clientmaster.clientname=commutationsummary.employeename"
                 cSql += " inner join  Employmentinformation on clientmaster.clientcode= Employmentinformation.clientcode) d  on d.employeename=commutationsummary.employeename  where computerinformation.compintype=2"
 
                 cSql += constUnion & "Select clientmaster.*,commutationsummary.*,'','','','','','','','','','','' as prevClientcode,"
@@ -306,7 +303,7 @@ Partial Public Class clsReport
                 cSql += "Transid as  Transid ,beneficiaries.line as line ,"
                 cSql += "'' as prevClientcode, '' as cltotal,.00 as cltotalamount,0.00 as claimedamounT,0.00 as paidamount from commutationsummary  inner join clientmaster on clientmaster.clientname=commutationsummary.employeename and clientmaster.seqstatus <3 and clientmaster.seqmembertype = 10 "
                 cSql += " inner join beneficiaries on beneficiaries.clientcode=clientmaster.clientcode and commutationsummary.schemecode=beneficiaries.schemecode left join clientmaster clientmaster2 on clientmaster2.clientcode= beneficiaries.clientcode and clientmaster2.seqstatus <3 left join Customlookups on Customlookups.keyfield= Beneficiaries.seqrelationship left join  commonmasters on Customlookups.CODE = commonmasters.shortname  left join  departments on commutationsummary.deptcode=departments.deptcode  inner join computerinformation on commutationsummary.computername=computerinformation.computername  where computerinformation.compintype=20"
-                cSql += constOpenedbracket & constClosedbracket & " commutationtable order by EmployeeFullName, Line"
+                cSql += constClosedbracket & " commutationtable order by EmployeeFullName, Line" & constClosedbracket & " commutationtable"
                 dtReportData = New DataTable
                 If gConstants.gServerType = constOracleDatabase Then
                     gConstants.Rnd1 = CStr(Rnd())
