@@ -31,7 +31,7 @@ Partial Public Class clsReport
                     End If
                 Case "Uds"
                     If p_cUdsstr.Trim <> "" Then
-                        lcClientstr = lcClientstr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcClientstr = lcClientstr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcClientstr = lcClientstr & " In " & p_cUdsstr.Trim
                     End If
             End Select
@@ -89,6 +89,10 @@ Partial Public Class clsReport
             lcQuery = lcQuery + " and ((trunc(tblclmast.DACCOUNTOPENDON) >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  trunc(tblclmast.DACCOUNTOPENDON)<= to_date('" + p_cTodate + "','dd/mm/yyyy') )"
             lcQuery = lcQuery + " or (to_date(to_char(tbltemp.drrdate, 'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "', 'dd/mm/yyyy') and "
             lcQuery = lcQuery + " to_date(to_char(tbltemp.drrdate, 'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" + p_cTodate + "', 'dd/mm/yyyy'))) " + strsplit(0)
+            lcQuery = lcQuery + " and tblclmast.cclientstatus<>'D' "
+            If gLoginType = LoginType.Branch Then
+                lcQuery = lcQuery + Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
+            End If
             lcQuery = lcQuery + " union select to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy') as ""Acdate"","
             lcQuery = lcQuery + " tblclmast.cclientcode as ""Formno"","
             lcQuery = lcQuery + " translate(tblclmast.cclientname,'-%~!,""',' ') as ""ClientName"","
@@ -142,11 +146,14 @@ Partial Public Class clsReport
             lcQuery = lcQuery + getmaskstr("EMAIL", "tblclientinward.cemailaddress") & " as ""Email Address"", "
             lcQuery = lcQuery + getmaskstr("MOBILE", "tblclientinward.cmobilenumber") & " as ""Mobile Number"","
             lcQuery = lcQuery + " decode(trim(tblclientinward.cclientstatus),'I','In-Active','A','Active','V','Verified','T','Transmitted','R','Rejected') as ""Client Status"","
-            lcQuery = lcQuery + " decode(trim(tblclientinward.cclientstatus),'I',tblclientinward.dentrydate,'A',tblclmast.daccountopendon,'V',tblclmast.dverifydate,'T',tblclmast.dtransmitdate,'R',(select max(dentrydate) from tblclientinward where cioflag='O' and cclientcode=tblclientinward.cclientcode)) as ""Status Date"" "
+            lcQuery = lcQuery + " decode(trim(tblclientinward.cclientstatus),'I',tblclientinward.dentrydate,'A',tblclmast.daccountopendon,'V',tblclmast.dverifydate,'T',tblclmast.dtransmitdate,'R',(select max(ciw.dentrydate) from tblclientinward ciw where ciw.cioflag='O' and ciw.cclientcode=tblclientinward.cclientcode)) as ""Status Date"" "
             lcQuery = lcQuery + " from tblclientinward ,tblclmast"
             lcQuery = lcQuery + " where tblclientinward.cclientcode=tblclmast.cclientcode "
             lcQuery = lcQuery + " and tblclientinward.cdoctype=1"
-            lcQuery = lcQuery + " and ( to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" + p_cTodate + "','dd/mm/yyyy') ) "
+            lcQuery = lcQuery + " and ( to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  to_date(to_char(tblclientinward.dentrydate,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" + p_cTodate + "','dd/mm/yyyy') ) " + lcClientstr
+            If gLoginType = LoginType.Branch Then
+                lcQuery = lcQuery + Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
+            End If
 
             lcQuery = lcQuery + " union select 0 as nserialno,"
             lcQuery = lcQuery + " to_date('','dd/mm/yyyy') as dentrydate,tblclmast.cclientcode,tblclmast.cclientname,"
@@ -158,7 +165,7 @@ Partial Public Class clsReport
             lcQuery = lcQuery + " from tblclmast, tblcldetails "
             lcQuery = lcQuery + " where tblclmast.ncommonclientnumber = tblcldetails.ncommonclientnumber "
             lcQuery = lcQuery + " and tblclmast.cclientcode  not in (select tblclientinward.cclientcode from tblclientinward) "
-            lcQuery = lcQuery + " and ( to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" + p_cTodate + "','dd/mm/yyyy') ) "
+            lcQuery = lcQuery + " and ( to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" + p_cTodate + "','dd/mm/yyyy') ) " + lcClientstr
             If gLoginType = LoginType.Branch Then
                 lcQuery = lcQuery + Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
             End If
@@ -232,7 +239,7 @@ Partial Public Class clsReport
                     End If
                 Case "Uds"
                     If p_cUdsstr.Trim <> "" Then
-                        lcClientstr = lcClientstr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcClientstr = lcClientstr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcClientstr = lcClientstr & " In " & p_cUdsstr.Trim
                     End If
             End Select
@@ -264,7 +271,7 @@ Partial Public Class clsReport
         lcQuery = lcQuery + " and tblclmast.ncommonclientnumber = tblutispecificrejC.ncommonclientnumber(+) "
         lcQuery = lcQuery + " and tblutispecificrejC.Ntransactionno(+)=3 "
         lcQuery = lcQuery + " and tblclmast.ncommonclientnumber =tblfranking.ncommonclientnumber(+)"
-        lcQuery = lcQuery + " and ( to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" + p_cTodate + "','dd/mm/yyyy') ) " + p_cReportcond
+        lcQuery = lcQuery + " and ( to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" + p_cFromDate + "','dd/mm/yyyy') and  to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" + p_cTodate + "','dd/mm/yyyy') ) " + lcClientstr
         lcQuery = lcQuery + " and tblclmast.cclientstatus<>'D' "
         lcQuery = lcQuery + " Order by tblclmast.CCLIENTCODE"
         lodata = New DataTable
