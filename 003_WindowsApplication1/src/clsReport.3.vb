@@ -50,7 +50,7 @@ Partial Public Class clsReport
         mDtReport = CreateDatatable(sResult, p_cUserId, p_cUserPassword, p_cDatabaseString, mErrormsg, gnLangcode)
         bRecordfound = True
         If mDtReport Is Nothing Then bRecordfound = False
-        If mDtReport.Rows.Count <= 0 Then bRecordfound = False
+        If mDtReport IsNot Nothing AndAlso mDtReport.Rows.Count <= 0 Then bRecordfound = False
         If bRecordfound = False Then
             ' Under Option Compare Text this test ignores case, so "preview" or "PREVIEW" also
             ' takes the fallback.
@@ -105,7 +105,7 @@ Partial Public Class clsReport
         mDtReport = CreateDatatable(sResult, p_cUserId, p_cUserPassword, p_cDatabaseString, mErrormsg, gnLangcode)
         bRecordfound = True
         If mDtReport Is Nothing Then bRecordfound = False
-        If mDtReport.Rows.Count <= 0 Then bRecordfound = False
+        If mDtReport IsNot Nothing AndAlso mDtReport.Rows.Count <= 0 Then bRecordfound = False
         If bRecordfound = False Then
             If p_cOutputoption = "Preview" Then
 
@@ -156,7 +156,7 @@ Partial Public Class clsReport
         mDtReport = CreateDatatable(sResult, p_cUserId, p_cUserPassword, p_cDatabaseString, mErrormsg, gnLangcode)
         bRecordfound = True
         If mDtReport Is Nothing Then bRecordfound = False
-        If mDtReport.Rows.Count <= 0 Then bRecordfound = False
+        If mDtReport IsNot Nothing AndAlso mDtReport.Rows.Count <= 0 Then bRecordfound = False
         If bRecordfound = False Then
             If p_cOutputoption = "Preview" Then
 
@@ -222,7 +222,7 @@ Partial Public Class clsReport
         mDtReport = CreateDatatable(sResult, p_cUserId, p_cUserPassword, p_cDatabaseString, mErrormsg, gnLangcode)
         bRecordfound = True
         If mDtReport Is Nothing Then bRecordfound = False
-        If mDtReport.Rows.Count <= 0 Then bRecordfound = False
+        If mDtReport IsNot Nothing AndAlso mDtReport.Rows.Count <= 0 Then bRecordfound = False
         If bRecordfound = False Then
             If p_cOutputoption = "Preview" Then
 
@@ -296,7 +296,7 @@ Partial Public Class clsReport
             ' The found flag can only be cleared when p_cOutputoption is "Preview"; for any other
             ' option it stays True even with zero rows, and no fallback query runs.
             If mDtReport Is Nothing And p_cOutputoption = "Preview" Then bRecordfound = False
-            If mDtReport.Rows.Count <= 0 And p_cOutputoption = "Preview" Then bRecordfound = False
+            If mDtReport IsNot Nothing AndAlso mDtReport.Rows.Count <= 0 And p_cOutputoption = "Preview" Then bRecordfound = False
 
         Else
             Dim dtValue2 As New DataTable
@@ -309,7 +309,7 @@ Partial Public Class clsReport
             mDtReport = CreateDatatable(sResult, p_cUserId, p_cUserPassword, p_cDatabaseString, mErrormsg, gnLangcode)
             bRecordfound = True
             If mDtReport Is Nothing And p_cOutputoption = "Preview" Then bRecordfound = False
-            If mDtReport.Rows.Count <= 0 And p_cOutputoption = "Preview" Then bRecordfound = False
+            If mDtReport IsNot Nothing AndAlso mDtReport.Rows.Count <= 0 And p_cOutputoption = "Preview" Then bRecordfound = False
 
         End If
 
