@@ -42,7 +42,7 @@ Partial Public Class clsReport
                     End If
                 Case "Uds"
                     If p_cUdsstr.Trim <> "" Then
-                        lcclient = lcclient & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcclient = lcclient & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcclient = lcclient & " In " & p_cUdsstr.Trim
                     End If
 
@@ -83,6 +83,7 @@ Partial Public Class clsReport
         lcStr = lcStr & " and tblclmast.naccounttype in (1,3,5,7)"
         lcStr = lcStr & " and tblclmast.ncommonclientnumber =tblutispecific.ncommonclientnumber(+)"
         lcStr = lcStr & " and ((tblclmast.DACCOUNTOPENDON  is not null and ( to_date(to_char(tblclmast.DACCOUNTOPENDON ,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') and " & " to_date(to_char(tblclmast.DACCOUNTOPENDON ,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) ))" & lcReportcondarr(0)
+        lcStr = lcStr & " and tblclmast.cclientstatus<>'D' "
         lcStr = lcStr & " union select ' ' as cInwardno,tblclmast.cclientcode as cFormno,' ' as EDD ,' '  as SDD,"
         lcStr = lcStr & " to_char(tblclmast.DACCOUNTOPENDON ,'dd/mm/yyyy') as cInwarddate,' ' as cUsttype,"
         lcStr = lcStr & " tblutispecific.CAGENTCODE as cTraineecode, "
