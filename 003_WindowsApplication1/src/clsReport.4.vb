@@ -32,7 +32,7 @@ Partial Public Class clsReport
                     End If
                 ElseIf p_cClientSelection = "IN" Then
                     If p_cClientFrom.Trim <> "" And p_cClientTo.Trim <> "" Then
-                        l_cConditionstr = l_cConditionstr & " AND CL_CODE IN ('" & p_cClientFrom.Replace("'", "''") & "' AND "
+                        l_cConditionstr = l_cConditionstr & " AND CL_CODE IN ('" & p_cClientFrom.Replace("'", "''") & "', "
                         l_cConditionstr = l_cConditionstr & " '" & p_cClientTo.Replace("'", "''") & "')"
                     End If
                 ElseIf p_cClientSelection = "WHERE" Then
@@ -85,7 +85,7 @@ Partial Public Class clsReport
             lredt = True
 
             If dtReport Is Nothing Then lredt = False
-            If dtReport.Rows.Count <= 0 Then lredt = False
+            If dtReport IsNot Nothing AndAlso dtReport.Rows.Count <= 0 Then lredt = False
 
             If lredt = False Then
                 If p_cOutputoption = "View" Then
@@ -140,7 +140,7 @@ Partial Public Class clsReport
             If dtReport Is Nothing Then
                 lredt = False
             End If
-            If dtReport.Rows.Count <= 0 Then lredt = False
+            If dtReport IsNot Nothing AndAlso dtReport.Rows.Count <= 0 Then lredt = False
 
             If lredt = False Then
                 If p_cOutputoption = "View" Then
@@ -178,7 +178,7 @@ Partial Public Class clsReport
             If dtReport Is Nothing Then
                 lredt = False
             End If
-            If dtReport.Rows.Count <= 0 Then lredt = False
+            If dtReport IsNot Nothing AndAlso dtReport.Rows.Count <= 0 Then lredt = False
 
             If lredt = False Then
                 If p_cOutputoption = "View" Then
@@ -218,7 +218,7 @@ Partial Public Class clsReport
             If dtReport Is Nothing Then
                 lredt = False
             End If
-            If dtReport.Rows.Count <= 0 Then lredt = False
+            If dtReport IsNot Nothing AndAlso dtReport.Rows.Count <= 0 Then lredt = False
 
             p_bRecordfound = lredt
 
@@ -248,7 +248,7 @@ Partial Public Class clsReport
             If dtReport Is Nothing Then
                 lredt = False
             End If
-            If dtReport.Rows.Count <= 0 Then lredt = False
+            If dtReport IsNot Nothing AndAlso dtReport.Rows.Count <= 0 Then lredt = False
 
             If lredt = False Then
                 If p_cOutputoption = "View" Then
