@@ -27,7 +27,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If Not (p_cUdsstr.Trim = "") Then
-                    lccond1 = lccond1 & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lccond1 = lccond1 & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lccond1 = lccond1 + " In " + p_cUdsstr.Trim
                 End If
             End If
@@ -83,7 +83,7 @@ Partial Public Class clsReport
             lcSql = lcSql + " translate(tblclmast.CCLIENTNAME,'-%~!,""',' ') as ""Clientname"",tblClDetails.cEmailAddress as ""Email"","
             lcSql = lcSql + " decode(tblclmast.naccounttype,2,tblcdslcldetails.cBranchCode,4,tblnsdlcldetails.cbranchcode,tblldcldpbank.cBranchCode) as ""Branch"",'Franking Recived' as ""Status"","
             lcSql = lcSql + " to_char(tblfranking.DRECEIVEDDATE, 'dd/mm/yyyy') as ""Statusdate"",tblClDetails.cPANNumber as ""Panno"","
-            lcSql = lcSql + " tblutispecific.cagentcode as cEmpcode,tblutispecific.CEMPLOYEECODE as ""Smcode"","
+            lcSql = lcSql + " tblutispecific.cagentcode as ""Empcode"",tblutispecific.CEMPLOYEECODE as ""Smcode"","
             lcSql = lcSql + " tblcdslclstholder.cshitpannumber as ""Shitpannumber"",tblcdslclstholder.cthitpannumber as ""Thitpannumber"""
             lcSql = lcSql + " From tblfranking, tblclmast, tblClDetails,tblldcldetails, tblutispecific, tblLDClDpBank,tblcdslclstholder,tblcdslcldetails,tblnsdlcldetails,tblldclchqprdet "
             lcSql = lcSql + " where tblclmast.ncommonclientnumber = tblutispecific.ncommonclientnumber(+) "
@@ -156,6 +156,24 @@ Partial Public Class clsReport
         Dim lbRecordfound As Boolean
         lcSql = "" : lccond1 = ""
         lbRecordfound = False
+        If p_nEntireClient = 0 Then
+            If p_cClientSelection = "Alphabet" Then
+                If Not p_cClientFrom.Trim = "" And Not p_cClientTo.Trim = "" Then
+                    lccond1 = lccond1 + " and ( tblclmast.cclientname  >= '" & Replace(p_cClientFrom, "'", "''") & "' and "
+                    lccond1 = lccond1 + "  tblclmast.cclientname <= '" & Replace(p_cClientTo, "'", "''") & "' ) "
+                End If
+            ElseIf p_cClientSelection = "Code" Then
+                If Not p_cClientFrom.Trim = "" And Not p_cClientTo.Trim = "" Then
+                    lccond1 = lccond1 + " and ( tblclmast.cclientcode >= '" & Replace(p_cClientFrom, "'", "''") & "' and "
+                    lccond1 = lccond1 + "  tblclmast.cclientcode <= '" & Replace(p_cClientTo, "'", "''") & "' ) "
+                End If
+            ElseIf p_cClientSelection = "Uds" Then
+                If Not (p_cUdsstr.Trim = "") Then
+                    lccond1 = lccond1 & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lccond1 = lccond1 + " In " + p_cUdsstr.Trim
+                End If
+            End If
+        End If
         lccond = p_cReportcond.Split("|")
         lccond(0) = lccond(0) + lccond1
         lccond(1) = lccond(1) + lccond1
@@ -200,24 +218,6 @@ Partial Public Class clsReport
             lcSql = lcSql + " and tblinoutdocs.cinoutflag='O'"
         ElseIf p_nMenuindex = 23 Then
             lcSql = lcSql + " and tblinoutdocs.cinoutflag='I'"
-        End If
-        If p_nEntireClient = 0 Then
-            If p_cClientSelection = "Alphabet" Then
-                If Not p_cClientFrom.Trim = "" And Not p_cClientTo.Trim = "" Then
-                    lccond1 = lccond1 + " and ( tblclmast.cclientname  >= '" & Replace(p_cClientFrom, "'", "''") & "' and "
-                    lccond1 = lccond1 + "  tblclmast.cclientname <= '" & Replace(p_cClientTo, "'", "''") & "' ) "
-                End If
-            ElseIf p_cClientSelection = "Code" Then
-                If Not p_cClientFrom.Trim = "" And Not p_cClientTo.Trim = "" Then
-                    lccond1 = lccond1 + " and ( tblclmast.cclientcode >= '" & Replace(p_cClientFrom, "'", "''") & "' and "
-                    lccond1 = lccond1 + "  tblclmast.cclientcode <= '" & Replace(p_cClientTo, "'", "''") & "' ) "
-                End If
-            ElseIf p_cClientSelection = "Uds" Then
-                If Not (p_cUdsstr.Trim = "") Then
-                    lccond1 = lccond1 & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
-                    lccond1 = lccond1 + " In " + p_cUdsstr.Trim
-                End If
-            End If
         End If
 
         lodata = New DataTable
