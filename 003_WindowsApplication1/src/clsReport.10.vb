@@ -66,7 +66,7 @@ Partial Public Class clsReport
             ' instead.
             lcstring += " select cgroupid as ""Group ID"",'Menu' as ""MenuRole"","
             lcstring += " tblmenu.ccaptionprompt as ""Description"", "
-            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH:mi:ss')  as ""Mod Date"","
+            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH24:mi:ss')  as ""Mod Date"","
             lcstring += " tblutigroupaudit.cusername as ""User Name"","
             lcstring += " tblutigroupaudit.cmachineip  as ""Machine IP"","
             lcstring += " 'Removed'  as ""Action"","
@@ -91,7 +91,7 @@ Partial Public Class clsReport
             lcstring += " select cgroupid as  ""Group ID"","
             lcstring += " 'Role'  as ""MenuRole"", "
             lcstring += " tblcmroleslookup.croledescription as ""Description"","
-            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH:mi:ss')  as ""Mod Date"","
+            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH24:mi:ss')  as ""Mod Date"","
             lcstring += " tblutigroupaudit.cusername as ""User Name"","
             lcstring += " tblutigroupaudit.cmachineip as ""Machine IP"","
             lcstring += " 'Removed'  as ""Action"","
@@ -108,7 +108,7 @@ Partial Public Class clsReport
             ' takes its column names from the first branch.
             lcstring += " select cgroupid,'Menu'  as ""MenuRole"","
             lcstring += " tblmenu.ccaptionprompt as ""Description"","
-            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH:mi:ss')  as ""Mod Date"","
+            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH24:mi:ss')  as ""Mod Date"","
             lcstring += " tblutigroupaudit.cusername as ""User Name"","
             lcstring += " tblutigroupaudit.cmachineip as ""Machine IP"","
             lcstring += " 'Added'  as ""Action"","
@@ -126,7 +126,7 @@ Partial Public Class clsReport
             lcstring += " union all"
             lcstring += " select cgroupid,'Role' as ""MenuRole"","
             lcstring += " tblcmroleslookup.croledescription as ""Description"","
-            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH:mi:ss')  as ""Mod Date"","
+            lcstring += " to_char(dmoddate, 'dd/mm/yyyy HH24:mi:ss')  as ""Mod Date"","
             lcstring += " tblutigroupaudit.cusername as ""User Name"","
             lcstring += " tblutigroupaudit.cmachineip as ""Machine IP"","
             lcstring += " 'Added'  as ""Action"","
@@ -144,8 +144,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 Call DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
-            End If
-            If lodata.Rows.Count() <= 0 Then
+            ElseIf lodata.Rows.Count() <= 0 Then
                 Call DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
             End If
@@ -280,8 +279,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 Call DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
-            End If
-            If lodata.Rows.Count() <= 0 Then
+            ElseIf lodata.Rows.Count() <= 0 Then
                 Call DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
             End If
@@ -344,10 +342,11 @@ Partial Public Class clsReport
                     End If
                 End If
             End If
+            lcstring += " SELECT * FROM ("
             ' The user name is cut to its first 30 characters.
             lcstring += " SELECT SUBSTR(Dba_Audit_Trail.Username, 1, 30) AS ""UserName"","
             lcstring += " Dba_Audit_Trail.Userhost AS ""UserHost"","
-            lcstring += " to_char(Dba_Audit_Trail.Timestamp,'dd/MM/yyyy HH:mi:ss') AS ""TimeStamp"","
+            lcstring += " to_char(Dba_Audit_Trail.Timestamp,'dd/MM/yyyy HH24:mi:ss') AS ""TimeStamp"","
             ' The WHEN tests run in order and the first match wins. An ALTER USER that sets a
             ' password and also unlocks the account is reported as PASSWORD CHANGED. A statement
             ' matching none of the tests gets a null Activity. Lower makes these tests
@@ -394,7 +393,7 @@ Partial Public Class clsReport
             ' description instead of the code.
             lcstring += " SELECT SUBSTR(Dba_Audit_Trail.Username, 1, 30) AS ""UserName"","
             lcstring += " Dba_Audit_Trail.Userhost AS ""UserHost"","
-            lcstring += " to_char(Dba_Audit_Trail.Timestamp,'dd/MM/yyyy HH:mi:ss') AS ""TimeStamp"","
+            lcstring += " to_char(Dba_Audit_Trail.Timestamp,'dd/MM/yyyy HH24:mi:ss') AS ""TimeStamp"","
             lcstring += " CASE"
             lcstring += " WHEN Lower(Sql_Text) LIKE '%grant%' THEN"
             lcstring += " 'ROLE GRANTED'"
@@ -411,7 +410,7 @@ Partial Public Class clsReport
             lcstring += " to_date('" & Replace(p_cFromDate, "'", "''") & "', 'dd/MM/yyyy')"
             lcstring += " and to_date(to_char(timestamp, 'dd/MM/yyyy'), 'dd/MM/yyyy') <="
             lcstring += " to_date('" & Replace(p_cTodate, "'", "''") & "', 'dd/MM/yyyy')"
-            lcstring += " ORDER BY ""TimeStamp"" DESC"
+            lcstring += " ) ORDER BY to_date(""TimeStamp"", 'dd/MM/yyyy HH24:mi:ss') DESC"
 
             lodata = New DataTable()
             lodata = LD_DataTable(lcstring, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
@@ -419,8 +418,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 Call DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
-            End If
-            If lodata.Rows.Count() <= 0 Then
+            ElseIf lodata.Rows.Count() <= 0 Then
                 Call DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
             End If
