@@ -139,7 +139,7 @@ Partial Public Class clsReport
                 Else
                     If p_cClientSelection = "Uds" Then
                         If p_cUdsstr.Trim <> "" Then
-                            lcstr = lcstr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                            lcstr = lcstr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                             lcstr = lcstr & " In " & p_cUdsstr.Trim
                         End If
                     End If
@@ -173,6 +173,7 @@ Partial Public Class clsReport
                 lodata = New DataTable
                 lodata = LD_DataTable(lcstr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
             End If
+            p_bRecordfound = bRecordfound
             Return lodata
         End If
         p_bRecordfound = bRecordfound
