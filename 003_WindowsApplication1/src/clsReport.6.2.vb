@@ -126,8 +126,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
             End If
@@ -204,8 +203,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
             End If
@@ -247,7 +245,7 @@ Partial Public Class clsReport
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If Not p_cUdsstr.Trim = "" Then
-                        lcWhere = lcWhere & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcWhere = lcWhere & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcWhere = lcWhere & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -263,9 +261,10 @@ Partial Public Class clsReport
             lcSql &= " '' as ""Client Code"" ,'' as ""Client Name"","
             lcSql &= " tblinventory.cremarks as ""Remarks"",tblinventory.cformseries as ""Form Series"","
             lcSql &= " to_date(to_char( tblinventory.dformusedon, 'dd/mm/yyyy'), 'dd/mm/yyyy') as ""form Used On"""
-            lcSql &= " from tblinventory,tblaccounttype"
+            lcSql &= " from tblinventory,tblaccounttype,tblclmast"
             lcSql &= " where tblinventory.naccounttype=tblaccounttype.naccounttype"
             lcSql &= " and tblinventory.cformstatus='UNUSED'"
+            lcSql &= " and tblinventory.cformnumber=tblclmast.cclientcode(+)"
             lcSql += lcWhere
             lcSql &= " union all"
             lcSql &= " select tblinventory.nserialno as ""Serial No"",to_date(to_char( tblinventory.dentrydate,'dd/mm/yyyy'), 'dd/mm/yyyy') as ""Entry Date"" ,"
@@ -286,8 +285,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
             End If
@@ -343,7 +341,7 @@ Partial Public Class clsReport
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If Not p_cUdsstr.Trim = "" Then
-                        lcWhere = lcWhere & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcWhere = lcWhere & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcWhere = lcWhere & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -398,8 +396,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 p_bResult = False
             End If
