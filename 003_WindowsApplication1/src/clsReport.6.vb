@@ -36,8 +36,7 @@ Partial Public Class clsReport
             llRecordfound = True
             If lobjDataTable Is Nothing Then
                 llRecordfound = False
-            End If
-            If lobjDataTable.Rows.Count <= 0 Then
+            ElseIf lobjDataTable.Rows.Count <= 0 Then
                 llRecordfound = False
             End If
             ' A table with zero rows is still returned. Callers should read p_bRecordfound
@@ -67,7 +66,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrMsg, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         ' When the first pass returns no rows, only the Fatcawise output option gets a second
         ' query, built with pass number 2 in place of 1 and otherwise the same arguments. For
         ' any other option the empty first-pass table is returned as it is.
@@ -78,7 +77,9 @@ Partial Public Class clsReport
                 lcStr = lcNotiFy.getUCCExpRpt(gcUser, 2, p_cdpid, p_nMenuindex, p_cFilename, p_cOutputoption, p_cFromDate, p_cTodate, p_nEntireClient, p_cClientSelection, p_cClientFrom, p_cClientTo, p_cUdsstr, p_cUdscond, p_cReportcond, p_cLocalOutput, p_cServeroutput, p_cUserId, p_cUserPassword, p_cDatabaseString, p_CheckState, Nothing, Nothing, Nothing, gcReportFields, gcPathFields, P_cOption)
                 lobjDataTable = New DataTable
                 lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrMsg, gcReportFields)
+                llRecordfound = lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count > 0
             End If
+            p_bRecordfound = llRecordfound
             Return lobjDataTable
         Else
             p_bRecordfound = llRecordfound
@@ -97,7 +98,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -110,14 +111,13 @@ Partial Public Class clsReport
         Dim lcStr As String = "", lcErrStr As String = "", llRecordfound As Boolean = False
         Dim lcArray() As String
         Try
-            lcStr = lcNotiFy.getComrptFatca(gcUser, p_nMenuindex, p_cFilename, p_cOutputoption, p_cFromDate, p_cTodate, p_nEntireClient, p_cClientSelection, p_cFromDate, p_cTodate, p_cUdsstr, p_cUdscond, p_cReportcond, p_option, p_cCondition, p_cAccountType, p_cLocalOutput, p_cServeroutput, p_CheckState, p_cUserId, p_cUserPassword, p_cDatabaseString, gcReportFields)
+            lcStr = lcNotiFy.getComrptFatca(gcUser, p_nMenuindex, p_cFilename, p_cOutputoption, p_cFromDate, p_cTodate, p_nEntireClient, p_cClientSelection, p_cClientFrom, p_cClientTo, p_cUdsstr, p_cUdscond, p_cReportcond, p_option, p_cCondition, p_cAccountType, p_cLocalOutput, p_cServeroutput, p_CheckState, p_cUserId, p_cUserPassword, p_cDatabaseString, gcReportFields)
             lobjDataTable = New DataTable
             lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
             llRecordfound = True
             If lobjDataTable Is Nothing Then
                 llRecordfound = False
-            End If
-            If lobjDataTable.Rows.Count <= 0 Then
+            ElseIf lobjDataTable.Rows.Count <= 0 Then
                 llRecordfound = False
             End If
             p_bRecordfound = llRecordfound
@@ -132,12 +132,12 @@ Partial Public Class clsReport
     ''' </summary>
     Public Function InwardDetailsRpt(ByVal p_nMenuindex As Integer, ByVal p_cFilename As String, ByVal p_cOutputoption As String, ByVal p_cFromDate As String, ByVal p_cTodate As String, ByVal p_nEntireClient As Integer, ByVal p_cClientSelection As String, ByVal p_cClientFrom As String, ByVal p_cClientTo As String, ByVal p_cUdsstr As String, ByVal p_cUdscond As String, ByVal p_cReportcond As String, ByRef p_option As String, ByVal p_cCondition As String, ByVal p_cLocalOutput As String, ByVal p_cServeroutput As String, ByVal p_CheckState As String, ByVal p_cUserId As String, ByVal p_cUserPassword As String, ByVal p_cDatabaseString As String) As DataTable
         Dim lcStr As String = "", lcErrStr As String = "", llRecordfound As Boolean = False
-        lcStr = lcNotiFy.getInwardDetailsRpt(gcUser, p_nMenuindex, p_cFilename, p_cOutputoption, p_cFromDate, p_cTodate, p_nEntireClient, p_cClientSelection, p_cFromDate, p_cTodate, p_cUdsstr, p_cUdscond, p_cReportcond, p_option, p_cCondition, p_cLocalOutput, p_cServeroutput, p_CheckState, p_cUserId, p_cUserPassword, p_cDatabaseString, gcReportFields)
+        lcStr = lcNotiFy.getInwardDetailsRpt(gcUser, p_nMenuindex, p_cFilename, p_cOutputoption, p_cFromDate, p_cTodate, p_nEntireClient, p_cClientSelection, p_cClientFrom, p_cClientTo, p_cUdsstr, p_cUdscond, p_cReportcond, p_option, p_cCondition, p_cLocalOutput, p_cServeroutput, p_CheckState, p_cUserId, p_cUserPassword, p_cDatabaseString, gcReportFields)
         lobjDataTable = New DataTable
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -153,7 +153,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -169,7 +169,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -185,7 +185,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -201,7 +201,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -217,7 +217,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -238,8 +238,7 @@ Partial Public Class clsReport
             llRecordfound = True
             If lobjDataTable Is Nothing Then
                 llRecordfound = False
-            End If
-            If lobjDataTable.Rows.Count <= 0 Then
+            ElseIf lobjDataTable.Rows.Count <= 0 Then
                 llRecordfound = False
             End If
             p_bRecordfound = llRecordfound
@@ -260,7 +259,7 @@ Partial Public Class clsReport
         lobjDataTable = clsDatabase.fillDataTable(lcStr, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrStr, gcReportFields)
         llRecordfound = True
         If lobjDataTable Is Nothing Then llRecordfound = False
-        If lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
+        If lobjDataTable IsNot Nothing AndAlso lobjDataTable.Rows.Count <= 0 Then llRecordfound = False
         p_bRecordfound = llRecordfound
         Return lobjDataTable
     End Function
@@ -279,8 +278,7 @@ Partial Public Class clsReport
             llRecordfound = True
             If lobjDataTable Is Nothing Then
                 llRecordfound = False
-            End If
-            If lobjDataTable.Rows.Count <= 0 Then
+            ElseIf lobjDataTable.Rows.Count <= 0 Then
                 llRecordfound = False
             End If
             p_bRecordfound = llRecordfound
