@@ -24,7 +24,7 @@ Partial Public Class clsReport
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lcWhereClause = lcWhereClause & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcWhereClause = lcWhereClause & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcWhereClause = lcWhereClause + " In " + p_cUdsstr.Trim
                     End If
                 End If
@@ -70,8 +70,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbDataFound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbDataFound = False
             End If
@@ -117,7 +116,7 @@ Partial Public Class clsReport
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lcWhereClause = lcWhereClause & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcWhereClause = lcWhereClause & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcWhereClause = lcWhereClause + " In " + p_cUdsstr.Trim
                     End If
                 End If
@@ -214,8 +213,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbDataFound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbDataFound = False
             End If
