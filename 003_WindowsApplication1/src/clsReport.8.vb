@@ -40,17 +40,17 @@ Partial Public Class clsReport
             If p_nEntireClient = 0 Then
                 If p_cClientSelection = "Alphabet" Then
                     If p_cClientFrom.Trim <> "" And p_cClientTo.Trim <> "" Then
-                        Clientwise = Clientwise & " and ( tblclmast.cclientname  >= '" & p_cClientFrom & "' and "
-                        Clientwise = Clientwise & "  tblclmast.cclientname <= '" & p_cClientTo & "' ) "
+                        Clientwise = Clientwise & " and ( tblclmast.cclientname  >= '" & Replace(p_cClientFrom, "'", "''") & "' and "
+                        Clientwise = Clientwise & "  tblclmast.cclientname <= '" & Replace(p_cClientTo, "'", "''") & "' ) "
                     End If
                 ElseIf p_cClientSelection = "Code" Then
                     If p_cClientFrom.Trim <> "" And p_cClientTo.Trim <> "" Then
-                        Clientwise = Clientwise & " and ( tblclmast.cclientcode >= '" & p_cClientFrom & "' and "
-                        Clientwise = Clientwise & "  tblclmast.cclientcode <= '" & p_cClientTo & "' ) "
+                        Clientwise = Clientwise & " and ( tblclmast.cclientcode >= '" & Replace(p_cClientFrom, "'", "''") & "' and "
+                        Clientwise = Clientwise & "  tblclmast.cclientcode <= '" & Replace(p_cClientTo, "'", "''") & "' ) "
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        Clientwise = Clientwise & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        Clientwise = Clientwise & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         Clientwise = Clientwise & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -228,7 +228,7 @@ Partial Public Class clsReport
                 cSqlstring = cSqlstring & " 	   and tblclientinward.cclientcode = tblauditclmast.coldclientcode"
                 cSqlstring = cSqlstring & " 	   and tblclientinward.cdoctype = 1"
                 cSqlstring = cSqlstring & " 	   and tblclientinward.cclientcode=tbltermcode.cclientcode"
-                cSqlstring = cSqlstring & "    union all"
+                cSqlstring = cSqlstring & "    union"
                 cSqlstring = cSqlstring & " 	select tblclientinward.nserialno,'DP Response' as caction,"
                 cSqlstring = cSqlstring & " 	       to_char(tblauditclmast.dmoddate,"
                 cSqlstring = cSqlstring & "         'dd/MM/yyyy HH:MI:SS AM') as dtrandate,"
@@ -274,6 +274,8 @@ Partial Public Class clsReport
                 cSqlstring = cSqlstring & "        tblcmcldocimages.ncommonclientnumber(+)"
                 cSqlstring = cSqlstring & "    and tblclientinward.cdoctype = 1"
                 cSqlstring = cSqlstring & "    and tblclientinward.nserialno=tblclientaudit.nserialno"
+                cSqlstring = cSqlstring & Clientwise
+                If gLoginType = LoginType.Branch Then cSqlstring = cSqlstring & Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
                 cSqlstring = cSqlstring & "  order by tblclientinward.nserialno,tblclientaudit.dtrandate"
             Else
                 cSqlstring = cSqlstring & ""
@@ -634,6 +636,7 @@ Partial Public Class clsReport
                 cSqlstring = cSqlstring & " 		'dd/mm/yyyy') >= to_date('" & p_cFromDate & "', 'dd/mm/yyyy') and"
                 cSqlstring = cSqlstring & "        to_date(to_char(tblclientinward.dentrydate, 'dd/mm/yyyy'),"
                 cSqlstring = cSqlstring & " 		'dd/mm/yyyy') <= to_date('" & p_cTodate & "', 'dd/mm/yyyy'))"
+                cSqlstring = cSqlstring & Clientwise
                 If gLoginType = LoginType.Branch Then cSqlstring = cSqlstring & Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
                 cSqlstring = cSqlstring & " Union all"
                 cSqlstring = cSqlstring & " select tblclientinward.cclientcode as ""Client Code"","
