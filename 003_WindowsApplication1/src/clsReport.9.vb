@@ -36,17 +36,17 @@ Partial Public Class clsReport
 
                 If p_cClientSelection = "Alphabet" Then
                     If (Not p_cClientFrom.Trim = "") And (Not p_cClientTo.Trim = "") Then
-                        lccondstr = lccondstr + " and ( tblclmast.cclientname  >= '" + p_cClientFrom + "' and "
-                        lccondstr = lccondstr + "  tblclmast.cclientname <= '" + p_cClientTo + "' ) "
+                        lccondstr = lccondstr + " and ( tblclmast.cclientname  >= '" + Replace(p_cClientFrom, "'", "''") + "' and "
+                        lccondstr = lccondstr + "  tblclmast.cclientname <= '" + Replace(p_cClientTo, "'", "''") + "' ) "
                     End If
                 ElseIf p_cClientSelection = "Code" Then
                     If (Not p_cClientFrom.Trim = "") And (Not p_cClientTo.Trim = "") Then
-                        lccondstr = lccondstr + " and ( tblclmast.cclientcode >= '" + p_cClientFrom + "' and "
-                        lccondstr = lccondstr + "  tblclmast.cclientcode <= '" + p_cClientTo + "' ) "
+                        lccondstr = lccondstr + " and ( tblclmast.cclientcode >= '" + Replace(p_cClientFrom, "'", "''") + "' and "
+                        lccondstr = lccondstr + "  tblclmast.cclientcode <= '" + Replace(p_cClientTo, "'", "''") + "' ) "
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If (Not p_cUdsstr.Trim = "") Then
-                        lccondstr = lccondstr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and " & " tblclmast.cclientcode not "))
+                        lccondstr = lccondstr & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and " & " tblclmast.cclientcode not "))
                         lccondstr = lccondstr + " In " + p_cUdsstr.Trim
                     End If
 
@@ -70,6 +70,7 @@ Partial Public Class clsReport
             lcsql += " and tblclmast.cclientstatus <> 'D'"
             lcsql += " and (to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') "
             lcsql += " and to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) "
+            lcsql += lccondstr
 
             If gLoginType = LoginType.Branch Then
                 lcsql += Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
@@ -92,6 +93,7 @@ Partial Public Class clsReport
             lcsql += " and (to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') "
             lcsql += " and to_date(to_char(tblclmast.daccountopendon,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) "
             lcsql += " and tblclmast.cclientstatus <> 'D'"
+            lcsql += lccondstr
             If gLoginType = LoginType.Branch Then
                 lcsql += Branchfilter("TBLCLMAST.Ccommonbranchcode", "CCOMMONBRANCHCODE")
             End If
@@ -103,17 +105,16 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
             End If
             If lbRecordfound = False Then
                 If p_cOutputoption = "Screen" Then
                     lcsql = ""
-                    lcsql += " select '' as cclientcode,'' as cpoatype,'' as dpoadate,'' as cpoaname,'' as dpoadob,"
-                    lcsql += " '' as cpoapan,'' as cpoaaddress1,'' as cpoaaddress2 ,'' as cpoaaddress3,'' as cpoamobile,"
-                    lcsql += " '' as cpoaemailid,'' as cpoarelation"
+                    lcsql += " select '' as cclientcode,'' as cfhclientname,'' as cshclientname,'' as cthclientname,"
+                    lcsql += " '' as cfhbirthplace,'' as cshbirthplace,'' as cthbirthplace,'' as cStatus,"
+                    lcsql += " '' as cStatusdate"
                     lcsql += " from dual"
                     lodata = New DataTable
                     lodata = LD_DataTable(lcsql, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
@@ -169,11 +170,11 @@ Partial Public Class clsReport
             lcSql += " tblutiuser.cusername as ""UserName"","
             lcSql += " tblutiuser.cuseridstatus as ""User Status"","
             lcSql += " tblutiuser.cloginstatus as ""Login Status"","
-            lcSql += " to_char(tblutiuser.dapproveddate,'dd/mm/yyyy HH:mm:ss') as ""Approved Date"", tblutiuser.capprovedby as ""Approved User"","
+            lcSql += " to_char(tblutiuser.dapproveddate,'dd/mm/yyyy HH24:mi:ss') as ""Approved Date"", tblutiuser.capprovedby as ""Approved User"","
             lcSql += " tblutiuser.capproved as ""Approved"","
-            lcSql += " to_char(tblutiuser.dcreateddate,'dd/mm/yyyy HH:mm:ss') as ""Created Date"","
+            lcSql += " to_char(tblutiuser.dcreateddate,'dd/mm/yyyy HH24:mi:ss') as ""Created Date"","
             lcSql += " tblutiuser.ccreatedby as ""Created User"","
-            lcSql += " to_char(tblutiuser.dlastlogin,'dd/mm/yyyy HH:mm:ss') as ""Last Login Date"","
+            lcSql += " to_char(tblutiuser.dlastlogin,'dd/mm/yyyy HH24:mi:ss') as ""Last Login Date"","
             lcSql += "  tblutiuser.cdepartment   as ""Department"","
             lcSql += "  tblutiuser.cgroupid      as ""GroupID"","
             lcSql += "  tblutiuser.cuserlock     as ""Locked"","
@@ -203,8 +204,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
             End If
@@ -236,18 +236,18 @@ Partial Public Class clsReport
 
                 If p_cClientSelection = "Alphabet" Then
                     If (Not p_cClientFrom.Trim = "") And (Not p_cClientTo.Trim = "") Then
-                        lcSql = lcSql + " and ( tblclmast.cclientname  >= '" + Replace(p_cClientFrom, "'", "''") + "' and "
-                        lcSql = lcSql + "  tblclmast.cclientname <= '" + Replace(p_cClientTo, "'", "''") + "' ) "
+                        lccondstr = lccondstr + " and ( tblclmast.cclientname  >= '" + Replace(p_cClientFrom, "'", "''") + "' and "
+                        lccondstr = lccondstr + "  tblclmast.cclientname <= '" + Replace(p_cClientTo, "'", "''") + "' ) "
                     End If
                 ElseIf p_cClientSelection = "Code" Then
                     If (Not p_cClientFrom.Trim = "") And (Not p_cClientTo.Trim = "") Then
-                        lcSql = lcSql + " and ( tblclmast.cclientcode >= '" + Replace(p_cClientFrom, "'", "''") + "' and "
-                        lcSql = lcSql + "  tblclmast.cclientcode <= '" + Replace(p_cClientTo, "'", "''") + "' ) "
+                        lccondstr = lccondstr + " and ( tblclmast.cclientcode >= '" + Replace(p_cClientFrom, "'", "''") + "' and "
+                        lccondstr = lccondstr + "  tblclmast.cclientcode <= '" + Replace(p_cClientTo, "'", "''") + "' ) "
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If (Not p_cUdsstr.Trim = "") Then
-                        lcSql = lcSql & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and " & " tblclmast.cclientcode not "))
-                        lcSql = lcSql + " In " + p_cUdsstr.Trim
+                        lccondstr = lccondstr & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and " & " tblclmast.cclientcode not "))
+                        lccondstr = lccondstr + " In " + p_cUdsstr.Trim
                     End If
 
                 End If
@@ -258,10 +258,10 @@ Partial Public Class clsReport
             lcSql += " tblaudit.newcusername as ""New UserName"","
             lcSql += " tblaudit.oldcloginstatus as ""Old LoginStatus"","
             lcSql += " tblaudit.newcloginstatus as ""New LoginStatus"","
-            lcSql += " to_char(tblaudit.olddcreateddate,'dd/MM/yyyy HH:mm:ss') as ""Created Date"","
+            lcSql += " to_char(tblaudit.olddcreateddate,'dd/MM/yyyy HH24:mi:ss') as ""Created Date"","
             lcSql += " tblaudit.oldccreatedby as ""Created By"","
 
-            lcSql += " to_char(tblaudit.dmoddate,'dd/MM/yyyy HH:mm:ss')         as ""Mod Dt"","
+            lcSql += " to_char(tblaudit.dmoddate,'dd/MM/yyyy HH24:mi:ss')         as ""Mod Dt"","
             lcSql += " tblaudit.cusername        as ""Modified By"","
             lcSql += " tblaudit.cmachineip       as ""Maker Machine IP"","
             lcSql += " tblaudit.oldcuserlevel as ""Checker Machine IP"",tblaudit.newcuserlevel as ""NewUserLevel"","
@@ -272,7 +272,7 @@ Partial Public Class clsReport
             lcSql += " tblaudit.oldcuserbankid as ""OldUser BankID"",tblaudit.newcuserbankid as ""NewUser BankId"","
             lcSql += " tblaudit.oldcuseremailid as ""OldUserEmailID"",tblaudit.newcuseremailid as ""NewUserEmailID"","
             lcSql += " tblaudit.oldcuseridstatus as ""OldUserIdStatus"",tblaudit.newcuseridstatus as ""NewUseridStatus"","
-            lcSql += " to_char(tblaudit.olddapproveddate,'dd/MM/yyyy HH:mm:ss') as ""Approved Date"","
+            lcSql += " to_char(tblaudit.olddapproveddate,'dd/MM/yyyy HH24:mi:ss') as ""Approved Date"","
             lcSql += " tblaudit.oldcapprovedby as ""Approved By"","
             lcSql += " tblaudit.oldcapproved as ""Approved"""
             lcSql += " from tblutiuseraudit tblaudit"
@@ -290,8 +290,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbRecordfound = False
             End If
