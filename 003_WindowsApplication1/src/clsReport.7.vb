@@ -92,8 +92,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -118,8 +117,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -141,8 +139,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -169,8 +166,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -194,8 +190,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
