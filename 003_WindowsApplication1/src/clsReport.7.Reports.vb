@@ -36,8 +36,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -58,8 +57,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -81,8 +79,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -107,8 +104,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -130,8 +126,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -151,7 +146,7 @@ Partial Public Class clsReport
             oDs = oclsExecute.fnGetTableFromDB(cSql, p_cUserId, p_cUserPassword, p_cDatabaseString, ErrorInfo, p_cBrowserUserAgent)
             bResult = True
             If oDs Is Nothing Then bResult = False
-            If oDs.Rows.Count <= 0 Then
+            If oDs IsNot Nothing AndAlso oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -177,8 +172,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
@@ -208,8 +202,7 @@ Partial Public Class clsReport
             bResult = True
             If oDs Is Nothing Then
                 bResult = False
-            End If
-            If oDs.Rows.Count <= 0 Then
+            ElseIf oDs.Rows.Count <= 0 Then
                 bResult = False
             End If
             p_bRecordfound = bResult
