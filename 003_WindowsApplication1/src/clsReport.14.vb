@@ -85,13 +85,13 @@ Partial Public Class clsReport
         lcQuery += "  tblclcdddetailsaudit.oldccategorychangepan as ""Old Category Change PAN"","
         lcQuery += "  tblclcdddetailsaudit.newccategorychangepan as ""New Category Change PAN"","
 
-        lcQuery += "  tblclcdddetailsaudit.oldcoldrisktype  as ""Old Risk Type"","
-        lcQuery += "  tblclcdddetailsaudit.newcoldrisktype  as ""New Risk Type"","
+        lcQuery += "  tblclcdddetailsaudit.oldcoldrisktype  as ""Old Previous Risk Type"","
+        lcQuery += "  tblclcdddetailsaudit.newcoldrisktype  as ""New Previous Risk Type"","
         lcQuery += "  to_char(tblclcdddetailsaudit.olddchangesdate,'dd/MM/yyyy HH:MI:SS AM') as ""Old Changes Date"","
         lcQuery += "  to_char(tblclcdddetailsaudit.newdchangesdate,'dd/MM/yyyy HH:MI:SS AM') as ""New Changes Date"","
         lcQuery += "  tblclcdddetailsaudit.oldcdocumentsubmitted  as ""Old Document Submitted"","
         lcQuery += "  tblclcdddetailsaudit.newcdocumentsubmitted  as ""New Document Submitted"","
-        lcQuery += "  to_char(tblclcdddetailsaudit.dmoddate,'dd/MM/yyyy HH:MI:SS AM') as ""New Document Submitted"","
+        lcQuery += "  to_char(tblclcdddetailsaudit.dmoddate,'dd/MM/yyyy HH:MI:SS AM') as ""Modified Date"","
         lcQuery += "  tblclcdddetailsaudit.cusername as ""User Name"","
         lcQuery += "  tblclcdddetailsaudit.cmachineip as ""Machine IP"""
         ' The plain join keeps only audit rows whose client number exists in tblclmast.
@@ -155,7 +155,7 @@ Partial Public Class clsReport
             lcQuery += "  select case when nvl(trim(tblclmast.dmodifieddate),' ')= ' ' then "
             lcQuery += "  to_char(tblclmast.daccountopendon, 'dd/MM/yyyy') "
             lcQuery += "  else to_char(tblclmast.dmodifieddate, 'dd/MM/yyyy') end as ""KYC Recd Date"", "
-            lcQuery += "  to_char(tblclmast.daccountopendon,'dd/MM/yyyy') as ""KYC Recd Date"","
+            lcQuery += "  to_char(tblclmast.daccountopendon,'dd/MM/yyyy') as ""Account Open Date"","
             lcQuery += "  tblldcldetails.cowncode as ""Client Code"","
             lcQuery += "  tblutispecificsa.csaflag as ""SA Flag: Y/N "","
             lcQuery += "  to_char(tblutispecificsa.ddateofsa,'dd/MM/yyyy') as ""Date of SA"","
@@ -171,10 +171,9 @@ Partial Public Class clsReport
             ' Days counts from the last whole-month anniversary of the birth date to today, so it
             ' stays below the length of one month.
             lcQuery += "  round(trunc(sysdate) - add_months(ddateofbirth, trunc(months_between(sysdate,ddateofbirth)))) as ""Days"", "
-            ' Rounding to one decimal can flag a client before the 65th birthday. At 779.5 months,
-            ' 779.5 / 12 = 64.96, which rounds to 65.0, so the flag is 'Y' while the Years column
-            ' still shows 64.
-            lcQuery += "  case when round(months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12, 1) < 65 then 'N' ELSE 'Y' END AS ""SR Citizen Flag"" ,"
+            ' The flag turns 'Y' only once the client has reached 65 full years, so it agrees with
+            ' the Years column.
+            lcQuery += "  case when months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12 < 65 then 'N' ELSE 'Y' END AS ""SR Citizen Flag"" ,"
             ' The value is positive while the renewal is ahead, 0 on the due day and negative once
             ' it has passed.
             lcQuery += "  trunc(tblutispecificsa.ddateofsanew) -  trunc(sysdate) AS ""Validity (days)"","
@@ -221,7 +220,7 @@ Partial Public Class clsReport
                 lcQuery += "  trunc(months_between(sysdate,ddateofbirth) / 12) as ""Years"", "
                 lcQuery += "  trunc(months_between(sysdate,ddateofbirth) - (trunc(months_between(sysdate,ddateofbirth) / 12) * 12)) as ""Months"","
                 lcQuery += "  round(trunc(sysdate) - add_months(ddateofbirth, trunc(months_between(sysdate,ddateofbirth)))) as ""Days"", "
-                lcQuery += "  case when round(months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12, 1) < 65 then 'N' ELSE 'Y' END ""SR Citizen Flag"","
+                lcQuery += "  case when months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12 < 65 then 'N' ELSE 'Y' END ""SR Citizen Flag"","
                 lcQuery += "  trunc(tblutispecificsa.ddateofsanew) -  trunc(sysdate) AS ""Validity (days)"","
                 lcQuery += "  (case when nvl(trunc(tblutispecificsa.ddateofsanew)-trunc(sysdate), 0) >= 0 then 'No' else 'Yes' END) as ""Overdue flag"""
                 lcQuery += "  from tblclmast,tblcldetails,tblldcldetails,tblutispecificsa,tblldcluserdefind"
@@ -257,7 +256,7 @@ Partial Public Class clsReport
                     lcQuery += "  trunc(months_between(sysdate,ddateofbirth) / 12) as ""Years"", "
                     lcQuery += "  trunc(months_between(sysdate,ddateofbirth) - (trunc(months_between(sysdate,ddateofbirth) / 12) * 12)) as ""Months"","
                     lcQuery += "  round(trunc(sysdate) - add_months(ddateofbirth, trunc(months_between(sysdate,ddateofbirth)))) as ""Days"", "
-                    lcQuery += "  case when round(months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12, 1) < 65 then 'N' ELSE 'Y' END AS ""SR Citizen Flag"" ,"
+                    lcQuery += "  case when months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12 < 65 then 'N' ELSE 'Y' END AS ""SR Citizen Flag"" ,"
                     lcQuery += "  trunc(tblutispecificsa.ddateofsanew) -  trunc(sysdate) AS ""Validity (days)"","
                     lcQuery += "  (case when nvl(trunc(tblutispecificsa.ddateofsanew)-trunc(sysdate), 0) >= 0 then 'No' else 'Yes' END) as ""Overdue flag"""
                     lcQuery += "  from tblclmast,tblcldetails,tblldcldetails,tblutispecificsa"
@@ -324,7 +323,7 @@ Partial Public Class clsReport
                             lcQuery += "  trunc(months_between(sysdate,ddateofbirth) / 12) as ""Years"", "
                             lcQuery += "  trunc(months_between(sysdate,ddateofbirth) - (trunc(months_between(sysdate,ddateofbirth) / 12) * 12)) as ""Months"","
                             lcQuery += "  round(trunc(sysdate) - add_months(ddateofbirth, trunc(months_between(sysdate,ddateofbirth)))) as ""Days"", "
-                            lcQuery += "  case when round(months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12, 1) < 65 then 'N' ELSE 'Y' END AS ""SR Citizen Flag"" ,"
+                            lcQuery += "  case when months_between(sysdate,to_date(to_char(ddateofbirth, 'dd/mm/yyyy'),'dd/mm/yyyy')) / 12 < 65 then 'N' ELSE 'Y' END AS ""SR Citizen Flag"" ,"
                             lcQuery += "  trunc(tblutispecificsa.ddateofsanew) -  trunc(sysdate) AS ""Validity (days)"","
                             lcQuery += "  (case when nvl(trunc(tblutispecificsa.ddateofsanew)-trunc(sysdate), 0) >= 0 then 'No' else 'Yes' END) as ""Overdue flag"","
                             lcQuery += "  tblldcldpbank.cbranchcode as ""Old Branch Code LD"", "
