@@ -66,9 +66,8 @@ Partial Public Class clsReport
             lcQuery = lcQuery & " to_char(vwcldetails.ddateofbirth,'dd/MM/yyyy') as ""Birth Date"","
             lcQuery = lcQuery & " tbluidauthdet.coption as ""Upload Option"" "
             lcQuery = lcQuery & " from tbluidauthdet, vwcldetails "
-            ' Trimming ignores padding. A null UID on both sides becomes '*', so such rows join to
-            ' each other.
-            lcQuery = lcQuery & " where nvl(trim(tbluidauthdet.cuid),'*')=nvl(trim(vwcldetails.uidno),'*') "
+            ' Trimming ignores padding. A null or blank UID on either side joins to nothing.
+            lcQuery = lcQuery & " where trim(tbluidauthdet.cuid)=trim(vwcldetails.uidno) "
             ' The date range applies only to verified rows. Never-verified clients have no status
             ' date, so they are listed whatever range is chosen. Any state other than "0" lists
             ' everything.
