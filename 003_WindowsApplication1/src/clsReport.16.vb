@@ -413,10 +413,10 @@ Partial Public Class clsReport
                 lcQuery = lcQuery & "   and tblclupdate.ntrannumber = tblauditDiscarded.ntrannumber(+)"
 
                 If p_CheckState = "0" Then
-                    ' dmoddate keeps its time here, while the other branches strip it. to_date
-                    ' gives midnight, so an entry at 10:00 on the to-date falls outside the range.
+                    ' dmoddate keeps its time here, while the other branches strip it. The upper
+                    ' bound is the day after the to-date, so an entry at 10:00 on the to-date falls inside the range.
                     lcQuery = lcQuery & "   And tblclupdateaudit.dmoddate  >= to_date('" & p_cFromDate & "','dd/mm/yyyy') "
-                    lcQuery = lcQuery & "   And tblclupdateaudit.dmoddate <= to_date('" & p_cTodate & "','dd/mm/yyyy') "
+                    lcQuery = lcQuery & "   And tblclupdateaudit.dmoddate < to_date('" & p_cTodate & "','dd/mm/yyyy') + 1 "
 
                 End If
 
@@ -466,7 +466,7 @@ Partial Public Class clsReport
                 ' spaces, because trimming all spaces gives null in Oracle.
                 lcQuery = lcQuery & " and (nvl(trim(tblutispecificbank.cjvnumber), ' ') != ' ' or nvl(trim(tblutispecificbank.crecieptno), ' ') != ' ')"
                 ' Together the two tests exclude a null or all-space cheque number.
-                lcQuery = lcQuery & " and (nvl(trim(tblutispecificbank.cchequenumber), ' ') != ' ' or nvl(trim(tblutispecificbank.cchequenumber), '0') != '0')"
+                lcQuery = lcQuery & " and (nvl(trim(tblutispecificbank.cchequenumber), ' ') != ' ' and nvl(trim(tblutispecificbank.cchequenumber), '0') != '0')"
                 lcQuery = lcQuery & " and tblutispecificbank.namount > 0"
                 ' instr(...) > 1 needs '$:' to be present and not at the very first position. A
                 ' description beginning with '$:' gives 1 and is excluded.
@@ -735,7 +735,7 @@ Partial Public Class clsReport
             End If
             ' An empty result shows the same message, and the empty table is still returned with
             ' p_bRecordfound False.
-            If lodata.Rows.Count <= 0 Then
+            If lodata IsNot Nothing AndAlso lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 llRecordFound = False
             End If
