@@ -227,8 +227,8 @@ Partial Public Class clsReport
         lcStr = lcStr & "                            decode(tblnsdlcldetails.cminorstatus,"
         lcStr = lcStr & "                                  'Y',"
         lcStr = lcStr & "                                to_char(tblnsdlclguardian.ddateofbirth,"
-        lcStr = lcStr & "                                      'dd/MM/yyyy',"
-        lcStr = lcStr & "                                      ''))"
+        lcStr = lcStr & "                                      'dd/MM/yyyy'),"
+        lcStr = lcStr & "                                      '')"
         ' CDSL guardian birth date is read from dgdob for every CDSL client with a guardian row,
         ' unlike the NSDL branch, which is limited to minors.
         lcStr = lcStr & "                           when tblclmast.naccounttype in (2, 3) then"
@@ -253,16 +253,13 @@ Partial Public Class clsReport
         lcStr = lcStr & "                            tblcdslstatuslookup.cdpstatusdescription"
         lcStr = lcStr & "                           else"
         lcStr = lcStr & "                            ''"
-        ' This alias is the same as the tbldpbankdet column selected just above. "MICR Code as per
-        ' Demat" and "IFSC Code as per Demat" also appear twice, once for the demat bank and once
-        ' for the charge bank, so reading a result column by one of these names does not identify
-        ' a single source.
-        lcStr = lcStr & "                         end as ""Dividend Bank Status"","
-        lcStr = lcStr & "                         '' as ""Demat Account Status"","
+        ' The depository status description fills the Demat Account Status column, and the charge
+        ' bank MICR and branch codes carry their own Charge Bank column names.
+        lcStr = lcStr & "                         end as ""Demat Account Status"","
         lcStr = lcStr & "                         tblutispecific.ccharges_bank_ac_no as ""Charge Bank Account number"","
         lcStr = lcStr & "                         tblutispecific.ccharges_bank_name as ""Charge Bank Name"","
-        lcStr = lcStr & "                         tblutispecific.ccharges_bank_micr_code as ""MICR Code as per Demat"","
-        lcStr = lcStr & "                         tblutispecific.ccharges_branch_code as ""IFSC Code as per Demat"","
+        lcStr = lcStr & "                         tblutispecific.ccharges_bank_micr_code as ""Charge Bank MICR Code"","
+        lcStr = lcStr & "                         tblutispecific.ccharges_branch_code as ""Charge Bank IFSC Code"","
         lcStr = lcStr & "                         tblutispecific.cbankstatus as ""Charge Bank Status"","
         lcStr = lcStr & "                         '' as ""Charge Bank Flag"","
         lcStr = lcStr & "                         '' as ""Bank Flag Dividend/charge bank"","
@@ -467,7 +464,7 @@ Partial Public Class clsReport
         lcStr = lcStr & "             and tblclmast.ncommonclientnumber ="
         lcStr = lcStr & "             tblcdslclbkdetails.ncommonclientnumber(+)"
         lcStr = lcStr & "             and tblclmast.ncommonclientnumber ="
-        lcStr = lcStr & "             tblnsdlclbkdetails.ncommonclientnumber"
+        lcStr = lcStr & "             tblnsdlclbkdetails.ncommonclientnumber(+)"
         lcStr = lcStr & "             and tblclmast.naccounttype in (2, 3, 4, 5, 6, 7)"
 
 
