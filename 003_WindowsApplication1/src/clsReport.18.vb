@@ -38,6 +38,7 @@ Partial Public Class clsReport
             lccommand &= " and to_date(to_char(tblreekycdata.ddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & p_cTodate & "','dd/mm/yyyy') ) "
 
 
+            p_bRecordfound = glResult
             lodata = New DataTable
             lodata = LD_DataTable(lccommand, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
 
@@ -47,8 +48,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
             End If
@@ -57,7 +57,7 @@ Partial Public Class clsReport
             Return lodata
         Catch ex As Exception
             ' After CatchOperations the function ends without a Return, so the caller receives
-            ' Nothing. p_bRecordfound keeps whatever value it held before this call.
+            ' Nothing. p_bRecordfound stays False.
             generalmodule.CatchOperations(ex, Me)
         End Try
 
@@ -111,6 +111,7 @@ Partial Public Class clsReport
             lccommand &= "  <= to_date('" & p_cTodate & "', 'dd/mm/yyyy')"
 
 
+            p_bRecordfound = glResult
             lodata = New DataTable
             lodata = LD_DataTable(lccommand, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
 
@@ -118,8 +119,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
             End If
@@ -195,7 +195,7 @@ Partial Public Class clsReport
             lccommand &= " to_date(to_char(tblsmsemaillog.dsentdate,'dd/mm/yyyy'),'dd/mm/yyyy') as ""Sent Date"","
             lccommand &= " tblsmsemaillog.csendbyuser as ""Sent By"","
             lccommand &= " tblsmsemaillog.creturnmessage as ""Return Message"""
-            lccommand &= "  from tblsmsemaillog,tblclmast,tblldcldetails,tblldclchqprdet, tblcdslcldetails,tblnsdlcldetails"
+            lccommand &= "  from tblsmsemaillog,tblclmast, tblcdslcldetails,tblnsdlcldetails"
             lccommand &= "  where tblsmsemaillog.ncommonclientnumber=tblclmast.ncommonclientnumber"
             lccommand &= "  and tblsmsemaillog.ncommonclientnumber=tblcdslcldetails.ncommonclientnumber(+)"
             lccommand &= "  and tblsmsemaillog.ncommonclientnumber=tblnsdlcldetails.ncommonclientnumber(+)"
@@ -210,6 +210,7 @@ Partial Public Class clsReport
             ' identical in both branches. Sent Date carries no time, so rows sent on the same day
             ' come back in no fixed order.
             lccommand &= " order by ""Sent Date"""
+            p_bRecordfound = glResult
             lodata = New DataTable
             lodata = LD_DataTable(lccommand, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
 
@@ -217,8 +218,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
             End If
@@ -267,8 +267,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
             End If
@@ -354,8 +353,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
             End If
@@ -403,8 +401,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 glResult = False
             End If
