@@ -64,7 +64,7 @@ Partial Public Class clsReport
                 lcQuery += ",to_date(to_char( tblclmast.dfirsttransmitdate, 'dd/mm/yyyy'),"
                 lcQuery += "'dd/mm/yyyy') as ""FIRSTTRANSMITTEDDATE"""
                 'Transmit Dy
-                lcQuery += ",tblclmast.ctransmittedby AS CTRANSMITTEDBY "
+                lcQuery += ",tblclmast.ctransmittedby AS ""TRANSMITTEDBY"" "
             ElseIf p_nMenuindex = 2 Then
                 'Verify Date
                 lcQuery += ",to_date(to_char( tblclmast.dverifydate, 'dd/mm/yyyy'),"
@@ -162,7 +162,7 @@ Partial Public Class clsReport
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If Not (p_cUdsstr.Trim = "") Then
-                        lcQuery += IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcQuery += IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcQuery += " In " + p_cUdsstr.Trim()
                     End If
                 End If
@@ -178,8 +178,7 @@ Partial Public Class clsReport
             If lodata Is Nothing Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbAns = False
-            End If
-            If lodata.Rows.Count <= 0 Then
+            ElseIf lodata.Rows.Count <= 0 Then
                 XtraMessageBox.Show("Data Not Available", "ZENSATRO")
                 lbAns = False
             End If
@@ -207,6 +206,7 @@ Partial Public Class clsReport
             lcQuery += " from dual "
             lodata = New DataTable
             lodata = LD_DataTable(lcQuery, p_cUserId, p_cUserPassword, p_cDatabaseString, lcErrormsg)
+            p_bRecordfound = lbAns
             Return lodata
         Else
             p_bRecordfound = lbAns
@@ -231,7 +231,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If Not (p_cUdsstr.Trim = "") Then
-                    lcClientcond += IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lcClientcond += IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lcClientcond += " In " + p_cUdsstr.Trim()
                 End If
             End If
@@ -308,8 +308,7 @@ Partial Public Class clsReport
         If lodata Is Nothing Then
             XtraMessageBox.Show("Data Not Available", "ZENSATRO")
             lbAns = False
-        End If
-        If lodata.Rows.Count <= 0 Then
+        ElseIf lodata.Rows.Count <= 0 Then
             XtraMessageBox.Show("Data Not Available", "ZENSATRO")
             lbAns = False
         End If
