@@ -26,7 +26,7 @@ Partial Public Class clsReport
 
     ''' <summary>
     ''' Callers read this after a report method returns. In ComRptUti1–7 it reflects only the first
-    ''' query. In ComRpt1 it is assigned only when a text-file run finds rows.
+    ''' query. In ComRpt1 it is True only when a text-file run finds rows.
     ''' </summary>
     Public Property p_bRecordfound() As Boolean
         Get
@@ -73,7 +73,7 @@ Partial Public Class clsReport
             If dtbReader Is Nothing Then bFound = False
             ' A table with zero rows counts the same as no table, which sends the text-file run on
             ' to variant 2.
-            If dtbReader.Rows.Count <= 0 Then bFound = False
+            If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
         End If
 
         ' bFound can only be True after a text-file query that returned rows. So every other case
@@ -88,12 +88,11 @@ Partial Public Class clsReport
             dtbReader = New DataTable
             dtbReader = getDataTable(cSQL1, p_cUserId, p_cUserPassword, p_cDatabaseString, tempvar_String, gSchemaLDPMS)
 
-            ' p_bRecordfound is not assigned on this path, so it keeps whatever value it had
-            ' before. On a new instance that is False.
+            ' bFound is always False on this path, so p_bRecordfound is set to False here.
+            p_bRecordfound = bFound
             Return dtbReader
         Else
-            ' This is the only assignment in ComRpt1, and it is always True here, because bFound
-            ' was True to reach this branch.
+            ' It is always True here, because bFound was True to reach this branch.
             p_bRecordfound = bFound
             Return dtbReader
         End If
@@ -123,7 +122,7 @@ Partial Public Class clsReport
 
         If dtbReader Is Nothing Then bFound = False
         ' An empty result counts as not found, just as Nothing does.
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             ' Only text-file output gets the second query. Any other option returns the empty
@@ -170,7 +169,7 @@ Partial Public Class clsReport
         dtbReader = getDataTable(cSQL1, p_cUserId, p_cUserPassword, p_cDatabaseString, tempvar_String, gSchemaLDPMS)
         bFound = True
         If dtbReader Is Nothing Then bFound = False
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             If p_cOutputoption = "TEXT FILE" Then
@@ -217,7 +216,7 @@ Partial Public Class clsReport
         bFound = True
 
         If dtbReader Is Nothing Then bFound = False
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             If p_cOutputoption = "TEXT FILE" Then
@@ -260,7 +259,7 @@ Partial Public Class clsReport
         bFound = True
 
         If dtbReader Is Nothing Then bFound = False
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             If p_cOutputoption = "TEXT FILE" Then
@@ -305,7 +304,7 @@ Partial Public Class clsReport
         dtbReader = getDataTable(cSQL1, p_cUserId, p_cUserPassword, p_cDatabaseString, tempvar_String, gSchemaLDPMS)
         bFound = True
         If dtbReader Is Nothing Then bFound = False
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             If p_cOutputoption = "TEXT FILE" Then
@@ -345,7 +344,7 @@ Partial Public Class clsReport
         dtbReader = getDataTable(cSQL1, p_cUserId, p_cUserPassword, p_cDatabaseString, tempvar_String, gSchemaLDPMS)
         bFound = True
         If dtbReader Is Nothing Then bFound = False
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             If p_cOutputoption = "TEXT FILE" Then
@@ -385,7 +384,7 @@ Partial Public Class clsReport
         dtbReader = getDataTable(cSQL1, p_cUserId, p_cUserPassword, p_cDatabaseString, tempvar_String, gSchemaLDPMS)
         bFound = True
         If dtbReader Is Nothing Then bFound = False
-        If dtbReader.Rows.Count <= 0 Then bFound = False
+        If dtbReader IsNot Nothing AndAlso dtbReader.Rows.Count <= 0 Then bFound = False
 
         If bFound = False Then
             ' The match is case-insensitive under Option Compare Text. Any other output option
