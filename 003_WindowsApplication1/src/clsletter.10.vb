@@ -87,14 +87,16 @@ Partial Public Class clsletter
             c_dtReports = New DataTable
             c_dtReports = clsDataAccess.GetDataTable(l_cSQLstring, p_cUserId, p_cUserPassword, p_cDatabaseString, c_cErrormsg, gc_perfunopt)
             c_bRecordfound = True
-            c_ds.Tables.Add(c_dtReports)
+            If c_dtReports IsNot Nothing Then c_ds.Tables.Add(c_dtReports)
             If c_dtReports Is Nothing Then
                 Dim Ldres As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(gc_norecindb, gc_Messages)
                 c_bRecordfound = False
+                p_bRecordfound = c_bRecordfound
                 Return c_ds
             ElseIf c_dtReports.Rows.Count <= 0 Then
                 Dim Ldres As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(gc_norecindb, gc_Messages)
                 c_bRecordfound = False
+                p_bRecordfound = c_bRecordfound
                 Return c_ds
             End If
             p_bRecordfound = c_bRecordfound
@@ -129,6 +131,8 @@ Partial Public Class clsletter
             Return c_ds
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
+            p_bRecordfound = False
+            Return c_ds
         End Try
     End Function
 
@@ -200,8 +204,7 @@ Partial Public Class clsletter
             If c_dtReports Is Nothing Then
                 Dim Ldres As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(gc_norecindb, gc_Messages)
                 c_bRecordfound = False
-            End If
-            If c_dtReports.Rows.Count <= 0 Then
+            ElseIf c_dtReports.Rows.Count <= 0 Then
                 Dim Ldres As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(gc_norecindb, gc_Messages)
                 c_bRecordfound = False
             End If
@@ -236,6 +239,8 @@ Partial Public Class clsletter
             Return c_dtReports
         Catch ex As Exception
             ShowErrorMessage(ex, Nothing)
+            p_bRecordfound = False
+            Return Nothing
         End Try
     End Function
 
