@@ -17,17 +17,17 @@ Partial Public Class clsletter
                 Select Case p_cClientSelection
                     Case staticData.ReportFilter.DpAccountId
                         If p_cClientFrom.Trim() <> "" And p_cClientTo.Trim() <> "" Then
-                            SqlCondstr = SqlCondstr & " Where tran.cltd.dp_id ||tran.cltd.cltdpaccno >= '" & p_cClientFrom.Replace("'", "''") & "'"
+                            SqlCondstr = SqlCondstr & " And tran.cltd.dp_id ||tran.cltd.cltdpaccno >= '" & p_cClientFrom.Replace("'", "''") & "'"
                             SqlCondstr = SqlCondstr & " AND  tran.cltd.dp_id ||tran.cltd.cltdpaccno  <= '" & p_cClientTo.Replace("'", "''") & "'"
                         End If
                     Case staticData.ReportFilter.TradingAccountId
                         If p_cClientFrom.Trim() <> "" And p_cClientTo.Trim() <> "" Then
-                            SqlCondstr = SqlCondstr & " Where tran.cltd.cltcode >= '" & p_cClientFrom.Replace("'", "''") & "'"
+                            SqlCondstr = SqlCondstr & " And tran.cltd.cltcode >= '" & p_cClientFrom.Replace("'", "''") & "'"
                             SqlCondstr = SqlCondstr & " AND  tran.cltd.cltcode <= '" & p_cClientTo.Replace("'", "''") & "'"
                         End If
                     Case staticData.ReportFilter.UserDefinedSingleCondition
                         If p_cUdsstr.Trim() <> "" Then
-                            SqlCondstr = SqlCondstr & IIf(p_cUdscond.Trim = "", " Where 1=1", IIf(p_cUdscond.Trim() = " And ", " Where ", ""))
+                            SqlCondstr = SqlCondstr & IIf(p_cUdscond.Trim = "", " And 1=1", IIf(p_cUdscond.Trim() = "And", " And ", ""))
                             SqlCondstr = SqlCondstr & " " & p_cUdsstr.Trim
                         End If
                 End Select
@@ -59,7 +59,7 @@ Partial Public Class clsletter
             cSqlString = cSqlString & " inner join tran.mst_tfrt on tran.mst_tfrt.billno = tran.mst_taxd.billno and tran.mst_tfrt.suba = tran.mst_taxd.suba "
             cSqlString = cSqlString & " and tran.mst_tfrt.filno = tran.mst_taxd.filno "
             cSqlString = cSqlString & " left outer join tran.bct on tran.cltd.bctcode=tran.bct.bctcode  "
-            cSqlString = cSqlString & " and tran.mst_taxd.FIXAMT is not null "
+            cSqlString = cSqlString & " where tran.mst_taxd.FIXAMT is not null "
             cSqlString = cSqlString & " and substr(tran.cltd.cltdpaccno,1,2) in('02','30')"
             cSqlString = cSqlString & SqlCondstr
             cSqlString = cSqlString & " )group by cltdpaccno, nsdlid, cltcode, clt_dtls, bctcode,tran_date,billno,entrydesc,settm, "
@@ -110,13 +110,17 @@ Partial Public Class clsletter
             End If
 
             p_bRecordfound = bRecordfound
+            If cTableArrfil Is Nothing Then
+                EvlaLia_Wellet = oDataSetOutput
+                Exit Function
+            End If
             oDataSetOutput.Tables.Add(cTableArrfil)
 
             cSqlString = ""
-            cSqlString = cSqlString & "select tran.cltd.cltcode,bb.balamt,decode(sign(bb.balamt /*-bb.bseamt*/ +bb.balamt+bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),-1,-1*(bb.balamt /*-bb.bseamt*/ +bb.balamt+bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),bb.balamt /*-bb.bseamt*/ +bb.balamt+bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt) as netdrcr ,"
+            cSqlString = cSqlString & "select tran.cltd.cltcode,bb.balamt,decode(sign(bb.balamt /*-bb.bseamt*/ +bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),-1,-1*(bb.balamt /*-bb.bseamt*/ +bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),bb.balamt /*-bb.bseamt*/ +bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt) as netdrcr ,"
             cSqlString = cSqlString & "TRAN.cltd.cltname|| ' ' || tran.cltd.cltadd1 || ' ' || tran.cltd.cltadd2 || ' ' || tran.cltd.cltadd3 || ' ' || tran.cltd.cltcity || ' ' || tran.cltd.cltstate || ' ' || tran.cltd.cltzip As cltadd,tran.cltd.dp_id || tran.cltd.cltdpaccno As boid,"
             cSqlString = cSqlString & "decode (TRAN.cltd.bctcode, '01', TRAN.cltd.bankcode || ' ' || TRAN.cltd.bankactno, TRAN.bct.bankname || ' ' || TRAN.bct.bankactno) as bankdet,"
-            cSqlString = cSqlString & " bb.balamt as balamt1 , decode(sign(bb.balamt /*-bb.bseamt*/ +bb.balamt+bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),1,1*(bb.balamt /*-bb.bseamt*/ +bb.balamt+bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),bb.balamt /*-bb.bseamt*/ +bb.balamt+bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt) as netdrcr1  "
+            cSqlString = cSqlString & " bb.balamt as balamt1 , decode(sign(bb.balamt /*-bb.bseamt*/ +bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),1,1*(bb.balamt /*-bb.bseamt*/ +bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt),bb.balamt /*-bb.bseamt*/ +bb.vatamt+bb.servicetaxamt+bb.turnovertaxamt+bb.swachhavatarancost+bb.krissivatarancost+bb.gstamt) as netdrcr1  "
             cSqlString = cSqlString & "from tran.cltd,tran.acmast,tran.bb, tran.bct where tran.cltd.cltcode=tran.acmast.cltcode and "
             cSqlString = cSqlString & "tran.acmast.costcode=bb.costcode_bb and tran.acmast.sett_no >9999998 and bb.costcode='ASK0' and "
             cSqlString = cSqlString & "tran.cltd.bctcode=tran.bct.bctcode "
@@ -160,7 +164,7 @@ Partial Public Class clsletter
             End If
             cTableTran = New DataTable
             cTableTran = callselect(cSqlString, p_cUserId, p_cUserPassword, p_cDatabaseString, gcErrorMsg, SeFacilityCode)
-            If gcErrorMsg.Substring(0, 2) <> "" Then
+            If gcErrorMsg <> "" Then
                 cSqlString = ""
                 cSqlString = ""
                 cSqlString = cSqlString & ""
@@ -280,7 +284,7 @@ Partial Public Class clsletter
             oDataSetOutput.Tables(1).TableName = "Dttran"
 
             Dim oDataRelation5 As DataRelation
-            oDataRelation5 = oDataSetOutput.Relations.Add("Main_Tran1", oDataSetOutput.Tables("Dtmain").Columns("cltcode"), oDataSetOutput.Tables("Dttran").Columns("cltcode"))
+            oDataRelation5 = oDataSetOutput.Relations.Add("Main_Tran1", oDataSetOutput.Tables("Dtmain").Columns("cltcode"), oDataSetOutput.Tables("Dttran").Columns("cltcode"), False)
 
             CloseConnection()
             EvlaLia_Wellet = oDataSetOutput
