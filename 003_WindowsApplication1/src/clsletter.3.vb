@@ -48,13 +48,13 @@ Partial Public Class clsletter
                 Select Case p_cClientSelection
                     Case gc_ALL
                         If p_cClientFrom.Trim() <> "" And p_cClientTo.Trim() <> "" Then
-                            cWhereCondition = cWhereCondition & "P.PARTY_CODE BETWEEN '" & p_cClientFrom.Replace("'", "''") & "'"
-                            cWhereCondition = cWhereCondition & "AND '" & p_cClientTo.Replace("'", "''") & "'"
+                            cWhereCondition = cWhereCondition & " AND P.PARTY_CODE BETWEEN '" & p_cClientFrom.Replace("'", "''") & "'"
+                            cWhereCondition = cWhereCondition & " AND '" & p_cClientTo.Replace("'", "''") & "'"
                         End If
 
                     Case gc_CLIENTWISE
                         If p_cClientFrom.Trim() <> "" And p_cClientTo.Trim() <> "" Then
-                            cWhereCondition = cWhereCondition & "P.PARTY_CODE BETWEEN '" & p_cClientFrom.Replace("'", "''") & "'"
+                            cWhereCondition = cWhereCondition & " AND P.PARTY_CODE BETWEEN '" & p_cClientFrom.Replace("'", "''") & "'"
                             cWhereCondition = cWhereCondition & " AND '" & p_cClientTo.Replace("'", "''") & "'"
                         End If
 
@@ -99,7 +99,6 @@ Partial Public Class clsletter
             cSQLString = cSQLString & " and  t2.segment_code=g.segment_code and t2.exchange_code=g.exchange_code  "
             cSQLString = cSQLString & " AND t.dp_id=g.dp_id and t.dp_type=g.dp_type   "
             cSQLString = cSQLString & cWhereCondition & p_cReportcond.Replace("P.PARTY_CODE", "T.U2U9")
-            cSQLString = cSQLString & p_cReportcond.Replace("P.PARTY_CODE", "T.U2U9")
             cSQLString = cSQLString & " UNION ALL   SELECT SM.SETTLEMENT_NO SETT_NO,SM.SETTLEMENT_TYPE SETT_TYPE,T.DOC_TYPE  DOCUMENT,workdb.pkgconvertdate('dd Mon yyyy',T.INTERNAL_DOC_DATE) VOUCHER_DATE, "
             cSQLString = cSQLString & "trim(T.DOC_NO) Doc_no,P.U2U8 CLIENT_CODE,P.LONG_NAME CLIENT_NAME, "
             cSQLString = cSQLString & "T.REF_DOC_NO REF_DOC,T.NARRATION,TA.RECEIPT_PAYMENT_TYPE_CODE TYPE_CODE,TA.PARTICULAR_CODE,SC.SCRIP_NAME,T.SCRIP_CODE, "
@@ -172,6 +171,7 @@ Partial Public Class clsletter
             If dtTempTable Is Nothing Then
                 Dim lcVar As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("No Data Found", "Accounting Statement")
                 bRecordfound = False
+                Return dsData
             End If
             If dtTempTable.Rows.Count <= 0 Then
                 Dim lcVar As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("No Data Found", "Accounting Statement")
