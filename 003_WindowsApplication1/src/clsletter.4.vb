@@ -70,7 +70,7 @@ Partial Public Class clsletter
             l_cStr = l_cStr & GetString(999129)
 
             l_cStr = l_cStr & GetString(1024744)
-            l_cStr = l_cStr + l_cSubstr & p_cReportcond.Replace(GetString(970285), GetString(5403))
+            l_cStr = l_cStr + l_cSubstr
             l_cStr = l_cStr & p_cReportcond.Replace(GetString(970285), GetString(5403))
 
             l_cStr = l_cStr & GetString(1003917)
@@ -91,6 +91,7 @@ Partial Public Class clsletter
                 Dim DR As System.Windows.Forms.DialogResult
                 DR = XtraMessageBox.Show(GetString(976419), GetString(976456))
                 l_Flag = False
+                Return l_dset
             End If
 
             If l_dr.Rows.Count <= 0 Then
