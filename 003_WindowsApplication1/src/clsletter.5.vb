@@ -303,7 +303,7 @@ Partial Public Class clsletter
                         bRecordfound = False
                     End If
 
-                    If dtDataset.Rows.Count <= 0 Then
+                    If dtDataset IsNot Nothing AndAlso dtDataset.Rows.Count <= 0 Then
                         Dim dreMsg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("No records found for this selection criteria !", "CCMS")
                         bRecordfound = False
                     End If
@@ -407,6 +407,7 @@ Partial Public Class clsletter
                             dtDataset = DataAccessLayer.GetData(cSQl, p_cUserid, p_cUserPassword, p_cDatabaseString, p_cDalStatus, gc_cEncryptSQL)
 
                         End If
+                        p_bRecordfound = bRecordfound
                         Return dtDataset
                     End If
                     p_bRecordfound = bRecordfound
@@ -465,7 +466,7 @@ Partial Public Class clsletter
                         bRecordfound = False
                     End If
 
-                    If dtDataset.Rows.Count <= 0 Then
+                    If dtDataset IsNot Nothing AndAlso dtDataset.Rows.Count <= 0 Then
                         Dim dreMsg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("No records found for this selection criteria !", "CCMS")
                         bRecordfound = False
                     End If
@@ -527,7 +528,7 @@ Partial Public Class clsletter
                         bRecordfound = False
                     End If
 
-                    If dtDataset.Rows.Count <= 0 Then
+                    If dtDataset IsNot Nothing AndAlso dtDataset.Rows.Count <= 0 Then
                         Dim dreMsg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("No records found for this selection criteria !", "CCMS")
                         bRecordfound = False
                     End If
@@ -610,7 +611,7 @@ Partial Public Class clsletter
                         bRecordfound = False
                     End If
 
-                    If dtDataset.Rows.Count <= 0 Then
+                    If dtDataset IsNot Nothing AndAlso dtDataset.Rows.Count <= 0 Then
                         Dim dreMsg As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("No records found for this selection criteria !", "CCMS")
                         bRecordfound = False
                     End If
