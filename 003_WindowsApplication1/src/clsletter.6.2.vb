@@ -42,7 +42,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        cClientWhereCondi = cClientWhereCondi & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        cClientWhereCondi = cClientWhereCondi & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         cClientWhereCondi = cClientWhereCondi & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -122,7 +122,7 @@ Partial Public Class clsletter
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
             End If
-            If lodata.Rows.Count <= 0 Then
+            If lodata IsNot Nothing AndAlso lodata.Rows.Count <= 0 Then
 
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
@@ -179,7 +179,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        cClientWhereCondi = cClientWhereCondi & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        cClientWhereCondi = cClientWhereCondi & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         cClientWhereCondi = cClientWhereCondi & " In " & p_cUdsstr.Trim
                     End If
                 End If
@@ -229,7 +229,7 @@ Partial Public Class clsletter
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
             End If
-            If lodata.Rows.Count <= 0 Then
+            If lodata IsNot Nothing AndAlso lodata.Rows.Count <= 0 Then
 
                 DevExpress.XtraEditors.XtraMessageBox.Show("Data Not Available", "ZensaTro Error")
                 lbrecfound = False
