@@ -11,6 +11,7 @@ Partial Public Class clsletter
                            ByVal p_cClientSelection As String, ByVal p_cClientFrom As String, ByVal p_cClientTo As String, ByVal p_cUdsstr As String, ByVal p_cUdscond As String, ByVal p_cReportcond As String, ByVal p_cLocalOutput As String, ByVal p_cServeroutput As String, ByVal p_cUserId As String, ByVal p_cUserPassword As String, ByVal p_cDatabaseString As String, ByVal P_filter As String) As DataSet
         Dim lcSql As String = ""
         Dim lcReportcond As String = ""
+        Dim lcFiltercond As String = ""
         Dim dtHolderName, dtBank, dtDp, dtAddress, dtContact, dtPoa, dtThirdParty, dtSegment, dtNominee, dtGuardian, dtLdClose, dtDormant, dtExposure, dtSms, dtEContract, dtOnline, dtPan, dtDpClose, dtIdProof, dtDpNominee, dtDpGuardian, dtAuthorization As DataTable
         Try
             If p_nEntireClient = 0 Then
@@ -32,7 +33,7 @@ Partial Public Class clsletter
 
                     Case "Uds"
                         If p_cUdsstr.Trim <> "" Then
-                            lcReportcond = lcReportcond & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                            lcReportcond = lcReportcond & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                             lcReportcond = lcReportcond & " In " & p_cUdsstr.Trim
                         End If
                 End Select
@@ -48,6 +49,7 @@ Partial Public Class clsletter
 
             lcReportcond = lcReportcond & " and (to_date(to_char(tblclupdaterequest.dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') "
             lcReportcond = lcReportcond & " and to_date(to_char(tblclupdaterequest.dmoddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) "
+            lcFiltercond = If(P_filter.Trim <> "", P_filter, p_cReportcond.Replace("|", " "))
             lcSql = ""
             lcSql = lcSql & " Select tblclupdaterequest.NTRANNUMBER,tblclupdaterequest.NCOMMONCLIENTNUMBER,tblclupdaterequest.nreqtype,'NEW' as cstatus,tblclupdate.cpcrrequestno as CPCRNO ,"
             lcSql = lcSql & " tblclmast.CCLIENTCODE,tblldcldetails.cfirmnumber,TRIM(to_char(tblldcldetails.ncommonclientnumber))||trim(tblldcldetails.cfirmnumber) as cuniquecode,trim(tblcldetails.CPREFIX)||'  ' || trim(tblclmast.CCLIENTNAME) as CCLIENTNAME, "
@@ -70,8 +72,7 @@ Partial Public Class clsletter
             lcSql = lcSql & " and tblcldetails.NCOMMONCLIENTNUMBER=tblclupdaterequest.NCOMMONCLIENTNUMBER "
             lcSql = lcSql & " and tblclupdate.NTRANNUMBER=tblclupdaterequest.NTRANNUMBER "
             lcSql = lcSql & " and tblclupdaterequest.nreqtype not in (13,19,20,21) "
-            lcSql = lcSql & lcReportcond & p_cReportcond.Replace("|", " ")
-            lcSql = lcSql & p_cReportcond.Replace("|", " ")
+            lcSql = lcSql & lcReportcond & lcFiltercond
             lcSql = lcSql & " Union all select distinct tblclupdaterequest.NTRANNUMBER,tblclupdaterequest.NCOMMONCLIENTNUMBER,tblclupdaterequest.nreqtype,'OLD' as cstatus,tblclupdate.cpcrrequestno as CPCRNO ,"
             lcSql = lcSql & " tblclmast.CCLIENTCODE,tblldcldetails.cfirmnumber,TRIM(to_char(tblldcldetails.ncommonclientnumber))||trim(tblldcldetails.cfirmnumber) as cuniquecode,trim(tblcldetails.CPREFIX)||'  ' || trim(tblclmast.CCLIENTNAME) as CCLIENTNAME, "
             lcSql = lcSql & " tblcldetailsaudit.oldCCLIENTADDRESS1 as CCLIENTADDRESS1,tblcldetailsaudit.OLDCCLIENTADDRESS2 as CCLIENTADDRESS2,tblcldetailsaudit.OLDCCLIENTADDRESS3 as CCLIENTADDRESS3,"
@@ -96,7 +97,7 @@ Partial Public Class clsletter
             lcSql = lcSql & " and tblclupdateaudit.newcstatusflag(+)='V' "
             lcSql = lcSql & " and tblclupdateaudit.dmoddate = tblcldetailsaudit.dmoddate "
             lcSql = lcSql & " and tblclupdaterequest.nreqtype =3 "
-            lcSql = lcSql & lcReportcond & p_cReportcond.Replace("|", " ")
+            lcSql = lcSql & lcReportcond & lcFiltercond
             lcSql = lcSql & " Union all Select distinct tblclupdaterequest.NTRANNUMBER,tblclupdaterequest.NCOMMONCLIENTNUMBER,tblclupdaterequest.nreqtype,'OLD' as cstatus,tblclupdate.cpcrrequestno as CPCRNO,"
             lcSql = lcSql & " tblclmast.CCLIENTCODE,tblldcldetails.cfirmnumber,TRIM(to_char(tblldcldetails.ncommonclientnumber))||trim(tblldcldetails.cfirmnumber) as cuniquecode,trim(tblcldetails.CPREFIX)||'  ' || trim(tblclmast.CCLIENTNAME) as CCLIENTNAME, "
             lcSql = lcSql & " tblcldetails.CCLIENTADDRESS1,tblcldetails.CCLIENTADDRESS2,tblcldetails.CCLIENTADDRESS3,"
@@ -270,7 +271,7 @@ Partial Public Class clsletter
             lcSql = lcSql & " tblcladdress.dpermproofdate  as ""ProofDtOfIssue"",tblcladdress.dpermexpirydate   as ""ProofDtOfExpiry"" "
             lcSql = lcSql & " from tblcladdressupdated tblcladdress,tblclupdaterequest,tblccmkraaddressproof "
             lcSql = lcSql & " where tblclupdaterequest.ntrannumber = tblcladdress.ntrannumber"
-            lcSql = lcSql & " and tblccmkraaddressproof.caddressproofcode = tblcladdress.ccorrosproofcode"
+            lcSql = lcSql & " and tblccmkraaddressproof.caddressproofcode = tblcladdress.cpermproofcode"
             lcSql = lcSql & " and tblclupdaterequest.ncommonclientnumber=tblcladdress.ncommonclientnumber"
             lcSql = lcSql & " and tblcladdress.cpermaddressflag='Y'"
             lcSql = lcSql & " and tblclupdaterequest.nreqtype=3"
