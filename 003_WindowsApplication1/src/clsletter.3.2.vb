@@ -62,7 +62,7 @@ Partial Public Class clsletter
             cCommand = cCommand & " and tblclupdate.NTRANNUMBER=tblclupdaterequest.NTRANNUMBER "
             cCommand = cCommand & " and tblclupdaterequest.nreqtype not in (13,19,20,21) "
             cCommand = cCommand & " and nvl(trim(tblcldetails.cemailaddress),' ')!=' ' "
-            cCommand = cCommand + lccondition & p_cReportcond.Replace("|", " ")
+            cCommand = cCommand + lccondition
             cCommand = cCommand & p_cReportcond.Replace("|", " ")
             cCommand = cCommand & "  order by 1,3  "
 
