@@ -48,7 +48,7 @@ Partial Public Class clsletter
                     End If
                 ElseIf p_cClientSelection = "Uds" Then
                     If p_cUdsstr.Trim <> "" Then
-                        lcCondstring = lcCondstring & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lcCondstring = lcCondstring & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lcCondstring = lcCondstring & " In " & p_cUdsstr.Trim
                     End If
 
@@ -584,7 +584,7 @@ Partial Public Class clsletter
                     lcQuery = lcQuery & " and tblLDClContactInfo.ddateofagreement >= to_date('" & p_cFromDate & "', 'dd/mm/yyyy')"
                     lcQuery = lcQuery & " and tblLDClContactInfo.ddateofagreement <= to_date('" & p_cTodate & "', 'dd/mm/yyyy')"
                     lcQuery = lcQuery & " and tblclmast.naccounttype = tblaccounttype.naccounttype"
-                    lcQuery = lcQuery & " and tblclmast.cclientstatus = 'T'"
+                    lcQuery = lcQuery & " and tblclmast.cclientstatus = 'T'" & lcCondstring
 
 
                     lcQuery = lcQuery & " union select tblldcldetails.cowncode, tblclmast.cclientcode, " & _
@@ -611,7 +611,7 @@ Partial Public Class clsletter
                     lcQuery = lcQuery & " and tblLDClContactInfo.ddateofagreement >= to_date('" & p_cFromDate & "', 'dd/mm/yyyy')"
                     lcQuery = lcQuery & " and tblLDClContactInfo.ddateofagreement <= to_date('" & p_cTodate & "', 'dd/mm/yyyy')"
                     lcQuery = lcQuery & " and tblclmast.naccounttype = tblaccounttype.naccounttype"
-                    lcQuery = lcQuery & " and tblclmast.cclientstatus = 'T'"
+                    lcQuery = lcQuery & " and tblclmast.cclientstatus = 'T'" & lcCondstring
 
                     lodata = New DataTable
                     lodata = LD_DataTable(lcQuery, p_cUserid, p_cUserPassword, p_cDatabaseString, lcErrormsg)
