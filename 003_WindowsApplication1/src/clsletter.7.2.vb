@@ -244,6 +244,7 @@ Partial Public Class clsletter
             Return lodataset
         Catch ex As Exception
             CatchOperations(ex, Nothing)
+            p_bRecordfound = False
         End Try
     End Function
 #End Region
