@@ -76,6 +76,7 @@ Partial Public Class clsletter
             Return lodata
         Catch ex As Exception
             CatchOperations(ex, Nothing)
+            p_bRecordfound = False
         End Try
     End Function
 #End Region
