@@ -24,7 +24,7 @@ Partial Public Class clsReport
                     End If
                 Case "Uds"
                     If p_cUdsstr.Trim <> "" Then
-                        lccond = lccond & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                        lccond = lccond & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                         lccond = lccond & " In " & p_cUdsstr.Trim
                     End If
             End Select
@@ -92,7 +92,7 @@ Partial Public Class clsReport
         lcsql = lcsql & " translate(nvl(tblbankdata.cBankName,' '),'-%~!,""',' ') as CBANKNAME,"
         lcsql = lcsql & " nvl(tblbankdata.CBANKACCOUNTNUMBER,' ')  as CBANKACCOUNTNUMBER ,"
         lcsql = lcsql & " nvl(tblbankdata.CBANKMICRCODE,' ') as CBANKMICRCODE,"
-        lcsql = lcsql & " decode(nvl(trim(tblutispecificbank.CBANKNAME),' '),' ',tblbankdata.cbankname) as CacBANKNAME,"
+        lcsql = lcsql & " decode(nvl(trim(tblutispecificbank.CBANKNAME),' '),' ',tblbankdata.cbankname,tblutispecificbank.CBANKNAME) as CacBANKNAME,"
         lcsql = lcsql & " nvl(tblutispecificbank.CCHEQUENUMBER,' ') as CCHEQUENUMBER,"
         lcsql = lcsql & " nvl(tblutispecificbank.NAMOUNT,0)  as NAMOUNT,"
         lcsql = lcsql & " case when tblclmast.nAccounttype in (4,5) then ' '"
