@@ -33,7 +33,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If p_cUdsstr.Trim <> "" Then
-                    lccondition = lccondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lccondition = lccondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lccondition = lccondition & " In " & p_cUdsstr.Trim
                 End If
             End If
@@ -69,6 +69,7 @@ Partial Public Class clsReport
         lcstring = lcstring & " and tblclmast.ncommonclientnumber = tblldcldetails.ncommonclientnumber(+)"
         lcstring = lcstring & " and tblldcldetails.cfirmnumber=tblldclchqprdet.cfirmnumber "
         lcstring = lcstring & " and tblldcldpbank.cfirmnumber=tblldclchqprdet.cfirmnumber "
+        lcstring = lcstring & " and tblclmast.cclientstatus<>'D' "
         lcstring = lcstring & " and tblclmast.naccounttype in (1,3,5,7) "
         lcstring = lcstring & " and tblclmast.ncommonclientnumber =tblutispecific.ncommonclientnumber(+)"
 
@@ -173,7 +174,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If p_cUdsstr.Trim <> "" Then
-                    lccondition = lccondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lccondition = lccondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lccondition = lccondition & " In " & p_cUdsstr.Trim
                 End If
             End If
@@ -207,6 +208,7 @@ Partial Public Class clsReport
         lcstring = lcstring & " and tblclmast.ncommonclientnumber = tblldcldetails.ncommonclientnumber(+)"
         lcstring = lcstring & " and tblldcldetails.cfirmnumber=tblldclchqprdet.cfirmnumber "
         lcstring = lcstring & " and tblldcldpbank.cfirmnumber  = tblldclchqprdet.cfirmnumber "
+        lcstring = lcstring & " and tblclmast.cclientstatus<>'D' "
         lcstring = lcstring & " and tblclmast.ncommonclientnumber =tblutispecific.ncommonclientnumber(+)"
         lcstring = lcstring & " and tblutispecific.cformstatus='O' "
 
