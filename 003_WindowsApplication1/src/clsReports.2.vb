@@ -21,7 +21,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If p_cUdsstr.Trim <> "" Then
-                    lcCondition = lcCondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lcCondition = lcCondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lcCondition = lcCondition + " In " + p_cUdsstr.Trim
                 End If
             End If
@@ -60,6 +60,7 @@ Partial Public Class clsReport
         lcquery = lcquery + " and trim(tblutispecific.cproductcode) != ' ' "
         lcquery = lcquery & " and ( to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') and " & _
                            " to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) " & arrsplitstr(0)
+        lcquery = lcquery + " and tblclmast.cclientstatus<>'D' "
 
         lcquery = lcquery & " Union select to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy') as cInwarddate , tblclmast.cclientcode  as cClientId,translate(tblclmast.CCLIENTNAME,'-%~!,""',' ') as cClientname, "
         lcquery = lcquery & " decode(tblclmast.naccounttype,2,tblcdslcldetails.cBranchCode,4,tblnsdlcldetails.cbranchcode,tblldcldpbank.cBranchCode) as cBranchCode,tblutispecific.CEMPLOYEECODE as cSmcode ,tblutispecific.CAGENTCODE as cTraineecode, "
@@ -86,7 +87,7 @@ Partial Public Class clsReport
         lcquery = lcquery + " and tblutispecificbank.cdescription like 'Value Pac%' "
         lcquery = lcquery + " and trim(tblutispecific.cproductcode) != ' ' "
         lcquery = lcquery & " and ( to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & Replace(p_cFromDate, "'", "''") & "','dd/mm/yyyy') and " & _
-                           " to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) " & arrsplitstr(0)
+                           " to_date(to_char(tblclmast.DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy')<= to_date('" & Replace(p_cTodate, "'", "''") & "','dd/mm/yyyy') ) " & arrsplitstr(1)
 
 
         lcquery = lcquery + " and tblclmast.cclientstatus<>'D' "
@@ -141,7 +142,7 @@ Partial Public Class clsReport
                 End If
             ElseIf p_cClientSelection = "Uds" Then
                 If p_cUdsstr.Trim <> "" Then
-                    lcCondition = lcCondition & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lcCondition = lcCondition & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lcCondition = lcCondition + " In " + p_cUdsstr.Trim
                 End If
             End If
