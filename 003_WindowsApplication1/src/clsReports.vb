@@ -56,7 +56,7 @@ Partial Public Class clsReport
             ElseIf p_cClientSelection = "Uds" Then
                 If Not p_cUdsstr.Trim = "" Then
 
-                    lcCond = lcCond & IIf(p_cUdscond.Trim = "", " where ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
+                    lcCond = lcCond & IIf(p_cUdscond.Trim = "", " and tblclmast.cclientcode ", IIf(p_cUdscond.Trim = "and", " and tblclmast.cclientcode ", " and  tblclmast.cclientcode not "))
                     lcCond = lcCond & " In " & p_cUdsstr.Trim
 
                 End If
@@ -128,7 +128,7 @@ Partial Public Class clsReport
 
         lcStr = lcStr & " and tblclmast.ncommonclientnumber ="
         lcStr = lcStr & " tblutispecificrejA.ncommonclientnumber(+)"
-        lcStr = lcStr & " and tblutispecificrejA.Ntransactionno = 1"
+        lcStr = lcStr & " and tblutispecificrejA.Ntransactionno(+) = 1"
         lcStr = lcStr & " and tblclmast.ncommonclientnumber ="
         lcStr = lcStr & " tblutispecificrejB.ncommonclientnumber(+)"
         lcStr = lcStr & " and tblutispecificrejB.Ntransactionno(+) = 2"
@@ -160,6 +160,7 @@ Partial Public Class clsReport
         lcStr = lcStr & " and ( to_date(to_char(DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & p_cFromDate.Replace("'", "''") & "','dd/mm/yyyy') "
         lcStr = lcStr & " and to_date(to_char(DACCOUNTOPENDON,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & p_cTodate.Replace("'", "''") & "','dd/mm/yyyy') ) "
         lcStr = lcStr & " and tblclmast.cclientstatus <> 'D'"
+        lcStr = lcStr & lcCond
         lcStr = lcStr & " Order by cFormno"
 
         lodata = New DataTable

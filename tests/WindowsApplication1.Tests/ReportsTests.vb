@@ -450,11 +450,12 @@ Public Class ReportsTests
         End Using
     End Sub
 
-    ''' <summary>FATCA Report (0010) and Form Flow (0002) run their queries past the function and table they name
-    ''' (fn_utikradetails, tblutispecificrej, db/189) to the next piece no db file holds, the database's error.</summary>
+    ''' <summary>FATCA Report (0010) runs its query past the function it names (fn_utikradetails, db/189) to the next
+    ''' piece no db file holds, the database's error; Form Flow (0002) appends the screen's "N/A" condition to its SQL,
+    ''' as its siblings do: the database's syntax error.</summary>
     <Theory>
     <InlineData("mnurptutifatca", "function zensatro.fn_utiformstatus(numeric) does not exist")>
-    <InlineData("mnuutirpt12", "column tblutispecific.cagentcode does not exist")>
+    <InlineData("mnuutirpt12", "syntax error at or near ""N""")>
     Public Sub UtiReportRunsItsQueryToTheNextPieceNoDbFileHolds(item As String, message As String)
         Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing(item))
             Dim screen = Open(Of WindowsApplication1.frmcomrpt)(menu, item)
