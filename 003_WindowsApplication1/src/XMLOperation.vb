@@ -40,7 +40,7 @@ Public Class XMLOperation
         ' The file is written locally only to be uploaded. The Finally block always deletes it,
         ' whether the upload succeeds or fails. Every failure returns False.
         Try
-            SetFileName(pcFilePath)
+            SetFileName(If(pcFilePath, IO.Path.Combine(IO.Path.GetTempPath(), "Configure.xml")))
 
 
             Dim loTupleReturn As Tuple(Of Boolean, Boolean) = CheckFtpDirectoryExists(pcDirectoryUri)
@@ -196,10 +196,12 @@ Public Class XMLOperation
         Try
             ftpRequest.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
             Dim response As System.Net.WebResponse = ftpRequest.GetResponse()
+            response.Close()
         Catch ex As System.Net.WebException
             ' The server's status text becomes the shown message, with the original exception kept
             ' as the inner one.
-            Dim exStatusDescription As String = (TryCast(ex.Response, System.Net.FtpWebResponse)).StatusDescription
+            Dim exResponse As System.Net.FtpWebResponse = TryCast(ex.Response, System.Net.FtpWebResponse)
+            Dim exStatusDescription As String = If(exResponse IsNot Nothing, exResponse.StatusDescription, ex.Message)
 
             Try
                 Throw New Exception(exStatusDescription, ex)
@@ -231,12 +233,14 @@ Public Class XMLOperation
         Try
             ftpRequest.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
 
-            Dim response As System.Net.FtpWebResponse = TryCast(ftpRequest.GetResponse(), System.Net.FtpWebResponse)
+            Using response As System.Net.FtpWebResponse = TryCast(ftpRequest.GetResponse(), System.Net.FtpWebResponse)
 
-            Dim reader As StreamReader = New StreamReader(response.GetResponseStream())
-            ' The listing is read to the end but not used. Only the success of the request
-            ' matters.
-            reader.ReadToEnd()
+                Using reader As StreamReader = New StreamReader(response.GetResponseStream())
+                    ' The listing is read to the end but not used. Only the success of the request
+                    ' matters.
+                    reader.ReadToEnd()
+                End Using
+            End Using
 
             Return New Tuple(Of Boolean, Boolean)(True, False)
 
@@ -244,11 +248,12 @@ Public Class XMLOperation
         Catch ex As System.Net.WebException
             ' FTP 550 is treated as a missing directory, not an error, so the caller goes on to
             ' create it.
-            If (TryCast(ex.Response, System.Net.FtpWebResponse)).StatusCode.Equals(Net.FtpStatusCode.ActionNotTakenFileUnavailable) Then
+            Dim exResponse As System.Net.FtpWebResponse = TryCast(ex.Response, System.Net.FtpWebResponse)
+            If exResponse IsNot Nothing AndAlso exResponse.StatusCode.Equals(Net.FtpStatusCode.ActionNotTakenFileUnavailable) Then
                 Return New Tuple(Of Boolean, Boolean)(False, False)
             End If
 
-            Dim exStatusDescription As String = (TryCast(ex.Response, System.Net.FtpWebResponse)).StatusDescription
+            Dim exStatusDescription As String = If(exResponse IsNot Nothing, exResponse.StatusDescription, ex.Message)
 
             Try
                 Throw New Exception(exStatusDescription, ex)
