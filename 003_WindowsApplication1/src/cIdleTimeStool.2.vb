@@ -56,10 +56,10 @@ Public Class cIdleTimeStool
         ' span.
         If GetLastInputInfo(lastInPutInfo) Then
 
-            ' Both values are milliseconds since system start, and Integer minus UInteger is
-            ' evaluated as Long. For example, a TickCount of 125000 and a dwTime of 120000 give 5
-            ' seconds.
-            idleTime = TimeSpan.FromMilliseconds(Environment.TickCount - lastInPutInfo.dwTime)
+            ' Both values are milliseconds since system start; the TickCount bits are read as an
+            ' unsigned 32-bit value and the difference is taken modulo 2^32 as Long. For example,
+            ' a TickCount of 125000 and a dwTime of 120000 give 5 seconds.
+            idleTime = TimeSpan.FromMilliseconds(((CLng(Environment.TickCount) And &HFFFFFFFFL) - lastInPutInfo.dwTime) And &HFFFFFFFFL)
 
         End If
 
