@@ -417,12 +417,12 @@ Public Class clsShortCutMenu
             rcSQLstring = ""
             rcSQLstring += ""
             rcSQLstring += "select ReportLayoutXML, IsDefaultLayout from T_Report_layout "
-            rcSQLstring = rcSQLstring & "where ReportId=" & p_nReportid
+            rcSQLstring = rcSQLstring & "where ClientCode='" & goCurrentUser.pcClientCodeProperty.Trim.ToUpper().Replace("'", "''") & "' and ReportId=" & p_nReportid
         Else
             rcSQLstring = ""
             rcSQLstring += ""
             rcSQLstring += "select ReportLayoutXML, IsDefaultLayout from T_Report_layout "
-            rcSQLstring = rcSQLstring & "where ReportId=" & p_nReportid
+            rcSQLstring = rcSQLstring & "where ClientCode='" & goCurrentUser.pcClientCodeProperty.Trim.ToUpper().Replace("'", "''") & "' and ReportId=" & p_nReportid
             rcSQLstring = rcSQLstring & " and LayoutName = '" & p_clayoutname.Trim.Replace("'", "''") & "' "
         End If
 
@@ -438,6 +438,7 @@ Public Class clsShortCutMenu
         ' The client-code subfolder under pcTempFilesPath must already exist, or the
         ' constructor throws.
         Dim rsLogomemStream As FileStream = New FileStream(goCurrentUser.pcTempFilesPath & Path.DirectorySeparatorChar & rcxmlfilename, FileMode.Create)
+        Try
         rdtLayoutData = goDBOperation.fnGetTableRecords(rcSQLstring, goCurrentUser.pcClientCodeProperty, goCurrentUser.pcDBConnParamProperty, goCurrentUser.pcDBConnStrings(0), rcErrMsg, goCurrentUser.pcDBDriverProperty)
 
         IsDefaultLayout = False
@@ -455,7 +456,9 @@ Public Class clsShortCutMenu
         If rsLogomemStream.Length = 0 Then
             rcxmlfilename = ""
         End If
-        rsLogomemStream.Close()
+        Finally
+            rsLogomemStream.Close()
+        End Try
         Return rcxmlfilename
 
     End Function
