@@ -67,10 +67,9 @@ Public Class cls_Control
             list.Add(New Part With {.ControlName = "ctxtfhkraposcode", .Message = "Enter kra poscode"})
             list.Add(New Part With {.ControlName = "ddpfhkraappldt", .Message = "Enter kra appldt"})
             list.Add(New Part With {.ControlName = "ctxtfhkraposcode", .Message = "Enter kraposcode"})
-            ' These two names also appear in tbpgshkradetails with different prompts. Because
-            ' Equals compares names only, a merged list treats each pair as the same field.
-            list.Add(New Part With {.ControlName = "leshkracorraddproof", .Message = "Enter kra corraddproof"})
-            list.Add(New Part With {.ControlName = "ctxtshkracorrrefid", .Message = "Enter kra corrrefid"})
+            ' The first holder's own correspondence address-proof and ref-id fields.
+            list.Add(New Part With {.ControlName = "lefhkracorraddressproof", .Message = "Enter kra corraddproof"})
+            list.Add(New Part With {.ControlName = "ctxtfhkracorrrefid", .Message = "Enter kra corrrefid"})
             Return list
         End Function
 
