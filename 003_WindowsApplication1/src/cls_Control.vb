@@ -60,7 +60,7 @@ Public Class cls_Control
             cItems.Add(New cls_Control.Part() With {.ControlName = "cmbTitle", .Message = "Select the appropriate title for the client."})
             cItems.Add(New cls_Control.Part() With {.ControlName = "cmbSource", .Message = "Select the appropriate lead source for the client."})
             cItems.Add(New cls_Control.Part() With {.ControlName = "cmbadvisiorName", .Message = "Select the appropriate advisor for the client."})
-            cItems.Add(New cls_Control.Part() With {.ControlName = "cmbRegion", .Message = "Select the appropriate advisor for the client."})
+            cItems.Add(New cls_Control.Part() With {.ControlName = "cmbRegion", .Message = "Select the appropriate region for the client."})
 
             cItems.Add(New cls_Control.Part() With {.ControlName = "cmbType", .Message = "Select the correct CP Type."})
             cItems.Add(New cls_Control.Part() With {.ControlName = "cmbStatus", .Message = "Select the appropriate status for the client."})
