@@ -327,10 +327,10 @@ Partial Public Class clsCDSLcomparequery
                 getCDSLquery = getCDSLquery & " FROM "
                 getCDSLquery = getCDSLquery & "client ccont, "
                 getCDSLquery = getCDSLquery & " cont_cp_dp_mapping cddp,  "
-                getCDSLquery = getCDSLquery & "cont_client_personal_data cl left join  CONT_CONTACT_ADDRESS_DETAILS  cont_add on cont_add.client_id = cl.nsdl_client_id "
+                getCDSLquery = getCDSLquery & "cont_client_personal_data cl left join  CONT_CONTACT_ADDRESS_DETAILS  cont_add on cont_add.client_id = cl.nsdl_client_id and cont_add.bo_type = 'BT' and cont_add.address_type = '02' "
                 getCDSLquery = getCDSLquery & " left join cont_country CNT on cont_add.country=cnt.country_cd LEFT join "
-                getCDSLquery = getCDSLquery & "cont_nominee  on cont_nominee.client_id = cl.nsdl_client_id left join  cont_service_category ctype on cl.nsdl_client_id = ctype.client_id, "
-                getCDSLquery = getCDSLquery & "cont_relationship_type,cont_relationship_type,cont_entity cent "
+                getCDSLquery = getCDSLquery & "cont_nominee  on cont_nominee.client_id = cl.nsdl_client_id and cont_nominee.bo_type = 'BT' and cont_nominee.relationship_type = 'NO' left join  cont_service_category ctype on cl.nsdl_client_id = ctype.client_id, "
+                getCDSLquery = getCDSLquery & "cont_relationship_type,cont_entity cent "
                 getCDSLquery = getCDSLquery & "where "
                 ' Ids starting with NS are excluded. The test is case sensitive under Oracle's
                 ' default binary comparison.
@@ -343,20 +343,17 @@ Partial Public Class clsCDSLcomparequery
                 ' Only the BT address with address_type '02' is joined.
                 ' nvl(cont_nominee.bo_type,'BT') keeps clients with no nominee row while dropping
                 ' nominee rows of other bo_types.
-                getCDSLquery = getCDSLquery & "cont_add.bo_type(+) = 'BT' and nvl(cont_nominee.bo_type,'BT') = 'BT' AND  "
+                getCDSLquery = getCDSLquery & "nvl(cont_nominee.bo_type,'BT') = 'BT' AND  "
                 ' This equality has no (+), so a row is kept only when its nominee
                 ' relationship_type_cd matches a cont_relationship_type row. A NULL on either side
                 ' drops the row.
-                getCDSLquery = getCDSLquery & "cont_add.address_type (+) = '02' AND Cont_nominee.relationship_type_cd = cont_relationship_type.relationship_type_cd and "
+                getCDSLquery = getCDSLquery & "Cont_nominee.relationship_type_cd = cont_relationship_type.relationship_type_cd and "
                 ' NOT IN is not true when sebi_type is NULL, so a client with no
                 ' cont_service_category row, or with a NULL type, is excluded even though ctype is
                 ' left joined. nvl(relationship_type_cd,'01') = '01' keeps nominee rows of type
                 ' '01' and rows with no type.
                 getCDSLquery = getCDSLquery & "nvl(Cont_nominee.relationship_type_cd,'01') = '01' and ctype.sebi_type not in (50,60,70) and "
-                getCDSLquery = getCDSLquery & "cont_relationship_type.relationship_cd(+) = cont_nominee.relationship and "
-                getCDSLquery = getCDSLquery & "cont_nominee.bo_type(+)           = 'BT' and "
-                getCDSLquery = getCDSLquery & "cont_nominee.relationship_type(+) = 'NO' and "
-                getCDSLquery = getCDSLquery & "cl.nsdl_client_id = cont_nominee.client_id(+) and "
+                getCDSLquery = getCDSLquery & "cont_relationship_type.relationship_cd = cont_nominee.relationship and "
                 ' Only BT rows are kept, and ccont must share cl's bo_type.
                 getCDSLquery = getCDSLquery & "cl.bo_type    = 'BT' and "
                 getCDSLquery = getCDSLquery & "cl.bo_type    = ccont.bo_type and "
@@ -451,8 +448,8 @@ Partial Public Class clsCDSLcomparequery
                 getCDSLquery = ""
                 ' This variant reads account data through the bririvio link. Its nominee slots are
                 ' ranked by NOMINATION_ID and relationship instead of by SEQUENCE_NO.
-                getCDSLquery = getCDSLquery & "--CDSL OPENED------------ "
-                getCDSLquery = getCDSLquery & "  SELECT DISTINCT  --distinct client_code as ClientCode,CL_NAME1 as Name,Client_Actype_name ACType, CL_OPEN_DT as OpenedDate, ClB.acct_no as Client_Actype_name, Client_Actype_name ACstatus ,CL_CLOSURE_DT "
+                getCDSLquery = getCDSLquery & "/*CDSL OPENED------------*/ "
+                getCDSLquery = getCDSLquery & "  SELECT DISTINCT  /*distinct client_code as ClientCode,CL_NAME1 as Name,Client_Actype_name ACType, CL_OPEN_DT as OpenedDate, ClB.acct_no as Client_Actype_name, Client_Actype_name ACstatus ,CL_CLOSURE_DT*/ "
                 ' Source is the constant CDSL and Client_ID is the account number, with no prefix
                 ' test as in the first variant.
                 getCDSLquery = getCDSLquery & "    CL.ACCT_NO AS Client_ID,'CDSL' AS SOURCE,cl.CL_NAME1 as Name,apbu.BRANCH_ID, nvl(c.branch_cl_cd,' ') as branch_cl_cd,Cl.CL_ADD1 Add1,CL.CL_ADD2 Add2,CL.CL_ADD3 add3, "
