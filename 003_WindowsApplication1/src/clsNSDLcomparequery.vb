@@ -133,9 +133,9 @@ Public Class clsNSDLcomparequery
                 strQry = strQry & " ,GREATEST(NVL(LOC.AC_MODIFICATION_DATE_CWL,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(LOC.AC_EXECUTION_DATE,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
                 ' The comparison appended next attaches to this bracketed expression, so the lower
                 ' bound reads as the expression followed by > and the from-date.
-                strQry = strQry & " )"
-                ' Bounds are added only when p_EntireDate is 0; any other value leaves the WHERE
-                ' exactly as built above.
+                strQry = strQry & " ) )"
+                ' Bounds are added only when p_EntireDate is 0; for any other value the WHERE is
+                ' completed after the Select with a test that every row passes.
                 If p_EntireDate = 0 Then
                     ' Both arms append identical text. A change to one bound has to be made in
                     ' both, or p_modified starts changing the result.
@@ -154,7 +154,7 @@ Public Class clsNSDLcomparequery
                         strQry = strQry & " DECODE(LOC.AC_MODIFICATION_DATE_CWL,NULL,"
                         strQry = strQry & " GREATEST(TO_DATE('1970-01-01','YYYY-MM-DD'),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
                         strQry = strQry & " ,GREATEST(NVL(LOC.AC_MODIFICATION_DATE_CWL,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(LOC.AC_EXECUTION_DATE,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
-                        strQry = strQry & " )"
+                        strQry = strQry & " ) )"
                         ' The upper bound is inclusive but also falls at midnight. A value
                         ' carrying a time of day later than midnight on the to-date therefore
                         ' falls outside it.
@@ -167,7 +167,7 @@ Public Class clsNSDLcomparequery
                         strQry = strQry & " DECODE(LOC.AC_MODIFICATION_DATE_CWL,NULL,"
                         strQry = strQry & " GREATEST(TO_DATE('1970-01-01','YYYY-MM-DD'),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
                         strQry = strQry & " ,GREATEST(NVL(LOC.AC_MODIFICATION_DATE_CWL,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(LOC.AC_EXECUTION_DATE,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
-                        strQry = strQry & " )"
+                        strQry = strQry & " ) )"
                         strQry = strQry & "<=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
                     End If
                 End If
@@ -243,7 +243,7 @@ Public Class clsNSDLcomparequery
                 strQry = strQry & " DECODE(LOC.AC_MODIFICATION_DATE_CWL,NULL,"
                 strQry = strQry & " GREATEST(TO_DATE('1970-01-01','YYYY-MM-DD'),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
                 strQry = strQry & " ,GREATEST(NVL(LOC.AC_MODIFICATION_DATE_CWL,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(LOC.AC_EXECUTION_DATE,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
-                strQry = strQry & " )"
+                strQry = strQry & " ) )"
                 If p_EntireDate = 0 Then
                     ' Both arms are identical, as in case 1.
                     If p_modified = 1 Then
@@ -253,7 +253,7 @@ Public Class clsNSDLcomparequery
                         strQry = strQry & " DECODE(LOC.AC_MODIFICATION_DATE_CWL,NULL,"
                         strQry = strQry & " GREATEST(TO_DATE('1970-01-01','YYYY-MM-DD'),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
                         strQry = strQry & " ,GREATEST(NVL(LOC.AC_MODIFICATION_DATE_CWL,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(LOC.AC_EXECUTION_DATE,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
-                        strQry = strQry & " )"
+                        strQry = strQry & " ) )"
                         strQry = strQry & "<=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
                     Else
                         strQry = strQry & ">"
@@ -262,7 +262,7 @@ Public Class clsNSDLcomparequery
                         strQry = strQry & " DECODE(LOC.AC_MODIFICATION_DATE_CWL,NULL,"
                         strQry = strQry & " GREATEST(TO_DATE('1970-01-01','YYYY-MM-DD'),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
                         strQry = strQry & " ,GREATEST(NVL(LOC.AC_MODIFICATION_DATE_CWL,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(LOC.AC_EXECUTION_DATE,TO_DATE('1970-01-01','YYYY-MM-DD')),NVL(BEN_DTLS_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_3_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_4_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_5_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT),NVL(BEN_ADDR_2_WORK.LASTUPDATEDT_WORK,LOC.LASTUPDATEDT))"
-                        strQry = strQry & " )"
+                        strQry = strQry & " ) )"
                         strQry = strQry & "<=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
                     End If
                 End If
@@ -867,16 +867,16 @@ Public Class clsNSDLcomparequery
                 strQry = strQry & " BEN_ADDR_4_WORK.PIN_CODE_WORK as ""PIN CODE (PERMANENT 2"",  "
                 strQry = strQry & " BEN_ADDR_5_WORK.CATEGORY_CODE_WORK as ""ADDRESS TYPE CODE 5"",  "
                 strQry = strQry & " BEN_ADDR_5_WORK.PIN_CODE_WORK as ""PIN CODE (PERMANENT 3"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK)  as ""BLANK"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""1ST ADDRESS LINE 3"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""1ST ADDRESS LINE 2"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""1ST ADDRESS LINE 1"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""1ST CITY"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""1ST PINCODE"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""BLANK"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""PIN CODE (COMMUNICATION)"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE1_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE1,BEN_ADDR_2_WORK.LINE1_WORK)  as ""BLANK"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE2_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE2,BEN_ADDR_2_WORK.LINE2_WORK) as ""1ST ADDRESS LINE 3"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE3_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE3,BEN_ADDR_2_WORK.LINE3_WORK) as ""1ST ADDRESS LINE 2"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE4_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE4,BEN_ADDR_2_WORK.LINE4_WORK) as ""1ST ADDRESS LINE 1"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE5_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE5,BEN_ADDR_2_WORK.LINE5_WORK) as ""1ST CITY"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE6_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE6,BEN_ADDR_2_WORK.LINE6_WORK) as ""1ST PINCODE"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE7_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE7,BEN_ADDR_2_WORK.LINE7_WORK) as ""BLANK"",   "
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE8_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE8,BEN_ADDR_2_WORK.LINE8_WORK) as ""PIN CODE (COMMUNICATION)"",   "
                 strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""PHONE NUMBER"",   "
-                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE10_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE10,BEN_ADDR_2_WORK.LINE10_WORK) as ""EMAIL ID"","
+                strQry = strQry & " Decode(BEN_ADDR_2_WORK.LINE11_WORK,TO_CHAR(""0""),BEN_ADDR_2.LINE11,BEN_ADDR_2_WORK.LINE11_WORK) as ""EMAIL ID"","
                 ' This takes the fifth non-empty comma-separated piece of the work holders text.
                 ' The pattern [^,]+ skips empty fields, so a,b,,c,d,e gives e, and fewer than five
                 ' pieces gives NULL.
@@ -968,16 +968,16 @@ Public Class clsNSDLcomparequery
                 strQry = strQry & " CASE WHEN BEN_ADDR_4_WORK.PIN_CODE_WORK IS NULL  THEN TO_CHAR(BEN_ADDR_4.PIN_CODE)  ELSE TO_CHAR(BEN_ADDR_4_WORK.PIN_CODE_WORK)  END as ""PIN CODE (PERMANENT 2"",  "
                 strQry = strQry & " CASE WHEN BEN_ADDR_5_WORK.CATEGORY_CODE_WORK IS NULL  THEN TO_CHAR(BEN_ADDR_5.CATEGORY_CODE)  ELSE TO_CHAR(BEN_ADDR_5_WORK.CATEGORY_CODE_WORK)  END as ""ADDRESS TYPE CODE 5"",  "
                 strQry = strQry & " CASE WHEN BEN_ADDR_5_WORK.PIN_CODE_WORK IS NULL  THEN TO_CHAR(BEN_ADDR_5.PIN_CODE)  ELSE TO_CHAR(BEN_ADDR_5_WORK.PIN_CODE_WORK)  END as ""PIN CODE (PERMANENT 3"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""BLANK"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""1ST ADDRESS LINE 3"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""1ST ADDRESS LINE 2"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as  ""1ST ADDRESS LINE 1"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""1ST CITY"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""1ST PINCODE"","
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""BLANK"","
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""PIN CODE (COMMUNICATION)"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE1,TO_CHAR(0),BEN_ADDR_2_WORK.LINE1_WORK,BEN_ADDR_2.LINE1)  as ""BLANK"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE2,TO_CHAR(0),BEN_ADDR_2_WORK.LINE2_WORK,BEN_ADDR_2.LINE2)  as ""1ST ADDRESS LINE 3"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE3,TO_CHAR(0),BEN_ADDR_2_WORK.LINE3_WORK,BEN_ADDR_2.LINE3)  as ""1ST ADDRESS LINE 2"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE4,TO_CHAR(0),BEN_ADDR_2_WORK.LINE4_WORK,BEN_ADDR_2.LINE4)  as  ""1ST ADDRESS LINE 1"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE5,TO_CHAR(0),BEN_ADDR_2_WORK.LINE5_WORK,BEN_ADDR_2.LINE5)  as ""1ST CITY"",  "
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE6,TO_CHAR(0),BEN_ADDR_2_WORK.LINE6_WORK,BEN_ADDR_2.LINE6)  as ""1ST PINCODE"","
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE7,TO_CHAR(0),BEN_ADDR_2_WORK.LINE7_WORK,BEN_ADDR_2.LINE7)  as ""BLANK"","
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE8,TO_CHAR(0),BEN_ADDR_2_WORK.LINE8_WORK,BEN_ADDR_2.LINE8)  as ""PIN CODE (COMMUNICATION)"",  "
                 strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""PHONE NUMBER"",  "
-                strQry = strQry & " Decode(BEN_ADDR_2.LINE10,TO_CHAR(0),BEN_ADDR_2_WORK.LINE10_WORK,BEN_ADDR_2.LINE10)  as ""EMAIL ID"","
+                strQry = strQry & " Decode(BEN_ADDR_2.LINE11,TO_CHAR(0),BEN_ADDR_2_WORK.LINE11_WORK,BEN_ADDR_2.LINE11)  as ""EMAIL ID"","
                 ' This is the same fifth-piece rule as case 9, taken from the work holders text.
                 strQry = strQry & "REGEXP_SUBSTR(BEN_DTLS_WORK.ACCOUNT_HOLDERS_CONCAT_CWL, '[^,]+', 1, 5) as ""PAN NO"""
                 strQry = strQry & " From MST_BEN_DTLS LOC"
@@ -1094,7 +1094,7 @@ Public Class clsNSDLcomparequery
             ' bounds differ, and both are based on LASTTXNDT.
             Case 12
                 strQry = ""
-                strQry = strQry & "SELECT DISTINCT BEN_DTLS.LASTTXNDT AS ""ACTIVITY DATE"", "
+                strQry = strQry & "SELECT DISTINCT Ben.LASTTXNDT AS ""ACTIVITY DATE"", "
                 strQry = strQry & "Loc.ACCOUNT_HOLDERS_CONCAT_CWL AS ""CDSL APPLICATION ID"", "
                 strQry = strQry & "Loc.TERMINAL_NODE_CODE As ""CDSL TERMINAL BRANCH ID"", "
                 strQry = strQry & "Loc.AC_DEMAT_DATE AS ""AC OPEN DATE"", "
@@ -1155,15 +1155,20 @@ Public Class clsNSDLcomparequery
                     If p_modified = 1 Then
                         ' The bounds follow the same exclusive-lower and inclusive-upper rule as
                         ' case 11, applied to LASTTXNDT.
-                        strQry = strQry & " AND  " & "BEN_DTLS.LASTTXNDT >" & "TO_DATE(" & "'" & p_FromDate & "'" & ",'YYYY-MM-DD')"
-                        strQry = strQry & " AND  " & "BEN_DTLS.LASTTXNDT <=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
+                        strQry = strQry & " AND  " & "Ben.LASTTXNDT >" & "TO_DATE(" & "'" & p_FromDate & "'" & ",'YYYY-MM-DD')"
+                        strQry = strQry & " AND  " & "Ben.LASTTXNDT <=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
                     Else
                         ' Same text as the arm above; keep the two in step.
-                        strQry = strQry & " AND  " & "BEN_DTLS.LASTTXNDT >" & "TO_DATE(" & "'" & p_FromDate & "'" & ",'YYYY-MM-DD')"
-                        strQry = strQry & " AND  " & "BEN_DTLS.LASTTXNDT <=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
+                        strQry = strQry & " AND  " & "Ben.LASTTXNDT >" & "TO_DATE(" & "'" & p_FromDate & "'" & ",'YYYY-MM-DD')"
+                        strQry = strQry & " AND  " & "Ben.LASTTXNDT <=" & "TO_DATE(" & "'" & p_ToDate & "'" & ",'YYYY-MM-DD')"
                     End If
                 End If
         End Select
+        ' Cases 1 to 8 end their WHERE with a bare date expression; without bounds it is
+        ' completed with a test that every row passes.
+        If p_EntireDate <> 0 AndAlso p_option >= 1 AndAlso p_option <= 8 Then
+            strQry = strQry & " IS NULL OR 1 = 1"
+        End If
         ' Option Compare Text makes this test case-insensitive, so cksinon also turns the step on.
         ' The default Nothing never matches, so callers that omit the argument get plain SQL back.
         If gcKSINSQL = "CKSINON" Then
