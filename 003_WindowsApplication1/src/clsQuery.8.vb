@@ -322,9 +322,10 @@ Partial Public Class clsquery
 
 
         Catch ex As Exception 'MARK FOR TRACING ERROR
-            ' The exception is passed to ErrorHandler and not rethrown, so the caller gets no
-            ' signal that the fragments are incomplete.
+            ' The exception is passed to ErrorHandler and then rethrown, so the caller knows
+            ' that the fragments are incomplete.
             Call modGlobal.ErrorHandler(ex, Me)
+            Throw
 
         End Try
 
