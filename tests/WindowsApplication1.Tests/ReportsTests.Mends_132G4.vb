@@ -7,11 +7,7 @@ Partial Public Class ReportsTests
     <Fact>
     Public Sub UtiBankStatusReportGivesTheCdslClientItsDematAccount()
         Using menu = LoggedInMenu()
-            Dim screen = Open(Of WindowsApplication1.frmRptAll)(menu, "mnuRptUTIBankStatus")
-            CType(Member(screen, "ddpFromDate"), DevExpress.XtraEditors.DateEdit).EditValue = New Date(2000, 1, 1)
-            CType(Member(screen, "ddpTodate"), DevExpress.XtraEditors.DateEdit).EditValue = Date.Today
-            Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Preview", "BarManagerRptAll")))
-            Dim grid = CType(Member(screen, "grvwmain"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim grid = PreviewedGrid(menu, "mnuRptUTIBankStatus")
             Dim cdsl = Enumerable.Range(0, grid.RowCount).Single(Function(r) CInt(grid.GetRowCellValue(r, "NCOMMONCLIENTNUMBER")) = 2901)
             Assert.Equal("12033500", Convert.ToString(grid.GetRowCellValue(cdsl, "Demat ID")))
             Assert.Equal("50100012901", Convert.ToString(grid.GetRowCellValue(cdsl, "Dividend Bank ACC No")))
