@@ -179,7 +179,6 @@ Partial Public Class UsrStockHolding
                 lcString = lcString & " From Proxy_Holder_Master Where Proxy_Holder_Master_Field = 'GEN'"
                 With leproxygender
                     .Properties.DataSource = DataHelper.ToDataTable(lcString, cnStr, gcDbUser, oorahelp(0), lcerror, Nothing).DefaultView
-                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Code", 10, "Description"))
                     .Properties.DisplayMember = "Code"
                     .Properties.ValueMember = "Code"
@@ -204,7 +203,6 @@ Partial Public Class UsrStockHolding
                 lcString = lcString & "Select Holding_Type Code From Stock_Holding_Type"
                 With lestockholdingtype
                     .Properties.DataSource = DataHelper.ToDataTable(lcString, cnStr, gcDbUser, oorahelp(0), lcerror, Nothing).DefaultView
-                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("Code", 20, "Code"))
                     .Properties.DisplayMember = "Code"
                     .Properties.ValueMember = "Code"
@@ -226,7 +224,6 @@ Partial Public Class UsrStockHolding
                 lcString = lcString & "Select KAF_Code,KAF_Name From KAF"
                 With lestockkaf
                     .Properties.DataSource = DataHelper.ToDataTable(lcString, cnStr, gcDbUser, oorahelp(0), lcerror, Nothing).DefaultView
-                    .Properties.Columns.Clear()
                     .Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo("KAF_Code", 4, "Description"))
                     .Properties.DisplayMember = "KAF_Code"
                     ' The code is displayed but EditValue holds KAF_Name.

@@ -31,7 +31,6 @@ Partial Public Class UsrStockHolding
                 lsTemp += vbCrLf & "    a.scheme_status" & vbCrLf
 
                 lestockkrastatus.Properties.DataSource = Init_connectionandGetDatatable(lsTemp, gsBrokDb, gsBrokWebsvc, gcServiceWhere(0), lsErrormesg, Nothing).DefaultView
-                lestockkrastatus.Properties.Columns.Clear()
                 Dim lnColIndex As Integer = lestockkrastatus.Properties.Columns.Add(New LookUpColumnInfo("scheme_status", 15, "scheme_status"))
                 lestockkrastatus.Properties.DisplayMember = "scheme_status"
                 lestockkrastatus.Properties.ValueMember = "scheme_status"
@@ -100,7 +99,6 @@ Partial Public Class UsrStockHolding
                 lsTemp += vbCrLf & "    CatLedgName " & vbCrLf
 
                 leStockNriCategory.Properties.DataSource = Init_connectionandGetDatatable(lsTemp, gsBrokDb, gsBrokWebsvc, gcServiceWhere(0), lsErrormesg, Nothing).DefaultView
-                leStockNriCategory.Properties.Columns.Clear()
                 leStockNriCategory.Properties.Columns.Add(New LookUpColumnInfo("CatLedgName", 15, "CatLedgName"))
                 leStockNriCategory.Properties.DisplayMember = "CatLedgName"
                 leStockNriCategory.Properties.ValueMember = "CatLedgName"
