@@ -512,7 +512,7 @@ Public Class UtiMastersTests
             ' The first user by id: the seeded companies' users (db/161_companies.sql) come before CCMADMIN.
             Assert.Equal("CCM0001", CStr(Masters.Member(screen, "ctxtUserID").Text))
             Masters.Click(screen, "Add")
-            ' Leaving the group box on a group not yet approved (BROPS, db/172_h52c.sql) keeps the user in it.
+            ' Leaving the group box on a group not yet approved (BROPS, db/172_user_approvals.sql) keeps the user in it.
             Dim group = CType(Masters.Member(screen, "leGroup"), DevExpress.XtraEditors.BaseEdit)
             group.EditValue = "BROPS"
             Dim leaving As New System.ComponentModel.CancelEventArgs()
