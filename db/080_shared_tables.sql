@@ -1,5 +1,5 @@
--- Tables that the screens of several groups read and write: one definition each, with the columns that every
--- group's SQL names; each group's db file adds its own rows, naming its columns.
+-- Tables that several families of screens read and write: one definition each, with the columns that every
+-- family's SQL names; each family's db file adds its own rows, naming its columns.
 
 -- The schemas of the users the database links log in as (user_db_links): the L&D back office LDBO, the CDSL and NSDL
 -- depositories DPCDSL and DPNSDL, the master data LDMDM. A name over a link is in its user's schema; what a schema

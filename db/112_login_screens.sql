@@ -1,4 +1,4 @@
--- Login screens (issue 12): the change of password of FrmChangePswd.
+-- Login screens: the change of password of FrmChangePswd.
 
 -- ZENSATRO.Sp_changepassword: the login icoption takes the new password (a user may change its own
 -- password; the screen has checked the old one by logging in with it). "99" and the message on success.

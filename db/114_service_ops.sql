@@ -1,4 +1,4 @@
--- What the service operations of issue 14 read.
+-- What the service operations read.
 
 -- ZENSATRO_LoginDet: CCMADMIN may log in to the common branch HO (tblccmiesubbranch), whose LD, CDSL and NSDL
 -- branch codes and LD firm tblcommonbrmast gives, as the client's branch filters map them (generalmodule.14.vb).

@@ -1,4 +1,4 @@
--- Data of the client's shared helpers (group shared-helpers).
+-- Data of the client's shared helpers.
 -- Grid layouts: FrmLayout saves a grid's layout file into tblccmlayout.creportlayout as a BLOB (bound as binary),
 -- and clsShortCutMenu.GetDefaultLayout and frmMenu read it back as bytes, so the column holds bytes.
 ALTER TABLE zensatro.tblccmlayout ALTER COLUMN creportlayout TYPE bytea USING convert_to(creportlayout, 'UTF8');

@@ -1,4 +1,4 @@
--- Data of the L&D brokerage masters (group B-LD-brokerage). The screens name these tables over the database link
+-- Data of the L&D brokerage masters. The screens name these tables over the database link
 -- @CMLDLINK, which the Oracle stand-in drops (the link points back at this database).
 
 -- Firms: the brokerage screens' firm list (FrmDpBase.GetFirmList) and firm check boxes.

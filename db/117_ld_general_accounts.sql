@@ -1,4 +1,4 @@
--- Setup accounts (frmSetupAccounts, group B-LD-general-masters): the back office's own accounts ("Fa" codes of ldfibs,
+-- Setup accounts (frmSetupAccounts): the back office's own accounts ("Fa" codes of ldfibs,
 -- db/080) with their cheque name and banks, address and e-mail, read over the link @cmldlink (schema ldbo).
 
 -- The account types the screen offers (a new account takes the third) and the account group each belongs to.

@@ -1,4 +1,4 @@
--- Data of the L&D general masters (group B-LD-general-masters) whose SQL is plain: the depository, trading member
+-- Data of the L&D general masters whose SQL is plain: the depository, trading member
 -- and courier/introducer/analyst masters. Their SQL names some tables as ldbo.table@cmldlink (the link is this
 -- database, OracleSql drops it): ldbo is a schema here. Each procedure takes the screen's arguments in the screen's
 -- order, the result text first (OUT: "99 " and a message when done, "98 " and the reason otherwise; the screens show it from the second or the third character on).

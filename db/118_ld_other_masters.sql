@@ -1,4 +1,4 @@
--- Data of the L&D other masters (group B-LD-other-masters): their tables, the procedures their Save and Delete
+-- Data of the L&D other masters: their tables, the procedures their Save and Delete
 -- call (each answers "99" and its message on success), and the exchanges, accounts and book groups their lookups
 -- list. The screens name these tables over the database link @CMLDLINK, which the Oracle stand-in drops.
 

@@ -1,4 +1,4 @@
--- Branch and terminal screens (group B-LD-branch-terminal): the tables their SQL reads and the save
+-- Branch and terminal screens: the tables their SQL reads and the save
 -- procedures they call through LD_ExecProcedure (OUT oresult first, "99" + message on success, as the
 -- screens read it). The L&D screens name the tables over @cmldlink, which the Oracle stand-in drops.
 

@@ -1,4 +1,4 @@
--- Other masters (client screen group B-other-masters): the tables the screens read and the procedures
+-- Other masters: the tables the screens read and the procedures
 -- their Save and Delete call (ZENSATRO.sp_...). Each procedure takes the screen's arguments in the
 -- screen's order: the result text first (OUT: "99" and a message when done, "98Error..." with the
 -- reason otherwise), then the mode ("I" add, "U" edit, "D" delete) and the record's fields.

@@ -1,4 +1,4 @@
--- Administration and utilities (client screen group D-admin-utilities): the roles that the screens check,
+-- Administration and utilities: the roles that the screens check,
 -- the procedures that create users, give roles and set each user's menu, and the tables the utility
 -- screens read and write.
 -- Users are database logins and roles database roles (dba_role_privs, 020_dictionary.sql), as in Oracle:

@@ -1,4 +1,4 @@
--- Client master (client screen groups A1-client-master and A1-client-master-tabs): the NSDL accounts migrated
+-- Client master: the NSDL accounts migrated
 -- from another depository system that View NSDL MultiDP Record (frmShowMultiDPNSDL) shows and corrects, the
 -- NSDL depository's lookups it joins over CMNSDLLINK (schema dpnsdl), and the procedure its Save calls.
 

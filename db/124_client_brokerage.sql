@@ -1,4 +1,4 @@
--- Data of the client brokerage screens (group A2-brokerage-company, its brokerage half).
+-- Data of the client brokerage screens.
 
 -- Brokerage reduction (FrmBrokerageRedem), its confirmation (FrmBrokRedemConf) and file generation (FrmBrokFileGen):
 -- the slabs a reduction may propose, the clients' requests, and the days after which a request lapses.

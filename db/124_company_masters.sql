@@ -1,4 +1,4 @@
--- Company masters (client screen group A2-brokerage-company, the company half): the L&D tables that the CTCL IP
+-- Company masters: the L&D tables that the CTCL IP
 -- branch master and the direct client master read over @CMLDLINK (ldbo.X, which db/990 makes a view of zensatro's)
 -- and the procedures their Save and Delete call. Each procedure answers "99" and its message when done, "98" and the
 -- reason otherwise; the direct client master reads its message from the fourth character on ("99~...").

@@ -1,4 +1,4 @@
--- The CDSL and NSDL masters (group B-CDSL-NSDL-masters): the depository back offices' master tables that the
+-- The CDSL and NSDL masters: the depository back offices' master tables that the
 -- screens read over @cmcdsllink (schema dpcdsl) and @cmnsdllink (schema dpnsdl), one copy in each schema, and
 -- the procedures their Save and Delete call (the iuact/icuact argument: I add, U change, D delete).
 DO $$

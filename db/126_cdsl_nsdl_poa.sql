@@ -1,8 +1,8 @@
--- Data of the CDSL and NSDL masters' POA half (group B-CDSL-NSDL-masters): the POA category, holiday, NBFC POA slip
+-- Data of the CDSL and NSDL masters' POA half: the POA category, holiday, NBFC POA slip
 -- book, CDSL charges and the CDSL and NSDL POA masters. Tables named as table@cmldlink are in ldbo, @cmcdsllink in
 -- dpcdsl, @cmnsdllink in dpnsdl (the links point at this database; OracleSql drops them), the others in zensatro. The
 -- procedures take the screens' arguments in the screens' order, the result text first ("99" and the message when
--- done; another code and the reason otherwise). Tables the other half of the group may name too are made only when
+-- done; another code and the reason otherwise). Tables the other CDSL and NSDL masters may name too are made only when
 -- missing.
 
 CREATE SCHEMA IF NOT EXISTS ldbo;

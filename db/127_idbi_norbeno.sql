@@ -1,4 +1,4 @@
--- NORBENO (IDBI) masters (client screen group B-IDBI-UTI-masters, its NORBENO screens): the tables the
+-- NORBENO (IDBI) masters: the tables the
 -- screens read and the procedures their Save and Delete call (ZENSATRO.SP_IDBI...). Each procedure takes
 -- the screen's arguments in the screen's order: the result text first (OUT: "99" and a message when done,
 -- "98Error..." with the reason otherwise), then the mode ("I" add, "U" edit, "D" delete) and the fields.

@@ -1,4 +1,4 @@
--- UTI masters (client screen group B-IDBI-UTI-masters, the UTI part): the tables the screens read and the
+-- UTI masters: the tables the screens read and the
 -- procedures their Save and Delete and the bulk master picker (frmAddBulkMasters) call. Each procedure takes the
 -- screen's arguments in the screen's order: the result text first (OUT: "99" and a message when done, "98Error..."
 -- with the reason otherwise), then the mode ("I" add, "U" edit, "D" delete) and the record's fields.
@@ -260,7 +260,7 @@ CREATE TABLE zensatro.tblutioraprofile (
 
 -- The L&D client details that NACH registration and SIP details look a client up in (by its terminal id, the UCC
 -- code): its mobile, e-mail, cheque print name and its DP bank with the bank's MICR, IFSC and RTGS name. The client
--- tables are also other groups' (db/122, db/124, db/129), hence IF NOT EXISTS.
+-- tables are also other screens' (db/122, db/124, db/129), hence IF NOT EXISTS.
 CREATE TABLE IF NOT EXISTS zensatro.tblldclchqprdet (ncommonclientnumber numeric);
 ALTER TABLE zensatro.tblldclchqprdet ADD COLUMN IF NOT EXISTS cfirmnumber varchar(4000),
     ADD COLUMN IF NOT EXISTS cchequeprintname varchar(4000);

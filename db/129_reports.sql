@@ -1,4 +1,4 @@
--- The report screens (group C-reports): the client master report (frmComRptClmast) lists the columns of
+-- The report screens: the client master report (frmComRptClmast) lists the columns of
 -- tblColumns that the user ticks, from the client master and its LD, CDSL and NSDL details joined by the common
 -- client number. Other screens' files may define these tables with more columns, hence IF NOT EXISTS.
 CREATE TABLE IF NOT EXISTS zensatro.tblcolumns (

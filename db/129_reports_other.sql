@@ -1,4 +1,4 @@
--- The report screens (group C-reports) beside the common report and the criteria screen: the account summary
+-- The report screens beside the common report and the criteria screen: the account summary
 -- (frmRptAccountSummary) counts the clients punched, opened (transmitted) and rejected and the inward forms of its
 -- dates by zone, region, branch, user or day, each client placed by its branch in the branch, region and zone
 -- masters of its back office: L&D's over @cmldlink (branch, tblregionmaster, tblzonalmaster in ldbo), CDSL's and

@@ -1,4 +1,4 @@
--- Client master modification (client screen group A2-clmast-modification-PCR, its modification half): the KRA look-ups
+-- Client master modification: the KRA look-ups
 -- that frmClmastModification's getdata reads for its request controls (nationality, occupation, marital status,
 -- annual income) and the L&D relationship look-up it reads over CMLDLINK (schema ldbo).
 

@@ -1,4 +1,4 @@
--- The PCR screens (group A2-clmast-modification-PCR, issue 26): the PCR group master pairs a form type of
+-- The PCR screens: the PCR group master pairs a form type of
 -- tblpcrformtypelookup with a request type of tblclrequestdesc (db/129), whose form number it sets; the PCR request
 -- master ticks which request types are confirmed (cconfirm). The form numbers are compared trimmed, so both are text.
 ALTER TABLE zensatro.tblclrequestdesc ADD COLUMN IF NOT EXISTS nformno varchar(10);

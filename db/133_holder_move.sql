@@ -1,4 +1,4 @@
--- Group A1-holder-move: the NSDL corporate signatories that frmNsdlSignatory lists for a client (its .2 version's
+-- The NSDL corporate signatories that frmNsdlSignatory lists for a client (its .2 version's
 -- plain SQL): the client's BO id (zensatro.tblnsdlcldetails) joins the NSDL back office's corporate client
 -- signatures and signatories (dpnsdl, over cmnsdllink) and this program's signatory members with their scanned
 -- signatures. Seeded: NSDL client 3301 (BO id 33010001) with two signatories; client 3302 with none.

@@ -1,4 +1,4 @@
--- Client Bank Change (frmBankDetailMaster, issue 23): the client's L&D bank rows, kept by the client master in
+-- Client Bank Change (frmBankDetailMaster): the client's L&D bank rows, kept by the client master in
 -- tblldclbankdetails (db/122_client_master.sql), as the screen shows them and its save changes them.
 
 -- The client's bank rows under the names of the save's fields (frmBankDetailMaster.4), its status first, OK.

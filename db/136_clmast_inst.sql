@@ -1,4 +1,4 @@
--- The institutional client master (frmclmastinst, group A1-client-modification): the tables its lookups' SQL
+-- The institutional client master (frmclmastinst): the tables its lookups' SQL
 -- names (the L&D builders' "{0}" schema prefix filled with none) and the user table its Load's status query reads
 -- (left empty: the Load reads a column of another program's user table, propvalueckyc, that its query does not select).
 CREATE TABLE zensatro.ldrelation (spousefatherflag varchar(1));

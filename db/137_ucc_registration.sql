@@ -1,4 +1,4 @@
--- The UCC registration (FrmRalsaRioRegistration from mnulduccregistration, group A1-client-modification, h23e's part).
+-- The UCC registration (FrmRalsaRioRegistration from mnulduccregistration).
 -- Its firm lookup reads another program's firm views in schema ezccm: here views over this program's firms. Its UCC
 -- category lookup (for the bulk option "Modification") reads trxfo.cpalc: the exchanges' client categories.
 CREATE SCHEMA ezccm;

@@ -1,6 +1,5 @@
--- Client address modification and nominee details (client screen group A1-client-modification, its address and
--- nominee half): two clients entered as the client master keeps them (common client numbers 1381-1382), which the
--- address change's navigator pages through.
+-- Client address modification and nominee details: two clients entered as the client master keeps them (common
+-- client numbers 1381-1382), which the address change's navigator pages through.
 INSERT INTO zensatro.tblclmast (ncommonclientnumber, cclientcode, cclientname, daccountopendon, naccounttype,
     cclientstatus) VALUES
 (1381, 'AC1381', 'KAVITA DESHPANDE', current_date, 1, 'T'),

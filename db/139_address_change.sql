@@ -1,4 +1,4 @@
--- Client Address Modification's save (frmAddressChangeMaster, group A1-client-modification; issue 23): a client's
+-- Client Address Modification's save (frmAddressChangeMaster): a client's
 -- L&D address and contact, which the client master keeps in tblcldetails, and its CDSL and NSDL tabs' address fields,
 -- which it keeps in tblclmasttabfields (db/122_client_master_tabs.sql) under the same field names as this screen's.
 

@@ -1,4 +1,4 @@
--- Data of the client verification screens (group A2-verify-transmit, its verify and unverify part).
+-- Data of the client verification screens.
 
 -- The client master's entry, modification and signature marks that Client Verify and Client Unverify read
 -- (a client entered through the client master has status A, and it is verified (V) and transmitted (T) in turn;

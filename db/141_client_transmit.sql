@@ -1,5 +1,5 @@
--- Client transmit, retransmit, batch re-initialisation, client code change and franking (group A2-verify-transmit,
--- its transmit half): the roles their menu items check, the account types their lookups list, the columns and
+-- Client transmit, retransmit, batch re-initialisation, client code change and franking: the roles
+-- their menu items check, the account types their lookups list, the columns and
 -- procedures their SQL names, and a verified client waiting for transmission and one re-verified for retransmission.
 
 -- Roles the menu items check (Checkrole), each on its menu row; the seeded user holds them through DBA.

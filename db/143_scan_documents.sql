@@ -1,4 +1,4 @@
--- Scanned documents and signatures (client screen group A2-verify-transmit, its scanning half): scan document,
+-- Scanned documents and signatures: scan document,
 -- signature scanning, scan and import signature and the upload of documents. The screens send each file by FTP into
 -- the import folder (utl_file_dir of v$parameter) and the procedures below keep it in the database, where the screens
 -- read it back. Client SCAN01 (common client number 14301, an L&D account, type 1, of the seeded user's branch HO) has no

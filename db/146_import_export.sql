@@ -1,4 +1,4 @@
--- The import and export screens (group C-import-export).
+-- The import and export screens.
 
 -- DP Client Import (frmDPClientImport): the depositories' back-office clients (dpcdsl/dpnsdl.tblclientmaster, db/125)
 -- that the client tables don't hold yet are listed; the ticked ones ('~'-separated BO ids) become clients of this

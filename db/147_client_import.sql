@@ -1,4 +1,4 @@
--- The client imports of group C-import-export whose server procedures no file held: Client Import (FrmDalvezoImporting,
+-- The client imports whose server procedures no file held: Client Import (FrmDalvezoImporting,
 -- PK_EKYCIMPORTFRONT), Client Import from View's Modified option (PK_CLIENTMODIFYVIEWIMPORT) and Dalvezo Bulk Import
 -- (frmRgrBulkimpdata, sp_cmreadlines and PK_RELBULKIMPORT). Each screen sends its file by FTP into the import folder
 -- (utl_file_dir of v$parameter, the directory the screens name DOCUMENT or gcOutputfolder); the procedures read it there.

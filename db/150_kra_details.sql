@@ -1,4 +1,4 @@
--- The KRA modification screen (FrmKRADetails, group A2-KYC-modification): the look-up tables its built pieces' builders
+-- The KRA modification screen (FrmKRADetails): the look-up tables its built pieces' builders
 -- (TORVEDOR.clsMasterLookup) name, with the L&D builders' "{0}" schema prefix filled with none, in the columns those
 -- queries select. Seeded where the piece binds the columns the query gives: nationality (.10, getNationality 3),
 -- other nationality (.10, getNationality 2), PAN exemption category (.13, getPanexempted 4), company status

@@ -1,4 +1,4 @@
--- Global modification (frmLDGlobalmodification, group A2-KYC-modification): the look-ups its fields list, the
+-- Global modification (frmLDGlobalmodification): the look-ups its fields list, the
 -- columns its modifications keep, the procedures its save runs (the L&D one, then the CDSL and NSDL ones of
 -- pk_cdslmodifytransmit and pk_nsdlmodifytransmit) and two L&D clients of firm 1, a CDSL and an NSDL client to modify.
 

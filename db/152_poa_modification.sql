@@ -1,4 +1,4 @@
--- CDSL POA modification (frmPOAmodification, group A2-KYC-modification): the role its menu item and Edit check, the
+-- CDSL POA modification (frmPOAmodification): the role its menu item and Edit check, the
 -- tables its SQL names (a client's POA header and the master POAs assigned to its holders, the CDSL back office's
 -- master POAs over cmcdsllink), the save and transmit procedures it calls, and a transmitted CDSL client with two
 -- holders whose first holder has a master POA.

@@ -1,5 +1,5 @@
--- NSDL POA modification (frmNSDLPOAModification) and commodity details modification (frmCommodityDetMod), group
--- A2-KYC-modification: the tables their SQL reads, the procedures their Save and Transmit call, and one client each.
+-- NSDL POA modification (frmNSDLPOAModification) and commodity details modification (frmCommodityDetMod):
+-- the tables their SQL reads, the procedures their Save and Transmit call, and one client each.
 
 -- NSDL POA modification: an NSDL client's contact details, its holders' POA rows (holder F/S/T, add A or delete D,
 -- POA type I or C) and the POA master's signatory (the screen lists the POA's own row, signatory 00000000).

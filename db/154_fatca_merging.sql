@@ -1,5 +1,5 @@
 -- FATCA Details Modification (FrmFatcaModification), Account Merging (frmAccountMerging), Beneficiary ID Mapping
--- (FrmbeneficiaryIDmapping) and DP Recovery (frmDPRecovery), issue 30: the roles their menu items check, the columns,
+-- (FrmbeneficiaryIDmapping) and DP Recovery (frmDPRecovery): the roles their menu items check, the columns,
 -- back-office list and procedures their SQL names.
 
 -- The roles the four menu items check (Checkrole), each on its menu row; the seeded user holds them through DBA.

@@ -1,4 +1,4 @@
--- CDD Document Master, CDD Modification, CKYC Consent Setting and CKYC Data Reconcile (group A2-KYC-modification):
+-- CDD Document Master, CDD Modification, CKYC Consent Setting and CKYC Data Reconcile:
 -- the tables they read and the procedures their Save, Import and Transmit call, written from their calls. Results are
 -- "99" and a message when done, another code and the reason otherwise. Files come by FTP into the import folder
 -- (utl_file_dir of v$parameter, whatever directory the screen names); the procedures read them there.

@@ -1,4 +1,4 @@
--- L&D other masters driven by a user (issue 49): what their screens read when a user leaves a box.
+-- L&D other masters driven by a user: what their screens read when a user leaves a box.
 
 -- FII/IC XLS Field Master: leaving its client code runs its code-exists check, which reads the employer codes
 -- (moCodeExistStruct: cemployercode of tblemployer@cmldlink); a code found there is refused as an existing one.

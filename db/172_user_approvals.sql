@@ -1,4 +1,3 @@
--- Round 52 (issue 49), groups B-other-masters and B-IDBI-UTI-masters.
 -- User Group Approval and User Profile Approval (frmutiusergroupverify) list the groups and Oracle profiles that wait
 -- (capproved 'N'). Another program makes them: User Group Master's save hands its rights to another program's
 -- GenerateSql("USER_RIGHTS", ...) and User Profile Setting (FrmOracleProfile) has no save, so nothing here writes

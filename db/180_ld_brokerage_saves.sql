@@ -1,4 +1,4 @@
--- The code checks and saves of the L&D brokerage masters (issue 64, 65), over the records their saves keep (db/116).
+-- The code checks and saves of the L&D brokerage masters, over the records their saves keep (db/116).
 
 -- Option writer brokerage: its code check (CheckCodeExist) reads OPTBROK_ID of TBLOPTIONBROKMASTER (MasterTables.OptionBrok):
 -- the codes OPTIONBROKER_INSERT keeps.

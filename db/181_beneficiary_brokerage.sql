@@ -1,4 +1,4 @@
--- Issue 64: the Beneficiary Master's save and Client Brokerage Updation's save.
+-- The Beneficiary Master's save and Client Brokerage Updation's save.
 
 -- Beneficiary Master (FrmLdBeneficiaryMaster, GetProcedure): add ("I": a row for each firm of the comma-ended list),
 -- change ("U": the rows of the code in the firms ticked take the fields given) or delete ("D") a beneficiary account of

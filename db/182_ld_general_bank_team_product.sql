@@ -1,4 +1,4 @@
--- L&D general masters of issue 65 whose own plain SQL names tables and procedures no other db file holds: the bank
+-- L&D general masters whose own plain SQL names tables and procedures no other db file holds: the bank
 -- master (BANK@CMLDLINK, ZENSATRO.sp_ldbankmast), the team leader master's code check and save (LDTeamleadermaster,
 -- SaveLDTeamleaderMaster) and the product master (Prod_Mast and Acc_Mast of its builder's query, LDPRODMAST of its
 -- code check, cmdm_GetIns_LDPRODMAST of its save). Each procedure takes the screen's arguments in the screen's order,

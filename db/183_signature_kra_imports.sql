@@ -1,4 +1,4 @@
--- Client Signature Import (FrmDalvezoSignImport) and Import KRA Details (frmImportKRADetails), issue 65: the tables,
+-- Client Signature Import (FrmDalvezoSignImport) and Import KRA Details (frmImportKRADetails): the tables,
 -- columns and procedure their own plain SQL names and no other file holds.
 
 -- Client Signature Import lists a merged account (caccountmerged 'Y') under the client code it was merged into.

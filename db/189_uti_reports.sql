@@ -1,4 +1,4 @@
--- Reports > FATCA Report and Reports > Form Flow (frmcomrpt, issue 69 item 7): the function and table their own plain
+-- Reports > FATCA Report and Reports > Form Flow (frmcomrpt): the function and table their own plain
 -- SQL (clsReport.9.vb's ComRptutiFATCA, clsReports.vb's ComRptUti4) names and no other file holds.
 
 -- A holder's KRA address record (nholder 1 to 3) also keeps the holder's name, residence phone and place of birth.
