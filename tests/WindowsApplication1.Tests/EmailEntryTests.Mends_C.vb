@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Email Report (FrmEmail_Entry.2) after group C's mends: the stored PDF and the date range of its query.
+' Email Report (FrmEmail_Entry.2): the stored PDF and the date range of its query.
 Partial Public Class EmailEntryTests
     ''' <summary>Double-clicking a mail whose file in the email folder is longer than its stored PDF leaves that file holding
     ''' the stored PDF alone, with none of the old file's bytes after it.</summary>

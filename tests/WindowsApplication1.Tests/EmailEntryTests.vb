@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Email Report (FrmEmail_Entry, issue 32) as frmMenu opens it for the seeded user after the HO login, driven through its
+' Email Report (FrmEmail_Entry) as frmMenu opens it for the seeded user after the HO login, driven through its
 ' own buttons against the sent e-mails of tblsendemail (db/158_email_entry.sql). Needs an X display.
 Public Class EmailEntryTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports Masters = WindowsApplication1.Tests.OtherMastersTests
 
-' The export screen frmexpdata (group C-import-export) as frmMenu opens it for the seeded user after the HO login.
+' The export screen frmexpdata as frmMenu opens it for the seeded user after the HO login.
 ' Only its layout and its own pieces (pcImpExpOption, the close and Escape handlers) are built: its load, toolbar and
 ' export routines are another program's (README), so no option fetches or writes a file here. Needs an X display.
 Public Class ExportTests

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' Beneficiary ID Mapping (FrmbeneficiaryIDmapping.2.vb, issue 124's group G1 mends).
+' Beneficiary ID Mapping (FrmbeneficiaryIDmapping.2.vb).
 Partial Public Class FatcaMergingTests
     ''' <summary>
     ''' With Entire Branch unticked and no branch chosen, Save asks for the branch and maps nothing; a DP id left from

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Windows.Forms
 Imports Xunit
 
-' Account Merging, Beneficiary ID Mapping and DP Recovery (issue 30) as frmMenu opens them for the seeded user after
+' Account Merging, Beneficiary ID Mapping and DP Recovery as frmMenu opens them for the seeded user after
 ' the HO login, driven through their own buttons and toolbars against the local database (db/154_fatca_merging.sql);
 ' FATCA Details Modification, whose jobs can't complete here (README), only opens. Needs an X display.
 Public Class FatcaMergingTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client imports of group C-import-export whose procedures are in db/147_client_import.sql, through the screens'
+' The client imports whose procedures are in db/147_client_import.sql, through the screens'
 ' own buttons as frmMenu opens them for the seeded user after the HO login. Needs an X display.
 Partial Public Class FileImportTests
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The import screens of group A's mends as frmMenu opens them for the seeded user after the HO login. Needs an X display.
+' The Client Signature Import screen as frmMenu opens it for the seeded user after the HO login. Needs an X display.
 Partial Public Class FileImportTests
     ''' <summary>
     ''' Client Signature Import with the grid sorted otherwise than its rows came: Import fetches the ticked holder's

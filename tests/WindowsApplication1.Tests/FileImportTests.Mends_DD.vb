@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The import screens of group DD's mends as frmMenu opens them for the seeded user after the HO login. Needs an X display.
+' The UN sanctioned list import screen as frmMenu opens it for the seeded user after the HO login. Needs an X display.
 Partial Public Class FileImportTests
     ''' <summary>
     ''' Import UN sanctioned list: a path typed into the file box, with no file picked, goes by FTP and Import reads that

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The import and export screens (group C-import-export) as frmMenu opens them for the seeded user after the HO login,
+' The import and export screens as frmMenu opens them for the seeded user after the HO login,
 ' against the local database (db/start.sh, db/146_import_export.sql). Needs an X display.
 Public Class FileImportTests
 

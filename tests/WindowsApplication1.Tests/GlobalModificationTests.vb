@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The global modification (group A2-KYC-modification, frmLDGlobalmodification) as frmMenu opens it for the seeded user
+' The global modification (frmLDGlobalmodification) as frmMenu opens it for the seeded user
 ' after the HO login, against the local database (db/start.sh, db/151_global_modification.sql). Needs an X display.
 Public Class GlobalModificationTests
     Private Shared Function Opened() As (Screen As Form, Button As DevExpress.XtraBars.BarItem)

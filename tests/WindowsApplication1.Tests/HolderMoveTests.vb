@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Group A1-holder-move: of its screens only the NSDL corporate signatories (frmNsdlSignatory, its .2 version) builds; the
+' Of the holder move screens only the NSDL corporate signatories (frmNsdlSignatory, its .2 version) builds; the
 ' CDSL holder move and its modification tabs stay out (README). Opened after the HO login as the client master's NSDL
 ' tab opens it (UsrNSDLDetails.11: the client's common number, then shown over the tab), against the local database
 ' (db/133_holder_move.sql: client 3301 with two signatories), and after a Branch login through the service's host

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The NORBENO (IDBI) masters (group B-IDBI-UTI-masters) as frmMenu opens them for the seeded user after the HO login,
+' The NORBENO (IDBI) masters as frmMenu opens them for the seeded user after the HO login,
 ' driven through their own toolbars against the local database (db/start.sh, db/127_idbi_norbeno.sql); the steps
 ' are OtherMastersTests' (menu item, toolbar buttons, browse pick, message answers). Needs an X display.
 Public Class IdbiMastersTests
@@ -84,7 +84,7 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
-    ''' <summary>Issue 112: an ICMS DST saved without a team leader shows when Browse picks it, so Delete removes that one
+    ''' <summary>An ICMS DST saved without a team leader shows when Browse picks it, so Delete removes that one
     ''' and not the one shown before it.</summary>
     <Fact>
     Public Sub IcmsDstWithoutTeamLeaderShowsAndDeletes()
@@ -114,7 +114,7 @@ Public Class IdbiMastersTests
     End Sub
 
     ''' <summary>
-    ''' Issue 112: a No at a master's save prompt (and, where the screen takes Escape, a No at the clear prompt that Escape
+    ''' A No at a master's save prompt (and, where the screen takes Escape, a No at the clear prompt that Escape
     ''' asks) keeps the entry's mode, so the next Save with Yes still adds it (the mode was lost to "X" or taken for a change).
     ''' </summary>
     <Theory>
@@ -215,7 +215,7 @@ Public Class IdbiMastersTests
         End Try
     End Sub
 
-    ''' <summary>Issue 68 item 4: a region code typed into the city master's look-up, entered with Tab from the name box
+    ''' <summary>A region code typed into the city master's look-up, entered with Tab from the name box
     ''' (no value, its NullText " "), is taken: its name fills and the city is saved with it.</summary>
     <Fact>
     Public Sub CityMasterTakesARegionCodeTypedAfterTab()

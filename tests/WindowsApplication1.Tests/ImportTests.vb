@@ -1,8 +1,8 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The import screen frmImpData as frmMenu's import items open it for the seeded user after the HO login (group
-' C-import-export). Needs an X display.
+' The import screen frmImpData as frmMenu's import items open it for the seeded user after the HO login.
+' Needs an X display.
 Public Class ImportTests
     ''' <summary>Each import item opens the screen in the menu window, handing it the option of its import.</summary>
     <Theory>

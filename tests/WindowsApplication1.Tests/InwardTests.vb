@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The verify-transmit group's query and tracking screens (group A2-verify-transmit: Client Query, the form trackers
+' The verify and transmit query and tracking screens (Client Query, the form trackers
 ' and Inward/Outward) as frmMenu opens them after the HO login, against the local database. Needs an X display.
 Public Class InwardTests
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The KRA modification screen's holder rules and look-ups (FrmKRADetails .8, .19; group D's mends).
+' The KRA modification screen's holder rules and look-ups (FrmKRADetails .8, .19).
 Partial Public Class KraDetailsTests
 
     ''' <summary>The first holder's residential status opens the first holder's own residence proof: blank closes it,

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The KRA modification screen (FrmKRADetails, group A2-KYC-modification) as frmMenu opens it for the seeded user
+' The KRA modification screen (FrmKRADetails) as frmMenu opens it for the seeded user
 ' after the HO login, driven through its own toolbar. Needs an X display and the local database (db/start.sh).
 Public Class KraDetailsTests
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The L&D brokerage masters (group B-LD-brokerage) as frmMenu opens them for the seeded user after the HO login,
+' The L&D brokerage masters as frmMenu opens them for the seeded user after the HO login,
 ' against the local database (db/start.sh, db/116_ld_brokerage.sql). Needs an X display.
 Public Class LdBrokerageTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
@@ -241,7 +241,7 @@ Public Class LdBrokerageTests
                             End Sub).Select(Function(m) m.Trim()).ToList()
     End Function
 
-    ''' <summary>Issue 70 item 4: the turnover brokerage opens with the errors of its two hidden queries only; its slab grid,
+    ''' <summary>The turnover brokerage opens with the errors of its two hidden queries only; its slab grid,
     ''' whose query failed, stays empty.</summary>
     <Fact>
     Public Sub TurnoverBrokerageOpensWithAnEmptySlabGrid()
@@ -267,7 +267,7 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Issue 64 item 1: the code check reads the codes the normal brokerage keeps, so a saved code is not saved over.</summary>
+    ''' <summary>The code check reads the codes the normal brokerage keeps, so a saved code is not saved over.</summary>
     <Fact>
     Public Sub NormalBrokerageRefusesACodeSavedBefore()
         Dim menu As WindowsApplication1.frmMenu = Nothing
@@ -281,7 +281,7 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Issue 68 item 5: the normal brokerage's minimum (numeric mask "c2") shows an amount typed in the mask's format
+    ''' <summary>The normal brokerage's minimum (numeric mask "c2") shows an amount typed in the mask's format
     ''' as it is left with Tab, is entered and left again, and the save keeps its text.</summary>
     <Fact>
     Public Sub NormalBrokerageMinimumTakesATypedAmount()
@@ -303,7 +303,7 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Issue 64 item 5: the terminal brokerage's row holds the values typed, its default as Y.</summary>
+    ''' <summary>The terminal brokerage's row holds the values typed, its default as Y.</summary>
     <Fact>
     Public Sub TerminalBrokerageKeepsTheValuesTyped()
         Dim menu As WindowsApplication1.frmMenu = Nothing
@@ -326,7 +326,7 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Issue 64 item 6: the option writer brokerage's code check reads the codes its save keeps.</summary>
+    ''' <summary>The option writer brokerage's code check reads the codes its save keeps.</summary>
     <Fact>
     Public Sub OptionWriterBrokerageRefusesACodeItHolds()
         Dim menu As WindowsApplication1.frmMenu = Nothing
@@ -341,7 +341,7 @@ Public Class LdBrokerageTests
         End Try
     End Sub
 
-    ''' <summary>Issue 64 item 6: the extra charge is saved through SP_MASTER_EXTRACHARGE and a code it holds is refused.</summary>
+    ''' <summary>The extra charge is saved through SP_MASTER_EXTRACHARGE and a code it holds is refused.</summary>
     <Fact>
     Public Sub ExtraChargeIsSavedAndACodeItHoldsRefused()
         Dim menu As WindowsApplication1.frmMenu = Nothing

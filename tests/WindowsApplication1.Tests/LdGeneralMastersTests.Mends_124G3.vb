@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The trading member master's exchange list and its display after a delete (issue 124, group G3's mends).
+' The trading member master's exchange list and its display after a delete.
 Partial Public Class LdGeneralMastersTests
     ''' <summary>With two firms ticked, the exchange list holds the exchanges of both; after a delete the screen shows the
     ''' first trading member left, not the deleted one.</summary>

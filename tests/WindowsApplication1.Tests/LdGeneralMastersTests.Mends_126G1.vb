@@ -1,8 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The courier master's city, state and country boxes (LocationTrio) with a city in the city master (issue 126, group
-' G1's mends).
+' The courier master's city, state and country boxes (LocationTrio) with a city in the city master.
 Partial Public Class LdGeneralMastersTests
     ''' <summary>With a city in the master the screen opens, and Tab in its city box fills that city's state and
     ''' country.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The courier master's location checks (group G's mends).
+' The courier master's location checks.
 Partial Public Class LdGeneralMastersTests
     ''' <summary>A country of 20 characters, which its box takes, saves and is kept as typed.</summary>
     <Fact>

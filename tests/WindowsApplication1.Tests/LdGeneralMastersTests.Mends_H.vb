@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The Beneficiary Master (group H's mends).
+' The Beneficiary Master.
 Partial Public Class LdGeneralMastersTests
     ''' <summary>Beneficiary Master shows each account's own NBFC approval, and the description of an account whose product
     ''' is not in the product list (FrmLdBeneficiaryMaster.2.2.vb).</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The L&D general masters (group B-LD-general-masters): each menu item of frmMenu opens its screen for the seeded
+' The L&D general masters: each menu item of frmMenu opens its screen for the seeded
 ' user after an HO login, through the menu handler's own checks. Needs the local database and an X display.
 Public Class LdGeneralMastersTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly
@@ -525,7 +525,7 @@ Public Class LdGeneralMastersTests
             End Try
         End Using
     End Sub
-    ' The bank master (issue 65) keeps its banks in BANK@CMLDLINK through sp_ldbankmast (db/182): it opens with no
+    ' The bank master keeps its banks in BANK@CMLDLINK through sp_ldbankmast (db/182): it opens with no
     ' message, adds a bank (for the login's default firm, which its save sends in place of the firms ticked), refuses
     ' the same code again, changes it and deletes it.
     <Fact>
@@ -571,7 +571,7 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    ' The team leader master's check for a code that exists and its save (issue 65, db/182): its records come from the
+    ' The team leader master's check for a code that exists and its save (db/182): its records come from the
     ' hidden string table (README), so it opens on that query's error; Add for both firms saves the team leader.
     <Fact>
     Public Sub TeamLeaderMasterSavesATeamLeaderForBothFirms()
@@ -603,7 +603,7 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    ' The product master (issue 65, db/182) opens on its builder's tables with no message and keeps a product for both
+    ' The product master (db/182) opens on its builder's tables with no message and keeps a product for both
     ' firms through cmdm_GetIns_LDPRODMAST; it shows the message after the reply's "99~".
     <Fact>
     Public Sub ProductMasterSavesAProductForBothFirms()
@@ -627,7 +627,7 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    ' The sub-group master (issue 65): closing its firm list refills its branches through getLDSubgroupmaster, whose
+    ' The sub-group master: closing its firm list refills its branches through getLDSubgroupmaster, whose
     ' query the hidden string table gives (the database's syntax error at the firms, README); the list that query leaves
     ' holds no table, which its branch check now counts as no branch, so closing the list again does not end the program.
     <Fact>
@@ -768,7 +768,7 @@ Public Class LdGeneralMastersTests
         End Try
     End Sub
 
-    ' The dealer master (issue 69): closing its firm list clears the entry for the firms ticked, which the list keeps, so
+    ' The dealer master: closing its firm list clears the entry for the firms ticked, which the list keeps, so
     ' Save goes past its firm check; it stops at the branch, whose list the hidden string table fills (README).
     <Fact>
     Public Sub DealerMasterKeepsTheFirmsTickedAsItsListCloses()

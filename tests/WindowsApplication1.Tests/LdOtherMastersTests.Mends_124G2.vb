@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 124 (group G2): the FII/IC XLS field master's blank row.
+' The FII/IC XLS field master's blank row.
 Partial Public Class LdOtherMastersTests
     ''' <summary>The FII/IC XLS field master: Enter in the selection grid on its first of two rows adds a blank row and
     ''' moves to it, not to the second row.</summary>

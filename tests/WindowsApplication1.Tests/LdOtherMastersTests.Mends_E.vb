@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The AML profile master's save (FrmLDAMLMasterProfile.3.2; group E's mends).
+' The AML profile master's save (FrmLDAMLMasterProfile.3.2).
 Partial Public Class LdOtherMastersTests
     ''' <summary>A profile whose receipt and payment limits are left blank is saved, its blank limits as 0.</summary>
     <Fact>

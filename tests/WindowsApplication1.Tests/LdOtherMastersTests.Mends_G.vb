@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The cheque book master's number checks and the opening balance print's All boxes (group G's mends).
+' The cheque book master's number checks and the opening balance print's All boxes.
 Partial Public Class LdOtherMastersTests
     ''' <summary>Book number 0 is refused, and a start cheque of fewer digits than the end one (9 to 10) is a valid
     ''' range that saves.</summary>

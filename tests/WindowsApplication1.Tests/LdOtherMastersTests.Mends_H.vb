@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The slip book screen (group H's mends).
+' The slip book screen.
 Partial Public Class LdOtherMastersTests
     ''' <summary>The slip book grid's first row shows its book when the user comes back to it from another row
     ''' (FrmLDSlipBookDetails.3.vb).</summary>

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The L&D other masters (group B-LD-other-masters) as frmMenu opens them for the seeded user after an HO login,
+' The L&D other masters as frmMenu opens them for the seeded user after an HO login,
 ' against the local database (db/start.sh, db/118_ld_other_masters.sql). Needs an X display.
 Public Class LdOtherMastersTests
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The letters screen (group C-reports-letters, frmComRptLet) as the menu opens it for the seeded user, against the local
+' The letters screen (frmComRptLet) as the menu opens it for the seeded user, against the local
 ' database (db/start.sh). Needs an X display.
 Public Class LettersTests
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public

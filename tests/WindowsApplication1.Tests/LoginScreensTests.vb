@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The screens the login leads to (issue 12), as frmMenu opens them for the seeded user after the HO login, against
+' The screens the login leads to, as frmMenu opens them for the seeded user after the HO login, against
 ' the local database (db/start.sh, db/112_login_screens.sql). Needs an X display.
 Public Class LoginScreensTests
     Private Shared Function LogIn(password As String) As Boolean
