@@ -143,8 +143,7 @@ Public Class LdGeneralMastersTests
     Private Shared Sub Navigate(form As Form, button As String)
         Dim navigator As Control = Field(form, "dnFillDisplay")
         Dim buttons = navigator.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.OfType(Of Button)())
-        Dim m = Replying("OK", Sub() GetType(Button).GetMethod("OnClick", Any).Invoke(buttons.First(Function(b) b.Text = button), {EventArgs.Empty}))
-        Assert.Empty(m)
+        Assert.Empty(Replying("OK", Sub() GetType(Button).GetMethod("OnClick", Any).Invoke(buttons.First(Function(b) b.Text = button), {EventArgs.Empty})))
     End Sub
 
     Private Shared Function Rows(grid As Object) As DataTable
