@@ -83,9 +83,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Friend Function FieldType(field As String) As Type
-            Dim t = TryCast(Rows(), ITypedList)
-            Dim p = t?.GetItemProperties(Nothing).Find(field, True)
-            Return p?.PropertyType
+            Return TryCast(Rows(), ITypedList)?.GetItemProperties(Nothing).Find(field, True)?.PropertyType
         End Function
 
         Friend Overrides Sub Attach(grid As GridControl)

@@ -809,8 +809,7 @@ Namespace DevExpress.Data
             End If
             Dim dr = TryCast(row, DataRow)
             If dr IsNot Nothing Then Return If(dr.Table.Columns.Contains(member), dr(member), Nothing)
-            Dim p = TypeDescriptor.GetProperties(row).Find(member, True)
-            Return p?.GetValue(row)
+            Return TypeDescriptor.GetProperties(row).Find(member, True)?.GetValue(row)
         End Function
 
         Public Shared Sub SetValue(row As Object, member As String, value As Object)

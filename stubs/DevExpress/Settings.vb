@@ -247,8 +247,7 @@ Namespace DevExpress.XtraSplashScreen
 
         ''' <summary>Hands a command to the shown form's ProcessCommand.</summary>
         Public Sub SendCommand(cmd As [Enum], arg As Object)
-            Dim m = _form?.GetType().GetMethod("ProcessCommand")
-            m?.Invoke(_form, {cmd, arg})
+            _form?.GetType().GetMethod("ProcessCommand")?.Invoke(_form, {cmd, arg})
         End Sub
 
         Public Sub SetWaitFormDescription(description As String)

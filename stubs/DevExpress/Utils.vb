@@ -591,8 +591,7 @@ Namespace DevExpress.Utils
         Public Shared Function GetMouseArgs(e As EventArgs) As DXMouseEventArgs
             Dim m = TryCast(e, MouseEventArgs)
             If m Is Nothing Then Return New DXMouseEventArgs(MouseButtons.None, 0, 0, 0, 0)
-            Dim dx = TryCast(m, DXMouseEventArgs)
-            Return If(dx, New DXMouseEventArgs(m.Button, m.Clicks, m.X, m.Y, m.Delta))
+            Return If(TryCast(m, DXMouseEventArgs), New DXMouseEventArgs(m.Button, m.Clicks, m.X, m.Y, m.Delta))
         End Function
     End Class
 

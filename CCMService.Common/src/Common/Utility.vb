@@ -7,8 +7,7 @@ Namespace Common
 
         ''' <summary>A value of the program's appSettings; empty when the key is not there.</summary>
         Public Shared Function GetAppSetting(ByVal pcKey As String) As String
-            Dim lcValue As String = ConfigurationManager.AppSettings(pcKey)
-            Return If(lcValue, String.Empty)
+            Return If(ConfigurationManager.AppSettings(pcKey), String.Empty)
         End Function
 
         ''' <summary>
