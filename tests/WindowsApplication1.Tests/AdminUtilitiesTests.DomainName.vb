@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The e-mail domain screen (FrmDomainName.2) after group B's mends.
+' The e-mail domain screen (FrmDomainName.2).
 Partial Public Class AdminUtilitiesTests
     ''' <summary>Runs the program's LD_Execute or LD_Scalar on the test's own rows; a failure fails the test.</summary>
     Private Shared Function Sql(method As String, text As String) As String

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The back office terminal master's delete (FrmLdBackOfficeTerminal.5.2; group E's mends).
+' The back office terminal master's delete (FrmLdBackOfficeTerminal.5.2).
 Partial Public Class BranchTerminalTests
     ''' <summary>With the firm grid sorted by firm name, Delete takes the firm whose row is ticked, not the firm at that
     ''' row's place in the unsorted list.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The CTCL branch group master (FrmLdCtclBranch.2.vb, issue 124's group G1 mends).
+' The CTCL branch group master (FrmLdCtclBranch.2.vb).
 Partial Public Class BranchTerminalTests
     ''' <summary>Delete with no firm ticked asks for a firm and gives the cursor back; a branch group saved for every firm,
     ''' the first of which already has it, reports that firm's refusal rather than the last firm's success.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The CTCL terminal master (FrmLDCTCLTerminal.2.2/.3.2, group F's mends).
+' The CTCL terminal master (FrmLDCTCLTerminal.2.2/.3.2).
 Partial Public Class BranchTerminalTests
     ''' <summary>A new CTCL id activated with its disable and NCFM valid-upto dates left empty is stored with no such dates
     ''' (not the year 0001); it is deleted again.</summary>

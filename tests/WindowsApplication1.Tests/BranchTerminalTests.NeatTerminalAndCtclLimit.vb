@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The NEAT terminal master's delete and refused save, and the branch CTCL limit master's grid and Find (issue 124, group G3's mends).
+' The NEAT terminal master's delete and refused save, and the branch CTCL limit master's grid and Find.
 Partial Public Class BranchTerminalTests
     ''' <summary>Delete drops the machine from the screen's list at once, and a save the procedure refuses (a machine the
     ''' firm already holds) keeps what the user typed.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 124, group G5: the NSDL SMS message details screen, driven with the POA half's helpers.
+' The NSDL SMS message details screen, driven with the POA half's helpers.
 Partial Public Class CdslNsdlMastersTests
 
     ''' <summary>The NSDL SMS message details with "Save in CDSL" ticked: the CDSL procedure gets the edited message,

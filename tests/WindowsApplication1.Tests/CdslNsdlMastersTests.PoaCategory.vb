@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 124 (group G2): the POA category master with a quote in its code.
+' The POA category master with a quote in its code.
 Partial Public Class CdslNsdlMastersTests
     ''' <summary>The POA category master: a category whose code holds a quote, saved and found again with Browse, shows its
     ''' name.</summary>

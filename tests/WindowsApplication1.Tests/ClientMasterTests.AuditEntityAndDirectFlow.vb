@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client master's load (FrmClientMaster_New.7) for the other program's entities and flows (group CM_A's mends).
+' The client master's load (FrmClientMaster_New.7) for the other program's entities and flows.
 Partial Public Class ClientMasterTests
     Private Shared Function Globals() As Type
         Return Program.GetType("WindowsApplication1.ClientMasterFormGlobals")

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The stock holding tab's joint-holder PAN boxes (UsrStockHolding.designer) after issue 132's group 1 mends.
+' The stock holding tab's joint-holder PAN boxes (UsrStockHolding.designer).
 Partial Public Class ClientMasterTests
     ''' <summary>An ordinary PAN typed into the second or third holder's PAN box and left with Tab is taken: the box keeps
     ''' it and the focus moves on.</summary>

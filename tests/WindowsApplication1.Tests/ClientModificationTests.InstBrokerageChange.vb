@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The brokerage change for institutional clients (FrmCyteVoforInstclient) after the mends of issue 120 (group CYTE):
+' The brokerage change for institutional clients (FrmCyteVoforInstclient):
 ' a holiday that is not the firm's first is refused as a valid-upto date, a jobbing row is not left without its date,
 ' and a client code is found under several ticked families. Needs the local database and an X display.
 Partial Public Class ClientModificationTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The UCC registration (FrmRalsaRioRegistration) after the mends of issue 124 (group G6): Refresh with a firm and an
+' The UCC registration (FrmRalsaRioRegistration): Refresh with a firm and an
 ' exchange but no branch shows its branch tip on the branch look-up, and an exchange's JSON reply is read into columns
 ' under their whole names, a value with a comma or braces kept whole. Needs the local database and an X display.
 Partial Public Class ClientModificationTests

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The UCC registration's list of rejected records over its exchanges (issue 126, group G1's mends).
+' The UCC registration's list of rejected records over its exchanges.
 Partial Public Class ClientModificationTests
     ''' <summary>An exchange with no rejections before one with a rejected record leaves that record in the
     ''' combined list.</summary>

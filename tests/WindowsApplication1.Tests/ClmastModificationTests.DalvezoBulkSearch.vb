@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The Dalvezo bulk search (group DD's mends) as the menu opens it for the seeded user after an HO login.
+' The Dalvezo bulk search as the menu opens it for the seeded user after an HO login.
 Partial Public Class ClmastModificationTests
     ''' <summary>The Dalvezo bulk search by client name finds the client of a name typed with a space before it.</summary>
     <Fact>

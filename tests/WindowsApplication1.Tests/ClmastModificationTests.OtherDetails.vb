@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The modification screen's other details (UsrOtherDetails2.5) after issue 130's group 8 mends.
+' The modification screen's other details (UsrOtherDetails2.5).
 Partial Public Class ClmastModificationTests
     ''' <summary>A client loaded with no stored Aadhaar: twelve equal digits typed and left show the message, masked,
     ''' and keep the user in the box; so does a character other than Y or N in the internet trading box.</summary>

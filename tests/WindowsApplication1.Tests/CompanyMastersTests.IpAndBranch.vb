@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 124 (group G2): the CTCL IP Branch Master's save over several firms.
+' The CTCL IP Branch Master's save over several firms.
 Partial Public Class CompanyMastersTests
     ''' <summary>
     ''' CTCL IP Branch Master: a branch saved for two firms, the first of which already has an IP address for it, shows
