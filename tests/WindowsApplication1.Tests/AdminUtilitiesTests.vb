@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The administration and utility screens (group D-admin-utilities) as frmMenu opens them after an HO login,
+' The administration and utility screens as frmMenu opens them after an HO login,
 ' against the local database (db/start.sh, db/121_admin_utilities.sql). The screens send their files by FTP to
 ' the parameter's host (ftp://127.0.0.1:2121/), the FTP server that db/start.sh starts, which puts them into the
 ' database's import folder. Needs an X display.

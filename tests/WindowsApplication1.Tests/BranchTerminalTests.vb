@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The branch and terminal screens (group B-LD-branch-terminal) as frmMenu opens them for the seeded user after
+' The branch and terminal screens as frmMenu opens them for the seeded user after
 ' the HO login, against the local database (db/start.sh, db/119_branch_terminal.sql). Needs an X display.
 Public Class BranchTerminalTests
     Private Shared Sub LogIn(Optional item As String = Nothing)
@@ -44,7 +44,7 @@ Public Class BranchTerminalTests
         Assert.Equal(screen, opened.GetType().Name)
     End Sub
 
-    ''' <summary>Issue 70 item 6: the relationship master's list of all records selects the ROWID of db/182's table.</summary>
+    ''' <summary>The relationship master's list of all records selects the ROWID of db/182's table.</summary>
     <Fact>
     Public Sub RelationshipMasterListsItsRecordsByRowid()
         LogIn("mnuldrelation")
@@ -249,7 +249,7 @@ Public Class BranchTerminalTests
         CipScoresSavedModifiedAndDeleted()
     End Sub
 
-    ''' <summary>Issue 112: a save answered Cancel keeps the add going, and the next save adds the scores (not an abandoned
+    ''' <summary>A save answered Cancel keeps the add going, and the next save adds the scores (not an abandoned
     ''' action, which the procedure refuses).</summary>
     <Fact>
     Public Sub CipScoresAreSavedAfterASaveAnsweredCancel()

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' CDD Document Master, CDD Modification, CKYC Consent Setting and CKYC Data Reconcile (group A2-KYC-modification) as
+' CDD Document Master, CDD Modification, CKYC Consent Setting and CKYC Data Reconcile as
 ' frmMenu opens them for the seeded user after the HO login, against the local database (db/start.sh,
 ' db/155_cdd_ckyc.sql). Needs an X display.
 Public Class CddCkycTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The CDSL and NSDL masters (group B-CDSL-NSDL-masters), their POA half: the charges, holiday, NBFC POA slip book,
+' The CDSL and NSDL masters, their POA half: the charges, holiday, NBFC POA slip book,
 ' pledgee, POA category and POA masters and the automated e-mail screens, as frmMenu opens them for the seeded user
 ' after an HO login, driven through their own toolbars against the local database (db/start.sh,
 ' db/126_cdsl_nsdl_poa.sql). Needs an X display. The login, answering and toolbar helpers are OtherMastersTests'.
@@ -99,7 +99,7 @@ Partial Public Class CdslNsdlMastersTests
         Return OtherMastersTests.Rows(sql)
     End Function
 
-    ''' <summary>Each menu item of the group's POA half opens its screen for the seeded user, with no message on the way, and
+    ''' <summary>Each menu item of the CDSL and NSDL masters' POA half opens its screen for the seeded user, with no message on the way, and
     ''' leaves the item disabled while the screen is open.</summary>
     <Theory>
     <InlineData("mnuCDSLCharges", "frmCDSLCharges")>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The CDSL and NSDL masters (group B-CDSL-NSDL-masters) as frmMenu opens them for the seeded user after the HO
+' The CDSL and NSDL masters as frmMenu opens them for the seeded user after the HO
 ' login, driven through their own toolbars against the local database (db/start.sh, db/125_cdsl_masters.sql).
 ' Needs an X display. The helpers are OtherMastersTests' (Opened, Doing, Click, Member, Type, Rows, Leave).
 Partial Public Class CdslNsdlMastersTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client brokerage screens (group A2-brokerage-company, its brokerage half) as frmMenu opens them for the seeded
+' The client brokerage screens as frmMenu opens them for the seeded
 ' user after the HO login, against the local database (db/start.sh, db/124_client_brokerage.sql). Needs an X display.
 Public Class ClientBrokerageTests
     ''' <summary>Logs in, clicks the menu item as the user does (frmMenu's own handler opens the screen) and gives the screen and the messages it showed.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client master (groups A1-client-master and A1-client-master-tabs) as frmMenu opens it for the seeded user after
+' The client master, with its tabs, as frmMenu opens it for the seeded user after
 ' the HO login, against the local database (db/start.sh). Needs an X display.
 Public Class ClientMasterTests
     Private Shared ReadOnly Program As Reflection.Assembly = GetType(WindowsApplication1.frmLogin).Assembly

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Client Bank Change (frmBankDetailMaster, helper h23c's part): the client BNKMOD01, entered through the client master's
+' Client Bank Change (frmBankDetailMaster): the client BNKMOD01, entered through the client master's
 ' save with one bank account (db/135_bank_modification.sql), as the menu item opens the screen after an HO login.
 Partial Public Class ClientModificationTests
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client modifications of institutional clients (group A1-client-modification, helper h23b's part): each menu
+' The client modifications of institutional clients: each menu
 ' item opens its screen for the seeded user after an HO login, through the menu handler's own checks, and the
 ' brokerage change loads the brokerage set for a client. Needs the local database and an X display.
 Partial Public Class ClientModificationTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The UCC registration (group A1-client-modification, helper h23e's part): frmMenu's item opens FrmRalsaRioRegistration
+' The UCC registration: frmMenu's item opens FrmRalsaRioRegistration
 ' for the seeded user after an HO login, through the handler's own role check; its Refresh checks the criteria with
 ' the screen's own tips. Needs the local database and an X display.
 Partial Public Class ClientModificationTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client modification screens (group A1-client-modification, its nominee, address, bank and DP half) as frmMenu
+' The client modification screens for nominees, addresses, banks and DP as frmMenu
 ' opens them for the seeded user after the HO login, against the local database. Needs an X display.
 Partial Public Class ClientModificationTests
 

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The PCR screens of group A2-clmast-modification-PCR as the menu opens them for the seeded user after an HO login,
+' The PCR screens as the menu opens them for the seeded user after an HO login,
 ' against the local database (db/start.sh, db/131_pcr.sql), through OtherMastersTests' steps. Needs an X display.
 Partial Public Class ClmastModificationTests
     ''' <summary>Clicks the screen's toolbar button with this name (LDToolBar's buttons on its BarManager), answering Yes.</summary>

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client master modification screen (group A2-clmast-modification-PCR, its modification half) as frmMenu opens it for
+' The client master modification screen as frmMenu opens it for
 ' the seeded user after the HO login, against the local database (db/start.sh, db/130_clmast_modification.sql). Needs an
 ' X display.
 Partial Public Class ClmastModificationTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The company masters (group A2-brokerage-company, the company half) as frmMenu opens them for the seeded user after
+' The company masters as frmMenu opens them for the seeded user after
 ' the HO login, driven through their own toolbars against the local database (db/start.sh,
 ' db/124_company_masters.sql) with OtherMastersTests' steps (menu item, toolbar buttons, browse pick, message
 ' answers). Each test adds and deletes its own branch and client codes. Needs an X display.
