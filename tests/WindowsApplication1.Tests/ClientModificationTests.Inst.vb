@@ -64,7 +64,7 @@ Partial Public Class ClientModificationTests
             button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
             LoginTests.Answering(Sub() button.PerformClick())
             Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
-            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            Dim ctl = Function(name As String) f.GetType().GetProperty(name, InstAny).GetValue(f)
             ctl("ccboFirmnumber").Text = "1"
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("Rdgrprecselection").SelectedIndex = 0
@@ -139,7 +139,7 @@ Partial Public Class ClientModificationTests
             button = menu.GetType().GetProperty("mnuldclbrokchange", InstAny).GetValue(menu)
             LoginTests.Answering(Sub() button.PerformClick())
             Dim f As Form = menu.MdiChildren.Single(Function(x) x.GetType().Name = "FrmCyteVoforInstclient")
-            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            Dim ctl = Function(name As String) f.GetType().GetProperty(name, InstAny).GetValue(f)
             ctl("ccboFirmnumber").Text = "1"
             InstInvoke(f, "ccboFirmnumber_Validated")
             ctl("Rdgrprecselection").SelectedIndex = 1

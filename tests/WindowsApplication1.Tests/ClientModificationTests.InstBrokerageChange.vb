@@ -20,7 +20,7 @@ Partial Public Class ClientModificationTests
 
     ''' <summary>Refresh loads INST01's jobbing rows of the exchanges named, each open-ended.</summary>
     Private Shared Function CyteJobbing(f As Form, ParamArray exchanges As String()) As DevExpress.XtraGrid.Views.Grid.GridView
-        Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+        Dim ctl = Function(name As String) f.GetType().GetProperty(name, InstAny).GetValue(f)
         ctl("Rdgrprecselection").SelectedIndex = 0
         ctl("ctxtldclientcode").Text = "INST01"
         InstInvoke(f, "ctxtldclientcode_Validated")
@@ -78,7 +78,7 @@ Partial Public Class ClientModificationTests
         ReportsTests.Execute("INSERT INTO ldbo.famaccts (firmnumber, oowncode, fibsacct, brcode, ninstfamily, nactive) VALUES ('1', 'INSTFAM2', 'INSTITUTION FAMILY 2', 'HO', 1, 1)")
         Try
             Dim f = CyteOpened(menu, button)
-            Dim ctl = Function(name As String) CType(f.GetType().GetProperty(name, InstAny).GetValue(f), Object)
+            Dim ctl = Function(name As String) f.GetType().GetProperty(name, InstAny).GetValue(f)
             ctl("Rdgrprecselection").SelectedIndex = 1
             ctl("ccboBranch").EditValue = "HO"
             InstInvoke(f, "ccboBranch_Validated")
