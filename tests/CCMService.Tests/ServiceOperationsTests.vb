@@ -11,7 +11,7 @@ Imports CCMService.Common
 Imports Xunit
 
 ''' <summary>
-''' The service's operations and pages whose calls had not met their callers (issue 14), each called through the running
+''' The service's operations and pages whose calls had not met their callers, each called through the running
 ''' host (the same host as the other tests of this class) on input made for it. Outside hosts (SMS gateway, PAN service,
 ''' one-time-password server) are the test's own listeners on 127.0.0.1.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 124, group G4: the mail merge master's mends, as frmMenu opens the screen (see MailMergeTests).
+' The mail merge master, as frmMenu opens the screen (see MailMergeTests).
 Partial Public Class MailMergeTests
     ''' <summary>Mail Merge Master: a sub category typed in lower case is kept in upper case, as its look-up compares
     ''' it, so saving it twice changes the one row rather than adding a second.</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Mail merge master and rich-edit mail merge (group C-reports-letters, issue 32) as frmMenu opens them for the seeded
+' Mail merge master and rich-edit mail merge as frmMenu opens them for the seeded
 ' user after an HO login, against the local database (db/start.sh, db/157_mail_merge.sql). Needs an X display.
 Public Class MailMergeTests
     ''' <summary>Mail Merge Master: a document type with its sub category, description, letter and e-mail body is saved

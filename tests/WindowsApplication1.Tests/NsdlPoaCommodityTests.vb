@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ' NSDL POA Modification, its POA signature display, Commodity Details Modification and Institutional Client
-' Modification (group A2-KYC-modification, issue 30) as frmMenu opens them for the seeded user after an HO login, driven through their own toolbars and buttons
+' Modification as frmMenu opens them for the seeded user after an HO login, driven through their own toolbars and buttons
 ' against the local database (db/start.sh, db/153_nsdl_poa_commodity.sql: clients NSDLPOA1 and COMMOD1). Saves send
 ' their file by FTP (AdminUtilitiesTests.FtpReceiver). Needs an X display.
 Public Class NsdlPoaCommodityTests

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The other masters (group B-other-masters) as frmMenu opens them for the seeded user after the HO login, driven
+' The other masters as frmMenu opens them for the seeded user after the HO login, driven
 ' through their own toolbars against the local database (db/start.sh, db/120_other_masters.sql). Needs an X display.
 Public Class OtherMastersTests
     Private Const Any As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase

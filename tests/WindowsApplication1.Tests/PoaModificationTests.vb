@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' CDSL POA Modification (frmPOAmodification, group A2-KYC-modification) as frmMenu opens it for the seeded user after
+' CDSL POA Modification (frmPOAmodification) as frmMenu opens it for the seeded user after
 ' the HO login, driven through its own toolbar against the local database (db/start.sh,
 ' db/152_poa_modification.sql: client POA15201, a transmitted CDSL account with two holders, its first holder's
 ' master POA 2201000000000001 with that POA's signature). Needs an X display. The login, answering and toolbar

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The client information reports of issue 132's group G4, as frmRptAll lists them for the seeded user after the HO login (db/129).
+' The client information reports, as frmRptAll lists them for the seeded user after the HO login (db/129).
 Partial Public Class ReportsTests
     ''' <summary>The UTI bank status report gives the CDSL client, who has no NSDL bank details row, its demat account
     ''' and dividend bank (clsReport.17's tbldpbankdet joins the NSDL bank details outer).</summary>

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' Daily data verify (group DD's mends) as frmMenu opens it for the seeded user after the HO login (db/129).
+' Daily data verify as frmMenu opens it for the seeded user after the HO login (db/129).
 Partial Public Class ReportsTests
     ''' <summary>Daily data verify puts db/129's compared rows in the second grid only; moving to the second grid's next
     ''' record looks for it in the first grid, which has no data, without failing.</summary>

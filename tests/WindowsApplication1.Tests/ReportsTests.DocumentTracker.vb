@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The document tracker, whose SQL clsReport.5.2.vb writes, as issue 132's group G2 mended it, run for the seeded user
+' The document tracker, whose SQL clsReport.5.2.vb writes, run for the seeded user
 ' after the HO login on rows the test makes.
 Partial Public Class ReportsTests
     ''' <summary>The outward document tracker (ComRpttracker, menu index 22) for a client range by code lists the documents

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The report layouts of issue 126's group G3, as the menu's screens print them for the seeded user after the HO login (db/129).
+' The L&D audit trail's report layout, as the menu's screen prints it for the seeded user after the HO login (db/129).
 Partial Public Class ReportsTests
     ''' <summary>The L&amp;D audit trail's print preview (RptCyteVoAudit) captions the report number as the report's ID, not as a
     ''' second page number.</summary>

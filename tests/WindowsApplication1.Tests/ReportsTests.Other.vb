@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The report screens of group C-reports beside the common report and the criteria screen (db/129_reports_other.sql).
+' The report screens beside the common report and the criteria screen (db/129_reports_other.sql).
 Partial Public Class ReportsTests
     Private Shared Function Edit(screen As Form, name As String) As DevExpress.XtraEditors.BaseEdit
         Return CType(Member(screen, name), DevExpress.XtraEditors.BaseEdit)

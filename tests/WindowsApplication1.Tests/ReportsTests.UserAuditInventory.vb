@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The report routines of issue 132's group G3 (clsReport.6.2, .9 and .10), as the menu's common report screen and
+' The report routines of clsReport.6.2, .9 and .10, as the menu's common report screen and
 ' the report class run them for the seeded user after the HO login (db/129).
 Partial Public Class ReportsTests
     ''' <summary>Opens the common report screen of the item over the whole date range and gives the grid after Preview.</summary>

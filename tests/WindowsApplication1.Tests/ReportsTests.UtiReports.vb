@@ -1,6 +1,6 @@
 Imports Xunit
 
-' The UTI report methods of issue 132's group G6 (clsReports, clsReportUti, clsReportGenerator), run for the seeded user
+' The UTI report methods (clsReports, clsReportUti, clsReportGenerator), run for the seeded user
 ' after the HO login. Their queries stop at pieces no db file holds (tblutispecific.cagentcode, fn_utiformstatus), so the
 ' database's error, which shows the query, tells what the report asked for.
 Partial Public Class ReportsTests

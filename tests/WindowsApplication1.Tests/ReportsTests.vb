@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' The report screens (group C-reports) as the menu opens them for the seeded user after an HO login, against the
+' The report screens as the menu opens them for the seeded user after an HO login, against the
 ' local database (db/start.sh, db/129_reports.sql). Needs an X display.
 Public Class ReportsTests
     Private Const Hidden As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
@@ -101,7 +101,7 @@ Public Class ReportsTests
             CType(Member(screen, "leSortOrder"), DevExpress.XtraEditors.LookUpEdit).EditValue = "TBLLDCLDETAILS.CBRANCHCODE"
             Assert.Empty(LoginTests.Answering(Sub() Toolbar(screen, "Refresh")))
             Dim details = CType(Member(screen, "GrVwAllDetails"), DevExpress.XtraGrid.Views.Grid.GridView)
-            ' Other groups seed clients too: the report's row of C0002 shows its branch.
+            ' Other db files seed clients too: the report's row of C0002 shows its branch.
             Dim c0002 = Enumerable.Range(0, details.RowCount).Single(Function(r) CStr(details.GetRowCellValue(r, "Client Code")) = "C0002")
             Assert.Equal("BR01", details.GetRowCellValue(c0002, "Branch Code"))
             ' Ok prints the rows through the client master report (RptComClmast) and shows its preview.
@@ -429,7 +429,7 @@ Public Class ReportsTests
 
     ''' <summary>Account Accepted's first button shows the wait window with the text it gives it (ProgressPanel1.Description)
     ''' and runs its query, which names another program's voucher tables (mgrahead): the database's error, after which the
-    ''' wait window goes (issue 112).</summary>
+    ''' wait window goes.</summary>
     <Fact>
     Public Sub ReportCriteriaScreensFirstButtonShowsTheWaitWindowAndRunsItsQuery()
         Using menu = LoggedInMenu()

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The scanning and document screens (group A2-verify-transmit, helper h31d's part): scan document, signature scanning,
+' The scanning and document screens: scan document, signature scanning,
 ' scan and import signature and the upload of documents open from their menu items for the seeded user after an HO
 ' login; the scanner is the imaging stand-in, whose device is a picture file picked from disk. Needs the local database
 ' and an X display.

@@ -1,7 +1,6 @@
 Imports Xunit
 
-' The HO data layer (LDconnection) as the screens reach it after the seeded user's HO login (issue 124, group G8's
-' mends). Needs an X display.
+' The HO data layer (LDconnection) as the screens reach it after the seeded user's HO login. Needs an X display.
 Partial Public Class SharedHelpersTests
     Private Shared Function HOConnection() As WindowsApplication1.LDconnection
         Return Program.GetType("WindowsApplication1.modHODataCall").GetField("moRKConnection", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)

@@ -1,7 +1,6 @@
 Imports Xunit
 
-' The HO data layer (LDconnection) as the screens reach it after the seeded user's HO login (issue 126, group G1's
-' mends). Needs an X display.
+' The HO data layer (LDconnection) as the screens reach it after the seeded user's HO login. Needs an X display.
 Partial Public Class SharedHelpersTests
     ''' <summary>A query read through the query procedure (call type 3) runs once: a sequence it reads moves by one.</summary>
     <Fact>

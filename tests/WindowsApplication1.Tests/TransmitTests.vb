@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client transmit screens (group A2-verify-transmit, its transmit half) as frmMenu opens them for the seeded user
+' The client transmit screens as frmMenu opens them for the seeded user
 ' after the HO login, against the local database (db/start.sh, db/141_client_transmit.sql). Needs an X display.
 Public Class TransmitTests
     Private Shared Function Member(Of T)(screen As Form, name As String) As T

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports Masters = WindowsApplication1.Tests.OtherMastersTests
 
-' The UTI masters (group B-IDBI-UTI-masters) as frmMenu opens them for the seeded user after the HO login, driven
+' The UTI masters as frmMenu opens them for the seeded user after the HO login, driven
 ' through their own toolbars against the local database (db/start.sh, db/127_uti_masters.sql). Needs an X display.
 Public Class UtiMastersTests
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-' The client verification screens (group A2-verify-transmit, its verify, unverify and verify-transmit part) as frmMenu opens them for
+' The client verification screens (verify, unverify and verify-transmit) as frmMenu opens them for
 ' the seeded user after the HO login, against the local database (db/start.sh, db/140_verify_transmit.sql). Needs an
 ' X display.
 Public Class VerifyTransmitTests
