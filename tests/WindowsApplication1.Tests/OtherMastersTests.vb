@@ -452,7 +452,7 @@ Public Class OtherMastersTests
             Dim name As Control = Member(screen, "ctxtProfileName")
             Dim key = Message.Create(name.Handle, &H100, New IntPtr(Keys.N), IntPtr.Zero)
             GetType(Control).GetMethod("ProcessKeyMessage", Any).Invoke(name, {key})
-            Assert.Equal("CO", CStr(name.Text))
+            Assert.Equal("CO", name.Text)
         Finally
             Leave(opened)
         End Try
