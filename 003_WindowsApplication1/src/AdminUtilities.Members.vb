@@ -1,4 +1,4 @@
-' Globals and members that the administration and utility screens (group D-admin-utilities) call and no file
+' Globals and members that the administration and utility screens call and no file
 ' declares: each with only what its callers use.
 Module AdminUtilitiesMembers
     ' frmFormInventory writes its procedure parameters as "name¥direction¥type¥value" and ends the output

@@ -1,4 +1,4 @@
-' Members that the branch and terminal screens (group B-LD-branch-terminal) use and no file holds: the
+' Members that the branch and terminal screens use and no file holds: the
 ' handler types of their events (none carries arguments) and the fields their designers fill.
 
 Partial Public Class frmcipscorebranchmaster

@@ -1,5 +1,5 @@
 Option Compare Text
-' The CDSL and NSDL masters (group B-CDSL-NSDL-masters): what their pieces call and no file holds, written from
+' The CDSL and NSDL masters: what their pieces call and no file holds, written from
 ' their callers, each handing on to this program's own helpers.
 
 Partial Public Class FrmCDSLBranchMaster

@@ -1,4 +1,4 @@
-' The CDSL and NSDL charges, holiday, POA and pledgee screens (group B-CDSL-NSDL-masters, its POA half): what
+' The CDSL and NSDL charges, holiday, POA and pledgee screens: what
 ' their built pieces name and no file declares.
 
 ' The designers' field pieces declare events of another program, which nothing raises or handles; their

@@ -1,5 +1,5 @@
-' Members that the client modification screens frmDpDetailsMaster and frmBankDetailMaster (group
-' A1-client-modification) call and no file declares: each with only what its callers use.
+' Members that the client modification screens frmDpDetailsMaster and frmBankDetailMaster call and no file
+' declares: each with only what its callers use.
 Partial Public Class frmDpDetailsMaster
     ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
     Public Delegate Sub DpEventHandler1()

@@ -1,5 +1,5 @@
-' The event types that frmBankDetailMaster, frmAddressChangeMaster and frmNomineeDetails (group
-' A1-client-modification) declare and no file holds; out of the build with those screens.
+' The event types that frmBankDetailMaster, frmAddressChangeMaster and frmNomineeDetails declare and no
+' file holds; out of the build with those screens.
 Partial Public Class frmAddressChangeMaster
     ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.
     Private Delegate Sub GotoFirstRecordRequestedEventHandler()

@@ -1,5 +1,5 @@
 Option Compare Text
-' The voucher series master (FrmCDSLVoucherSeriesMast, group B-CDSL-NSDL-masters): its pieces .3 and .4 are two other
+' The voucher series master (FrmCDSLVoucherSeriesMast): its pieces .3 and .4 are two other
 ' programs' halves; what they call and no file holds is written here from its callers, each handing on to the
 ' screen's own pieces (.3's checks and look-up fills, the helper's procedure call) or to this program's helpers.
 

@@ -1,6 +1,6 @@
 Option Compare Text
 
-' Members that FrmFatcaModification's pieces (FATCA Details Modification, issue 30) call and no file declares: each with
+' Members that FrmFatcaModification's pieces (FATCA Details Modification) call and no file declares: each with
 ' only what its callers use. The pieces were written in other programs; the names of their session, connections,
 ' readers, error handlers and settings hand on to this program's own (the signed-in login, gstrPartyCode for the
 ' TORVEDOR builders, LD_DataTable, LD_ExecProcedure, CatchOperations, Checkrole, Branchfilter).

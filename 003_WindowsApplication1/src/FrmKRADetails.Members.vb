@@ -1,4 +1,4 @@
-' Members that the KRA modification screen FrmKRADetails (group A2-KYC-modification) calls and no file declares:
+' Members that the KRA modification screen FrmKRADetails calls and no file declares:
 ' each in its smallest working form, with only what its callers use.
 Partial Public Class FrmKRADetails
     ' The screen's events carry no values: their handlers take no arguments.

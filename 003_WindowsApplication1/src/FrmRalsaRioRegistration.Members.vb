@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
 Imports CCMService.Common
 
-' Members that the UCC registration FrmRalsaRioRegistration (group A1-client-modification) calls and no file declares:
+' Members that the UCC registration FrmRalsaRioRegistration calls and no file declares:
 ' its pieces come from other programs and name their globals, constants and helpers; each is here in its smallest
 ' working form, handing on to this program's own helpers (LD_DataTable, ShowMessage, CatchOperations, ...).
 Partial Public Class FrmRalsaRioRegistration

@@ -1,7 +1,7 @@
 Option Compare Text
 Imports DevExpress.XtraEditors
 
-' Members the NORBENO (IDBI) masters' files call (group B-IDBI-UTI-masters) that no piece of this program's version
+' Members the NORBENO (IDBI) masters' files call that no piece of this program's version
 ' of the screen holds: the delegate types of their toolbar events and the look-ups their Load fills, written as the
 ' DST master's own piece (frmidbidstmast.4.2.vb) has them, with the columns each screen's designer and SQL read.
 

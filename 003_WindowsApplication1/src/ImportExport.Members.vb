@@ -1,4 +1,4 @@
-' Names that the import and export screens (group C-import-export) call and no file declares: each with only what
+' Names that the import and export screens call and no file declares: each with only what
 ' its callers use.
 Partial Public Class DalvezoImportSampleXml
 

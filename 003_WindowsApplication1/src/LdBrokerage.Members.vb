@@ -3,7 +3,7 @@ Option Compare Text
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
 
-' The classes, globals and members that the L&D brokerage screens (group B-LD-brokerage) call and no
+' The classes, globals and members that the L&D brokerage screens call and no
 ' file holds, written from their callers with only the members called. Each points at the program's own
 ' helper that does the same work: null checks at NullToEmpty, messages at ZensatroShowMessage, errors at
 ' CatchOperations, queries at GetDataTable (ModDataCall routes them on the login type). The SQL builders

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
 
 ' The members that the brokerage screens' pieces call on their own form and no piece holds, written from
-' their callers (group B-LD-brokerage). The SQL that their builders give comes from the hidden string
+' their callers. The SQL that their builders give comes from the hidden string
 ' table (README, Hidden strings), so the jobs that run it stop there.
 
 Partial Public Class frmDisplayConScripBrok

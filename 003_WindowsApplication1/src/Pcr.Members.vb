@@ -1,4 +1,4 @@
-' Names that the PCR group's screens call and no file holds, each handing on to the program's own.
+' Names that the PCR screens call and no file holds, each handing on to the program's own.
 Partial Public Class frmDalvezoBlockSeries
     ''' <summary>CCMDPBase's depository detail: in this screen's file the program's own request class DPDetail hides it
     ''' (as frmMenu.DpDetail.vb says for the menu).</summary>
