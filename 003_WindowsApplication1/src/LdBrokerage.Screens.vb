@@ -1580,7 +1580,7 @@ Partial Public Class frmDisplayClScripBrok
     End Sub
 
     Private Function CheckComboEditBoxClose() As Boolean
-        Return Not CStr(GetFirmNumber()).Equals(String.Empty)
+        Return Not GetFirmNumber().Equals(String.Empty)
     End Function
 
     Private Function grconFirmdataload() As Boolean
