@@ -129,8 +129,8 @@ Partial Public Class FrmDatamismatchReport
         If GridView1 IsNot Nothing Then ExportGridForDetailedReportSummaryReport(GridView1, Me, True, Nothing, Nothing, False, False, False)
     End Sub
     ''' <summary>The standard report export: the grid's rows in the spreadsheet window.</summary>
-    Private Sub ExportGridForDetailedReportSummaryReport(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
-        GridExport(p_oView, p_oOwner, p_bShow, p_o1, p_o2, p_b1, p_b2, p_b3)
+    Private Sub ExportGridForDetailedReportSummaryReport(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal p_oOwner As Form, ByVal p_bCompanyHeader As Boolean, ByVal p_oFileName As Object, ByVal p_oFormName As Object, ByVal p_bExportToPdf As Boolean, ByVal p_bAddHeader As Boolean, ByVal p_bHideExport As Boolean)
+        GridExport(p_oView, p_oOwner, p_bCompanyHeader, p_oFileName, p_oFormName, p_bExportToPdf, p_bAddHeader, p_bHideExport)
     End Sub
     ''' <summary>Shows a comparison's rows on a tab of their own (LoadDataTable).</summary>
     Friend Sub ShowTable(ByVal p_oTable As DataTable)

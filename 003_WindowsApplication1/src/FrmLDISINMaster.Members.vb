@@ -213,9 +213,9 @@ Partial Public Class FrmLDISINMaster
         End Function
     End Class
     Private NotInheritable Class modGridFunctions
-        Public Shared Sub LD_ExportGrid(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As DevExpress.XtraEditors.XtraForm, ByVal pbA As Boolean, ByVal poB As Object,
-                                        ByVal poC As Object, ByVal pbD As Boolean, ByVal pbE As Boolean, ByVal pbF As Boolean)
-            FrmSpreadSheet.ShowDocument(grv, frm, pbA, poB, poC, pbD, pbE, pbF)
+        Public Shared Sub LD_ExportGrid(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal frm As DevExpress.XtraEditors.XtraForm, ByVal pbCompanyHeader As Boolean, ByVal poFileName As Object,
+                                        ByVal poFormName As Object, ByVal pbExportToPdf As Boolean, ByVal pbChangeCaption As Boolean, ByVal pbHideExport As Boolean)
+            FrmSpreadSheet.ShowDocument(grv, frm, pbCompanyHeader, poFileName, poFormName, pbExportToPdf, pbChangeCaption, pbHideExport)
         End Sub
     End Class
 

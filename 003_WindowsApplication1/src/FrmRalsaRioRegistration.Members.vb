@@ -600,9 +600,9 @@ Partial Public Class FrmRalsaRioRegistration
         Return CStr(LD_ExecProcedure(pcProcName, laParams, gcUserId, gcUserPass, gcDataString(0), pnFlag))
     End Function
     ''' <summary>The rows (of a table or of a grid view) to the spreadsheet, as the report screens export them.</summary>
-    Private Sub CreateExcel(ByVal poSource As Object, ByVal poOwner As Form, ByVal pbShow As Boolean, ByVal po1 As Object, ByVal po2 As Object, ByVal pb1 As Boolean, ByVal pb2 As Boolean, ByVal pb3 As Boolean)
+    Private Sub CreateExcel(ByVal poSource As Object, ByVal poOwner As Form, ByVal pbCompanyHeader As Boolean, ByVal poFileName As Object, ByVal poFormName As Object, ByVal pbExportToPdf As Boolean, ByVal pbAddHeader As Boolean, ByVal pbHideExport As Boolean)
         Dim ldt As DataTable = If(TypeOf poSource Is DataTable, poSource, CType(poSource, DevExpress.XtraGrid.Views.Grid.GridView).GridControl.DataSource)
-        frmExcelsheet(ldt, poOwner, pbShow, po1, po2, pb1, pb2, pb3)
+        frmExcelsheet(ldt, poOwner, pbCompanyHeader, poFileName, poFormName, pbExportToPdf, pbAddHeader, pbHideExport)
     End Sub
     Private Function ExportGridToXls(ByVal grv As DevExpress.XtraGrid.Views.Grid.GridView, ByVal pcFile As String, ByVal pcSeparator As String) As Boolean
         grv.ExportToXls(pcFile)

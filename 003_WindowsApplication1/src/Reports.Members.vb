@@ -610,8 +610,8 @@ Public Module ReportMembers
 
     ''' <summary>The spreadsheet window (FrmSpreadSheet.ShowDocument) under the reports' name: the same arguments in the
     ''' same order.</summary>
-    Public Sub frmExcelsheet(ByVal p_oTable As DataTable, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
-        FrmSpreadSheet.ShowDocument(p_oTable, CType(p_oOwner, DevExpress.XtraEditors.XtraForm), p_bShow, CStr(p_o1), CStr(p_o2), p_b1, p_b2, p_b3)
+    Public Sub frmExcelsheet(ByVal p_oTable As DataTable, ByVal p_oOwner As Form, ByVal p_bCompanyHeader As Boolean, ByVal p_oFileName As Object, ByVal p_oFormName As Object, ByVal p_bExportToPdf As Boolean, ByVal p_bAddHeader As Boolean, ByVal p_bHideExport As Boolean)
+        FrmSpreadSheet.ShowDocument(p_oTable, CType(p_oOwner, DevExpress.XtraEditors.XtraForm), p_bCompanyHeader, CStr(p_oFileName), CStr(p_oFormName), p_bExportToPdf, p_bAddHeader, p_bHideExport)
     End Sub
 
     Public Sub ProcMsgErr(ByVal ex As Object, Optional ByVal frm As Object = Nothing)
@@ -690,8 +690,8 @@ Public Module ReportMembers
         Return loData
     End Function
     ''' <summary>Exports a grid view's rows for a spreadsheet (frmExcelsheet).</summary>
-    Public Sub GridExport(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
-        frmExcelsheet(CCMUTL.GetGridDataTable(p_oView), p_oOwner, p_bShow, p_o1, p_o2, p_b1, p_b2, p_b3)
+    Public Sub GridExport(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal p_oOwner As Form, ByVal p_bCompanyHeader As Boolean, ByVal p_oFileName As Object, ByVal p_oFormName As Object, ByVal p_bExportToPdf As Boolean, ByVal p_bAddHeader As Boolean, ByVal p_bHideExport As Boolean)
+        frmExcelsheet(CCMUTL.GetGridDataTable(p_oView), p_oOwner, p_bCompanyHeader, p_oFileName, p_oFormName, p_bExportToPdf, p_bAddHeader, p_bHideExport)
     End Sub
     Public Sub StylesOfGridView(ByVal p_oView As DevExpress.XtraGrid.Views.Grid.GridView)
         p_oView.OptionsView.ShowGroupPanel = False
@@ -726,8 +726,8 @@ Public Module ReportMembers
         End Function
     End Class
     Public NotInheritable Class ClsVariousActns
-        Public Shared Sub ExportToExcel(ByVal p_oTable As DataTable, ByVal p_oOwner As Form, ByVal p_bShow As Boolean, ByVal p_o1 As Object, ByVal p_o2 As Object, ByVal p_b1 As Boolean, ByVal p_b2 As Boolean, ByVal p_b3 As Boolean)
-            frmExcelsheet(p_oTable, p_oOwner, p_bShow, p_o1, p_o2, p_b1, p_b2, p_b3)
+        Public Shared Sub ExportToExcel(ByVal p_oTable As DataTable, ByVal p_oOwner As Form, ByVal p_bCompanyHeader As Boolean, ByVal p_oFileName As Object, ByVal p_oFormName As Object, ByVal p_bExportToPdf As Boolean, ByVal p_bAddHeader As Boolean, ByVal p_bHideExport As Boolean)
+            frmExcelsheet(p_oTable, p_oOwner, p_bCompanyHeader, p_oFileName, p_oFormName, p_bExportToPdf, p_bAddHeader, p_bHideExport)
         End Sub
     End Class
     ''' <summary>Saves a grid view's rows to the workbook the user named.</summary>
