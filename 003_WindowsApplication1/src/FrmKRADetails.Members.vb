@@ -151,8 +151,8 @@ Partial Public Class FrmKRADetails
         End Get
     End Property
     ' The KRA queries: TORVEDOR's clsModification.getkradetails, under the names the pieces call it.
-    Private Function getKRADetails(c As TORVEDOR.clsconnection, n As Integer, a As String, b As String, d As String, f As String, g As String, h As String, i As String, j As String, Optional k As String = Nothing) As String
-        Return CStr(modification.getkradetails(c, n, a, b, d, f, g, h, i, j, k))
+    Private Function getKRADetails(poConnection As TORVEDOR.clsconnection, pnSelection As Integer, pcCondition As String, pcCommonNo As String, pcLoginType As String, pcPan As String, pcValue As String, pcBranchFilter As String, pcClientCode As String, pcCompanyInfo As String, Optional pcKsinSql As String = Nothing) As String
+        Return CStr(modification.getkradetails(poConnection, pnSelection, pcCondition, pcCommonNo, pcLoginType, pcPan, pcValue, pcBranchFilter, pcClientCode, pcCompanyInfo, pcKsinSql))
     End Function
     Private ReadOnly Property CCKRADetails As TORVEDOR.clsModification
         Get
