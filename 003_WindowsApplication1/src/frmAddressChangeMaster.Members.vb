@@ -1,4 +1,4 @@
-' Members that frmAddressChangeMaster (Client Address Modification, group A1-client-modification) calls and no file
+' Members that frmAddressChangeMaster (Client Address Modification) calls and no file
 ' declares: each with only what its callers use.
 Partial Public Class frmAddressChangeMaster
     ' The screen's events carry no values: their handlers and RaiseEvent calls take no arguments.

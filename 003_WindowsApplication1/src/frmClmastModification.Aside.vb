@@ -20,7 +20,7 @@ Partial Class frmClmastModification
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
     Property pEConDietSeg() As Object
     ' Moved aside from .24.2.vb until frmPcrChangesDetails, which reads FrmDalvezoPCR's client and transaction, comes in
-    ' with the PCR half of this group: it goes back into .24.2.vb then.
+    ' with the other PCR screens: it goes back into .24.2.vb then.
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles cmdchangedata.Click
         Dim lousr As New frmPcrChangesDetails
         lousr.ShowDialog(Me)

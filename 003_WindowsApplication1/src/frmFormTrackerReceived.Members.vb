@@ -1,4 +1,4 @@
-' Members that frmFormTrackerReceived (Form Tracker for HO Received, group A2-verify-transmit) declares with types no
+' Members that frmFormTrackerReceived (Form Tracker for HO Received) declares with types no
 ' file holds: its designer piece's events carry no values.
 Partial Public Class frmFormTrackerReceived
     Private Delegate Sub TrackerEvent1Handler()

@@ -1,5 +1,5 @@
-' Members that the built pieces of Institutional Client Modification (frmInstitutionalClient, group
-' A2-KYC-modification) call and no file declares: each in its smallest working form, with only what its callers use.
+' Members that the built pieces of Institutional Client Modification (frmInstitutionalClient) call
+' and no file declares: each in its smallest working form, with only what its callers use.
 Partial Public Class frmInstitutionalClient
     ' The private and public events of its field pieces carry no values; nothing raises or handles them.
     Private Delegate Sub FormNotificationHandler1()

@@ -1,4 +1,4 @@
-' Members that frmInward (Inward/Outward, group A2-verify-transmit) needs and no built piece holds.
+' Members that frmInward (Inward/Outward) needs and no built piece holds.
 Partial Public Class frmInward
     ' The menu item that opens the screen (IMenuDetails), as the toolbar and the action audit read it; the code piece
     ' .20, which stays out, gives another program's main form's item (frmMain, which no file declares).
@@ -9,7 +9,7 @@ Partial Public Class frmInward
     End Property
 
     ' The open Inward/Outward screen, which the constructor keeps under the other program's global name
-    ' (A.Functions.InwardForm, A\Functions.Screens.vb, comes in with the screens of other groups it names).
+    ' (A.Functions.InwardForm, A\Functions.Screens.vb, comes in with the other screens it names).
     Private NotInheritable Class GlobalVariables
         Public Shared InwardForm As frmInward
     End Class

@@ -1,4 +1,4 @@
-' Members that frmNomineeDetails (Nominee Details, group A1-client-modification) calls and no file declares: each with
+' Members that frmNomineeDetails (Nominee Details) calls and no file declares: each with
 ' only what its callers use.
 Partial Public Class frmNomineeDetails
     ' The events its designer pieces declare carry no values: their handlers and RaiseEvent calls take no arguments.

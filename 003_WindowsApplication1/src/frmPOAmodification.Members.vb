@@ -1,4 +1,4 @@
-' Members that the CDSL POA modification screen (frmPOAmodification, group A2-KYC-modification) names and no file
+' Members that the CDSL POA modification screen (frmPOAmodification) names and no file
 ' declares: the handler types of the two events its .2.designer.vb declares (nothing raises them), and the mark
 ' between a toolbar item's caption and its picture's index, which LD_ToolBar reads as "$".
 Partial Public Class frmPOAmodification

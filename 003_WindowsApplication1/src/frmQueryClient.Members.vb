@@ -1,4 +1,4 @@
-' Members that frmQueryClient (Client Query, group A2-verify-transmit) calls and no file declares: each with only
+' Members that frmQueryClient (Client Query) calls and no file declares: each with only
 ' what its callers use. The screen's pieces were written in other programs; the names of their session, messages,
 ' error handlers and export helpers hand on to this program's own (login, gCompanyinfo, CatchOperations, GridExport).
 Partial Public Class frmQueryClient

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraEditors.Repository
 
-' Members that the institutional client master frmclmastinst (group A1-client-modification) calls and no file
+' Members that the institutional client master frmclmastinst calls and no file
 ' declares: each in its smallest working form, with only what its callers use.
 Partial Public Class frmclmastinst
     ' The screen's events carry no values: their handlers take no arguments.
