@@ -89,14 +89,14 @@ Public Class frmLDInvestorGroupMast
     End Sub
 
     Private Sub frmLDInvestorGroupMast_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim lcResult As String = ""
+        Dim lcErrorMsg As String = ""
         Try
             Me.Top = 0
             Me.Left = 0
             Dim lcToolTip As New ArrayList From {"&Add$0", "&Delete$1", "&Save$2", "E&xit$3"}
             moLDToolBar.LD_ToolBar(Me, Me.brMainMenu, Me.Bar1, lcToolTip)
             With leFirm.Properties
-                .DataSource = LD_DataTable(" select trim(cuserfirmcode) as FIRMNUMBER, trim(cfirmname) as FIRMNAME from tblfirmcreation@cmldlink order by cuserfirmcode ", gcUserId, gcUserPass, gcDataString(0), lcResult).DefaultView
+                .DataSource = LD_DataTable(" select trim(cuserfirmcode) as FIRMNUMBER, trim(cfirmname) as FIRMNAME from tblfirmcreation@cmldlink order by cuserfirmcode ", gcUserId, gcUserPass, gcDataString(0), lcErrorMsg).DefaultView
                 .DisplayMember = "FIRMNAME"
                 .ValueMember = "FIRMNUMBER"
             End With
@@ -166,12 +166,12 @@ Public Class frmLDInvestorGroupMast
 
     ''' <summary>Leaves add mode and lists the firms' groups that are not deleted, showing the first.</summary>
     Private Sub refreshForm()
-        Dim lcResult As String = ""
+        Dim lcErrorMsg As String = ""
         mcUact = ""
         moLdcommFunc.LD_ClearControls(Me)
         moLdcommFunc.LD_EnableChange(Me, False)
         moLDToolBar.LD_EnableDisableToolBar(Me.brMainMenu, "Save")
-        grconGroups.DataSource = LD_DataTable(" select firm_code as ""Firm"", detail_code as ""Group ID"", detail_name as ""Group Name"" from access_detail_mast@cmldlink where deleted = 'No' order by firm_code, detail_code ", gcUserId, gcUserPass, gcDataString(0), lcResult)
+        grconGroups.DataSource = LD_DataTable(" select firm_code as ""Firm"", detail_code as ""Group ID"", detail_name as ""Group Name"" from access_detail_mast@cmldlink where deleted = 'No' order by firm_code, detail_code ", gcUserId, gcUserPass, gcDataString(0), lcErrorMsg)
         ShowRow(0)
     End Sub
 
