@@ -35,7 +35,7 @@ Public Class WaitForm
         End Get
         Set(ByVal value As Object)
             If TypeOf pCaption Is Form Then
-                pOwner = CType(pCaption, Form)
+                pOwner = pCaption
                 pCaption = Nothing
             End If
             If CBool(value) Then
