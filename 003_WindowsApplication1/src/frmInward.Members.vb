@@ -9,7 +9,7 @@ Partial Public Class frmInward
     End Property
 
     ' The open Inward/Outward screen, which the constructor keeps under the other program's global name
-    ' (A.Functions.InwardForm, A\Functions.Screens.vb, comes in with the other screens it names).
+    ' (A.Functions.InwardForm of A\Functions.Screens.vb, which stays out of the build).
     Private NotInheritable Class GlobalVariables
         Public Shared InwardForm As frmInward
     End Class
