@@ -26,7 +26,7 @@ Partial Public Class FrmClientMaster_New
     Public Event ClientEditRequested()
     Public Event CancelClicked()
     Public Event c987335012d1b5af0fb7369fb67316f35()
-    Public Event cc801fd4ec41dda59c620c3bba9375d64()
+    Public Event ClientSearchRequested()
 
     ''' <summary>
     ''' Makes the tab user controls and puts each on its tab page, filling it; the pages of other firms' details

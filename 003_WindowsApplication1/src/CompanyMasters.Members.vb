@@ -192,7 +192,7 @@ Partial Public Class FrmNSDLCompany
     Private gcRandomNo1 As Single
     ' This program reads its data through the Oracle stand-in, never an MSSQL server.
     Private ReadOnly gcServerType As String = ""
-    Private c86588a9f1f77086aa4a899fdd353c846 As String
+    Private mcCodeValue As String
     Private Const NSDL_COMPANY_VIEW_RIGHTS As String = ""
     Private Const NSDL_COMPANY_ADD_RIGHTS As String = ""
     Private Const NSDL_COMPANY_EDIT_RIGHTS As String = ""

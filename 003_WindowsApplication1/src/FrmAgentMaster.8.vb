@@ -3,10 +3,10 @@ Partial Public Class FrmAgentMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Private c0ebbfc86111978cdc266fad584273e6d As DataTable
-    Private c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
-    Private c8fa0a7fff1483008be97e5ee4aae676a As String
+    Private moLdFormToolBar As LDToolBar
+    Private mdtRecordList As DataTable
+    Private moLdCommonFunc As LDcommonFunctions
+    Private mcSaveMode As String
 
     ''' <summary>
     ''' Ties this form to the main form's agent menu item through IMenuDetails.
@@ -34,7 +34,7 @@ Partial Public Class FrmAgentMaster
             End If
             ' The save is refused only while the agent table is not loaded; an empty table is
             ' allowed because the new agent's values come from the controls.
-            If c0ebbfc86111978cdc266fad584273e6d Is Nothing Then
+            If mdtRecordList Is Nothing Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("No data found...", Me.Text, MessageBoxButtons.OK)
                 Return
             End If
@@ -42,13 +42,13 @@ Partial Public Class FrmAgentMaster
                 WaitForm.Instance.Visible = True
                 ' The mode is set to "NEW" just before the request is built, so this save always
                 ' sends it and the check after the call always shows the created message.
-                c8fa0a7fff1483008be97e5ee4aae676a = "NEW"
+                mcSaveMode = "NEW"
                 Dim HashData As New ArrayList
                 ' "7" is sent as the first item, ahead of the code=value pairs. Every later item
                 ' is "code=" plus the trimmed control text, so an empty control is still sent with
                 ' an empty value.
                 HashData.Add("7")
-                HashData.Add("AA0055=" + c8fa0a7fff1483008be97e5ee4aae676a)
+                HashData.Add("AA0055=" + mcSaveMode)
                 HashData.Add("AA0056=" + Me.ctxtAgentcode.Text.Trim)
                 HashData.Add("AA0002=" + Me.ctxtAgentFirstName.Text.Trim)
                 HashData.Add("AA0071=" + Me.ctxtAgentMiddleName.Text.Trim)
@@ -97,19 +97,19 @@ Partial Public Class FrmAgentMaster
                     Exit Sub
                 End If
                 Authenticate.UserActivityMark()
-                If c8fa0a7fff1483008be97e5ee4aae676a = "NEW" Then
+                If mcSaveMode = "NEW" Then
                     Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("New Agent Created  Successfully ! " + Finalresult(1), Me.Text, MessageBoxButtons.OK)
 
                 End If
                 ' After a successful save the toolbar is reset for write access, and the controls
                 ' are cleared and locked against editing.
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainmenu, Authenticate.AccessType.WriteAccess)
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, False)
+                moLdFormToolBar.LD_EnableDisableToolBar(brMainmenu, Authenticate.AccessType.WriteAccess)
+                moLdCommonFunc.LD_ClearControls(Me)
+                moLdCommonFunc.LD_EnableChange(Me, False)
                 ' The navigator is moved back to the first row, using that row's first column,
                 ' only when the table still has rows.
-                If c0ebbfc86111978cdc266fad584273e6d.Rows.Count > 0 Then
-                    Call DNFillDisplay_PositionChanged(c0ebbfc86111978cdc266fad584273e6d.Rows(0)(0).ToString)
+                If mdtRecordList.Rows.Count > 0 Then
+                    Call DNFillDisplay_PositionChanged(mdtRecordList.Rows(0)(0).ToString)
                     Me.DNFillDisplay.Enabled = True
                 End If
             End If

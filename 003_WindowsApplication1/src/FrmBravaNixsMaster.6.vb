@@ -10,11 +10,11 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class FrmBravaNixsMaster
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim c0906fac1c02c6afd0285c0b5a35382b0 As TORVEDOR.clsLdmasterdetails
-    Dim cb4ac223c52fc8371c74f2192ab2c4c6f As String
-    Dim cc97a09f5f68a863c53878c98ba937674 As CCMToolTipCtrl
-    Dim c7932b97ab9b1161f10c2a80b143c9cf5 As DataTable
-    Dim c5fd973428f5b4853dab438734a0697d9 As CCMToolTipCtrl
+    Dim moMasterQueryBuilder As TORVEDOR.clsLdmasterdetails
+    Dim mcEntryMode As String
+    Dim moGridToolTip As CCMToolTipCtrl
+    Dim mdtFirmNumbers As DataTable
+    Dim moFirmNameToolTip As CCMToolTipCtrl
 
 #Region "Codign Add Edit Function"
     Private Sub LeCashSearchCode_Leave(sender As Object, e As EventArgs) Handles LeCashSearchCode.Leave
@@ -38,7 +38,7 @@ Partial Public Class FrmBravaNixsMaster
                 ' Only a focused data row is checked. DevExpress gives negative handles to group
                 ' and new-item rows, and those are skipped.
                 If grVwDerivativesMast.GetRowCellValue(grVwDerivativesMast.FocusedRowHandle, "FirmNumber").ToString().Trim().Length.ToString() > 2 Then
-                    cc97a09f5f68a863c53878c98ba937674.ShowToolTip("Please Select Firm Name", grVwDerivativesMast, grVwDerivativesMast.FocusedRowHandle.ToString(), grVwDerivativesMast.Columns("FirmNumber"), SystemIcons.Exclamation.ToBitmap())
+                    moGridToolTip.ShowToolTip("Please Select Firm Name", grVwDerivativesMast, grVwDerivativesMast.FocusedRowHandle.ToString(), grVwDerivativesMast.Columns("FirmNumber"), SystemIcons.Exclamation.ToBitmap())
                     grVwDerivativesMast.Focus()
                 End If
             End If
@@ -65,18 +65,18 @@ Partial Public Class FrmBravaNixsMaster
                     strFirmNumber = strFirmNumber & GrVwFirmNumber.GetRowCellValue(i, "FirmNumber").ToString() & "|"
                 End If
             Next
-            strData = c0906fac1c02c6afd0285c0b5a35382b0.getBravaNixsMast(gstrCompanyCode, 2, "", "", "", gstrSecurityXML)
-            If cb4ac223c52fc8371c74f2192ab2c4c6f = "New" Then
+            strData = moMasterQueryBuilder.getBravaNixsMast(gstrCompanyCode, 2, "", "", "", gstrSecurityXML)
+            If mcEntryMode = "New" Then
                 ' New mode filters on the combo's checked values rather than the grid ticks. Each
                 ' "|" becomes "','", so "101|205" is sent as "101','205".
                 strChkFirmName = String.Format("<FirmName>{0}</FirmName>", ChkCmbFirmName.EditValue.ToString.Replace("|", "','"))
-                strData = c0906fac1c02c6afd0285c0b5a35382b0.getBravaNixsMast(gstrCompanyCode, 2, "", "", strChkFirmName, gstrSecurityXML)
+                strData = moMasterQueryBuilder.getBravaNixsMast(gstrCompanyCode, 2, "", "", strChkFirmName, gstrSecurityXML)
                 strFirmName = strChkFirmName
             Else
                 ' This drops the trailing pipe, turning "101|205|" into "101|205". With no firm
                 ' ticked the length is zero, Substring raises, and the Catch reports the error.
                 strFirmName = strFirmName + String.Format("<FirmName>{0}</FirmName>", strFirmNumber.Substring(0, strFirmNumber.Length - 1))
-                strData = c0906fac1c02c6afd0285c0b5a35382b0.getBravaNixsMast(gstrCompanyCode, 2, "", "", strFirmName, gstrSecurityXML)
+                strData = moMasterQueryBuilder.getBravaNixsMast(gstrCompanyCode, 2, "", "", strFirmName, gstrSecurityXML)
             End If
             ' Without a cash search code the column edit rules below are not applied, and the grid
             ' keeps its current editability.
@@ -84,7 +84,7 @@ Partial Public Class FrmBravaNixsMaster
             Dim strCash As String = grVwDerivativesMast.GetFocusedRowCellValue("CashSearchCode").ToString()
             ' Only this last call's result is parsed below, so the earlier calls do not affect the
             ' edit rules.
-            strData = c0906fac1c02c6afd0285c0b5a35382b0.getBravaNixsMast(gstrCompanyCode, 2, "", strCash, strFirmName, gstrSecurityXML)
+            strData = moMasterQueryBuilder.getBravaNixsMast(gstrCompanyCode, 2, "", strCash, strFirmName, gstrSecurityXML)
             Dim strWhere As String = ""
             dt = CCMSelect(strData, clsLDFirmAllotmentChoice, clsLDFirmMast, gstrCompany(0), strWhere, gstrSecurityXML)
             If dt.Rows.Count > 0 Then
@@ -135,9 +135,9 @@ Partial Public Class FrmBravaNixsMaster
         Try
             ' Update mode may leave the firm list empty. Otherwise e.Cancel keeps focus in the
             ' combo until a firm is chosen.
-            If ChkCmbFirmName.EditValue = "" And cb4ac223c52fc8371c74f2192ab2c4c6f <> "Update" Then
+            If ChkCmbFirmName.EditValue = "" And mcEntryMode <> "Update" Then
 
-                c5fd973428f5b4853dab438734a0697d9.ShowToolTip(ChkCmbFirmName, "Please Select FirmName.", SystemIcons.Exclamation.ToBitmap(), ToolTipLocation.LeftCenter, True)
+                moFirmNameToolTip.ShowToolTip(ChkCmbFirmName, "Please Select FirmName.", SystemIcons.Exclamation.ToBitmap(), ToolTipLocation.LeftCenter, True)
                 e.Cancel = True
             Else
 
@@ -174,10 +174,10 @@ Partial Public Class FrmBravaNixsMaster
             Dim strData As String
             Dim strWhere As String = ""
             strData = ""
-            strData = c0906fac1c02c6afd0285c0b5a35382b0.getALLFirmnumber(gstrCompanyCode, 1, gstrSecurityXML)
-            c7932b97ab9b1161f10c2a80b143c9cf5 = CCMSelect(strData, clsLDFirmAllotmentChoice, clsLDFirmMast, gstrCompany(0), strWhere, gstrSecurityXML)
+            strData = moMasterQueryBuilder.getALLFirmnumber(gstrCompanyCode, 1, gstrSecurityXML)
+            mdtFirmNumbers = CCMSelect(strData, clsLDFirmAllotmentChoice, clsLDFirmMast, gstrCompany(0), strWhere, gstrSecurityXML)
 
-            grConFirmNumber.DataSource = c7932b97ab9b1161f10c2a80b143c9cf5
+            grConFirmNumber.DataSource = mdtFirmNumbers
 
             With ChkCmbFirmName
                 .Properties.DataSource = CCMSelect(strData, clsLDFirmAllotmentChoice, clsLDFirmMast, gstrCompany(0), strWhere, gstrSecurityXML)

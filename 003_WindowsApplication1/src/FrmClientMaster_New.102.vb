@@ -110,8 +110,8 @@ Partial Public Class FrmClientMaster_New
         Dim mshNomBankAccNo As String = ""
         Dim mshNomPan As String = ""
         Try
-            ' Nothing is checked while loMyGenSv.cd911d0d40f90f9a33a9fdad5960e9bfd is empty.
-            If loMyGenSv.cd911d0d40f90f9a33a9fdad5960e9bfd = "" Then Exit Sub
+            ' Nothing is checked while loMyGenSv.mcScreenMode is empty.
+            If loMyGenSv.mcScreenMode = "" Then Exit Sub
 
             Dim mnFocusrownom As Integer = 0
             mnFocusrownom = loUsrCDSLDetails.mnFocusrownom
@@ -176,7 +176,7 @@ Partial Public Class FrmClientMaster_New
         Dim mshChkPan As String = ""
 
         Try
-            If loMyGenSv.cd911d0d40f90f9a33a9fdad5960e9bfd = "" Then Exit Sub
+            If loMyGenSv.mcScreenMode = "" Then Exit Sub
             Dim mnFocusrowcdslholder As Integer = 0
 
             mnFocusrowcdslholder = loUsrCDSLDetails.mnFocusrowcdslholder

@@ -21,12 +21,12 @@ Partial Public Class FrmClientMaster_New
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Friend cbb4af771fe02999be056c8e18f1f6358 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Friend c8c658745914c2d43cbacc6cddeab8db2 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend repoKraStatusLookup As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend repoKraDesignationLookup As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
     Friend c71f80d641a050ca8c1a81161e396f82a As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
-    Friend c402afe7102574c902133c44caf9097b6 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Friend c05a7da8c649496d0f89fd0735d55d004 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Friend c02c2161824ef00687f8d9bdb16ccdcc4 As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend repoKraDesignationIdLookup As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend repoKraSecondDesignationLookup As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend repoKraTypeLookup As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
 
     ''' <summary>
     ''' Loads five reference lists and binds them as dropdown editors on grvwkradirector, then sets
@@ -54,7 +54,7 @@ Partial Public Class FrmClientMaster_New
                 ' An empty or Nothing result leaves the column on whatever editor it already had,
                 ' with no message shown.
                 If dt_Load.Rows.Count > 0 Then
-                    With c8c658745914c2d43cbacc6cddeab8db2
+                    With repoKraDesignationLookup
                         ' The old source is cleared first so that a repeat call binds only the
                         ' newly loaded rows.
                         .DataSource = Nothing
@@ -70,7 +70,7 @@ Partial Public Class FrmClientMaster_New
                     ' This is the first of three editors bound to the "designation" column. Each
                     ' later list that returns rows replaces the earlier one, so the last list with
                     ' rows decides the editor.
-                    loUsrKRADetails.grvwkradirector.Columns("designation").ColumnEdit = c8c658745914c2d43cbacc6cddeab8db2
+                    loUsrKRADetails.grvwkradirector.Columns("designation").ColumnEdit = repoKraDesignationLookup
                 End If
                 ' The table is disposed after binding, while its DefaultView is still set as
                 ' DataSource.
@@ -90,7 +90,7 @@ Partial Public Class FrmClientMaster_New
             dt_Load = sql.sqlfn_DataTable(lcQuery, objclsGlobal.lcUserName, objclsGlobal.LCKEY, objclsGlobal.lntimeout(0), lcErrorMessage, objclsGlobal.i64ClearPass)
             If dt_Load IsNot Nothing Then
                 If dt_Load.Rows.Count > 0 Then
-                    With cbb4af771fe02999be056c8e18f1f6358
+                    With repoKraStatusLookup
                         .DataSource = Nothing
                         .DataSource = dt_Load.DefaultView
                         .DisplayMember = "Status"
@@ -100,7 +100,7 @@ Partial Public Class FrmClientMaster_New
                         .CloseUpKey = New KeyShortcut(Keys.Space)
                         .NullText = ""
                     End With
-                    loUsrKRADetails.grvwkradirector.Columns("Status").ColumnEdit = cbb4af771fe02999be056c8e18f1f6358
+                    loUsrKRADetails.grvwkradirector.Columns("Status").ColumnEdit = repoKraStatusLookup
                 End If
                 dt_Load.Dispose()
             End If
@@ -116,7 +116,7 @@ Partial Public Class FrmClientMaster_New
             dt_Load = sql.sqlfn_DataTable(lcQuery, objclsGlobal.lcUserName, objclsGlobal.LCKEY, objclsGlobal.lntimeout(0), lcErrorMessage, objclsGlobal.i64ClearPass)
             If dt_Load IsNot Nothing Then
                 If dt_Load.Rows.Count > 0 Then
-                    With c02c2161824ef00687f8d9bdb16ccdcc4
+                    With repoKraTypeLookup
                         .DataSource = Nothing
                         .DataSource = dt_Load.DefaultView
                         .DisplayMember = "ref_desc"
@@ -129,7 +129,7 @@ Partial Public Class FrmClientMaster_New
                         ' cell.
                         .NullText = "Select "
                     End With
-                    loUsrKRADetails.grvwkradirector.Columns("KRAType").ColumnEdit = c02c2161824ef00687f8d9bdb16ccdcc4
+                    loUsrKRADetails.grvwkradirector.Columns("KRAType").ColumnEdit = repoKraTypeLookup
                 End If
                 dt_Load.Dispose()
             End If
@@ -145,7 +145,7 @@ Partial Public Class FrmClientMaster_New
             dt_Load = sql.sqlfn_DataTable(lcQuery, objclsGlobal.lcUserName, objclsGlobal.LCKEY, objclsGlobal.lntimeout(0), lcErrorMessage, objclsGlobal.i64ClearPass)
             If dt_Load IsNot Nothing Then
                 If dt_Load.Rows.Count > 0 Then
-                    With c05a7da8c649496d0f89fd0735d55d004
+                    With repoKraSecondDesignationLookup
                         .DataSource = Nothing
                         .DataSource = dt_Load.DefaultView
                         .DisplayMember = "designation"
@@ -156,7 +156,7 @@ Partial Public Class FrmClientMaster_New
                         .NullText = ""
                     End With
                     ' When this list has rows, it replaces the editor set for "designation" above.
-                    loUsrKRADetails.grvwkradirector.Columns("designation").ColumnEdit = c05a7da8c649496d0f89fd0735d55d004
+                    loUsrKRADetails.grvwkradirector.Columns("designation").ColumnEdit = repoKraSecondDesignationLookup
                 End If
                 dt_Load.Dispose()
             End If
@@ -172,7 +172,7 @@ Partial Public Class FrmClientMaster_New
             dt_Load = sql.sqlfn_DataTable(lcQuery, objclsGlobal.lcUserName, objclsGlobal.LCKEY, objclsGlobal.lntimeout(0), lcErrorMessage, objclsGlobal.i64ClearPass)
             If dt_Load IsNot Nothing Then
                 If dt_Load.Rows.Count > 0 Then
-                    With c402afe7102574c902133c44caf9097b6
+                    With repoKraDesignationIdLookup
                         .DataSource = Nothing
                         .DataSource = dt_Load.DefaultView
                         .DisplayMember = "designation"
@@ -185,7 +185,7 @@ Partial Public Class FrmClientMaster_New
                         .CloseUpKey = New KeyShortcut(Keys.Space)
                         .NullText = ""
                     End With
-                    loUsrKRADetails.grvwkradirector.Columns("designation").ColumnEdit = c402afe7102574c902133c44caf9097b6
+                    loUsrKRADetails.grvwkradirector.Columns("designation").ColumnEdit = repoKraDesignationIdLookup
                 End If
                 dt_Load.Dispose()
             End If

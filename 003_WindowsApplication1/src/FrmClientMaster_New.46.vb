@@ -13,7 +13,7 @@ Partial Public Class FrmClientMaster_New
 
     Private c3242c5c1ca2998e99909c52ce22b2edd As DataTable
 
-    Private c35001011644eacf45cd3ecbd5b83966f As clsValidate
+    Private moValidator As clsValidate
 
     ''' <summary>
     ''' Looks up one sub-broker's name for the given firm and sub-broker code and writes it to one
@@ -47,7 +47,7 @@ Partial Public Class FrmClientMaster_New
             End If
 
 
-            Dim lcprice = c35001011644eacf45cd3ecbd5b83966f.GetRecord(lcQuery, CInt(CommonData.IsEncrypt))
+            Dim lcprice = moValidator.GetRecord(lcQuery, CInt(CommonData.IsEncrypt))
             ' An empty result changes no label, so each slot keeps whatever name it showed before.
             If lcprice <> "" Then
                 ' A name of exactly 25 characters is not cut; it takes the padding branch and

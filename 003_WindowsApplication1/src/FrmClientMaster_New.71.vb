@@ -130,7 +130,7 @@ Partial Public Class FrmClientMaster_New
             Logger.WriteLog(LogCategory.DEBUG, gcSqlLogPrefix & lcstr)
             lcstr = CommonCryptoEngine.EncryptSql(lcstr, gcSqlCryptoKey)
         End If
-        lcclientToId = c35001011644eacf45cd3ecbd5b83966f.GetRecord(lcstr, CInt(gnpServiceidentification))
+        lcclientToId = moValidator.GetRecord(lcstr, CInt(gnpServiceidentification))
         ' If the setup lookup gives nothing, the client number is used as the id, converted from
         ' Double to text.
         If lcclientToId = "" Then

@@ -40,8 +40,8 @@ Partial Public Class FrmClientMaster_New
     Private c153a526bb2b216268534850db8cfb1b9 As DataTable
     Friend cbc4aa67f922275b68c36e6f4fff58c25 As DataTable
     Private cceec2610f2c1fc1ebea4b13dc8e5b549 As DataSet
-    Private c0ebbfc86111978cdc266fad584273e6d As DataTable
-    Friend c46e55d9f160b78fd0fc20f3d9b7acc0f As Boolean
+    Private mdtRecordList As DataTable
+    Friend mbCloseConfirmed As Boolean
     Private cfe10833e33553e3cd3a0597fe05628ff As DataTable
     Private c2b6d6033b643b1735d81bdcb13b8e9ba As DataTable
 #End Region
@@ -54,7 +54,7 @@ Partial Public Class FrmClientMaster_New
                                                         "Do you want to Close Client Master ", _
                                                         "Confirmation", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 ' The Friend flag records the answer: True when confirmed, False when declined.
-                c46e55d9f160b78fd0fc20f3d9b7acc0f = True
+                mbCloseConfirmed = True
                 With frmMenu
                     .mnucompparameter.Enabled = True
                     .mnCompany.Enabled = True
@@ -75,13 +75,13 @@ Partial Public Class FrmClientMaster_New
                 cceec2610f2c1fc1ebea4b13dc8e5b549 = Nothing
                 c44afb645a2f54ba91ec0e6c131d1f2d4 = Nothing
 
-                c0ebbfc86111978cdc266fad584273e6d = Nothing
+                mdtRecordList = Nothing
 
                 gblnExecute = False
 
                 Me.Close()
             Else
-                c46e55d9f160b78fd0fc20f3d9b7acc0f = False
+                mbCloseConfirmed = False
             End If
             ' This runs after either answer to the prompt, including after Me.Close(). It is
             ' skipped when no client number has been set (0).
@@ -98,19 +98,19 @@ Partial Public Class FrmClientMaster_New
                 Logger.WriteLog(LogCategory.DEBUG, "ClientMast Lock: " & lcQuery)
 
                 lcQuery = CommonCryptoEngine.EncryptSql(lcQuery, "SQL_ENCRYPTION_KEY_PLACEHOLDER")
-                c3d96951cc8654db1d91b6b81af82095a(lcQuery, Nothing)
+                ExecuteSqlStatement(lcQuery, Nothing)
 
             End If
 
         Catch ex1 As Exception
-            Call c90c16509261287f1b6dea34b7519007c(ex1, Nothing)
+            Call ReportException(ex1, Nothing)
         End Try
     End Sub
 #End Region
 
 #Region "Search button click"
 
-    Private Sub SearchClient() Handles Me.cc801fd4ec41dda59c620c3bba9375d64
+    Private Sub SearchClient() Handles Me.ClientSearchRequested
         Dim cacommonsearch As New frmCommonSearch
         Dim lcsqlclient As String = ""
         Dim lcretval As String = ""
@@ -133,7 +133,7 @@ Partial Public Class FrmClientMaster_New
                 Logger.WriteLog(LogCategory.DEBUG, "ClientMast Lock: " & lcsqlclient)
                 lcsqlclient = CommonCryptoEngine.EncryptSql(lcsqlclient, "SQL_ENCRYPTION_KEY_PLACEHOLDER")
             End If
-            lodt = c5f4bef62827c9607535c22612fad4ea9(lcsqlclient, gccmconstring, gccmcommonuser, gccmcommonpwd(0), lcretval, ORA_USE_NEW_FW)
+            lodt = QueryDataTable(lcsqlclient, gccmconstring, gccmcommonuser, gccmcommonpwd(0), lcretval, ORA_USE_NEW_FW)
             With lodt
                 If .Rows.Count > 0 Then
                     ' If no row comes back, lnretsno stays 0, and the lock call below still runs
@@ -151,7 +151,7 @@ Partial Public Class FrmClientMaster_New
             Logger.WriteLog(LogCategory.DEBUG, "ClientMast Lock: " & lcsqlclient)
 
             lcsqlclient = CommonCryptoEngine.EncryptSql(lcsqlclient, "SQL_ENCRYPTION_KEY_PLACEHOLDER")
-            c3d96951cc8654db1d91b6b81af82095a(lcsqlclient, Nothing)
+            ExecuteSqlStatement(lcsqlclient, Nothing)
         End If
 
         Try
@@ -184,7 +184,7 @@ Partial Public Class FrmClientMaster_New
             End If
 
         Catch ex As Exception
-            Call c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            Call ReportException(ex, Nothing)
         Finally
             cacommonsearch.Dispose()
         End Try
@@ -208,7 +208,7 @@ Partial Public Class FrmClientMaster_New
         Catch ex As Exception
             ' The cursor is restored on failure as well, so it never stays as the wait cursor.
             Me.Cursor = Cursors.Arrow
-            Call c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            Call ReportException(ex, Nothing)
         End Try
     End Sub
 #End Region
@@ -267,7 +267,7 @@ Partial Public Class FrmClientMaster_New
 
             End Select
         Catch ex1 As Exception
-            Call c90c16509261287f1b6dea34b7519007c(ex1, Nothing)
+            Call ReportException(ex1, Nothing)
 
         End Try
     End Sub

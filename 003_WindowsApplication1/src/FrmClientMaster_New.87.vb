@@ -20,7 +20,7 @@ Partial Public Class FrmClientMaster_New
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Friend cd911d0d40f90f9a33a9fdad5960e9bfd As String
+    Friend mcScreenMode As String
 
     'L-D Bank Detail
 
@@ -136,7 +136,7 @@ Partial Public Class FrmClientMaster_New
     Friend Function CheckDuplicate_InGrid(ByRef pan As String, ByRef acno As String, ByRef gridcontrol As GridView, ByVal row As Integer, ByRef ActiveFrom As Date, ByVal BankID As Integer, ByVal Ac_Type As String, ByVal SegmentID As String, ByVal DpType As String) As Boolean
         Dim j As Integer = 0
         CheckDuplicate_InGrid = False
-        If gloFrmClientMaster.cd911d0d40f90f9a33a9fdad5960e9bfd = "" Then Exit Function
+        If gloFrmClientMaster.mcScreenMode = "" Then Exit Function
 
 
         If Format(ActiveFrom, "dd/MMM/yyyy") = "01/Jan/1900" Then

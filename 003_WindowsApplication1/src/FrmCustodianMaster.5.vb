@@ -10,10 +10,10 @@ Imports CRM
 Partial Public Class FrmCustodianMaster
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Private c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
-    Private cd911d0d40f90f9a33a9fdad5960e9bfd As String
-    Private c0906fac1c02c6afd0285c0b5a35382b0 As clsLdmasterdetails
+    Private moLdFormToolBar As LDToolBar
+    Private moLdCommonFunc As LDcommonFunctions
+    Private mcScreenMode As String
+    Private moMasterQueryBuilder As clsLdmasterdetails
 
     Private Sub lecity_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles lecity.HandleCreated
         Dim statecodefind As String = ""
@@ -23,7 +23,7 @@ Partial Public Class FrmCustodianMaster
             ' from being added twice. If loading fails, DataSource stays Nothing and the next
             ' handle creation tries again.
             If sender.Properties.DataSource Is Nothing Then
-                statecodefind = c0906fac1c02c6afd0285c0b5a35382b0.getLDStatecitycountry(CGeneral.LoggedDatabase, 1, CGeneral.AppDatabaseType)
+                statecodefind = moMasterQueryBuilder.getLDStatecitycountry(CGeneral.LoggedDatabase, 1, CGeneral.AppDatabaseType)
                 With sender
                     .Properties.DataSource = ClsGeneralfunctions.FillCombo(statecodefind, CGeneral.AppConnectionString, CGeneral.AppProvider, _
                                                   CGeneral.AppSchemas(0), OutMsg, CGeneral.AppDatabaseType).DefaultView
@@ -54,7 +54,7 @@ Partial Public Class FrmCustodianMaster
         Try
             If sender.Properties.DataSource Is Nothing Then
 
-                statecodefind = c0906fac1c02c6afd0285c0b5a35382b0.getLDStatecitycountry(CGeneral.LoggedDatabase, 3, CGeneral.AppDatabaseType)
+                statecodefind = moMasterQueryBuilder.getLDStatecitycountry(CGeneral.LoggedDatabase, 3, CGeneral.AppDatabaseType)
                 With sender
                     .Properties.DataSource = ClsGeneralfunctions.FillCombo(statecodefind, CGeneral.AppConnectionString, CGeneral.AppProvider, _
                                                   CGeneral.AppSchemas(0), OutMsg, CGeneral.AppDatabaseType).DefaultView
@@ -80,7 +80,7 @@ Partial Public Class FrmCustodianMaster
         Try
             ' The check is skipped until ResetForNewEntry has set this field. A blank address is
             ' also accepted.
-            If cd911d0d40f90f9a33a9fdad5960e9bfd = "" Then Exit Sub
+            If mcScreenMode = "" Then Exit Sub
             If sender.Text = "" Then Exit Sub
             Dim LDcommonfunctions As New LDcommonFunctions
             If LDcommonfunctions.LD_EmailCheck(sender.Text.Trim, False) = False Then
@@ -119,7 +119,7 @@ Partial Public Class FrmCustodianMaster
             Dim sql As String = ""
             If e.KeyCode = Keys.F2 Then
                 Using frmSearch As New frmCommonSearch
-                sql = c0906fac1c02c6afd0285c0b5a35382b0.getLDCustodian(CGeneral.LoggedDatabase, 7, "", "", CmbFirmName.Text.Replace(FormStrings(8), FormStrings(14)), CGeneral.AppDatabaseType)
+                sql = moMasterQueryBuilder.getLDCustodian(CGeneral.LoggedDatabase, 7, "", "", CmbFirmName.Text.Replace(FormStrings(8), FormStrings(14)), CGeneral.AppDatabaseType)
                 ' Only for this database type, the query arrives encrypted. After decrypting it,
                 ' only the part before the first separator is run.
                 If CGeneral.AppDatabaseType = FormStrings(11) Then
@@ -159,12 +159,12 @@ Partial Public Class FrmCustodianMaster
     ''' Runs when a new entry starts. Controls are cleared before anything else, so the mode flag,
     ''' toolbar state and default codes set below are not wiped afterwards.
     ''' </summary>
-    Private Sub ResetForNewEntry() Handles Me.ce814561c0b86e44abff05ec912b9410e
-        c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
+    Private Sub ResetForNewEntry() Handles Me.ToolbarNewClicked
+        moLdCommonFunc.LD_ClearControls(Me)
         ' Setting this field turns on the e-mail check in ctxtemail_Validating.
-        cd911d0d40f90f9a33a9fdad5960e9bfd = FormStrings(10)
-        c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
-        c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, FormStrings(15))
+        mcScreenMode = FormStrings(10)
+        moLdCommonFunc.LD_EnableChange(Me, True)
+        moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, FormStrings(15))
         ' These two items are disabled after LD_EnableDisableToolBar so that its settings do not
         ' turn them back on.
         For Each barItem As Object In brMainMenu.Items

@@ -21,9 +21,9 @@ Imports System.Reflection.MethodBase
 Partial Public Class FrmCyteVoforInstclient
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private c5250cd5f1d5242ff16dbfcc112407b08 As String
+    Private mcFormMode As String
     Private c7b2bd39e34bf4348f0b560a32791c1f0 As String
-    Private c69044bd9e311cc02fbb44482b8e05b8d As Boolean
+    Private mbColumnCheckEnabled As Boolean
 
     Private Sub grvwlddeliverybrokerage_FocusedColumnChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grvwlddeliverybrokerage.FocusedColumnChanged
         Dim lnRow As Integer = 0
@@ -31,10 +31,10 @@ Partial Public Class FrmCyteVoforInstclient
         Dim lnDialogResult As Integer = 0
         Dim lsCustomerId As String = ""
         Try
-            If c5250cd5f1d5242ff16dbfcc112407b08 = "" Then Exit Sub
+            If mcFormMode = "" Then Exit Sub
             ' The handler does nothing while this flag is False; Cancel on the customer prompt
             ' below sets it so.
-            If c69044bd9e311cc02fbb44482b8e05b8d = False Then Exit Sub
+            If mbColumnCheckEnabled = False Then Exit Sub
 
             If grvwlddeliverybrokerage.DataSource Is Nothing Then
                 Exit Sub
@@ -200,7 +200,7 @@ Partial Public Class FrmCyteVoforInstclient
                                 ' Cancel clears this flag. From then on the handler exits at the
                                 ' flag test on every column change until something sets it True
                                 ' again.
-                                c69044bd9e311cc02fbb44482b8e05b8d = False
+                                mbColumnCheckEnabled = False
                             End If
 
                         Else
@@ -257,7 +257,7 @@ Partial Public Class FrmCyteVoforInstclient
 
     Private Sub grvwldturnoverbrokerage_DoubleClick(sender As Object, e As EventArgs) Handles grvwldturnoverbrokerage.DoubleClick
         ' The history opens only when both fields hold a value.
-        If c5250cd5f1d5242ff16dbfcc112407b08 = "" Then
+        If mcFormMode = "" Then
             Exit Sub
         End If
         If c7b2bd39e34bf4348f0b560a32791c1f0 = "" Then

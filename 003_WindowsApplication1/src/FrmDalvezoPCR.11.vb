@@ -19,7 +19,7 @@ Partial Public Class FrmDalvezoPCR
                 sw.Write(VALUE)
             End Using
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
             Return False
         End Try
         Return True
@@ -51,7 +51,7 @@ Partial Public Class FrmDalvezoPCR
             End If
             Return String.Empty
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Function
 
@@ -63,10 +63,10 @@ Partial Public Class FrmDalvezoPCR
                 Return False
             End If
             If c6566f0577c754867980115681ee25f98 Is Nothing Then
-                A.c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215084), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                A.c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215084), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 Return False
             End If
-            Dim result As DialogResult = A.c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215153), Me.ParentForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me)
+            Dim result As DialogResult = A.c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215153), Me.ParentForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me)
             If result = DialogResult.Yes Then
                 Dim LogInfo As String = String.Empty
                 ' The message shown next is whatever LogInfo holds after this call. If the call
@@ -74,14 +74,14 @@ Partial Public Class FrmDalvezoPCR
                 If Not cf54d0374152c712258344b3db501f124(LogInfo, FrmDalvezoPCR.c87fdd4f1ef5e5ff22c958a6c38287f01.c95ebb482044c892da9ca81179f4a1be6, Nothing, Nothing, Nothing) Then
                     Return False
                 End If
-                A.c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(LogInfo, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                A.c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(LogInfo, Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 OnLoad()
                 Return True
             Else
                 Return False
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Function
 
@@ -93,10 +93,10 @@ Partial Public Class FrmDalvezoPCR
             ' Rejection is allowed only in this one state. Otherwise the message names the current
             ' value and nothing changes.
             If Not (cdb4d123adf204f0eacd3dbce5cb93e3a = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1256348)) Then
-                Dim result As DialogResult = A.c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215260) & cdb4d123adf204f0eacd3dbce5cb93e3a & A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(70626), Me.ParentForm.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                Dim result As DialogResult = A.c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215260) & cdb4d123adf204f0eacd3dbce5cb93e3a & A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(70626), Me.ParentForm.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                 Return False
             End If
-            Dim result2 As DialogResult = A.c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215311), Me.ParentForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me)
+            Dim result2 As DialogResult = A.c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6215311), Me.ParentForm.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, Me)
             If result2 = DialogResult.Yes Then
                 Dim frm As New FrmDalvezoRejectReason()
                 ' The reason dialog must return Yes, not OK. Any other result leaves the form
@@ -112,7 +112,7 @@ Partial Public Class FrmDalvezoPCR
                 Return False
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Function
 

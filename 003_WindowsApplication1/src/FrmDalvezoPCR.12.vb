@@ -3,8 +3,8 @@ Option Compare Text
 Partial Public Class FrmDalvezoPCR
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private c1f50c8cb4ca613cc2fc3ce9d82baa6ae As CollageMarketing
-    Private c3242102bf262d1ee06c5d31d72793753 As String
+    Private moCollageMarketing As CollageMarketing
+    Private mcRecordFileName As String
     Private c099e11800c79047d76e8d20d20dc79ea As String
     Private c47b3d547e408a395b1064c826a444332 As String
     Private ce7df0d5186ba71da55a1d8b335a0136d As String
@@ -70,47 +70,47 @@ Partial Public Class FrmDalvezoPCR
                     .Add("cod_utente=" + CurrentClientCode)
                     .Add("num_com_ass=" + CStr(CurrentCommonClientNumber))
                     .Add("num_azi=" + CurrentFirmNumber)
-                    .Add("campo01=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo01)
-                    .Add("campo02=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo02)
-                    .Add("campo03=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo03)
-                    .Add("campo04=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo04)
-                    .Add("campo05=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo05)
-                    .Add("campo06=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo06)
-                    .Add("campo07=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo07)
-                    .Add("campo08=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo08)
-                    .Add("campo09=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo09)
-                    .Add("campo10=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo10)
-                    .Add("campo11=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo11)
-                    .Add("campo12=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo12)
-                    .Add("campo13=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo13)
-                    .Add("campo14=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo14)
-                    .Add("campo15=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo15)
-                    .Add("campo16=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo16)
-                    .Add("campo17=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo17)
-                    .Add("campo18=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo18)
+                    .Add("campo01=" + moCollageMarketing.Campo01)
+                    .Add("campo02=" + moCollageMarketing.Campo02)
+                    .Add("campo03=" + moCollageMarketing.Campo03)
+                    .Add("campo04=" + moCollageMarketing.Campo04)
+                    .Add("campo05=" + moCollageMarketing.Campo05)
+                    .Add("campo06=" + moCollageMarketing.Campo06)
+                    .Add("campo07=" + moCollageMarketing.Campo07)
+                    .Add("campo08=" + moCollageMarketing.Campo08)
+                    .Add("campo09=" + moCollageMarketing.Campo09)
+                    .Add("campo10=" + moCollageMarketing.Campo10)
+                    .Add("campo11=" + moCollageMarketing.Campo11)
+                    .Add("campo12=" + moCollageMarketing.Campo12)
+                    .Add("campo13=" + moCollageMarketing.Campo13)
+                    .Add("campo14=" + moCollageMarketing.Campo14)
+                    .Add("campo15=" + moCollageMarketing.Campo15)
+                    .Add("campo16=" + moCollageMarketing.Campo16)
+                    .Add("campo17=" + moCollageMarketing.Campo17)
+                    .Add("campo18=" + moCollageMarketing.Campo18)
                     .Add("param_02=" + ce5d6e48b4e2ca5196181993b44a55160())
-                    .Add("param_03=" + c3242102bf262d1ee06c5d31d72793753)
+                    .Add("param_03=" + mcRecordFileName)
                     .Add("param_04=" + c099e11800c79047d76e8d20d20dc79ea)
                     .Add("param_05=" + c47b3d547e408a395b1064c826a444332)
                     .Add("param_06=" + ce7df0d5186ba71da55a1d8b335a0136d)
                     .Add("param_07=" + ca55159216aadc7a00bfc9d4d9f49b34d)
                     .Add("cod_branca=" + CurrentBranchCode)
-                    .Add("campo19=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo19)
-                    .Add("campo20=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo20)
+                    .Add("campo19=" + moCollageMarketing.Campo19)
+                    .Add("campo20=" + moCollageMarketing.Campo20)
                     ' The invariant culture keeps "/" and ":" whatever culture the program runs
                     ' under.
                     .Add("op_data=" + Now.ToString("dd/MM/yyyy HH:mm", System.Globalization.CultureInfo.InvariantCulture))
                     .Add("op_des_prenotatore=" + CurrentUserCode)
-                    .Add("campo21=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo21)
+                    .Add("campo21=" + moCollageMarketing.Campo21)
                     .Add("param_08=" + CurrentFormCode)
                     .Add("cod_trans=" + CStr(idx))
                     .Add("param_09=" + c668f83342d9b41fe425f03610abcc91d)
-                    .Add("campo22=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo22)
-                    .Add("campo23=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo23)
+                    .Add("campo22=" + moCollageMarketing.Campo22)
+                    .Add("campo23=" + moCollageMarketing.Campo23)
                     .Add("param_10")
                     .Add("param_11=" + ca5ac6898ccc163450bcfc20b91ad34f7)
                     .Add("param_12=" + sRes1)
-                    .Add("campo24=" + c1f50c8cb4ca613cc2fc3ce9d82baa6ae.Campo24)
+                    .Add("campo24=" + moCollageMarketing.Campo24)
                     .Add("param_13=" + cb3372cb1f23a9b43451be78799c52b30)
                 End With
             ElseIf searchGroup = ButtonSearchGroupByPanelCode.Follow Then

@@ -16,13 +16,13 @@ Imports DevExpress.XtraPdfViewer
 Partial Public Class FrmDalvezoPCR
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim c43184275bdd6115002af52fc735da027 As Managepcr
+    Dim moPcrManager As Managepcr
 
-    Dim c44b2ce068fa53dcdf528338cf27e9d00 As DataTable
+    Dim mdtDocumentFiles As DataTable
 
-    Dim c95b9925d4a9a3da305c827d468b6a119 As String
+    Dim mcDocumentDescription As String
 
-    Dim c71d13b8541b3fda7263836eaec41eb9e As Object
+    Dim moDocumentTabPage As Object
 
     Private WithEvents tabCtrl_DOCForm As DevExpress.XtraTab.XtraTabControl
 
@@ -55,7 +55,7 @@ Partial Public Class FrmDalvezoPCR
 
         Dim wquery_docupload As String = ""
 
-        c44b2ce068fa53dcdf528338cf27e9d00 = Nothing
+        mdtDocumentFiles = Nothing
 
         Dim k As Integer = 0
 
@@ -67,30 +67,30 @@ Partial Public Class FrmDalvezoPCR
 
         ' Clone copies only the schema, so the working table starts with no rows and with the same
         ' columns as dt1.
-        c44b2ce068fa53dcdf528338cf27e9d00 = dt1.Clone
+        mdtDocumentFiles = dt1.Clone
 
         Dim dc As DataColumn = Nothing
 
         ' drow(8) and drow(9) below land on FilePath and ZipPath only when the query returns
         ' exactly eight columns. The code copies columns 0 to 7 by index.
-        dc = c44b2ce068fa53dcdf528338cf27e9d00.Columns.Add("FilePath")
-        dc = c44b2ce068fa53dcdf528338cf27e9d00.Columns.Add("ZipPath")
+        dc = mdtDocumentFiles.Columns.Add("FilePath")
+        dc = mdtDocumentFiles.Columns.Add("ZipPath")
 
-        c44b2ce068fa53dcdf528338cf27e9d00.Columns.Add("SOCIETA'")
-        dc = c44b2ce068fa53dcdf528338cf27e9d00.Columns.Add("ARCHIVIO")
+        mdtDocumentFiles.Columns.Add("SOCIETA'")
+        dc = mdtDocumentFiles.Columns.Add("ARCHIVIO")
 
 
         ' Cancella i file e gli zip in Tempo
-        If c44b2ce068fa53dcdf528338cf27e9d00.Rows.Count > 0 Then
+        If mdtDocumentFiles.Rows.Count > 0 Then
 
             Dim sRowFilePath As String = ""
             Dim sRowZipPath As String = ""
 
 
-            For c As Integer = 0 To c44b2ce068fa53dcdf528338cf27e9d00.Rows.Count - 1
+            For c As Integer = 0 To mdtDocumentFiles.Rows.Count - 1
 
-                sRowFilePath = c44b2ce068fa53dcdf528338cf27e9d00.Rows(c)("FilePath").ToString()
-                sRowZipPath = c44b2ce068fa53dcdf528338cf27e9d00.Rows(c)("ZipPath").ToString()
+                sRowFilePath = mdtDocumentFiles.Rows(c)("FilePath").ToString()
+                sRowZipPath = mdtDocumentFiles.Rows(c)("ZipPath").ToString()
 
                 If File.Exists(sRowFilePath) = True Then  ' cancello il filename root
                     File.Delete(sRowFilePath)
@@ -121,7 +121,7 @@ Partial Public Class FrmDalvezoPCR
                     ' TipoProfilo must hold a ProfileRequestType name, and the dictionary must map
                     ' that value to a PcrDocumento. Otherwise Enum.Parse or CType throws here,
                     ' before the Try, and the exception leaves the method.
-                    Dim PcrDataDocumento As PcrDocumento = CType(c43184275bdd6115002af52fc735da027.ProfileRequestTypeDictionary(System.Enum.Parse(GetType(ProfileRequestType), CStr(dr("TipoProfilo")))), PcrDocumento)
+                    Dim PcrDataDocumento As PcrDocumento = CType(moPcrManager.ProfileRequestTypeDictionary(System.Enum.Parse(GetType(ProfileRequestType), CStr(dr("TipoProfilo")))), PcrDocumento)
 
                     tpHeader.Name = String.Format("tp{0}", PcrDataDocumento.K_RequestType)
 
@@ -131,9 +131,9 @@ Partial Public Class FrmDalvezoPCR
                     tpHeader.Image = New Bitmap(PcrDataDocumento.Icona, New Size(18, 18))
                     tpHeader.Tag = PcrDataDocumento._ID.ToString
 
-                    c95b9925d4a9a3da305c827d468b6a119 = ""
+                    mcDocumentDescription = ""
 
-                    c95b9925d4a9a3da305c827d468b6a119 = CStr(dr("Descrizione"))
+                    mcDocumentDescription = CStr(dr("Descrizione"))
 
 
                     ' The field is replaced on every row, so after the loop it refers only to the
@@ -219,7 +219,7 @@ Partial Public Class FrmDalvezoPCR
                             ' at the end of the loop body, even after a caught error, so it equals
                             ' r here.
                             For Img As Integer = 0 To nImgs - 1
-                                Dim drow As DataRow = c44b2ce068fa53dcdf528338cf27e9d00.NewRow
+                                Dim drow As DataRow = mdtDocumentFiles.NewRow
 
                                 drow(0) = dt1.Rows(i)(0)
                                 drow(1) = dt1.Rows(i)(1)
@@ -235,7 +235,7 @@ Partial Public Class FrmDalvezoPCR
                                 drow(8) = ""
                                 drow(9) = ""
 
-                                c44b2ce068fa53dcdf528338cf27e9d00.Rows.Add(drow)
+                                mdtDocumentFiles.Rows.Add(drow)
 
                             Next
 
@@ -253,17 +253,17 @@ Partial Public Class FrmDalvezoPCR
                                         If gf_AppendRowDetPratica = True Then
                                             f += 1
                                         End If
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("SOCIETA'") = "SOCIETA'"
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("FilePath") = fiImmaginiCreati.FullName.ToString
+                                        mdtDocumentFiles.Rows(f)("SOCIETA'") = "SOCIETA'"
+                                        mdtDocumentFiles.Rows(f)("FilePath") = fiImmaginiCreati.FullName.ToString
                                         gf_AppendRowDetPratica = True
 
                                         pdfpcr_3000.LoadDocument(fiImmaginiCreati.FullName)
 
                                         ' The field is typed Object, so Name and Controls are
                                         ' resolved late-bound at run time.
-                                        c71d13b8541b3fda7263836eaec41eb9e = tabCtrl.TabPages.Add
-                                        c71d13b8541b3fda7263836eaec41eb9e.Name = fiImmaginiCreati.Name
-                                        c71d13b8541b3fda7263836eaec41eb9e.Controls.Add(pdfpcr_3000)
+                                        moDocumentTabPage = tabCtrl.TabPages.Add
+                                        moDocumentTabPage.Name = fiImmaginiCreati.Name
+                                        moDocumentTabPage.Controls.Add(pdfpcr_3000)
 
                                     Case Else
 
@@ -292,8 +292,8 @@ Partial Public Class FrmDalvezoPCR
                                         End If
 
 
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("SOCIETA'") = "SOCIETA'"
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("FilePath") = fiImmaginiCreati.FullName.ToString
+                                        mdtDocumentFiles.Rows(f)("SOCIETA'") = "SOCIETA'"
+                                        mdtDocumentFiles.Rows(f)("FilePath") = fiImmaginiCreati.FullName.ToString
 
                                         gf_AppendRowDetPratica = True
                                 End Select
@@ -341,7 +341,7 @@ Partial Public Class FrmDalvezoPCR
                             ' As above, one working row is added per PDF, with values copied from
                             ' the current query row.
                             For Img As Integer = 0 To nImgs - 1
-                                Dim drow As DataRow = c44b2ce068fa53dcdf528338cf27e9d00.NewRow
+                                Dim drow As DataRow = mdtDocumentFiles.NewRow
 
                                 drow(0) = dt1.Rows(i)(0)
                                 drow(1) = dt1.Rows(i)(1)
@@ -355,7 +355,7 @@ Partial Public Class FrmDalvezoPCR
                                 drow(8) = ""
                                 drow(9) = ""
 
-                                c44b2ce068fa53dcdf528338cf27e9d00.Rows.Add(drow)
+                                mdtDocumentFiles.Rows.Add(drow)
                             Next
 
                             Dim imgSliderDocument As New ImageSlider
@@ -372,8 +372,8 @@ Partial Public Class FrmDalvezoPCR
                                         If gf_AppendRowDetPratica = True Then
                                             f += 1
                                         End If
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("ARCHIVIO") = "ARCHIVIO"
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("ZipPath") = fiImmagini.FullName.ToString
+                                        mdtDocumentFiles.Rows(f)("ARCHIVIO") = "ARCHIVIO"
+                                        mdtDocumentFiles.Rows(f)("ZipPath") = fiImmagini.FullName.ToString
                                         gf_AppendRowDetPratica = True
 
                                         pdfpcr_3000.LoadDocument(fiImmagini.FullName)
@@ -381,9 +381,9 @@ Partial Public Class FrmDalvezoPCR
                                         ' PDFs from Response3000 go into the ARCHIVIO inner tabs
                                         ' (tabCtrl1), while those from ResponseFile go into
                                         ' SOCIETA' (tabCtrl).
-                                        c71d13b8541b3fda7263836eaec41eb9e = tabCtrl1.TabPages.Add
-                                        c71d13b8541b3fda7263836eaec41eb9e.Name = fiImmagini.Name
-                                        c71d13b8541b3fda7263836eaec41eb9e.Controls.Add(pdfpcr_3000)
+                                        moDocumentTabPage = tabCtrl1.TabPages.Add
+                                        moDocumentTabPage.Name = fiImmagini.Name
+                                        moDocumentTabPage.Controls.Add(pdfpcr_3000)
 
                                     Case Else
 
@@ -407,8 +407,8 @@ Partial Public Class FrmDalvezoPCR
                                         End Using
 
                                         If k = 0 Then
-                                            For rRow As Integer = 0 To c44b2ce068fa53dcdf528338cf27e9d00.Rows.Count - 1
-                                                If c44b2ce068fa53dcdf528338cf27e9d00.Rows(k)("SOCIETA'").ToString <> "" Then
+                                            For rRow As Integer = 0 To mdtDocumentFiles.Rows.Count - 1
+                                                If mdtDocumentFiles.Rows(k)("SOCIETA'").ToString <> "" Then
                                                     k = k + 1
                                                 End If
                                             Next
@@ -418,8 +418,8 @@ Partial Public Class FrmDalvezoPCR
                                             f += 1
                                         End If
 
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("ARCHIVIO") = "ARCHIVIO"
-                                        c44b2ce068fa53dcdf528338cf27e9d00.Rows(f)("ZipPath") = fiImmagini.FullName.ToString
+                                        mdtDocumentFiles.Rows(f)("ARCHIVIO") = "ARCHIVIO"
+                                        mdtDocumentFiles.Rows(f)("ZipPath") = fiImmagini.FullName.ToString
                                         gf_AppendRowDetPratica = True
 
                                 End Select
@@ -461,7 +461,7 @@ Partial Public Class FrmDalvezoPCR
 
                     End Try
 
-                    FileName = c95b9925d4a9a3da305c827d468b6a119
+                    FileName = mcDocumentDescription
 
                     i = i + 1
 

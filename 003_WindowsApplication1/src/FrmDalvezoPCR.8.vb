@@ -151,13 +151,13 @@ Partial Public Class FrmDalvezoPCR
                     ' The name is kept in Bankstr because the upload call takes the folder and the
                     ' name separately. The full path is built only for the first call.
                     Bankstr = String.Format(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431131), strHeader) + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1263243)
-                    Dim bankfcl As String = c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6 + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) + Bankstr
+                    Dim bankfcl As String = c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) + Bankstr
                     ' If this returns False, the method returns False without the upload message.
-                    If Not c28ba3f96ada293e411c505673b7f58f3(bankfcl, bankdld.ToString) Then Return Nothing
-                    If c7f04194d4a9fa2e68032f4981205acf0.cb79709a5f2558736af1ce35c73716d57(c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6, Bankstr) = False Then
+                    If Not WriteTextFile(bankfcl, bankdld.ToString) Then Return Nothing
+                    If c7f04194d4a9fa2e68032f4981205acf0.UploadFileToRemote(c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder, Bankstr) = False Then
                         ' The wait form is switched off before the message box is shown.
                         WaitForm.Instance(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213146), Nothing) = False
-                        c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431160), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                        c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431160), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                         Return Nothing
 
                     End If
@@ -167,7 +167,7 @@ Partial Public Class FrmDalvezoPCR
         Catch ex As Exception
             ' Any exception, including Nothing members on currentObject or the request, is passed
             ' to the handler with this form. The method then reports False.
-            c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
             Return Nothing
         End Try
     End Function
@@ -216,13 +216,13 @@ Partial Public Class FrmDalvezoPCR
                     ' selected.
                     dpDet.AppendLine(strSeperator)
                     DpStr = String.Format(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431242), strHeader) + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1263243)
-                    Dim dpfcl As String = c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6 + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) + DpStr
+                    Dim dpfcl As String = c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) + DpStr
                     ' A False result returns False with no message. Only an upload failure shows
                     ' one.
-                    If Not c28ba3f96ada293e411c505673b7f58f3(dpfcl, dpDet.ToString) Then Return Nothing
-                    If c7f04194d4a9fa2e68032f4981205acf0.cb79709a5f2558736af1ce35c73716d57(c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6, DpStr) = False Then
+                    If Not WriteTextFile(dpfcl, dpDet.ToString) Then Return Nothing
+                    If c7f04194d4a9fa2e68032f4981205acf0.UploadFileToRemote(c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder, DpStr) = False Then
                         WaitForm.Instance(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213146), Nothing) = False
-                        c7f04194d4a9fa2e68032f4981205acf0.cab36d7e549fc5efaeba11ad99273fbf6(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6211444), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                        c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6211444), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
                         Return Nothing
 
                     End If
@@ -230,7 +230,7 @@ Partial Public Class FrmDalvezoPCR
             End If
             Return True
         Catch ex As Exception
-            c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
             Return Nothing
         End Try
     End Function

@@ -9,13 +9,13 @@ Partial Public Class FrmLdBackOfficeTerminal
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Dim c309643e51a93e8ec08f40b3286ead575 As TORVEDOR.clsLdmasterdetails
-    Dim cc6f0e1dfbb65febdc7c21e1c1578e513 As LDToolBar
-    Dim cdf24a12f6b7ad0f641570e966e6d8b52 As LDcommonFunctions
+    Dim moMasterDetailQueries As TORVEDOR.clsLdmasterdetails
+    Dim moTerminalToolBar As LDToolBar
+    Dim moLdFunctions As LDcommonFunctions
     Dim cc8f086a0f907749f3b2bae10b6ce390b As DataTable
-    Dim c5250cd5f1d5242ff16dbfcc112407b08 As String
-    Dim c7932b97ab9b1161f10c2a80b143c9cf5 As DataTable
-    Dim cd2ef62774afc41e19ff933207de0e95d As String
+    Dim mcFormMode As String
+    Dim mdtFirmNumbers As DataTable
+    Dim mcFirmNumbers As String
 
     Private Delegate Sub InvokeCallback1()
     Private Delegate Sub InvokeCallback2()
@@ -32,10 +32,10 @@ Partial Public Class FrmLdBackOfficeTerminal
             GrVwFirmNumber.FocusedRowHandle = GrVwFirmNumber.RowCount
             For Li_Status As Integer = 0 To GrVwFirmNumber.RowCount - 1
                 If GrVwFirmNumber.GetRowCellValue(Li_Status, "cBoolBACKOFFICE") = 1 Then
-                    LsFirm &= c7932b97ab9b1161f10c2a80b143c9cf5.Rows(Li_Status)("INUM").ToString & ","
+                    LsFirm &= mdtFirmNumbers.Rows(Li_Status)("INUM").ToString & ","
                 End If
             Next
-            If c5250cd5f1d5242ff16dbfcc112407b08 = "Edit" Then
+            If mcFormMode = "Edit" Then
                 LDSplash.Setstatus = True
             Else
                 LDSplash.Setstatus = True
@@ -43,8 +43,8 @@ Partial Public Class FrmLdBackOfficeTerminal
             Dim msg As String = ""
             Dim addList As ArrayList = New ArrayList
             addList.Add("CMTRMH_ACM_TERM_ID")
-            addList.Add("MODE = " + c5250cd5f1d5242ff16dbfcc112407b08)
-            If c5250cd5f1d5242ff16dbfcc112407b08 = "Edit" Then
+            addList.Add("MODE = " + mcFormMode)
+            If mcFormMode = "Edit" Then
                 addList.Add("CMTRMH_INUM = '" + CmbFirmNumber.EditValue.ToString.Replace(", ", ",") + ",")
             Else
                 addList.Add("CMTRMH_INUM = '" + LsFirm)
@@ -84,17 +84,17 @@ Partial Public Class FrmLdBackOfficeTerminal
             End If
             Dim dr As DialogResult = XtraMessageBox.Show(msg.Substring(3), "Back Office Terminal", MessageBoxButtons.OK)
             DnFillDisplay1.Enabled = True
-            cdf24a12f6b7ad0f641570e966e6d8b52.LD_EnableChange(Me, False)
-            cc6f0e1dfbb65febdc7c21e1c1578e513.LD_EnableDisableToolBar(LDBarManager, "Terminal")
+            moLdFunctions.LD_EnableChange(Me, False)
+            moTerminalToolBar.LD_EnableDisableToolBar(LDBarManager, "Terminal")
             FillDisplay()
             inidata()
             Call LoadTerminalDetails(cTxtTerminalNo.Text, Nothing)
-            If c5250cd5f1d5242ff16dbfcc112407b08 = "Add" Then
+            If mcFormMode = "Add" Then
                 Call LD_Edit(cc8f086a0f907749f3b2bae10b6ce390b.Rows(0).Item("RowId"))
             Else
                 Call LD_Edit(cTxtTerminalNo.Text)
             End If
-            c5250cd5f1d5242ff16dbfcc112407b08 = "View"
+            mcFormMode = "View"
         Catch ex As Exception
             LD_ExceptionHandler(ex, Me)
         End Try
@@ -109,19 +109,19 @@ Partial Public Class FrmLdBackOfficeTerminal
             Dim strtp As String = ""
             Dim strTmpInum As String = ""
             If add > 1 Then
-                If c5250cd5f1d5242ff16dbfcc112407b08 = "Edit" Then
+                If mcFormMode = "Edit" Then
                     strTmpInum = String.Format("  AND NOM_INUM IN ({0})", stean.Substring(0, stean.Length - 1).Replace(",", "','"))
                 Else
-                    strTmpInum = String.Format("  AND NOM_INUM IN ({0})", cd2ef62774afc41e19ff933207de0e95d.Substring(0, cd2ef62774afc41e19ff933207de0e95d.Length - 1).Replace(",", "','"))
+                    strTmpInum = String.Format("  AND NOM_INUM IN ({0})", mcFirmNumbers.Substring(0, mcFirmNumbers.Length - 1).Replace(",", "','"))
                 End If
-                strtp = c309643e51a93e8ec08f40b3286ead575.getLDDirectclientmaster(cGetType, 5, "", strTmpInum, SqlEncryption)
+                strtp = moMasterDetailQueries.getLDDirectclientmaster(cGetType, 5, "", strTmpInum, SqlEncryption)
             Else
-                If c5250cd5f1d5242ff16dbfcc112407b08 = "Edit" Then
+                If mcFormMode = "Edit" Then
                     strTmpInum = String.Format("  AND NOM_INUM IN ({0})", Replace(stean, ",", ""))
                 Else
-                    strTmpInum = String.Format("  AND NOM_INUM IN ({0})", Replace(cd2ef62774afc41e19ff933207de0e95d, ",", ""))
+                    strTmpInum = String.Format("  AND NOM_INUM IN ({0})", Replace(mcFirmNumbers, ",", ""))
                 End If
-                strtp = c309643e51a93e8ec08f40b3286ead575.getLDDirectclientmaster(cGetType, 5, "", strTmpInum, SqlEncryption)
+                strtp = moMasterDetailQueries.getLDDirectclientmaster(cGetType, 5, "", strTmpInum, SqlEncryption)
             End If
             Dim t1(), tp() As String
             If SqlEncryption = "False" Then

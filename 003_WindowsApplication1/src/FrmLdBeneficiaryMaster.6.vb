@@ -17,7 +17,7 @@ Partial Public Class FrmLdBeneficiaryMaster
 
     '----------- Place Values Debtors/Creditors  ----------------
 
-    Private Sub ShowDebtorsCreditors() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
+    Private Sub ShowDebtorsCreditors() Handles Me.ToolbarBrowseClicked
         Try
             Dim FrmBrows As New FrmCommonBrowse
             Dim pcSqlStr As String = ""
@@ -195,7 +195,7 @@ Partial Public Class FrmLdBeneficiaryMaster
         End Try
     End Sub
 
-    Private Sub BarBtnSearchClickEvent() Handles Me.c9b678b4bf58019a54495398efb981ab2
+    Private Sub BarBtnSearchClickEvent() Handles Me.ToolbarSearchClicked
         Try
             Dim frmSearch As New frmCommonSearch
             Dim dtSearch As New DataTable

@@ -63,7 +63,7 @@ Partial Public Class FrmLdTerminalParameters
             GrVwFirmNumber.Focus()
             GrVwFirmNumber.Columns(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213572)).OptionsColumn.AllowFocus = True
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -91,7 +91,7 @@ Partial Public Class FrmLdTerminalParameters
                 LD_ShowRecord(Brow(0), Brow(1))
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class FrmLdTerminalParameters
                 LD_Delete()
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -130,7 +130,7 @@ Partial Public Class FrmLdTerminalParameters
             GrVwFirmNumber.OptionsBehavior.Editable = True
             GrVwFirmNumber.Columns(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213572)).OptionsColumn.AllowEdit = True
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -141,8 +141,8 @@ Partial Public Class FrmLdTerminalParameters
         ' The file title is the base title followed by the current local time in the given format
         ' and a suffix.
         Dim VstrTitleStandard As String = VstrTitle + Now.ToString(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1233793)) + A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1233901)
-        A.c34fd5edbe766c9c6111e88ea6b0893d9 _
-            .c4bd8714b5efebc2730740d8a114aa50c(grVwTerminalParam, Me, True, VstrTitleStandard, Nothing, False, False, False)
+        A.FrmSpreadsheetExport _
+            .ShowSpreadsheetDocument(grVwTerminalParam, Me, True, VstrTitleStandard, Nothing, False, False, False)
     End Sub
 
     Private Sub Button_ExitClick() Handles Me.btnExitClick
@@ -164,7 +164,7 @@ Partial Public Class FrmLdTerminalParameters
 
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -189,7 +189,7 @@ Partial Public Class FrmLdTerminalParameters
                 LD_ShowRecord(search(0), search(1))
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -230,7 +230,7 @@ Partial Public Class FrmLdTerminalParameters
                 LD_Delete()
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 
@@ -296,7 +296,7 @@ Partial Public Class FrmLdTerminalParameters
             ' Load leaves it showing.
             WaitForm.Instance(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213146), Nothing) = False
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 

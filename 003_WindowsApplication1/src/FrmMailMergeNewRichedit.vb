@@ -13,7 +13,7 @@ Partial Public Class FrmMailMergeNewRichedit
     Dim WithEvents lotimernew As New Timer
     Dim ce2fa0ef1c5238a92f1e0304d2b8ea5d4 As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
     Dim c857e337ac92afb0c448dd5bd5db061d3 As New OpenFileDialog
-    Dim c7ca84564398a1fbb9f8d7bca906b5875 As String = String.Empty
+    Dim mcDataFileName As String = String.Empty
     Dim c6563fdfaf8e0a680584c79292e429b89 As Object = [Shared].frmTitle(5744797)
     Dim cc0d21d3e056e7bccc762ad5df613ab5f As String = String.Empty
     Dim c3a597bbd3b2c3bd6bceb83c159d1569c As String = ""

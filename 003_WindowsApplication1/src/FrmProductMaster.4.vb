@@ -15,7 +15,7 @@ Partial Public Class FrmProductMaster
     Private lomObj As TORVEDOR.clsMasterother
 
     'Show all records in a report window
-    Private Sub PrintProductMaster() Handles Me.c7663346a7ae6e60c484d57dc34b23a44
+    Private Sub PrintProductMaster() Handles Me.ReportRequested
         Dim cSQLSTR As String
         Dim lcErrorMsg As String = ""
 
@@ -41,7 +41,7 @@ Partial Public Class FrmProductMaster
     End Sub
 
     'To search
-    Private Sub SearchProductMaster() Handles Me.c9b678b4bf58019a54495398efb981ab2
+    Private Sub SearchProductMaster() Handles Me.ToolbarSearchClicked
         Dim frmSearch As New frmCommonSearch
         Dim lcSelCols As String
 

@@ -8,14 +8,14 @@ Partial Public Class FrmldBranchCtclLimit
     Implements IMenuDetails
 
 #Region "global variables"
-    Dim c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Dim cb7b2069f3a7f91300105b0befc5b0778 As System.Data.DataTable
-    Dim c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
+    Dim moLdFormToolBar As LDToolBar
+    Dim mdtDisplayRows As System.Data.DataTable
+    Dim moLdCommonFunc As LDcommonFunctions
     ''' <summary>
     ''' Holds the current mode: "edit" from EditRecord and "ADD" from AddRecord.
     ''' </summary>
-    Dim c0a885ace6c5bd4f203dbac67e141984f As String
-    Dim c309643e51a93e8ec08f40b3286ead575 As TORVEDOR.clsLdmasterdetails
+    Dim mcRecordMode As String
+    Dim moMasterDetailQueries As TORVEDOR.clsLdmasterdetails
 
 #End Region
 #Region "Fill Branch Ctcl Limit Details"
@@ -33,7 +33,7 @@ Partial Public Class FrmldBranchCtclLimit
             ' Mode 1 with keys returns this record's limit rows, mode 2 the firm list, mode 3 the
             ' product lookup and mode 4 the branch lookup. Mode 1 with blank keys is also used as
             ' the browse and search query.
-            resultArguments1 = c309643e51a93e8ec08f40b3286ead575.getLDBranchCtclLimit(APPConfig.g_sessionid, 1, branchcode.Trim(), ctclcode.Trim(), productcode, APPConfig.gin_dbtype)
+            resultArguments1 = moMasterDetailQueries.getLDBranchCtclLimit(APPConfig.g_sessionid, 1, branchcode.Trim(), ctclcode.Trim(), productcode, APPConfig.gin_dbtype)
             Dim dtbrachctcllimit As System.Data.DataTable
             dtbrachctcllimit = APPConfig.GetDataTable(resultArguments1, APPConfig.gin_dbtype)
             If Not dtbrachctcllimit Is Nothing Then
@@ -48,7 +48,7 @@ Partial Public Class FrmldBranchCtclLimit
             End If
 
             Dim dtbrachctcl As New DataTable
-            resultArguments1 = c309643e51a93e8ec08f40b3286ead575.getLDBranchCtclLimit(APPConfig.g_sessionid, 2, "", "", "", APPConfig.gin_dbtype)
+            resultArguments1 = moMasterDetailQueries.getLDBranchCtclLimit(APPConfig.g_sessionid, 2, "", "", "", APPConfig.gin_dbtype)
             dtbrachctcl = APPConfig.GetDataTable(resultArguments1, APPConfig.gin_dbtype)
             If Not dtbrachctcl Is Nothing Then
                 If dtbrachctcl.Rows.Count > 0 Then
@@ -92,7 +92,7 @@ Partial Public Class FrmldBranchCtclLimit
             If intRowindex >= 0 Then
                 ' Column 0 supplies the branch, column 2 the second argument and column 1 the
                 ' product code.
-                Call Fill_Branch_ctcl_Limit(Me.cb7b2069f3a7f91300105b0befc5b0778.Rows(intRowindex).Item(0).ToString, Me.cb7b2069f3a7f91300105b0befc5b0778.Rows(intRowindex).Item(2).ToString, Me.cb7b2069f3a7f91300105b0befc5b0778.Rows(intRowindex).Item(1).ToString)
+                Call Fill_Branch_ctcl_Limit(Me.mdtDisplayRows.Rows(intRowindex).Item(0).ToString, Me.mdtDisplayRows.Rows(intRowindex).Item(2).ToString, Me.mdtDisplayRows.Rows(intRowindex).Item(1).ToString)
                 Me.DNFillDisplay.Position = intRowindex
             End If
         Catch ex As Exception
@@ -108,7 +108,7 @@ Partial Public Class FrmldBranchCtclLimit
             ' The lookup is filled only while it has no DataSource, so a recreated handle does not
             ' reload it or add its column a second time.
             If Me.leproductctode.Properties.DataSource Is Nothing Then
-                resultArguments = c309643e51a93e8ec08f40b3286ead575.getLDBranchCtclLimit(APPConfig.g_sessionid, 3, "", "", "", APPConfig.gin_dbtype)
+                resultArguments = moMasterDetailQueries.getLDBranchCtclLimit(APPConfig.g_sessionid, 3, "", "", "", APPConfig.gin_dbtype)
                 Me.leproductctode.Properties.DataSource = LDCommon.SetLeDataSource(resultArguments, APPConfig.g_issuerid, APPConfig.g_userid, APPConfig.gstrClientIPAddress(0), strMessage, APPConfig.gin_dbtype).DefaultView
                 ' The product code column serves as both the display and the value member, so Text
                 ' and EditValue hold the same code.
@@ -127,7 +127,7 @@ Partial Public Class FrmldBranchCtclLimit
             Dim resultArguments As String = ""
             Dim strMessage As String = ""
             If Me.lebranchcode.Properties.DataSource Is Nothing Then
-                resultArguments = c309643e51a93e8ec08f40b3286ead575.getLDBranchCtclLimit(APPConfig.g_sessionid, 4, "", "", "", APPConfig.gin_dbtype)
+                resultArguments = moMasterDetailQueries.getLDBranchCtclLimit(APPConfig.g_sessionid, 4, "", "", "", APPConfig.gin_dbtype)
                 Me.lebranchcode.Properties.DataSource = LDCommon.SetLeDataSource(resultArguments, APPConfig.g_issuerid, APPConfig.g_userid, APPConfig.gstrClientIPAddress(0), strMessage, APPConfig.gin_dbtype).DefaultView
                 Me.lebranchcode.Properties.Columns.Add(New DevExpress.XtraEditors.Controls.LookUpColumnInfo(APPConfig.c_dtBranchCtclLimit.VC_BRANCHFIRMCODE, 20, APPConfig.c_dtBranchCtclLimit.VC_BRANCHFIRMCODE))
                 Me.lebranchcode.Properties.DisplayMember = APPConfig.c_dtBranchCtclLimit.VC_BRANCHFIRMCODE
@@ -143,12 +143,12 @@ Partial Public Class FrmldBranchCtclLimit
 #End Region
 #Region " Button Click On Right Side of Grid "
 
-    Private Sub BrowseRecords() Handles Me.c16a22178798f1f07db3978979b8305f3
+    Private Sub BrowseRecords() Handles Me.BranchLimitBrowseRequested
         Try
             Dim frmbottomgenCommBrowse As FrmCommonBrowse = New FrmCommonBrowse
             Dim strresult As String = String.Empty
 
-            strresult = c309643e51a93e8ec08f40b3286ead575.getLDBranchCtclLimit(APPConfig.g_sessionid, 1, "", "", "", APPConfig.gin_dbtype)
+            strresult = moMasterDetailQueries.getLDBranchCtclLimit(APPConfig.g_sessionid, 1, "", "", "", APPConfig.gin_dbtype)
             Dim dtBranchExists As DataTable
 
             With frmbottomgenCommBrowse
@@ -185,14 +185,14 @@ Partial Public Class FrmldBranchCtclLimit
         End Try
 
     End Sub
-    Private Sub EditRecord() Handles Me.cc71517aa7fb4aec52172c0543439dfcd
+    Private Sub EditRecord() Handles Me.BranchLimitEditRequested
         Try
             ' Editing is allowed only when the list has at least one row; otherwise the user just
             ' gets a message.
-            If Me.cb7b2069f3a7f91300105b0befc5b0778.Rows.Count > 0 Then
-                c0a885ace6c5bd4f203dbac67e141984f = "edit"
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, "Edit")
+            If Me.mdtDisplayRows.Rows.Count > 0 Then
+                mcRecordMode = "edit"
+                moLdCommonFunc.LD_EnableChange(Me, True)
+                moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
                 ' The key lookups are locked during editing so that the branch and product of an
                 ' existing record cannot be changed.
                 Me.lebranchcode.Enabled = False
@@ -219,11 +219,11 @@ Partial Public Class FrmldBranchCtclLimit
     ''' This handler has no Try, so unlike the others its exceptions are not passed to ErrorLog and
     ''' reach the caller.
     ''' </summary>
-    Private Sub SearchRecord() Handles Me.c3425dace5b64edf9439455a5009730b0
+    Private Sub SearchRecord() Handles Me.BranchLimitSearchRequested
         Dim frmSearch As frmCommonSearch = New frmCommonSearch
         Dim strQuery As String = ""
         frmSearch.pcSearchFormCap = ""
-        strQuery = c309643e51a93e8ec08f40b3286ead575.getLDBranchCtclLimit(APPConfig.g_sessionid, 1, "", "", "", APPConfig.gin_dbtype)
+        strQuery = moMasterDetailQueries.getLDBranchCtclLimit(APPConfig.g_sessionid, 1, "", "", "", APPConfig.gin_dbtype)
         Dim dtSearch As DataTable
         Dim arrQuery() As String
         If APPConfig.gin_dbtype = "" Then
@@ -270,11 +270,11 @@ Partial Public Class FrmldBranchCtclLimit
         frmSearch.Dispose()
     End Sub
 
-    Private Sub AddRecord() Handles Me.c8014d55d7d1b3d6e520e5ef5614b329e
+    Private Sub AddRecord() Handles Me.BranchLimitAddRequested
         Try
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
-            c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, "Add")
+            moLdCommonFunc.LD_ClearControls(Me)
+            moLdCommonFunc.LD_EnableChange(Me, True)
+            moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, "Add")
             With grvwFirmDetails
                 .OptionsBehavior.Editable = True
             End With
@@ -288,7 +288,7 @@ Partial Public Class FrmldBranchCtclLimit
                 End If
             Next
             ' The mode is set last, so it becomes "ADD" only if all the steps above succeeded.
-            c0a885ace6c5bd4f203dbac67e141984f = "ADD"
+            mcRecordMode = "ADD"
         Catch ex As Exception
             APPConfig.ErrorLog(ex, Me)
         End Try

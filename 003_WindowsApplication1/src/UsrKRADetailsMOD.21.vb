@@ -15,7 +15,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class UsrKRADetailsMOD
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Sub cc1c00678c6f85dd17ce788956ca761ec(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtfhkracorrrefid.Validating
+    Private Sub CopyFirstHolderCorrRefId(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtfhkracorrrefid.Validating
         ' The reference id is copied only when both proof lookups already hold a value.
         ' If either is Nothing, nothing is copied.
         If lefhkraPFRAddproof.EditValue IsNot Nothing AndAlso lefhkracorraddressproof.EditValue IsNot Nothing AndAlso lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
@@ -29,7 +29,7 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c88566e830a5fd74bfdbd93a197c0feb3(sender As Object, e As ComponentModel.CancelEventArgs) Handles ddpfhkracorrproofdt.Validating
+    Private Sub ValidateFirstHolderCorrProofDate(sender As Object, e As ComponentModel.CancelEventArgs) Handles ddpfhkracorrproofdt.Validating
         ' With no activity id, neither the mandatory-date rule nor the date copy is applied.
         If TaskParams.lsActid = "" Then Exit Sub
 
@@ -54,7 +54,7 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c411fc441b923cafcaac4222d185c3fa2(sender As Object, e As ComponentModel.CancelEventArgs) Handles leshkracorraddproof.Validating
+    Private Sub CopySecondHolderAddressProofType(sender As Object, e As ComponentModel.CancelEventArgs) Handles leshkracorraddproof.Validating
         ' Choosing Passport only shows a message. e.Cancel is left False, so focus still moves on,
         ' but the proof type is not copied to the permanent side in that case.
         If leshkracorraddproof.EditValue = CCOMMON.CCOMMON.SendDocType().Passport Then
@@ -78,7 +78,7 @@ Partial Public Class UsrKRADetailsMOD
 
     End Sub
 
-    Private Sub c47e1d2f13e4c75978f0daa3ad205d34f(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtshkracorrrefid.Validating
+    Private Sub CopySecondHolderProofRefId(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtshkracorrrefid.Validating
         ' Blank proof on both sides would compare equal, so this empty branch keeps a reference id
         ' from being copied when no correspondence proof is chosen.
         If leshkracorraddproof.Text.Trim = "" Then
@@ -90,7 +90,7 @@ Partial Public Class UsrKRADetailsMOD
 
     End Sub
 
-    Private Sub c027bcf2012f75b5b33fdddfa02a90f54(sender As Object, e As ComponentModel.CancelEventArgs) Handles ddpshkracorraddproofdt.Validating
+    Private Sub CopySecondHolderProofDate(sender As Object, e As ComponentModel.CancelEventArgs) Handles ddpshkracorraddproofdt.Validating
         If leshkrapfraddproof.EditValue = leshkracorraddproof.EditValue Then
             ddpshkrapfraddproofdt.DateTime = ddpshkracorraddproofdt.DateTime
         End If
@@ -100,7 +100,7 @@ Partial Public Class UsrKRADetailsMOD
     ''' Validated runs after the Validating handler below, so the state has already been mirrored
     ''' when the other-state box is toggled here.
     ''' </summary>
-    Private Sub c8af04a23c48317dfbae008cc3b5c1faf(sender As Object, e As EventArgs) Handles leshkracorrstate.Validated
+    Private Sub ApplySecondHolderCorrState(sender As Object, e As EventArgs) Handles leshkracorrstate.Validated
         ' RTrim only drops trailing spaces, so a state with leading spaces will not enable the
         ' free-text box.
         If RTrim(leshkracorrstate.Text) = "OTHERS" Then
@@ -118,21 +118,21 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c315c1cd043c91f72c4e8679815c1d4ca(sender As Object, e As ComponentModel.CancelEventArgs) Handles leshkracorrstate.Validating
+    Private Sub CopySecondHolderCorrespondenceState(sender As Object, e As ComponentModel.CancelEventArgs) Handles leshkracorrstate.Validating
         If leshkrapfraddproof.EditValue = leshkracorraddproof.EditValue Then
             leshkrapfrstate.EditValue = leshkracorrstate.EditValue
             leshkrapfrstate.Text = leshkracorrstate.Text
         End If
     End Sub
 
-    Private Sub cf07eccc1ca6d139670c9fbbeab66a602(sender As Object, e As ComponentModel.CancelEventArgs) Handles leshkracorrcountry.Validating
+    Private Sub CopySecondHolderCorrCountry(sender As Object, e As ComponentModel.CancelEventArgs) Handles leshkracorrcountry.Validating
         If leshkrapfraddproof.EditValue = leshkracorraddproof.EditValue Then
             leshkrapfrcountry.EditValue = leshkracorrcountry.EditValue
             leshkrapfrcountry.Text = leshkracorrcountry.Text
         End If
     End Sub
 
-    Private Sub c29fd9659d42be8c2a708f6ac2ac1c800(sender As Object, e As ComponentModel.CancelEventArgs) Handles lethkracorraddproof.Validating
+    Private Sub CopyThirdHolderAddressProofType(sender As Object, e As ComponentModel.CancelEventArgs) Handles lethkracorraddproof.Validating
         If lethkracorraddproof.EditValue = CCOMMON.CCOMMON.SendDocType().Passport Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Passport Copy Sharing is Mandatory to Proceed", "KRA INFO Message for " & Me.Text)
         Else
@@ -148,19 +148,19 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c45ff00b63f442457651d5c7d2ba42c2d(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtthkracorrrefid.Validating
+    Private Sub CopyThirdHolderProofRefId(sender As Object, e As ComponentModel.CancelEventArgs) Handles ctxtthkracorrrefid.Validating
         If lethkrapfraddproof.EditValue = lethkracorraddproof.EditValue Then
             ctxtthkrapfrrefid.Text = ctxtthkracorrrefid.Text
         End If
     End Sub
 
-    Private Sub cab878b0943b70429db9e7722e58017e3(sender As Object, e As ComponentModel.CancelEventArgs) Handles ddpthkracorraddproofdt.Validating
+    Private Sub CopyThirdHolderCorrProofDate(sender As Object, e As ComponentModel.CancelEventArgs) Handles ddpthkracorraddproofdt.Validating
         If lethkrapfraddproof.EditValue = lethkracorraddproof.EditValue Then
             ddpthkrapfraddproofdt.DateTime = ddpthkracorraddproofdt.DateTime
         End If
     End Sub
 
-    Private Sub c70d921b5397ca8f7b45739ec03469fb0(sender As Object, e As EventArgs) Handles lethkracorrstate.Validated
+    Private Sub SetThirdHolderCorrespondenceOtherStateBox(sender As Object, e As EventArgs) Handles lethkracorrstate.Validated
         If RTrim(lethkracorrstate.Text) = "OTHERS" Then
             ctxtthkracorrstateother.Enabled = True
         Else
@@ -174,14 +174,14 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c84e50926ef3a09d4d8e128d3dc6505ee(sender As Object, e As ComponentModel.CancelEventArgs) Handles lethkracorrstate.Validating
+    Private Sub CopyThirdHolderCorrState(sender As Object, e As ComponentModel.CancelEventArgs) Handles lethkracorrstate.Validating
         If lethkrapfraddproof.EditValue = lethkracorraddproof.EditValue Then
             lethkrapfrstate.EditValue = lethkracorrstate.EditValue
             lethkrapfrstate.Text = lethkracorrstate.Text
         End If
     End Sub
 
-    Private Sub c3a9fb8e1e9945fcb6570bf89bd589c53(sender As Object, e As ComponentModel.CancelEventArgs) Handles lethkracorrcountry.Validating
+    Private Sub CopyThirdHolderCorrespondenceCountry(sender As Object, e As ComponentModel.CancelEventArgs) Handles lethkracorrcountry.Validating
         If lethkrapfraddproof.EditValue = lethkracorraddproof.EditValue Then
             lethkrapfrcountry.EditValue = lethkracorrcountry.EditValue
             lethkrapfrcountry.Text = lethkracorrcountry.Text
@@ -192,7 +192,7 @@ Partial Public Class UsrKRADetailsMOD
     ''' Free-text state is copied only when both the proof type and the selected state match.
     ''' Otherwise the permanent text could describe a different state.
     ''' </summary>
-    Private Sub cb521261d32f4f952cebba45a9758a0cc(sender As Object, e As EventArgs) Handles ctxtfhkracorrstateother.Validated
+    Private Sub CopyFirstHolderCorrOtherState(sender As Object, e As EventArgs) Handles ctxtfhkracorrstateother.Validated
         If lefhkraPFRAddproof.EditValue IsNot Nothing AndAlso lefhkracorraddressproof.EditValue IsNot Nothing AndAlso lefhkraPFRAddproof.EditValue.ToString.Trim = lefhkracorraddressproof.EditValue.ToString.Trim Then
             If lefhkrapfrstate.EditValue IsNot Nothing AndAlso lefhkracorraddressstate.EditValue IsNot Nothing AndAlso lefhkrapfrstate.EditValue.ToString.Trim = lefhkracorraddressstate.EditValue.ToString.Trim Then
                 ctxtfhkrapfrstateother.Text = ctxtfhkracorrstateother.Text
@@ -200,7 +200,7 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub cca41a96963b952bbc8de0142f90450c8(sender As Object, e As EventArgs) Handles ctxtshkracorrstateother.Validated
+    Private Sub CopySecondHolderCorrOtherState(sender As Object, e As EventArgs) Handles ctxtshkracorrstateother.Validated
         If leshkrapfraddproof.EditValue IsNot Nothing AndAlso leshkracorraddproof.EditValue IsNot Nothing AndAlso leshkrapfraddproof.EditValue.ToString.Trim = leshkracorraddproof.EditValue.ToString.Trim Then
             If leshkrapfrstate.EditValue IsNot Nothing AndAlso leshkracorrstate.EditValue IsNot Nothing AndAlso leshkrapfrstate.EditValue.ToString.Trim = leshkracorrstate.EditValue.ToString.Trim Then
                 ctxtshkrapfrstateother.Text = ctxtshkracorrstateother.Text
@@ -208,7 +208,7 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c1e9bee1642306a451029b370812d05be(sender As Object, e As EventArgs) Handles ctxtthkracorrstateother.Validated
+    Private Sub CopyThirdHolderOtherStateText(sender As Object, e As EventArgs) Handles ctxtthkracorrstateother.Validated
         If lethkrapfraddproof.EditValue IsNot Nothing AndAlso lethkracorraddproof.EditValue IsNot Nothing AndAlso lethkrapfraddproof.EditValue.ToString.Trim = lethkracorraddproof.EditValue.ToString.Trim Then
             If lethkrapfrstate.EditValue IsNot Nothing AndAlso lethkracorrstate.EditValue IsNot Nothing AndAlso lethkrapfrstate.EditValue.ToString.Trim = lethkracorrstate.EditValue.ToString.Trim Then
                 ctxtthkrapfrstateother.Text = ctxtthkracorrstateother.Text
@@ -217,7 +217,7 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub cd33dd93883fc4fba8ac4afdd40af18bd(sender As Object, e As EventArgs) Handles leshkrapfrstate.Validated
+    Private Sub ToggleSecondHolderPermanentOtherState(sender As Object, e As EventArgs) Handles leshkrapfrstate.Validated
         If RTrim(leshkrapfrstate.Text) = "OTHERS" Then
             ctxtshkrapfrstateother.Enabled = True
         Else
@@ -225,7 +225,7 @@ Partial Public Class UsrKRADetailsMOD
         End If
     End Sub
 
-    Private Sub c1a449c33798facb92ee80c6847d78cbf(sender As Object, e As EventArgs) Handles lethkrapfrstate.Validated
+    Private Sub SetThirdHolderPermanentOtherStateBox(sender As Object, e As EventArgs) Handles lethkrapfrstate.Validated
         If RTrim(lethkrapfrstate.Text) = "OTHERS" Then
             ctxtthkrapfrstateother.Enabled = True
         Else
@@ -237,7 +237,7 @@ Partial Public Class UsrKRADetailsMOD
     ''' The nationality list is loaded only while DataSource is Nothing, so recreating the handle
     ''' neither reloads it nor adds its two columns again.
     ''' </summary>
-    Private Sub c2f55320d840c0067123c28c22b55ebd4(sender As Object, e As EventArgs) Handles lefhkraothernationality.HandleCreated
+    Private Sub LoadFirstHolderNationalityList(sender As Object, e As EventArgs) Handles lefhkraothernationality.HandleCreated
         Dim selectStringKRANational As String = ""
         Dim errormsg As String = ""
         Try

@@ -34,7 +34,7 @@ Public Class XMLOperation_Client
             End If
             Return New Tuple(Of DataTable, Boolean)(table, True)
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Nothing)
             Return New Tuple(Of DataTable, Boolean)(Nothing, False)
         End Try
     End Function
@@ -57,7 +57,7 @@ Public Class XMLOperation_Client
             End If
             Return New Tuple(Of DataSet, Boolean)(dataSet, True)
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Nothing)
             Return New Tuple(Of DataSet, Boolean)(Nothing, False)
         End Try
     End Function

@@ -7,12 +7,12 @@ Partial Public Class frmBrokschemeMaster
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Dim c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Dim c0ebbfc86111978cdc266fad584273e6d As DataTable
-    Dim c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
-    Dim cd911d0d40f90f9a33a9fdad5960e9bfd As String
-    Dim cd2416e0005970f9a86f29d0b15b03d66 As Boolean
-    Dim c46e55d9f160b78fd0fc20f3d9b7acc0f As Boolean
+    Dim moLdFormToolBar As LDToolBar
+    Dim mdtRecordList As DataTable
+    Dim moLdCommonFunc As LDcommonFunctions
+    Dim mcScreenMode As String
+    Dim mbExitRequested As Boolean
+    Dim mbCloseConfirmed As Boolean
     Dim c0aef95197bafac4e0fc78e9313f55d49 As Boolean
     Dim c5d268b127354e179933eb3b68065c4f8 As Boolean
     Dim c03f62a619d9f3ce5823237f6606c53b0 As Boolean
@@ -47,9 +47,9 @@ Partial Public Class frmBrokschemeMaster
                 Exit Sub
             Else
                 FillClearData(True)
-                cd911d0d40f90f9a33a9fdad5960e9bfd = ConstantsList.const149407
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, ConstantsList.const71262)
+                mcScreenMode = ConstantsList.const149407
+                moLdCommonFunc.LD_EnableChange(Me, True)
+                moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, ConstantsList.const71262)
                 Dim objbarbtn
                 ' Each bar item's property is read by name with CallByName, so any item type works
                 ' late-bound. Items matching either constant are disabled during the edit.
@@ -81,8 +81,8 @@ Partial Public Class frmBrokschemeMaster
     Private Sub ExitForm() Handles Me.c987335012d1b5af0fb7369fb67316f35
         Try
             If DevExpress.XtraEditors.XtraMessageBox.Show(ConstantsList.const1800114, ConstantsList.const1391350 + Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                cd2416e0005970f9a86f29d0b15b03d66 = True
-                c46e55d9f160b78fd0fc20f3d9b7acc0f = True
+                mbExitRequested = True
+                mbCloseConfirmed = True
 
                 ' The menu entries are re-enabled only when the user confirms closing. Answering
                 ' No leaves the form and the menu as they are.
@@ -94,9 +94,9 @@ Partial Public Class frmBrokschemeMaster
                     .mnuBrokSchemeMaster.Enabled = True
 
                 End With
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e = Nothing
-                c1942517ba2fd8aff5e877a645a2404ce = Nothing
-                c0ebbfc86111978cdc266fad584273e6d = Nothing
+                moLdCommonFunc = Nothing
+                moLdFormToolBar = Nothing
+                mdtRecordList = Nothing
                 Me.Close()
             End If
         Catch ex As Exception
@@ -105,7 +105,7 @@ Partial Public Class frmBrokschemeMaster
     End Sub
 
 
-    Private Sub SaveScheme() Handles Me.ca2a07def930318e14af2647b78d3b665
+    Private Sub SaveScheme() Handles Me.ToolbarSaveClicked
         Dim getProxyCode As String
         Try
             If Me.ntxtmarginmoneymin.Text.Trim() = ConstantsList.const38878 And Me.ntxtmarginmoneymax.Text.Trim() = ConstantsList.const3685105 Then
@@ -157,7 +157,7 @@ Partial Public Class frmBrokschemeMaster
                 With arrListCol
                     .Add(ConstantsList.const68702)
                     ' This sends the mode string set in ModifyScheme.
-                    .Add(ConstantsList.const748119 & cd911d0d40f90f9a33a9fdad5960e9bfd)
+                    .Add(ConstantsList.const748119 & mcScreenMode)
                     .Add(ConstantsList.const1922680 & Me.ctxtSchemeCode.Text.Trim())
                     .Add(ConstantsList.const1922715 & Me.ctxtSchemeDesc.Text.Trim())
                     ' A firm with no selection makes EditValue Nothing. ToString then throws, and
@@ -197,8 +197,8 @@ Partial Public Class frmBrokschemeMaster
                 ' scheme by its code, reset the toolbar and lock the fields again.
                 GetFileFromSQLxtra()
                 Call cmdAddNew_Click(Me.ctxtSchemeCode.Text)
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, ConstantsList.const71280)
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, False)
+                moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, ConstantsList.const71280)
+                moLdCommonFunc.LD_EnableChange(Me, False)
             ElseIf strMsg = vbNo Then
                 Exit Sub
             ElseIf strMsg = vbCancel Then

@@ -19,7 +19,7 @@ Partial Public Class frmBulkSubBrokerage
     Private c11d083e48a3f0684814d144795151cea As Boolean
     Private c3a532618a78db71414c26a4c81a09d82 As Boolean
     Private c1ac8e59dc05cc07dc9af470fcc72e49c As Boolean
-    Private c1e5ac5a5e4285a9b8ab480a0c5470bab As String
+    Private mcSaveBranchCode As String
 
     ''' <summary>
     ''' One handler serves five editors and picks the help topic by each sender's AccessibleName,
@@ -153,7 +153,7 @@ Partial Public Class frmBulkSubBrokerage
             ' Client selection is locked before saving, and this method never turns editing back
             ' on.
             grVwClientList.OptionsBehavior.Editable = False
-            SaveSubBrokerage("N"c, c1e5ac5a5e4285a9b8ab480a0c5470bab)
+            SaveSubBrokerage("N"c, mcSaveBranchCode)
         Catch ex As Exception
             MsgAlert(ex, Me)
         End Try

@@ -45,10 +45,10 @@ Partial Public Class frmBulkSubBrokerage
     End Property
     Private Property StringValue3 As Object
         Get
-            Return c7e02c7cde015de1394a5b1cd8acc6833
+            Return mcImportResult
         End Get
         Set(value As Object)
-            c7e02c7cde015de1394a5b1cd8acc6833 = CStr(value)
+            mcImportResult = CStr(value)
         End Set
     End Property
     Private Property DataSetValue As Object
@@ -70,7 +70,7 @@ Partial Public Class frmBulkSubBrokerage
     Private Sub frmBulkSubBrokerage_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is cancelled while this flag is False, so the form stays open. The close box is
         ' disabled at load, so Ctrl+X is the keyboard route here.
-        If (cd2416e0005970f9a86f29d0b15b03d66 = False) Then
+        If (mbExitRequested = False) Then
             e.Cancel = True
             Exit Sub
         End If
@@ -99,7 +99,7 @@ Partial Public Class frmBulkSubBrokerage
                 Dim ans As String
                 ans = XtraMessageBox.Show("You Want to refresh this Screen??" + Me.Text, "AskMe", MessageBoxButtons.YesNo)
                 If ans = vbYes Then
-                    c9d1f81eb969c465ed1c723ab7ea64cba()
+                    ResetScreenControls()
                     ' Resets the sub-broker rate fields before the selection controls, so no stale
                     ' rates stay beside a cleared firm.
                     ClearSubBrokerageFields()
@@ -154,7 +154,7 @@ Partial Public Class frmBulkSubBrokerage
                     SetWorkingSet()
                     GC.Collect()
                     Me.Close()
-                    If cd2416e0005970f9a86f29d0b15b03d66 = True Then
+                    If mbExitRequested = True Then
                         Dispose(True)
                     End If
                     Exit Sub
@@ -201,7 +201,7 @@ Partial Public Class frmBulkSubBrokerage
             nchkSelectAllExch.Enabled = False
             nchkSelectAllClient.Enabled = False
             btnTransmitInLD.Enabled = False
-            c9d1f81eb969c465ed1c723ab7ea64cba()
+            ResetScreenControls()
 
             ctxtldcashsegment.Enabled = False
             ctxtldfuturestrades.Enabled = False

@@ -116,14 +116,14 @@ Partial Public Class frmBulkSubBrokerage
     ' The values of the other pieces' hashed names: the exit flag is the one Exit sets, and the controls' reset is
     ' initializeControls.
     Private mblnFromExit As Boolean
-    Private ReadOnly Property cd2416e0005970f9a86f29d0b15b03d66 As Boolean
+    Private ReadOnly Property mbExitRequested As Boolean
         Get
             Return mblnFromExit
         End Get
     End Property
-    Private c4686e4f8d811497081f8ae666224f701 As String, c4a66991aa89f1f9851c533b213a5e0f0 As String, c7e02c7cde015de1394a5b1cd8acc6833 As String
+    Private c4686e4f8d811497081f8ae666224f701 As String, c4a66991aa89f1f9851c533b213a5e0f0 As String, mcImportResult As String
     Private c378ed17066b6854eea6e25c6c067e275 As String, c622d75ac70da6b79ea245967ba375c08 As Boolean, c15aa92fe2701e1e099138eff12ec8a13 As DataSet
-    Private Sub c9d1f81eb969c465ed1c723ab7ea64cba()
+    Private Sub ResetScreenControls()
         initializeControls()
     End Sub
 

@@ -5,7 +5,7 @@ Partial Public Class frmClientTransmit
 
     Private mnAcctUnitNo As Integer
 
-    Private Sub cb2b05c3629f3b052dd3c83861ea10df8(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles leAcctType.KeyDown, nchkTransmitAll.KeyDown
+    Private Sub ShowF1Help(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles leAcctType.KeyDown, nchkTransmitAll.KeyDown
         Try
             If e.KeyCode = Keys.F1 Then
                 ' The property is read late-bound by name and compared as text; any value other
@@ -22,7 +22,7 @@ Partial Public Class frmClientTransmit
         End Try
     End Sub
 
-    Private Sub cbb6f507f235a3e845340b6875bfe4d73(ByVal sender As Object, ByVal e As System.EventArgs) Handles grVwTransmit.DoubleClick
+    Private Sub OpenFocusedClientReview(ByVal sender As Object, ByVal e As System.EventArgs) Handles grVwTransmit.DoubleClick
         ' Negative handles are not data rows, such as group rows or no focused row, so they have
         ' no cells to read.
         If grVwTransmit.FocusedRowHandle < 0 Then Exit Sub

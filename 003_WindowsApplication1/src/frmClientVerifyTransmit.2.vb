@@ -9,12 +9,12 @@ Partial Public Class frmClientVerifyTransmit
     Inherits DevExpress.XtraEditors.XtraForm
 
     'Required by the Windows Form Designer
-    Private c14dc4d9078dab3e9fad72f327397b567 As System.ComponentModel.IContainer
+    Private componentContainer As System.ComponentModel.IContainer
 
-    Private c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions = New LDcommonFunctions
-    Private c35001011644eacf45cd3ecbd5b83966f As clsValidate = New clsValidate
+    Private moLdCommonFunc As LDcommonFunctions = New LDcommonFunctions
+    Private moValidator As clsValidate = New clsValidate
 
-    Private cd2416e0005970f9a86f29d0b15b03d66 As Boolean = False
+    Private mbExitRequested As Boolean = False
 
     ''' <summary>
     ''' These tables start empty, never Nothing.
@@ -26,13 +26,13 @@ Partial Public Class frmClientVerifyTransmit
     Private cfa2bf85928d922aefdca9976f565ae2e As String = ""
     Private cb5cd2f53bfde26fe080f2ee840c2474f As String = ""
     Private cf7272d3798d8c25b455ebc159a5b6978 As String = ""
-    Private cdcb0a8767fc57df11627d736af886738 As String = ""
+    Private mcImportFileType As String = ""
     Private c84e6ce9312fba4b603d93ec976452f8b As String = ""
     Private cb300a9cd6eabc8df57956771a9cd760e As String = ""
     Private c2f2bb5d0feb8fa363335d482dd16b7f9 As Boolean = False
-    Private c7e02c7cde015de1394a5b1cd8acc6833 As String = ""
+    Private mcImportResult As String = ""
     Private c378ed17066b6854eea6e25c6c067e275 As String = ""
-    Private c531af0e3acdbec80ed4ffdac90929316 As TORVEDOR.clsMasterother = New TORVEDOR.clsMasterother
+    Private moMasterOtherQueries As TORVEDOR.clsMasterother = New TORVEDOR.clsMasterother
 
 #Region "Event Handlers"
     ''' <summary>
@@ -53,7 +53,7 @@ Partial Public Class frmClientVerifyTransmit
         ' Runs only on an explicit Dispose, not from the finalizer. Other managed objects may
         ' already be collected by then. The Nothing check covers a container that was never
         ' created. Base disposal comes last so the window handle is released after the components.
-        If disposing AndAlso c14dc4d9078dab3e9fad72f327397b567 IsNot Nothing Then c14dc4d9078dab3e9fad72f327397b567.Dispose()
+        If disposing AndAlso componentContainer IsNot Nothing Then componentContainer.Dispose()
         MyBase.Dispose(disposing)
     End Sub
 

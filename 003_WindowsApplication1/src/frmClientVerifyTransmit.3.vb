@@ -20,7 +20,7 @@ Partial Public Class frmClientVerifyTransmit
     End Property
 
 #Region "Form Closing"
-    Private Sub cca56fe4080716750825ddc175deb9144(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmClientVerifyTransmit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is cancelled while mkeyformload is False, so it must be set True somewhere
         ' before this form can be closed.
         If Not mkeyformload Then
@@ -51,7 +51,7 @@ Partial Public Class frmClientVerifyTransmit
 
 #Region "Form Load"
     Private mcimpexpOption As String
-    Private Sub c934d2a6039ec0115a46e3707d4173088(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmClientVerifyTransmit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Top = 0 : Left = 0
         ' Pushes the menu form's logo and motto controls behind, so this form, placed at the
         ' top-left corner, shows above them.
@@ -109,7 +109,7 @@ Partial Public Class frmClientVerifyTransmit
     ''' The whole handler runs on the state Checked has when Click fires. When Checked is True every
     ''' row is cleared to unverified, and when it is False every row is marked verified.
     ''' </summary>
-    Private Sub cf325a05005ec57f558443ebb9a4854b9(ByVal sender As Object, ByVal e As System.EventArgs) Handles nchkVerifyAllRecords.Click
+    Private Sub ToggleVerifyAllRecords(ByVal sender As Object, ByVal e As System.EventArgs) Handles nchkVerifyAllRecords.Click
         If grVwVerifyClient.RowCount = 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("No Records Available!!!!", "Warning " & Text, MessageBoxButtons.OK)
             nchkVerifyAllRecords.Checked = False
@@ -193,7 +193,7 @@ Partial Public Class frmClientVerifyTransmit
 
 #Region "leOption"
 
-    Private Sub c4447643a981db02bdc6108c417551b9b(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
+    Private Sub RefreshSelectedOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click
 
         ' Each branch clears all four grids before loading, so rows from the previously chosen
         ' view do not stay on screen.

@@ -248,7 +248,7 @@ Partial Public Class frmClmastModification
     Private ce7df0d5186ba71da55a1d8b335a0136d As String
     Private c93e70d64539ebcbd514a48d5484d3ce0 As String
     Private c5bb6ca3c25bfa22968fae30d066f23f1 As String
-    Private ce426dfddd3091ea09037ba18d6521a9e As String
+    Private mcFieldSeparator As String
 
 #End Region
 

@@ -161,7 +161,7 @@ Partial Public Class frmDisplayTurnover
         End If
     End Sub
 
-    Private Sub cad3ef90c9cd9bbdc9055cde8a3c773d4(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grVwTurnbrokslab.KeyDown
+    Private Sub grVwTurnbrokslab_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grVwTurnbrokslab.KeyDown
         If e.KeyCode = Keys.Tab Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Left Then
             IsPreviewKeyDown = True
         End If
@@ -175,11 +175,11 @@ Partial Public Class frmDisplayTurnover
         oFirmBL.gfsubGotoNext(e)
     End Sub
 
-    Private Sub c55e40bd7b928d1c32b2b73265c055ad9(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grVwTurnbrokslab.FocusedColumnChanged
+    Private Sub grVwTurnbrokslab_FocusedColumnChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles grVwTurnbrokslab.FocusedColumnChanged
         grVwTurnbrokFocusedColumnChanged(e)
     End Sub
 
-    Private Sub ce511150ba52b3487b0730518b3844a3a(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles grVwFirmDetails.RowClick
+    Private Sub FindClickedFirm(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles grVwFirmDetails.RowClick
         ' Firm-row clicks are ignored in exactly the two categories in which the slab grid handles
         ' keys.
         If mCucat = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(135876) Or mCucat = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(149407) Then Return
@@ -202,20 +202,20 @@ Partial Public Class frmDisplayTurnover
     End Sub
 
 
-    Private Sub c27de1b25979d4d57816d656f9dc84975(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmDisplayTurnover_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Finalize()
     End Sub
 
-    Private Sub c4ad04815a90cd0dfc32d4ab0d95de917(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDisplayTurnover_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitializeMasterGrid()
     End Sub
 
-    Private Sub cc83ffccf0c709f8ff44499beb7b800e8(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles chkCboEditFirmNo.Closed
+    Private Sub ReturnFocusToBrokerCode(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles chkCboEditFirmNo.Closed
         ctxtBrokCode.Focus()
     End Sub
 
 
-    Private Sub cec43760885bdfd1b3557b0a46e437c7a(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmDisplayTurnover_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F1 Then
 
@@ -227,7 +227,7 @@ Partial Public Class frmDisplayTurnover
     ''' <summary>
     ''' The help topic is chosen by the sender's Tag. A Tag not listed below opens no help.
     ''' </summary>
-    Private Sub c1b14edd34f7df8d8a0d06b31b6d18d11(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtBrokName.KeyDown, ctxtBrokCode.KeyDown, ntxtCrossBrokApply.KeyDown, dtxtSubscCharge.KeyDown, chkCboEditFirmNo.KeyDown, dtxtMinBrok.KeyDown, dtxtFreeIntraDay.KeyDown, dtxtFreeDelivery.KeyDown, cboTurnSchType.KeyDown, cboTurnInterval.KeyDown, cboSubscInterval.KeyDown
+    Private Sub ShowFieldHelp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ctxtBrokName.KeyDown, ctxtBrokCode.KeyDown, ntxtCrossBrokApply.KeyDown, dtxtSubscCharge.KeyDown, chkCboEditFirmNo.KeyDown, dtxtMinBrok.KeyDown, dtxtFreeIntraDay.KeyDown, dtxtFreeDelivery.KeyDown, cboTurnSchType.KeyDown, cboTurnInterval.KeyDown, cboSubscInterval.KeyDown
 
         If e.KeyCode = Keys.F1 Then
             ' Select Case on strings also follows Option Compare Text, so Tag matching is

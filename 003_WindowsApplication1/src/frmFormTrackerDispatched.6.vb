@@ -10,28 +10,28 @@ Partial Public Class frmFormTrackerDispatched
     Inherits DevExpress.XtraEditors.XtraForm
 #Region " Windows Form Designer generated code "
 
-    Dim c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
+    Dim moLdFormToolBar As LDToolBar
 
-    Dim c0ebbfc86111978cdc266fad584273e6d As DataTable
-    Private c046bd0580430ab704c4f353936b198cf As DataTable
+    Dim mdtRecordList As DataTable
+    Private moSelectedCourierTable As DataTable
 
-    Dim c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
-    Dim cd911d0d40f90f9a33a9fdad5960e9bfd As String
+    Dim moLdCommonFunc As LDcommonFunctions
+    Dim mcScreenMode As String
 
-    Dim cd2416e0005970f9a86f29d0b15b03d66 As Boolean
-    Dim c46e55d9f160b78fd0fc20f3d9b7acc0f As Boolean
+    Dim mbExitRequested As Boolean
+    Dim mbCloseConfirmed As Boolean
     Dim c6617bb48a9fa9efd5f1d9825c6839f43 As Boolean
 
     Dim c7d7f901dd4ef5c50316f033e5144d928 As Integer
-    Dim c8b8711696ad5e51b046d59bff067e6eb As String
+    Dim mcDispatchFilePath As String
     Dim c5b60fb5785cc1ec642a977f1ad3298d3 As String
-    Dim ca3aeba3de055d73033b979d65f728797 As String
-    Dim c79b988b6c29046841c0dc2f7cfec27f3 As Boolean
+    Dim mcFileLine As String
+    Dim mbDisposeRequested As Boolean
 
 #End Region
 
 #Region "Form Variables"
-    Private caadd2cc20b682b2ff7c5640192ba7c97 As TORVEDOR.clsMasterother
+    Private moMasterOther As TORVEDOR.clsMasterother
 
 #End Region
 
@@ -57,9 +57,9 @@ Partial Public Class frmFormTrackerDispatched
 
         If DevExpress.XtraEditors.XtraMessageBox.Show("Are you sure you want to close this window?", "Close - " & Me.Text, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
-            cd2416e0005970f9a86f29d0b15b03d66 = True
-            c79b988b6c29046841c0dc2f7cfec27f3 = True
-            c46e55d9f160b78fd0fc20f3d9b7acc0f = True
+            mbExitRequested = True
+            mbDisposeRequested = True
+            mbCloseConfirmed = True
 
             ' Menu entries on the main menu are enabled again as this window closes.
             With frmMenu
@@ -70,27 +70,27 @@ Partial Public Class frmFormTrackerDispatched
                 .mnuFormtrackerfordispatch.Enabled = True
             End With
 
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e = Nothing
-            c1942517ba2fd8aff5e877a645a2404ce = Nothing
-            c0ebbfc86111978cdc266fad584273e6d = Nothing
+            moLdCommonFunc = Nothing
+            moLdFormToolBar = Nothing
+            mdtRecordList = Nothing
             grConCourierDetails.DataSource = Nothing
             grConSelectedCourier.DataSource = Nothing
             grvwDate = Nothing
             System.GC.Collect()
             System.GC.SuppressFinalize(Me)
-            Dispose(c79b988b6c29046841c0dc2f7cfec27f3)
+            Dispose(mbDisposeRequested)
             Close()
         End If
     End Sub
 
-    Private Sub btncancel_ItemClick() Handles Me.c2d975dfd5c080a4a918eb3e0dafd00b3
+    Private Sub btncancel_ItemClick() Handles Me.CancelItemClicked
         Try
 
             ' Resetting the flag stops the next file from overwriting print counts.
-            cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
+            mcScreenMode = "N"
+            moLdCommonFunc.LD_ClearControls(Me)
             lblBranchName.Text = ""
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, False)
+            moLdCommonFunc.LD_EnableChange(Me, False)
             ''***setting default values
             For Each m_item As Object In brmainmenu.Items
                 If m_item.Tag = "Add" Then
@@ -99,7 +99,7 @@ Partial Public Class frmFormTrackerDispatched
                     m_item.Enabled = True
                 End If
             Next
-            grConSelectedCourier.DataSource = c046bd0580430ab704c4f353936b198cf.DefaultView
+            grConSelectedCourier.DataSource = moSelectedCourierTable.DefaultView
             c6617bb48a9fa9efd5f1d9825c6839f43 = True
 
             ' The date grid must have a row 0; its from-date seeds the date field.
@@ -161,47 +161,47 @@ Partial Public Class frmFormTrackerDispatched
                 ' The name is "FT4F" plus a 14-digit timestamp to the second, so two runs within
                 ' the same second produce the same name.
                 ltmstring = "FT4F" + Format(Now, "yyyyMMddHHmmss") + ".csv"
-                c8b8711696ad5e51b046d59bff067e6eb = ReptAppPath & "\" & ltmstring
+                mcDispatchFilePath = ReptAppPath & "\" & ltmstring
 
                 ' An existing file of that name is removed so the new file never holds rows from
                 ' an earlier run.
-                If IO.File.Exists(c8b8711696ad5e51b046d59bff067e6eb) Then
-                    Kill(c8b8711696ad5e51b046d59bff067e6eb)
+                If IO.File.Exists(mcDispatchFilePath) Then
+                    Kill(mcDispatchFilePath)
 
                 End If
 
                 c5b60fb5785cc1ec642a977f1ad3298d3 = "FT4F" + ltmstring
 
                 ' Encoding.Default writes in the machine's ANSI code page, not UTF-8.
-                Using NwStrmWrtr As StreamWriter = New StreamWriter(c8b8711696ad5e51b046d59bff067e6eb, False, System.Text.Encoding.Default)
+                Using NwStrmWrtr As StreamWriter = New StreamWriter(mcDispatchFilePath, False, System.Text.Encoding.Default)
 
                 For j As Integer = 0 To (i - 1)
                     ' When the flag is "Y", the print count column is overwritten with the counter
                     ' minus one before the row is written.
-                    If cd911d0d40f90f9a33a9fdad5960e9bfd = "Y" Then
+                    If mcScreenMode = "Y" Then
                         grvwSelectedCourier.SetRowCellValue(j, "CoPrintCount", c7d7f901dd4ef5c50316f033e5144d928 - 1)
                     End If
 
-                    ca3aeba3de055d73033b979d65f728797 = ""
+                    mcFileLine = ""
                     ' Each row is 14 comma-separated fields in this fixed order. Values are not
                     ' quoted, so the receiver splits on every comma.
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CoSeledChec").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCostCoNo").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoCode").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCouName").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 & grvwSelectedCourier.GetRowCellValue(j, "CouCouNameFull") + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 & grvwSelectedCourier.GetRowCellValue(j, "CourCoCodeCoAddr1") + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoCoAddr2").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoCoAddr3").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoCity").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoPinCode").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoPhone").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CourCoState").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CoPrintCount").ToString.Trim + ","
-                    ca3aeba3de055d73033b979d65f728797 = ca3aeba3de055d73033b979d65f728797 + grvwSelectedCourier.GetRowCellValue(j, "CoRemarks").ToString.Trim
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CoSeledChec").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCostCoNo").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoCode").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCouName").ToString.Trim + ","
+                    mcFileLine = mcFileLine & grvwSelectedCourier.GetRowCellValue(j, "CouCouNameFull") + ","
+                    mcFileLine = mcFileLine & grvwSelectedCourier.GetRowCellValue(j, "CourCoCodeCoAddr1") + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoCoAddr2").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoCoAddr3").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoCity").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoPinCode").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoPhone").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CourCoState").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CoPrintCount").ToString.Trim + ","
+                    mcFileLine = mcFileLine + grvwSelectedCourier.GetRowCellValue(j, "CoRemarks").ToString.Trim
 
 
-                    NwStrmWrtr.WriteLine(ca3aeba3de055d73033b979d65f728797)
+                    NwStrmWrtr.WriteLine(mcFileLine)
 
                 Next
 
@@ -220,11 +220,11 @@ Partial Public Class frmFormTrackerDispatched
                 Dim show As String = DevExpress.XtraEditors.XtraMessageBox.Show("Do you want to change the status to 'Dispatched'?", "Dispatched", MessageBoxButtons.YesNoCancel)
 
                 If (show = DialogResult.Yes) Then
-                    cd911d0d40f90f9a33a9fdad5960e9bfd = "Y"
+                    mcScreenMode = "Y"
                     Dim querystr As System.Collections.ArrayList = New Collections.ArrayList
                     With querystr
                         .Add("P_ACTION=DISPATCH")
-                        .Add("P_FLAG=" + cd911d0d40f90f9a33a9fdad5960e9bfd)
+                        .Add("P_FLAG=" + mcScreenMode)
                         .Add("P_FILENAME=" + ltmstring)
                         .Add("P_COMPANYID=" + CoId)
                     End With
@@ -234,7 +234,7 @@ Partial Public Class frmFormTrackerDispatched
                     Dim errstr As String = CStr(LD_execute("ATS_FORMDISPATCH_UPDATE", querystr, gConnectionString, gDbProvider, gDbSchema(0), 1L))
                     If errstr.Substring(0, 2) <> "00" Then
                         XtraMessageBox.Show(Trim(errstr.Substring(2)), "Dispatch Status", MessageBoxButtons.OK)
-                        cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
+                        mcScreenMode = "N"
                         Exit Sub
                     End If
                     XtraMessageBox.Show(Trim(errstr.Substring(2)), "Dispatch Status", MessageBoxButtons.OK)
@@ -243,7 +243,7 @@ Partial Public Class frmFormTrackerDispatched
                     Dim querystr1 As System.Collections.ArrayList = New Collections.ArrayList
                     With querystr1
                         .Add("P_ACTION=TRACK")
-                        .Add("P_CHECKED=" + cd911d0d40f90f9a33a9fdad5960e9bfd)
+                        .Add("P_CHECKED=" + mcScreenMode)
                         ' Tracking is recorded only for the focused row's courier number, not for
                         ' every row written to the file.
                         .Add("P_COURCOSTCONO=" + grvwSelectedCourier.GetRowCellValue(RowHandle, "CourCostCoNo").ToString.Trim)
@@ -253,7 +253,7 @@ Partial Public Class frmFormTrackerDispatched
                     errstr = CStr(LD_execute("ATS_COURIERDETAIL_TRACK", querystr1, gConnectionString, gDbProvider, gDbSchema(0), 1L))
                     If errstr.Substring(0, 2) <> "00" Then
                         XtraMessageBox.Show(Trim(errstr.Substring(2)), "HIS FORMS", MessageBoxButtons.OK)
-                        cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
+                        mcScreenMode = "N"
                         Exit Sub
                     End If
                     querystr1.Clear()
@@ -264,22 +264,22 @@ Partial Public Class frmFormTrackerDispatched
                     ' With a single filled row the grid is rebound to the full table; otherwise
                     ' details are reloaded for the focused courier number.
                     If icount = 1 Then
-                        grConSelectedCourier.DataSource = c046bd0580430ab704c4f353936b198cf.DefaultView
+                        grConSelectedCourier.DataSource = moSelectedCourierTable.DefaultView
                     Else
                         getallCourierDetails(CStr(grvwSelectedCourier.GetRowCellValue(RowHandle, "CourCostCoNo")))
                     End If
-                    c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brmainmenu, "Add")
-                    c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
+                    moLdFormToolBar.LD_EnableDisableToolBar(brmainmenu, "Add")
+                    moLdCommonFunc.LD_ClearControls(Me)
                     lblBranchName.Text = ""
-                    c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, False)
+                    moLdCommonFunc.LD_EnableChange(Me, False)
                 ElseIf (show = DialogResult.No) Then
                     Exit Sub
                 ElseIf (show = DialogResult.Cancel) Then
-                    cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
-                    c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brmainmenu, "Add")
-                    c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
+                    mcScreenMode = "N"
+                    moLdFormToolBar.LD_EnableDisableToolBar(brmainmenu, "Add")
+                    moLdCommonFunc.LD_ClearControls(Me)
                     lblBranchName.Text = ""
-                    c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, False)
+                    moLdCommonFunc.LD_EnableChange(Me, False)
                     fillCourierDetails()
                 End If
             Else
@@ -288,7 +288,7 @@ Partial Public Class frmFormTrackerDispatched
                 Exit Sub
             End If
             ' Reset so a later click does not rewrite print counts.
-            cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
+            mcScreenMode = "N"
 
 
         Catch ex As Exception
@@ -298,11 +298,11 @@ Partial Public Class frmFormTrackerDispatched
         End Try
     End Sub
 
-    Private Sub BbtnBrowse_Click() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
+    Private Sub BbtnBrowse_Click() Handles Me.ToolbarBrowseClicked
         Dim _objFrmCom As New FrmCommonBrowse
         Try
             Dim strQuery As String
-            strQuery = caadd2cc20b682b2ff7c5640192ba7c97.getFormTrackerDispatched(ccCoId, 15, "", "", "", "", gLoginUser)
+            strQuery = moMasterOther.getFormTrackerDispatched(ccCoId, 15, "", "", "", "", gLoginUser)
             With _objFrmCom
                 .pcBrowFormCap = "HIS FORMS"
                 .Width = Me.Width

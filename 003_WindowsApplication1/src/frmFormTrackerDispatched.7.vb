@@ -6,11 +6,11 @@ Partial Public Class frmFormTrackerDispatched
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Form Level Declarations"
-    Private c1c6bb659996b8660ebd019a19ba93614 As Boolean 'Datasource Binding Indication
-    Private cb1e56452cdf7be9d4d821abe6c39baf0 As Integer 'courier Detail Master Entry Omnum Reference
-    Private c8449f2b7ef10d1085b30c62bd296adbe As String 'global Selected Courier Name
-    Private ca5107d176891ea9553f15a2be7324544 As Integer 'global scroll value
-    Private c1a3918ef3538188f0e157b099c590e0e As String 'global Courier Ref No
+    Private mbDataSourceBound As Boolean 'Datasource Binding Indication
+    Private mnCourierDetailRefNo As Integer 'courier Detail Master Entry Omnum Reference
+    Private mcSelectedCourierName As String 'global Selected Courier Name
+    Private mnScrollValue As Integer 'global scroll value
+    Private mcCourierRefNo As String 'global Courier Ref No
 
     Private Delegate Sub c846304bc9960bc45407ffca9e53595b9()
     Private Delegate Sub c961abfb116b31f017064380f2ff8fe5c()
@@ -30,20 +30,20 @@ Partial Public Class frmFormTrackerDispatched
         Try
             ' Courier validation runs only in add ("A") or edit ("E") mode. In any other mode the
             ' handler does nothing.
-            If cd911d0d40f90f9a33a9fdad5960e9bfd = "A" Or cd911d0d40f90f9a33a9fdad5960e9bfd = "E" Then
+            If mcScreenMode = "A" Or mcScreenMode = "E" Then
                 Select Case True
                     Case lecourieredit.Text = ""
                         Dim msg = XtraMessageBox.Show(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4966752), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4965855), MessageBoxButtons.OK)
                         lecourieredit.Focus()
                     Case Else
-                        c8449f2b7ef10d1085b30c62bd296adbe = lecourieredit.GetColumnValue(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1501324)).ToString.Trim
+                        mcSelectedCourierName = lecourieredit.GetColumnValue(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1501324)).ToString.Trim
                         Dim ldtRefNo As New DataTable
                         Dim lcNextNo As String = ""
                         Dim lcQuery As String = ""
                         Dim lcTemp As String = ""
                         Dim lcError As String = ""
-                        lcQuery = caadd2cc20b682b2ff7c5640192ba7c97.getFormTrackerDispatched(A.c7f04194d4a9fa2e68032f4981205acf0.cecfd8b33b1ed8131480c23113b3531b4, 16, lecourieredit.GetColumnValue(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1501324)).ToString.Trim, "", "", "", A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
-                        ldtRefNo = A.c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(lcQuery, A.c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f, A.c7f04194d4a9fa2e68032f4981205acf0.c74fbbcea1f7cab9c4ae6d7f2590d5c99, A.c7f04194d4a9fa2e68032f4981205acf0.ce03666fac0abc2e8c311528751e0dcd2(0), lcError, A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+                        lcQuery = moMasterOther.getFormTrackerDispatched(A.c7f04194d4a9fa2e68032f4981205acf0.gSessionConnection, 16, lecourieredit.GetColumnValue(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1501324)).ToString.Trim, "", "", "", A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+                        ldtRefNo = A.DatabaseCalls.QueryDataTable(lcQuery, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginUserName, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginPassword, A.c7f04194d4a9fa2e68032f4981205acf0.mcDataStrings(0), lcError, A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
                         If ldtRefNo.Rows.Count > 0 Then
                             lcNextNo = ldtRefNo.Rows(0)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4966811)).ToString.Trim()
                             ' An empty latest reference, or no row at all, starts the sequence at
@@ -72,11 +72,11 @@ Partial Public Class frmFormTrackerDispatched
                             ' The new number is left-padded with zeros to five digits, so 42
                             ' becomes 00042 and the starting value 1 becomes 00001. Numbers of six
                             ' or more digits are kept whole, not cut.
-                            c1a3918ef3538188f0e157b099c590e0e = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4966832) + lcNextNo.PadLeft(5, "0")
+                            mcCourierRefNo = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4966832) + lcNextNo.PadLeft(5, "0")
                         Else
-                            c1a3918ef3538188f0e157b099c590e0e = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2527415) + lcNextNo.PadLeft(5, "0")
+                            mcCourierRefNo = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2527415) + lcNextNo.PadLeft(5, "0")
                         End If
-                        ctxtrefcode.Text = c1a3918ef3538188f0e157b099c590e0e
+                        ctxtrefcode.Text = mcCourierRefNo
                         ' Once the reference is generated, the field is locked so the proposed
                         ' value cannot be typed over.
                         ctxtrefcode.Enabled = False
@@ -86,11 +86,11 @@ Partial Public Class frmFormTrackerDispatched
                 ' In edit mode the chosen courier and the freshly built reference are written back
                 ' into the selected-items grid. Only cells that already hold a value are
                 ' overwritten, and empty cells stay empty.
-                If cd911d0d40f90f9a33a9fdad5960e9bfd = "E" Then
-                    c8449f2b7ef10d1085b30c62bd296adbe = lecourieredit.GetColumnValue(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1501324)).ToString.Trim
+                If mcScreenMode = "E" Then
+                    mcSelectedCourierName = lecourieredit.GetColumnValue(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1501324)).ToString.Trim
                     For rowIndex As Integer = 0 To grvwSelectedCourier.RowCount - 1 Step 1
                         If grvwSelectedCourier.GetRowCellValue(rowIndex, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2236144)) <> "" Then
-                            grvwSelectedCourier.SetRowCellValue(rowIndex, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4964240), c8449f2b7ef10d1085b30c62bd296adbe)
+                            grvwSelectedCourier.SetRowCellValue(rowIndex, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4964240), mcSelectedCourierName)
                             grvwSelectedCourier.SetRowCellValue(rowIndex, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2236144), lecourieredit.Text)
                         End If
 
@@ -110,12 +110,12 @@ Partial Public Class frmFormTrackerDispatched
                 End If
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
     Private Sub ctxttrefcode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxtrefcode.Validating
         Try
-            If cd911d0d40f90f9a33a9fdad5960e9bfd = "A" Or cd911d0d40f90f9a33a9fdad5960e9bfd = "E" Then
+            If mcScreenMode = "A" Or mcScreenMode = "E" Then
                 Select Case True
                     Case ctxtrefcode.Text = ""
                         XtraMessageBox.Show(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4966837), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4965855), MessageBoxButtons.OK)
@@ -128,7 +128,7 @@ Partial Public Class frmFormTrackerDispatched
 
             ' This runs in edit mode after the checks above and copies the current reference into
             ' every grid row whose reference cell is not empty.
-            If cd911d0d40f90f9a33a9fdad5960e9bfd = "E" Then
+            If mcScreenMode = "E" Then
                 For rowIndex As Integer = 0 To grvwSelectedCourier.RowCount - 1 Step 1
                     If grvwSelectedCourier.GetRowCellValue(rowIndex, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4964159)) <> "" Then
                         grvwSelectedCourier.SetRowCellValue(rowIndex, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4964159), ctxtrefcode.Text.ToString.Trim)
@@ -136,11 +136,11 @@ Partial Public Class frmFormTrackerDispatched
                 Next
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
     Private Sub cmdrefresh_Click(sender As Object, e As EventArgs) Handles cmdrefresh.Click
-        cfec97c7875d15bea1da518cc62688dde()
+        RefreshDispatchEntry()
     End Sub
     Private Sub cmdAddnew_Click(sender As Object, e As EventArgs) Handles cmdAddnew.Click
         Try
@@ -152,9 +152,9 @@ Partial Public Class frmFormTrackerDispatched
             Else
                 ' The mode is set to add before anything else, because the courier and reference
                 ' validators check it to decide whether to run.
-                cd911d0d40f90f9a33a9fdad5960e9bfd = "A"
+                mcScreenMode = "A"
 
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brmainmenu, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1884))
+                moLdFormToolBar.LD_EnableDisableToolBar(brmainmenu, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1884))
                 ' Toolbar items are matched by caption, and the two matching items are hidden for
                 ' as long as the add is in progress.
                 For Each litem In brmainmenu.Items
@@ -163,7 +163,7 @@ Partial Public Class frmFormTrackerDispatched
                     End If
                 Next
                 ctxtDocType.Text = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4965209)
-                ctxtOperator.Text = A.c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f
+                ctxtOperator.Text = A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginUserName
                 ' Now.Date drops the time part, so the received date defaults to today at
                 ' midnight.
                 dtRecgivDate.DateTime = Now.Date
@@ -175,21 +175,21 @@ Partial Public Class frmFormTrackerDispatched
 
                 ' When no courier-details row is focused, the cell value is Nothing and CInt turns
                 ' it into 0. That 0 is then passed to the reference query below.
-                cb1e56452cdf7be9d4d821abe6c39baf0 = CInt(grvwcourierDetails.GetRowCellValue(iFocusRowHandle, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4964170)))
-                c1c6bb659996b8660ebd019a19ba93614 = True
-                cfec97c7875d15bea1da518cc62688dde()
+                mnCourierDetailRefNo = CInt(grvwcourierDetails.GetRowCellValue(iFocusRowHandle, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4964170)))
+                mbDataSourceBound = True
+                RefreshDispatchEntry()
                 ' The selected-items grid is bound to the default view of the temporary table, so
                 ' filtering or sorting the view does not change the rows in the table.
-                grConSelectedCourier.DataSource = c046bd0580430ab704c4f353936b198cf.DefaultView
+                grConSelectedCourier.DataSource = moSelectedCourierTable.DefaultView
                 grvwSelectedCourier.OptionsBehavior.Editable = True
                 ' The scroll position is reset to the top for the new entry.
-                ca5107d176891ea9553f15a2be7324544 = 0
+                mnScrollValue = 0
                 Dim ldtRefNo As New DataTable
                 Dim lcQuery As String = ""
                 Dim lcTemp As String = ""
                 Dim lcError As String = ""
-                lcQuery = caadd2cc20b682b2ff7c5640192ba7c97.getFormTrackerDispatched(A.c7f04194d4a9fa2e68032f4981205acf0.cecfd8b33b1ed8131480c23113b3531b4, 17, CStr(cb1e56452cdf7be9d4d821abe6c39baf0), "", "", "", A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
-                ldtRefNo = A.c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(lcQuery, A.c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f, A.c7f04194d4a9fa2e68032f4981205acf0.c74fbbcea1f7cab9c4ae6d7f2590d5c99, A.c7f04194d4a9fa2e68032f4981205acf0.ce03666fac0abc2e8c311528751e0dcd2(0), lcError, A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+                lcQuery = moMasterOther.getFormTrackerDispatched(A.c7f04194d4a9fa2e68032f4981205acf0.gSessionConnection, 17, CStr(mnCourierDetailRefNo), "", "", "", A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+                ldtRefNo = A.DatabaseCalls.QueryDataTable(lcQuery, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginUserName, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginPassword, A.c7f04194d4a9fa2e68032f4981205acf0.mcDataStrings(0), lcError, A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
                 If ldtRefNo.Rows.Count > 0 Then
                     ' The next master reference number is the returned value plus one, so 7
                     ' becomes 8. A returned 0, or no rows, starts at 1. CInt throws if the column
@@ -209,10 +209,10 @@ Partial Public Class frmFormTrackerDispatched
                 cmdAddnew.Enabled = False
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
-    Private Sub FormTrackerDispatchedMasterEntry() Handles Me.c7663346a7ae6e60c484d57dc34b23a44
+    Private Sub FormTrackerDispatchedMasterEntry() Handles Me.ReportRequested
         ' This uses the VB default instance of the report form, shown as an MDI child with menu
         ' index 22. Setting the local variable to Nothing does not close the form.
         Dim frmFTDDM As frmcomrpt = frmcomrpt
@@ -232,7 +232,7 @@ Partial Public Class frmFormTrackerDispatched
                     Case Else
                         grvwcourierDetails.Focus()
                 End Select
-            ElseIf cd911d0d40f90f9a33a9fdad5960e9bfd <> "A" And cd911d0d40f90f9a33a9fdad5960e9bfd <> "E" Then
+            ElseIf mcScreenMode <> "A" And mcScreenMode <> "E" Then
                 Dim lnQryRow1 As Integer = grvwDate.FocusedRowHandle
                 ' A negative row handle means no data row is focused, for example a group row, so
                 ' there is no date to load.
@@ -252,14 +252,14 @@ Partial Public Class frmFormTrackerDispatched
                 End If
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
     Private Sub grvwDate_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles grvwDate.RowCellClick
         Try
             ' A click loads entries by date only when no add or edit is in progress, so browsing
             ' cannot replace a list that is being edited.
-            If cd911d0d40f90f9a33a9fdad5960e9bfd <> "A" And cd911d0d40f90f9a33a9fdad5960e9bfd <> "E" Then
+            If mcScreenMode <> "A" And mcScreenMode <> "E" Then
                 Dim lnQryRow1 As Integer = grvwDate.FocusedRowHandle()
                 c6617bb48a9fa9efd5f1d9825c6839f43 = False
                 If grvwDate.GetRowCellValue(lnQryRow1, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4965378)).ToString.Trim <> "" Then
@@ -271,7 +271,7 @@ Partial Public Class frmFormTrackerDispatched
                 End If
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
     Private Sub frmFormTrackerDispatched_Scroll(sender As System.Object, e As System.Windows.Forms.ScrollEventArgs) Handles Me.Scroll
@@ -298,7 +298,7 @@ Partial Public Class frmFormTrackerDispatched
                 End With
             End If
         Catch ex As Exception
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
     Private Sub ctxtBranch_LostFocus(sender As Object, e As System.EventArgs) Handles ctxtBranch.LostFocus
@@ -309,7 +309,7 @@ Partial Public Class frmFormTrackerDispatched
         ' string is written into the focused row of the courier-details grid.
         If e.KeyCode = Keys.F2 Then
             Dim csort = ""
-            csort = caadd2cc20b682b2ff7c5640192ba7c97.getFormTrackerDispatched(A.c7f04194d4a9fa2e68032f4981205acf0.cecfd8b33b1ed8131480c23113b3531b4, 18, "", "", "", "", A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+            csort = moMasterOther.getFormTrackerDispatched(A.c7f04194d4a9fa2e68032f4981205acf0.gSessionConnection, 18, "", "", "", "", A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
 
             Dim lobjBrowFrm As New FrmCommonBrowse
             With lobjBrowFrm

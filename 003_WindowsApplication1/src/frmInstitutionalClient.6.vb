@@ -17,7 +17,7 @@ Partial Public Class frmInstitutionalClient
     ''' After the user confirms, this writes the grid to a dated file and transfers it. It then
     ''' sends the form's settings to the save routine, reports the reply and reloads the client.
     ''' </summary>
-    Private Sub SaveInstitutionalClientDetails() Handles Me.ca2a07def930318e14af2647b78d3b665
+    Private Sub SaveInstitutionalClientDetails() Handles Me.ToolbarSaveClicked
         Try
 
             Dim resultvalue As String
@@ -33,7 +33,7 @@ Partial Public Class frmInstitutionalClient
                 ' The local file name and the transfer target are built from the same timestamp
                 ' format on two separate calls to Now.
                 filepath = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2694238) & Now.ToString(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3699805)) & strnow
-                Me.c72460db87806fffdffdbb2cadd613c36 = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2694259) & Now.ToString(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3699805)) & strnow
+                Me.mcTransferFileName = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2694259) & Now.ToString(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3699805)) & strnow
                 Dim dt As DataTable = Nothing
                 Dim strfetch = ""
                 strfetch = strfetch & A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4654727)
@@ -54,12 +54,12 @@ Partial Public Class frmInstitutionalClient
                     strfetch = CommonCryptoEngine.EncryptSql(strfetch, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38056))
                     Logger.WriteLog(LogCategory.Z_NOTSUREUSAGE, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38089) & strfetch)
                 End If
-                dt = A.c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(strfetch, A.c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f, A.c7f04194d4a9fa2e68032f4981205acf0.c74fbbcea1f7cab9c4ae6d7f2590d5c99, A.c7f04194d4a9fa2e68032f4981205acf0.ce03666fac0abc2e8c311528751e0dcd2(0), qry, A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+                dt = A.DatabaseCalls.QueryDataTable(strfetch, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginUserName, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginPassword, A.c7f04194d4a9fa2e68032f4981205acf0.mcDataStrings(0), qry, A.c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
 
 
                 ' False overwrites any existing file of the same name. Encoding.Default writes
                 ' with the machine's ANSI code page, not UTF-8.
-                Using sw As New StreamWriter(A.c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6 & filepath, False, System.Text.Encoding.Default)
+                Using sw As New StreamWriter(A.c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder & filepath, False, System.Text.Encoding.Default)
                 ' Rows are written in grid order, and the loop stops at the first row whose key
                 ' cell is blank, so rows after a blank key are never exported.
                 For ic As Integer = 0 To GrvwInstitutional.RowCount - 1
@@ -141,7 +141,7 @@ Partial Public Class frmInstitutionalClient
 #End Region
                 ' Everything after this, including the settings save and the reload, runs only
                 ' when the transfer reports True. Otherwise the method ends with no message.
-                If A.c7f04194d4a9fa2e68032f4981205acf0.cb79709a5f2558736af1ce35c73716d57(A.c7f04194d4a9fa2e68032f4981205acf0.c596efb06406ad732749e7802ed08e9f6, Me.c72460db87806fffdffdbb2cadd613c36) Then
+                If A.c7f04194d4a9fa2e68032f4981205acf0.UploadFileToRemote(A.c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder, Me.mcTransferFileName) Then
                     ' Each entry is a table prefix followed by a value. Checkboxes map to one of
                     ' two table values.
                     With strArraylist
@@ -187,8 +187,8 @@ Partial Public Class frmInstitutionalClient
                         strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656595))
                         strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656636) & Me.leldfirmname.EditValue.ToString.Trim)
                         ' This passes the same name used as the transfer target.
-                        strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2699156) & Me.c72460db87806fffdffdbb2cadd613c36)
-                        strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656671) & A.c7f04194d4a9fa2e68032f4981205acf0.c3a4cdbe7f3010c666394c4aeb7785263)
+                        strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2699156) & Me.mcTransferFileName)
+                        strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656671) & A.c7f04194d4a9fa2e68032f4981205acf0.UpdateFolder)
                         strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656700) & strinfo)
                         strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656743) & ctxtonesidebrokerage.Text.ToString.Trim)
                         strArraylist.Add(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656790) & ctxtdeliverybrokerage.Text.ToString.Trim)
@@ -199,7 +199,7 @@ Partial Public Class frmInstitutionalClient
                     Dim ss1 As String
                     ' The export file name in the list lets this routine find the file just
                     ' transferred, so the file step must stay ahead of this call.
-                    ss1 = A.c6fed5ebee57f1c32260f976a45f3a2b4.c82dbd871a380ed9d576989a0d036527b(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656996), strArraylist, A.c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f, A.c7f04194d4a9fa2e68032f4981205acf0.c74fbbcea1f7cab9c4ae6d7f2590d5c99, A.c7f04194d4a9fa2e68032f4981205acf0.ce03666fac0abc2e8c311528751e0dcd2(0), 1)
+                    ss1 = A.DatabaseCalls.c82dbd871a380ed9d576989a0d036527b(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4656996), strArraylist, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginUserName, A.c7f04194d4a9fa2e68032f4981205acf0.mcLoginPassword, A.c7f04194d4a9fa2e68032f4981205acf0.mcDataStrings(0), 1)
                     ' The save call above has already run by this point. With a blank code a
                     ' failure status shows the reply's message and returns; otherwise a fixed
                     ' message is shown.
@@ -242,7 +242,7 @@ Partial Public Class frmInstitutionalClient
         Catch ex As Exception
             ' Every failure in this method, including file, query and lookup errors, goes to the
             ' shared handler with this form passed in.
-            A.c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Me)
+            A.c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Me)
         End Try
     End Sub
 

@@ -12,9 +12,9 @@ Partial Public Class frmInward
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Dim c35001011644eacf45cd3ecbd5b83966f As clsValidate
-    Dim c9f136be7462ccb48c9f19c803485e38a As clsMasterLookup
-    Dim c118c58099bccbeea597b3c9b77ab7cd2 As clsMasterClientsetting
+    Dim moValidator As clsValidate
+    Dim moLookupQueries As clsMasterLookup
+    Dim moClientSetting As clsMasterClientsetting
 
 
     ''' <summary>
@@ -82,8 +82,8 @@ Partial Public Class frmInward
             If gstrClientType(16) = Clientele_InPersonSelfClient Or
                     gstrClientType(16) = Clientele_POAClientconst Then
                 _String = ""
-                _String = c118c58099bccbeea597b3c9b77ab7cd2.getinwardData(gCDSLSoaped, 14, ctxtInBranchCode.Text.Trim, "", "", "", "", "", "", "", "", gstruser)
-                Dim StateCode As String = c35001011644eacf45cd3ecbd5b83966f.GetRecord(_String, gstruser)
+                _String = moClientSetting.getinwardData(gCDSLSoaped, 14, ctxtInBranchCode.Text.Trim, "", "", "", "", "", "", "", "", gstruser)
+                Dim StateCode As String = moValidator.GetRecord(_String, gstruser)
                 ' A single-space result keeps whatever region is already entered.
                 If StateCode <> " " Then
                     ctxtldregioncode.Text = StateCode
@@ -101,7 +101,7 @@ Partial Public Class frmInward
         Try
             ' The list is loaded once. Once a data source is set, later calls keep the first list.
             If (lesslmodreqtype.Properties.DataSource Is Nothing) Then
-                str_String = c118c58099bccbeea597b3c9b77ab7cd2.getinwardData(gCDSLSoaped, 15, "", "", "", "", "", "", "", "", "", gstruser)
+                str_String = moClientSetting.getinwardData(gCDSLSoaped, 15, "", "", "", "", "", "", "", "", "", gstruser)
                 lesslmodreqtype.Properties.DataSource = XmlToDS(str_String, gstruser)
                 ' interface_desc is what the user sees, and interface_cond is the value that gets
                 ' checked.
@@ -193,7 +193,7 @@ Partial Public Class frmInward
 
         If IsDBNull(grvwInwardDetails.GetRowCellValue(pintRowHandle, gc_column_ifsccodeinward)) = False Then
             If e.PrevFocusedColumn IsNot Nothing AndAlso e.PrevFocusedColumn.FieldName = gc_column_ifsccodeinward Then
-                strQuery = c9f136be7462ccb48c9f19c803485e38a.getCDSLbanklookup(gCDSLSoaped, 4, Trim(grvwInwardDetails.GetRowCellValue(pintRowHandle, gc_column_ifsccodeinward)), gstruser)
+                strQuery = moLookupQueries.getCDSLbanklookup(gCDSLSoaped, 4, Trim(grvwInwardDetails.GetRowCellValue(pintRowHandle, gc_column_ifsccodeinward)), gstruser)
                 FrmCommonBrowse.pcBrowFormCap = "ifsclbanklookup"
 
                 dt = clsFormBrowse.GetBrowseData(strQuery, gcon, gstrDatabaseType, gstrDatabaseNames(0), lstr_ErrMsg, gstruser)
@@ -231,7 +231,7 @@ Partial Public Class frmInward
                     ' focused one.
                     Dim strcode As String = grvwInwardDetails.GetRowCellValue(grvwInwardDetails.FocusedRowHandle, grvwInwardDetails.Columns(0)).ToString()
                     Dim FrmCommonBrowse As New FrmCommonBrowse
-                    strQuery = c9f136be7462ccb48c9f19c803485e38a.getCDSLbanklookup(gCDSLSoaped, 3, strcode, gstruser)
+                    strQuery = moLookupQueries.getCDSLbanklookup(gCDSLSoaped, 3, strcode, gstruser)
                     FrmCommonBrowse.pcBrowFormCap = "ifsclbanklookup"
                     FrmCommonBrowse.Width = 100
                     FrmCommonBrowse.pcBrowQuery = strQuery

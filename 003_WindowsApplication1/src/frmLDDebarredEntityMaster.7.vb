@@ -12,9 +12,9 @@ Partial Public Class frmLDDebarredEntityMaster
 
 #Region "Variable and Object"
 
-    Dim c309643e51a93e8ec08f40b3286ead575 As TORVEDOR.clsLdmasterdetails
-    Dim c7efad2f949a52a2b7ec3569956d81632 As LDcommonFunctions
-    Dim c6ff9f7971bd5beecd0a0ca1bd399587e As LDToolBar
+    Dim moMasterDetailQueries As TORVEDOR.clsLdmasterdetails
+    Dim moEntityFunctions As LDcommonFunctions
+    Dim moEntityToolBar As LDToolBar
 #End Region
 
 #Region "Controls"
@@ -29,14 +29,14 @@ Partial Public Class frmLDDebarredEntityMaster
     ''' Fills the form from the first row returned for the given entity; extra rows are ignored. An
     ''' empty name, or Nothing, loads nothing, because VB treats Nothing as equal to "".
     ''' </summary>
-    Private Sub c05286cee7fd89e5da4619d55b4b2193c(Optional strEntityId As String = Nothing, Optional strFirmNumber As String = Nothing, Optional strEntityName As String = Nothing)
+    Private Sub FillRecordDetails(Optional strEntityId As String = Nothing, Optional strFirmNumber As String = Nothing, Optional strEntityName As String = Nothing)
 
         Try
             If strEntityName = "" Then
             Else
                 Dim strFlag As String = ""
                 Dim result As String = ""
-                result = c309643e51a93e8ec08f40b3286ead575.getLDDebarredEntity(MenuId, 4, "", "", strEntityId, strEntityName, strFirmNumber, g_Version)
+                result = moMasterDetailQueries.getLDDebarredEntity(MenuId, 4, "", "", strEntityId, strEntityName, strFirmNumber, g_Version)
                 Dim data1 As New DataTable
 
                 data1 = objCon.Fill_DataTable(result, DBGlobal, g_Password, g_UserID(0), strFlag, g_Version)
@@ -45,11 +45,11 @@ Partial Public Class frmLDDebarredEntityMaster
                         ' This value is kept and sent back as the record key by the save routine
                         ' in every mode except langSystem(8), so it must be loaded before an edit
                         ' is saved.
-                        ce4f66a4418ea0901e373e04eba62ba58 = data1.Rows(0).Item(langSystem(4)).ToString
+                        mcEntityKey = data1.Rows(0).Item(langSystem(4)).ToString
                         cTxtEntityName.Text = ""
                         cTxtEntityName.Text = data1.Rows(0).Item(langSystem(3)).ToString.Trim
-                        c6fad36386c1254dc95a2f7060e1ce71f = data1.Rows(0).Item(langSystem(3)).ToString.Trim
-                        cd2ef62774afc41e19ff933207de0e95d = data1.Rows(0).Item(langSystem(1)).ToString.Trim
+                        mcLoadedEntityName = data1.Rows(0).Item(langSystem(3)).ToString.Trim
+                        mcFirmNumbers = data1.Rows(0).Item(langSystem(1)).ToString.Trim
                         cTxtAddress.Text = data1.Rows(0).Item(langSystem(554)).ToString.Trim
                         cTxtAddress2.Text = data1.Rows(0).Item(langSystem(555)).ToString.Trim
                         cTxtAddress3.Text = data1.Rows(0).Item(langSystem(556)).ToString.Trim
@@ -92,7 +92,7 @@ Partial Public Class frmLDDebarredEntityMaster
                 End If
             End If
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Me)
+            ReportException(ex, Me)
 
 
         End Try
@@ -100,13 +100,13 @@ Partial Public Class frmLDDebarredEntityMaster
 
 #End Region
     ''' <summary>
-    ''' Saves the form in the mode held in ce11ddfed8d24ebe48d0663808d096626. On success it reloads
+    ''' Saves the form in the mode held in mcEditMode. On success it reloads
     ''' the record, locks editing and sets the mode to langSystem(65). On failure the form stays as
     ''' it is.
     ''' </summary>
-    Private Sub c2e0ffd857b86057c84dca96fa1d96f01()
+    Private Sub SaveEntityDetails()
         Try
-            If ce11ddfed8d24ebe48d0663808d096626 = langSystem(8) Then
+            If mcEditMode = langSystem(8) Then
 
                 WaitForm.Instance(langSystem(5367), Me) = True
             Else
@@ -131,7 +131,7 @@ Partial Public Class frmLDDebarredEntityMaster
 
             Next
 
-            If ce11ddfed8d24ebe48d0663808d096626 = langSystem(8) Then
+            If mcEditMode = langSystem(8) Then
                 ' In langSystem(8) mode the firms come from the checked combo instead of the grid.
                 ' Its separator is turned into commas and a trailing comma is added, so both
                 ' branches send the same format. A Nothing EditValue throws here and is handled by
@@ -142,11 +142,11 @@ Partial Public Class frmLDDebarredEntityMaster
             End If
 
             ' In langSystem(8) mode no key is sent. In every other mode the key loaded into
-            ' ce4f66a4418ea0901e373e04eba62ba58 is sent.
-            If ce11ddfed8d24ebe48d0663808d096626 = langSystem(8) Then
+            ' mcEntityKey is sent.
+            If mcEditMode = langSystem(8) Then
                 Addfield.Add(langSystem(5262))
             Else
-                Addfield.Add(langSystem(5262) & ce4f66a4418ea0901e373e04eba62ba58.Trim)
+                Addfield.Add(langSystem(5262) & mcEntityKey.Trim)
             End If
 
             Addfield.Add(langSystem(5370) & cTxtEntityName.Text.Trim)
@@ -172,7 +172,7 @@ Partial Public Class frmLDDebarredEntityMaster
 
             Addfield.Add(langSystem(5383) & cTxtReason.Text.Trim)
 
-            Addfield.Add(langSystem(54) & ce11ddfed8d24ebe48d0663808d096626)
+            Addfield.Add(langSystem(54) & mcEditMode)
             Addfield.Add(langSystem(5384) & cmbDebActionBy.Text)
             Addfield.Add(langSystem(5385) & IIf(cTxtOtherActionBy.Text = "", langSystem(296), cTxtOtherActionBy.Text))
             Addfield.Add(langSystem(5386) & cTxtDebEntryBasis.Text)
@@ -207,36 +207,36 @@ Partial Public Class frmLDDebarredEntityMaster
             End If
 
             ' The reload depends on the mode, so it must run before the mode is reset below.
-            If ce11ddfed8d24ebe48d0663808d096626 = langSystem(5395) Then
-                c05286cee7fd89e5da4619d55b4b2193c(c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5396)), c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5397)), c0ebbfc86111978cdc266fad584273e6d.Rows(cf06d0da4a2be68b99a78ee5b60f49339).Item(langSystem(5398)))
-            ElseIf ce11ddfed8d24ebe48d0663808d096626 = langSystem(32) Then
+            If mcEditMode = langSystem(5395) Then
+                FillRecordDetails(mdtRecordList.Rows(mnCurrentRow).Item(langSystem(5396)), mdtRecordList.Rows(mnCurrentRow).Item(langSystem(5397)), mdtRecordList.Rows(mnCurrentRow).Item(langSystem(5398)))
+            ElseIf mcEditMode = langSystem(32) Then
 
-                c05286cee7fd89e5da4619d55b4b2193c("", "", cTxtEntityName.Text)
+                FillRecordDetails("", "", cTxtEntityName.Text)
                 ' Restores the navigator to the row that was being edited.
-                dnFillDisplay.Position = cf06d0da4a2be68b99a78ee5b60f49339
+                dnFillDisplay.Position = mnCurrentRow
 
-            ElseIf ce11ddfed8d24ebe48d0663808d096626 = langSystem(8) Then
+            ElseIf mcEditMode = langSystem(8) Then
 
-                c05286cee7fd89e5da4619d55b4b2193c("", "", cTxtEntityName.Text)
+                FillRecordDetails("", "", cTxtEntityName.Text)
 
-                ' Resets the firm combo to the first firm in c35684706a5a71714a99b2c7b3a2cbfa2,
+                ' Resets the firm combo to the first firm in mdtEntityFirms,
                 ' replacing the firms chosen for the add.
-                CmbFirmNumber.Text = c35684706a5a71714a99b2c7b3a2cbfa2.Rows(0).Item(langSystem(473)).ToString
+                CmbFirmNumber.Text = mdtEntityFirms.Rows(0).Item(langSystem(473)).ToString
             End If
             c09097c862befa29518a22b6e7e7ae176()
             cb5f72532deb19c35308addcda809afeb()
-            c6ff9f7971bd5beecd0a0ca1bd399587e.LD_EnableDisableToolBar(LDBarManager, langSystem(39))
-            c7efad2f949a52a2b7ec3569956d81632.LD_EnableChange(Me, False)
+            moEntityToolBar.LD_EnableDisableToolBar(LDBarManager, langSystem(39))
+            moEntityFunctions.LD_EnableChange(Me, False)
             dnFillDisplay.Enabled = True
             ' The mode is reset only after the reload branches above have used it.
-            ce11ddfed8d24ebe48d0663808d096626 = langSystem(65)
+            mcEditMode = langSystem(65)
 
             c796320dfed467ba2eb5ecd44cc33c4ff(Nothing, cTxtEntityName.Text, Nothing)
 
             grVwFirmNumber.OptionsBehavior.Editable = False
 
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Me)
+            ReportException(ex, Me)
         End Try
     End Sub
 
@@ -245,24 +245,24 @@ Partial Public Class frmLDDebarredEntityMaster
 
 #Region "Properties"
 
-    Dim c0ebbfc86111978cdc266fad584273e6d As DataTable
-    Dim c35684706a5a71714a99b2c7b3a2cbfa2 As DataTable
+    Dim mdtRecordList As DataTable
+    Dim mdtEntityFirms As DataTable
     ''' <summary>
     ''' Current form mode. langSystem(8), langSystem(32), langSystem(5395) and langSystem(65) select
     ''' the save and reload behaviour.
     ''' </summary>
-    Dim ce11ddfed8d24ebe48d0663808d096626 As String
+    Dim mcEditMode As String
     ''' <summary>
     ''' Key of the loaded entity; it is sent by non-langSystem(8) saves.
     ''' </summary>
-    Dim ce4f66a4418ea0901e373e04eba62ba58 As String
+    Dim mcEntityKey As String
     ''' <summary>
-    ''' Current row index, used both as a row in c0ebbfc86111978cdc266fad584273e6d and as the
+    ''' Current row index, used both as a row in mdtRecordList and as the
     ''' navigator position.
     ''' </summary>
-    Dim cf06d0da4a2be68b99a78ee5b60f49339 As Integer
-    Dim cd2ef62774afc41e19ff933207de0e95d As String
-    Dim c6fad36386c1254dc95a2f7060e1ce71f As String
+    Dim mnCurrentRow As Integer
+    Dim mcFirmNumbers As String
+    Dim mcLoadedEntityName As String
 
 
 #End Region

@@ -134,7 +134,7 @@ Partial Public Class frmLDDepositoryMaster
             DoShowExpception(ex, Me)
         End Try
     End Sub
-    Private Sub DoNewToolbar() Handles Me.ce814561c0b86e44abff05ec912b9410e
+    Private Sub DoNewToolbar() Handles Me.ToolbarNewClicked
         Try
             ' Each toolbar action runs only if FirmCodeLock grants the matching right; otherwise
             ' nothing changes.
@@ -162,7 +162,7 @@ Partial Public Class frmLDDepositoryMaster
             DoShowExpception(ex, Me)
         End Try
     End Sub
-    Private Sub DoQueryCriteria() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
+    Private Sub DoQueryCriteria() Handles Me.ToolbarBrowseClicked
         Try
             Dim FrmLdCommonBrowse As New FrmCommonBrowse
             Dim lcFirstValue As String = ""

@@ -16,12 +16,12 @@ Partial Public Class frmLDPrefixMast
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private cb7b2069f3a7f91300105b0befc5b0778 As DataTable
-    Private c73f9216d75534f41247ee5ed81d0a158 As LDconnection
-    Private c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Private c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
-    Private c46e55d9f160b78fd0fc20f3d9b7acc0f As Boolean
-    Private cd911d0d40f90f9a33a9fdad5960e9bfd As String
+    Private mdtDisplayRows As DataTable
+    Private moLdConnection As LDconnection
+    Private moLdFormToolBar As LDToolBar
+    Private moLdCommonFunc As LDcommonFunctions
+    Private mbCloseConfirmed As Boolean
+    Private mcScreenMode As String
 
     Private Event FormEvent1 As c6853359e0b0307e9ed7d545527d554aa
     Private Event FormEvent2 As c985836970bbb336e8a4e426f19ba07e1
@@ -35,7 +35,7 @@ Partial Public Class frmLDPrefixMast
         Try
             ' While this flag stays False, every close request is cancelled. funClosingRoutine
             ' still runs on each attempt, even when the close is cancelled.
-            If c46e55d9f160b78fd0fc20f3d9b7acc0f = False Then
+            If mbCloseConfirmed = False Then
                 Select Case True
                     Case True
                         e.Cancel = True
@@ -50,7 +50,7 @@ Partial Public Class frmLDPrefixMast
     End Sub
 #End Region
 #Region "New Button Click"
-    Private Sub newbutton_ItemClick() Handles Me.ce814561c0b86e44abff05ec912b9410e
+    Private Sub newbutton_ItemClick() Handles Me.ToolbarNewClicked
         Dim strtoolbarName As String
         Dim strTooltipname As String
         Try
@@ -59,13 +59,13 @@ Partial Public Class frmLDPrefixMast
             ' Validcheck gates the New action. When it refuses, the controls and toolbar are left
             ' untouched.
             If Not (Validcheck(strtoolbarName, strTooltipname)) Then Exit Sub
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
+            moLdCommonFunc.LD_ClearControls(Me)
+            moLdCommonFunc.LD_EnableChange(Me, True)
             ' The mode marker is "N" after New and "M" after Edit.
-            cd911d0d40f90f9a33a9fdad5960e9bfd = "N"
+            mcScreenMode = "N"
 
 
-            c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, "New")
+            moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, "New")
             ' Save and Cancel are disabled here after LD_EnableDisableToolBar, overriding whatever
             ' state it gave them.
             For Each item In brMainMenu.Items
@@ -95,13 +95,13 @@ Partial Public Class frmLDPrefixMast
 
             ' Edit needs at least one loaded row. With an empty table only a message is shown and
             ' the mode stays as it was.
-            If cb7b2069f3a7f91300105b0befc5b0778.Rows.Count > 0 Then
-                cd911d0d40f90f9a33a9fdad5960e9bfd = "M"
+            If mdtDisplayRows.Rows.Count > 0 Then
+                mcScreenMode = "M"
 
 
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
+                moLdCommonFunc.LD_EnableChange(Me, True)
 
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, "Edit")
+                moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, "Edit")
                 For Each item In brMainMenu.Items
                     If item.Caption = "Save" Or item.Caption = "Cancel" Then
                         item.Enabled = False
@@ -145,18 +145,18 @@ Partial Public Class frmLDPrefixMast
                 .Add("Last")
             End With
 
-            c1942517ba2fd8aff5e877a645a2404ce.LD_ToolBar(Me, brMainMenu, BarMainMenu, arlButtons)
+            moLdFormToolBar.LD_ToolBar(Me, brMainMenu, BarMainMenu, arlButtons)
             fill_Grid_Prefix()
             FillFirmnumber()
             FillbookType()
             ' The guard keeps Rows(dnFillDisplay.Position) from indexing an empty table. If the
             ' table is Nothing, this line throws and the remaining setup below is skipped.
-            If cb7b2069f3a7f91300105b0befc5b0778.Rows.Count > 0 Then
+            If mdtDisplayRows.Rows.Count > 0 Then
                 ' The first four columns of the current row are passed in order to FillDetails.
-                FillDetails(cb7b2069f3a7f91300105b0befc5b0778.Rows(dnFillDisplay.Position)(0).ToString, cb7b2069f3a7f91300105b0befc5b0778.Rows(dnFillDisplay.Position)(1).ToString, cb7b2069f3a7f91300105b0befc5b0778.Rows(dnFillDisplay.Position)(2).ToString, cb7b2069f3a7f91300105b0befc5b0778.Rows(dnFillDisplay.Position)(3).ToString)
+                FillDetails(mdtDisplayRows.Rows(dnFillDisplay.Position)(0).ToString, mdtDisplayRows.Rows(dnFillDisplay.Position)(1).ToString, mdtDisplayRows.Rows(dnFillDisplay.Position)(2).ToString, mdtDisplayRows.Rows(dnFillDisplay.Position)(3).ToString)
             End If
 
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, False)
+            moLdCommonFunc.LD_EnableChange(Me, False)
             ' After load, every toolbar item is enabled except Cancel.
             For Each item In brMainMenu.Items
                 If item.Caption = "Cancel" Then
@@ -167,7 +167,7 @@ Partial Public Class frmLDPrefixMast
             Next
             ' The close button is disabled here, and FormClosing also cancels other close
             ' attempts.
-            c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_DisableCloseButton(Me.Handle)
+            moLdCommonFunc.LD_DisableCloseButton(Me.Handle)
             WaitForm.Instance.IsSplashFormVisible = False
         Catch ex As Exception
             Call funErrorSave(ex, Me)
@@ -193,9 +193,9 @@ Partial Public Class frmLDPrefixMast
                 strSql = CommonCryptoEngine.EncryptSql(strSql, "")
                 Logger.WriteLog(LogCategory.Debug, "" + strSql)
             End If
-            cb7b2069f3a7f91300105b0befc5b0778 = funGetDataTable(strSql, gstrDBType)
+            mdtDisplayRows = funGetDataTable(strSql, gstrDBType)
             ' The navigator is bound to DefaultView, and Load reads its Position back.
-            dnFillDisplay.DataSource = cb7b2069f3a7f91300105b0befc5b0778.DefaultView
+            dnFillDisplay.DataSource = mdtDisplayRows.DefaultView
         Catch ex As Exception
             Call funErrorSave(ex, Me)
         End Try
@@ -219,7 +219,7 @@ Partial Public Class frmLDPrefixMast
                 Logger.WriteLog(LogCategory.Debug, "" + strSql)
             End If
             ' Only the first entry of garrConnServer is used.
-            rdrFirm = c73f9216d75534f41247ee5ed81d0a158.LD_DataReader(strSql, gstrConnUser, gstrConnPassword, garrConnServer(0), strError, Nothing, gstrDBType)
+            rdrFirm = moLdConnection.LD_DataReader(strSql, gstrConnUser, gstrConnPassword, garrConnServer(0), strError, Nothing, gstrDBType)
             ' With no rows the reader is closed and the list stays empty. The font change below is
             ' then skipped.
             If Not rdrFirm.HasRows Then

@@ -10,7 +10,7 @@ Partial Public Class frmLdFamilysetting
     ''' Lets the user pick a saved family setting from the common browse list and loads it into both
     ''' grids. Any exception goes to the project error handler rather than escaping the event.
     ''' </summary>
-    Private Sub frmLdFamilysetting_BrowseDocument() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
+    Private Sub frmLdFamilysetting_BrowseDocument() Handles Me.ToolbarBrowseClicked
         Try
             Dim lcForm As New FrmCommonBrowse()
             Dim lcquery As String

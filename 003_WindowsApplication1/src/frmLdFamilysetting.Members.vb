@@ -34,7 +34,7 @@ Partial Public Class frmLdFamilysetting
     Private Event EditClicked()
     Private Event ViewClicked()
     Private Event SearchClicked()
-    Private Event ce83c8e5181f0f67b8a13db35ea25f22a()
+    Private Event ToolbarBrowseClicked()
 
     Private Sub JoinFamilySettingPieces() Handles Me.HandleCreated
         pLDMaster = cls

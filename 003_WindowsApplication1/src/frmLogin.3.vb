@@ -10,13 +10,13 @@ Imports A
 Partial Public Class frmLogin
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private ccb6a44272f9119af4f85e85f1b464147 As CCMToolTipCtrl
+    Private moLoginToolTip As CCMToolTipCtrl
 
     Private Sub RunAutoUpdate()
         Try
             ' With no service path set, the whole application ends here rather than just skipping
             ' the update.
-            If ccb2a3c3a28ca13ca542048ad49fd5d76.Trim = "" Then
+            If gcServicePath.Trim = "" Then
                 End
             Else
                 Dim AutoUpdatefolder As String
@@ -53,7 +53,7 @@ Partial Public Class frmLogin
                 sCMD = AutoUpdatefolder
                 sCMD &= "AutoUpdate.exe"
                 sCMD &= " "
-                sCMD &= """" & ccb2a3c3a28ca13ca542048ad49fd5d76 & """"
+                sCMD &= """" & gcServicePath & """"
                 sCMD &= " "
                 sCMD &= "/DEBUG"
                 sCMD &= " "
@@ -106,23 +106,23 @@ Partial Public Class frmLogin
             leldfirmname.Visible = showFirm
             lblFirm.Visible = showFirm
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
         End Try
     End Sub
 
     Private Function ValidateLogin() As Boolean
         ' Fields are checked in order, and only the first empty one gets a hint.
         If ctxtUser.Text = "" Then
-            ccb6a44272f9119af4f85e85f1b464147.ShowToolTip(ctxtUser, "พิมพ์ชื่อผู้ใช้ของคุณ", Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+            moLoginToolTip.ShowToolTip(ctxtUser, "พิมพ์ชื่อผู้ใช้ของคุณ", Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         ElseIf cTxtPassword.Text = "" Then
-            ccb6a44272f9119af4f85e85f1b464147.ShowToolTip(cTxtPassword, "" & ce3e82117e7d294231707516bbdb874fb("กรุณาใส่รหัสผ่าน") & "", Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+            moLoginToolTip.ShowToolTip(cTxtPassword, "" & ce3e82117e7d294231707516bbdb874fb("กรุณาใส่รหัสผ่าน") & "", Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         End If
         ' Item1 holds the hint text and Item2 whether the login type is valid.
         Dim LoginType As Tuple(Of String, Boolean) = CtrlUCLoginType.ValidateLoginType()
         If LoginType.Item2 = False Then
-            ccb6a44272f9119af4f85e85f1b464147.ShowToolTip(CtrlUCLoginType, LoginType.Item1, Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
+            moLoginToolTip.ShowToolTip(CtrlUCLoginType, LoginType.Item1, Drawing.SystemIcons.Information.ToBitmap, DevExpress.Utils.ToolTipLocation.LeftCenter, True)
             Return False
         Else
             Return True
@@ -131,17 +131,17 @@ Partial Public Class frmLogin
 
     Private Function CheckCustomerServiceVersion() As Boolean
         Try
-            If String.IsNullOrEmpty(ccb2a3c3a28ca13ca542048ad49fd5d76.Trim) Then
+            If String.IsNullOrEmpty(gcServicePath.Trim) Then
                 Return False
             End If
             ' Outside Develop mode no branch returns, so the function falls through and returns
             ' the default False.
             If c7457ad9fea160df7dfdb04bba8169b89 = ce518afb645be3b4b7a64c691bcc35cb6.Develop Then
-                If IO.Directory.Exists(ccb2a3c3a28ca13ca542048ad49fd5d76) Then
+                If IO.Directory.Exists(gcServicePath) Then
                     Dim localTime As String = String.Empty
                     Dim zipTime As String = String.Empty
                     Dim serviceArchive As New CCMService.Entity.Archive
-                    Dim HistoryEntries As System.Collections.ObjectModel.ReadOnlyCollection(Of System.IO.Compression.ZipArchiveEntry) = serviceArchive.GetZipEntries(ccb2a3c3a28ca13ca542048ad49fd5d76 & "\CustomerService.zip")
+                    Dim HistoryEntries As System.Collections.ObjectModel.ReadOnlyCollection(Of System.IO.Compression.ZipArchiveEntry) = serviceArchive.GetZipEntries(gcServicePath & "\CustomerService.zip")
 
                     ' First throws if the archive has no version.id entry; the Catch below shows
                     ' the message and the function returns False.

@@ -10,17 +10,17 @@ Imports CCMService.Common
 Partial Public Class frmLogin2
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim cfa8747d5879a98c1b93022dcfeede726 As Boolean
-    Dim caeb5b516569352b9651af91e9c746440 As String
-    Dim c52389b844aab1ba38371c9ea93372551 As String
+    Dim mbExitOnClose As Boolean
+    Dim mcAuthResult As String
+    Dim mcRoleList As String
 
 #Region "Method"
     Private Function IsLoginTekDirect() As Boolean
         Dim tmpStr As String = String.Empty
         Timer1.Enabled = True
         Try
-            If CBool(caeb5b516569352b9651af91e9c746440) Then
-                If Val(caeb5b516569352b9651af91e9c746440) = 0.0 Then
+            If CBool(mcAuthResult) Then
+                If Val(mcAuthResult) = 0.0 Then
                     gTRUsername = UCase(ctxtUser.Text)
                     gTRPassword = cTxtPassword.Text
 
@@ -149,7 +149,7 @@ Partial Public Class frmLogin2
                     Return True
                 End If
 
-                If Val(caeb5b516569352b9651af91e9c746440) < 2.8 Then
+                If Val(mcAuthResult) < 2.8 Then
                     Dim dialog As DialogResult = ShowMessageBoxStr(LOGIN.INVALID_USER1, Str.OLD_VER, MessageBoxButtons.OK, MessageBoxIcon.Information, Nothing)
                     Return False
                 End If
@@ -175,7 +175,7 @@ Partial Public Class frmLogin2
 
     Private Function CheckLoginTypePermission() As Boolean
         If Not String.IsNullOrEmpty(gTRCCM_ROLE) Then
-            If (c52389b844aab1ba38371c9ea93372551.Split(","c)).Contains(gTRCCM_ROLE) Then
+            If (mcRoleList.Split(","c)).Contains(gTRCCM_ROLE) Then
                 tabctrlLogin.SelectedTabPage = tbpageDisclaimer
                 chkReadCondition.Checked = True
                 Ctrl_LoginType.ReadOnly_Type = False
@@ -193,7 +193,7 @@ Partial Public Class frmLogin2
     End Function
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        cfa8747d5879a98c1b93022dcfeede726 = True
+        mbExitOnClose = True
         Me.Close()
     End Sub
 
@@ -213,7 +213,7 @@ Partial Public Class frmLogin2
                 WaitForm.Instance(Str.PPT_IS_CONTACTING_SERVER, Nothing) = True
 
                 gAuthType = Ctrl_LoginType.LoginType
-                caeb5b516569352b9651af91e9c746440 = TryAuth(ctxtUser.Text, cTxtPassword.Text, gAuthList(0), tmpStr)
+                mcAuthResult = TryAuth(ctxtUser.Text, cTxtPassword.Text, gAuthList(0), tmpStr)
 
                 If tmpStr = GlobalMessage.OK Then
                     Exit While
@@ -235,12 +235,12 @@ Partial Public Class frmLogin2
             gTRUsername = UCase(ctxtUser.Text)
             gTRPassword = cTxtPassword.Text
             If Not CheckUserLogin() Then
-                cfa8747d5879a98c1b93022dcfeede726 = True
+                mbExitOnClose = True
                 WaitForm.Instance(CONS.LOADING, Nothing) = False
                 Exit Sub
             End If
 
-            cfa8747d5879a98c1b93022dcfeede726 = False
+            mbExitOnClose = False
             If Not fncRoleLST() Then
                 WaitForm.Instance(CONS.LOADING, Nothing) = False
                 Exit Sub
@@ -264,7 +264,7 @@ Partial Public Class frmLogin2
             Me.Cursor = Cursors.Arrow
             LoginNgaco()
 
-            If Not cfa8747d5879a98c1b93022dcfeede726 Then
+            If Not mbExitOnClose Then
                 frmScreenSaver.Show()
             Else
                 Finalize()

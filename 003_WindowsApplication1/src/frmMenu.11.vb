@@ -10,7 +10,7 @@ Imports CCMService.Common
 Partial Public Class frmMenu
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private c1a8dbe005960bccb4a24f31613a1f99d As cIdleTimeStool
+    Private moIdleTimeReader As cIdleTimeStool
 
     Sub SetMenu()
         Try
@@ -146,7 +146,7 @@ Partial Public Class frmMenu
                         Exit Sub
                     End If
                 End If
-                Dim rt As TimeSpan? = c1a8dbe005960bccb4a24f31613a1f99d.GetInactiveTime()
+                Dim rt As TimeSpan? = moIdleTimeReader.GetInactiveTime()
                 If Not rt.HasValue Then
                 Else
                     If rt.Value.TotalSeconds > Globals.IdleTimeout And rt.Value.TotalSeconds < (Globals.IdleTimeout + 1) Then

@@ -101,7 +101,7 @@ Partial Public Class FrmNSDLCompany
 
             ctxtRegistrationNo.Text = CStr(moLdcommFunc.LD_ClientSecurity(Of String)(moDbDataTbl.Rows(lnstr1).Item("registration_no")))
             dteRegistrationDate.DateTime = CDate(moLdcommFunc.LD_ClientSecurity(Of Date)(moDbDataTbl.Rows(lnstr1).Item("registration_dt")))
-            c86588a9f1f77086aa4a899fdd353c846 = moLdcommFunc.LD_ClientSecurity(Of String)(moDataTable.Rows(Lnstr).Item("CodeValue"))
+            mcCodeValue = moLdcommFunc.LD_ClientSecurity(Of String)(moDataTable.Rows(Lnstr).Item("CodeValue"))
             FocusProperRow_GrvAlldata("dpid", ctxtDpId.Text, Nothing, Nothing, Nothing)
 
             mnuBarAutomate.DNFillDisplay.Position = Lnstr
@@ -201,7 +201,7 @@ Partial Public Class FrmNSDLCompany
             .Add("DPID")
 
             .Add(" cucat = " & mCucat)
-            .Add(" code_value = " & c86588a9f1f77086aa4a899fdd353c846)
+            .Add(" code_value = " & mcCodeValue)
 
             .Add(" dpid = " & ctxtDpId.Text)
             .Add(" company_name = " & ctxtCompName.Text)

@@ -8,7 +8,7 @@ Partial Class frmNomineeDetails
     ''' column and strGridType picks the grid, so a caller must call once for each column it wants
     ''' configured.
     ''' </summary>
-    Private Sub c13ec599070e2a0f6672fb35777e129b3(ByVal strColumn As String, ByVal strGridType As String)
+    Private Sub SetGridColumnEditor(ByVal strColumn As String, ByVal strGridType As String)
         ' Any exception, including one from the query, ends the call with no message and no log
         ' entry. An editor keeps whatever settings were applied before the failure and may not be
         ' attached to its column.

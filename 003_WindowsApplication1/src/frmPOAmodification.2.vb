@@ -28,31 +28,31 @@ Partial Public Class frmPOAmodification
 
 #Region "Variable Declaration"
 
-    Private c14dc4d9078dab3e9fad72f327397b567 As IContainer
+    Private componentContainer As IContainer
     ''' <summary>
     ''' Field initializers with New run before the constructor body, so these objects already exist
     ''' when New starts.
     ''' </summary>
-    Dim c1942517ba2fd8aff5e877a645a2404ce As New LDToolBar
-    Dim c0ebbfc86111978cdc266fad584273e6d As New DataTable
-    Dim c046bd0580430ab704c4f353936b198cf As New DataTable
-    Dim c60bb6b4d3aa3e0cf716e83a7f009ac4e As New LDcommonFunctions
-    Dim c35001011644eacf45cd3ecbd5b83966f As New clsValidate
-    Dim cd79bdf33eaac6436d42389620641862b As String = ""
+    Dim moLdFormToolBar As New LDToolBar
+    Dim mdtRecordList As New DataTable
+    Dim moSelectedCourierTable As New DataTable
+    Dim moLdCommonFunc As New LDcommonFunctions
+    Dim moValidator As New clsValidate
+    Dim mcDatedFileSuffix As String = ""
     Dim c37c39f2b9a59d7d09836d7eddb79594e As String = ""
-    Dim ca3aeba3de055d73033b979d65f728797 As String = ""
+    Dim mcFileLine As String = ""
     ''' <summary>
     ''' Starts as the character with code zero rather than a space.
     ''' </summary>
     Dim c09be18a1b81b28a6a9d6933dc542b1b1 As Char = ChrW(0)
     Dim cf96dba36cb66f2f1f508977544d896c8 As String = ""
-    Friend c931f23d711f8ea664e2f222b22538666 As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
-    Dim c8ee5bd434c0884c13b25748b07960949 As New RepositoryItemImageComboBox
+    Friend repoSignatoryLookup As New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Dim repoPoaStatusCombo As New RepositoryItemImageComboBox
     Dim c698f9921617832deabecd74731a017aa As New RepositoryItemImageComboBox
-    Dim c66129c96f06bb06a6f3c66e0dad55b20 As New RepositoryItemCheckEdit
-    Dim cb8ca4830831782b5bb3757516d7c91a9 As New RepositoryItemGridLookUpEdit
-    Dim c1e05158c92614fb9b99ffc258b4ba783 As New RepositoryItemComboBox
-    Dim cc34fdd0b61c88e332121aa7ad8d00945 As New RepositoryItemGridLookUpEdit
+    Dim repoFinalPoaCheck As New RepositoryItemCheckEdit
+    Dim repoClientNameLookup As New RepositoryItemGridLookUpEdit
+    Dim repoSeverityCombo As New RepositoryItemComboBox
+    Dim repoPoaProductLookup As New RepositoryItemGridLookUpEdit
     Dim c63d5d45befb36b4d8c21e6231b3036ff As New RepositoryItemComboBox
     Dim ca0e02175be6577749e473d16324366f7 As New RepositoryItemComboBox
     Dim c048172b06ef3e0d89ba70bc6df13b11a As New RepositoryItemGridLookUpEdit
@@ -63,17 +63,17 @@ Partial Public Class frmPOAmodification
     Dim ced5a6cc4323a803d575b33d38a6ed4ec As Boolean = False
     Dim cdff6fbbc86abf76451f5faaf49a4b903 As String = ""
     Dim c8e37fcded84921abbcd4a09626002146 As String = ""
-    Dim c261d34e8646a89adcb483730db84dbb1 As Integer = 0
+    Dim mnSavedPosition As Integer = 0
     Dim c7c68738bfbf808cbb5e47641f31fafe1 As String = ""
-    Dim cbf883a9d986e4c62c6c4962e828ae770 As New System.Windows.Forms.ToolTip()
+    Dim formToolTip As New System.Windows.Forms.ToolTip()
     Dim cd69fa98436b7868c4982720b35ae7c6a As String = ""
     Dim c05d9544e86126865edd64c4b4ca72a97 As Boolean = False
     Dim c5602fbb55cdf22304d734106bc5714e7 As Boolean = False
-    Dim c191104392d9ca4c167fa5382c69e5576 As New clsModification
+    Dim moModificationQueries As New clsModification
 
-    Dim c531af0e3acdbec80ed4ffdac90929316 As New clsMasterother
+    Dim moMasterOtherQueries As New clsMasterother
 
-    Dim cf65b3b675f746e6328613b8f00bcde17 As New clsMasterLookup
+    Dim moMasterLookupQueries As New clsMasterLookup
 
 #End Region
 
@@ -83,7 +83,7 @@ Partial Public Class frmPOAmodification
         ' This is set before the next call so the flag is already true while the rest of
         ' construction runs.
         WaitForm.Instance("", Me) = True
-        c0892f5de904e8705bba20765bf30d678()
+        InitializeFormComponents()
     End Sub
 
     ''' <summary>
@@ -94,8 +94,8 @@ Partial Public Class frmPOAmodification
         ' Only the disposing path touches the container, because on the finalizer path its
         ' components may already be collected. It stays Nothing unless something assigns it, hence
         ' the check.
-        If disposing AndAlso c14dc4d9078dab3e9fad72f327397b567 IsNot Nothing Then
-            c14dc4d9078dab3e9fad72f327397b567.Dispose()
+        If disposing AndAlso componentContainer IsNot Nothing Then
+            componentContainer.Dispose()
         End If
         ' Runs whether or not the container existed, so the base form always releases its own
         ' handle and resources.

@@ -51,12 +51,12 @@ Partial Public Class frmPOAmodification
                         ' PopulateGrid3 and SetRepoGridLookupEdit both assign editors to master
                         ' columns 0 and 3 and holder column 0. Whichever runs last decides which
                         ' editor a column uses.
-                        .Columns(0).ColumnEdit = c1e05158c92614fb9b99ffc258b4ba783
+                        .Columns(0).ColumnEdit = repoSeverityCombo
                         .Columns(1).Caption = "Client Name"
                         .Columns(1).Width = 15
                         .Columns(1).FieldName = "clientname"
                         .Columns(1).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default
-                        .Columns(1).ColumnEdit = cb8ca4830831782b5bb3757516d7c91a9
+                        .Columns(1).ColumnEdit = repoClientNameLookup
                         .Columns(2).Caption = "Client Code"
                         .Columns(2).Width = 10
                         .Columns(2).FieldName = "clientcode"
@@ -70,7 +70,7 @@ Partial Public Class frmPOAmodification
                         .Columns(4).Width = 8
                         .Columns(4).FieldName = "signcode"
                         .Columns(4).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default
-                        .Columns(4).ColumnEdit = c931f23d711f8ea664e2f222b22538666
+                        .Columns(4).ColumnEdit = repoSignatoryLookup
                         .Columns(5).Caption = "Acknowledgement Date"
                         .Columns(5).Width = 10
                         .Columns(5).FieldName = "signdate"
@@ -88,7 +88,7 @@ Partial Public Class frmPOAmodification
                         .Columns(8).Width = 8
                         .Columns(8).FieldName = "postatus"
                         .Columns(8).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default
-                        .Columns(8).ColumnEdit = c8ee5bd434c0884c13b25748b07960949
+                        .Columns(8).ColumnEdit = repoPoaStatusCombo
                         .Columns(9).Caption = "Remarks"
                         .Columns(9).Width = 30
                         .Columns(9).FieldName = "ptremarks"
@@ -100,7 +100,7 @@ Partial Public Class frmPOAmodification
                         .Columns(11).Caption = "FINAL_POA"
                         .Columns(11).Width = 20
                         .Columns(11).FieldName = "FINAL_POA"
-                        .Columns(11).ColumnEdit = c66129c96f06bb06a6f3c66e0dad55b20
+                        .Columns(11).ColumnEdit = repoFinalPoaCheck
                         ' This resizes the master columns to their content and replaces the widths
                         ' set above. The holder grid is not best-fitted, so its widths stay as
                         ' set.
@@ -152,7 +152,7 @@ Partial Public Class frmPOAmodification
         Try
             Select Case Repositoryname
                 Case gSeverity
-                    With c1e05158c92614fb9b99ffc258b4ba783
+                    With repoSeverityCombo
                         ' Clearing before each AddRange stops repeated calls from piling up
                         ' duplicate items. With no rows from either query, only the placeholder
                         ' item remains.
@@ -160,12 +160,12 @@ Partial Public Class frmPOAmodification
                         .Items.AddRange(New Object() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("-- Select --", "-- Select --", 0)})
                         ' Only the row count of this result is used, never its contents. Any row
                         ' at all adds "Minor".
-                        sSQL = CStr(c191104392d9ca4c167fa5382c69e5576.getPOAmodification(gsDBType, 11, "", "", "", "", "", "", CStr(c98e99ca44c2b6e07622b7ac335a51005), False, gsAppUser))
+                        sSQL = CStr(moModificationQueries.getPOAmodification(gsDBType, 11, "", "", "", "", "", "", CStr(c98e99ca44c2b6e07622b7ac335a51005), False, gsAppUser))
                         dt = gdsetDatasource(sSQL, gsConnUser, gsConnPassword, gsConnServers(0), sErrorMsg, gsAppUser)
                         If Not dt Is Nothing Then
                             If dt.Rows.Count > 0 Then
-                                c1e05158c92614fb9b99ffc258b4ba783.Items.Clear()
-                                c1e05158c92614fb9b99ffc258b4ba783.Items.AddRange(New Object() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("-- Select --", "-- Select --", 0),
+                                repoSeverityCombo.Items.Clear()
+                                repoSeverityCombo.Items.AddRange(New Object() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("-- Select --", "-- Select --", 0),
                                                                                                New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Minor", "Minor", 1)
                                                                                    })
                             End If
@@ -174,12 +174,12 @@ Partial Public Class frmPOAmodification
                         ' A non-empty result here replaces the whole list with three items, even
                         ' when query 11 returned nothing. The final list has 1, 2 or 3 items
                         ' depending on which queries returned rows.
-                        sSQL = CStr(c191104392d9ca4c167fa5382c69e5576.getPOAmodification(gsDBType, 12, "", "", "", "", "", "", CStr(c98e99ca44c2b6e07622b7ac335a51005), False, gsAppUser))
+                        sSQL = CStr(moModificationQueries.getPOAmodification(gsDBType, 12, "", "", "", "", "", "", CStr(c98e99ca44c2b6e07622b7ac335a51005), False, gsAppUser))
                         dt = gdsetDatasource(sSQL, gsConnUser, gsConnPassword, gsConnServers(0), sErrorMsg, gsAppUser)
                         If Not dt Is Nothing Then
                             If dt.Rows.Count > 0 Then
-                                c1e05158c92614fb9b99ffc258b4ba783.Items.Clear()
-                                c1e05158c92614fb9b99ffc258b4ba783.Items.AddRange(New Object() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("-- Select --", "-- Select --", 0),
+                                repoSeverityCombo.Items.Clear()
+                                repoSeverityCombo.Items.AddRange(New Object() {New DevExpress.XtraEditors.Controls.ImageComboBoxItem("-- Select --", "-- Select --", 0),
                                                                                                New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Minor", "Minor", 1),
                                                                                                New DevExpress.XtraEditors.Controls.ImageComboBoxItem("Critical", "Critical", 2)
                                                                                    })
@@ -191,20 +191,20 @@ Partial Public Class frmPOAmodification
                     End With
                     ' The same editor instance goes into column 0 of both views, so they always
                     ' offer the same severity items.
-                    grvwcdslholder.Columns(0).ColumnEdit = c1e05158c92614fb9b99ffc258b4ba783
-                    grvwcdslmasterpoa.Columns(0).ColumnEdit = c1e05158c92614fb9b99ffc258b4ba783
+                    grvwcdslholder.Columns(0).ColumnEdit = repoSeverityCombo
+                    grvwcdslmasterpoa.Columns(0).ColumnEdit = repoSeverityCombo
                 Case gClients
-                    With cb8ca4830831782b5bb3757516d7c91a9
+                    With repoClientNameLookup
                         .NullText = ""
                         ' The data source is cleared first, so an empty or failed query leaves an
                         ' empty list rather than the clients from an earlier call.
                         .DataSource = Nothing
                         dt = Nothing
-                        sSQL = CStr(c191104392d9ca4c167fa5382c69e5576.getPOAmodification(gsDBType, 13, CStr(gFirmCode), "", "", "", "", "", "", False, gsAppUser))
+                        sSQL = CStr(moModificationQueries.getPOAmodification(gsDBType, 13, CStr(gFirmCode), "", "", "", "", "", "", False, gsAppUser))
                         dt = gdsetDatasource(sSQL, gsConnUser, gsConnPassword, gsConnServers(0), sErrorMsg, gsAppUser)
                         If Not dt Is Nothing Then
                             If dt.Rows.Count > 0 Then
-                                With cb8ca4830831782b5bb3757516d7c91a9
+                                With repoClientNameLookup
                                     .DataSource = dt.DefaultView
                                     .DisplayMember = "clientname"
                                     ' Value and display are both the name, so the cell stores the
@@ -217,7 +217,7 @@ Partial Public Class frmPOAmodification
                                 End With
                                 ' This only runs when rows came back. Otherwise the column keeps
                                 ' whatever editor it already had.
-                                grvwcdslmasterpoa.Columns(1).ColumnEdit = cb8ca4830831782b5bb3757516d7c91a9
+                                grvwcdslmasterpoa.Columns(1).ColumnEdit = repoClientNameLookup
                             End If
                         End If
                         ' The editor keeps the table through DefaultView, so releasing the local
@@ -225,17 +225,17 @@ Partial Public Class frmPOAmodification
                         dt = Nothing
                     End With
                 Case gPOAprod
-                    With cc34fdd0b61c88e332121aa7ad8d00945
+                    With repoPoaProductLookup
                         .NullText = ""
                         ' As with the clients editor, the source is reset first so that no rows
                         ' means an empty list.
                         .DataSource = Nothing
                         dt = Nothing
-                        sSQL = CStr(c191104392d9ca4c167fa5382c69e5576.getPOAmodification(gsDBType, 2, CStr(gFirmCode), "", "", "", "", "", "", False, gsAppUser))
+                        sSQL = CStr(moModificationQueries.getPOAmodification(gsDBType, 2, CStr(gFirmCode), "", "", "", "", "", "", False, gsAppUser))
                         dt = gdsetDatasource(sSQL, gsConnUser, gsConnPassword, gsConnServers(0), sErrorMsg, gsAppUser)
                         If Not dt Is Nothing Then
                             If dt.Rows.Count > 0 Then
-                                With cc34fdd0b61c88e332121aa7ad8d00945
+                                With repoPoaProductLookup
                                     .DataSource = dt.DefaultView
                                     .DisplayMember = "XBI_DESC"
                                     ' The cell stores XBI_CODE while the list shows XBI_DESC.
@@ -247,7 +247,7 @@ Partial Public Class frmPOAmodification
                                 ' This replaces the editor PopulateGrid3 put on master column 3
                                 ' ("POA Product", field poaprodcode). Calling PopulateGrid3 afterwards
                                 ' puts the earlier editor back.
-                                grvwcdslmasterpoa.Columns(3).ColumnEdit = cc34fdd0b61c88e332121aa7ad8d00945
+                                grvwcdslmasterpoa.Columns(3).ColumnEdit = repoPoaProductLookup
                             End If
                         End If
                         dt = Nothing

@@ -7,8 +7,8 @@ Partial Public Class frmReInitBatch
     Inherits DevExpress.XtraEditors.XtraForm
     Implements IMenuDetails
 
-    Private c8fa0a7fff1483008be97e5ee4aae676a As String
-    Private c7738581a50dd70c4e50a2074354de6f9 As String
+    Private mcSaveMode As String
+    Private mcUserLoginId As String
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         If Not validValues() Then Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class frmReInitBatch
                 ' CStr of the CheckState enum gives its numeric value, so the service receives
                 ' "0", "1" or "2", not the state name.
                 array.Add(FC_IMPORTFILE & CStr(chkImportFile.CheckState))
-                array.Add(FUserLoginID & c7738581a50dd70c4e50a2074354de6f9)
+                array.Add(FUserLoginID & mcUserLoginId)
                 Dim xreturn As Object = MainService.Load(ServiceQueries(4), array, ServiceUrl, ServiceToken, ServiceHosts(0), 1L)
 
                 ' The wait form is closed before either result message is shown.
@@ -90,7 +90,7 @@ Partial Public Class frmReInitBatch
 
             ElseIf CtrlState = vbCancel Then
 
-                c8fa0a7fff1483008be97e5ee4aae676a = ""
+                mcSaveMode = ""
                 cmdRefresh.Enabled = True
                 ' Cancel also empties the account-type list, not just the selection.
                 ccboAccountType.Properties.Items.Clear()
@@ -114,7 +114,7 @@ Partial Public Class frmReInitBatch
     Private Sub cmdExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcel.Click
         Try
             ' Export is blocked whenever this field holds any text. Cancelling a save clears it.
-            If c8fa0a7fff1483008be97e5ee4aae676a <> "" Then
+            If mcSaveMode <> "" Then
                 Dim result As DialogResult = XtraMessageBox.Show("No import file found", M_ERROR & Me.Text, MessageBoxButtons.OK)
                 Dim RibbonStatus As Boolean = ccboAccountType.Focus()
                 Exit Sub

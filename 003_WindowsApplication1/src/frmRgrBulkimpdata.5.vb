@@ -14,11 +14,11 @@ Imports System.Convert
 Partial Public Class frmRgrBulkimpdata
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private cdcb0a8767fc57df11627d736af886738, c7e02c7cde015de1394a5b1cd8acc6833, c7ca84564398a1fbb9f8d7bca906b5875, c84e6ce9312fba4b603d93ec976452f8b As String
+    Private mcImportFileType, mcImportResult, mcDataFileName, c84e6ce9312fba4b603d93ec976452f8b As String
     Private ca37b1c33e578b7e51902ea4e68aaa571 As String
-    Private cc3cdd609ea7e95f52dfdd8888dfa4471 As Long
+    Private mnTotalRecordCount As Long
     Dim bgtask1 As System.Threading.Thread
-    Dim c0cfe5089718a65519bdbf73184f579ab As System.Threading.Thread
+    Dim moImportThread As System.Threading.Thread
 
     Private Sub sbddlb_ImpConfirm_Click()
         ' This thread is cleared after aborting so it is not kept as a live reference once the
@@ -36,29 +36,29 @@ Partial Public Class frmRgrBulkimpdata
                 If Not item.Caption = Exitbtntxt Then item.Enabled = True
             End If
         Next
-        If UCase(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 1, 2)) = strImportCommand Then
+        If UCase(Mid(mcImportStatusText, 1, 2)) = strImportCommand Then
             Dim ColonPosition As Integer
             ' The search starts at the 4th character, so a colon in the first three characters is
             ' not found here. Mid then takes the text from character 4 up to the colon.
-            ColonPosition = InStr(4, c451c4ea0e6ca88ddc32625d9043a7292, ":")
-            If InStr(c451c4ea0e6ca88ddc32625d9043a7292, ":") > 0 Then
+            ColonPosition = InStr(4, mcImportStatusText, ":")
+            If InStr(mcImportStatusText, ":") > 0 Then
 
-                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, Trim(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 4, ColonPosition - 4)), "MHRMS.NET-" & Text)
+                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, Trim(Mid(mcImportStatusText, 4, ColonPosition - 4)), "MHRMS.NET-" & Text)
             Else
-                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, c451c4ea0e6ca88ddc32625d9043a7292.ToString.Replace(strImportCommand, ""), "MHRMS.NET-" & Text)
+                Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, mcImportStatusText.ToString.Replace(strImportCommand, ""), "MHRMS.NET-" & Text)
             End If
         Else
-            Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, Trim(c451c4ea0e6ca88ddc32625d9043a7292), "MHRMS.NET-" & Text)
+            Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(Me, Trim(mcImportStatusText), "MHRMS.NET-" & Text)
         End If
 
-        If UCase(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 1, 2)) = strImportCommand Then
+        If UCase(Mid(mcImportStatusText, 1, 2)) = strImportCommand Then
             grConMain.DataSource = c9a2e9c9733c832049e21cb42f4b390cf.Tables(0)
         End If
         grVwMain.OptionsBehavior.Editable = False
         grVwMain.OptionsView.ShowGroupPanel = False
 
 
-        If UCase(Mid(c451c4ea0e6ca88ddc32625d9043a7292, 1, 2)) <> strImportCommand Then
+        If UCase(Mid(mcImportStatusText, 1, 2)) <> strImportCommand Then
 
             lblTSRec.Text = ""
             lblTUSRec.Text = ""
@@ -68,19 +68,19 @@ Partial Public Class frmRgrBulkimpdata
             Dim ColonPosition As Integer
             Dim errcnt As Integer
 
-            ColonPosition = InStr(4, c451c4ea0e6ca88ddc32625d9043a7292, ":")
+            ColonPosition = InStr(4, mcImportStatusText, ":")
             ' Val reads the leading number after the colon and stops at the first non-numeric
             ' character, giving 0 when there is none. For example, "...:12 rows" gives 12.
-            errcnt = Val(Mid(c451c4ea0e6ca88ddc32625d9043a7292, ColonPosition + 1))
+            errcnt = Val(Mid(mcImportStatusText, ColonPosition + 1))
             lblTSRecno.Text = Trim(errcnt)
             ' The other label shows the total minus the parsed count. For example, a total of 100
             ' and a count of 12 shows 88.
-            lblTUSRecno.Text = Trim((cc3cdd609ea7e95f52dfdd8888dfa4471 - errcnt))
+            lblTUSRecno.Text = Trim((mnTotalRecordCount - errcnt))
 
             ChartBar.Visible = True
-            ChartBar.Series(0).Points(0).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471
+            ChartBar.Series(0).Points(0).Values(0) = mnTotalRecordCount
             ChartBar.Series(0).Points(1).Values(0) = errcnt
-            ChartBar.Series(0).Points(2).Values(0) = cc3cdd609ea7e95f52dfdd8888dfa4471 - errcnt
+            ChartBar.Series(0).Points(2).Values(0) = mnTotalRecordCount - errcnt
             ChartBar.RefreshData()
 
         End If
@@ -98,7 +98,7 @@ Partial Public Class frmRgrBulkimpdata
 
             ' Clears the stored file name so that a dialog returning an empty name reaches the
             ' exit check below.
-            c7ca84564398a1fbb9f8d7bca906b5875 = ""
+            mcDataFileName = ""
             c84e6ce9312fba4b603d93ec976452f8b = ""
             lblTRec.Text = ""
             lblTSRec.Text = ""
@@ -118,7 +118,7 @@ Partial Public Class frmRgrBulkimpdata
             ChartBar.Series(0).Points(2).Values(0) = 0
             ChartBar.RefreshData()
 
-            Select Case cdcb0a8767fc57df11627d736af886738
+            Select Case mcImportFileType
 
                 Case "EXCEL"
                     If cmbBulkOption.Text.ToString.Trim = "" Then
@@ -150,17 +150,17 @@ Partial Public Class frmRgrBulkimpdata
                 Else
                     ' SafeFileName is the name without its folder, while FileName is the full
                     ' path. The copy target is built from the name alone.
-                    c7ca84564398a1fbb9f8d7bca906b5875 = frmBaseSchSub.Cmdlg.SafeFileName
-                    ce9d8a3deeaff83b8e2e888cece659861 = frmBaseSchSub.Cmdlg.FileName
+                    mcDataFileName = frmBaseSchSub.Cmdlg.SafeFileName
+                    mcSourceFilePath = frmBaseSchSub.Cmdlg.FileName
 
-                    c7950f8bc36858c4b359d121759270eea = module1.gtdriv & RH_Message8 & c7ca84564398a1fbb9f8d7bca906b5875
+                    mcTargetFilePath = module1.gtdriv & RH_Message8 & mcDataFileName
                 End If
-                If c7ca84564398a1fbb9f8d7bca906b5875 = "" Then
+                If mcDataFileName = "" Then
 
                     Exit Sub
                 End If
 
-                Select Case cdcb0a8767fc57df11627d736af886738
+                Select Case mcImportFileType
 
                     Case "EXCEL"
 
@@ -171,8 +171,8 @@ Partial Public Class frmRgrBulkimpdata
 
                         ' The import runs on its own thread so the form stays responsive. The
                         ' Boolean result of toinsert is not read.
-                        c0cfe5089718a65519bdbf73184f579ab = New System.Threading.Thread(AddressOf toinsert)
-                        c0cfe5089718a65519bdbf73184f579ab.Start()
+                        moImportThread = New System.Threading.Thread(AddressOf toinsert)
+                        moImportThread.Start()
                     Case Else
                         lblLoading.Visible = False
                 End Select
@@ -204,7 +204,7 @@ Partial Public Class frmRgrBulkimpdata
             Dim vimpcntr As ArrayList
 
 
-            Dim fi As New System.IO.FileInfo(ce9d8a3deeaff83b8e2e888cece659861)
+            Dim fi As New System.IO.FileInfo(mcSourceFilePath)
             vfilsiz = fi.Length
 
             ' A zero-length file is skipped entirely, with no copy, no import call and no
@@ -213,24 +213,24 @@ Partial Public Class frmRgrBulkimpdata
 
                 ' Paths are compared case-insensitively, so the copy is skipped when the source
                 ' already is the destination file.
-                If LCase(ce9d8a3deeaff83b8e2e888cece659861) <> LCase(c7950f8bc36858c4b359d121759270eea) Then FileCopy(ce9d8a3deeaff83b8e2e888cece659861, c7950f8bc36858c4b359d121759270eea)
+                If LCase(mcSourceFilePath) <> LCase(mcTargetFilePath) Then FileCopy(mcSourceFilePath, mcTargetFilePath)
 
                 vimpcntr = New ArrayList
 
-                result = module1.fncreatedir(module1.gtdriv, c7ca84564398a1fbb9f8d7bca906b5875)
+                result = module1.fncreatedir(module1.gtdriv, mcDataFileName)
 
                 ' Both branches add five entries in the same order, so the list layout passed to
                 ' fnExecImport does not change.
                 With vimpcntr
                     .Add("")
-                    If cdcb0a8767fc57df11627d736af886738 = "" Then
+                    If mcImportFileType = "" Then
                         .Add("")
-                        .Add("" & c7ca84564398a1fbb9f8d7bca906b5875)
+                        .Add("" & mcDataFileName)
                         .Add("")
                         .Add("" & module1.uId_Val)
                     Else
-                        .Add("" & cdcb0a8767fc57df11627d736af886738)
-                        .Add("" & c7ca84564398a1fbb9f8d7bca906b5875)
+                        .Add("" & mcImportFileType)
+                        .Add("" & mcDataFileName)
                         .Add("" & ca37b1c33e578b7e51902ea4e68aaa571)
                         .Add("" & module1.uId_Val)
                     End If
@@ -238,7 +238,7 @@ Partial Public Class frmRgrBulkimpdata
 
                 ' The returned text is stored for the confirm handler, which parses it for the
                 ' message and counts.
-                c7e02c7cde015de1394a5b1cd8acc6833 = GN.fnExecImport("", vimpcntr, module1.ModuleId, module1.MnWind, module1.DbConnInfo(0), 1)
+                mcImportResult = GN.fnExecImport("", vimpcntr, module1.ModuleId, module1.MnWind, module1.DbConnInfo(0), 1)
 
                 ' Controls must only be touched on the UI thread, so the status update is
                 ' marshalled there with Invoke.

@@ -12,7 +12,7 @@ Partial Public Class frmScanSignature
     ''' KeyDown compares this to "ENABLE"; any other value, including Nothing, stops Enter from
     ''' adding signer rows.
     ''' </summary>
-    Private cd911d0d40f90f9a33a9fdad5960e9bfd As String
+    Private mcScreenMode As String
 
     Private Sub grViewClient_RowCellClick(sender As Object, e As RowCellClickEventArgs) Handles grViewClient.RowCellClick
         Dim v_CustNo As String = ""
@@ -154,7 +154,7 @@ Partial Public Class frmScanSignature
             If (grViewNSDlAuthSign.FocusedRowHandle < 0) Then
                 Exit Sub
             End If
-            If cd911d0d40f90f9a33a9fdad5960e9bfd = "ENABLE" Then
+            If mcScreenMode = "ENABLE" Then
                 If (e.KeyData = Keys.Enter) Then
                     ' UpdateCurrentRow commits the new row, and it stays focused. RowCount already
                     ' includes it, so with three rows the new one gets Approver_No 4.

@@ -12,20 +12,20 @@ Partial Public Class frmSetupAccounts
     Implements IMenuDetails
 
 #Region "Declaration"
-    Private c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Private c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
-    Private c46e55d9f160b78fd0fc20f3d9b7acc0f As Boolean
-    Private cd911d0d40f90f9a33a9fdad5960e9bfd As String
-    Private c461873a5406ea8da926a10fe75947cf7 As String
+    Private moLdFormToolBar As LDToolBar
+    Private moLdCommonFunc As LDcommonFunctions
+    Private mbCloseConfirmed As Boolean
+    Private mcScreenMode As String
+    Private mcSelectedAccountType As String
     Private c90ba9d12c16a6bc830cd383dd065ecae As String
-    Dim c0906fac1c02c6afd0285c0b5a35382b0 As TORVEDOR.clsLdmasterdetails
+    Dim moMasterQueryBuilder As TORVEDOR.clsLdmasterdetails
 
 #End Region
 #Region "Events"
     Private Sub frmSetupAccounts_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled unless c46e55d9f160b78fd0fc20f3d9b7acc0f is True, but
+        ' Closing is cancelled unless mbCloseConfirmed is True, but
         ' SECUREServerSideTOKEN still runs whether or not the close goes ahead.
-        If Not c46e55d9f160b78fd0fc20f3d9b7acc0f Then
+        If Not mbCloseConfirmed Then
             e.Cancel = True
         End If
         SECUREServerSideTOKEN()
@@ -40,12 +40,12 @@ Partial Public Class frmSetupAccounts
             Exit Sub
         End If
         Try
-            Call c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_ClearControls(Me)
-            Call c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
+            Call moLdCommonFunc.LD_ClearControls(Me)
+            Call moLdCommonFunc.LD_EnableChange(Me, True)
 
-            cd911d0d40f90f9a33a9fdad5960e9bfd = StringSecurity.DecryptString(135876)
+            mcScreenMode = StringSecurity.DecryptString(135876)
             'added toolbar security
-            Call c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(BrMainMenu, StringSecurity.DecryptString(1884))
+            Call moLdFormToolBar.LD_EnableDisableToolBar(BrMainMenu, StringSecurity.DecryptString(1884))
             ' This loop runs after LD_EnableDisableToolBar so the two tagged items stay disabled
             ' whatever that call set.
             For Each ToolLoop In BrMainMenu.Items
@@ -64,7 +64,7 @@ Partial Public Class frmSetupAccounts
             ' ItemIndex is zero-based, so this selects the third lookup row; the column value read
             ' next depends on it.
             leAccountType.ItemIndex = 2
-            c461873a5406ea8da926a10fe75947cf7 = leAccountType.GetColumnValue(StringSecurity.DecryptString(6381546)).ToString().Trim()
+            mcSelectedAccountType = leAccountType.GetColumnValue(StringSecurity.DecryptString(6381546)).ToString().Trim()
 
             grVwldbankdetails.OptionsBehavior.Editable = True
             ccboFirmnumber.Visible = True
@@ -79,7 +79,7 @@ Partial Public Class frmSetupAccounts
     Private Sub BrowseSetups() Handles Me._browse
         Try
             Using _lFrmCommonBrowse As New FrmCommonBrowse
-            Dim pccommonQuery As String = c0906fac1c02c6afd0285c0b5a35382b0.getLdsetupAccount(SECUREClientID, 1, False, "", "", SECUREClientLevel)
+            Dim pccommonQuery As String = moMasterQueryBuilder.getLdsetupAccount(SECUREClientID, 1, False, "", "", SECUREClientLevel)
             With _lFrmCommonBrowse
                 .pcBrowFormCap = Me.Text
                 .Width = 400
@@ -104,13 +104,13 @@ Partial Public Class frmSetupAccounts
     End Sub
 #End Region
 #Region "Toolbar events"
-    Private Event _close As frmSetupAccounts.ca8246bf5e964b3d3f37d191ff6aa9f31
-    Private Event _new As frmSetupAccounts.cef1bf37f7cf23dc21f7a12da2fc1dc9d
-    Private Event _Save As frmSetupAccounts.c3d5ddc4de9b38f977fbf3f1aa66f1418
-    Private Event _delete As frmSetupAccounts.ce6c5db8a14084ae8846a37ea13b66f9a
-    Private Event _edit As frmSetupAccounts.c98a2c5663d20f9e3af8e0bc0d04ecfe9
-    Private Event _print As frmSetupAccounts.c311a70400032c584be804635ed0b87b7
-    Private Event _browse As frmSetupAccounts.cb7be440a3f587e443bd5cbd771060f25
+    Private Event _close As frmSetupAccounts.ToolbarCloseHandler
+    Private Event _new As frmSetupAccounts.ToolbarNewHandler
+    Private Event _Save As frmSetupAccounts.ToolbarSaveHandler
+    Private Event _delete As frmSetupAccounts.ToolbarDeleteHandler
+    Private Event _edit As frmSetupAccounts.ToolbarEditHandler
+    Private Event _print As frmSetupAccounts.ToolbarPrintHandler
+    Private Event _browse As frmSetupAccounts.ToolbarBrowseHandler
 #End Region
 
 End Class

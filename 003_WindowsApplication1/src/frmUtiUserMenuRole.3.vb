@@ -9,17 +9,17 @@ Imports TORVEDOR
 Partial Public Class frmUtiUserMenuRole
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private c1942517ba2fd8aff5e877a645a2404ce As LDToolBar
-    Private c0ebbfc86111978cdc266fad584273e6d As DataTable
+    Private moLdFormToolBar As LDToolBar
+    Private mdtRecordList As DataTable
 
-    Private c60bb6b4d3aa3e0cf716e83a7f009ac4e As LDcommonFunctions
+    Private moLdCommonFunc As LDcommonFunctions
     ''' <summary>
     ''' Form mode string; EditRecord sets "Edit" and SaveRecord applies extra checks only when it is
     ''' "Add".
     ''' </summary>
-    Private cd911d0d40f90f9a33a9fdad5960e9bfd As String
-    Private cd2416e0005970f9a86f29d0b15b03d66 As Boolean
-    Private c3278c5318079aac6ebad1c91c4176ed9 As TORVEDOR.clsUtility
+    Private mcScreenMode As String
+    Private mbExitRequested As Boolean
+    Private moUtilityQueries As TORVEDOR.clsUtility
 
 
     Private Sub EditRecord() Handles Me.cd4517a72573d2860fcd0b1fa92f1d3de
@@ -35,11 +35,11 @@ Partial Public Class frmUtiUserMenuRole
             End If
 
             ' Editing needs at least one loaded row; with an empty table no control is enabled.
-            If c0ebbfc86111978cdc266fad584273e6d.Rows.Count > 0 Then
+            If mdtRecordList.Rows.Count > 0 Then
 
-                cd911d0d40f90f9a33a9fdad5960e9bfd = "Edit"
-                c60bb6b4d3aa3e0cf716e83a7f009ac4e.LD_EnableChange(Me, True)
-                c1942517ba2fd8aff5e877a645a2404ce.LD_EnableDisableToolBar(brMainMenu, "Save")
+                mcScreenMode = "Edit"
+                moLdCommonFunc.LD_EnableChange(Me, True)
+                moLdFormToolBar.LD_EnableDisableToolBar(brMainMenu, "Save")
 
                 ' Add and Edit are disabled so another mode cannot start over the unsaved edit.
                 For Each brItem As Object In brMainMenu.Items
@@ -76,7 +76,7 @@ Partial Public Class frmUtiUserMenuRole
             Dim strSQLString As String = ""
             Dim strFilterCriteria As String = ""
 
-            strSQLString = c3278c5318079aac6ebad1c91c4176ed9.getutiUserMenuRole(oDBEngine, 3, "", gstrDatabaseName)
+            strSQLString = moUtilityQueries.getutiUserMenuRole(oDBEngine, 3, "", gstrDatabaseName)
 
             dtpopulate = GetDataTable(strSQLString, gstrDatabaseName)
 
@@ -96,7 +96,7 @@ Partial Public Class frmUtiUserMenuRole
         End Try
     End Sub
 
-    Private Sub c7c8820838b0607eb9429d28b8abfd502() Handles Me.c987335012d1b5af0fb7369fb67316f35
+    Private Sub ExitUserMenuRole() Handles Me.c987335012d1b5af0fb7369fb67316f35
 
         Dim DialogResult_YesNo As DialogResult
 
@@ -107,7 +107,7 @@ Partial Public Class frmUtiUserMenuRole
             DialogResult_YesNo = DevExpress.XtraEditors.XtraMessageBox.Show("msgOldRecord", "Confirm" & Me.Text, MessageBoxButtons.YesNo)
             If DialogResult_YesNo = Windows.Forms.DialogResult.Yes Then
 
-                cd2416e0005970f9a86f29d0b15b03d66 = True
+                mbExitRequested = True
 
                 frmMain.mnucompparameter.Enabled = True
                 frmMain.mnCompany.Enabled = True
@@ -134,14 +134,14 @@ Partial Public Class frmUtiUserMenuRole
 
     End Sub
 
-    Private Sub SearchRecord() Handles Me.c9b678b4bf58019a54495398efb981ab2
+    Private Sub SearchRecord() Handles Me.ToolbarSearchClicked
 
         Try
 
             Dim objfrmSearch As New frmCommonSearch
             Dim parr() As String
             Dim strvalue As String = ""
-            strvalue = c3278c5318079aac6ebad1c91c4176ed9.getutiUserMenuRole(oDBEngine, 4, "", gstrDatabaseName)
+            strvalue = moUtilityQueries.getutiUserMenuRole(oDBEngine, 4, "", gstrDatabaseName)
 
             ' For the ALRAVIK database the search SQL is decrypted and only the part before the
             ' first comma is used.
@@ -175,7 +175,7 @@ Partial Public Class frmUtiUserMenuRole
                 ' to the position the dialog reports.
                 parr = Split(objfrmSearch.pcSearchRetString, "|", -1, CompareMethod.Text)
 
-                c05286cee7fd89e5da4619d55b4b2193c(parr(0).Trim)
+                FillRecordDetails(parr(0).Trim)
 
                 DNFillDisplay.Position = objfrmSearch.pnNetPosition
 
@@ -193,7 +193,7 @@ Partial Public Class frmUtiUserMenuRole
     ''' Checks run in a fixed order and the first failing rule exits, so only one message appears
     ''' per attempt.
     ''' </summary>
-    Private Sub SaveRecord() Handles Me.ca2a07def930318e14af2647b78d3b665
+    Private Sub SaveRecord() Handles Me.ToolbarSaveClicked
         Try
 
             Dim objValidate As New clsValidate
@@ -202,10 +202,10 @@ Partial Public Class frmUtiUserMenuRole
 
             ' Duplicate-ID and password checks run only in Add mode; in Edit mode the user ID
             ' field is locked and blank passwords are not checked here.
-            If cd911d0d40f90f9a33a9fdad5960e9bfd = "Add" Then
+            If mcScreenMode = "Add" Then
 
 
-                strSQLString = c3278c5318079aac6ebad1c91c4176ed9.getutiUserMenuRole(oDBEngine, 5, ctxtUserID.Text.Trim(), gstrDatabaseName)
+                strSQLString = moUtilityQueries.getutiUserMenuRole(oDBEngine, 5, ctxtUserID.Text.Trim(), gstrDatabaseName)
 
                 ReturnValue = objValidate.GetRecord(strSQLString, gstrDatabaseName)
 
@@ -234,7 +234,7 @@ Partial Public Class frmUtiUserMenuRole
             End If
 
             ReturnValue = ""
-            strSQLString = c3278c5318079aac6ebad1c91c4176ed9.getutiUserMenuRole(oDBEngine, 6, leGroup.Text.Trim(), gstrDatabaseName)
+            strSQLString = moUtilityQueries.getutiUserMenuRole(oDBEngine, 6, leGroup.Text.Trim(), gstrDatabaseName)
             ReturnValue = objValidate.GetRecord(strSQLString, gstrDatabaseName)
 
             ' The group check must return exactly the string "True"; an empty or any other result
@@ -313,9 +313,9 @@ Partial Public Class frmUtiUserMenuRole
 
             objGetUtiUserMenu.Add("AddUserMenuRole")
             ' The DepartmentID entry carries the current form mode ("Add" or "Edit") held in
-            ' cd911d0d40f90f9a33a9fdad5960e9bfd, not a department value, and GroupID is sent with
+            ' mcScreenMode, not a department value, and GroupID is sent with
             ' no value at all.
-            objGetUtiUserMenu.Add("DepartmentID" & cd911d0d40f90f9a33a9fdad5960e9bfd)
+            objGetUtiUserMenu.Add("DepartmentID" & mcScreenMode)
             objGetUtiUserMenu.Add("UserID" & ctxtUserID.Text.Trim())
             objGetUtiUserMenu.Add("Password" & ctxtPassword.Text.Trim())
             objGetUtiUserMenu.Add("UserName" & ctxtUserName.Text.Trim())

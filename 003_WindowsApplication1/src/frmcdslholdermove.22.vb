@@ -16,7 +16,7 @@ Partial Public Class frmcdslholdermove
     ''' reaches End Function. The function then returns Nothing, not numberValue, and no field is
     ''' written.
     ''' </summary>
-    Private Function c1fab907b265692da746de78ccaad3620(ByVal numberValue As String, ByVal fieldKey As String) As String
+    Private Function GetMaskedAadharNumber(ByVal numberValue As String, ByVal fieldKey As String) As String
 
         Dim mcstrsql As String = ""
         Dim mcerrfrom As String = ""
@@ -24,7 +24,7 @@ Partial Public Class frmcdslholdermove
 
         ' When this flag is False the function returns the input unchanged and writes no field.
         ' Any pair filled by an earlier call keeps its old values.
-        If c7f04194d4a9fa2e68032f4981205acf0.c2866dee6fd6652382a25ac570f099504 = False Then
+        If c7f04194d4a9fa2e68032f4981205acf0.mbMaskingEnabled = False Then
             Return numberValue
         End If
         ' numberValue goes into the statement four times, each time with single quotes doubled so
@@ -49,7 +49,7 @@ Partial Public Class frmcdslholdermove
 
         ' The same shared connection settings and mode value tested above are passed along with
         ' the statement.
-        mctable = c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(mcstrsql, c7f04194d4a9fa2e68032f4981205acf0.ce5e8b0f8e50cced981c60adbff5b6a8f, c7f04194d4a9fa2e68032f4981205acf0.c74fbbcea1f7cab9c4ae6d7f2590d5c99, c7f04194d4a9fa2e68032f4981205acf0.ce03666fac0abc2e8c311528751e0dcd2(0), mcerrfrom, c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
+        mctable = DatabaseCalls.QueryDataTable(mcstrsql, c7f04194d4a9fa2e68032f4981205acf0.mcLoginUserName, c7f04194d4a9fa2e68032f4981205acf0.mcLoginPassword, c7f04194d4a9fa2e68032f4981205acf0.mcDataStrings(0), mcerrfrom, c7f04194d4a9fa2e68032f4981205acf0.ce4dc038864d223403afc3866e268177f)
         ' Only the first row is read. Any further rows are ignored, so if the query matches
         ' several records, only the first one returned is used.
         If mctable.Rows.Count > 0 Then

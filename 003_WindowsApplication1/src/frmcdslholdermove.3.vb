@@ -96,11 +96,11 @@ Partial Public Class frmcdslholdermove
             ' Items are dispatched by Name, and a name that matches no case does nothing.
             Select Case e.Item.Name
                 Case A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(71262)
-                    RaiseEvent ce83c8e5181f0f67b8a13db35ea25f22a()
+                    RaiseEvent ToolbarBrowseClicked()
                 Case A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(71280)
                     RaiseEvent c987335012d1b5af0fb7369fb67316f35()
                 Case A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(2992066)
-                    RaiseEvent c9b678b4bf58019a54495398efb981ab2()
+                    RaiseEvent ToolbarSearchClicked()
                 Case A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1331825)
                     RaiseEvent c6ed30d9fec5dca5b24b4ad16fcded7f1()
                 Case A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1331838)
@@ -115,7 +115,7 @@ Partial Public Class frmcdslholdermove
 
     End Sub
 
-    Private Sub Browse() Handles Me.c9b678b4bf58019a54495398efb981ab2
+    Private Sub Browse() Handles Me.ToolbarSearchClicked
 
         Try
             Using objBrowse As New FrmCommonBrowse
@@ -213,7 +213,7 @@ Partial Public Class frmcdslholdermove
     End Sub
 
 
-    Private Sub BrowseEdit() Handles Me.ce83c8e5181f0f67b8a13db35ea25f22a
+    Private Sub BrowseEdit() Handles Me.ToolbarBrowseClicked
 
         Try
             Using objBrowse As New FrmCommonBrowse

@@ -18,14 +18,14 @@ Imports DevExpress.CodeParser
 Partial Public Class frmexpdata
 	Inherits DevExpress.XtraEditors.XtraForm
 
-	Dim c636026262ab3cf73217b7e3adaab3a51 As String
-	Dim cc2d739d2c3e72c565185edd70a4a05aa As String
-	Dim c7ca84564398a1fbb9f8d7bca906b5875 As String
-	Dim c26e02fe8bb8ae105042688067cac264d As Integer
-	Dim cea3d7233ca2932ffb02c0009b5a79c05 As String
-	Dim c7f20402cc03dfaec05d7be4a017d26e8 As String
-	Dim ca3aeba3de055d73033b979d65f728797 As String
-	Dim c415e2793c145d0d8a110ddc5569cff9d As TORVEDOR.clsImportExport
+	Dim mcExportType As String
+	Dim mcSqlCondition As String
+	Dim mcDataFileName As String
+	Dim mnCcmCode As Integer
+	Dim mcDatedFileName As String
+	Dim mcAccountFilePath As String
+	Dim mcFileLine As String
+	Dim moImportExportQueries As TORVEDOR.clsImportExport
 
 #Region "CKYC Function"
 	Private Function ClientMaintenance(ByVal fileLocation As Object, ByVal bcPrefix As Object) As String
@@ -105,7 +105,7 @@ Partial Public Class frmexpdata
 					' If a cell is Nothing, this throws. The catch then flags the previous row's
 					' code and stops the loop.
 					clientCodes = grVwMain.GetRowCellValue(i, "drpcode").ToString().Trim
-					cVoccode = c415e2793c145d0d8a110ddc5569cff9d.setexportAPIupload(bindclientdetails, 4, "", "", "", "", "", clientCodes, M_userID)
+					cVoccode = moImportExportQueries.setexportAPIupload(bindclientdetails, 4, "", "", "", "", "", clientCodes, M_userID)
 					dtResultSet = GetDataTable(cVoccode, M_userID)
 					' With no rows, flagStatus and flagDesc keep the values set here for this client.
 					flagStatus = 0
@@ -154,7 +154,7 @@ Partial Public Class frmexpdata
 		' An empty code is skipped, so no flag query runs.
 		If clientCode <> String.Empty Then
 			Dim query As String = String.Empty
-			query = c415e2793c145d0d8a110ddc5569cff9d.setexportAPIupload(bindclientdetails, 5, "", "", "", "", "", clientCode, M_userID)
+			query = moImportExportQueries.setexportAPIupload(bindclientdetails, 5, "", "", "", "", "", clientCode, M_userID)
 			Logger.WriteLog(LogCategory.SQL, query)
 
 			Dim nRes As Integer = 0
@@ -171,10 +171,10 @@ Partial Public Class frmexpdata
 
 	Private Sub ledpcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ledpcode.Validating
 		Dim sql As String
-		If c636026262ab3cf73217b7e3adaab3a51 = "All" Then
-			sql = "SELECT DISTINCT a.ccm_code, b.ccmac_code FROM (SELECT B.CCM_CCMCODE CCM_CODE FROM brimelin_client C, brimelin_ccmcodemst b WHERE c.ccm_ccmcode = b.ccm_ccmcode " + cc2d739d2c3e72c565185edd70a4a05aa + ") A, BRIMELIN_ccmaccount b WHERE a.ccm_code = b.CCM_CODE"
+		If mcExportType = "All" Then
+			sql = "SELECT DISTINCT a.ccm_code, b.ccmac_code FROM (SELECT B.CCM_CCMCODE CCM_CODE FROM brimelin_client C, brimelin_ccmcodemst b WHERE c.ccm_ccmcode = b.ccm_ccmcode " + mcSqlCondition + ") A, BRIMELIN_ccmaccount b WHERE a.ccm_code = b.CCM_CODE"
 		Else
-			sql = "(SELECT Distinct B.CCM_CODE ccm_code,A.CCMAC_CODE FROM brimelin_ccmaccount A,BRIMELIN_ccm B WHERE A.CCM_CodEID = B.CCM_CodEID AND NVL(A.CCMAccRefNo,0) = 0 " + cc2d739d2c3e72c565185edd70a4a05aa + ")"
+			sql = "(SELECT Distinct B.CCM_CODE ccm_code,A.CCMAC_CODE FROM brimelin_ccmaccount A,BRIMELIN_ccm B WHERE A.CCM_CodEID = B.CCM_CodEID AND NVL(A.CCMAccRefNo,0) = 0 " + mcSqlCondition + ")"
 		End If
 		' For user 1, a random nonce is added as an SQL line comment and the query is encrypted.
 		' The log gets the plain text from before encryption.
@@ -188,7 +188,7 @@ Partial Public Class frmexpdata
 		' The value is only taken when the lookup returns rows.
 		Dim dtCode As DataTable = GetDataTable(sql, M_userID)
 		If dtCode.Rows.Count > 0 Then
-			c26e02fe8bb8ae105042688067cac264d = dtCode.Rows(0)("ccm_code")
+			mnCcmCode = dtCode.Rows(0)("ccm_code")
 		End If
 	End Sub
 	''' <summary>
@@ -202,47 +202,47 @@ Partial Public Class frmexpdata
 		Dim filepath As String
 		Dim filename As String
 		Dim GrpBatch As String
-		If c636026262ab3cf73217b7e3adaab3a51 = "Client" Then
-			cea3d7233ca2932ffb02c0009b5a79c05 = Now.ToString("yyyyMMdd") & ".txt"
+		If mcExportType = "Client" Then
+			mcDatedFileName = Now.ToString("yyyyMMdd") & ".txt"
 			filename = ""
-			filepath = "import_exportdata\client_" & cea3d7233ca2932ffb02c0009b5a79c05
-			c7ca84564398a1fbb9f8d7bca906b5875 = "import_exportdata/client_" & cea3d7233ca2932ffb02c0009b5a79c05
+			filepath = "import_exportdata\client_" & mcDatedFileName
+			mcDataFileName = "import_exportdata/client_" & mcDatedFileName
 			sw1 = New StreamWriter(WorkingDirectory & filepath, False, System.Text.Encoding.Default)
 			For i As Integer = 0 To grVwMain.RowCount - 1
 				' Only rows ticked with tag = 1 are written. Each line is drpno|drpname|extrno|
 				' and ends with a pipe.
 				If grVwMain.GetRowCellValue(i, "tag") = 1 Then
 
-					ca3aeba3de055d73033b979d65f728797 = ""
-					ca3aeba3de055d73033b979d65f728797 &= grVwMain.GetRowCellValue(i, "drpno") & "|"
-					ca3aeba3de055d73033b979d65f728797 &= grVwMain.GetRowCellValue(i, "drpname") & "|"
-					ca3aeba3de055d73033b979d65f728797 &= grVwMain.GetRowCellValue(i, "extrno") & "|"
-					sw1.WriteLine(ca3aeba3de055d73033b979d65f728797)
+					mcFileLine = ""
+					mcFileLine &= grVwMain.GetRowCellValue(i, "drpno") & "|"
+					mcFileLine &= grVwMain.GetRowCellValue(i, "drpname") & "|"
+					mcFileLine &= grVwMain.GetRowCellValue(i, "extrno") & "|"
+					sw1.WriteLine(mcFileLine)
 				End If
 			Next
 			' A fixed trailer line closes the file, written even when no rows were ticked.
 			sw1.WriteLine("END OF THE FILE")
 			sw1.Close()
-			If Not File_Sent_From_Server(WorkingDirectory, c7ca84564398a1fbb9f8d7bca906b5875) Then
+			If Not File_Sent_From_Server(WorkingDirectory, mcDataFileName) Then
 				Exit Sub
 			End If
 		Else
-			cea3d7233ca2932ffb02c0009b5a79c05 = Now.ToString("yyyyMMdd") & ".txt"
+			mcDatedFileName = Now.ToString("yyyyMMdd") & ".txt"
 			GrpBatch = ""
-			filepath1 = "import_exportdata\account_" & cea3d7233ca2932ffb02c0009b5a79c05
-			c7f20402cc03dfaec05d7be4a017d26e8 = "import_exportdata/account_" & cea3d7233ca2932ffb02c0009b5a79c05
+			filepath1 = "import_exportdata\account_" & mcDatedFileName
+			mcAccountFilePath = "import_exportdata/account_" & mcDatedFileName
 			sw1 = New StreamWriter(WorkingDirectory & filepath1, False, System.Text.Encoding.Default)
 			For i As Integer = 0 To grVwMain.RowCount - 1
 				If grVwMain.GetRowCellValue(i, "tag") = 1 Then
 
-					ca3aeba3de055d73033b979d65f728797 = ""
-					ca3aeba3de055d73033b979d65f728797 &= grVwMain.GetRowCellValue(i, "drpcode") + "|"
-					sw1.WriteLine(ca3aeba3de055d73033b979d65f728797)
+					mcFileLine = ""
+					mcFileLine &= grVwMain.GetRowCellValue(i, "drpcode") + "|"
+					sw1.WriteLine(mcFileLine)
 				End If
 			Next
 			sw1.WriteLine("END OF THE FILE")
 			sw1.Close()
-			If Not File_Sent_From_Server(WorkingDirectory, c7f20402cc03dfaec05d7be4a017d26e8) Then
+			If Not File_Sent_From_Server(WorkingDirectory, mcAccountFilePath) Then
 				Exit Sub
 			End If
 		End If
@@ -253,8 +253,8 @@ Partial Public Class frmexpdata
 		Dim rVocCode As String = ""
 		' "PAN Yes" and "PAN No" differ only in lookup 1 versus 2. With any other text, or when
 		' the mode is not "Client", the lookup is left unchanged.
-		If c636026262ab3cf73217b7e3adaab3a51 = "Client" And cmbckycoption.Text = "PAN Yes" Then
-			selCol = c415e2793c145d0d8a110ddc5569cff9d.getImportLookup(bindclientdetails, 1, M_userID)
+		If mcExportType = "Client" And cmbckycoption.Text = "PAN Yes" Then
+			selCol = moImportExportQueries.getImportLookup(bindclientdetails, 1, M_userID)
 			With ledpcode
 				' The old source is cleared before the columns are cleared and the new source is
 				' bound.
@@ -275,8 +275,8 @@ Partial Public Class frmexpdata
 				.Enabled = True
 			End With
 
-		ElseIf c636026262ab3cf73217b7e3adaab3a51 = "Client" And cmbckycoption.Text = "PAN No" Then
-			selCol = c415e2793c145d0d8a110ddc5569cff9d.getImportLookup(bindclientdetails, 2, M_userID)
+		ElseIf mcExportType = "Client" And cmbckycoption.Text = "PAN No" Then
+			selCol = moImportExportQueries.getImportLookup(bindclientdetails, 2, M_userID)
 			With ledpcode
 				.Properties.DataSource = Nothing
 				.Properties.ShowDropDown = DevExpress.XtraEditors.Controls.ShowDropDown.Never

@@ -6,15 +6,15 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmidbisourcebkbrmast
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim c0ebbfc86111978cdc266fad584273e6d As DataTable
-    Dim c8fa0a7fff1483008be97e5ee4aae676a As String
-    Dim cd2416e0005970f9a86f29d0b15b03d66 As Boolean
+    Dim mdtRecordList As DataTable
+    Dim mcSaveMode As String
+    Dim mbExitRequested As Boolean
 
     ''' <summary>
     ''' Opens the shared search dialog on the source bank list, then loads the record that was
     ''' picked.
     ''' </summary>
-    Private Sub btnNewSearch_Click() Handles Me.c9b678b4bf58019a54495398efb981ab2
+    Private Sub btnNewSearch_Click() Handles Me.ToolbarSearchClicked
         Dim FSearch As New frmCommonSearch
         FSearch.pcSearchFormCap = frmlnSearch
         Dim vsqlstrs As String = ""
@@ -59,7 +59,7 @@ Partial Public Class frmidbisourcebkbrmast
                 Case NavigatorButtonType.First.ToString
                     lnRecPos = 0
                 Case NavigatorButtonType.Last.ToString
-                    lnRecPos = c0ebbfc86111978cdc266fad584273e6d.Rows.Count - 1
+                    lnRecPos = mdtRecordList.Rows.Count - 1
                 Case NavigatorButtonType.NextPage.ToString
 
                     lnRecPos += 1
@@ -67,9 +67,9 @@ Partial Public Class frmidbisourcebkbrmast
                     lnRecPos -= 1
             End Select
             ' A move past either end is ignored, so the record on screen stays as it is.
-            If lnRecPos >= 0 And lnRecPos <= c0ebbfc86111978cdc266fad584273e6d.Rows.Count - 1 Then
+            If lnRecPos >= 0 And lnRecPos <= mdtRecordList.Rows.Count - 1 Then
                 ' Column 0 of each row is the key passed to fpFillRecord.
-                fpFillRecord(c0ebbfc86111978cdc266fad584273e6d.Rows(lnRecPos)(0).ToString)
+                fpFillRecord(mdtRecordList.Rows(lnRecPos)(0).ToString)
             End If
         Catch ex As Exception
             gfnHandleExceptions(ex, Me)
@@ -83,8 +83,8 @@ Partial Public Class frmidbisourcebkbrmast
     Private Sub ctxtSbkbrCode_Leave(sender As Object, e As EventArgs) Handles ctxtSbkbrCode.Leave
 
         ' When this flag is set, all leave-time checks on this form are skipped.
-        If Not cd2416e0005970f9a86f29d0b15b03d66 Then
-            If c8fa0a7fff1483008be97e5ee4aae676a = cSaveS Then
+        If Not mbExitRequested Then
+            If mcSaveMode = cSaveS Then
                 If ctxtSbkbrCode.Text.Trim() = "" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(msgtxt1, CommonLabelInfo + Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtSbkbrCode.Focus()
@@ -141,8 +141,8 @@ Partial Public Class frmidbisourcebkbrmast
     ''' </summary>
     Private Sub ctxtSbkbrname_Leave(sender As Object, e As EventArgs) Handles ctxtSbkbrname.Leave
 
-        If Not cd2416e0005970f9a86f29d0b15b03d66 Then
-            If c8fa0a7fff1483008be97e5ee4aae676a = cSaveS Or c8fa0a7fff1483008be97e5ee4aae676a = cUpdateS Then
+        If Not mbExitRequested Then
+            If mcSaveMode = cSaveS Or mcSaveMode = cUpdateS Then
                 If ctxtSbkbrname.Text.Trim() = "" Then
                     Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(msgtxt15, CommonLabelInfo + Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ctxtSbkbrname.Focus()
@@ -249,8 +249,8 @@ Partial Public Class frmidbisourcebkbrmast
     ''' is chosen.
     ''' </summary>
     Private Sub leRegionCode_Leave(sender As Object, e As EventArgs) Handles leRegionCode.Leave
-        If Not cd2416e0005970f9a86f29d0b15b03d66 Then
-            If leRegionCode.Text.Trim = "" And (c8fa0a7fff1483008be97e5ee4aae676a = cSaveS Or c8fa0a7fff1483008be97e5ee4aae676a = cUpdateS) Then
+        If Not mbExitRequested Then
+            If leRegionCode.Text.Trim = "" And (mcSaveMode = cSaveS Or mcSaveMode = cUpdateS) Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(msgtxt50, CommonLabelInfo + Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Dim InFoc As Boolean = leRegionCode.Focus()
             End If

@@ -15,12 +15,12 @@ Partial Public Class frmldNbfcPoaslipbook
     Private lccommonFunc As LDcommonFunctions
     Private lblnFromClosing As Boolean
 
-    Private Event EditRequested As c7ef0315b8e36b557cafdbff1970138e6
-    Private Event ExitRequested As cd18b3ab4ed10458047f917afdd9e5a25
-    Private Event SearchRequested As c077057ca84c02fa78913732032062446
-    Private Event PrintRequested As c01f5f4c2ce8545d853705dbda5a12a40
-    Private Event DeleteRequested As cd7cc62da94baebe0b116ee565343120c
-    Private Event BrowseRequested As ca451eabd62531cad472c62b46c8ae984
+    Private Event EditRequested As EditRequestHandler
+    Private Event ExitRequested As ExitRequestHandler
+    Private Event SearchRequested As SearchRequestHandler
+    Private Event PrintRequested As PrintRequestHandler
+    Private Event DeleteRequested As DeleteRequestHandler
+    Private Event BrowseRequested As BrowseRequestHandler
 
     Private mblnnewmode As String
 
@@ -45,7 +45,7 @@ Partial Public Class frmldNbfcPoaslipbook
     ''' Add is allowed only when the client-code access check passes. Otherwise nothing on the form
     ''' is cleared or enabled.
     ''' </summary>
-    Private Sub luAdd() Handles Me.ce814561c0b86e44abff05ec912b9410e
+    Private Sub luAdd() Handles Me.ToolbarNewClicked
         Dim lscommiaseperated As String
         Dim lsheadeName As String
         Try

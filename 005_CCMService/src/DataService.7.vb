@@ -17,7 +17,7 @@ Partial Public Class DataService
 
         Dim oraConn As New OracleConnection
 
-        oraConn = New OracleConnection(c0c120142cc89faf85fbfe8b14fd376f9)
+        oraConn = New OracleConnection(mcRoutingConnectionString)
         oraConn.Open()
         Try
 
@@ -62,7 +62,7 @@ Partial Public Class DataService
 
         Logger.WriteLog(LogCategory.DECRYPTER, "ProcessAccountRouting Qry:" & qry)
         qry = CommonCryptoEngine.EncryptSql(qry, "<SQL_ENCRYPTION_KEY>")
-        dtData = GetDataTable_Auto(qry, c0c120142cc89faf85fbfe8b14fd376f9)
+        dtData = GetDataTable_Auto(qry, mcRoutingConnectionString)
 
         ' When no message row exists, these account fields stay empty. On the routeFlag "Y" paths
         ' that skips the matching check and sets its flag to "N" (see the inquiry and credit
@@ -88,7 +88,7 @@ Partial Public Class DataService
 
         Logger.WriteLog(LogCategory.DECRYPTER, "ProcessAccountRouting Qry:" & qry)
         qry = CommonCryptoEngine.EncryptSql(qry, "<SQL_ENCRYPTION_KEY>")
-        dtApp = GetDataTable_Auto(qry, c0c120142cc89faf85fbfe8b14fd376f9)
+        dtApp = GetDataTable_Auto(qry, mcRoutingConnectionString)
 
         If dtApp IsNot Nothing Then
             If dtApp.Rows.Count > 0 Then
@@ -116,13 +116,13 @@ Partial Public Class DataService
 
                 ' Each section is gated by its own module-level flag still being "N". A section
                 ' whose flag is already "Y" is skipped, and its flag and reason go out empty.
-                If c47511941c3af6c82e2f83b59ad6a2ecf = "N" Then
+                If mcSkipAccountCheck = "N" Then
                     If routeFlag = "Y" Then
                         c8cfd72f1dea08b4c00b9e48e21a51394 = ""
                     Else
                         c8cfd72f1dea08b4c00b9e48e21a51394 = ""
                     End If
-                    acctCheck = cb587d2c04e225879a71621929fef6e49(oraConn, acctKey)
+                    acctCheck = CheckAccountRoutes(oraConn, acctKey)
                     If acctCheck IsNot Nothing Then
                         ' The convention is inverted here and in every check below. A passing
                         ' check (Item1 True) gives flag "N" and an empty reason, while a failing
@@ -137,7 +137,7 @@ Partial Public Class DataService
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 Dim routeExists As String, routeQry As String
                 Dim inqCheck As Tuple(Of Boolean, String, String)
-                If c1e32000e12f267fd4fd4d4b36dfdd46a = "N" Then
+                If mcSkipInquiryCheck = "N" Then
                     If routeFlag = "Y" Then
                         c8cfd72f1dea08b4c00b9e48e21a51394 = ""
                     Else
@@ -147,46 +147,46 @@ Partial Public Class DataService
                     ' routed. If the lookup throws, the catch leaves the gate at "N", so the full
                     ' check at the end of this section still runs.
                     routeExists = "Y"
-                    If routeFlag = "N" And c2a1a8cdff5e35058d0027f7d0d8063a4 = "N" Then
+                    If routeFlag = "N" And mcForceInquiryRouted = "N" Then
                         Try
                             routeQry = String.Empty
                             routeQry = "" & txCode & ""
                             RandomNum = Rnd()
                             qry = qry & " " & RandomNum
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & routeQry)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & routeQry)
                             routeQry = CommonCryptoEngine.EncryptSql(routeQry, "<SQL_ENCRYPTION_KEY>")
-                            dtApp = GetDataTable_Auto(routeQry, c0c120142cc89faf85fbfe8b14fd376f9)
+                            dtApp = GetDataTable_Auto(routeQry, mcRoutingConnectionString)
                             If dtApp IsNot Nothing Then
                                 If dtApp.Rows.Count > 0 Then
                                     routeExists = dtApp.Rows(0).Item("").ToString().Trim
                                 End If
                             End If
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & routeExists)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & routeExists)
                             If routeExists = "Y" Then
                                 ' This gate is not declared in this method, so the "Y" set here is
                                 ' still visible after the call returns.
-                                c1e32000e12f267fd4fd4d4b36dfdd46a = "Y"
+                                mcSkipInquiryCheck = "Y"
                                 inqFlag = "Y"
                                 inqReason = ""
                             End If
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c1e32000e12f267fd4fd4d4b36dfdd46a)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & mcSkipInquiryCheck)
                         Catch ex As Exception
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & ex.Message & ex.StackTrace)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & ex.Message & ex.StackTrace)
                         End Try
-                    ElseIf routeFlag = "N" And c2a1a8cdff5e35058d0027f7d0d8063a4 = "Y" Then
-                        c1e32000e12f267fd4fd4d4b36dfdd46a = "Y"
+                    ElseIf routeFlag = "N" And mcForceInquiryRouted = "Y" Then
+                        mcSkipInquiryCheck = "Y"
                         inqFlag = "Y"
                         inqReason = ""
                     End If
                     ' Reached only when neither shortcut marked the inquiry as routed. With
                     ' routeFlag "Y" and no inquiry account from the message row, the check is
                     ' skipped and the flag is "N".
-                    If c1e32000e12f267fd4fd4d4b36dfdd46a = "N" Then
+                    If mcSkipInquiryCheck = "N" Then
                         If inqAccount = "" And routeFlag = "Y" Then
                             inqFlag = "N"
                             inqReason = ""
                         Else
-                            inqCheck = c14977b9ef14a3e37bd20d7814393771e("BSBINQR", oraConn, acctKey, txCode)
+                            inqCheck = CheckInquiryRoutes("BSBINQR", oraConn, acctKey, txCode)
                             If inqCheck IsNot Nothing Then
                                 inqFlag = IIf(inqCheck.Item1, "N", "Y")
                                 inqReason = IIf(inqCheck.Item1, "", inqCheck.Item2)
@@ -197,12 +197,12 @@ Partial Public Class DataService
                     End If
                 End If
                 Dim inq2Check As Tuple(Of Boolean, String, String)
-                If c074d2d98164d6808f825c1649b15089c = "N" Then
+                If mcSkipSecondInquiryCheck = "N" Then
                     If inq2Account = "" Then
                         inq2Flag = "N"
                         inq2Reason = ""
                     Else
-                        inq2Check = c14977b9ef14a3e37bd20d7814393771e("LOGNINQ", oraConn, acctKey, txCode)
+                        inq2Check = CheckInquiryRoutes("LOGNINQ", oraConn, acctKey, txCode)
                         If inq2Check IsNot Nothing Then
                             inq2Flag = IIf(inq2Check.Item1, "N", "Y")
                             inq2Reason = IIf(inq2Check.Item1, "", inq2Check.Item2)
@@ -211,7 +211,7 @@ Partial Public Class DataService
                         End If
                     End If
                 End If
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c1d77c7472ce1447298a500c0d8aef308)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & mcSkipEnquiryCheck)
 
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 ' Do Enquiry routing check
@@ -220,8 +220,8 @@ Partial Public Class DataService
                 Dim routeFound As Boolean
                 Dim enqParams As ArrayList
                 Dim enqResult As String
-                If c1d77c7472ce1447298a500c0d8aef308 = "N" Then
-                    cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c1d77c7472ce1447298a500c0d8aef308)
+                If mcSkipEnquiryCheck = "N" Then
+                    WriteRoutingLog(LogCategory.DECRYPTER, "" & mcSkipEnquiryCheck)
                     ' The txType sets behave like bits. Enquiry takes 2, 3, 6 and 7 (value 2 set),
                     ' credit takes 4–7 (value 4 set), and debit takes 1, 3, 5 and 7 (value 1 set).
                     ' So 7 = 4 + 2 + 1 enters all three.
@@ -230,19 +230,19 @@ Partial Public Class DataService
                             enqFlag = "N"
                             enqReason = ""
                         Else
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c1d77c7472ce1447298a500c0d8aef308)
-                            enqCheck = cc144cc5d3230474c466914fafa1bd6f0(oraConn, accountNo, txCode, aba, True, enqBsbNo)
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqCheck?.ToString)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & mcSkipEnquiryCheck)
+                            enqCheck = CheckEnquiryRoutes(oraConn, accountNo, txCode, aba, True, enqBsbNo)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & enqCheck?.ToString)
                             If enqCheck IsNot Nothing Then
                                 enqFlag = IIf(enqCheck.Item1, "N", "Y")
                                 enqReason = IIf(enqCheck.Item1, "", enqCheck.Item2)
                             End If
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqFlag)
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqReason)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & enqFlag)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & enqReason)
                         End If
                     End If
                 Else
-                    If cd2563c17b57f2990dd5f270001a8aa51 = "N" Then
+                    If mcSkipEnquiryRouteLookup = "N" Then
                         ' The 16-character check guards both Substring calls. Characters 0–7 and
                         ' 8–15 are matched separately against c702, and any shorter value would
                         ' throw ArgumentOutOfRangeException.
@@ -255,7 +255,7 @@ Partial Public Class DataService
 
                             Logger.WriteLog(LogCategory.DECRYPTER, "ProcessAccountRouting Qry:" & qry)
                             qry = CommonCryptoEngine.EncryptSql(qry, "<SQL_ENCRYPTION_KEY>")
-                            dtApp = GetDataTable_Auto(qry, c0c120142cc89faf85fbfe8b14fd376f9)
+                            dtApp = GetDataTable_Auto(qry, mcRoutingConnectionString)
 
                             If dtApp IsNot Nothing Then
                                 If dtApp.Rows.Count > 0 Then
@@ -263,7 +263,7 @@ Partial Public Class DataService
                                 End If
                             End If
 
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "ProcessAccountRouting Enquiry ST_ROUT_GT 1:" & routeFound)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "ProcessAccountRouting Enquiry ST_ROUT_GT 1:" & routeFound)
 
                             ' When neither half has a route for this txCode, the procedure is
                             ' called with node, reference and data entries. A non-"00" answer is
@@ -279,22 +279,22 @@ Partial Public Class DataService
                                 End With
 
                                 enqResult = ""
-                                enqResult = ExecuteProcedure_Async("", enqParams, 1, c0c120142cc89faf85fbfe8b14fd376f9, True)
+                                enqResult = ExecuteProcedure_Async("", enqParams, 1, mcRoutingConnectionString, True)
 
                                 ' The first two characters carry the status code, so an answer
                                 ' shorter than two characters throws here.
                                 If enqResult.Substring(0, 2) <> "00" Then
-                                    cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "ProcessAccountRouting Rtn:" & enqResult)
+                                    WriteRoutingLog(LogCategory.DECRYPTER, "ProcessAccountRouting Rtn:" & enqResult)
                                 End If
 
-                                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "ProcessAccountRouting Rtn:" & enqBsbNo)
+                                WriteRoutingLog(LogCategory.DECRYPTER, "ProcessAccountRouting Rtn:" & enqBsbNo)
                             End If
                         End If
                     End If
                 End If
 
                 Dim crCheck As Tuple(Of Boolean, String), crCheck2 As Tuple(Of Boolean, String)
-                If c5f1883d432beed379a26b2b5856b1c0d = "N" Then
+                If mcSkipCreditCheck = "N" Then
                     If txType = 4 Or txType = 5 Or txType = 6 Or txType = 7 Then
                         If routeFlag = "Y" Then
                             c8cfd72f1dea08b4c00b9e48e21a51394 = ""
@@ -309,8 +309,8 @@ Partial Public Class DataService
                             ' is "Y". Any other routeFlag with a credit account goes to the second
                             ' check.
                             If routeFlag = "N" Then
-                                If cd4a92c215b880016c8cc52930345c168 = "N" Then
-                                    crCheck = c59588e8ad4161b16d5c40c9bcc388737(oraConn, accountNo, txCode, bsbNo)
+                                If mcForceCreditRouted = "N" Then
+                                    crCheck = CheckCreditRoutes(oraConn, accountNo, txCode, bsbNo)
                                     If crCheck IsNot Nothing Then
                                         crFlag = IIf(crCheck.Item1, "N", "Y")
                                         crReason = IIf(crCheck.Item1, "", crCheck.Item2)
@@ -320,7 +320,7 @@ Partial Public Class DataService
                                     crReason = ""
                                 End If
                             Else
-                                crCheck2 = ccda4d251fadcf733d295f8347a88def6(oraConn, accountNo, txCode, bsbNo)
+                                crCheck2 = CheckCreditAccountRoutes(oraConn, accountNo, txCode, bsbNo)
                                 If crCheck2 IsNot Nothing Then
                                     crFlag = IIf(crCheck2.Item1, "N", "Y")
                                     crReason = IIf(crCheck2.Item1, "", crCheck2.Item2)
@@ -338,53 +338,53 @@ Partial Public Class DataService
                         crRouted = True
                     End If
                 End If
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & crRouted.ToString)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c209688335a0389ea4e19be2cc3f3cece)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & txType)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & crRouted.ToString)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & mcSkipDebitCheck)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & txType)
 
                 Dim drQry As String, drRouteExists As String
                 Dim drCheck As Tuple(Of Boolean, String, String)
-                If c209688335a0389ea4e19be2cc3f3cece = "N" Then
+                If mcSkipDebitCheck = "N" Then
                     If routeFlag = "Y" Then
                         c8cfd72f1dea08b4c00b9e48e21a51394 = ""
                     Else
                         c8cfd72f1dea08b4c00b9e48e21a51394 = ""
                     End If
-                    If routeFlag = "N" And c9e4c83e8a017e4bd0a2ee72cd750407c = "N" Then
+                    If routeFlag = "N" And mcForceDebitRouted = "N" Then
                         Try
                             drQry = String.Empty
                             drQry = "" & txCode & ""
                             RandomNum = Rnd()
                             qry = qry & " " & RandomNum
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & drQry)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & drQry)
                             drQry = CommonCryptoEngine.EncryptSql(drQry, "<SQL_ENCRYPTION_KEY>")
-                            dtApp = GetDataTable_Auto(drQry, c0c120142cc89faf85fbfe8b14fd376f9)
+                            dtApp = GetDataTable_Auto(drQry, mcRoutingConnectionString)
                             drRouteExists = "Y"
                             If dtApp IsNot Nothing Then
                                 If dtApp.Rows.Count > 0 Then
                                     drRouteExists = dtApp.Rows(0).Item("").ToString().Trim
                                 End If
                             End If
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & drRouteExists)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & drRouteExists)
                             If drRouteExists = "Y" Then
-                                c209688335a0389ea4e19be2cc3f3cece = "Y"
+                                mcSkipDebitCheck = "Y"
                                 drFlag = "Y"
                                 drReason = ""
                             End If
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & c209688335a0389ea4e19be2cc3f3cece)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & mcSkipDebitCheck)
                         Catch ex As Exception
-                            cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & ex.Message & ex.StackTrace)
+                            WriteRoutingLog(LogCategory.DECRYPTER, "" & ex.Message & ex.StackTrace)
                         End Try
-                    ElseIf routeFlag = "N" And c9e4c83e8a017e4bd0a2ee72cd750407c = "Y" Then
-                        c209688335a0389ea4e19be2cc3f3cece = "Y"
+                    ElseIf routeFlag = "N" And mcForceDebitRouted = "Y" Then
+                        mcSkipDebitCheck = "Y"
                         drFlag = "Y"
                         drReason = ""
                     End If
-                    If c209688335a0389ea4e19be2cc3f3cece = "N" Then
+                    If mcSkipDebitCheck = "N" Then
                         ' The debit check runs only for txType 1, 3, 5 or 7, and only if the
                         ' credit leg was not routed.
                         If (txType = 1 Or txType = 3 Or txType = 5 Or txType = 7) And Not crRouted Then
-                            drCheck = c8a84d7820d873bdabba7d44a7d9bec70(oraConn, orgTxRef, txCode, routeFlag)
+                            drCheck = CheckDebitRoutes(oraConn, orgTxRef, txCode, routeFlag)
                             If drCheck IsNot Nothing Then
                                 drFlag = IIf(drCheck.Item1, "N", "Y")
                                 ' Unlike the other checks, the debit reason is passed on whether
@@ -396,7 +396,7 @@ Partial Public Class DataService
                         End If
                     End If
                 End If
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & drRoute.ToString)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & drRoute.ToString)
                 tillCrCpl = False
 
                 ' drRoute is a "|"-separated list of "~"-separated fields. The second field names
@@ -429,11 +429,11 @@ Partial Public Class DataService
                     End If
                 End If
 
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & tillCrCpl.ToString)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & tillCrCpl.ToString)
 
                 Dim grpOption As String
                 Dim grpCheck As Tuple(Of Boolean, String, String, String)
-                If c894c8a4506b4458fdb707fc013aaf4f7 = "N" Then
+                If mcSkipGroupCheck = "N" Then
                     If routeFlag = "Y" Then
                         c8cfd72f1dea08b4c00b9e48e21a51394 = ""
                     Else
@@ -447,7 +447,7 @@ Partial Public Class DataService
                         Else
                             grpOption = "CMSGRPT11"
                         End If
-                        grpCheck = cc54a21069db219e1efafcaf39c978e2f(oraConn, acctKey, txCode, txType, grpOption, orgTxRef)
+                        grpCheck = CheckGroupRoutes(oraConn, acctKey, txCode, txType, grpOption, orgTxRef)
                         If grpCheck IsNot Nothing Then
                             grpFlag = IIf(grpCheck.Item1, "N", "Y")
                             ' The failure reason is built from the helper's three texts with the
@@ -484,33 +484,33 @@ Partial Public Class DataService
                     .Add("" & extraValue1)
                     .Add("" & extraValue2)
                 End With
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & txCode)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & acctFlag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & acctReason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqFlag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & enqReason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & crFlag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & crReason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & drFlag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & drReason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & grpFlag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & grpReason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & inqFlag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & inqReason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & inq2Flag)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & inq2Reason)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & drRoute)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & inqRoute)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & inq2Route)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & extraValue1)
-                cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & extraValue2)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & txCode)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & acctFlag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & acctReason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & enqFlag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & enqReason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & crFlag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & crReason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & drFlag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & drReason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & grpFlag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & grpReason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & inqFlag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & inqReason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & inq2Flag)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & inq2Reason)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & drRoute)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & inqRoute)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & inq2Route)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & extraValue1)
+                WriteRoutingLog(LogCategory.DECRYPTER, "" & extraValue2)
                 procOutput = ""
-                procResult = ExecuteProcedure_Async("", procParams, 1, c0c120142cc89faf85fbfe8b14fd376f9, True)
+                procResult = ExecuteProcedure_Async("", procParams, 1, mcRoutingConnectionString, True)
                 ' The answer starts with a two-character status. For example, "05Bad account"
                 ' returns (False, "Bad account"). On "00" the output is read from index 3 onward,
                 ' so an answer of exactly two characters would throw at that read.
                 If procResult.Substring(0, 2) <> "00" Then
-                    cc7e8c5b80aa52ab62efd0a91667bfdff(LogCategory.DECRYPTER, "" & procResult)
+                    WriteRoutingLog(LogCategory.DECRYPTER, "" & procResult)
                     result = New Tuple(Of Boolean, String)(False, procResult.Substring(2))
                 Else
                     procOutput = procResult.Substring(3).Trim

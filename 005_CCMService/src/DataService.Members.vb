@@ -208,15 +208,15 @@ Partial Public Class DataService
     End Sub
 
     ' Members that DataService.7.vb (ProcessAccountRouting) and DataService.6.svc.vb (GenerateArchiveFile) use.
-    ' c0c1.. is the connection string ProcessAccountRouting opens and queries with (no file sets it); c8cf.. the text its sections set.
-    Private c0c120142cc89faf85fbfe8b14fd376f9, c8cfd72f1dea08b4c00b9e48e21a51394 As String
+    ' mcRoutingConnectionString is the connection string ProcessAccountRouting opens and queries with (no file sets it); c8cf.. the text its sections set.
+    Private mcRoutingConnectionString, c8cfd72f1dea08b4c00b9e48e21a51394 As String
     ' The routing gates and overrides: a section runs while its flag is still "N" and is skipped once it is "Y".
-    Private c47511941c3af6c82e2f83b59ad6a2ecf As String = "N", c1e32000e12f267fd4fd4d4b36dfdd46a As String = "N", c2a1a8cdff5e35058d0027f7d0d8063a4 As String = "N",
-        c074d2d98164d6808f825c1649b15089c As String = "N", c1d77c7472ce1447298a500c0d8aef308 As String = "N", cd2563c17b57f2990dd5f270001a8aa51 As String = "N",
-        c5f1883d432beed379a26b2b5856b1c0d As String = "N", cd4a92c215b880016c8cc52930345c168 As String = "N", c209688335a0389ea4e19be2cc3f3cece As String = "N",
-        c9e4c83e8a017e4bd0a2ee72cd750407c As String = "N", c894c8a4506b4458fdb707fc013aaf4f7 As String = "N"
+    Private mcSkipAccountCheck As String = "N", mcSkipInquiryCheck As String = "N", mcForceInquiryRouted As String = "N",
+        mcSkipSecondInquiryCheck As String = "N", mcSkipEnquiryCheck As String = "N", mcSkipEnquiryRouteLookup As String = "N",
+        mcSkipCreditCheck As String = "N", mcForceCreditRouted As String = "N", mcSkipDebitCheck As String = "N",
+        mcForceDebitRouted As String = "N", mcSkipGroupCheck As String = "N"
 
-    Private Sub cc7e8c5b80aa52ab62efd0a91667bfdff(pCategory As LogCategory, pcMessage As String)
+    Private Sub WriteRoutingLog(pCategory As LogCategory, pcMessage As String)
         WriteLog(pCategory, pcMessage)
     End Sub
 
@@ -241,31 +241,31 @@ Partial Public Class DataService
         Next
         Return Tuple.Create(lcRoutes = "", lcFirst, lcRoutes)
     End Function
-    Private Function cb587d2c04e225879a71621929fef6e49(poConn As OracleConnection, pcAccount As String) As Tuple(Of Boolean, String)
+    Private Function CheckAccountRoutes(poConn As OracleConnection, pcAccount As String) As Tuple(Of Boolean, String)
         Dim loCheck = CheckRoutes(poConn, 0, pcAccount)
         Return Tuple.Create(loCheck.Item1, loCheck.Item2)
     End Function
-    Private Function c14977b9ef14a3e37bd20d7814393771e(pcQueue As String, poConn As OracleConnection, pcAccount As String, pnTxCode As Integer) As Tuple(Of Boolean, String, String)
+    Private Function CheckInquiryRoutes(pcQueue As String, poConn As OracleConnection, pcAccount As String, pnTxCode As Integer) As Tuple(Of Boolean, String, String)
         Return CheckRoutes(poConn, pnTxCode, pcAccount)
     End Function
-    Private Function cc144cc5d3230474c466914fafa1bd6f0(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcAba As String, pbEnquiry As Boolean, pcBsbNo As String) As Tuple(Of Boolean, String)
+    Private Function CheckEnquiryRoutes(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcAba As String, pbEnquiry As Boolean, pcBsbNo As String) As Tuple(Of Boolean, String)
         ' As the enquiry lookup in ProcessAccountRouting: a 16-character BSB number is looked up by its two halves.
         Dim lcBsbNo As String = pcBsbNo.Trim
         Dim loCheck = If(lcBsbNo.Length = 16, CheckRoutes(poConn, pnTxCode, lcBsbNo.Substring(0, 8), lcBsbNo.Substring(8, 8)), CheckRoutes(poConn, pnTxCode, lcBsbNo))
         Return Tuple.Create(loCheck.Item1, loCheck.Item2)
     End Function
-    Private Function c59588e8ad4161b16d5c40c9bcc388737(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcBsbNo As String) As Tuple(Of Boolean, String)
+    Private Function CheckCreditRoutes(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcBsbNo As String) As Tuple(Of Boolean, String)
         Dim loCheck = CheckRoutes(poConn, pnTxCode, pcBsbNo)
         Return Tuple.Create(loCheck.Item1, loCheck.Item2)
     End Function
-    Private Function ccda4d251fadcf733d295f8347a88def6(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcBsbNo As String) As Tuple(Of Boolean, String)
+    Private Function CheckCreditAccountRoutes(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pcBsbNo As String) As Tuple(Of Boolean, String)
         Dim loCheck = CheckRoutes(poConn, pnTxCode, pcAccount, pcBsbNo)
         Return Tuple.Create(loCheck.Item1, loCheck.Item2)
     End Function
-    Private Function c8a84d7820d873bdabba7d44a7d9bec70(poConn As OracleConnection, pcTxRef As String, pnTxCode As Integer, pcRouteFlag As String) As Tuple(Of Boolean, String, String)
+    Private Function CheckDebitRoutes(poConn As OracleConnection, pcTxRef As String, pnTxCode As Integer, pcRouteFlag As String) As Tuple(Of Boolean, String, String)
         Return CheckRoutes(poConn, pnTxCode, pcTxRef)
     End Function
-    Private Function cc54a21069db219e1efafcaf39c978e2f(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pnTxType As Integer, pcOption As String, pcTxRef As String) As Tuple(Of Boolean, String, String, String)
+    Private Function CheckGroupRoutes(poConn As OracleConnection, pcAccount As String, pnTxCode As Integer, pnTxType As Integer, pcOption As String, pcTxRef As String) As Tuple(Of Boolean, String, String, String)
         Dim loCheck = CheckRoutes(poConn, pnTxCode, pcAccount, pcTxRef)
         Return Tuple.Create(loCheck.Item1, pcOption, loCheck.Item2, loCheck.Item3)
     End Function

@@ -14,12 +14,12 @@ Imports DevExpress.XtraEditors
 
 Namespace Global.A
 Partial Module [Function]
-    Public caba892bb844f360193018df6a320a782 As BasicHttpBinding
+    Public ServiceHttpBinding As BasicHttpBinding
     Public c7457ad9fea160df7dfdb04bba8169b89 As ce518afb645be3b4b7a64c691bcc35cb6
     Public ce4dc038864d223403afc3866e268177f As String
     Public c9e1d9eb1ef70a0b2b9ab74a7f540f22d As String
 
-    Public Function cb4afbb96febd08fe4c9fa5013ce1ff43(ByVal source As String) As DataTable
+    Public Function TextToDataTable(ByVal source As String) As DataTable
         Dim dt As New DataTable
         Dim lstRows As String() = Split(source.Replace(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(200229), "").Replace(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(200241), ""), ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4948761))
         Dim output As New List(Of String)
@@ -61,7 +61,7 @@ Partial Module [Function]
         Return dt
     End Function
 
-    Public Function cece048aa4b9946df0b389335373215a4(ByVal text As String) As String
+    Public Function HashTextSha256(ByVal text As String) As String
         Dim sha As SHA256 = SHA256.Create()
         Dim inputBytes() As Byte = System.Text.Encoding.Default.GetBytes(text)
         Dim outputBytes() As Byte = sha.ComputeHash(inputBytes)
@@ -71,7 +71,7 @@ Partial Module [Function]
         Next
         Return sb.ToString()
     End Function
-    Public Function c84743ab3fd80a217e86fb524f86ac151(ByVal data As Byte()) As String
+    Public Function HashBytesSha256(ByVal data As Byte()) As String
         Dim sha As SHA256 = SHA256.Create()
         Dim outputBytes = sha.ComputeHash(data)
         Dim sb As New System.Text.StringBuilder()
@@ -81,7 +81,7 @@ Partial Module [Function]
         Return sb.ToString()
     End Function
 
-    Public Function c883de9cbdf93a08a959f6cbce3ac81d0(ByVal plainText As String, ByVal keyText As String) As String
+    Public Function EncryptAesCbc(ByVal plainText As String, ByVal keyText As String) As String
         Dim rijndael As New RijndaelManaged()
         rijndael.Mode = CipherMode.CBC
         rijndael.Padding = PaddingMode.PKCS7
@@ -102,14 +102,14 @@ Partial Module [Function]
         End Using
         Return Convert.ToBase64String(encrypted)
     End Function
-    Public Function c1880a408da64bc7ef514925b9542a236(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean
+    Public Function CheckServerCertificate(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean
         If sslPolicyErrors = SslPolicyErrors.None Then
             Return True
         Else
             Return False
         End If
     End Function
-    Public Function ccdf1d4ae422f04ca420b788f1c91f8c6(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal captions As String)
+    Public Function SetGridViewCaptions(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal captions As String)
         Dim AllCaption As String = captions
         Dim ArrCaption As String() = Split(AllCaption, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(970285))
 
@@ -125,7 +125,7 @@ Partial Module [Function]
         Next
     End Function
 
-    Public Function cf9c2b27ff91ff875acb2c2d136542b74(ByVal table As DataTable, ByVal captions As String)
+    Public Function SetTableCaptions(ByVal table As DataTable, ByVal captions As String)
         Dim AllCaption As String = captions
         Dim ArrCaption As String() = Split(AllCaption, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(970285))
 
@@ -140,7 +140,7 @@ Partial Module [Function]
             table.Columns(i).Caption = ArrCaption(i)
         Next
     End Function
-    Public Function cff7a321c0c2d61cd2e66ad35eb3d358a(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView) As DataTable
+    Public Function GridViewToDataTable(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView) As DataTable
         Dim dt As New DataTable
 
         Dim colAdd As Integer = 0
@@ -169,10 +169,10 @@ Partial Module [Function]
                 dt.Rows(row)(col) = view.GetRowCellValue(row, dt.Columns(col).ColumnName.ToString)
             Next
         Next
-        cf9c2b27ff91ff875acb2c2d136542b74(dt, Ftmp)
+        SetTableCaptions(dt, Ftmp)
         Return dt
     End Function
-    Public Function c3801118a0dc4652b83cbc38b94cb5c30(ByVal body As String, ByVal path As String)
+    Public Function SendApiRequest(ByVal body As String, ByVal path As String)
         Try
             Dim strRet As String
             Dim myProxy As WebProxy = Nothing
@@ -181,7 +181,7 @@ Partial Module [Function]
             httpClientHandler.Proxy = myProxy
             '==End Truyen bang HttpClientHandler
 
-            ServicePointManager.ServerCertificateValidationCallback = AddressOf c1880a408da64bc7ef514925b9542a236
+            ServicePointManager.ServerCertificateValidationCallback = AddressOf CheckServerCertificate
             ServicePointManager.Expect100Continue = True
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12 Or SecurityProtocolType.Tls13
             Dim url As String = String.Concat(ConfigurationManager.AppSettings(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608546)), path)
@@ -213,21 +213,21 @@ Partial Module [Function]
             Return ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6608750) & ex.Message
         End Try
     End Function
-    Public Function c005acd7189a23d732a77e15c57fa2b96() As BasicHttpBinding
+    Public Function CreateHttpBinding() As BasicHttpBinding
         Try
-            caba892bb844f360193018df6a320a782 = New BasicHttpBinding
-            caba892bb844f360193018df6a320a782.MaxReceivedMessageSize = 2147483647
-            caba892bb844f360193018df6a320a782.ReaderQuotas.MaxArrayLength = 2147483647
-            caba892bb844f360193018df6a320a782.ReaderQuotas.MaxStringContentLength = 2147483647
-            caba892bb844f360193018df6a320a782.MaxBufferSize = 2147483647
-            caba892bb844f360193018df6a320a782.OpenTimeout = TimeSpan.FromHours(24)
-            caba892bb844f360193018df6a320a782.CloseTimeout = TimeSpan.FromHours(24)
-            caba892bb844f360193018df6a320a782.ReceiveTimeout = TimeSpan.FromHours(24)
-            caba892bb844f360193018df6a320a782.SendTimeout = TimeSpan.FromHours(24)
-            caba892bb844f360193018df6a320a782.TransferMode = System.ServiceModel.TransferMode.StreamedResponse
-            ServicePointManager.ServerCertificateValidationCallback = AddressOf c1880a408da64bc7ef514925b9542a236
-            caba892bb844f360193018df6a320a782.Security.Mode = BasicHttpSecurityMode.Transport
-            Return caba892bb844f360193018df6a320a782
+            ServiceHttpBinding = New BasicHttpBinding
+            ServiceHttpBinding.MaxReceivedMessageSize = 2147483647
+            ServiceHttpBinding.ReaderQuotas.MaxArrayLength = 2147483647
+            ServiceHttpBinding.ReaderQuotas.MaxStringContentLength = 2147483647
+            ServiceHttpBinding.MaxBufferSize = 2147483647
+            ServiceHttpBinding.OpenTimeout = TimeSpan.FromHours(24)
+            ServiceHttpBinding.CloseTimeout = TimeSpan.FromHours(24)
+            ServiceHttpBinding.ReceiveTimeout = TimeSpan.FromHours(24)
+            ServiceHttpBinding.SendTimeout = TimeSpan.FromHours(24)
+            ServiceHttpBinding.TransferMode = System.ServiceModel.TransferMode.StreamedResponse
+            ServicePointManager.ServerCertificateValidationCallback = AddressOf CheckServerCertificate
+            ServiceHttpBinding.Security.Mode = BasicHttpSecurityMode.Transport
+            Return ServiceHttpBinding
         Catch ex As Exception
             Return Nothing
         End Try
@@ -260,7 +260,7 @@ Partial Module [Function]
 
     End Sub
 
-    Public Function c9d9121183d13b4498113ffb0dea556ac(ByVal folderPath As String, ByVal fileName As String) As Boolean
+    Public Function UploadFileOverHttp(ByVal folderPath As String, ByVal fileName As String) As Boolean
         Try
             Dim query As String = ""
             If System.IO.File.Exists(System.IO.Path.Combine(folderPath, fileName)) = False Then
@@ -284,7 +284,7 @@ Partial Module [Function]
                 End If
                 Logger.WriteLog(LogCategory.Info, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1945034) & uploadUrl)
                 uploadUrl = uploadUrl.Replace(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5743831), "")
-                c8b568319c672c6bb7ca500c361a274f5.c3717b05b01cdcfdb18c03c5d6c951523 = New c8b568319c672c6bb7ca500c361a274f5().cf5adffa80c8bf794cfccd1fc61821283(ConfigurationManager.AppSettings(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6609446)))
+                c8b568319c672c6bb7ca500c361a274f5.RemoteServiceClient = New c8b568319c672c6bb7ca500c361a274f5().CreateRemoteClient(ConfigurationManager.AppSettings(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6609446)))
 
 
                 Dim client As New System.Net.WebClient
@@ -299,7 +299,7 @@ Partial Module [Function]
                 End Try
 
             Else
-                query = c8b568319c672c6bb7ca500c361a274f5.c0d0630c844250328e73fa3215c52e8b1
+                query = c8b568319c672c6bb7ca500c361a274f5.FileUploadUrl
                 Using client As New System.Net.WebClient
                     client.Headers.Add(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4943665), ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5486550))
                     Dim responseBytes As Byte() = client.UploadFile(query, System.IO.Path.Combine(folderPath, fileName)) 'Upload lên
@@ -311,7 +311,7 @@ Partial Module [Function]
             End If
 
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
             Return False
         End Try
     End Function

@@ -79,7 +79,7 @@ Class ServiceClientFactory
             Return DataClient
 
         Catch ex As Exception
-            c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Nothing)
             Return Nothing
         End Try
 
@@ -128,7 +128,7 @@ Class ServiceClientFactory
 
             Return DataClient
         Catch ex As Exception
-            c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Nothing)
         End Try
     End Function
     Public Function CloseClient() As Boolean

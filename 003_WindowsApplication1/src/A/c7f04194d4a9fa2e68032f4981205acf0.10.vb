@@ -15,7 +15,7 @@ Namespace Global.A
 Partial Module c7f04194d4a9fa2e68032f4981205acf0
 #Region "登入加密解密"
     '2022.08.18 AES 加密(OpenSSL相容)
-    Friend Function c56ef7eda3fdee0a4c717448a469bc49b(plainText As String) As String
+    Friend Function EncryptAesEcb(plainText As String) As String
         Try
             Dim plainBytes As Byte() = Encoding.UTF8.GetBytes(String.Format("{0}_{1}", plainText, DateTime.Now.Ticks.ToString.Substring(0, 6)))
             Dim passphrase As String = String.Format("{0}", "YOUR_AES_PASSPHRASE")
@@ -74,13 +74,13 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 #End Region
 
 #Region "IC專用TAX資料"
-    Public cc52f926452ea3fd5617d61538c4dc683 As String
-    Public c910b483c53b7d1c2575a3804527432cd As String '網址
-    Public caa67ea1abc383676e18e175a26f5852a As String '憑證序號
-    Public cb1a00d0ec62acbfb2221361303ab3dd9 As String '欄位編號
-    Public ce93c00e5232d301b2f87484d7552ab7c As String '密碼
+    Public TapApiVersion As String
+    Public TapServiceUrl As String '網址
+    Public TapCertificateSerial As String '憑證序號
+    Public TapFieldNumber As String '欄位編號
+    Public EncryptedTapPassword As String '密碼
 #End Region
-    Public Function c2dfa7a20282c38eaa82178069685748b() As String
+    Public Function WriteTerminalXml() As String
         Dim sql As String = String.Empty
         sql = "SELECT Company,ServiceProvider,VATNumber,Phone,PrinterCode,InvoiceType,POSNo,BoxNo,CachKY,CashVN,KeepInvoiceName,CashName,PrintCopies,SE,IT FROM InvoiceCashRegistersTerminals WHERE ROWNUM=1 "
         sql += "ORDER BY DisplaySequence "
@@ -109,7 +109,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         writer.Close()
         Dim encryptedXml As String = String.Empty
         '加密xml
-        encryptedXml = c56ef7eda3fdee0a4c717448a469bc49b(xmlText.ToString())
+        encryptedXml = EncryptAesEcb(xmlText.ToString())
 
         If Not Directory.Exists(System.AppDomain.CurrentDomain.BaseDirectory & "TAPPINGXML") Then
             Directory.CreateDirectory(System.AppDomain.CurrentDomain.BaseDirectory & "TAPPINGXML")
@@ -126,7 +126,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     End Function
 
 #Region "TAP資料"
-    Public Function cbb0b32d1f315533bf4468cfb98bf1111() As Integer
+    Public Function ImportTapCertificate() As Integer
         Try
             If Not SelectCertificateFile() Then Return 0
 
@@ -141,7 +141,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             End If
 
             Dim settings As String = GetCertificateSettings() 'IC憑證設定檔案
-            Dim result As Integer = c6fed5ebee57f1c32260f976a45f3a2b4.c9272b5c8eb4e455f7ba0bd15c8d449c0(settings, "申請,Maketax[TAPPINGINVOICECAMAKERTAX]", My.Forms.frmMenu.Cmdlg.FileName)
+            Dim result As Integer = DatabaseCalls.c9272b5c8eb4e455f7ba0bd15c8d449c0(settings, "申請,Maketax[TAPPINGINVOICECAMAKERTAX]", My.Forms.frmMenu.Cmdlg.FileName)
             If result > 0 Then '有資料
                 ShowMessage("資料已更新成功")
             Else
@@ -213,11 +213,11 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 #End Region
 
 #Region "TAP簽章"
-    Public Function c2b289e82b1e2864d6d4d0e56ec94acc8(taxId As String, companyNumber As String, invoiceNumber As String,
+    Public Function RequestTapSignature(taxId As String, companyNumber As String, invoiceNumber As String,
             invoiceDate As String, ownerForm As DevExpress.XtraEditors.XtraForm, Optional showDetail As Boolean = False,
             Optional extra As String = "") As String
         Try
-            Dim password As String = DecryptPassword(ce93c00e5232d301b2f87484d7552ab7c)
+            Dim password As String = DecryptPassword(EncryptedTapPassword)
             Dim response As String
             '變更.net呼叫
             If c7457ad9fea160df7dfdb04bba8169b89 <> ce518afb645be3b4b7a64c691bcc35cb6.ca5cd435a7e6ca175249e45aa842b20b2 Then
@@ -241,8 +241,8 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     Private Function CallCheckService(taxId As String, companyNumber As String, invoiceNumber As String,
             invoiceDate As String, password As String) As String
         Return _
-                c8b568319c672c6bb7ca500c361a274f5.c3717b05b01cdcfdb18c03c5d6c951523.pancheckwithAPI(taxId, companyNumber, invoiceNumber, invoiceDate,
-                                                                                         c910b483c53b7d1c2575a3804527432cd, caa67ea1abc383676e18e175a26f5852a, cb1a00d0ec62acbfb2221361303ab3dd9, password, cc52f926452ea3fd5617d61538c4dc683)
+                c8b568319c672c6bb7ca500c361a274f5.RemoteServiceClient.pancheckwithAPI(taxId, companyNumber, invoiceNumber, invoiceDate,
+                                                                                         TapServiceUrl, TapCertificateSerial, TapFieldNumber, password, TapApiVersion)
     End Function
 
     'org.net呼叫
@@ -258,7 +258,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             Using store As New X509Store()
                 store.Open(OpenFlags.[ReadOnly])
 
-                Return store.Certificates.Find(X509FindType.FindBySerialNumber, caa67ea1abc383676e18e175a26f5852a, False)(0)
+                Return store.Certificates.Find(X509FindType.FindBySerialNumber, TapCertificateSerial, False)(0)
             End Using
         Else
             Dim certificatePath As String = Path.Combine(Application.StartupPath, "TAP.p12")
@@ -285,19 +285,19 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     End Function
 
     Private Function PostSignedPayload(payload As String, certificate As X509Certificate2) As String
-        Dim request As HttpWebRequest = DirectCast(WebRequest.Create(c910b483c53b7d1c2575a3804527432cd.Trim()), HttpWebRequest)
+        Dim request As HttpWebRequest = DirectCast(WebRequest.Create(TapServiceUrl.Trim()), HttpWebRequest)
         ServicePointManager.Expect100Continue = True
         ServicePointManager.DefaultConnectionLimit = 9999
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12 Or SecurityProtocolType.Tls13
-        ServicePointManager.ServerCertificateValidationCallback = AddressOf c78c767074495a16d72c1760971b377c4
+        ServicePointManager.ServerCertificateValidationCallback = AddressOf CheckTapServerCertificate
 
         Dim taxDate As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-        Dim token As String = cb1a00d0ec62acbfb2221361303ab3dd9 & "" & Now.ToString("yyyyMMddHHmmss")
+        Dim token As String = TapFieldNumber & "" & Now.ToString("yyyyMMddHHmmss")
 
         Dim payloadBytes As Byte() = Encoding.UTF8.GetBytes(payload)
 
         request.Method = "POST"
-        request.Headers.Add("fieldNumber", cb1a00d0ec62acbfb2221361303ab3dd9)
+        request.Headers.Add("fieldNumber", TapFieldNumber)
         request.Headers.Add("creatorSource", "F")
         request.Headers.Add("taxdate", taxDate)
         request.Headers.Add("token", token)
@@ -320,7 +320,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         If String.IsNullOrEmpty(response) OrElse response.Substring(0, 2) <> "OK" Then
             Dim answer As DialogResult = XtraMessageBox.Show("calTPEsignerror結果錯誤", "Maketax") : Return ""
         End If
-        Dim resultTable As DataTable = cb4afbb96febd08fe4c9fa5013ce1ff43(response.Substring(3))
+        Dim resultTable As DataTable = TextToDataTable(response.Substring(3))
         Dim queryResult As String = resultTable.Rows(0)("query").ToString()
         If queryResult <> "F" Then
             c3e585bcdbb0fda5622e3c3b6346c9979(queryResult) : Return ""

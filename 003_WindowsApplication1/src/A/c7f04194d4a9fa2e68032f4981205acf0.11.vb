@@ -119,7 +119,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             End If
         Catch ex As Exception
             ' Fields assigned before the failure keep their new values.
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
             Logger.WriteLog(LogCategory.Debug, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6607799))
         End Try
     End Sub

@@ -20,23 +20,23 @@ Imports CCMService.Common.DBEnum
 Namespace Global.A
 Partial Module c7f04194d4a9fa2e68032f4981205acf0
     Public c7457ad9fea160df7dfdb04bba8169b89 As ce518afb645be3b4b7a64c691bcc35cb6
-    Public ce5e8b0f8e50cced981c60adbff5b6a8f As String
-    Public c74fbbcea1f7cab9c4ae6d7f2590d5c99 As String
-    Public ce03666fac0abc2e8c311528751e0dcd2() As String
-    Public c3a4cdbe7f3010c666394c4aeb7785263 As String
+    Public mcLoginUserName As String
+    Public mcLoginPassword As String
+    Public mcDataStrings() As String
+    Public UpdateFolder As String
 
-    Public c596efb06406ad732749e7802ed08e9f6 As String
-    Public c3c9880bbbf6379889bff068f42c229d6 As String 'thông tin đường dẫn lưu trữ trên sftp
-    Public c6270493c49834ab7088042d4f9f196ed As String
-    Public c1cf5bde020dc3ea5fa1e91ca18c14e90 As String
-    Public c5d476bc01fcac384d4bc052190fc349f As String
+    Public LocalWorkFolder As String
+    Public RemoteFtpServer As String 'thông tin đường dẫn lưu trữ trên sftp
+    Public RemoteFtpUser As String
+    Public RemoteFtpPassword As String
+    Public RemoteFtpPort As String
     Public c287b4ebc67f05457df9ce217e7c713aa As String
-    Public c7ed8686e07fc409d4bfffda6a2e70b9b As Boolean
-    Public c45cba3f84fa2186cfc8730fbd5d84fe5 As Boolean 'tồn tại kết nối
+    Public RemoteFtpPassive As Boolean
+    Public RemoteFtpKeepAlive As Boolean 'tồn tại kết nối
     Public ce4dc038864d223403afc3866e268177f As String
     Public c9e1d9eb1ef70a0b2b9ab74a7f540f22d As String
 
-    Public Sub cfd2dcab4b2919e43a680ff816620618f(ByRef version As String, ByRef requestTarget As String, ByRef detailId As String)
+    Public Sub UpdateVersionForDetail(ByRef version As String, ByRef requestTarget As String, ByRef detailId As String)
         Try
             Dim versionText As String = version
             'cập nhật version
@@ -45,10 +45,10 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             parameters.Add("vApplication")
             parameters.Add("CC Manager")
             parameters.Add("vVersion=" + versionText)
-            parameters.Add("vUpdateFolder=" + c3a4cdbe7f3010c666394c4aeb7785263)
-            ' ce03666fac0abc2e8c311528751e0dcd2 must hold at least one element, or this index
+            parameters.Add("vUpdateFolder=" + UpdateFolder)
+            ' mcDataStrings must hold at least one element, or this index
             ' throws.
-            Dim result As String = c6fed5ebee57f1c32260f976a45f3a2b4.c82dbd871a380ed9d576989a0d036527b(requestTarget, parameters, ce5e8b0f8e50cced981c60adbff5b6a8f, c74fbbcea1f7cab9c4ae6d7f2590d5c99, ce03666fac0abc2e8c311528751e0dcd2(0), 1)
+            Dim result As String = DatabaseCalls.c82dbd871a380ed9d576989a0d036527b(requestTarget, parameters, mcLoginUserName, mcLoginPassword, mcDataStrings(0), 1)
             Dim parts As String() = Split(result, "|")
             'nếu thực hiện update thất bại
             If Not result.Substring(0, 2) = "OK" Then
@@ -58,7 +58,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 ' This needs a "|" in the reply, otherwise parts(1) is out of range.
                 savedPath = parts(1).ToString().Trim()
                 ' If storing the returned path fails, the method stops before the follow-up call.
-                Dim stored As Boolean = c74af6611198567685d809452b05fd79f(c596efb06406ad732749e7802ed08e9f6, savedPath)
+                Dim stored As Boolean = c74af6611198567685d809452b05fd79f(LocalWorkFolder, savedPath)
                 If stored = False Then
                     Exit Sub
                 End If
@@ -72,10 +72,10 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     lineNumber = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
-            Dim logged = cd216a9d82810d414a8a47dcaf00300dd(lineNumber, ex.Message, "7f04194d4a9fa2e68032f4981205acf0", "c7f04194d4a9fa2e68032f4981205acf0.vb", ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
+            Dim logged = ReportErrorDetails(lineNumber, ex.Message, "7f04194d4a9fa2e68032f4981205acf0", "c7f04194d4a9fa2e68032f4981205acf0.vb", mcLoginUserName, Nothing)
         End Try
     End Sub
-    Public Sub c4cd5a2f38de06a40eb82483d3b285e9a(ByRef version As String, ByRef description As String, ByRef requestTarget As String)
+    Public Sub UpdateVersionWithDescription(ByRef version As String, ByRef description As String, ByRef requestTarget As String)
 
         Dim versionText As String = version
         'cập nhật version
@@ -85,8 +85,8 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         parameters.Add("CC Manager")
         parameters.Add("vVersion=" + versionText)
         parameters.Add("vDescriptions=" + description)
-        parameters.Add("vUpdateFolder=" + c3a4cdbe7f3010c666394c4aeb7785263)
-        Dim result As String = c6fed5ebee57f1c32260f976a45f3a2b4.c82dbd871a380ed9d576989a0d036527b(requestTarget, parameters, ce5e8b0f8e50cced981c60adbff5b6a8f, c74fbbcea1f7cab9c4ae6d7f2590d5c99, ce03666fac0abc2e8c311528751e0dcd2(0), 1)
+        parameters.Add("vUpdateFolder=" + UpdateFolder)
+        Dim result As String = DatabaseCalls.c82dbd871a380ed9d576989a0d036527b(requestTarget, parameters, mcLoginUserName, mcLoginPassword, mcDataStrings(0), 1)
         Dim parts As String() = Split(result, "|")
         'nếu thực hiện update thất bại
         If Not result.Substring(0, 2) = "OK" Then
@@ -94,7 +94,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             Exit Sub
         Else
             savedPath = parts(1).ToString().Trim()
-            Dim stored As Boolean = c74af6611198567685d809452b05fd79f(c596efb06406ad732749e7802ed08e9f6, savedPath)
+            Dim stored As Boolean = c74af6611198567685d809452b05fd79f(LocalWorkFolder, savedPath)
             If stored = False Then
                 Exit Sub
             End If
@@ -102,7 +102,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         End If
     End Sub
     'xóa tất cả temp khi xóa tài liệu
-    Public Sub c4d5fd1671596a37a40463342fca66578(documentId As String)
+    Public Sub DeletePreviewFiles(documentId As String)
         Try
             Dim pathPreview = Application.StartupPath & "\" & cff87ee605a5203cfe910008a73b98e4e("\Preview") & ""
             ' With no Preview folder there is nothing cached, so the method returns quietly.
@@ -125,12 +125,12 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     lineNumber = CInt(System.Text.RegularExpressions.Regex.Match(ex.StackTrace, "line\s(\d+)", System.Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Groups(1).Value)
                 End If
             End If
-            Dim logged = cd216a9d82810d414a8a47dcaf00300dd(lineNumber, ex.Message, "7f04194d4a9fa2e68032f4981205acf0", "c7f04194d4a9fa2e68032f4981205acf0.vb", ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
+            Dim logged = ReportErrorDetails(lineNumber, ex.Message, "7f04194d4a9fa2e68032f4981205acf0", "c7f04194d4a9fa2e68032f4981205acf0.vb", mcLoginUserName, Nothing)
         End Try
     End Sub
 
 
-    Public Sub cd84d0529e5e4992633aa75a1a05ddc15()
+    Public Sub ReleaseProcessMemory()
         Try
             Dim currentProcess = Diagnostics.Process.GetCurrentProcess()
             ' Both working-set limits drop by one byte, which can make Windows trim pages from the
@@ -145,7 +145,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' <summary>
     ''' Returns nine letters from A to Z, or "" if anything throws.
     ''' </summary>
-    Public Function c2ad1a43d2c1dd92dae488fb759ff30df() As String
+    Public Function MakeRandomCode() As String
         Try
             ' A new Random is seeded from the clock, so calls made within the same tick can
             ' produce the same code.
@@ -168,7 +168,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' <summary>
     ''' Uploads localFolder\fileName over HTTP, SFTP or FTP. Returns False on any exception.
     ''' </summary>
-    Public Function c4b9281c16102dabf325400a175ee0156(ByVal localFolder As String, ByVal fileName As String) As Boolean
+    Public Function UploadDocumentFile(ByVal localFolder As String, ByVal fileName As String) As Boolean
         Dim targetPath As String = ""
         Dim vtruyen As String = ""
         Dim userName As String = ""
@@ -176,7 +176,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         Dim subFolder As String = ""
         Try
             ' This defaults to False, so every early Exit Function reports failure.
-            c4b9281c16102dabf325400a175ee0156 = False
+            UploadDocumentFile = False
 5:          If fileName.ToString().Substring(0, 1) = "\" Then
 6:              fileName = fileName.ToString().Substring(1)
 7:          End If
@@ -203,31 +203,31 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 4:          End If
             If c7457ad9fea160df7dfdb04bba8169b89 = ce518afb645be3b4b7a64c691bcc35cb6.ca5cd435a7e6ca175249e45aa842b20b2 And c287b4ebc67f05457df9ce217e7c713aa = "LDY" Then
                 Dim client As New WebClient()
-                ' Placeholder {4} is filled with 1 or 0 from c7ed8686e07fc409d4bfffda6a2e70b9b.
-                Dim uploadPath = String.Format("/update/version_3004.0.7.3/NEW/VELTELIX_Module/{4}/VELTELIX_files/VELTELIX_downloads/CCM4/tailieu/{0}/{1}_{2}_{3}", vtruyen, subFolder, userName, vmk, IIf(c7ed8686e07fc409d4bfffda6a2e70b9b, 1, 0), IIf(c45cba3f84fa2186cfc8730fbd5d84fe5, 1, 0), groupCode)
-                Dim response = client.UploadFile(c8b568319c672c6bb7ca500c361a274f5.cf37bfb8c5c420395be62a3a01075f576.ToUpper.Replace("WWW.", "") & uploadPath, Path.Combine(localFolder, fileName))
+                ' Placeholder {4} is filled with 1 or 0 from RemoteFtpPassive.
+                Dim uploadPath = String.Format("/update/version_3004.0.7.3/NEW/VELTELIX_Module/{4}/VELTELIX_files/VELTELIX_downloads/CCM4/tailieu/{0}/{1}_{2}_{3}", vtruyen, subFolder, userName, vmk, IIf(RemoteFtpPassive, 1, 0), IIf(RemoteFtpKeepAlive, 1, 0), groupCode)
+                Dim response = client.UploadFile(c8b568319c672c6bb7ca500c361a274f5.ServiceBaseUrl.ToUpper.Replace("WWW.", "") & uploadPath, Path.Combine(localFolder, fileName))
                 Return True
             End If
             ' A value shorter than four characters throws here and the function returns False
             ' through the Catch. Because of Option Compare Text, "sftp" also selects this branch.
-            If Trim(c3c9880bbbf6379889bff068f42c229d6).Substring(0, 4) = "SFTP" Then
-                c4b9281c16102dabf325400a175ee0156 = cfd8591e0ab290192de111e645d8dd5c6(Trim(localFolder) & "\" & Trim(fileName), Trim(fileName), Val(c5d476bc01fcac384d4bc052190fc349f.Trim()), c3c9880bbbf6379889bff068f42c229d6, c6270493c49834ab7088042d4f9f196ed, c1cf5bde020dc3ea5fa1e91ca18c14e90, "Upload", Nothing)
+            If Trim(RemoteFtpServer).Substring(0, 4) = "SFTP" Then
+                UploadDocumentFile = CopyFileOverSftp(Trim(localFolder) & "\" & Trim(fileName), Trim(fileName), Val(RemoteFtpPort.Trim()), RemoteFtpServer, RemoteFtpUser, RemoteFtpPassword, "Upload", Nothing)
                 targetPath = Trim(localFolder) & "\" & Trim(fileName)
             Else
                 Dim request As FtpWebRequest
                 ' Option Compare Text makes the "nte" test case-insensitive.
-                If c5d476bc01fcac384d4bc052190fc349f.Trim() = "" Or c5d476bc01fcac384d4bc052190fc349f = "nte" Then
+                If RemoteFtpPort.Trim() = "" Or RemoteFtpPort = "nte" Then
                     request = FtpWebRequest.Create(Trim(vtruyen) & Trim(fileName))
-                    targetPath = Trim(c3c9880bbbf6379889bff068f42c229d6) & Trim(fileName)
+                    targetPath = Trim(RemoteFtpServer) & Trim(fileName)
                 Else
-                    request = FtpWebRequest.Create(Trim(vtruyen).TrimEnd("/") & "/" & c5d476bc01fcac384d4bc052190fc349f.Trim() & "/" & Trim(fileName))
-                    targetPath = Trim(c3c9880bbbf6379889bff068f42c229d6).TrimEnd("/") & "/" & c5d476bc01fcac384d4bc052190fc349f.Trim() & "/" & Trim(fileName)
+                    request = FtpWebRequest.Create(Trim(vtruyen).TrimEnd("/") & "/" & RemoteFtpPort.Trim() & "/" & Trim(fileName))
+                    targetPath = Trim(RemoteFtpServer).TrimEnd("/") & "/" & RemoteFtpPort.Trim() & "/" & Trim(fileName)
                 End If
                 Dim credentialText = String.Format("{0}\{1}", userName, vmk)
                 request.Credentials = New NetworkCredential(userName, vmk)
                 request.Method = WebRequestMethods.Ftp.UploadFile
-                request.UsePassive = c7ed8686e07fc409d4bfffda6a2e70b9b
-                request.KeepAlive = c45cba3f84fa2186cfc8730fbd5d84fe5
+                request.UsePassive = RemoteFtpPassive
+                request.KeepAlive = RemoteFtpKeepAlive
                 ' Nothing disables proxy use, so the FTP request goes straight to the server.
                 request.Proxy = Nothing
                 ' The whole file is held in memory before it is sent.
@@ -242,9 +242,9 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 Return True
             End If
             ' Only the SFTP branch reaches this line, so it returns that helper's result.
-            Return c4b9281c16102dabf325400a175ee0156
+            Return UploadDocumentFile
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
             ' targetPath is still "" if the failure happened before a branch set it.
             Logger.WriteLog(LogCategory.Information, "Lỗi: " & targetPath)
             Return False

@@ -19,23 +19,23 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' This and the next three fields are the second server's settings, passed to Ftptransfer when
     ''' forwarding.
     ''' </summary>
-    Public ca9e984241363fa8ccee84c5251c83445 As String
-    Public cc4051386ce2e4032f6ca3ff3ad021782 As String
-    Public cce40f4d06aef88719ca19d7afd779fdf As String
-    Public c0fc748bc26453777a42bddc9668994b9 As String
+    Public SecondFtpHost As String
+    Public SecondFtpUser As String
+    Public SecondFtpPassword As String
+    Public SecondFtpPort As String
 
     ''' <summary>
     ''' Uploads one file to the configured remote server and returns True on success. An empty host
     ''' shows a prompt and returns False, and any exception is logged and returns False.
     ''' </summary>
-    Public Function cb79709a5f2558736af1ce35c73716d57(ByVal localPath As String, ByVal fileName As String) As Boolean
+    Public Function UploadFileToRemote(ByVal localPath As String, ByVal fileName As String) As Boolean
         Dim fullPath As String = ""
         Dim transferPath As String = ""
 
         ' Every branch, including the forward to a second server, runs inside this Try, so a
         ' failure anywhere becomes False.
         Try
-1:          If c3c9880bbbf6379889bff068f42c229d6 = "" Then 'ไม่พาท
+1:          If RemoteFtpServer = "" Then 'ไม่พาท
 2:              Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("กรุณาใส่ Path จัดเก็บ File", "แจ้งเตือน")
 3:              Exit Function
             End If
@@ -54,17 +54,17 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                 Using f As New System.Net.WebClient
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "UploadFile " & localPath)
-                CCMService.Common.Logger.WriteLog(LogCategory.FTP, "User " & c3c9880bbbf6379889bff068f42c229d6)
+                CCMService.Common.Logger.WriteLog(LogCategory.FTP, "User " & RemoteFtpServer)
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "Password " & "****")
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "remoteFile " & "****")
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "localfile " & "****")
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "Pathfile " & pathFile)
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "")
 
-                Dim hostEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(c3c9880bbbf6379889bff068f42c229d6)
-                Dim portEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(c5d476bc01fcac384d4bc052190fc349f)
-                Dim userEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(c6270493c49834ab7088042d4f9f196ed)
-                Dim passwordEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(c1cf5bde020dc3ea5fa1e91ca18c14e90)
+                Dim hostEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(RemoteFtpServer)
+                Dim portEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(RemoteFtpPort)
+                Dim userEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(RemoteFtpUser)
+                Dim passwordEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(RemoteFtpPassword)
 
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "")
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "User " & hostEncrypt)
@@ -88,48 +88,48 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
                 ' Query values in order: user=host, pwd=port, pathFolder=user, fileName=password.
                 ' The two flags become 1 or 0.
-                Dim url As String = String.Format("/boscom_upload.aspx?user={0}&pwd={1}&pathFolder={2}&fileName={3}&UseDefaultCredential={4}&KeepAlive={5}&path={6}", hostEncrypt, portEncrypt, userEncrypt.Trim(), passwordEncrypt.Trim(), IIf(c7ed8686e07fc409d4bfffda6a2e70b9b, 1, 0), IIf(c45cba3f84fa2186cfc8730fbd5d84fe5, 1, 0), pathFile)
+                Dim url As String = String.Format("/boscom_upload.aspx?user={0}&pwd={1}&pathFolder={2}&fileName={3}&UseDefaultCredential={4}&KeepAlive={5}&path={6}", hostEncrypt, portEncrypt, userEncrypt.Trim(), passwordEncrypt.Trim(), IIf(RemoteFtpPassive, 1, 0), IIf(RemoteFtpKeepAlive, 1, 0), pathFile)
                 CCMService.Common.Logger.WriteLog(LogCategory.FTP, "c39bee96cc7819c3d36434477afb71bdf: " & System.Configuration.ConfigurationManager.AppSettings("UrlRemoteOCI") & "/boscom_upload.aspx")
 
                 ' The base address is upper-cased and a looked-up fragment is removed before the
                 ' query is appended.
-                Dim byteArr() As Byte = f.UploadFile(c8b568319c672c6bb7ca500c361a274f5.cf37bfb8c5c420395be62a3a01075f576.ToUpper.Replace(c66e7f00846d99edbab92739af19a48da.c345995ad21a0871329def4c607287960("59"), "") & url, Path.Combine(localPath, fileName & ".txt"))
+                Dim byteArr() As Byte = f.UploadFile(c8b568319c672c6bb7ca500c361a274f5.ServiceBaseUrl.ToUpper.Replace(c66e7f00846d99edbab92739af19a48da.c345995ad21a0871329def4c607287960("59"), "") & url, Path.Combine(localPath, fileName & ".txt"))
                 End Using
 
                 fullPath = Trim(localPath) & "\" & Trim(fileName)
-                cb79709a5f2558736af1ce35c73716d57 = True
+                UploadFileToRemote = True
 
             Else
 
                 ' A host shorter than four characters throws here, and the Catch returns False.
-                If Trim(c3c9880bbbf6379889bff068f42c229d6).Substring(0, 4) = "sftp" Then
+                If Trim(RemoteFtpServer).Substring(0, 4) = "sftp" Then
                     ' The port is compared both as text and as a number, so both "" and "0" stop
                     ' with a prompt.
-                    If c5d476bc01fcac384d4bc052190fc349f = "" OrElse c5d476bc01fcac384d4bc052190fc349f = 0 Then 'ไม่ใส่ Port  remote มา
+                    If RemoteFtpPort = "" OrElse RemoteFtpPort = 0 Then 'ไม่ใส่ Port  remote มา
                         Dim result As DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show("กรุณาใส่ Port Remote Example sftp://x.x.x.x:22 ")
-                        cb79709a5f2558736af1ce35c73716d57 = False
+                        UploadFileToRemote = False
                         Exit Function
                     End If
 
                     CCMService.Common.Logger.WriteLog(LogCategory.FTP, "Step SFTP Start")
                     ' Val reads the leading number, so " 22 " gives 22 and "22x" also gives 22.
-                    cb79709a5f2558736af1ce35c73716d57 = cfd8591e0ab290192de111e645d8dd5c6(Trim(localPath) & "\" & Trim(fileName), Trim(fileName), CInt(Val(c5d476bc01fcac384d4bc052190fc349f.Trim())), c3c9880bbbf6379889bff068f42c229d6, c6270493c49834ab7088042d4f9f196ed, c1cf5bde020dc3ea5fa1e91ca18c14e90, "Download", Nothing)
+                    UploadFileToRemote = CopyFileOverSftp(Trim(localPath) & "\" & Trim(fileName), Trim(fileName), CInt(Val(RemoteFtpPort.Trim())), RemoteFtpServer, RemoteFtpUser, RemoteFtpPassword, "Download", Nothing)
 
                     fullPath = Trim(localPath) & "\" & Trim(fileName)
                 Else
                     Dim webRequest As System.Net.FtpWebRequest
-                    If c5d476bc01fcac384d4bc052190fc349f.Trim() = "" Or c5d476bc01fcac384d4bc052190fc349f = "null" Then 'ไม่พาท
-8:                      webRequest = System.Net.FtpWebRequest.Create(Trim(c3c9880bbbf6379889bff068f42c229d6) & Trim(fileName))
-                        fullPath = Trim(c3c9880bbbf6379889bff068f42c229d6) & Trim(fileName)
+                    If RemoteFtpPort.Trim() = "" Or RemoteFtpPort = "null" Then 'ไม่พาท
+8:                      webRequest = System.Net.FtpWebRequest.Create(Trim(RemoteFtpServer) & Trim(fileName))
+                        fullPath = Trim(RemoteFtpServer) & Trim(fileName)
                     Else
-                        webRequest = System.Net.FtpWebRequest.Create(Trim(c3c9880bbbf6379889bff068f42c229d6).TrimEnd("/"c) & "/" & c5d476bc01fcac384d4bc052190fc349f.Trim() & "/" & Trim(fileName))
-                        fullPath = Trim(c3c9880bbbf6379889bff068f42c229d6).TrimEnd("/"c) & "/" & c5d476bc01fcac384d4bc052190fc349f.Trim() & "/" & Trim(fileName)
+                        webRequest = System.Net.FtpWebRequest.Create(Trim(RemoteFtpServer).TrimEnd("/"c) & "/" & RemoteFtpPort.Trim() & "/" & Trim(fileName))
+                        fullPath = Trim(RemoteFtpServer).TrimEnd("/"c) & "/" & RemoteFtpPort.Trim() & "/" & Trim(fileName)
                     End If
 
-10:                 webRequest.Credentials = New Net.NetworkCredential(c6270493c49834ab7088042d4f9f196ed, c1cf5bde020dc3ea5fa1e91ca18c14e90)
+10:                 webRequest.Credentials = New Net.NetworkCredential(RemoteFtpUser, RemoteFtpPassword)
 11:                 webRequest.Method = System.Net.WebRequestMethods.Ftp.UploadFile
-                    webRequest.UsePassive = c7ed8686e07fc409d4bfffda6a2e70b9b
-                    webRequest.KeepAlive = c45cba3f84fa2186cfc8730fbd5d84fe5
+                    webRequest.UsePassive = RemoteFtpPassive
+                    webRequest.KeepAlive = RemoteFtpKeepAlive
 
 12:                 Const k64 As Integer = 10 * 1024
 13:                 webRequest.Proxy = Nothing
@@ -150,7 +150,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     End Using
 
 19:                 webRequest.Abort()
-                    cb79709a5f2558736af1ce35c73716d57 = True
+                    UploadFileToRemote = True
 
                 End If
             End If
@@ -158,22 +158,22 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             ' Forwarding happens only in this mode with item 16 = "MPW_DBF" and a second host
             ' different from the first. Its result replaces the first upload's result.
             If c7457ad9fea160df7dfdb04bba8169b89 = ce518afb645be3b4b7a64c691bcc35cb6.ca5cd435a7e6ca175249e45aa842b20b2 And cf2fd4b0a9b1f2b5c5f32e94d8fce1433(16) = "MPW_DBF" Then
-                If Trim(ca9e984241363fa8ccee84c5251c83445) <> Trim(c3c9880bbbf6379889bff068f42c229d6) Then
-                    cb79709a5f2558736af1ce35c73716d57 = c8b568319c672c6bb7ca500c361a274f5.c3717b05b01cdcfdb18c03c5d6c951523.Ftptransfer(ca9e984241363fa8ccee84c5251c83445, cc4051386ce2e4032f6ca3ff3ad021782, cce40f4d06aef88719ca19d7afd779fdf, c0fc748bc26453777a42bddc9668994b9, transferPath, fileName)
+                If Trim(SecondFtpHost) <> Trim(RemoteFtpServer) Then
+                    UploadFileToRemote = c8b568319c672c6bb7ca500c361a274f5.RemoteServiceClient.Ftptransfer(SecondFtpHost, SecondFtpUser, SecondFtpPassword, SecondFtpPort, transferPath, fileName)
                     Exit Function
                 End If
             End If
-            cb79709a5f2558736af1ce35c73716d57 = cb79709a5f2558736af1ce35c73716d57
+            UploadFileToRemote = UploadFileToRemote
 
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
             CCMService.Common.Logger.WriteLog(LogCategory.FTP, "Error FtpWrite  Easy " & fullPath)
-            cb79709a5f2558736af1ce35c73716d57 = False
+            UploadFileToRemote = False
         End Try
 
     End Function
 
-    Public Function cf0573050d03b4ef8f54097e83996b857(ByVal sourceFtpFullPath As String, Optional ByVal fileName As String = Nothing,
+    Public Function GetRemoteFileSize(ByVal sourceFtpFullPath As String, Optional ByVal fileName As String = Nothing,
                                   Optional ByVal extraPath As String = Nothing) As Tuple(Of Boolean, Integer)
         If sourceFtpFullPath.ToUpper().Contains("SFTP://") Then
             Dim isComplete As Boolean = False
@@ -186,16 +186,16 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 If (cf2fd4b0a9b1f2b5c5f32e94d8fce1433(16) = "MPW_DBF" Or
                         cf2fd4b0a9b1f2b5c5f32e94d8fce1433(16) = "OCI" Or
                         cf2fd4b0a9b1f2b5c5f32e94d8fce1433(16) = "SCB") And
-                        (c5d476bc01fcac384d4bc052190fc349f = 23 Or c5d476bc01fcac384d4bc052190fc349f = 998 Or
-                        c5d476bc01fcac384d4bc052190fc349f = 22) And
-                    (Trim(c3c9880bbbf6379889bff068f42c229d6).Substring(0, 4) = "sftp") Then
+                        (RemoteFtpPort = 23 Or RemoteFtpPort = 998 Or
+                        RemoteFtpPort = 22) And
+                    (Trim(RemoteFtpServer).Substring(0, 4) = "sftp") Then
 
                     CCMService.Common.Logger.WriteLog(LogCategory.FTP, "Step SFTP FtpGetFileSize -  Not Found " & fileName)
 
                     Return New Tuple(Of Boolean, Integer)(False, 0)
                 End If
 
-                Dim connectResult As Tuple(Of Chilkat.SFtp, Boolean) = c894b93f1ce0fbda5e88a7f560e250a14(c3c9880bbbf6379889bff068f42c229d6, c5d476bc01fcac384d4bc052190fc349f, c6270493c49834ab7088042d4f9f196ed, c1cf5bde020dc3ea5fa1e91ca18c14e90)
+                Dim connectResult As Tuple(Of Chilkat.SFtp, Boolean) = ConnectSftpServer(RemoteFtpServer, RemoteFtpPort, RemoteFtpUser, RemoteFtpPassword)
 
                 If (Not connectResult.Item2) Then
 
@@ -218,7 +218,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     Return New Tuple(Of Boolean, Integer)(False, 0)
                 End If
             Catch ex As Exception
-                c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+                ReportException(ex, Nothing)
                 Return New Tuple(Of Boolean, Integer)(False, 0)
             Finally
                 ' Runs on the early Returns too, so every opened connection is closed.
@@ -239,9 +239,9 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 Dim url As String = ""
 
                 Dim fileExistSize As Integer
-                Dim userEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(c6270493c49834ab7088042d4f9f196ed)
-                Dim pwdEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(c1cf5bde020dc3ea5fa1e91ca18c14e90)
-                fileExistSize = c8b568319c672c6bb7ca500c361a274f5.c3717b05b01cdcfdb18c03c5d6c951523.FtpFileExistSize(userEncrypt, pwdEncrypt, sourceFtpFullPath, fileName)
+                Dim userEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(RemoteFtpUser)
+                Dim pwdEncrypt As String = WindowsApplication1.CryptingEngine.Encrypt(RemoteFtpPassword)
+                fileExistSize = c8b568319c672c6bb7ca500c361a274f5.RemoteServiceClient.FtpFileExistSize(userEncrypt, pwdEncrypt, sourceFtpFullPath, fileName)
 
                 ' Only a positive size counts as found. Zero is reported as absent.
                 If fileExistSize > 0 Then
@@ -252,7 +252,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             Else
                 Dim webRequest As System.Net.FtpWebRequest = System.Net.FtpWebRequest.Create(sourceFtpFullPath)
 
-                webRequest.Credentials = New Net.NetworkCredential(c6270493c49834ab7088042d4f9f196ed, c1cf5bde020dc3ea5fa1e91ca18c14e90)
+                webRequest.Credentials = New Net.NetworkCredential(RemoteFtpUser, RemoteFtpPassword)
                 ' The server's reply to SIZE arrives in ContentLength.
                 webRequest.Method = "SIZE" 'ระบุตองการบอกขนาดของไฟล
                 webRequest.UseBinary = True
@@ -278,7 +278,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     If response IsNot Nothing AndAlso response.StatusCode = 550 Then 'File not found or no permission
                         Return New Tuple(Of Boolean, Integer)(False, 0)
                     Else
-                        c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+                        ReportException(ex, Nothing)
                         Return New Tuple(Of Boolean, Integer)(False, 0)
                     End If
                 Catch ex As Exception

@@ -10,8 +10,8 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
     Public cc03ae8b8aefeb09c36415b50ecda3936 As String
     Public ccc9f62b7b5b493dea9f1aab0c3a3f54b As String
     Public c6214103d668048b6be2894ecc340fb38 As String
-    Public cde5af5acb3cdfc8ab9f97ef16d8eb72b As String
-    Public c0dcbba40c4767f0aad4327d420ac5390 As String
+    Public mcReportPlacement As String
+    Public mcReportJobTitle As String
     Public c0a7355ba03f235b1a55c7fd28ffe1207 As String
     Public c34cc3ee87a737d1e053aeb05a4b24389 As String
     Public c56a5f894ef1546588c645cae6a323c26 As String
@@ -20,7 +20,7 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Opens strFileName in the running Excel instance, inserts header rows above the data, formats
     ''' it, adds a filter and frozen header, saves, then reopens the file for the user.
     ''' </summary>
-    Public Sub cb76ace34f288c9a5ccc52510b59f9c8a(strFileName As String, strTitle As String, strRange As String, intColumns As Integer,
+    Public Sub FormatExportedExcel(strFileName As String, strTitle As String, strRange As String, intColumns As Integer,
                                          intRows As Integer, strCaption As String)
         Call ce87768d4dd4b83995dd7aa3ac1b20f80()
         Dim strTemp As String = ""
@@ -54,11 +54,11 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
             xlApp.Cells(3, 1) = cc03ae8b8aefeb09c36415b50ecda3936
             xlApp.Cells(4, 1) = ccc9f62b7b5b493dea9f1aab0c3a3f54b
             strLine = c6214103d668048b6be2894ecc340fb38
-            If Trim(cde5af5acb3cdfc8ab9f97ef16d8eb72b) <> "" Then
-                strLine = strLine & ", Penempatan: " & Trim(cde5af5acb3cdfc8ab9f97ef16d8eb72b)
+            If Trim(mcReportPlacement) <> "" Then
+                strLine = strLine & ", Penempatan: " & Trim(mcReportPlacement)
             End If
-            If Trim(c0dcbba40c4767f0aad4327d420ac5390) <> "" Then
-                strLine = strLine & ", Jabatan: " & Trim(c0dcbba40c4767f0aad4327d420ac5390)
+            If Trim(mcReportJobTitle) <> "" Then
+                strLine = strLine & ", Jabatan: " & Trim(mcReportJobTitle)
 
             End If
             xlApp.Cells(5, 1) = strLine
@@ -145,7 +145,7 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
             xlApp.Workbooks.Open(strFileName)
             xlApp.Visible = True
 
-            Call cd84d0529e5e4992633aa75a1a05ddc15()
+            Call ReleaseProcessMemory()
 
         Catch ex
             ' intLineNo stays 0 when the stack trace has no "on line" text; the one-second timeout
@@ -155,7 +155,7 @@ Partial Friend Module c7f04194d4a9fa2e68032f4981205acf0
                     intLineNo = CInt(Val(ex.StackTrace.Substring(Text.RegularExpressions.Regex.Match(ex.StackTrace, "on line", Text.RegularExpressions.RegexOptions.None, TimeSpan.FromSeconds(1)).Index + 7)))
                 End If
             End If
-            c515390881e243032b0653cc35568939a.cd216a9d82810d414a8a47dcaf00300dd(intLineNo, ex.Message, "", "", ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
+            ErrorReporter.ReportErrorDetails(intLineNo, ex.Message, "", "", mcLoginUserName, Nothing)
 
         End Try
 

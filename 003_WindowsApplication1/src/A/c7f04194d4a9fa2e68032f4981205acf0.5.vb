@@ -31,7 +31,7 @@ Namespace Global.A
         '----------------------------> Variable Report Header <------------------------------
 
         '--------------------------------------------> Report DTL
-        Public Sub cb317266f17c85fd89b7f22252ad295dd(
+        Public Sub FormatDetailReportWorkbook(
 ByVal fileName As String,
 ByVal reportTitle As String,
 ByVal columnCount As Integer,
@@ -59,7 +59,7 @@ ByVal captionText As String)
                 excelApp = GetObject(, "Excel.Application")
                 ' The GetObject call above attaches to an Excel that is already running and throws
                 ' if none is.
-                excelApp.Workbooks.OpenText(c596efb06406ad732749e7802ed08e9f6 & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) & fileName)
+                excelApp.Workbooks.OpenText(LocalWorkFolder & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) & fileName)
                 '----------------------------> Excel Open <------------------------------
 
                 '----------------------------> Start Input Design Report Audit <------------------------------
@@ -78,14 +78,14 @@ ByVal captionText As String)
                 headerText = c6214103d668048b6be2894ecc340fb38
                 ' Blank parts are skipped entirely, so empty fields add neither a separator nor a
                 ' line break.
-                If Trim(cde5af5acb3cdfc8ab9f97ef16d8eb72b) <> "" Then
-                    headerText = headerText + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6147643) + Trim(cde5af5acb3cdfc8ab9f97ef16d8eb72b)
+                If Trim(mcReportPlacement) <> "" Then
+                    headerText = headerText + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6147643) + Trim(mcReportPlacement)
                 End If
-                If Trim(c0dcbba40c4767f0aad4327d420ac5390) <> "" Then
-                    headerText = headerText + Chr(10) & Chr(13) & Trim(c0dcbba40c4767f0aad4327d420ac5390)
+                If Trim(mcReportJobTitle) <> "" Then
+                    headerText = headerText + Chr(10) & Chr(13) & Trim(mcReportJobTitle)
                 End If
-                If Trim(c0dcbba40c4767f0aad4327d420ac5390) <> "" Then
-                    headerText = headerText + Chr(10) & Chr(13) & Trim(c0dcbba40c4767f0aad4327d420ac5390)
+                If Trim(mcReportJobTitle) <> "" Then
+                    headerText = headerText + Chr(10) & Chr(13) & Trim(mcReportJobTitle)
                 End If
 
                 excelApp.Cells(5, 1) = headerText
@@ -193,11 +193,11 @@ ByVal captionText As String)
                 ' window shows the saved file.
                 excelApp.ActiveWorkbook.Close()
 
-                excelApp.Workbooks.Open(c596efb06406ad732749e7802ed08e9f6 & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) & fileName)
+                excelApp.Workbooks.Open(LocalWorkFolder & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) & fileName)
                 ' Excel is left running and visible for the user after this Sub returns.
                 excelApp.Visible = True
 
-                cd84d0529e5e4992633aa75a1a05ddc15()
+                ReleaseProcessMemory()
             Catch ex As Exception
                 Dim errorLine As Integer
                 If Regex.IsMatch(ex.StackTrace, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(68461), RegexOptions.None, TimeSpan.FromSeconds(1)) Then
@@ -209,7 +209,7 @@ ByVal captionText As String)
                 End If
 
                 ' Each regex call above is limited to one second.
-                c515390881e243032b0653cc35568939a.cd216a9d82810d414a8a47dcaf00300dd(errorLine, ex.Message, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6587679), ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6595401), ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
+                ErrorReporter.ReportErrorDetails(errorLine, ex.Message, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6587679), ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6595401), mcLoginUserName, Nothing)
             End Try
         End Sub
         '--------------------------------------------> Report DTL

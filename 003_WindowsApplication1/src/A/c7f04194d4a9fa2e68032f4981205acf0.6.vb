@@ -12,7 +12,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' lookUpEdit is late-bound, so it must expose Properties at run time. With fewer than two
     ''' columns, column 0 serves as both display and value, so the table needs at least one column.
     ''' </summary>
-    Sub cf9792fea5340336e2624cc5c55540046(ByRef lookUpEdit As Object, ByVal table As DataTable, Optional ByVal displayColumnIndex As Integer = 0, Optional ByVal valueColumnIndex As Integer = 1)
+    Sub BindLookUpEditToTable(ByRef lookUpEdit As Object, ByVal table As DataTable, Optional ByVal displayColumnIndex As Integer = 0, Optional ByVal valueColumnIndex As Integer = 1)
         lookUpEdit.Properties.DataSource = table
 
         If table.Columns.Count >= 2 Then
@@ -55,7 +55,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     End Function
 
 
-    Public Sub c6097ee0be6288d9520abc53836d43920(ByVal ex As Exception, ByVal moduleName As String)
+    Public Sub LogExceptionForModule(ByVal ex As Exception, ByVal moduleName As String)
         ' True requests file and line info. Without debug symbols the line number is 0.
         Dim trace As New System.Diagnostics.StackTrace(ex, True)
         Dim lastFrameIndex As Integer
@@ -68,20 +68,20 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         lineNumber = trace.GetFrame(trace.FrameCount - 1).GetFileLineNumber()
 
         Dim logged As Boolean
-        logged = c515390881e243032b0653cc35568939a.cd216a9d82810d414a8a47dcaf00300dd(lineNumber, ex.Message, moduleName, methodName, ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
+        logged = ErrorReporter.ReportErrorDetails(lineNumber, ex.Message, moduleName, methodName, mcLoginUserName, Nothing)
 
     End Sub
 
     ''' <summary>
     '''    Write data into a text file.
     ''' </summary>
-    Sub c3fdb6e9b2b80e3e73f2a315025730399(ByVal docNo As String, ByVal items As ArrayList)
+    Sub WriteOutputConfirmFile(ByVal docNo As String, ByVal items As ArrayList)
 
         ' Write the document number and the items to "OutputConfirm.txt".
         Dim line As String = ""
         ' False overwrites any previous file. The folder prefix is joined directly, so it must end
         ' with a path separator. Encoding.Default is the system ANSI code page.
-        Dim writer_ As New System.IO.StreamWriter(c596efb06406ad732749e7802ed08e9f6 + "OutputConfirm.txt", False,
+        Dim writer_ As New System.IO.StreamWriter(LocalWorkFolder + "OutputConfirm.txt", False,
                                                   System.Text.Encoding.Default)
 
         line = ""
@@ -102,7 +102,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' <summary>
     ''' This needs at least one column. Otherwise the exception is logged by the Catch block below.
     ''' </summary>
-    Sub cea77b7a269fdaa7f1f7309d6afd8804c(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView)
+    Sub ShowGridCountFooter(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView)
         Try
             With view
                 view.OptionsView.ShowFooter = True
@@ -119,8 +119,8 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             End If
 
             Dim logged As Boolean
-            logged = c515390881e243032b0653cc35568939a.cd216a9d82810d414a8a47dcaf00300dd(line, ex.Message, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6587679),
-                                                                                        ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6594234), ce5e8b0f8e50cced981c60adbff5b6a8f, Nothing)
+            logged = ErrorReporter.ReportErrorDetails(line, ex.Message, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6587679),
+                                                                                        ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6594234), mcLoginUserName, Nothing)
 
         End Try
     End Sub
@@ -133,7 +133,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' <param name="userName">Username utk masuk ke server FTP it</param>
     ''' <param name="password">Password utk masuk ke server FTP it</param>
     ''' <param name="port">Port server kepada Sever ex: (21/2222)</param>
-    Function cc661073cf4a9c2926b4b4b353e3339c0(ByVal fullLocalPath As String,
+    Function DownloadServerFile(ByVal fullLocalPath As String,
                                                 Optional ByVal serverName As String = Nothing,
                                                 Optional ByVal userName As String = Nothing,
                                                 Optional ByVal password As String = Nothing,
@@ -151,19 +151,19 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         ' Only Nothing falls back to the global server, user and password. An empty string is used
         ' as given.
         If serverName Is Nothing Then
-            ftpServer = c3c9880bbbf6379889bff068f42c229d6.TrimEnd(New Char() {"/"}) 'Current ON global (via LOGIN)
+            ftpServer = RemoteFtpServer.TrimEnd(New Char() {"/"}) 'Current ON global (via LOGIN)
         Else
             ftpServer = serverName.TrimEnd(New Char() {"/"})
         End If
 
         If userName Is Nothing Then
-            ftpUser = c6270493c49834ab7088042d4f9f196ed
+            ftpUser = RemoteFtpUser
         Else
             ftpUser = userName
         End If
 
         If password Is Nothing Then
-            ftpPassword = c1cf5bde020dc3ea5fa1e91ca18c14e90
+            ftpPassword = RemoteFtpPassword
         Else
             ftpPassword = password
         End If
@@ -187,7 +187,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         If ftpServer.ToUpper.Contains(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3785230)) Then
             Dim sftp As Chilkat.SFtp = Nothing
             Try
-                Dim connection = c894b93f1ce0fbda5e88a7f560e250a14(ftpServer, CInt(portText), ftpUser, ftpPassword)
+                Dim connection = ConnectSftpServer(ftpServer, CInt(portText), ftpUser, ftpPassword)
                 ' Returning here leaves sftp as Nothing, so the Finally block has nothing to
                 ' disconnect.
                 If connection.Item2 = False Then Return False
@@ -215,7 +215,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                     Return False
                 End If
             Catch ex As Exception
-                c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+                ReportException(ex, Nothing)
                 Return False
             Finally
                 ' This runs on every exit after a connection, including the early Return False
@@ -255,7 +255,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 ' The local folder is checked before any network request, so a missing folder
                 ' costs no connection.
                 If fileInfo.Directory.Exists = False Then
-                    cab36d7e549fc5efaeba11ad99273fbf6(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596061) & fileInfo.Directory.FullName & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596090), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Nothing)
+                    ShowMessageDialog(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596061) & fileInfo.Directory.FullName & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596090), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, Nothing)
 
                     Return False
                 End If
@@ -307,12 +307,12 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 Try
                     Throw New Exception(statusDescription, webEx)
                 Catch ex As Exception
-                    c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+                    ReportException(ex, Nothing)
                 End Try
 
                 Return False
             Catch ex As Exception
-                c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+                ReportException(ex, Nothing)
 
                 Return False
             End Try

@@ -43,14 +43,14 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 l1 = CCMService.Common.CommonCryptoEngine.EncryptSql(l1, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38056))
             End If
             ' l3 is still empty at this point. Index 0 throws when
-            ' ce03666fac0abc2e8c311528751e0dcd2 is Nothing or empty. A Nothing result leaves all
+            ' mcDataStrings is Nothing or empty. A Nothing result leaves all
             ' three screens unchanged.
-            loTable = A.c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(l1, A.ce5e8b0f8e50cced981c60adbff5b6a8f, A.c74fbbcea1f7cab9c4ae6d7f2590d5c99, A.ce03666fac0abc2e8c311528751e0dcd2(0), l3, A.ce4dc038864d223403afc3866e268177f)
+            loTable = A.DatabaseCalls.QueryDataTable(l1, A.mcLoginUserName, A.mcLoginPassword, A.mcDataStrings(0), l3, A.ce4dc038864d223403afc3866e268177f)
             If Not loTable Is Nothing Then
                 If loTable.Rows.Count > 0 Then
                     For lnX = 0 To loTable.Rows.Count - 1
                         Dim strID As String = loTable.Rows(lnX)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6235599)).ToString.Trim
-                        For Each clRow In A.c5cee90ca9ddb6f259a0662e586d356a3.c5d3e65d9f077e66e5cf0909b5987f3ff.c617236f2d2ede930ee87cafead401011.loUsrLDDetails.LayoutControl1.Items
+                        For Each clRow In A.c5cee90ca9ddb6f259a0662e586d356a3.c5d3e65d9f077e66e5cf0909b5987f3ff.ClientMasterEntryForm.loUsrLDDetails.LayoutControl1.Items
                             ' Only the Let call below sits inside a Try. These late-bound Get
                             ' lookups throw out of the function when an item lacks the member.
                             If CallByName(clRow, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596999), CallType.Get) = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6597016) Then
@@ -77,7 +77,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 If loTable.Rows.Count > 0 Then
                     For lnX = 0 To loTable.Rows.Count - 1
                         Dim strID As String = loTable.Rows(lnX)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6235599)).ToString.Trim
-                        For Each clRow In A.c5cee90ca9ddb6f259a0662e586d356a3.c5d3e65d9f077e66e5cf0909b5987f3ff.c617236f2d2ede930ee87cafead401011.loUsrGenInfo.LayoutControl1.Items
+                        For Each clRow In A.c5cee90ca9ddb6f259a0662e586d356a3.c5d3e65d9f077e66e5cf0909b5987f3ff.ClientMasterEntryForm.loUsrGenInfo.LayoutControl1.Items
                             If CallByName(clRow, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596999), CallType.Get) = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6597016) Then
                                 If CallByName(CallByName(clRow, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(67097), CallType.Get), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(71271), CallType.Get) = strID Then
                                     Try
@@ -96,7 +96,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 If loTable.Rows.Count > 0 Then
                     For lnX = 0 To loTable.Rows.Count - 1
                         Dim strID As String = loTable.Rows(lnX)(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6235599)).ToString.Trim
-                        For Each clRow In A.c5cee90ca9ddb6f259a0662e586d356a3.c5d3e65d9f077e66e5cf0909b5987f3ff.c617236f2d2ede930ee87cafead401011.loUsrKRADetails.LayoutControl1.Items
+                        For Each clRow In A.c5cee90ca9ddb6f259a0662e586d356a3.c5d3e65d9f077e66e5cf0909b5987f3ff.ClientMasterEntryForm.loUsrKRADetails.LayoutControl1.Items
                             If CallByName(clRow, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6596999), CallType.Get) = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6597016) Then
                                 If CallByName(CallByName(clRow, A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(67097), CallType.Get), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(71271), CallType.Get) = strID Then
                                     Try
@@ -117,32 +117,32 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Returns True only after the rows are written. A grid with six rows or fewer writes nothing
     ''' and returns False.
     ''' </summary>
-    Public Function caf3be5228631ff66c4c33f0ac07bbe3a(ByVal c3adbea1d91024ddcc2228532d434e7a9 As DevExpress.XtraGrid.Views.Grid.GridView, ByVal cd1180310939de20697c57c1096f8cedf As String, ByVal c6afbce8f86f6e51f9faf758f0bd4d6b1 As String) As Boolean
+    Public Function ExportGridToTextFile(ByVal poExportView As DevExpress.XtraGrid.Views.Grid.GridView, ByVal pcExportFilePath As String, ByVal pcDelimiter As String) As Boolean
         Dim writer As System.IO.StreamWriter = Nothing
         Try
-            If c3adbea1d91024ddcc2228532d434e7a9.RowCount > 6 Then
+            If poExportView.RowCount > 6 Then
                 ' The file opens in append mode, so repeated exports add to it instead of
                 ' replacing it.
-                writer = New System.IO.StreamWriter(cd1180310939de20697c57c1096f8cedf, True)
+                writer = New System.IO.StreamWriter(pcExportFilePath, True)
                 Dim strString As String = String.Empty
 
                 strString = ""
-                For i As Integer = 0 To c3adbea1d91024ddcc2228532d434e7a9.Columns.Count - 1
-                    If c3adbea1d91024ddcc2228532d434e7a9.Columns(i).Visible = True Then
+                For i As Integer = 0 To poExportView.Columns.Count - 1
+                    If poExportView.Columns(i).Visible = True Then
                         ' The header uses the FieldName of visible columns only. Each name,
                         ' including the last, is followed by the delimiter.
-                        strString = strString & c3adbea1d91024ddcc2228532d434e7a9.Columns(i).FieldName.ToString.Trim & c6afbce8f86f6e51f9faf758f0bd4d6b1
+                        strString = strString & poExportView.Columns(i).FieldName.ToString.Trim & pcDelimiter
                     End If
                 Next
                 writer.WriteLine(strString)
 
-                For i As Integer = 0 To c3adbea1d91024ddcc2228532d434e7a9.RowCount - 1
+                For i As Integer = 0 To poExportView.RowCount - 1
                     strString = ""
-                    For j As Integer = 0 To c3adbea1d91024ddcc2228532d434e7a9.Columns.Count - 1
+                    For j As Integer = 0 To poExportView.Columns.Count - 1
                         ' A cell value of Nothing makes ToString throw. The Catch then closes the
                         ' file, and the function returns False.
-                        If c3adbea1d91024ddcc2228532d434e7a9.Columns(j).Visible = True Then
-                            strString = strString & c3adbea1d91024ddcc2228532d434e7a9.GetRowCellValue(i, c3adbea1d91024ddcc2228532d434e7a9.Columns(j)).ToString.Trim & c6afbce8f86f6e51f9faf758f0bd4d6b1
+                        If poExportView.Columns(j).Visible = True Then
+                            strString = strString & poExportView.GetRowCellValue(i, poExportView.Columns(j)).ToString.Trim & pcDelimiter
                         End If
                         strString = strString.Replace(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4386), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5403)).Trim
                         strString = strString.Replace(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6597226), A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(5403))
@@ -156,7 +156,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             ' The writer is closed here because the success path closes it only just before its
             ' Return.
             If writer IsNot Nothing Then writer.Close()
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
         End Try
     End Function
 
@@ -164,11 +164,11 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Returns False only for a WebException. A non-FTP address fails the CType cast, and a
     ''' malformed one fails in Create; both throw to the caller.
     ''' </summary>
-    Public Function c737d321422c4adcabd714fa5d56193a9(ByVal c5ba50f5dd2364eecf853d976a6f853b9 As String) As Boolean
+    Public Function IsFtpUrlReachable(ByVal pcFtpUrl As String) As Boolean
         Dim l1 As String = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3666406)
         Dim l2 As String = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6597235)
         Dim l3 As String = String.Format(A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4697292), l2, l1)
-        Dim request As Net.FtpWebRequest = CType(Net.WebRequest.Create(c5ba50f5dd2364eecf853d976a6f853b9), Net.FtpWebRequest)
+        Dim request As Net.FtpWebRequest = CType(Net.WebRequest.Create(pcFtpUrl), Net.FtpWebRequest)
         request.Method = A.ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1130598)
         request.Credentials = New Net.NetworkCredential(l2, l1)
         Try

@@ -16,20 +16,20 @@ Imports CCMService.Common
 
 Namespace Global.A
 Partial Module c7f04194d4a9fa2e68032f4981205acf0
-    Public c4497abb8947dcd6c35bb9f6250b1e813 As String
-    Public c5d724c272cc75879a1f121650d86189c As String
-    Public cc71b243b9888d0d036ea1c8f9e1d97ee As String
-    Public cceb28bd0e682eca771b82d603b45526c As Integer
-    Public c74e0d5aa1b70c01d7b416b45719adf2e As String
+    Public mcSmtpUserName As String
+    Public mcSmtpPassword As String
+    Public mcSmtpHost As String
+    Public mnSmtpPort As Integer
+    Public mcMailFromAddress As String
     Public c2c83a4086a41b74774c5ad3ca797af24 As String
     Public ca0d1228318bf298549b1313dd3552ef4 As String
     ''' <summary>
     ''' When False, both masking functions return their input unchanged.
     ''' </summary>
-    Public c2866dee6fd6652382a25ac570f099504 As Boolean
-    Public cfe0bb37c552517c1dcaaf13676eba7e1 As Boolean
-    Public Function c0bbd8030e5192562077186f6c661ddb6(ByVal fieldType As String, ByVal value As String) As String
-        If Not c2866dee6fd6652382a25ac570f099504 Then Return value
+    Public mbMaskingEnabled As Boolean
+    Public mbSmtpEnableSsl As Boolean
+    Public Function MaskFieldValue(ByVal fieldType As String, ByVal value As String) As String
+        If Not mbMaskingEnabled Then Return value
         ' value must not be Nothing, because Trim is called on it. Or evaluates both sides.
         If value.Trim.Length = 0 Or value.Trim = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38878) Then Return ""
         ' Option Compare Text makes these Select Case matches case-insensitive.
@@ -67,11 +67,11 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     End Function
 
     ''' <summary>
-    ''' Builds the SQL counterpart of c0bbd8030e5192562077186f6c661ddb6 for the same field types. A
+    ''' Builds the SQL counterpart of MaskFieldValue for the same field types. A
     ''' new field type must be added to both.
     ''' </summary>
-    Public Function cd21caa91fee133559edfd257b42d661f(ByVal fieldType As String, ByVal columnExpression As String) As String
-        If Not c2866dee6fd6652382a25ac570f099504 Then
+    Public Function BuildMaskedColumnSql(ByVal fieldType As String, ByVal columnExpression As String) As String
+        If Not mbMaskingEnabled Then
             Return columnExpression
         End If
 
@@ -97,9 +97,9 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Sends an HTML mail about recordId, built from the fetched row, then runs a second statement
     ''' from that same row.
     ''' </summary>
-    Public Sub c74cf30c5c92f72f9370e0590d61fb5cf(ByVal recordId As Integer, ByVal toAddress As String, ByVal subject As String)
+    Public Sub SendRecordMail(ByVal recordId As Integer, ByVal toAddress As String, ByVal subject As String)
         Dim mail As New MailMessage()
-        mail.From = New MailAddress(c74e0d5aa1b70c01d7b416b45719adf2e)
+        mail.From = New MailAddress(mcMailFromAddress)
         mail.To.Add(toAddress)
         mail.IsBodyHtml = True
         mail.Subject = subject
@@ -118,8 +118,8 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
             ' The plain statement, including the Rnd tail, is logged before it is encrypted.
             Logger.WriteLog(LogCategory.DebugLog, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38023) & sql) : sql = CommonCryptoEngine.EncryptSql(sql, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38056))
         End If
-        ' ce03666fac0abc2e8c311528751e0dcd2 must have at least one element.
-        resultTable = c6fed5ebee57f1c32260f976a45f3a2b4.c5f4bef62827c9607535c22612fad4ea9(sql, ce5e8b0f8e50cced981c60adbff5b6a8f, c74fbbcea1f7cab9c4ae6d7f2590d5c99, ce03666fac0abc2e8c311528751e0dcd2(0), errorText, ce4dc038864d223403afc3866e268177f)
+        ' mcDataStrings must have at least one element.
+        resultTable = DatabaseCalls.QueryDataTable(sql, mcLoginUserName, mcLoginPassword, mcDataStrings(0), errorText, ce4dc038864d223403afc3866e268177f)
         If errorText <> String.Empty OrElse resultTable Is Nothing OrElse resultTable.Rows.Count = 0 Then
             mail.Dispose()
             Throw New InvalidOperationException(If(errorText <> String.Empty, errorText, "The lookup returned no row."))
@@ -134,10 +134,10 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         mail.Body = body
 
         Dim smtp As New SmtpClient
-        smtp.Credentials = New System.Net.NetworkCredential(c4497abb8947dcd6c35bb9f6250b1e813, c5d724c272cc75879a1f121650d86189c)
-        smtp.Host = cc71b243b9888d0d036ea1c8f9e1d97ee
-        smtp.Port = cceb28bd0e682eca771b82d603b45526c
-        smtp.EnableSsl = cfe0bb37c552517c1dcaaf13676eba7e1
+        smtp.Credentials = New System.Net.NetworkCredential(mcSmtpUserName, mcSmtpPassword)
+        smtp.Host = mcSmtpHost
+        smtp.Port = mnSmtpPort
+        smtp.EnableSsl = mbSmtpEnableSsl
         Dim userToken As String = String.Empty
         ' SendAsync returns before the mail is sent, and send failures are reported only through
         ' SendCompleted, whose handler here only releases the client and the message. The logging
@@ -149,7 +149,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         smtp.SendAsync(mail, userToken)
 
         sql = String.Empty
-        sql = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6603022) & resultTable.Rows(0).Item(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6602877)) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6603230) & ce5e8b0f8e50cced981c60adbff5b6a8f & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(741892) & resultTable.Rows(0).Item(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6602929)) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(764842)
+        sql = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6603022) & resultTable.Rows(0).Item(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6602877)) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6603230) & mcLoginUserName & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(741892) & resultTable.Rows(0).Item(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6602929)) & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(764842)
         If ce4dc038864d223403afc3866e268177f = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38015) Then
             c9e1d9eb1ef70a0b2b9ab74a7f540f22d = Rnd()
             sql += ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38018) & c9e1d9eb1ef70a0b2b9ab74a7f540f22d
@@ -160,9 +160,9 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         Try
             ' Only this statement's failure is caught. Errors in the lookup or in setting up the
             ' mail propagate to the caller.
-            affected = c6fed5ebee57f1c32260f976a45f3a2b4.c3d96951cc8654db1d91b6b81af82095a(sql, Nothing)
+            affected = DatabaseCalls.ExecuteSqlStatement(sql, Nothing)
         Catch ex As Exception
-            c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            ReportException(ex, Nothing)
         End Try
     End Sub
     ''' <summary>

@@ -4,7 +4,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Namespace Global.A
 Partial Module c7f04194d4a9fa2e68032f4981205acf0
 
-    Public c8ed972d66261d3cd024c021b0ee54ee3 As String
+    Public mcOsVersionText As String
     Public cfa2516075c1482a1c1e4e4ee3a114540 As String
 
     Private c408bea81626f69746bb1854e74d4970b As String
@@ -86,71 +86,71 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
         End Set
     End Property
 
-    Private Function c998593b53a0ab0247553829d3bb3cdf8() As String
-        Dim versionInfo As c41459fda8b6325224d9de6b2bab54ab0
+    Private Function BuildOsVersionText() As String
+        Dim versionInfo As OsVersionRecord
         Dim servicePackText As String
         Dim versionText As String = ""
 
-        versionInfo = c869e76f3655cc4b968611ea93e6c115a()
+        versionInfo = ReadOsVersion()
         ' VB's And/Or evaluate both sides, which is harmless here because each operand only reads
         ' a field.
-        If versionInfo.c6b3bb7d0796f313cffedf7e806c597cb = 2 _
-            And (versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 = 1 _
-            Or versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 = 2 _
-            Or versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 = 0 _
-            Or versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 = 5) Then
+        If versionInfo.OsPlatformId = 2 _
+            And (versionInfo.OsMinorVersion = 1 _
+            Or versionInfo.OsMinorVersion = 2 _
+            Or versionInfo.OsMinorVersion = 0 _
+            Or versionInfo.OsMinorVersion = 5) Then
 
-            Select Case versionInfo.c4bd9e0c1254686fb4dc0eb126288f304
+            Select Case versionInfo.OsMajorVersion
 
                 Case 5
                     versionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4680143)
-                    c8ed972d66261d3cd024c021b0ee54ee3 = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4680143)
+                    mcOsVersionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(4680143)
 
                 Case Else
 
                     versionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589847) & versionInfo.ToString
-                    c8ed972d66261d3cd024c021b0ee54ee3 = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589847) & versionInfo.ToString
+                    mcOsVersionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589847) & versionInfo.ToString
 
             End Select
         Else
-            Select Case versionInfo.c6b3bb7d0796f313cffedf7e806c597cb
+            Select Case versionInfo.OsPlatformId
 
                 Case 1
-                    If Not (versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 < 10) Then
+                    If Not (versionInfo.OsMinorVersion < 10) Then
                         versionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589870)
-                        c8ed972d66261d3cd024c021b0ee54ee3 = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589870)
+                        mcOsVersionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589870)
                     End If
                     Exit Select
 
                 Case 2
                     versionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589891)
-                    c8ed972d66261d3cd024c021b0ee54ee3 = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589891)
+                    mcOsVersionText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589891)
                     Exit Select
             End Select
         End If
         ' InStr returns the 1-based position or 0, and If treats any nonzero position as True. If
         ' the marker is found at position 5, Left keeps the first 4 characters. If it is at
         ' position 1, nothing is kept.
-        If InStr(versionInfo.cb248fa75df825eb00ac33f586a9313a6, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589932), vbTextCompare) Then
-            servicePackText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589935) & Left(versionInfo.cb248fa75df825eb00ac33f586a9313a6, InStr(versionInfo.cb248fa75df825eb00ac33f586a9313a6, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589932), vbTextCompare) - 1)
+        If InStr(versionInfo.OsServicePackText, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589932), vbTextCompare) Then
+            servicePackText = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589935) & Left(versionInfo.OsServicePackText, InStr(versionInfo.OsServicePackText, ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589932), vbTextCompare) - 1)
         Else
             servicePackText = ""
         End If
-        versionText = versionText & versionInfo.c4bd9e0c1254686fb4dc0eb126288f304 & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(70626) & versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589940) & versionInfo.c670de22c8af710003b9b4398ae405d64 & servicePackText & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(808409)
+        versionText = versionText & versionInfo.OsMajorVersion & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(70626) & versionInfo.OsMinorVersion & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589940) & versionInfo.OsBuildNumber & servicePackText & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(808409)
 
-        c8ed972d66261d3cd024c021b0ee54ee3 = c8ed972d66261d3cd024c021b0ee54ee3 & versionInfo.c4bd9e0c1254686fb4dc0eb126288f304 & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(70626) & versionInfo.c9172ccf41d98b44d6ddcd79b8c99f6b3 & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589940) & versionInfo.c670de22c8af710003b9b4398ae405d64 & servicePackText & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(808409)
+        mcOsVersionText = mcOsVersionText & versionInfo.OsMajorVersion & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(70626) & versionInfo.OsMinorVersion & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589940) & versionInfo.OsBuildNumber & servicePackText & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(808409)
 
-        c998593b53a0ab0247553829d3bb3cdf8 = versionText
+        BuildOsVersionText = versionText
     End Function
 
-    Private Function c869e76f3655cc4b968611ea93e6c115a() As c41459fda8b6325224d9de6b2bab54ab0
+    Private Function ReadOsVersion() As OsVersionRecord
         Dim callResult As Long
-        Dim versionInfo As New c41459fda8b6325224d9de6b2bab54ab0
+        Dim versionInfo As New OsVersionRecord
 
         ' This field is set before the call, and the structure is returned whatever the call's
         ' result.
-        versionInfo.c6154976c09d599823734fbfa576a77ac = 148
-        callResult = ca8524da6b132ce3a1b04e8ca79ce4bb3(versionInfo)
+        versionInfo.OsVersionInfoSize = 148
+        callResult = QueryOsVersion(versionInfo)
         Return versionInfo
     End Function
 
@@ -158,23 +158,23 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Returns the entry value for the current process ID, or the initial text when there is no
     ''' match or the enumeration returns 0.
     ''' </summary>
-    Public Function c231e9c1013e213c06d06e456a867ca2c() As String
+    Public Function GetTerminalSessionId() As String
         Dim result As String = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(38878)
         Dim enumResult As Long, freePointer As Long, index As Long, position As Long
-        Dim processInfo As cdcae8c6bf14a349b200f4aca38675c9c
+        Dim processInfo As ProcessSessionEntry
         Dim processId As Long
         Dim buffer As IntPtr, processCount As Long
 
-        processId = cd3de854356b8f5703aa4a94c9cb9bc81()
-        enumResult = cc78b97b1bddd8d156c9c30b8271ac4e9(0, 0, 1, buffer, processCount)
+        processId = GetOwnProcessId()
+        enumResult = EnumerateServerProcesses(0, 0, 1, buffer, processCount)
         If enumResult <> 0 Then
             position = buffer.ToInt32()
 
             For index = 1 To processCount
-                processInfo = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(New IntPtr(position), GetType(cdcae8c6bf14a349b200f4aca38675c9c)), cdcae8c6bf14a349b200f4aca38675c9c)
+                processInfo = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(New IntPtr(position), GetType(ProcessSessionEntry)), ProcessSessionEntry)
 
-                If processId = processInfo.c1f9dc9718f6901eea66f2f552ece3767 Then
-                    result = processInfo.c633c138698815eaad85e24dfe9f1f43a
+                If processId = processInfo.EntryProcessId Then
+                    result = processInfo.EntrySessionId
                     ' The first matching entry wins.
                     Exit For
                 End If
@@ -183,7 +183,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
                 position = position + Len(processInfo)
             Next
             freePointer = buffer.ToInt64()
-            c95e4c9548b0f5c394fa1585de6f614fb(freePointer)
+            FreeServerProcessBuffer(freePointer)
         End If
         Return result
     End Function
@@ -191,7 +191,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' <summary>
     ''' An empty name, or Nothing (which VB compares equal to ""), deletes nothing.
     ''' </summary>
-    Public Sub cdd169b24146206193437927869bc5d17(fileName As String)
+    Public Sub DeleteAppSubfolderFile(fileName As String)
         If fileName <> "" Then
             ' Kill raises an error when no file matches, so Dir checks for the file first.
             If Dir(Application.StartupPath & ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(6589957) & fileName) <> "" Then
@@ -204,7 +204,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Returns True as soon as one character is neither a letter nor a digit. "ab1" gives False and
     ''' "a b" gives True. An empty string gives False, and Nothing throws at text.Length.
     ''' </summary>
-    Public Function cc531f1a27fc97dd61c1c5429ca5f4643(ByVal text As String) As Boolean
+    Public Function ContainsNonAlphanumeric(ByVal text As String) As Boolean
         Dim result As Boolean
 
         For index As Integer = 0 To text.Length - 1
@@ -223,7 +223,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' Returns the first index whose cell equals value, or Int32.MinValue, which DevExpress uses as
     ''' GridControl.InvalidRowHandle.
     ''' </summary>
-    Public Function c28e5ffd67dbf7f4818e2d3da86f41b3e(view As GridView, columnName As String, value As Object) As Integer
+    Public Function FindRowIndexByValue(view As GridView, columnName As String, value As Object) As Integer
         Dim result As Integer = Int32.MinValue
 
         For index As Integer = 0 To view.RowCount - 1
@@ -249,7 +249,7 @@ Partial Module c7f04194d4a9fa2e68032f4981205acf0
     ''' <summary>
     ''' Under Option Compare Text, kind is matched case-insensitively.
     ''' </summary>
-    Public Function c756a403b5f659b76566adfd013bed22d(value As Object, Optional kind As String = " ") As String
+    Public Function NullToDefaultText(value As Object, Optional kind As String = " ") As String
         If IsDBNull(value) = True Then
             If kind = ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(68899) Then
                 Return ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1672800)

@@ -3,22 +3,22 @@ Namespace Global.A
 ''' <summary>
 ''' Builds spreadsheet column letters in order: A to Z, then AA, AB and so on.
 ''' </summary>
-Friend Class c55ed26c319a94a9f6ce649cd83cfe346
+Friend Class SpreadsheetColumnLetters
     Dim intMaxNumColumns As Integer = 300
     Friend cabjad() As String
     Public Sub New()
         cFillArray()
     End Sub
-    Private Sub cFillArray(Optional c162d1c5280ee31a28c7b91a790f127b8 As Integer = -1)
+    Private Sub cFillArray(Optional pnColumnCount As Integer = -1)
         Try
             ' The array is filled only once; later calls change nothing.
             If cabjad Is Nothing = False Then Exit Sub
-            If c162d1c5280ee31a28c7b91a790f127b8 = -1 Then c162d1c5280ee31a28c7b91a790f127b8 = intMaxNumColumns
-            intMaxNumColumns = c162d1c5280ee31a28c7b91a790f127b8
+            If pnColumnCount = -1 Then pnColumnCount = intMaxNumColumns
+            intMaxNumColumns = pnColumnCount
             cabjad = (From i In Enumerable.Range(0, 26) Select s = Chr(65 + i).ToString()).ToArray
             ' Counts the 26-letter blocks needed. For example, 300 columns: 300/26 = 11.54,
             ' rounded up to 12 blocks, giving 312 entries.
-            Dim nMultipleOffset As Integer = Convert.ToInt32(Math.Ceiling(c162d1c5280ee31a28c7b91a790f127b8 / 26))
+            Dim nMultipleOffset As Integer = Convert.ToInt32(Math.Ceiling(pnColumnCount / 26))
             If nMultipleOffset = 1 Then Exit Sub
             ReDim Preserve cabjad(26 * nMultipleOffset - 1)
             For j As Integer = 1 To nMultipleOffset - 1
@@ -28,7 +28,7 @@ Friend Class c55ed26c319a94a9f6ce649cd83cfe346
                 tArray.CopyTo(cabjad, 26 * j)
             Next
         Catch ex As System.Exception
-            c7f04194d4a9fa2e68032f4981205acf0.c90c16509261287f1b6dea34b7519007c(ex, Nothing)
+            c7f04194d4a9fa2e68032f4981205acf0.ReportException(ex, Nothing)
         End Try
     End Sub
 End Class
