@@ -22,7 +22,7 @@ Partial Public Class AdminUtilitiesTests
             Dim domain = Open(Of WindowsApplication1.FrmDomainName)(menu, "mnuDomainname")
             Dim box = CType(Member(domain, "ctxtDomainname"), Control)
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
-            box.Text = "h22.example.com"
+            box.Text = "one.example.com"
             Assert.Contains("Records Inserted Successfully", AnsweringYes(Sub() Toolbar(domain, "Save")))
             Assert.Contains("Records deleted Successfully", AnsweringYes(Sub() Toolbar(domain, "Delete")))
             Assert.Equal("", box.Text)

@@ -129,10 +129,10 @@ Public Class AdminUtilitiesTests
                 ' file goes through the FTP server into the import folder.
                 Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
                 LoginTests.Answering(Sub() Toolbar(user, "Add"))
-                CType(Member(user, "ctxtUserName"), Control).Text = "H21USER"
+                CType(Member(user, "ctxtUserName"), Control).Text = "NEWUSER"
                 CType(Member(user, "ctxtPassword"), Control).Text = "pass@1234"
                 CType(Member(user, "ctxtReEnterPassword"), Control).Text = "pass@1234"
-                CType(Member(user, "ctxtuseremail"), Control).Text = "h21user@ccm.example.com"
+                CType(Member(user, "ctxtuseremail"), Control).Text = "newuser@ccm.example.com"
                 CType(Member(user, "chkCCMAdminRole"), DevExpress.XtraEditors.CheckEdit).Checked = False
                 Dim roles = CType(Member(user, "moRolesLookUp"), DataTable)
                 roles.Select("CROLECODE = 'SMSSETTING'").Single()("NSELECTED") = 1
@@ -161,7 +161,7 @@ Public Class AdminUtilitiesTests
             End Try
 
             ' The new user logs in and sees SMS Setting, and not Create User.
-            Dim own = LoggedInMenu("H21USER", "pass@1234")
+            Dim own = LoggedInMenu("NEWUSER", "pass@1234")
             Try
                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, CType(Member(own, "mnuSMSSetting"), DevExpress.XtraBars.BarItem).Visibility)
                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, CType(Member(own, "mnUser"), DevExpress.XtraBars.BarItem).Visibility)
@@ -264,7 +264,7 @@ Public Class AdminUtilitiesTests
                 autoSms.Checked = True
                 Assert.Equal({"Kindly provide the value for Service URL."}, AnsweringYes(Sub() button("cmdSave").PerformClick()))
                 autoSms.Checked = False
-                screen.Controls.Find("ctxtmarginalacprefixsuffix", True)(0).Text = "H21"
+                screen.Controls.Find("ctxtmarginalacprefixsuffix", True)(0).Text = "TST"
                 ' The PAN restriction's choices are hidden strings: the user types it.
                 screen.Controls.Find("cmbPANRestrict", True)(0).Text = "None"
                 Dim shown = AnsweringYes(Sub() button("cmdSave").PerformClick())
@@ -273,7 +273,7 @@ Public Class AdminUtilitiesTests
                 AnsweringYes(Sub() button("cmdExit").PerformClick())
                 CType(Member(menu, "mnucompparameter"), DevExpress.XtraBars.BarItem).Enabled = True
                 screen = Open(Of WindowsApplication1.frmParameter)(menu, "mnucompparameter")
-                Assert.Equal("H21", screen.Controls.Find("ctxtmarginalacprefixsuffix", True)(0).Text)
+                Assert.Equal("TST", screen.Controls.Find("ctxtmarginalacprefixsuffix", True)(0).Text)
                 Assert.Equal("2121", screen.Controls.Find("ntxtportnumber", True)(0).Text)
             End Using
         Finally
@@ -299,22 +299,22 @@ Public Class AdminUtilitiesTests
             Dim domain = Open(Of WindowsApplication1.FrmDomainName)(menu, "mnuDomainname")
             Dim box = CType(Member(domain, "ctxtDomainname"), Control)
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
-            box.Text = "h21.example.com"
+            box.Text = "new.example.com"
             Assert.Contains("Records Inserted Successfully", AnsweringYes(Sub() Toolbar(domain, "Save")))
             ' Browse shows another domain, then finds the new one again; Excel lists it.
-            For Each name In {"mail.example.org", "h21.example.com"}
+            For Each name In {"mail.example.org", "new.example.com"}
                 OtherMastersTests.Doing(Sub() Toolbar(domain, "Browse"), pick:=name)
                 Assert.Equal(name, box.Text)
             Next
             ' Its sheet of one column takes its title with no error before it.
             Dim exported = OtherMastersTests.Doing(Sub() Toolbar(domain, "Excel"))
-            Assert.Contains("h21.example.com", exported)
+            Assert.Contains("new.example.com", exported)
             Assert.DoesNotContain(exported, Function(t) t.Contains("Index was outside"))
             ' The same name again is refused.
             LoginTests.Answering(Sub() Toolbar(domain, "Add"))
-            box.Text = "h21.example.com"
+            box.Text = "new.example.com"
             Assert.Contains("Domain Name is already exist ", AnsweringYes(Sub() Toolbar(domain, "Save")))
-            box.Text = "h21.example.com"
+            box.Text = "new.example.com"
             Assert.Contains("Records deleted Successfully", AnsweringYes(Sub() Toolbar(domain, "Delete")))
         Finally
             GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule").GetField("gLoginType").SetValue(Nothing, 0)
@@ -338,26 +338,26 @@ Public Class AdminUtilitiesTests
                 Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
                 Dim email = CType(Member(user, "ctxtuseremail"), Control)
                 LoginTests.Answering(Sub() Toolbar(user, "Add"))
-                CType(Member(user, "ctxtUserName"), Control).Text = "H21EDIT"
+                CType(Member(user, "ctxtUserName"), Control).Text = "EDITUSR"
                 CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
                 CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass1234"
-                email.Text = "h21edit@ccm.example.com"
-                Assert.Contains("User H21EDIT Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
+                email.Text = "editusr@ccm.example.com"
+                Assert.Contains("User EDITUSR Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
                 ' Opened anew, the screen finds the user by Browse.
                 user.Dispose()
                 CType(Member(menu, "mnUser"), DevExpress.XtraBars.BarItem).Enabled = True
                 user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
                 email = CType(Member(user, "ctxtuseremail"), Control)
-                Assert.NotEqual("h21edit@ccm.example.com", email.Text)
-                OtherMastersTests.Doing(Sub() Toolbar(user, "Browse"), pick:="H21EDIT")
-                Assert.Equal("h21edit@ccm.example.com", email.Text)
+                Assert.NotEqual("editusr@ccm.example.com", email.Text)
+                OtherMastersTests.Doing(Sub() Toolbar(user, "Browse"), pick:="EDITUSR")
+                Assert.Equal("editusr@ccm.example.com", email.Text)
                 LoginTests.Answering(Sub() Toolbar(user, "Edit"))
-                email.Text = "h21edit@ccm.example.org"
-                Assert.Contains("User H21EDIT Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
-                Assert.Equal("h21edit@ccm.example.org", email.Text)
-                Assert.Contains("h21edit@ccm.example.org", OtherMastersTests.Doing(Sub() Toolbar(user, "Excel")))
-                Assert.Equal({"Do You Want To Delete User H21EDIT", "User H21EDIT Deleted Successfully"}, AnsweringYes(Sub() Toolbar(user, "Delete")))
-                Assert.DoesNotContain("H21EDIT", CType(Member(user, "moDataTable"), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+                email.Text = "editusr@ccm.example.org"
+                Assert.Contains("User EDITUSR Saved Successfully", AnsweringYes(Sub() Toolbar(user, "Save")))
+                Assert.Equal("editusr@ccm.example.org", email.Text)
+                Assert.Contains("editusr@ccm.example.org", OtherMastersTests.Doing(Sub() Toolbar(user, "Excel")))
+                Assert.Equal({"Do You Want To Delete User EDITUSR", "User EDITUSR Deleted Successfully"}, AnsweringYes(Sub() Toolbar(user, "Delete")))
+                Assert.DoesNotContain("EDITUSR", CType(Member(user, "moDataTable"), DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
             Finally
                 For Each f In menu.MdiChildren
                     f.Dispose()
@@ -376,7 +376,7 @@ Public Class AdminUtilitiesTests
             CType(Member(user, "ctxtUserName"), Control).Text = ""
             Assert.Equal({"User Name cannot be Empty "}, AnsweringYes(Sub() Toolbar(user, "Save")))
             ' A new user's password typed twice differently is refused too.
-            CType(Member(user, "ctxtUserName"), Control).Text = "H21PASS"
+            CType(Member(user, "ctxtUserName"), Control).Text = "PASSUSR"
             CType(Member(user, "ctxtPassword"), Control).Text = "Pass1234"
             CType(Member(user, "ctxtReEnterPassword"), Control).Text = "Pass4321"
             Assert.Equal({"Password & Re-Enter Password does not Match "}, AnsweringYes(Sub() Toolbar(user, "Save")))
@@ -415,7 +415,7 @@ Public Class AdminUtilitiesTests
         Try
             Dim user = Open(Of WindowsApplication1.frmUser)(menu, "mnUser")
             LoginTests.Answering(Sub() Toolbar(user, "Add"))
-            CType(Member(user, "ctxtUserName"), Control).Text = "H53EUSER"
+            CType(Member(user, "ctxtUserName"), Control).Text = "TESTUSER"
             Dim password = CType(Member(user, "ctxtPassword"), DevExpress.XtraEditors.TextEdit)
             LoginTests.Answering(Sub() password.Focus())
             password.Text = "Pass1234"
@@ -467,7 +467,7 @@ Public Class AdminUtilitiesTests
             Dim screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
             Dim preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
             ' The text the preview bar's Watermark button asks for.
-            preview.PrintingSystem.Watermark.Text = "H21 DRAFT"
+            preview.PrintingSystem.Watermark.Text = "TEST DRAFT"
             ' Its preview bar runs past the window's edge: the user clicks Save Watermark in the row it wraps into.
             Dim save = AllControls(screen).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).Single(Function(i) i.Text = "Save Watermark")
             Assert.Equal(ToolStripItemPlacement.Main, save.Placement)
@@ -476,7 +476,7 @@ Public Class AdminUtilitiesTests
             CType(Member(menu, "mnuwatermark"), DevExpress.XtraBars.BarItem).Enabled = True
             screen = Open(Of WindowsApplication1.frmwatermark)(menu, "mnuwatermark")
             preview = CType(Member(screen, "PrintControl1"), DevExpress.XtraPrinting.Control.PrintControl)
-            Assert.Equal("H21 DRAFT", preview.PrintingSystem.Watermark.Text)
+            Assert.Equal("TEST DRAFT", preview.PrintingSystem.Watermark.Text)
         Finally
             For Each f In menu.MdiChildren
                 f.Dispose()
@@ -581,10 +581,10 @@ Public Class AdminUtilitiesTests
         Try
             execute("DELETE FROM tblerrors")
             execute("INSERT INTO tblerrors (cemailid, cemailtext) VALUES ('support@ccm.example.com', 'Errors of today')")
-            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'H21 error log', 'H21 failure', 'CCMADMIN', 'N')")
+            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'Error log', 'Error one', 'CCMADMIN', 'N')")
             Dim screen = Open(Of WindowsApplication1.frmErrorLog)(menu, "mnuErrorLog")
             Dim listed = Function() CType(CType(Member(screen, "grConErrorLog"), DevExpress.XtraGrid.GridControl).DataSource, DataView)
-            Assert.Contains("H21 failure", listed().Table.Rows.Cast(Of DataRow).Select(Function(r) r("Description").ToString()))
+            Assert.Contains("Error one", listed().Table.Rows.Cast(Of DataRow).Select(Function(r) r("Description").ToString()))
             Assert.Equal("support@ccm.example.com", CType(Member(screen, "ctxtRecepient"), Control).Text)
             ' The send runs on a thread that hands it to the window: the test waits for its answer, at most a minute.
             Dim send = Sub()
@@ -601,9 +601,9 @@ Public Class AdminUtilitiesTests
             Assert.Contains("ZENSATRO - Error Report", mail)
             ' Sent errors are listed no more.
             LoginTests.Answering(Sub() CType(Member(screen, "CmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick())
-            Assert.True(listed() Is Nothing OrElse Not listed().Table.Rows.Cast(Of DataRow).Any(Function(r) r("Description").ToString() = "H21 failure"))
+            Assert.True(listed() Is Nothing OrElse Not listed().Table.Rows.Cast(Of DataRow).Any(Function(r) r("Description").ToString() = "Error one"))
             ' A recipient typed in the box is the one the next mail goes to.
-            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'H21 error log', 'H21 again', 'CCMADMIN', 'N')")
+            execute("INSERT INTO tblccmerrors (dtrandate, coption, cerrormessage, cloginuser, cisemailed) VALUES (now(), 'Error log', 'Error two', 'CCMADMIN', 'N')")
             LoginTests.Answering(Sub() CType(Member(screen, "CmdRefresh"), DevExpress.XtraEditors.SimpleButton).PerformClick())
             CType(Member(screen, "ctxtRecepient"), Control).Text = "ops@ccm.example.com"
             Assert.Equal({"Confirm To Send Email", "Emails Sent Successfully "}, AnsweringYes(send))
@@ -690,7 +690,7 @@ Public Class AdminUtilitiesTests
                            firm.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem)().Single(Function(i) CStr(i.Value) = "1").Checked = True
                            firm.RefreshEditValue()
                            CType(Member(screen, "ctxtBOID"), Control).Text = "1234567800000001"
-                           CType(Member(screen, "ctxtBOName"), Control).Text = "H21 PLEDGEE"
+                           CType(Member(screen, "ctxtBOName"), Control).Text = "NEW PLEDGEE"
                            CType(Member(screen, "ntxtPreference"), Control).Text = "1"
                        End Sub
             fill()
@@ -703,8 +703,8 @@ Public Class AdminUtilitiesTests
             firms.RefreshEditValue()
             Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
             Dim listed = CType(CType(Member(screen, "grconPledgeDetails"), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
-            Assert.Equal("H21 PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
-            Assert.Contains("H21 PLEDGEE", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
+            Assert.Equal("NEW PLEDGEE", listed.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BO ID")) = "1234567800000001")("BO Name"))
+            Assert.Contains("NEW PLEDGEE", OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
             fill()
             Assert.Contains("BO ID 1234567800000001 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
             ' Save again, its question closed unanswered (Cancel), gives up the add and shows the saved account.
@@ -814,11 +814,11 @@ Public Class AdminUtilitiesTests
                 LoginTests.Answering(Sub() Toolbar(screen, "Edit"))
                 Dim torn = forms().Select("FORMNO = 'A102'").Single()
                 torn("DEL") = 1
-                torn("CREMARKS") = "H21 torn"
+                torn("CREMARKS") = "Torn up"
                 Assert.Contains("Record Saved Successfully", AnsweringYes(Sub() Toolbar(screen, "Save")))
                 OtherMastersTests.Doing(Sub() Toolbar(screen, "Browse"), pick:=serial)
                 torn = forms().Select("FORMNO = 'A102'").Single()
-                Assert.Equal({"DESTROYED", "H21 torn"}, {CStr(torn("CSTATUS")), CStr(torn("CREMARKS"))})
+                Assert.Equal({"DESTROYED", "Torn up"}, {CStr(torn("CSTATUS")), CStr(torn("CREMARKS"))})
                 Assert.Contains(serial, OtherMastersTests.Doing(Sub() Toolbar(screen, "Excel")))
                 fill()
                 Assert.Contains("Form A101 already exists", AnsweringYes(Sub() Toolbar(screen, "Save")))
@@ -902,7 +902,7 @@ Public Class AdminUtilitiesTests
     Public Sub CheckUpdatesDownloadsTheUpdateOnlyWithTheFtpTransferRole()
         ' The download asks the parameters' FTP host for ccmupdate.zip on the port its URL names, none (21): a host that
         ' names the served FTP server's port, with no port of its own, takes it there, and the uploads too.
-        File.WriteAllText(Path.Combine(ImportFolder, "ccmupdate.zip"), "h21 update")
+        File.WriteAllText(Path.Combine(ImportFolder, "ccmupdate.zip"), "test update")
         LoggedInMenu("CCMADMIN", "Ccm12345").Dispose()
         ReportsTests.Execute("UPDATE tblparameter SET chostname = 'ftp://127.0.0.1:2121/', nportnumber = 0")
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
@@ -923,7 +923,7 @@ Public Class AdminUtilitiesTests
             File.Delete("ccmupdate.zip")
             Dim shown = AnsweringYes(Sub() download.PerformClick(), "ccmupdate.zip")
             Dim saved = shown.Single(Function(m) m.StartsWith("File is downloaded To ")).Substring("File is downloaded To ".Length)
-            Assert.Equal("h21 update", File.ReadAllText(saved))
+            Assert.Equal("test update", File.ReadAllText(saved))
             File.Delete(saved)
         Finally
             ReportsTests.Execute("UPDATE tblparameter SET chostname = 'ftp://127.0.0.1/', nportnumber = 2121")
