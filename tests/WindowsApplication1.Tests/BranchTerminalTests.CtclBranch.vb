@@ -22,9 +22,9 @@ Partial Public Class BranchTerminalTests
                                          cursor = screen.Cursor
                                          ' The firm in the first row is saved first: it already has the group.
                                          first = CStr(firms.GetRowCellValue(0, "CFIRMNUMBER")).Trim()
-                                         ReportsTests.Execute("insert into zensatro.tblctclgroupmaster (cfirmnumber, cctclbranchcode) values ('" & first & "', 'G1GROUP')")
+                                         ReportsTests.Execute("insert into zensatro.tblctclgroupmaster (cfirmnumber, cctclbranchcode) values ('" & first & "', 'TESTGRP')")
                                          Toolbar(screen, "Add")
-                                         Field(Of Control)(screen, "ctxtctclbranch").Text = "G1GROUP"
+                                         Field(Of Control)(screen, "ctxtctclbranch").Text = "TESTGRP"
                                          For r = 0 To firms.RowCount - 1
                                              firms.SetRowCellValue(r, "SEL", 1)
                                          Next
@@ -34,10 +34,10 @@ Partial Public Class BranchTerminalTests
                                      End Sub)
             Assert.True(shown(1).Contains("Please select firm"), String.Join(vbLf, shown))
             Assert.Equal(Cursors.Arrow, cursor)
-            Assert.True(shown.Last().Contains("Branch Code G1GROUP already exists for firm " & first), String.Join(vbLf, shown))
+            Assert.True(shown.Last().Contains("Branch Code TESTGRP already exists for firm " & first), String.Join(vbLf, shown))
             Assert.False(shown.Any(Function(m) m.Contains("Record Saved Successfully")), String.Join(vbLf, shown))
         Finally
-            ReportsTests.Execute("delete from zensatro.tblctclgroupmaster where cctclbranchcode = 'G1GROUP'")
+            ReportsTests.Execute("delete from zensatro.tblctclgroupmaster where cctclbranchcode = 'TESTGRP'")
         End Try
     End Sub
 End Class
