@@ -197,7 +197,7 @@ Public Class ClientBrokerageTests
     Public Sub BrokerageFileGenerationWritesPassedRequests()
         Dim shown As List(Of String) = Nothing
         Dim screen = OpenFromMenu("mnuBrokFileGen", shown)
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "h24-brokerage-reduction.csv")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "brokerage-reduction.csv")
         Try
             IO.File.Delete(file)
             Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwMain")
