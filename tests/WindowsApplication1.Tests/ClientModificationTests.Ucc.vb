@@ -60,7 +60,7 @@ Partial Public Class ClientModificationTests
         Dim menu = InstLoggedInMenu(branch)
         Dim button As DevExpress.XtraBars.BarItem = menu.GetType().GetProperty("mnulduccregistration", InstAny).GetValue(menu)
         Dim name = "UCC_RESPONSE_" & Now.Ticks & ".txt"
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h23e-ucc-" & Guid.NewGuid().ToString("N"))
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ccm-ucc-" & Guid.NewGuid().ToString("N"))
         Dim picked = IO.Path.Combine(folder, name)
         Dim dumped = IO.Path.Combine(IO.Path.GetTempPath(), "UccDump", name)
         Try
