@@ -583,14 +583,14 @@ Public Class LdGeneralMastersTests
             Dim fill = Sub()
                            Click(screen, "Add", "OK")
                            Field(screen, "chkCboEditFirmNo").EditValue = "1, 2"
-                           Field(screen, "ctxtTeamLeaderCode").Text = "G4TL1"
-                           Field(screen, "CtxtTeamLeaderName").Text = "G4 LEADER ONE"
+                           Field(screen, "ctxtTeamLeaderCode").Text = "TL001"
+                           Field(screen, "CtxtTeamLeaderName").Text = "LEADER ONE"
                            Field(screen, "ctxtAdd1").Text = "2 MG ROAD"
                        End Sub
             fill()
             shown = Click(screen, "Save", "Yes")
             Assert.Equal("ZENSATRO - Ld / Teamleader: Saved Successfully.", shown(1))
-            Assert.Equal(2L, CLng(Scalar("select count(*) from ldteamleadermaster where gteamleader = 'G4TL1' and teamname = 'G4 LEADER ONE'")))
+            Assert.Equal(2L, CLng(Scalar("select count(*) from ldteamleadermaster where gteamleader = 'TL001' and teamname = 'LEADER ONE'")))
             fill()
             Click(screen, "Save", "Yes")
             Assert.Contains("Take Leader code already exists.", shownTips)
