@@ -9,12 +9,12 @@ Partial Public Class ReportsTests
     Public Sub DocumentTrackerListsOnlyTheClientsOfTheCodeRange()
         Using menu = LoggedInMenu()
             Try
-                Execute("insert into tblinoutdocs (ntransaction, nsubtransaction, ncommonclientnumber, ddocumentdate, drecgivdate, cbranchcode, cremarks, ccouriercode, creference, cinoutflag, nnumberofdocs) values (9951, 1, 1, date '2026-01-15', date '2026-01-15', 'BR01', 'G2 TRACKER', '1401', 'REF9951', 'O', 1)")
-                Execute("insert into tblinoutdocs (ntransaction, nsubtransaction, ncommonclientnumber, ddocumentdate, drecgivdate, cbranchcode, cremarks, ccouriercode, creference, cinoutflag, nnumberofdocs) values (9952, 1, 2, date '2026-01-15', date '2026-01-15', 'BR01', 'G2 TRACKER', '1401', 'REF9952', 'O', 1)")
+                Execute("insert into tblinoutdocs (ntransaction, nsubtransaction, ncommonclientnumber, ddocumentdate, drecgivdate, cbranchcode, cremarks, ccouriercode, creference, cinoutflag, nnumberofdocs) values (9951, 1, 1, date '2026-01-15', date '2026-01-15', 'BR01', 'TRACKER', '1401', 'REF9951', 'O', 1)")
+                Execute("insert into tblinoutdocs (ntransaction, nsubtransaction, ncommonclientnumber, ddocumentdate, drecgivdate, cbranchcode, cremarks, ccouriercode, creference, cinoutflag, nnumberofdocs) values (9952, 1, 2, date '2026-01-15', date '2026-01-15', 'BR01', 'TRACKER', '1401', 'REF9952', 'O', 1)")
                 Dim report As New WindowsApplication1.clsReport()
                 Dim data As DataTable = Nothing
                 Assert.Empty(LoginTests.Answering(Sub() data = report.ComRpttracker("", 22, "", "", "01/01/2026", Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), 0, "Code", "C0001", "C0001", "", "", "|", "", "", "", "", "")))
-                Assert.Equal({"C0001"}, data.Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("Remarks")) = "G2 TRACKER").Select(Function(r) CStr(r("ClientCode"))))
+                Assert.Equal({"C0001"}, data.Rows.Cast(Of DataRow)().Where(Function(r) CStr(r("Remarks")) = "TRACKER").Select(Function(r) CStr(r("ClientCode"))))
             Finally
                 Execute("delete from tblinoutdocs where ntransaction in (9951, 9952)")
             End Try

@@ -17,13 +17,13 @@ Partial Public Class ReportsTests
     <Fact>
     Public Sub UserListingShowsTheCreationTimeInHoursAndMinutes()
         Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing("mnuUserlistReport"))
-            Execute("insert into tblutiuser (cuserid, cusername, cuseridstatus, dcreateddate) values ('RPTG3U', 'REPORT USER G3', 'A', to_timestamp('2025-03-04 15:25:30', 'yyyy-mm-dd hh24:mi:ss'))")
+            Execute("insert into tblutiuser (cuserid, cusername, cuseridstatus, dcreateddate) values ('RPTUSR', 'LISTED USER', 'A', to_timestamp('2025-03-04 15:25:30', 'yyyy-mm-dd hh24:mi:ss'))")
             Try
                 Dim grid = PreviewedGrid(menu, "mnuUserlistReport")
-                Dim row = Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "UserID")) = "RPTG3U")
+                Dim row = Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "UserID")) = "RPTUSR")
                 Assert.Equal("04/03/2025 15:25:30", CStr(grid.GetRowCellValue(row, "Created Date")))
             Finally
-                Execute("delete from tblutiuser where cuserid = 'RPTG3U'")
+                Execute("delete from tblutiuser where cuserid = 'RPTUSR'")
             End Try
         End Using
     End Sub
@@ -33,15 +33,15 @@ Partial Public Class ReportsTests
     <Fact>
     Public Sub OracleAuditListsTheNewestChangeFirstAcrossMonths()
         Using menu = LoggedInMenu(company:=OtherMastersTests.CompanyShowing("mnuUserOracleAudit"))
-            Execute("insert into tblutiuseraudit (cuserid, cusername, cmachineip, dmoddate) values ('RPTG3A', 'CCMADMIN', '127.0.0.9', to_timestamp('2025-01-28 15:10:00', 'yyyy-mm-dd hh24:mi:ss'))")
-            Execute("insert into tblutiuseraudit (cuserid, cusername, cmachineip, dmoddate) values ('RPTG3B', 'CCMADMIN', '127.0.0.9', to_timestamp('2025-02-03 09:20:00', 'yyyy-mm-dd hh24:mi:ss'))")
+            Execute("insert into tblutiuseraudit (cuserid, cusername, cmachineip, dmoddate) values ('OLDAUD', 'CCMADMIN', '127.0.0.9', to_timestamp('2025-01-28 15:10:00', 'yyyy-mm-dd hh24:mi:ss'))")
+            Execute("insert into tblutiuseraudit (cuserid, cusername, cmachineip, dmoddate) values ('NEWAUD', 'CCMADMIN', '127.0.0.9', to_timestamp('2025-02-03 09:20:00', 'yyyy-mm-dd hh24:mi:ss'))")
             Try
                 Dim grid = PreviewedGrid(menu, "mnuUserOracleAudit")
                 Dim rowOf = Function(user As String) Enumerable.Range(0, grid.RowCount).Single(Function(r) CStr(grid.GetRowCellValue(r, "ObjectName")) = user)
-                Assert.True(rowOf("RPTG3B") < rowOf("RPTG3A"))
-                Assert.Equal("28/01/2025 15:10:00", CStr(grid.GetRowCellValue(rowOf("RPTG3A"), "TimeStamp")))
+                Assert.True(rowOf("NEWAUD") < rowOf("OLDAUD"))
+                Assert.Equal("28/01/2025 15:10:00", CStr(grid.GetRowCellValue(rowOf("OLDAUD"), "TimeStamp")))
             Finally
-                Execute("delete from tblutiuseraudit where cuserid in ('RPTG3A', 'RPTG3B')")
+                Execute("delete from tblutiuseraudit where cuserid in ('OLDAUD', 'NEWAUD')")
             End Try
         End Using
     End Sub
