@@ -117,7 +117,7 @@ Public Class ScanTests
 
     ''' <summary>A small picture file, as a scanner would give a page, in a folder of its own.</summary>
     Private Shared Function Picture(name As String) As String
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "h31d-scan-" & Guid.NewGuid().ToString("N"))
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ccm-scan-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Dim file = IO.Path.Combine(folder, name)
         Using b As New Drawing.Bitmap(60, 40), g = Drawing.Graphics.FromImage(b)
