@@ -15,9 +15,9 @@ Partial Public Class SharedHelpersTests
         Dim err As String = ""
         HOConnection().LD_DataSet(CStr(general.GetField("gcUserId").GetValue(Nothing)), CStr(general.GetField("gcUserPass").GetValue(Nothing)),
                                   CType(general.GetField("gcDataString").GetValue(Nothing), String())(0),
-                                  New ArrayList From {"select * from tblg8nosuchtable¥ROWS"}, err)
+                                  New ArrayList From {"select * from tblnosuchtable¥ROWS"}, err)
         Assert.StartsWith("Error Description : ", err)
-        Assert.Contains("tblg8nosuchtable", err)
+        Assert.Contains("tblnosuchtable", err)
         Assert.DoesNotContain("DataTable", err)
     End Sub
 

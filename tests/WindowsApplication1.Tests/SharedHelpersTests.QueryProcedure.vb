@@ -8,15 +8,15 @@ Partial Public Class SharedHelpersTests
         LogIn()
         Dim general = Program.GetType("WindowsApplication1.generalmodule")
         Dim execute = Sub(sql As String) Program.GetType("WindowsApplication1.ModDataCall").GetMethod("LD_Execute", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Nothing, {sql})
-        execute("create temporary sequence g1_once_seq")
+        execute("create temporary sequence once_seq")
         Try
             Dim err As String = ""
             Dim rows As DataSet = HOConnection().LD_DataSet(CStr(general.GetField("gcUserId").GetValue(Nothing)), CStr(general.GetField("gcUserPass").GetValue(Nothing)),
                                                             CType(general.GetField("gcDataString").GetValue(Nothing), String())(0),
-                                                            New ArrayList From {"select nextval('g1_once_seq') n from dual¥ROWS"}, err)
+                                                            New ArrayList From {"select nextval('once_seq') n from dual¥ROWS"}, err)
             Assert.Equal(1L, CLng(rows.Tables("ROWS").Rows(0)(0)))
         Finally
-            execute("drop sequence if exists g1_once_seq")
+            execute("drop sequence if exists once_seq")
         End Try
     End Sub
 End Class
