@@ -120,7 +120,7 @@ Partial Public Class clsClientMaster
                     lcsql += StringResources.ReadString(392302)
                     If tcfromdt <> "" And tctodate <> "" Then lcsql = lcsql + StringResources.ReadString(392331) + Replace(tcfromdt, "'", "''") + StringResources.ReadString(392402) + Replace(tctodate, "'", "''") + StringResources.ReadString(392461)
                     If Not String.IsNullOrEmpty(tcclientcode) Then lcsql += $" AND TBLIMPORTLICENCEREGISTRATION.appid='{Replace(tcclientcode, "'", "''")}'"
-                    If tcholder <> StringResources.ReadString(392537) Then lcsql = lcsql + StringResources.ReadString(392558) + tcholder
+                    If tcholder <> StringResources.ReadString(392537) Then lcsql = lcsql + StringResources.ReadString(392558) + CStr(Val(tcholder))
                     If tcuser <> "" Then lcsql = lcsql + StringResources.ReadString(392591) + Replace(tcuser, "'", "''") + "'"
                     If tcimportfile <> "" Then lcsql = lcsql + StringResources.ReadString(392622) + Replace(tcimportfile, "'", "''") + "'"
                     If CDbl(tcindex) <> 1 Then lcsql = lcsql + StringResources.ReadString(392661) + Replace(tcstatus, "'", "''") + "'"
