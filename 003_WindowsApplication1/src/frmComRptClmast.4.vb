@@ -152,7 +152,7 @@ Partial Public Class frmComRptClmast
                         End If
                     End If
                     strSearchSQL += ""
-                    If InStr(grVwLdBack.FilterPanelText.Trim(), "<FILTER_KEY>") > 0 Then strSearchSQL = strSearchSQL & "" & UCase(Mid(grVwLdBack.FilterPanelText.Trim(), InStr(grVwLdBack.FilterPanelText.Trim(), "<FILTER_KEY>") + 4))
+                    If InStr(grVwLdBack.FilterPanelText.Trim(), "<FILTER_KEY>") > 0 Then strSearchSQL = strSearchSQL & "" & " '" & System.Text.RegularExpressions.Regex.Replace(UCase(Mid(grVwLdBack.FilterPanelText.Trim(), InStr(grVwLdBack.FilterPanelText.Trim(), "<FILTER_KEY>") + 4)).Trim(), "^'(.*)'$", "$1").Replace("'", "''") & "'"
                     grVwLdBack.ClearSorting()
                     If grVwLdBack.SortedColumns.Count = 0 Then lfrmDDisplay.OrderBy = ""
 
