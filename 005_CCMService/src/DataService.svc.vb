@@ -184,6 +184,7 @@ Partial Public Class DataService
     End Function
 
     Public Sub CCMDeleteFile(pcFileName As String) Implements IDataService.CCMDeleteFile
+        pcFileName = Utility.DownloadPath & Path.GetFileName(pcFileName)
         If File.Exists(pcFileName) Then
             File.Delete(pcFileName)
         End If

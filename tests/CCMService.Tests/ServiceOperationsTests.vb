@@ -115,6 +115,19 @@ Partial Public Class DataServiceTests
     End Sub
 
     <Fact>
+    Public Sub DeleteFileRemovesTheUploadedCopyNotTheClientsFile()
+        ' As ExecuteQueryBlob's caller, the client names the file by its own path; the service's copy is in Download.
+        Dim lcFile As String = Path.Combine(Path.GetTempPath(), "ccm-delete-" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(lcFile, "plain upload")
+        Using loClient As New WebClient()
+            loClient.UploadFile("http://127.0.0.1:8733/Upload.aspx", lcFile)
+        End Using
+        moHost.Channel("CCMADMIN", "Ccm12345").CCMDeleteFile(lcFile)
+        Assert.False(File.Exists(Path.Combine(WebRoot, "Download", Path.GetFileName(lcFile))))
+        Assert.True(File.Exists(lcFile))
+    End Sub
+
+    <Fact>
     Public Sub TestDPConnectAcceptsTheClientsLogin()
         ' As the client's Branch_DP_Connect sends it: user and password encrypted, the data source as given.
         Dim lcMessage As String = ""
