@@ -301,7 +301,7 @@ Partial Public Class DataService
             ServicePointManager.SecurityProtocol = (SecurityProtocolType.Tls12 Or SecurityProtocolType.Tls13)
             ServicePointManager.Expect100Continue = True
             Dim req As WebRequest = WebRequest.Create(url)
-            req.Credentials = CredentialCache.DefaultNetworkCredentials
+            req.UseDefaultCredentials = False
             req.Method = CommonConstants.GET
             Dim resp As WebResponse = req.GetResponse
             Dim lcdate As String = resp.Headers.[Get]("Date")
