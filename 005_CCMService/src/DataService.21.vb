@@ -147,7 +147,7 @@ Partial Public Class DataService
 
     Public Function Decrypt(toDecrypt As String, Optional lbencrypted As Boolean = False) As String
 
-        Dim strEncrKey As String = "ENCRYPTION_KEY"
+        Dim strEncrKey As String = If(System.Configuration.ConfigurationManager.AppSettings("EncrKey"), "ENCRYPTION_KEY")
         Try
             If toDecrypt.Trim() = "" Then Return ""
 

@@ -117,9 +117,9 @@ Partial Public Class DataService
     Private cDefaultText As String = "TEXT_PLACEHOLDER"
     Private cSetting29 As String = ""
     Public RandomNum As String = "RANDOM_NUM_PLACEHOLDER"
-    ' The key text of Encrypt and Decrypt: the client's CryptingEngine key, so that what the client encrypts
-    ' (GetIPAddress, KSTOTPAuth) and the settings encrypted as CommonCryptoEngine does read back here.
-    Private cKey As String = "S0FUV2WHKNSMDX4XGFYS"
+    ' The key text of Encrypt and Decrypt: the setting CryptKey, by default the client's CryptingEngine key, so that what
+    ' the client encrypts (GetIPAddress, KSTOTPAuth) and the settings encrypted as CommonCryptoEngine does read back here.
+    Private cKey As String = If(ConfigurationManager.AppSettings("CryptKey"), "S0FUV2WHKNSMDX4XGFYS")
     Private cSessionKey As String
     Private cIV As String = Encoding.UTF8.GetString(Convert.FromBase64String(cKey)).Trim()
     Public gcSFTPPortCVLKRA As String = ""
