@@ -57,13 +57,13 @@ Partial Public Class DataService
             Dim attachment As Byte()
             Dim attachmentEncode As String
             Dim dtRequest As New DataTable
-            Dim sqlRequest = CommandSql.SELECT_DOCIFNO & sessionId
+            Dim sqlRequest = CommandSql.SELECT_DOCIFNO & ":request_key"
             RandomNum = Rnd()
             sqlRequest &= ", " & RandomNum
             Logger.WriteLog(LogCategory.INFO, "Request SQL: " & sqlRequest)
             sqlRequest = CommonCryptoEngine.EncryptSql(sqlRequest, "<SQL_ENCRYPTION_KEY>")
 
-            dtRequest = GetDataTable_Auto(sqlRequest, webConnectionString)
+            dtRequest = GetDataTable_Auto(sqlRequest, webConnectionString, New Oracle.ManagedDataAccess.Client.OracleParameter("request_key", sessionId))
             If dtRequest.Rows.Count > 0 Then
                 attachment = dtRequest.Rows(0)("attachment")
                 If attachment.Length > 0 Then

@@ -176,7 +176,7 @@ Partial Public Class DataService
 
 
     'New Function for Storing Sql
-    Public Function GetDataTable_Auto(lcSql As String, pConnString As String) As DataTable
+    Public Function GetDataTable_Auto(lcSql As String, pConnString As String, ParamArray paParams() As OracleParameter) As DataTable
 
         Dim Dbus As New OracleConnection
         Dim response = open_connection(Dbus, pConnString)
@@ -198,6 +198,7 @@ Partial Public Class DataService
             If Dbus.State = ConnectionState.Open Then
 
                 oradapta = New OracleDataAdapter(lcSql, Dbus)
+                oradapta.SelectCommand.Parameters.AddRange(paParams)
                 oradapta.Fill(dta)
                 Return dta
             Else
