@@ -59,7 +59,7 @@ Partial Public Class DataService
             Dim dtRequest As New DataTable
             Dim sqlRequest = CommandSql.SELECT_DOCIFNO & ":request_key"
             RandomNum = Rnd()
-            sqlRequest &= ", " & RandomNum
+            sqlRequest &= " --" & RandomNum
             Logger.WriteLog(LogCategory.INFO, "Request SQL: " & sqlRequest)
             sqlRequest = CommonCryptoEngine.EncryptSql(sqlRequest, "<SQL_ENCRYPTION_KEY>")
 
