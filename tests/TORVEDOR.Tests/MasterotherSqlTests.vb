@@ -24,4 +24,10 @@ Public Class MasterotherSqlTests
         Dim sql As String = New TORVEDOR.clsMasterother().getViewCkycReconcileData(New TORVEDOR.clsconnection, 1, "CLI1", "REF9", "N")
         Assert.Equal(3, Regex.Matches(sql, "REF9").Count)
     End Sub
+
+    <Fact>
+    Public Sub IpVerificationTasksQuoteTheClientCodeAndFirm()
+        Dim sql As String = New TORVEDOR.clsMasterother().getIpverification(New TORVEDOR.clsconnection, 3, "", "", "", "C1", "", "", "", "", "", "F1")
+        Assert.Contains(" where CLIENTCODE= 'C1' and FIRMNUMBER = 'F1' AND", sql)
+    End Sub
 End Class
