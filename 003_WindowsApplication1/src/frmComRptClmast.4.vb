@@ -170,7 +170,7 @@ Partial Public Class frmComRptClmast
                         End If
                     End If
                     strSearchSQL += ""
-                    If InStr(grVwCDSL.FilterPanelText.Trim(), "<FILTER_KEY>") > 0 Then strSearchSQL = strSearchSQL & "" & UCase(Mid(grVwCDSL.FilterPanelText.Trim(), InStr(grVwCDSL.FilterPanelText.Trim(), "<FILTER_KEY>") + 4))
+                    If InStr(grVwCDSL.FilterPanelText.Trim(), "<FILTER_KEY>") > 0 Then strSearchSQL = strSearchSQL & "" & " '" & System.Text.RegularExpressions.Regex.Replace(UCase(Mid(grVwCDSL.FilterPanelText.Trim(), InStr(grVwCDSL.FilterPanelText.Trim(), "<FILTER_KEY>") + 4)).Trim(), "^'(.*)'$", "$1").Replace("'", "''") & "'"
                     grVwCDSL.ClearSorting()
                     If grVwCDSL.SortedColumns.Count = 0 Then lfrmDDisplay.OrderBy = ""
 
@@ -188,7 +188,7 @@ Partial Public Class frmComRptClmast
                         End If
                     End If
                     strSearchSQL += ""
-                    If InStr(grVwNSDL.FilterPanelText.Trim(), "<FILTER_KEY>") > 0 Then strSearchSQL = strSearchSQL & "" & UCase(Mid(grVwNSDL.FilterPanelText.Trim(), InStr(grVwNSDL.FilterPanelText.Trim(), "<FILTER_KEY>") + 4))
+                    If InStr(grVwNSDL.FilterPanelText.Trim(), "<FILTER_KEY>") > 0 Then strSearchSQL = strSearchSQL & "" & " '" & System.Text.RegularExpressions.Regex.Replace(UCase(Mid(grVwNSDL.FilterPanelText.Trim(), InStr(grVwNSDL.FilterPanelText.Trim(), "<FILTER_KEY>") + 4)).Trim(), "^'(.*)'$", "$1").Replace("'", "''") & "'"
                     grVwNSDL.ClearSorting()
                     If grVwNSDL.SortedColumns.Count = 0 Then lfrmDDisplay.OrderBy = ""
 
