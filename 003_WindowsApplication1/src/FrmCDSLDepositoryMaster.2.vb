@@ -234,6 +234,6 @@ Public Class FrmCDSLDepositoryMaster
 
 #End Region
     Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
-        Return New CCMRole("LDNEATTerminalMasterAdd", "LDNEATTerminalMasterEdit", "LDNEATTerminalMasterDel", Me)
+        Return New CCMRole("CDSLDepositoryMasterAdd", "CDSLDepositoryMasterEdit", "CDSLDepositoryMasterDel", Me)
     End Function
 End Class

@@ -469,6 +469,18 @@ Partial Public Class CdslNsdlMastersTests
         End Try
     End Sub
 
+    ''' <summary>The depository master checks its own add, edit and delete rights, not the NEAT terminal master's.</summary>
+    <Fact>
+    Public Sub DepositoryMasterChecksItsOwnRights()
+        Dim opened = OtherMastersTests.Opened("mnuCDSLDepositoryMaster", "FrmCDSLDepositoryMaster")
+        Try
+            Dim role = CType(opened.Screen, WindowsApplication1.IOperationRole).GetOperationRole()
+            Assert.Equal({"CDSLDepositoryMasterAdd", "CDSLDepositoryMasterEdit", "CDSLDepositoryMasterDel"}, {role.AddRoleName, role.EditRoleName, role.DeleteRoleName})
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
+
     ''' <summary>The CDSL and NSDL courier master saves a courier with its contact details (its list and record queries
     ''' are TORVEDOR's hidden strings, so it shows no saved courier to change or delete).</summary>
     <Theory>
