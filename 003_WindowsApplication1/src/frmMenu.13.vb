@@ -59,7 +59,7 @@ Partial Public Class frmMenu
     End Sub
     Private Sub mnuSMSSetting_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSMSSetting.ItemClick
         If gblnToolOption = ENABLE_MENUS Then Exit Sub
-        Dim strPassWord As String = "3004"
+        Dim strPassWord As String = System.Configuration.ConfigurationManager.AppSettings("MenuScreenPassword")
         Dim strPassWordRes As String = ""
         ' The screen opens only when fun_open_password returns False is not the result.
         ' fun_open_updates runs only after both gates pass.
@@ -78,7 +78,7 @@ Partial Public Class frmMenu
     End Sub
     Private Sub mnuSendSMS_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles mnuSendSMS.ItemClick
         If gblnToolOption = ENABLE_MENUS Then Exit Sub
-        Dim strPassWord As String = "3004"
+        Dim strPassWord As String = System.Configuration.ConfigurationManager.AppSettings("MenuScreenPassword")
         Dim strPassWordRes As String = ""
         If fun_open_password(strPassWord, strPassWordRes) = False Then Exit Sub
 
@@ -202,7 +202,7 @@ Partial Public Class frmMenu
             ' opening the form goes to fun_set_error_Catch. In the handlers without Try, an
             ' exception leaves the handler instead. Exit Sub inside Try leaves normally.
             If gblnToolOption = ENABLE_MENUS Then Exit Sub
-            Dim strPassWord As String = "3004"
+            Dim strPassWord As String = System.Configuration.ConfigurationManager.AppSettings("MenuScreenPassword")
             Dim strPassWordRes As String = "neena"
             If fun_open_password(strPassWord, strPassWordRes) = False Then Exit Sub
             fun_open_updates()
@@ -222,7 +222,7 @@ Partial Public Class frmMenu
         Try
             If gblnToolOption = ENABLE_MENUS Then Exit Sub
 
-            Dim strPassWord As String = "3004"
+            Dim strPassWord As String = System.Configuration.ConfigurationManager.AppSettings("MenuScreenPassword")
             Dim strPassWordRes As String = "neena"
             If fun_open_password(strPassWord, strPassWordRes) = False Then Exit Sub
             fun_open_updates()
