@@ -49,7 +49,7 @@ ctxtGenofficeno.KeyPress, ctxtGenfax.KeyPress, ctxtcdslfirmnameforld.KeyPress, n
                         Dim PType As String = VerifyPANDet(ctxtGenpan.Properties.AccessibleDescription.Trim(), ctxtGenfirstname.Text.Trim() & " " & ctxtGenmiddlename.Text.Trim() & " " & ctxtGenlastname.Text.Trim(), ctxtGenfathername.Text.Trim(), ddpgendob.Text.Trim().ToString(), CdslEntryForm, False, Stid)
                         ' Type blocking runs only under this service login. Any other login sets
                         ' the verified flag whatever type comes back.
-                        If ServiceUsername = "DEMOGWUSER" And ServicePwd = "<SERVICE_PASSWORD>" Then
+                        If ServiceUsername = "DEMOGWUSER" And ServicePwd = System.Configuration.ConfigurationManager.AppSettings("PanServicePassword") Then
                             ' An empty type list rejects the PAN outright.
                             If monthlyincome.Trim() <> "" Then
                                 ' For example, " P, C ,H" gives {"P","C","H"}, so a returned type
