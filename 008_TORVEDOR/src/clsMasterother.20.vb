@@ -76,9 +76,9 @@ Partial Public Class clsMasterother
                     lcSql = lcSql + ""
 
                     lcSql = lcSql + " select filenumber,REMARKS,doctype,exchsegment,tablename,converttype from LINKEXCHANGE"
-                    lcSql = lcSql + " where CLIENTCODE= '" + Replace(tcclientcode, "'", "''") + "'"
+                    lcSql = lcSql + " where CLIENTCODE= '" + EscapeSqlLiteral(tcclientcode) + "'"
                     lcSql = lcSql + "" + tcdoctype + ""
-                    lcSql = lcSql + " and FIRMNUMBER = '" + Replace(tcfirmnumber, "'", "''") + "' AND taskcode ='LADU'"
+                    lcSql = lcSql + " and FIRMNUMBER = '" + EscapeSqlLiteral(tcfirmnumber) + "' AND taskcode ='LADU'"
                     lcSql = lcSql + "" + tcdateto + ""
                     lcSql = lcSql + "" + tcstatus + ""
                 Case 4
@@ -96,8 +96,8 @@ Partial Public Class clsMasterother
 
                     lcSql = lcSql + ""
 
-                    lcSql = lcSql + " AND staffterminals.firmnumber = '" + Replace(tcfirmnumber, "'", "''") + "' AND    "
-                    lcSql = lcSql + " staffterminals.clientcode = '" + Replace(tcclientcode, "'", "''") + "'  AND   "
+                    lcSql = lcSql + " AND staffterminals.firmnumber = '" + EscapeSqlLiteral(tcfirmnumber) + "' AND    "
+                    lcSql = lcSql + " staffterminals.clientcode = '" + EscapeSqlLiteral(tcclientcode) + "'  AND   "
                     lcSql = lcSql + " UPPER (PROCESSSTATUS.SOURCEDESTOPTION) = '" + tcdoctype.Replace("'", "''") + "' "
 
 
@@ -126,7 +126,7 @@ Partial Public Class clsMasterother
                     lcSql = lcSql + ""
 
                     lcSql = lcSql + "" + tcclientcode + ""
-                    lcSql = lcSql + " AND shares.firmnumber = '" + Replace(tcfirmnumber, "'", "''") + "'  "
+                    lcSql = lcSql + " AND shares.firmnumber = '" + EscapeSqlLiteral(tcfirmnumber) + "'  "
                 Case 8
                     lcSql = ""
 
@@ -157,7 +157,7 @@ Partial Public Class clsMasterother
 
                     lcSql = lcSql + ""
 
-                    lcSql = lcSql + " WHERE clpropertypp.firmnumber = '" + Replace(tcfirmnumber, "'", "''") + "'  "
+                    lcSql = lcSql + " WHERE clpropertypp.firmnumber = '" + EscapeSqlLiteral(tcfirmnumber) + "'  "
 
                 Case 12
                     lcSql = ""
@@ -280,7 +280,7 @@ Partial Public Class clsMasterother
                      "Select 1 FROM CITYSTATE	" +
               "  Inner Join UPLDBSEGMENTWISE On CITYSTATE.STATECODE = UPLDBSEGMENTWISE.STATECODE	" +
               "  Inner Join FILECRITERIA On (UPLDBSEGMENTWISE.CLIENTCODE = FILECRITERIA.CLIENTCODE And UPLDBSEGMENTWISE.FIRMNUMBER = FILECRITERIA.FIRMNUMBER)" +
-              "  where FILECRITERIA.FIRMNUMBER = '" + Replace(tcfirm, "'", "''") + "' And FILECRITERIA.CLIENTCODE = '" + Replace(tcclientcode, "'", "''") + "' And UPLDBSEGMENTWISE.EXCHSEGMENT = '" & tcExchange.Replace("'", "''") & "'"
+              "  where FILECRITERIA.FIRMNUMBER = '" + EscapeSqlLiteral(tcfirm) + "' And FILECRITERIA.CLIENTCODE = '" + EscapeSqlLiteral(tcclientcode) + "' And UPLDBSEGMENTWISE.EXCHSEGMENT = '" & tcExchange.Replace("'", "''") & "'"
 
                 If tcSegmentClosoure = True Then
                     lcSql = lcSql + " AND UPLDBSEGMENTWISE.closestatus='Y' "
