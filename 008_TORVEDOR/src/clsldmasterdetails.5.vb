@@ -27,7 +27,7 @@ Partial Public Class clsLdmasterdetails
 
                 If tcBankcode.Trim() <> String.Empty And tcStartchequeno.Trim() <> String.Empty Then
                     lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827187) & EscapeSqlLiteral(tcBankcode) & StringResources.ReadString(751)
-                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827254) & tcStartchequeno
+                    lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827254) & CStr(Val(tcStartchequeno))
                 End If
 
                 If tcFirm.Trim() <> String.Empty Then
@@ -46,7 +46,7 @@ Partial Public Class clsLdmasterdetails
                 lcSqlstmt = StringResources.ReadString(1827790)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827825)
                 lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827884) & EscapeSqlLiteral(tcBankcode) & StringResources.ReadString(13870)
-                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827929) & tcStartchequeno
+                lcSqlstmt = lcSqlstmt & StringResources.ReadString(1827929) & CStr(Val(tcStartchequeno))
                 lcSqlstmt &= StringResources.ReadString(1827980) & tcFirm
 
             Case 4
