@@ -1631,7 +1631,7 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & " select "
                     lcsql = lcsql & " trim(cowncode) as ClientCode,"
                     lcsql = lcsql & " trim(cclientname) as ClientName,"
-                    lcsql = lcsql & " utl_match.edit_distance_similarity(cclientname,'" & tcclientname & "') || '%' as ""Percentage"","
+                    lcsql = lcsql & " utl_match.edit_distance_similarity(cclientname,'" & tcclientname.Replace("'", "''") & "') || '%' as ""Percentage"","
                     lcsql = lcsql & " trim(tblccmLDClDpBank.cbranchcode) as BranchCode,"
                     lcsql = lcsql & " trim(tblccmldcldetails.cfirmnumber) as FirmNumber,"
                     lcsql = lcsql & " trim(tblccmcldetails.cpannumber) AS PANNumber,"
@@ -1680,7 +1680,7 @@ Public Class clsClientMaster_new
                             If tcimportfile = "Y" Then
                                 lcsql = lcsql & " and tblccmcldetails.cpannumber in (" + tcpan + ") "
                             Else
-                                lcsql = lcsql & " and tblccmcldetails.cpannumber = '" + tcpan1 + "' "
+                                lcsql = lcsql & " and tblccmcldetails.cpannumber = '" + tcpan1.Replace("'", "''") + "' "
                             End If
                         End If
                     ElseIf tcindex = 1 Then
@@ -1688,14 +1688,14 @@ Public Class clsClientMaster_new
                             If tcimportfile = "Y" Then
                                 lcsql = lcsql & " and trim(cclientname) in (" & tcclientname1 & ")"
                             Else
-                                lcsql = lcsql & " and ( upper(cclientname) LIKE '%" + tcArrSubClient(0).Substring(0, 1) + "%' or "
-                                lcsql = lcsql & " upper(SUBSTR(cclientname,0,INSTR(cclientname,' ',1,1))) LIKE '%" + tcArrSubClient(0).Substring(0, 1) + "%' or"
+                                lcsql = lcsql & " and ( upper(cclientname) LIKE '%" + tcArrSubClient(0).Substring(0, 1).Replace("'", "''") + "%' or "
+                                lcsql = lcsql & " upper(SUBSTR(cclientname,0,INSTR(cclientname,' ',1,1))) LIKE '%" + tcArrSubClient(0).Substring(0, 1).Replace("'", "''") + "%' or"
                                 For llcnt = 1 To tcArrSubClient.Length - 1
                                     If Not tcArrSubClient(llcnt) = "" Then
                                         lcsql = lcsql & " upper(SUBSTR(cclientname, INSTR(cclientname,' ',1,"
                                         lcsql = lcsql & llcnt & ")+1 ,INSTR(cclientname,' ',1,"
                                         lcsql = lcsql & llcnt + 1 & ")-INSTR(cclientname,' ',1,"
-                                        lcsql = lcsql & llcnt & ")-1)) LIKE '%" + tcArrSubClient(llcnt).Substring(0, 1) + "%' or"
+                                        lcsql = lcsql & llcnt & ")-1)) LIKE '%" + tcArrSubClient(llcnt).Substring(0, 1).Replace("'", "''") + "%' or"
                                     End If
                                 Next llcnt
                                 lcsql = lcsql.Substring(0, lcsql.Length - 2) + ")"
@@ -1707,8 +1707,8 @@ Public Class clsClientMaster_new
                                 lcsql = lcsql & " and trim(cclientname) in (" & tcclientname & ") "
                                 lcsql = lcsql & " and tblccmcldetails.cpannumber in (" + tcpan + ") "
                             Else
-                                lcsql = lcsql & " and trim(cclientname) = ('" & tcsubclientname & "') "
-                                lcsql = lcsql & " and tblccmcldetails.cpannumber = '" + tcpan1 + "' "
+                                lcsql = lcsql & " and trim(cclientname) = ('" & tcsubclientname.Replace("'", "''") & "') "
+                                lcsql = lcsql & " and tblccmcldetails.cpannumber = '" + tcpan1.Replace("'", "''") + "' "
                             End If
                         End If
                     End If
@@ -1716,7 +1716,7 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & " select"
                     lcsql = lcsql & " trim(ldfibs.oowncode) as ClientCode,"
                     lcsql = lcsql & " trim(ldfibs.fibsacct) as ClientName,"
-                    lcsql = lcsql & " utl_match.edit_distance_similarity(fibsacct,'" & tcclientname & "') || '%' as ""Percentage"","
+                    lcsql = lcsql & " utl_match.edit_distance_similarity(fibsacct,'" & tcclientname.Replace("'", "''") & "') || '%' as ""Percentage"","
                     lcsql = lcsql & " trim(LDFIBS.BRCODE) as BranchCode,"
                     lcsql = lcsql & " trim(LDFIBS.FIRMNUMBER) as FirmNumber,"
                     lcsql = lcsql & " trim(Accountaddressdetail.Pangir) AS PANNumber,"
@@ -1762,7 +1762,7 @@ Public Class clsClientMaster_new
                             If tcimportfile = "Y" Then
                                 lcsql = lcsql & " and Accountaddressdetail.Pangir in (" + tcpan + ") "
                             Else
-                                lcsql = lcsql & " and Accountaddressdetail.Pangir = '" + tcpan1 + "' "
+                                lcsql = lcsql & " and Accountaddressdetail.Pangir = '" + tcpan1.Replace("'", "''") + "' "
                             End If
                         End If
                     ElseIf tcindex = 1 Then
@@ -1770,14 +1770,14 @@ Public Class clsClientMaster_new
                             If tcimportfile = "Y" Then
                                 lcsql = lcsql & " and trim(ldfibs.fibsacct) in (" & tcclientname & ")"
                             Else
-                                lcsql = lcsql & " and (upper(ldfibs.fibsacct) LIKE '%" + tcArrSubClient(0).Substring(0, 1) + "%' or "
-                                lcsql = lcsql & " upper(SUBSTR(ldfibs.fibsacct,0,INSTR(ldfibs.fibsacct,' ',1,1))) LIKE '%" + tcArrSubClient(0).Substring(0, 1) + "%' or"
+                                lcsql = lcsql & " and (upper(ldfibs.fibsacct) LIKE '%" + tcArrSubClient(0).Substring(0, 1).Replace("'", "''") + "%' or "
+                                lcsql = lcsql & " upper(SUBSTR(ldfibs.fibsacct,0,INSTR(ldfibs.fibsacct,' ',1,1))) LIKE '%" + tcArrSubClient(0).Substring(0, 1).Replace("'", "''") + "%' or"
                                 For llcnt1 = 1 To tcArrSubClient.Length - 1
                                     If Not tcArrSubClient(llcnt1) = "" Then
                                         lcsql = lcsql & " upper(SUBSTR(ldfibs.fibsacct, INSTR(ldfibs.fibsacct,' ',1,"
                                         lcsql = lcsql & llcnt1 & ")+1 ,INSTR(ldfibs.fibsacct,' ',1,"
                                         lcsql = lcsql & llcnt1 + 1 & ")-INSTR(ldfibs.fibsacct,' ',1,"
-                                        lcsql = lcsql & llcnt1 & ")-1)) LIKE '%" + tcArrSubClient(llcnt1).Substring(0, 1) + "%' or"
+                                        lcsql = lcsql & llcnt1 & ")-1)) LIKE '%" + tcArrSubClient(llcnt1).Substring(0, 1).Replace("'", "''") + "%' or"
                                     End If
                                 Next llcnt1
                                 lcsql = lcsql.Substring(0, lcsql.Length - 2) + ")"
@@ -1789,8 +1789,8 @@ Public Class clsClientMaster_new
                                 lcsql = lcsql & " and trim(ldfibs.fibsacct) in (" & tcclientname & ")"
                                 lcsql = lcsql & " and Accountaddressdetail.Pangir in (" + tcpan + ") "
                             Else
-                                lcsql = lcsql & " and trim(ldfibs.fibsacct) like ('" & tcsubclientname & "')"
-                                lcsql = lcsql & " and Accountaddressdetail.Pangir = '" + tcpan1 + "' "
+                                lcsql = lcsql & " and trim(ldfibs.fibsacct) like ('" & tcsubclientname.Replace("'", "''") & "')"
+                                lcsql = lcsql & " and Accountaddressdetail.Pangir = '" + tcpan1.Replace("'", "''") + "' "
                             End If
                         End If
                     End If
