@@ -55,12 +55,12 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "           on tblccmclmast.ncommonclientnumber = "
                     lcsql = lcsql & "              tblldclcostinfo.ncommonclientnumber "
                     lcsql = lcsql & "        where tblccmnsdlcldetails.cnsdlclstatus not in ('04', '05', '10') "
-                    lcsql = lcsql & "          and tblccmcldetails.cpannumber <>  '" & tcPannumber.PadRight(10, " ") & "'"
-                    lcsql = lcsql & "          and tblccmclmast.cclientcode  <>  '" & tcClientcode.PadRight(10, " ") & "'"
+                    lcsql = lcsql & "          and tblccmcldetails.cpannumber <>  '" & tcPannumber.PadRight(10, " ").Replace("'", "''") & "'"
+                    lcsql = lcsql & "          and tblccmclmast.cclientcode  <>  '" & tcClientcode.PadRight(10, " ").Replace("'", "''") & "'"
                     If (tcEmailMobileflag = "E") Then
-                        lcsql = lcsql & "     and upper(tblccmcldetails.cemailaddress) ='" & tcEmailMobiledata.Trim.ToUpper & "'"
+                        lcsql = lcsql & "     and upper(tblccmcldetails.cemailaddress) ='" & tcEmailMobiledata.Trim.ToUpper.Replace("'", "''") & "'"
                     Else
-                        lcsql = lcsql & "     and upper(tblccmcldetails.cmobilenumber) ='" & tcEmailMobiledata.Trim.ToUpper & "'"
+                        lcsql = lcsql & "     and upper(tblccmcldetails.cmobilenumber) ='" & tcEmailMobiledata.Trim.ToUpper.Replace("'", "''") & "'"
                     End If
                 Case 3
                     lcsql = lcsql & "       Select tblccmcdslcldetails.cclientboid, "
@@ -84,12 +84,12 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & "           on tblccmclmast.ncommonclientnumber = "
                     lcsql = lcsql & "              tblldclcostinfo.ncommonclientnumber "
                     lcsql = lcsql & "        where tblccmcdslcldetails.Ccdslstatus not in ('C') "
-                    lcsql = lcsql & "          and tblccmcldetails.cpannumber <>  '" & tcPannumber.PadRight(10, " ") & "'"
-                    lcsql = lcsql & "          and tblccmclmast.cclientcode  <>  '" & tcClientcode.PadRight(10, " ") & "'"
+                    lcsql = lcsql & "          and tblccmcldetails.cpannumber <>  '" & tcPannumber.PadRight(10, " ").Replace("'", "''") & "'"
+                    lcsql = lcsql & "          and tblccmclmast.cclientcode  <>  '" & tcClientcode.PadRight(10, " ").Replace("'", "''") & "'"
                     If (tcEmailMobileflag = "E") Then
-                        lcsql = lcsql & "     and upper(tblccmcldetails.cemailaddress) ='" & tcEmailMobiledata.Trim.ToUpper & "'"
+                        lcsql = lcsql & "     and upper(tblccmcldetails.cemailaddress) ='" & tcEmailMobiledata.Trim.ToUpper.Replace("'", "''") & "'"
                     Else
-                        lcsql = lcsql & "     and upper(tblccmcldetails.cmobilenumber) ='" & tcEmailMobiledata.Trim.ToUpper & "'"
+                        lcsql = lcsql & "     and upper(tblccmcldetails.cmobilenumber) ='" & tcEmailMobiledata.Trim.ToUpper.Replace("'", "''") & "'"
                     End If
 
             End Select
@@ -1922,8 +1922,8 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & " and ntransactionid ="
                     lcsql = lcsql & " (select max(ntransactionid)"
                     lcsql = lcsql & " from tblimportlog"
-                    lcsql = lcsql & " where cuser = '" & tcuserid & "' " & " and cfilename = '" & tcimportfile & "' and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy'))"
-                    lcsql = lcsql & " and cmessage_type = 'Informational'" & " and cuser = '" & tcuserid & "' and cfilename = '" & tcimportfile & "'"
+                    lcsql = lcsql & " where cuser = '" & tcuserid.Replace("'", "''") & "' " & " and cfilename = '" & tcimportfile.Replace("'", "''") & "' and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy'))"
+                    lcsql = lcsql & " and cmessage_type = 'Informational'" & " and cuser = '" & tcuserid.Replace("'", "''") & "' and cfilename = '" & tcimportfile.Replace("'", "''") & "'"
                     If tcuser = "R" Then
                         lcsql = lcsql & " and cimportstatus='R' "
                     Else
@@ -1939,8 +1939,8 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & " a.dldclosuredt as ""LD Closure Dt"", a.creformcode as ""Re-act form Code"""
                     lcsql = lcsql & " from tblccmdeletelog a WHERE 1=1"
                     If tcfromdt <> "" And tctodate <> "" Then
-                        lcsql = lcsql & " and to_date(to_char(a.ddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & tcfromdt & "','dd/mm/yyyy') "
-                        lcsql = lcsql & " and to_date(to_char(a.ddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & tctodate & "','dd/mm/yyyy') "
+                        lcsql = lcsql & " and to_date(to_char(a.ddate,'dd/mm/yyyy'),'dd/mm/yyyy') >= to_date('" & tcfromdt.Replace("'", "''") & "','dd/mm/yyyy') "
+                        lcsql = lcsql & " and to_date(to_char(a.ddate,'dd/mm/yyyy'),'dd/mm/yyyy') <= to_date('" & tctodate.Replace("'", "''") & "','dd/mm/yyyy') "
                     End If
                 Case 8
                     lcsql = "select ntransactionid as TransactionId, "
@@ -1962,12 +1962,12 @@ Public Class clsClientMaster_new
                     lcsql = lcsql & " where  1 = 1 "
                     lcsql = lcsql & "      and ntransactionid = "
                     lcsql = lcsql & "       (select max(ntransactionid) "
-                    lcsql = lcsql & "          from tblimportlog where cuser = '" & tcuserid & "' and "
-                    lcsql = lcsql & "                              cfilename = '" & tcimportfile & "' and "
+                    lcsql = lcsql & "          from tblimportlog where cuser = '" & tcuserid.Replace("'", "''") & "' and "
+                    lcsql = lcsql & "                              cfilename = '" & tcimportfile.Replace("'", "''") & "' and "
                     lcsql = lcsql & "                              trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy')) "
                     lcsql = lcsql & "  and cmessage_type = 'Informational' "
-                    lcsql = lcsql & "  and cuser = '" & tcuserid & "' "
-                    lcsql = lcsql & "  and cfilename ='" & tcimportfile & "' "
+                    lcsql = lcsql & "  and cuser = '" & tcuserid.Replace("'", "''") & "' "
+                    lcsql = lcsql & "  and cfilename ='" & tcimportfile.Replace("'", "''") & "' "
                     lcsql = lcsql & "  and trunc(ddate) = to_date(trunc(sysdate), 'dd/MM/yyy') "
                     lcsql = lcsql & " order by ntransactionid,nholder "
 
