@@ -392,13 +392,13 @@ Partial Public Class clsClientReports
             End If
         End If
         If lenotstatus <> "" Then
-            lsSql = lsSql + StringResources.ReadString(914018) + lenotstatus.ToString() + StringResources.ReadString(20273)
+            lsSql = lsSql + StringResources.ReadString(914018) + EscapeSqlLiteral(lenotstatus.ToString()) + StringResources.ReadString(20273)
         End If
         If pcrnumber.ToString().Trim() <> "" Then
             lsSql = lsSql + StringResources.ReadString(914097) + EscapeSqlLiteral(pcrnumber.ToString().Trim()) + StringResources.ReadString(751)
         End If
         If actype <> "" Then
-            lsSql += StringResources.ReadString(914178) + actype.ToString().Trim()
+            lsSql += StringResources.ReadString(914178) + CStr(Val(actype.ToString().Trim()))
         End If
         If requesttype <> "" Then
             lsSql = lsSql + StringResources.ReadString(914257) + EscapeSqlLiteral(requesttype.ToString()) + StringResources.ReadString(751)
@@ -801,13 +801,13 @@ Partial Public Class clsClientReports
             End If
         End If
         If lenotstatus <> "" Then
-            lsSql = lsSql + StringResources.ReadString(914018) + lenotstatus.ToString() + StringResources.ReadString(20273)
+            lsSql = lsSql + StringResources.ReadString(914018) + EscapeSqlLiteral(lenotstatus.ToString()) + StringResources.ReadString(20273)
         End If
         If pcrnumber.ToString().Trim() <> "" Then
             lsSql = lsSql + StringResources.ReadString(933802) + EscapeSqlLiteral(pcrnumber.ToString().Trim()) + StringResources.ReadString(751)
         End If
         If actype <> "" Then
-            lsSql += StringResources.ReadString(914178) + actype.ToString()
+            lsSql += StringResources.ReadString(914178) + CStr(Val(actype.ToString()))
         End If
         If requesttype <> "" Then
             lsSql = lsSql + StringResources.ReadString(914257) + EscapeSqlLiteral(requesttype.ToString()) + StringResources.ReadString(751)
