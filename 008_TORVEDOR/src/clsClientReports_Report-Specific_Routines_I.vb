@@ -14,7 +14,7 @@ Partial Class clsClientReports
 				For nLoopCount As Integer = 0 To 1
 					If nLoopCount = 0 Then
 						pcColonSplit = "" : pcColonSplit = pcColonSplit & StringResources.ReadString(732023)
-						pcColonSplit = pcColonSplit & StringResources.ReadString(745269) & p_cFromDate & StringResources.ReadString(745559) & p_cTodate & StringResources.ReadString(743226)
+						pcColonSplit = pcColonSplit & StringResources.ReadString(745269) & p_cFromDate.Replace("'", "''") & StringResources.ReadString(745559) & p_cTodate.Replace("'", "''") & StringResources.ReadString(743226)
 
 					Else
 						'Used to specify the CLIENT Range
@@ -84,7 +84,7 @@ Partial Class clsClientReports
 				lcSQLString = lcSQLString & StringResources.ReadString(245555)
 
 
-				lcSQLString = lcSQLString & StringResources.ReadString(747154) & p_cFromDate & StringResources.ReadString(745559) & p_cTodate & StringResources.ReadString(743226) & pcSqlstring(0)
+				lcSQLString = lcSQLString & StringResources.ReadString(747154) & p_cFromDate.Replace("'", "''") & StringResources.ReadString(745559) & p_cTodate.Replace("'", "''") & StringResources.ReadString(743226) & pcSqlstring(0)
 				lcSQLString = lcSQLString & StringResources.ReadString(747438)
 				lcSQLString = lcSQLString & StringResources.ReadString(745949)
 				lcSQLString = lcSQLString & StringResources.ReadString(738465)
@@ -116,7 +116,7 @@ Partial Class clsClientReports
 				lcSQLString = lcSQLString & StringResources.ReadString(246060)
 
 
-				lcSQLString = lcSQLString & StringResources.ReadString(747154) & p_cFromDate & StringResources.ReadString(745559) & p_cTodate & StringResources.ReadString(743226) & pcSqlstring(1)
+				lcSQLString = lcSQLString & StringResources.ReadString(747154) & p_cFromDate.Replace("'", "''") & StringResources.ReadString(745559) & p_cTodate.Replace("'", "''") & StringResources.ReadString(743226) & pcSqlstring(1)
 				lcSQLString = lcSQLString & StringResources.ReadString(514112)
 				lcSQLString = lcSQLString & StringResources.ReadString(718174)
 		End Select
