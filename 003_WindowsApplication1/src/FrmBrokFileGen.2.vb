@@ -96,7 +96,7 @@ Public Class FrmBrokFileGen
     Public Sub New()
         If System.Windows.Forms.Application.ProductName.Trim = "CCMClientMaster" Then
             gcUserId = "appuser"
-            gcUserPass = "<password>"
+            gcUserPass = System.Configuration.ConfigurationManager.AppSettings("ClientMasterDbPassword")
             gcDataString(0) = "192.168.0.4/appdb"
             gcDataString(1) = "0002"
             gcDataString(2) = ""
