@@ -382,7 +382,7 @@ Public Class frmLogin0
                     Dim lObjCon As Oracle.ManagedDataAccess.Client.OracleConnection = New Oracle.ManagedDataAccess.Client.OracleConnection()
                     LCMESSAGE = ""
                     gcUserId = "ZENSATRO"
-                    gcUserPass = "<db-password>"
+                    gcUserPass = System.Configuration.ConfigurationManager.AppSettings("DisclaimerDbPassword")
 
 
                     mcQuery = "Select TBLPARAMETER.CSECURITYDISCLAIMER FROM TBLPARAMETER"
@@ -402,7 +402,7 @@ Public Class frmLogin0
                     ' Pre-checked, so the first click on Accept returns to the login page.
                     ' Unchecking it makes Accept do nothing.
                     chkReadCondition.Checked = True
-                    lObjCon = New Oracle.ManagedDataAccess.Client.OracleConnection("Data Source=" & gcDataString(0) & ";User Id=ZENSATRO;Password=<db-password>" & ";Pooling=FALSE;")
+                    lObjCon = New Oracle.ManagedDataAccess.Client.OracleConnection("Data Source=" & gcDataString(0) & ";User Id=ZENSATRO;Password=" & System.Configuration.ConfigurationManager.AppSettings("DisclaimerDbPassword") & ";Pooling=FALSE;")
                     If lObjCon.State = ConnectionState.Open Then
                         lObjCon.Close()
                     End If
