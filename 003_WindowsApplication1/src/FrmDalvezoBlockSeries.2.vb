@@ -334,7 +334,7 @@ Public Class frmDalvezoBlockSeries
 #End Region
 
     Public Function GetOperationRole() As CCMRole Implements IOperationRole.GetOperationRole
-        Return New CCMService.CCMRole("Cdslcompanyadd", "Cdslcompanyedit", "Cdslcompanydel", Me)
+        Return New CCMService.CCMRole("DalvezoBlockSeriesAdd", "DalvezoBlockSeriesEdit", "DalvezoBlockSeriesDel", Me)
 
     End Function
 End Class

@@ -111,6 +111,18 @@ Partial Public Class ClmastModificationTests
         End Try
     End Sub
 
+    ''' <summary>The series block checks its own add, edit and delete rights, not the CDSL company master's.</summary>
+    <Fact>
+    Public Sub SeriesBlockChecksItsOwnRights()
+        Dim block = OtherMastersTests.Opened("mnuDalvezoSeriesBlock", "frmDalvezoBlockSeries")
+        Try
+            Dim role = CType(block.Screen, WindowsApplication1.IOperationRole).GetOperationRole()
+            Assert.Equal({"DalvezoBlockSeriesAdd", "DalvezoBlockSeriesEdit", "DalvezoBlockSeriesDel"}, {role.AddRoleName, role.EditRoleName, role.DeleteRoleName})
+        Finally
+            OtherMastersTests.Leave(block)
+        End Try
+    End Sub
+
     ''' <summary>On a Branch login the series block saves a range and deletes it through the service's host.</summary>
     <Fact>
     Public Sub BranchLoginSeriesBlockSavesAndDeletesThroughTheService()
