@@ -35,7 +35,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
 
             Dim strSearchStr As String = ""
             If pcNavPos = "Y" Then
-                strSearchStr = String.Format("FirmNumber in ({0})", CmboFirmNumber.EditValue.ToString.Replace("'", ""))
+                strSearchStr = String.Format("FirmNumber in ({0})", String.Join(",", Array.ConvertAll(CmboFirmNumber.EditValue.ToString.Replace("'", "").Split(","c), Function(s) CStr(Val(s)))))
             Else
                 strSearchStr = String.Format("FirmNumber in ({0})", pcNavPosValue.ToString.Replace("'", ""))
             End If
@@ -155,7 +155,7 @@ Partial Public Class FrmLDGCTCLTerminalMast
                                    " Where LEVACNT.Firmsrno In (1, 5, 11, 12)"
             If CmboFirmNumber.Text <> "" Then
                 If pcNavPos = "Y" Then
-                    strSearchStr = String.Format("FirmNumber in ({0})", CmboFirmNumber.EditValue.ToString.Replace("'", ""))
+                    strSearchStr = String.Format("FirmNumber in ({0})", String.Join(",", Array.ConvertAll(CmboFirmNumber.EditValue.ToString.Replace("'", "").Split(","c), Function(s) CStr(Val(s)))))
                 Else
                     strSearchStr = String.Format("FirmNumber in ({0})", pcNavPosValue.ToString.Replace("'", Chr(9)))
                 End If
