@@ -64,7 +64,10 @@ Public Class frmRelogin
                 Dim startInfo As ProcessStartInfo
                 startInfo = New ProcessStartInfo
                 startInfo.FileName = gcApplPath & "\zensatro.exe"
-                startInfo.Arguments = (ctxtUser.Text) & " " & (ctxtPassword.Text) & " " & CInt(gLoginType) & " " & gcFirm
+                ' Each value goes in quotes, a quote in it and the backslashes before a quote or the end escaped (Nothing as an
+                ' empty value), so that the new session's command line splits it back as one argument, spaces and all.
+                Dim lfQuoted As Func(Of String, String) = Function(v) """" & System.Text.RegularExpressions.Regex.Replace(System.Text.RegularExpressions.Regex.Replace(If(v, ""), "(\\*)""", "$1$1\"""), "(\\+)$", "$1$1") & """"
+                startInfo.Arguments = lfQuoted(ctxtUser.Text) & " " & lfQuoted(ctxtPassword.Text) & " " & CInt(gLoginType) & " " & lfQuoted(gcFirm)
                 Dim ProcParHold As New Process
                 ProcParHold.EnableRaisingEvents = True
                 ProcParHold.StartInfo = startInfo

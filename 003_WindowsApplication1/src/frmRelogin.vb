@@ -76,7 +76,10 @@ Public Class frmRelogin
 
                ps.FileName = clsMain.gcpath + "\frmmain.exe"
 
-               ps.Arguments = ctxtUser.Text & " " & ctxtPassword.Text & " " & clsMain.gccompidt & " " & clsMain.gcSerName
+               ' Each value goes in quotes, a quote in it and the backslashes before a quote or the end escaped (Nothing as an
+               ' empty value), so that the new session's command line splits it back as one argument, spaces and all.
+               Dim lfQuoted As Func(Of String, String) = Function(v) """" & System.Text.RegularExpressions.Regex.Replace(System.Text.RegularExpressions.Regex.Replace(If(v, ""), "(\\*)""", "$1$1\"""), "(\\+)$", "$1$1") & """"
+               ps.Arguments = lfQuoted(ctxtUser.Text) & " " & lfQuoted(ctxtPassword.Text) & " " & lfQuoted(clsMain.gccompidt) & " " & lfQuoted(clsMain.gcSerName)
                Dim proc As Process = New Process()
                proc.EnableRaisingEvents = True
                proc.StartInfo = ps

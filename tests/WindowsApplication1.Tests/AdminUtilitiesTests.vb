@@ -648,6 +648,43 @@ Public Class AdminUtilitiesTests
         End Try
     End Sub
 
+    ''' <summary>Relogin's New starts a second session with the user, the password, the login type and the firm as
+    ''' four arguments, a password with a space in it as one (the program it starts is a script here that keeps them).</summary>
+    <Fact>
+    Public Sub ReloginNewPassesAPasswordWithASpaceAsOneArgument()
+        Dim program = GetType(WindowsApplication1.frmLogin).Assembly.GetType("WindowsApplication1.generalmodule")
+        Dim applPath = program.GetField("gcApplPath")
+        Dim oldPath = applPath.GetValue(Nothing)
+        Dim folder = Path.Combine(Path.GetTempPath(), "relogin-new")
+        Directory.CreateDirectory(folder)
+        Dim kept = Path.Combine(folder, "args.txt")
+        File.Delete(kept)
+        File.WriteAllText(Path.Combine(folder, "zensatro.exe"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > '" & kept & ".part' && mv '" & kept & ".part' '" & kept & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & Path.Combine(folder, "zensatro.exe")).WaitForExit()
+        Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
+        Try
+            applPath.SetValue(Nothing, folder)
+            Dim relogin = Open(Of WindowsApplication1.frmRelogin)(menu, "mnuRelogin")
+            CType(Member(relogin, "ctxtUser"), Control).Text = "CCMADMIN"
+            CType(Member(relogin, "ctxtPassword"), Control).Text = "Ccm 12345"
+            Assert.Empty(AnsweringYes(Sub() CType(Member(relogin, "cmdNew"), Object).PerformClick()))
+            Dim waited = Diagnostics.Stopwatch.StartNew()
+            While Not File.Exists(kept) AndAlso waited.Elapsed.TotalSeconds < 20
+                Threading.Thread.Sleep(100)
+            End While
+            Dim loginType = CInt(program.GetField("gLoginType").GetValue(Nothing)).ToString()
+            Dim firm = If(CStr(program.GetField("gcFirm").GetValue(Nothing)), "")
+            Assert.Equal({"CCMADMIN", "Ccm 12345", loginType, firm}, File.ReadAllLines(kept))
+        Finally
+            applPath.SetValue(Nothing, oldPath)
+            For Each f In menu.MdiChildren
+                f.Dispose()
+            Next
+            menu.Dispose()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ReleaseNotesListAndExportTheNotesOfTheVersionsAsked()
         Dim menu = LoggedInMenu("CCMADMIN", "Ccm12345")
