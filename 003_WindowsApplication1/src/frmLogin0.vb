@@ -376,7 +376,7 @@ Public Class frmLogin0
                     ' btnConnect_Click overwrites these with the typed credentials after a
                     ' successful login.
                     ID_Userid = "ITS"
-                    ID_Password = "<password>"
+                    ID_Password = System.Configuration.ConfigurationManager.AppSettings("DisclaimerLoginDbPassword")
                     strSqlStatement = "select to_char(SEC_WARNING_END_DTM,'DD/MM/YYYY') as SEC_WARNING_END_DTM," & vbCrLf & "SECURITY_DISCLAMER_CONTENT from SYS0040_SYSTEM_OPTION" & vbCrLf
 
                     dtExists = LD_DataTable(strSqlStatement, ID_Userid, ID_Password, str_sysoption(0), ID, Nothing)
@@ -392,7 +392,7 @@ Public Class frmLogin0
                     tabctrlLogin.SelectedTabPage = tbpageDisclaimer
                     chkReadCondition.Checked = True
 
-                    cnCoa = New OracleConnection("Data Source=" & str_sysoption(0) & ";User Id=" & GetMsg("LOGIN") & ";Password=" & "<password>" & ";")
+                    cnCoa = New OracleConnection("Data Source=" & str_sysoption(0) & ";User Id=" & GetMsg("LOGIN") & ";Password=" & System.Configuration.ConfigurationManager.AppSettings("DisclaimerLoginDbPassword") & ";")
 
                     If cnCoa.State = ConnectionState.Open Then
                         cnCoa.Close()
