@@ -106,13 +106,13 @@ Partial Public Class clsUtility
 			Case 1
 				lcSql = StringResources.ReadString(2860870)
 				lcSql = lcSql + StringResources.ReadString(2861092)
-				lcSql = lcSql + StringResources.ReadString(2861205) + tccompanyinfo + StringResources.ReadString(384601)
+				lcSql = lcSql + StringResources.ReadString(2861205) + EscapeSqlText(tccompanyinfo) + StringResources.ReadString(384601)
 				If tnversionnofrom <> "" And tnversionnoto <> "" Then
-					lcSql = lcSql + StringResources.ReadString(2861262) + tnversionnofrom + StringResources.ReadString(751)
-					lcSql = lcSql + StringResources.ReadString(2861307) + tnversionnoto + StringResources.ReadString(751)
+					lcSql = lcSql + StringResources.ReadString(2861262) + EscapeSqlText(tnversionnofrom) + StringResources.ReadString(751)
+					lcSql = lcSql + StringResources.ReadString(2861307) + EscapeSqlText(tnversionnoto) + StringResources.ReadString(751)
 				Else
 					If tnversionnofrom <> "" And tnversionnoto = "" Then
-						lcSql = lcSql + StringResources.ReadString(2861350) + tnversionnofrom + StringResources.ReadString(751)
+						lcSql = lcSql + StringResources.ReadString(2861350) + EscapeSqlText(tnversionnofrom) + StringResources.ReadString(751)
 					End If
 				End If
 				lcSql = lcSql + StringResources.ReadString(2861393)

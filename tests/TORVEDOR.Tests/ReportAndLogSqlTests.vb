@@ -16,4 +16,10 @@ Public Class ReportAndLogSqlTests
         Dim values As String = sql.Substring(sql.LastIndexOf("(") + 1, sql.LastIndexOf(")") - sql.LastIndexOf("(") - 1)
         Assert.Equal(columns.Split(","c).Length, values.Split(","c).Length)
     End Sub
+
+    <Fact>
+    Public Sub ReleaseNoteDoublesTheQuoteInTheCompany()
+        Dim sql As String = New TORVEDOR.clsUtility().getReleasenote(New TORVEDOR.clsconnection, 1, "O'BRIEN", "", "")
+        Assert.Contains("O''BRIEN", sql)
+    End Sub
 End Class
