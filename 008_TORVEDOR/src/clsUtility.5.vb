@@ -141,9 +141,9 @@ Partial Public Class clsUtility
 			Case 3
 				lcSql = StringResources.ReadString(2870228) + tcusr + StringResources.ReadString(2870510)
 			Case 4
-				lcSql = StringResources.ReadString(2870656) + tcusr + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2870656) + EscapeSqlText(tcusr) + StringResources.ReadString(751)
 			Case 5
-				lcSql = StringResources.ReadString(2870802) + tcusr + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2870802) + EscapeSqlText(tcusr) + StringResources.ReadString(751)
 			Case 6
 				lcSql = StringResources.ReadString(2870972) + UCase(RTrim(tcusr)) + StringResources.ReadString(2871085)
 			Case 7

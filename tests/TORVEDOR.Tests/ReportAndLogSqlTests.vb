@@ -22,4 +22,10 @@ Public Class ReportAndLogSqlTests
         Dim sql As String = New TORVEDOR.clsUtility().getReleasenote(New TORVEDOR.clsconnection, 1, "O'BRIEN", "", "")
         Assert.Contains("O''BRIEN", sql)
     End Sub
+
+    <Fact>
+    Public Sub LoginReportDoublesTheQuoteInTheUserName()
+        Dim sql As String = New TORVEDOR.clsUtility().getRelOGIN(New TORVEDOR.clsconnection, 4, "O'BRIEN")
+        Assert.Contains("O''BRIEN", sql)
+    End Sub
 End Class
