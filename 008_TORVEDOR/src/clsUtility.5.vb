@@ -180,23 +180,23 @@ Partial Public Class clsUtility
 			Case 1
 				lcSql = StringResources.ReadString(2872697)
 			Case 2
-				lcSql = StringResources.ReadString(2872915) + tcusr + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2872915) + EscapeSqlText(tcusr) + StringResources.ReadString(751)
 			Case 3
 				lcSql = StringResources.ReadString(2873030)
 			Case 4
-				lcSql = StringResources.ReadString(2873262) + tcusr + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2873262) + EscapeSqlText(tcusr) + StringResources.ReadString(751)
 			Case 5
-				lcSql = StringResources.ReadString(2873456) + tcusr + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2873456) + EscapeSqlText(tcusr) + StringResources.ReadString(751)
 			Case 6
 				lcSql = StringResources.ReadString(2873559)
-				lcSql = lcSql + StringResources.ReadString(2873689) + tcusr + StringResources.ReadString(20273)
+				lcSql = lcSql + StringResources.ReadString(2873689) + EscapeSqlText(tcusr) + StringResources.ReadString(20273)
 			Case 7
-				lcSql = StringResources.ReadString(2873875) + tcusr + StringResources.ReadString(751)
-				lcSql = lcSql + StringResources.ReadString(2873972) + tchostname + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2873875) + EscapeSqlText(tcusr) + StringResources.ReadString(751)
+				lcSql = lcSql + StringResources.ReadString(2873972) + EscapeSqlText(tchostname) + StringResources.ReadString(751)
 			Case 8
-				lcSql = StringResources.ReadString(2874031) + UCase(tcusr) + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2874031) + EscapeSqlText(UCase(tcusr)) + StringResources.ReadString(751)
 			Case 9
-				lcSql = StringResources.ReadString(2874175) + UCase(tcusr) + StringResources.ReadString(751)
+				lcSql = StringResources.ReadString(2874175) + EscapeSqlText(UCase(tcusr)) + StringResources.ReadString(751)
 			Case 10
 				lcSql = StringResources.ReadString(2874321) + tcusr + StringResources.ReadString(2874346) + tcpassword + StringResources.ReadString(2874379)
 		End Select

@@ -28,4 +28,11 @@ Public Class ReportAndLogSqlTests
         Dim sql As String = New TORVEDOR.clsUtility().getRelOGIN(New TORVEDOR.clsconnection, 4, "O'BRIEN")
         Assert.Contains("O''BRIEN", sql)
     End Sub
+
+    <Fact>
+    Public Sub LoginOnConnectDoublesTheQuoteInTheUserAndHost()
+        Dim sql As String = New TORVEDOR.clsUtility().getloginonconnect(New TORVEDOR.clsconnection, 7, "O'NEIL", "O'BRIEN-PC", "")
+        Assert.Contains("O''NEIL", sql)
+        Assert.Contains("O''BRIEN-PC", sql)
+    End Sub
 End Class
