@@ -217,7 +217,7 @@ Partial Public Class clsMasterother
                     If tccondition.ToString <> String.Empty Then
                         Select Case 1
                             Case 1
-                                lcSqlStr = lcSqlStr + StringResources.ReadString(2396488) + tccondition + StringResources.ReadString(751)
+                                lcSqlStr = lcSqlStr + StringResources.ReadString(2396488) + EscapeSqlLiteral(tccondition) + StringResources.ReadString(751)
                         End Select
                     End If
                 Case 2
@@ -226,7 +226,7 @@ Partial Public Class clsMasterother
                     lcSqlStr = lcSqlStr + StringResources.ReadString(2396741)
                 Case 3
                     lcSqlStr = ""
-                    lcSqlStr = lcSqlStr + StringResources.ReadString(2396866) + tccondition + StringResources.ReadString(751)
+                    lcSqlStr = lcSqlStr + StringResources.ReadString(2396866) + EscapeSqlLiteral(tccondition) + StringResources.ReadString(751)
             End Select
             If gcKSINSQL = StringResources.ReadString(2143) Then
                 RandomNum = Rnd()

@@ -30,4 +30,10 @@ Public Class MasterotherSqlTests
         Dim sql As String = New TORVEDOR.clsMasterother().getIpverification(New TORVEDOR.clsconnection, 3, "", "", "", "C1", "", "", "", "", "", "F1")
         Assert.Contains(" where CLIENTCODE= 'C1' and FIRMNUMBER = 'F1' AND", sql)
     End Sub
+
+    <Fact>
+    Public Sub SchemeCodeCheckDoublesTheQuoteInTheCode()
+        Dim sql As String = New TORVEDOR.clsMasterother().getVELNEDEXSchemeMaster(New TORVEDOR.clsconnection, 3, "O'BRIEN", "N")
+        Assert.Contains("O''BRIEN", sql)
+    End Sub
 End Class
