@@ -65,7 +65,7 @@ Partial Public Class clsMasterother
                 lcselquery += StringResources.ReadString(2190053)
                 lcselquery = lcselquery & StringResources.ReadString(2193670) & tcholidaydate.Replace("'", "''") & StringResources.ReadString(213618)
                 If tcfirm <> "" Then
-                    lcselquery = lcselquery & StringResources.ReadString(2193816) & tcfirm.Replace("'", "''")
+                    lcselquery = lcselquery & StringResources.ReadString(2193816) & "'" & tcfirm.Replace("'", "''") & "'"
                 End If
                 lcselquery += StringResources.ReadString(2193865)
             Case 12

@@ -36,4 +36,10 @@ Public Class MasterotherSqlTests
         Dim sql As String = New TORVEDOR.clsMasterother().getVELNEDEXSchemeMaster(New TORVEDOR.clsconnection, 3, "O'BRIEN", "N")
         Assert.Contains("O''BRIEN", sql)
     End Sub
+
+    <Fact>
+    Public Sub DepositoryHolidayQuotesTheFirm()
+        Dim sql As String = New TORVEDOR.clsMasterother().getHolidaymaster(New TORVEDOR.clsconnection, 11, "12033200", "01/01/2026", "N")
+        Assert.Contains("'12033200'", sql)
+    End Sub
 End Class
