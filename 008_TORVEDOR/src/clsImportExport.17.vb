@@ -59,7 +59,7 @@ Partial Public Class clsImportExport
                         lcselectsql = lcselectsql & StringResources.ReadString(1706301) & tcholder
                         lcselectsql = lcselectsql & StringResources.ReadString(1707732)
                         lcselectsql = lcselectsql & StringResources.ReadString(1705530) & Replace(tcclientcode, "'", "''") & StringResources.ReadString(751)
-                        lcselectsql = lcselectsql & StringResources.ReadString(1707819) & tctransnumber
+                        lcselectsql = lcselectsql & StringResources.ReadString(1707819) & "'" & Replace(tctransnumber, "'", "''") & "'"
 
                     End If
 
