@@ -65,7 +65,7 @@ Partial Public Class clsImportExport
 
                 Case 2
                     lcselectsql = ""
-                    lcselectsql = lcselectsql & StringResources.ReadString(1707892) & tcclientcode & StringResources.ReadString(20273)
+                    lcselectsql = lcselectsql & StringResources.ReadString(1707892) & Replace(tcclientcode, "'", "''") & StringResources.ReadString(20273)
                 Case 3
                     lcselectsql = ""
                     lcselectsql = lcselectsql & StringResources.ReadString(1704764)

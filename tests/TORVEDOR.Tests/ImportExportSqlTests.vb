@@ -13,4 +13,10 @@ Public Class ImportExportSqlTests
         Dim sql As String = New TORVEDOR.clsImportExport().getExportnsdlPOAMOD(New TORVEDOR.clsconnection, 1, "N", "Y", "", "", "N")
         Assert.EndsWith("and b.shareholder_code=d.shareholder_code order by b.shareholder_code", sql)
     End Sub
+
+    <Fact>
+    Public Sub CkycDocumentCheckDoublesTheQuoteInTheClientCode()
+        Dim sql As String = New TORVEDOR.clsImportExport().getkradocexportCKYC(New TORVEDOR.clsconnection, 2, "", "", "O'BRIEN", "", "", "N")
+        Assert.Contains("O''BRIEN", sql)
+    End Sub
 End Class
