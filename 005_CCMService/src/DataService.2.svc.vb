@@ -142,7 +142,7 @@ Partial Public Class DataService
                 smtp.Credentials = New System.Net.NetworkCredential(strsmtpUser, strsmtpPassWord)
                 smtp.Host = strsmtpSever
                 smtp.Port = strsmtpPort
-                smtp.EnableSsl = False
+                smtp.EnableSsl = (dt.Rows(0)("SMTP_SSL_SETTING").ToString() = "Y")
 
                 smtp.[Send](mailMsg)
                 strError = "Message sent"
