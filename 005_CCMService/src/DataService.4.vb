@@ -193,8 +193,8 @@ Partial Public Class DataService
             strHostName = System.Net.Dns.GetHostName()
             Dim lcipaddress As String = Dns.GetHostByName(strHostName).AddressList(0).ToString()
             Logger.WriteLog(LogCategory.Debug, "Get IP Address : " & lcipaddress)
-            Dim sKSLATOkenServerUrl As String = "https://authgateway.example/identity/gettoken?username=" & lcUser.Trim() & "&password=" & lcPassword.Trim() & "&viaAppName=" & ConfigurationManager.AppSettings("ViaAppName_KSLA") & "&appServerIP=" & lcipaddress & "&format=json"
-            Logger.WriteLog(LogCategory.Debug, "KSLA call url= " & sKSLATOkenServerUrl.Replace("&password=" & lcPassword.Trim(), "&password=****"))
+            Dim sKSLATOkenServerUrl As String = "https://authgateway.example/identity/gettoken?username=" & Uri.EscapeDataString(lcUser.Trim()) & "&password=" & Uri.EscapeDataString(lcPassword.Trim()) & "&viaAppName=" & ConfigurationManager.AppSettings("ViaAppName_KSLA") & "&appServerIP=" & lcipaddress & "&format=json"
+            Logger.WriteLog(LogCategory.Debug, "KSLA call url= " & sKSLATOkenServerUrl.Replace("&password=" & Uri.EscapeDataString(lcPassword.Trim()), "&password=****"))
             Dim lccontent As Object = KSLACallUrl(sKSLATOkenServerUrl, "GetToken")
             Logger.WriteLog(LogCategory.Debug, "Ksla token content=" & lccontent)
             Dim datatablelc As DataTable = JsonStringToDataTable(lccontent)
