@@ -49,7 +49,7 @@ Module SharedConnectionAccess
     End Function
 
     Friend Function ExecuteSqlOnConnection(ByVal sql As String, ByVal connection As Oracle.ManagedDataAccess.Client.OracleConnection) As String
-        Return activeConnection.ldexecute(sql, mcLoginUserName, mcLoginPassword, mcDataStrings(ce518afb645be3b4b7a64c691bcc35cb6.cf7792d46ccf04e20d83896fece72c952))
+        Return activeConnection.LDExecuteAsync(sql, mcLoginUserName, mcLoginPassword, mcDataStrings(ce518afb645be3b4b7a64c691bcc35cb6.cf7792d46ccf04e20d83896fece72c952), connection)
     End Function
 
     Friend Function ExecuteScalarSql(ByVal sql As String) As String
