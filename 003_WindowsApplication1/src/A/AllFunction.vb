@@ -143,9 +143,9 @@ Partial Module AllFunction
                             If pos = 0 Then
                                 Exit While
                             End If
-                            ' The prefix check uses a 27-character window, but only 20 characters
-                            ' are kept: 16 before the match and 4 from it.
-                            strName = strData.Substring(pos - 17, 27)
+                            ' The prefix check and the kept name use the same 20 characters: 16
+                            ' before the match and 4 from it.
+                            strName = strData.Substring(pos - 17, 20)
                             If strName.IndexOf(pathFolder) = 0 Then
                                 arrFile.Add(strData.Substring(pos - 17, 20))
                             End If
