@@ -106,8 +106,8 @@ Public Class EnableDisableClientMaster
     End Sub
     ''' <summary>
     ''' Walks a fixed depth: children of nested groups, or of groups inside tab pages. Items outside
-    ''' that depth are not touched. Enable sets Enabled and ReadOnly together, so True gives an
-    ''' enabled read-only editor and False a disabled writable one.
+    ''' that depth are not touched. Enable sets Enabled and its opposite sets ReadOnly, so True gives
+    ''' an editable editor and False a disabled read-only one.
     ''' </summary>
     Public Shared Sub MakeReadlonly(ByRef layControl As LayoutControl, ByRef LayControls As Object(), Enable As Boolean)
         Try
@@ -123,7 +123,7 @@ Public Class EnableDisableClientMaster
                                     Select Case obreadonly.control.GetType().Name
                                         Case "TextEdit", "DateEdit", "LookUpEdit"
                                             obreadonly.control.Enabled = Enable
-                                            obreadonly.control.Properties.ReadOnly = Enable
+                                            obreadonly.control.Properties.ReadOnly = Not Enable
                                     End Select
                                 End If
                             Next
@@ -137,7 +137,7 @@ Public Class EnableDisableClientMaster
                                                     Select Case obreadonly.control.GetType().Name
                                                         Case "TextEdit", "DateEdit", "LookUpEdit"
                                                             obreadonly.control.Enabled = Enable
-                                                            obreadonly.control.Properties.ReadOnly = Enable
+                                                            obreadonly.control.Properties.ReadOnly = Not Enable
                                                     End Select
                                                 End If
                                             Next
@@ -159,7 +159,7 @@ Public Class EnableDisableClientMaster
                                                 Select Case obreadonly.control.GetType().Name
                                                     Case "TextEdit", "DateEdit", "LookUpEdit"
                                                         obreadonly.control.Enabled = Enable
-                                                        obreadonly.control.Properties.ReadOnly = Enable
+                                                        obreadonly.control.Properties.ReadOnly = Not Enable
                                                 End Select
                                             End If
                                         Next
@@ -170,7 +170,7 @@ Public Class EnableDisableClientMaster
                                             Select Case obreadonlymain.control.GetType().Name
                                                 Case "TextEdit", "DateEdit", "LookUpEdit"
                                                     obreadonlymain.control.Enabled = Enable
-                                                    obreadonlymain.control.Properties.ReadOnly = Enable
+                                                    obreadonlymain.control.Properties.ReadOnly = Not Enable
                                             End Select
                                         End If
                                     End If
