@@ -112,8 +112,8 @@ Public Class EnableDisableClientMaster
                                     ' Option Compare Text makes this name match case-insensitive.
                                     ' Items with no hosted control are skipped above.
                                     Select Case k.Control.GetType().Name
-                                        Case "LookUpEditLayoutControlItem", "ComboBoxLayoutControlItem", "TextEditLayoutControlItem"
-                                            k.Control.ContentVisible = Enable
+                                        Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
+                                            k.ContentVisible = Enable
                                             k.Control.Properties.ReadOnly = Enable
                                     End Select
                                 End If
@@ -128,8 +128,8 @@ Public Class EnableDisableClientMaster
                                                     Continue For
                                                 Else
                                                     Select Case G.Control.GetType().Name
-                                                        Case "LookUpEditLayoutControlItem", "ComboBoxLayoutControlItem", "TextEditLayoutControlItem"
-                                                            G.Control.ContentVisible = Enable
+                                                        Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
+                                                            G.ContentVisible = Enable
                                                             G.Control.Properties.ReadOnly = Enable
                                                     End Select
                                                 End If
@@ -154,8 +154,8 @@ Public Class EnableDisableClientMaster
                                                 Continue For
                                             Else
                                                 Select Case G.Control.GetType().Name
-                                                    Case "LookUpEditLayoutControlItem", "ComboBoxLayoutControlItem", "TextEditLayoutControlItem"
-                                                        G.Control.ContentVisible = Enable
+                                                    Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
+                                                        G.ContentVisible = Enable
                                                         G.Control.Properties.ReadOnly = Enable
                                                 End Select
                                             End If
@@ -165,8 +165,8 @@ Public Class EnableDisableClientMaster
                                             Continue For
                                         Else
                                             Select Case k.Control.GetType().Name
-                                                Case "LookUpEditLayoutControlItem", "ComboBoxLayoutControlItem", "TextEditLayoutControlItem"
-                                                    k.Control.ContentVisible = Enable
+                                                Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
+                                                    k.ContentVisible = Enable
                                                     k.Control.Properties.ReadOnly = Enable
                                             End Select
                                         End If
