@@ -92,8 +92,8 @@ Public Class EnableDisableClientMaster
     End Sub
 
     ''' <summary>
-    ''' Walks fixed depths only, with late binding on Object. Enable True sets ReadOnly and shows
-    ''' content; Enable False clears ReadOnly and hides content. Any exception is logged, and every
+    ''' Walks fixed depths only, with late binding on Object. Enable True clears ReadOnly and shows
+    ''' content; Enable False sets ReadOnly and hides content. Any exception is logged, and every
     ''' element after it is left unchanged.
     ''' </summary>
     Public Shared Sub MakeReadlonly(ByRef layControl As DevExpress.XtraLayout.LayoutControl, ByRef LayControls As Object(), Enable As Boolean)
@@ -114,7 +114,7 @@ Public Class EnableDisableClientMaster
                                     Select Case k.Control.GetType().Name
                                         Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
                                             k.ContentVisible = Enable
-                                            k.Control.Properties.ReadOnly = Enable
+                                            k.Control.Properties.ReadOnly = Not Enable
                                     End Select
                                 End If
                             Next
@@ -130,7 +130,7 @@ Public Class EnableDisableClientMaster
                                                     Select Case G.Control.GetType().Name
                                                         Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
                                                             G.ContentVisible = Enable
-                                                            G.Control.Properties.ReadOnly = Enable
+                                                            G.Control.Properties.ReadOnly = Not Enable
                                                     End Select
                                                 End If
                                             Next
@@ -156,7 +156,7 @@ Public Class EnableDisableClientMaster
                                                 Select Case G.Control.GetType().Name
                                                     Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
                                                         G.ContentVisible = Enable
-                                                        G.Control.Properties.ReadOnly = Enable
+                                                        G.Control.Properties.ReadOnly = Not Enable
                                                 End Select
                                             End If
                                         Next
@@ -167,7 +167,7 @@ Public Class EnableDisableClientMaster
                                             Select Case k.Control.GetType().Name
                                                 Case "LookUpEdit", "ComboBoxEdit", "TextEdit"
                                                     k.ContentVisible = Enable
-                                                    k.Control.Properties.ReadOnly = Enable
+                                                    k.Control.Properties.ReadOnly = Not Enable
                                             End Select
                                         End If
                                     End If
