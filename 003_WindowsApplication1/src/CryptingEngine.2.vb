@@ -156,7 +156,7 @@ Public Class CryptingEngine
             lcFinished = "Error. Fail to generate key for encryption"
             Return lcFinished
         End If
-        strData = String.Format("{0,5:00000}" & strData, strData.Length)
+        strData = String.Format("{0,5:00000}", strData.Length) & strData
 
         Dim btInput() As Byte = New Byte(strData.Length) {}
 
