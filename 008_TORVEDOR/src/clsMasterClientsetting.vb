@@ -242,7 +242,7 @@ Public Class clsMasterClientsetting
                     t_sql &= StringResources.ReadString(2081469) & tcfinancialyear & StringResources.ReadString(751)
                 Case 12
                     t_sql = String.Empty
-                    t_sql &= StringResources.ReadString(2083434) & tccommonclientnumber
+                    t_sql &= StringResources.ReadString(2083434) & CStr(Val(tccommonclientnumber))
                 Case 13
                     t_sql = String.Empty
                     t_sql &= StringResources.ReadString(2083634)
@@ -281,7 +281,7 @@ Public Class clsMasterClientsetting
                     t_sql = StringResources.ReadString(2087127)
                     t_sql &= StringResources.ReadString(2087335)
                     t_sql &= StringResources.ReadString(2087495) & tcclientcode & StringResources.ReadString(751)
-                    t_sql &= StringResources.ReadString(2087562) & tccommonclientnumber
+                    t_sql &= StringResources.ReadString(2087562) & CStr(Val(tccommonclientnumber))
                 Case 18
                     t_sql = StringResources.ReadString(2087655)
                     t_sql &= StringResources.ReadString(2087831)
