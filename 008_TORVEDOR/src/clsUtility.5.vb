@@ -19,11 +19,11 @@ Partial Public Class clsUtility
 				End If
 			Case 2
 				If tcacctype = StringResources.ReadString(2847324) Then
-					lcSql = StringResources.ReadString(2847819) + tcdpid + StringResources.ReadString(2848349)
+					lcSql = StringResources.ReadString(2847819) + EscapeSqlText(tcdpid) + StringResources.ReadString(2848349)
 				ElseIf tcacctype = StringResources.ReadString(2848893) Then
-					lcSql = StringResources.ReadString(2848922) + tcdpid + StringResources.ReadString(2849434)
+					lcSql = StringResources.ReadString(2848922) + EscapeSqlText(tcdpid) + StringResources.ReadString(2849434)
 				ElseIf tcacctype = StringResources.ReadString(2849582) Then
-					lcSql = StringResources.ReadString(2849613) + tcdpid + StringResources.ReadString(2850281)
+					lcSql = StringResources.ReadString(2849613) + EscapeSqlText(tcdpid) + StringResources.ReadString(2850281)
 				ElseIf tcacctype = StringResources.ReadString(2837591) Then
 					lcSql = StringResources.ReadString(2850483)
 				ElseIf tcacctype = StringResources.ReadString(2837962) Then
@@ -43,9 +43,9 @@ Partial Public Class clsUtility
 				ElseIf tcacctype = StringResources.ReadString(2840379) Then
 					lcSql = StringResources.ReadString(2853529)
 				ElseIf tcacctype = StringResources.ReadString(1682984) Then
-					lcSql = StringResources.ReadString(2853937) + tcekycdate + StringResources.ReadString(2854419) + tcekycdate + StringResources.ReadString(2854857)
+					lcSql = StringResources.ReadString(2853937) + EscapeSqlText(tcekycdate) + StringResources.ReadString(2854419) + EscapeSqlText(tcekycdate) + StringResources.ReadString(2854857)
 				ElseIf tcacctype = StringResources.ReadString(2842096) Then
-					lcSql = StringResources.ReadString(2854924) + tcekycdate + StringResources.ReadString(2855366)
+					lcSql = StringResources.ReadString(2854924) + EscapeSqlText(tcekycdate) + StringResources.ReadString(2855366)
 				ElseIf tcacctype = StringResources.ReadString(2842335) Then
 					lcSql = StringResources.ReadString(2855483)
 				ElseIf tcacctype = StringResources.ReadString(2842803) Then
@@ -59,9 +59,9 @@ Partial Public Class clsUtility
 				ElseIf tcacctype = StringResources.ReadString(2844074) Then
 					lcSql = StringResources.ReadString(2857625)
 				ElseIf tcacctype = StringResources.ReadString(2844190) Then
-					lcSql = StringResources.ReadString(2858039) + tcekycdate + StringResources.ReadString(2858477)
+					lcSql = StringResources.ReadString(2858039) + EscapeSqlText(tcekycdate) + StringResources.ReadString(2858477)
 				ElseIf tcacctype = StringResources.ReadString(2844915) Then
-					lcSql = StringResources.ReadString(2858542) + tcdpid + StringResources.ReadString(2859122)
+					lcSql = StringResources.ReadString(2858542) + EscapeSqlText(tcdpid) + StringResources.ReadString(2859122)
 				ElseIf tcacctype = StringResources.ReadString(2846243) Then
 					lcSql = StringResources.ReadString(2859284)
 					lcSql = lcSql + StringResources.ReadString(2859387)
@@ -73,9 +73,9 @@ Partial Public Class clsUtility
 					lcSql = lcSql + StringResources.ReadString(2859942)
 					lcSql = lcSql + StringResources.ReadString(2860100)
 					If tcdpid.Substring(0, 2) = StringResources.ReadString(2860177) Then
-						lcSql = lcSql + StringResources.ReadString(2860182) + tcdpid + StringResources.ReadString(384601)
+						lcSql = lcSql + StringResources.ReadString(2860182) + EscapeSqlText(tcdpid) + StringResources.ReadString(384601)
 					Else
-						lcSql = lcSql + StringResources.ReadString(2860251) + tcdpid + StringResources.ReadString(2860342)
+						lcSql = lcSql + StringResources.ReadString(2860251) + EscapeSqlText(tcdpid) + StringResources.ReadString(2860342)
 					End If
 					lcSql = lcSql + StringResources.ReadString(2860353)
 				ElseIf tcacctype = StringResources.ReadString(2846941) Then
