@@ -85,12 +85,12 @@ Public Class FrmInstrumentMaster
         End If
     End Sub
     ''' <summary>
-    ''' Option Compare Text makes the "True" comparison case-insensitive. The instrument comes from
-    ''' index, so it follows the last navigator move (0 until one is made).
+    ''' Only a ticked firm (Active is 1) refreshes the header. The instrument comes from index, so
+    ''' it follows the last navigator move (0 until one is made).
     ''' </summary>
     Private Sub grVwFirm_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles grVwFirm.FocusedRowChanged
         If grVwFirm.RowCount > 0 Then
-            If grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "Active") = "True" Then
+            If grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "Active") = 1 Then
                 GridInstrumentExpDisplay(dtMaster.Rows(index).Item("INSTRUMENT"), grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "Firm ID"))
                 ChkCmbFirm.Text = grVwFirm.GetRowCellValue(grVwFirm.FocusedRowHandle, "Firm")
             End If
@@ -313,7 +313,7 @@ Public Class FrmInstrumentMaster
         Try
             Dim Sql As String = ""
             Dim strerror As String = ""
-            Sql = "Select Distinct F.FIRMCD as ""Firm ID"",F.Firm as ""Firm"" from FIRM F LEFT OUTER JOIN INSTRUMENT_MASTER I ON F.FIRMCD = I.FIRM_CODE"
+            Sql = "Select Distinct F.FIRMCD as ""Firm ID"",F.Firm as ""Firm"",0 as ""Active"" from FIRM F LEFT OUTER JOIN INSTRUMENT_MASTER I ON F.FIRMCD = I.FIRM_CODE"
             dtFirmGrid = clsDBO.RunSQL(Sql, CmpCCMClient, CCMClientConnStr, CCMClient_ConnStr(0), strerror)
             grConFirm.DataSource = dtFirmGrid
             If InstrumentType <> String.Empty Then
