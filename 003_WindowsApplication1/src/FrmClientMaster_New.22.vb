@@ -820,15 +820,15 @@ Partial Public Class FrmClientMaster_New
                         .OptionsView.ColumnAutoWidth = True
                     End With
                 Case msgCode(1747512) 'other - multifirm
-                    ' Both editors are changed in place and forced to upper case. Their length
-                    ' limits are 10 and 15 characters.
+                    ' Both editors are changed in place and forced to upper case. The GSTIN
+                    ' takes 15 characters and the PAN 10.
                     With Me.Repomtxtothdetsgstin
                         .CharacterCasing = CharacterCasing.Upper
-                        .MaxLength = 10
+                        .MaxLength = 15
                     End With
                     With Me.Repomtxtothdetout_panno
                         .CharacterCasing = CharacterCasing.Upper
-                        .MaxLength = 15
+                        .MaxLength = 10
                     End With
                     ' The first five calls pass an empty second argument. The next nine pass
                     ' Repomtxtothdetoutexchlocaddr. The last call passes an empty argument again.
