@@ -283,11 +283,11 @@ Partial Public Class FrmClientMaster_New
                     repolensdlnomMobile.Name = CLNT_NOMI_MOBILE_NSDL_ED
                     CType(loUsrNSDLDetails.grvwnsdlclnomineedt, GridView).Columns(COLUMN_EDIT_MOBILE).ColumnEdit = repolensdlnomMobile
                 ElseIf WhoCall = HLDR_GUARDIAN Then
-                    repolenomguarPhone.CharacterCasing = CharacterCasing.Upper
-                    repolenomguarPhone.MaxLength = 17
-                    repolenomguarPhone.Tag = APPENDFLGPHONE
-                    repolenomguarPhone.Name = CLNT_GUAR_PHONE_NSDL_ED
-                    CType(loUsrNSDLDetails.grvwnsdlnmguardian, GridView).Columns(COLUMN_EDIT_MOBILE).ColumnEdit = repolenomguarPhone
+                    repolensdlguarMobile.CharacterCasing = CharacterCasing.Upper
+                    repolensdlguarMobile.MaxLength = 17
+                    repolensdlguarMobile.Tag = APPENDFLGPHONE
+                    repolensdlguarMobile.Name = CLNT_GUAR_PHONE_NSDL_ED
+                    CType(loUsrNSDLDetails.grvwnsdlnmguardian, GridView).Columns(COLUMN_EDIT_MOBILE).ColumnEdit = repolensdlguarMobile
                 End If
 
             Case CLNT_NOMI_UID_ED
