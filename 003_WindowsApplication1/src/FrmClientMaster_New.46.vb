@@ -147,13 +147,10 @@ Partial Public Class FrmClientMaster_New
             ' With no rows, all thirty labels keep the defaults set above.
             If loDtData.Rows.Count > 0 Then
                 For lnI As Integer = 0 To loDtData.Rows.Count - 1
-                    Dim lnLoop As Integer = lnI + 1
-                    ' A row is used only if its number column equals its position plus one. The
-                    ' string is converted to a number for the comparison, so "01" matches 1, and a
-                    ' non-numeric value throws and goes to the handler. Rows must come back as 1,
-                    ' 2, 3 and so on without gaps. For example, if slot 2 is missing, the row at
-                    ' index 1 holds 3, is compared with 2 and skipped, and every later row is
-                    ' skipped the same way.
+                    Dim lnLoop As Integer = CInt(Val(loDtData.Rows(lnI)(clsEncryption.DecryptString("jKw0ockHr7GOv4m7n9ebytkfOHC9aes=")).ToString()))
+                    ' A row is used for the slot its own number column names, so "01" fills slot
+                    ' 1, and a non-numeric value throws and goes to the handler. Row order and gaps
+                    ' do not matter: if slot 2 is missing, only slot 2 keeps its default.
                     If loDtData.Rows(lnI)(clsEncryption.DecryptString("jKw0ockHr7GOv4m7n9ebytkfOHC9aes=")).ToString() = lnLoop Then
                         Dim lcStr_Value As String = loDtData.Rows(lnI)(clsEncryption.DecryptString("jKw0ockHr7GU0pqg2Lifwwl43gCnhs=")).ToString()
                         Dim identifier As String = clsEncryption.DecryptString("sfDUlchmr7WLqcjHi8mxv+ls47Gvrcq5pTD0w7yNigo1Og==") & lnLoop & clsEncryption.DecryptString("A0o=")

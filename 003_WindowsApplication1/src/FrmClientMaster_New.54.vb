@@ -94,12 +94,11 @@ Partial Public Class FrmClientMaster_New
             If loDt.Rows.Count > 0 Then
                 Dim k1 As Integer = loDt.Rows.Count - 1
                 For i = 0 To k1
-                    Dim j = i + 1
-                    ' A row is applied only when its LabelId equals its position plus one, so rows
-                    ' must arrive in id order starting at 1. For ids 1, 2, 4, the row with id 4 is
-                    ' compared with 3 and skipped, and every later row is skipped too. The query
-                    ' has no ORDER BY, so row order is whatever the database returns. A LabelId
-                    ' that is not numeric makes this comparison throw, which ends the whole loop.
+                    Dim j As Integer = CInt(Val(loDt.Rows(i)("LabelId").ToString()))
+                    ' Each row is applied to the caption its own LabelId names, so row order and
+                    ' gaps in the ids do not matter: for ids 1, 2, 4, caption 3 keeps its default.
+                    ' A LabelId that is not numeric makes this comparison throw, which ends the
+                    ' whole loop.
                     If loDt.Rows(i)("LabelId").ToString = j Then
                         Dim lcmlabel As String = loDt.Rows(i)("MLabelValue").ToString()
                         Dim nxtCtrlname As String = "txtlabel" & CStr(j) & ""
