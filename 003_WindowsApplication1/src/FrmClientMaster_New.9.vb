@@ -788,9 +788,9 @@ Partial Public Class FrmClientMaster_New
 
         If CDbl(gblnFromWindow) = 1 Then
           gstrRandomKey = CStr(Rnd())
-          sqlstr = sqlstr & "" & gstrRandomKey
-          Logger.WriteLog(LogCategory.Query, "" & sqlstr)
-          sqlstr = CommonCryptoEngine.EncryptSql(sqlstr, TableNamePR)
+          strQuery = strQuery & "" & gstrRandomKey
+          Logger.WriteLog(LogCategory.Query, "" & strQuery)
+          strQuery = CommonCryptoEngine.EncryptSql(strQuery, TableNamePR)
         End If
 
         strNewCode = mobjClientCodeGenerator.GetRecord(strQuery, CInt(gblnFromWindow))
