@@ -95,14 +95,14 @@ Partial Public Class FrmClientMaster_New
                 loUsrGenInfo.ctxtGenpermline3.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeignaddress3.Text.Trim And
                 loUsrGenInfo.ctxtGenpermcity.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeigncity.Text.Trim And
                 loUsrGenInfo.ctxtGenpermpin.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeignpin.Text.Trim Then
-                loUsrNSDLDetails.chknsdlforcorrsameascorre.Checked = True
+                loUsrNSDLDetails.chknsdlforcorrsameasperm.Checked = True
             End If
             If loUsrGenInfo.ctxtGencorreline1.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeignaddress1.Text.Trim And
                 loUsrGenInfo.ctxtGencorreline2.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeignaddress2.Text.Trim And
                 loUsrGenInfo.ctxtGencorreline3.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeignaddress3.Text.Trim And
                 loUsrGenInfo.ctxtGencorrecity.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeigncity.Text.Trim And
                 loUsrGenInfo.ctxtGencorrepin.Text.Trim = loUsrNSDLDetails.ctxtnsdlforeignpin.Text.Trim Then
-                loUsrNSDLDetails.chknsdlforcorrsameasperm.Checked = True
+                loUsrNSDLDetails.chknsdlforcorrsameascorre.Checked = True
             End If
             If loUsrGenInfo.ctxtGenpermline1.Text.Trim = loUsrNSDLDetails.ctxtnsdlnmguardianaddress1.Text.Trim And
                 loUsrGenInfo.ctxtGenpermline2.Text.Trim = loUsrNSDLDetails.ctxtnsdlnmguardianaddress2.Text.Trim And
