@@ -85,10 +85,10 @@ Partial Public Class FrmClientMaster_New
             ' Unlike the nominee handler, the focused row index is used as it is, not minus one.
             pvarguar = loUsrCDSLDetails.grvwcdslnominee.GetRowCellValue(lnCnt, "ckycguardiantype")
 
-            ' Option Compare Text makes this check case-insensitive, and a Nothing cell compares
-            ' as an empty string, so a blank guardian type also enters this branch. Inside it the
-            ' field always ends up empty, whether or not something was typed.
-            If Convert.ToString(pvarguar) <> "NA" Then
+            ' Option Compare Text makes this check case-insensitive. Only a guardian type of NA
+            ' enters this branch, and inside it the field always ends up empty, whether or not
+            ' something was typed.
+            If Convert.ToString(pvarguar) = "NA" Then
                 If sender.Text.Trim <> "" Then
                     Dim sm3 As DialogResult
                     sm3 = DevExpress.XtraEditors.XtraMessageBox.Show("Please Enter GUARDIAN First Name", Me.Text)
