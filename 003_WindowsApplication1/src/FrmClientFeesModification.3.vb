@@ -22,7 +22,7 @@ Partial Public Class FrmClientFeesModification
         Dim strCDSL As String = ""
         CDSLFileName = "CDSL_TRANSMISSION_FEES_" & ImpDate
         NSDLFileName = "NSDL_TRANSMISSION_FEES_" & ImpDate
-        Dim sw As New StreamWriter(LDDirectroy & "\" & CDSLFileName, False, System.Text.Encoding.Default)
+        Dim sw As New StreamWriter(LDDirectroy & "\" & NSDLFileName, False, System.Text.Encoding.Default)
         Dim AL As New ArrayList
 
         If grVwNSDLFeesDetails.RowCount > 0 Then
@@ -41,12 +41,12 @@ Partial Public Class FrmClientFeesModification
             sw.WriteLine("EOF,")
             sw.Close()
             Dim sFileMoved As Boolean
-            sFileMoved = DownloadFile(LDDirectroy, CDSLFileName)
+            sFileMoved = DownloadFile(LDDirectroy, NSDLFileName)
 
             AL.Add("ISIN")
             AL.Add("Issuer Name")
             AL.Add("Billing Fee ID" & vbTab & "From Date" & vbTab & "To Date" & CurrentClientFeeID)
-            AL.Add("Batch No - " & CDSLFileName)
+            AL.Add("Batch No - " & NSDLFileName)
             AL.Add("EOF- " & Username)
             AL.Add("")
             ' ProcessType is sent as the last heading item so the call knows which process to run.
@@ -60,7 +60,7 @@ Partial Public Class FrmClientFeesModification
         End If
 
         If grVwCDSLFeesDetails.RowCount > 0 Then
-            sw = New StreamWriter(LDDirectroy & "\" & NSDLFileName, False, System.Text.Encoding.Default)
+            sw = New StreamWriter(LDDirectroy & "\" & CDSLFileName, False, System.Text.Encoding.Default)
             With grVwCDSLFeesDetails
                 For i As Integer = 0 To .RowCount - 1
                     Dim Str1 As String = ""
@@ -73,13 +73,13 @@ Partial Public Class FrmClientFeesModification
             sw.WriteLine("EOF,")
             sw.Close()
             Dim sFileMoved As Boolean
-            sFileMoved = DownloadFile(LDDirectroy, NSDLFileName)
+            sFileMoved = DownloadFile(LDDirectroy, CDSLFileName)
 
             AL = New ArrayList
             AL.Add("ISIN")
             AL.Add("Issuer Name")
             AL.Add("Billing Fee ID" & vbTab & "From Date" & vbTab & "To Date" & CurrentClientFeeID)
-            AL.Add("Batch No - " & NSDLFileName)
+            AL.Add("Batch No - " & CDSLFileName)
             AL.Add("EOF- " & Username)
             AL.Add("")
             AL.Add("" & CStr(ProcessType))
