@@ -66,16 +66,13 @@ Public Class FrmEmail_Entry
         Try
             WaitForm.Instance.IsBusy = True
 
-            ' The row's Blob bytes are written to the file at this path before opening, so the
-            ' file must already exist under the startup email folder.
+            ' The row's Blob bytes are written to the file at this path before opening; the
+            ' startup email folder is made if it is missing.
             If Not IsDBNull(grvwEmailRecords.GetRowCellValue(grvwEmailRecords.FocusedRowHandle, "Blob")) Then
                 Dim lImage As Byte()
                 lImage = grvwEmailRecords.GetRowCellValue(grvwEmailRecords.FocusedRowHandle, "Blob")
                 lFile = grvwEmailRecords.GetRowCellValue(grvwEmailRecords.FocusedRowHandle, "File Name")
-                If File.Exists(Application.StartupPath & "\email\" + lFile + ".pdf") = False Then
-                    XtraMessageBox.Show("File not found", "ZENSATRO", MessageBoxButtons.OK)
-                    Exit Sub
-                End If
+                If Directory.Exists(Application.StartupPath & "\email") = False Then Directory.CreateDirectory(Application.StartupPath & "\email")
                 Me.lcfilepath = System.Windows.Forms.Application.StartupPath & "\email\" + lFile + ".pdf"
                 Dim lofile = New FileStream(System.Windows.Forms.Application.StartupPath & "\email\" + lFile + ".pdf", FileMode.Create, FileAccess.ReadWrite)
                 lofile.Write(lImage, 0, lImage.Length)

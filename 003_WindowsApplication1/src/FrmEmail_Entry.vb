@@ -72,12 +72,9 @@ Public Class FrmEmail_Entry
                 fbytBlob = CType(grvwEmailRecords.GetRowCellValue(grvwEmailRecords.FocusedRowHandle, "DOCBLOB"), Byte())
                 DocName = CStr(grvwEmailRecords.GetRowCellValue(grvwEmailRecords.FocusedRowHandle, "DOCFILENAME"))
 
-                ' The PDF is written only over a file that already exists at
-                ' TempFile\<DOCFILENAME>.pdf. A row without one stops here with an alert.
-                If Not IO.File.Exists(Application.StartupPath & "\TempFile\" & DocName & ".pdf") Then
-                    XtraMessageBox.Show("File doesn't exists.", "Alert", MessageBoxButtons.OK)
-                    Exit Sub
-                End If
+                ' The PDF is written to TempFile\<DOCFILENAME>.pdf; the TempFile folder is made if
+                ' it is missing.
+                If Not IO.Directory.Exists(Application.StartupPath & "\TempFile") Then IO.Directory.CreateDirectory(Application.StartupPath & "\TempFile")
                 gcDocRefNo = Application.StartupPath & "\TempFile\" & DocName & ".pdf"
 
 

@@ -71,8 +71,8 @@ Public Class EmailEntryTests
     End Sub
 
     ''' <summary>
-    ''' Double-clicking a listed mail whose file is missing from the email folder says so; with the file there, its stored
-    ''' PDF is written over it.
+    ''' Double-clicking a listed mail writes its stored PDF to the email folder, making the folder and the file where they
+    ''' are missing, and over the file where it is there.
     ''' </summary>
     <Fact>
     Public Sub DoubleClickWritesTheMailsStoredPdf()
@@ -89,10 +89,12 @@ Public Class EmailEntryTests
             ' The user double-clicks the list (the grid's view), which the grid control raises as its own DoubleClick.
             Dim list = grid.Controls.OfType(Of DataGridView)().First()
             Dim doubleClick = Function() OtherMastersTests.Doing(Sub() GetType(Control).GetMethod("OnDoubleClick", Any).Invoke(list, {EventArgs.Empty}))
+            Dim folder = IO.Path.GetDirectoryName(file)
             If IO.File.Exists(file) Then IO.File.Delete(file)
-            Assert.Equal({"File not found"}, doubleClick())
+            If IO.Directory.Exists(folder) AndAlso Not IO.Directory.EnumerateFileSystemEntries(folder).Any() Then IO.Directory.Delete(folder)
+            Assert.Empty(doubleClick())
+            Assert.Equal(Pdf, IO.File.ReadAllBytes(file))
 
-            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
             IO.File.WriteAllText(file, "")
             Assert.Empty(doubleClick())
             Assert.Equal(Pdf, IO.File.ReadAllBytes(file))
