@@ -55,10 +55,9 @@ Public Class FrmDalvezoBulkSearch
                             Exit Sub
                         End If
                         Dim strcsvstid() As String
-                        ' The first line was read above and is never used, so it is treated as a
-                        ' header. Only end of file ends the loop; a blank line is skipped below.
+                        ' The first line, read above, is the first record. Only end of file ends
+                        ' the loop; a blank line is skipped below.
                         While StrLine IsNot Nothing
-                            StrLine = TextReader.ReadLine()
                             ReDim strcsvstid(1)
                             ' Each data line holds the ID, then the name; a line with the ID alone
                             ' gives an empty name.
@@ -69,6 +68,7 @@ Public Class FrmDalvezoBulkSearch
                                 strPan = strPan & "'" & SqlText(strcsvstid(0)) & "',"
                                 strPanName = strPanName & "'" & SqlText(If(strcsvstid.Length > 1, strcsvstid(1).Trim, "")) & "',"
                             End If
+                            StrLine = TextReader.ReadLine()
                         End While
                     End Using
                     If strPan <> "" Or strPanName <> "" Then

@@ -29,13 +29,13 @@ Public Class FrmDalvezoBulkSearch
                         End If
                         Dim i As Integer = 0
                         Do While sLine IsNot Nothing
-                            sLine = sr.ReadLine()
                             Dim arr(1) As String
                             arr = Split(sLine, "|")
                             If sLine <> vbNullString Then
                                 str_Arr1 = str_Arr1 & "~" & arr(0) & "°"
                                 str_Arr2 = str_Arr2 & "~" & If(arr.Length > 1, arr(1).Trim, "") & "°"
                             End If
+                            sLine = sr.ReadLine()
                         Loop
                     End Using
                     If str_Arr1 <> "" Or str_Arr2 <> "" Then

@@ -31,4 +31,24 @@ Partial Public Class ClmastModificationTests
             Next
         End Try
     End Sub
+
+    ''' <summary>The Dalvezo bulk search of an imported file of one PAN and name line finds the clients of that PAN
+    ''' (BULK1 and BULK2, db/164).</summary>
+    <Fact>
+    Public Sub DalvezoBulkSearchFindsTheClientsOfAFilesFirstLine()
+        Dim search = OtherMastersTests.Opened("mnuDalvezoBulkSearch", "FrmDalvezoBulkSearch")
+        Dim file = IO.Path.GetTempFileName()
+        Try
+            IO.File.WriteAllLines(file, {"BLKPS1640K,BULK SEARCH ONE"})
+            Dim screen = search.Screen
+            OtherMastersTests.Member(screen, "RadioGroup1").SelectedIndex = 0
+            OtherMastersTests.Member(screen, "ChkImportFile").Checked = True
+            Assert.Equal({"Open"}, OtherMastersTests.Doing(Sub() CType(OtherMastersTests.Member(screen, "BtnSearch"), DevExpress.XtraEditors.SimpleButton).PerformClick(), file:=file))
+            Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = OtherMastersTests.Member(screen, "grVwSearchName")
+            Assert.Equal({"BULK1", "BULK2"}, Enumerable.Range(0, grid.RowCount).Select(Function(r) CStr(grid.GetRowCellValue(r, "ClientCode"))).OrderBy(Function(c) c))
+        Finally
+            IO.File.Delete(file)
+            OtherMastersTests.Leave(search)
+        End Try
+    End Sub
 End Class
