@@ -43,7 +43,7 @@ Partial Public Class FrmDalvezoPCR
             End If
             ' The progressive number is sent below as cod_trans. A non-numeric result throws here
             ' and ends in the Catch.
-            idx = CInt(oValidate.GetRecord(sSQL, CInt(ConnectionStringParameter)))
+            idx = CInt(oValidate.GetRecord(sSQL, If(ConnectionStringParameter = "ClientLevel", 1, 0)))
             sSQL = ""
             Dim oValidateChiamate As New clsValidate
             sSQL = "Select cod_transazione from TB_DW_CHIAMATE where id_padre=" + CStr(CurrentTransNumber)
@@ -54,7 +54,7 @@ Partial Public Class FrmDalvezoPCR
                 sSQL = CCMService.Common.CommonCryptoEngine.EncryptSql(sSQL, "ENCRYPTION_KEY_PLACEHOLDER")
                 CCMService.Common.Logger.WriteLog(CCMService.Common.LogCategory.Debug, "GetClientsSeacrh.sSQL crypt: " + sSQL)
             End If
-            Dim sRes1 As String = oValidateChiamate.GetRecord(sSQL, CInt(ConnectionStringParameter))
+            Dim sRes1 As String = oValidateChiamate.GetRecord(sSQL, If(ConnectionStringParameter = "ClientLevel", 1, 0))
             Dim SListOgg As New ArrayList
             Dim sProcedure As String
             Dim sResp As Object
