@@ -90,8 +90,8 @@ Partial Public Class FrmDalvezoPCR
 
                 End If
 
-                ' The export and upload below sit inside this check. When BankDetailDp is Nothing,
-                ' rows built from BankDetail are not written and the method returns True.
+                ' The DP bank rows, when the request has a DP bank list, are added before the export
+                ' and upload below, which write the BankDetail rows with or without it.
                 If obj2.BankDetailDp Is Nothing = False Then
                     ' The same length rule applies to the DP bank list. The rows are appended to
                     ' the same builder, after the BankDetail rows.
@@ -144,23 +144,23 @@ Partial Public Class FrmDalvezoPCR
                             bankdld.Append(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(67339))
                         Next
                     End If
+                End If
 
-                    ' Even when no row qualified, the output still holds this final separator and
-                    ' line break, and it is still exported and uploaded.
-                    bankdld.AppendLine(strSeperator)
-                    ' The name is kept in Bankstr because the upload call takes the folder and the
-                    ' name separately. The full path is built only for the first call.
-                    Bankstr = String.Format(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431131), strHeader) + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1263243)
-                    Dim bankfcl As String = c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) + Bankstr
-                    ' If this returns False, the method returns False without the upload message.
-                    If Not WriteTextFile(bankfcl, bankdld.ToString) Then Return Nothing
-                    If c7f04194d4a9fa2e68032f4981205acf0.UploadFileToRemote(c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder, Bankstr) = False Then
-                        ' The wait form is switched off before the message box is shown.
-                        WaitForm.Instance(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213146), Nothing) = False
-                        c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431160), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
-                        Return Nothing
+                ' Even when no row qualified, the output still holds this final separator and
+                ' line break, and it is still exported and uploaded.
+                bankdld.AppendLine(strSeperator)
+                ' The name is kept in Bankstr because the upload call takes the folder and the
+                ' name separately. The full path is built only for the first call.
+                Bankstr = String.Format(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431131), strHeader) + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1263243)
+                Dim bankfcl As String = c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder + ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(61106) + Bankstr
+                ' If this returns False, the method returns False without the upload message.
+                If Not WriteTextFile(bankfcl, bankdld.ToString) Then Return Nothing
+                If c7f04194d4a9fa2e68032f4981205acf0.UploadFileToRemote(c7f04194d4a9fa2e68032f4981205acf0.LocalWorkFolder, Bankstr) = False Then
+                    ' The wait form is switched off before the message box is shown.
+                    WaitForm.Instance(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(1213146), Nothing) = False
+                    c7f04194d4a9fa2e68032f4981205acf0.ShowMessageDialog(ccdeda7cb7de18ad0e3a33e70934b377d.cda349dbc7c82f72eec74e03f8d61da9b(3431160), Nothing, MessageBoxButtons.OK, MessageBoxIcon.Information, Me)
+                    Return Nothing
 
-                    End If
                 End If
             End If
             Return True
