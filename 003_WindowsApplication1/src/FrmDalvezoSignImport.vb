@@ -23,9 +23,10 @@ Public Class FrmDalvezoSignImport
 
         OnInitialise()
 
-        ' The import task sets grid cells from a thread-pool thread. These two settings stop
-        ' WinForms and the DevExpress data controller from raising cross-thread errors for those
-        ' calls.
+        ' The import task hands its grid, table and cache steps to the UI thread, but its error
+        ' messages (CatchOperations in FtpFileExistSize) still read this form from a thread-pool
+        ' thread. These two settings stop WinForms and the DevExpress data controller from raising
+        ' cross-thread errors for such calls.
         Control.CheckForIllegalCrossThreadCalls = False
         DevExpress.Data.CurrencyDataController.DisableThreadingProblemsDetection = True
 
@@ -397,8 +398,10 @@ Public Class FrmDalvezoSignImport
         Dim pcCurrentRowIndex As Integer = -1
 
         ' The task runs on a thread-pool thread and handles the selected rows one after another.
-        ' OnImport returns at once, so the busy state is tracked only through the status 2 entries
-        ' in imgCache.
+        ' Each step that reads or sets the grid, its DataTable or imgCache runs on the UI thread
+        ' through Invoke; only the FTP and procedure calls stay on the task's thread. OnImport
+        ' returns at once, so the busy state is tracked only through the status 2 entries in
+        ' imgCache.
         Task.Factory.StartNew(Sub()
 
                                   Dim dt = TryCast(grConSignImport.DataSource, DataTable)
@@ -411,10 +414,10 @@ Public Class FrmDalvezoSignImport
                                               Where row("Select") = "1"
                                               Select row
 
-                                  For i As Integer = 0 To query.Count - 1
+                                  For i As Integer = 0 To CInt(Me.Invoke(New Func(Of Object)(Function() query.Count))) - 1
 
-                                      Dim pnListIndex As Integer = dt.Rows.IndexOf(query(i))
-                                      pcCurrentRowIndex = grvwSignImport.GetRowHandle(pnListIndex)
+                                      Dim pnListIndex As Integer = CInt(Me.Invoke(New Func(Of Object)(Function() dt.Rows.IndexOf(query(i)))))
+                                      pcCurrentRowIndex = CInt(Me.Invoke(New Func(Of Object)(Function() grvwSignImport.GetRowHandle(pnListIndex))))
 
                                       ' Setting the flag to "2" raises CellValueChanged, which
                                       ' creates this row's entry in imgCache. The Sign and
@@ -422,16 +425,16 @@ Public Class FrmDalvezoSignImport
                                       ' already, so this must stay the first step for each row. It
                                       ' also marks the row as busy, so ImportInProgress blocks
                                       ' Exit, Select All and a new import.
-                                      grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "2")
-                                      grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Processing...")
+                                      Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "2")))
+                                      Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Processing...")))
 
                                       Try
 
-                                          Dim pnHolder As Object = grvwSignImport.GetRowCellValue(pcCurrentRowIndex, "Holder")
+                                          Dim pnHolder As Object = Me.Invoke(New Func(Of Object)(Function() grvwSignImport.GetRowCellValue(pcCurrentRowIndex, "Holder")))
 
                                           ' Validate If Remote URL Exists
 
-                                          Dim lcFileName As String = String.Format("{0}_{1}", Me.ClientCode(pcCurrentRowIndex), pnHolder)
+                                          Dim lcFileName As String = CStr(Me.Invoke(New Func(Of Object)(Function() String.Format("{0}_{1}", Me.ClientCode(pcCurrentRowIndex), pnHolder))))
 
                                           ' The host had its leading and trailing "/" removed in
                                           ' ValidateOnImport, so exactly one slash separates it
@@ -460,7 +463,7 @@ Public Class FrmDalvezoSignImport
                                                       img.Save(ms, ImageFormat.Tiff)
                                                       Dim b() As Byte = ms.ToArray
 
-                                                      TryCast(imgCache(pnListIndex), SignStruct).Sign = b
+                                                      Me.Invoke(New Action(Sub() TryCast(imgCache(pnListIndex), SignStruct).Sign = b))
 
                                                   End Using
 
@@ -475,31 +478,31 @@ Public Class FrmDalvezoSignImport
 
                                                   Logger.WriteLog(LogCategory.Log, "Got Image ")
 
-                                                  TryCast(imgCache(pnListIndex), SignStruct).SignPath = lcOutpath
+                                                  Me.Invoke(New Action(Sub() TryCast(imgCache(pnListIndex), SignStruct).SignPath = lcOutpath))
 
                                                   ' The procedure gets the local file path rather than
                                                   ' the bytes, so the file must still exist here and
                                                   ' is deleted only afterwards. The holder text
                                                   ' converts to the Integer parameter, so "01" becomes
                                                   ' 1.
-                                                  If CallProcedure(result, TryCast(imgCache(pnListIndex), SignStruct).CommonClientNumber, lcOutpath, pnHolder) = True Then
+                                                  If CallProcedure(result, CLng(Me.Invoke(New Func(Of Object)(Function() TryCast(imgCache(pnListIndex), SignStruct).CommonClientNumber))), lcOutpath, pnHolder) = True Then
 
                                                       Logger.WriteLog(LogCategory.Log, "Procedure Called ")
 
-                                                      Using mstream As New IO.MemoryStream(TryCast(imgCache(pnListIndex), SignStruct).Sign)
+                                                      Using mstream As New IO.MemoryStream(CType(Me.Invoke(New Func(Of Object)(Function() TryCast(imgCache(pnListIndex), SignStruct).Sign)), Byte()))
                                                           ' Success is stored only in imgCache, as status 1,
                                                           ' and the StatusFlag cell keeps "2". Status 1 shows
                                                           ' the Yes icon and stops ImportInProgress from
                                                           ' counting the row.
-                                                          AddAndRaiseEvent(pnListIndex, TryCast(imgCache(pnListIndex), SignStruct).Sign, Status.Success, colSign, TryCast(imgCache(pnListIndex), SignStruct).CommonClientNumber, TryCast(imgCache(pnListIndex), SignStruct).SignPath)
+                                                          Me.Invoke(New Action(Sub() AddAndRaiseEvent(pnListIndex, TryCast(imgCache(pnListIndex), SignStruct).Sign, Status.Success, colSign, TryCast(imgCache(pnListIndex), SignStruct).CommonClientNumber, TryCast(imgCache(pnListIndex), SignStruct).SignPath)))
                                                       End Using
 
-                                                      grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Success.")
+                                                      Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Success.")))
 
                                                   Else
 
-                                                      grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")
-                                                      grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Failed." & result)
+                                                      Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")))
+                                                      Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Failed." & result)))
 
                                                   End If
 
@@ -511,10 +514,10 @@ Public Class FrmDalvezoSignImport
 
                                                   ' Not Uploaded , Set The Status To Failed .....
 
-                                                  grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")
+                                                  Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")))
 
                                                   Dim pcErrMsg As String = "Unable to download signature file."
-                                                  grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, String.Format("Failed. {0}", pcErrMsg))
+                                                  Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, String.Format("Failed. {0}", pcErrMsg))))
 
                                               End If
 
@@ -522,10 +525,10 @@ Public Class FrmDalvezoSignImport
 
                                               ' Not Uploaded , Set The Status To Failed .....
 
-                                              grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")
+                                              Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")))
 
                                               Dim pcErrMsg As String = resRemoteSize.Item3
-                                              grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, String.Format("Failed. {0}", pcErrMsg))
+                                              Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, String.Format("Failed. {0}", pcErrMsg))))
 
                                           End If
 
@@ -536,11 +539,11 @@ Public Class FrmDalvezoSignImport
                                           ' "0" also releases that row's busy state.
                                           Logger.WriteLog(LogCategory.Log, "Exception =" & ex.Message)
 
-                                          CatchOperations(ex, Me)
+                                          Me.Invoke(New Action(Sub() CatchOperations(ex, Me)))
 
-                                          grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Failed. " & ex.Message)
+                                          Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colInfo, "Failed. " & ex.Message)))
 
-                                          grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")
+                                          Me.Invoke(New Action(Sub() grvwSignImport.SetRowCellValue(pcCurrentRowIndex, colFlag, "0")))
 
                                       End Try
 

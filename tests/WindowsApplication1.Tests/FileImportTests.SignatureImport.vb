@@ -52,4 +52,40 @@ Partial Public Class FileImportTests
             OtherMastersTests.Leave(opened)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Client Signature Import sets the ticked holder's cells on the screen's own thread, where the user works with the
+    ''' grid, while its task fetches the signature.
+    ''' </summary>
+    <Fact>
+    Public Sub SignatureImportSetsTheGridOnTheScreensThread()
+        Dim shown As List(Of String) = Nothing
+        Dim opened = OpenFromMenu("mnuImpDalvezoSign", "FrmDalvezoSignImport", shown)
+        Dim screen = opened.Screen
+        Try
+            Field(Of DevExpress.XtraEditors.CheckEdit)(screen, "chkAlreadyImported").Checked = True
+            Assert.Empty(OtherMastersTests.Doing(Sub() Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "but_Refresh").PerformClick()))
+            Dim grid = Field(Of DevExpress.XtraGrid.Views.Grid.GridView)(screen, "grvwSignImport")
+            Dim rows = Enumerable.Range(0, grid.RowCount).ToList()
+            For Each r In rows.Where(Function(x) CStr(grid.GetRowCellValue(x, "Select")) = "1")
+                OtherMastersTests.Tick(grid, r, "Select")
+            Next
+            OtherMastersTests.Tick(grid, rows.First(Function(r) CStr(grid.GetRowCellValue(r, "ClientCode")) = "SIGN92"), "Select")
+            Dim threads As New List(Of Integer)
+            AddHandler grid.CellValueChanged, Sub(s, e) threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+            Dim info = Function(r As Integer) CStr(grid.GetRowCellValue(r, "Info") & "")
+            OtherMastersTests.Doing(Sub()
+                                        Field(Of DevExpress.XtraEditors.SimpleButton)(screen, "but_Import").PerformClick()
+                                        Dim till = Now.AddSeconds(30)
+                                        While Now < till AndAlso (rows.All(Function(r) info(r) = "") OrElse rows.Any(Function(r) info(r).StartsWith("Processing")))
+                                            Application.DoEvents()
+                                            Threading.Thread.Sleep(100)
+                                        End While
+                                    End Sub)
+            Assert.NotEmpty(threads)
+            Assert.All(threads, Sub(t) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, t))
+        Finally
+            OtherMastersTests.Leave(opened)
+        End Try
+    End Sub
 End Class
