@@ -112,12 +112,14 @@ Public Class FrmDailydataverify_Helper
     End Function
 
     Friend Function FillOwnCode_Query() As String
-        ' Lists each own code that has at least one differing row, once and sorted. It uses the
-        ' unfiltered branches, so the result does not depend on the form's selections. The outer
-        ' join again keeps only codes of clients with status 'T'.
+        ' Lists each own code that has at least one differing row, once and sorted. The rows are
+        ' grouped on every compared column, as in GetDataQuery, so a code with as many rows on each
+        ' side but different values is listed too. It uses the unfiltered branches, so the result
+        ' does not depend on the form's selections. The outer join again keeps only codes of
+        ' clients with status 'T'.
         Dim lcQuery As String = " select oowncode  from ldfibs@cmldlink  inner join tblldcldetails on ldfibs.oowncode = tblldcldetails.cowncode  inner join tblclmast on tblclmast.ncommonclientnumber =                          tblldcldetails.ncommonclientnumber  where tblclmast.cclientstatus = 'T'    and ldfibs.oowncode in (  select OwnCode    from ( " & GetDataQuery1() &
                                 " union all " & GetDataQuery2() &
-                                "  )  group by OwnCode      having count(src1) <> count(src2)  )   group by oowncode   order by oowncode "
+                                "  )  group by OwnCode,          TerminalId,          FirmNumber,          FirstName,          MiddleName,          Lastname,          StdIsdCode,          MobileNo,          ResidenceNo,          FaxNo,          PanNo,          EmailId,          DateofBirth,          PermanentAddress1,          PermanentAddress2,          PermanentAddress3,          PermanentCountry,          PermanentState,          PermanentCity,          PermanentPinCode,          CorrAddress1,          CorrAddress2,          CorrAddress3,          CorrCountry,          CorrState,          CorrCity,          CorrPinCode,          Prefix,          OfficeNo,          FatherName,          DateOfAgreement,          TelephoneNo1,          TelephoneNo2,          TelephoneNo3,          PagerNo,          SebiRegNo,          ReferredBy,          ActiveClient,          MicrCode,           DpCode ,           DpId ,           BenAcc ,           ExchangeCode ,           IsBenAccount ,           IsDpPoaGiven ,           IsRestrict ,           DpProductionCode ,           IsMarginBenefit ,           IsDpDefault ,           BankCode,           BankName,           BankAccNo,           BankAccType,           BankBranchCode,           BankMicrCode,           IsBankPoaGiven,           BankRtgsName,           BankIfscCode,           BankProductCode,           BankDefaultMode,           DpBankClientLevelPwd,           DpBankConfirmClientPwd,           UccCategory,           CashSegment,           FutureTrade,           OptionTrade,           DpbankBranchCode,           FamilyCode,           DpBankDpCode,           DpBankDpId,           DpBankBenAcc,           DpBankCode,           DpBankName,           DpBankAccNo,           DpBankAccType,           DpBankBankBranchCode,           DpBankMicrCode,           DpBankIsPoaGiven,           DpBankClientIsMinor,           DpBankClientAccess,           DpBankBankCode6a7a,           DpBankProductCode,           DpBankDefaultMode      having count(src1) <> count(src2)  )   group by oowncode   order by oowncode "
         Return lcQuery
     End Function
 #End Region

@@ -21,4 +21,16 @@ Partial Public Class ReportsTests
             Assert.Equal(1, second.LeftVisibleRecord)
         End Using
     End Sub
+
+    ''' <summary>Daily data verify lists, among its own codes, db/129's OWN0002, whose one row holds another mobile number
+    ''' in the back office than here, though each side has one row of it.</summary>
+    <Fact>
+    Public Sub DailyDataVerifyListsTheOwnCodeOfARowThatDiffers()
+        Using menu = LoggedInMenu()
+            Dim screen = Open(Of WindowsApplication1.FrmDailyDataVerify)(menu, "mnudailyDataVerify")
+            Dim codes = CType(Member(screen, "chkcboOwnCode"), DevExpress.XtraEditors.CheckedComboBoxEdit)
+            Assert.Empty(LoginTests.Answering(Sub() Run(screen, "FillOwnCode")))
+            Assert.Contains("OWN0002", CType(codes.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        End Using
+    End Sub
 End Class
