@@ -61,7 +61,7 @@ Public Class FrmAuditLDClBrokerage
     ''' </summary>
     Private Sub LoadAuditDetails()
         Try
-            Dim strcDownCode As String = ctxtClientCode.Text
+            Dim strcDownCode As String = Replace(ctxtClientCode.Text, "'", "''")
             Dim strsql As String
             Dim maindt As New DataTable
             strsql = ""
@@ -82,7 +82,7 @@ Public Class FrmAuditLDClBrokerage
              "temp1.dmoddate as ""Modified Dt."", " & _
              "temp1.cusername as ""Modified User"", temp1.cmachineip as ""Machine IP"" " & _
                         "FROM tblldbrokclmast temp, TBLSTCILDCLIENTJOBBINGAUDIT temp1,ldbo.tblproductinformation@cmldlink temp2 " & _
-            "where temp.cldowncode='" & Replace(strcDownCode, "'", "''") & "' " & _
+            "where temp.cldowncode='" & strcDownCode & "' " & _
             "and temp.cldowncode= temp1.cldowncode  " & _
             "and temp.cfirmnumber= temp1.cfirmnumber  " & _
             "and temp1.OLDNPROUCTCODE=temp2.nproductcode " & _
@@ -115,7 +115,7 @@ Public Class FrmAuditLDClBrokerage
              "temp1.dmoddate as ""Modified Dt."", " & _
              "temp1.cusername as ""Modified User"", temp1.cmachineip as ""Machine IP"" " & _
             "FROM tblldbrokclmast temp, tblstcildcldelbrokaudit temp1,ldbo.tblproductinformation@cmldlink temp2 " & _
-            "where temp.cldowncode='" & Replace(strcDownCode, "'", "''") & "' " & _
+            "where temp.cldowncode='" & strcDownCode & "' " & _
             "and temp.cldowncode= temp1.cldowncode  " & _
             "and temp.cfirmnumber= temp1.cfirmnumber  " & _
             "and temp1.OLDNPROUCTCODE=temp2.nproductcode " & _
@@ -144,7 +144,7 @@ Public Class FrmAuditLDClBrokerage
              "temp1.dmoddate as ""Modified Dt."", " & _
              "temp1.cusername as ""Modified User"", temp1.cmachineip as ""Machine IP"" " & _
             "FROM tblldbrokclmast temp, tblstcildclturnoveraudit temp1,ldbo.tblproductinformation@cmldlink temp2 " & _
-            "where temp.cldowncode='" & Replace(strcDownCode, "'", "''") & "' " & _
+            "where temp.cldowncode='" & strcDownCode & "' " & _
             "and temp.cldowncode= temp1.cldowncode  " & _
             "and temp.cfirmnumber= temp1.cfirmnumber  " & _
             "and temp1.OLDNPROUCTCODE=temp2.nproductcode " & _
@@ -170,7 +170,7 @@ Public Class FrmAuditLDClBrokerage
              "temp1.dmoddate as ""Modified Dt."", " & _
              "temp1.cusername as ""Modified User"", temp1.cmachineip as ""Machine IP"" " & _
             "FROM tblldbrokclmast temp, tblstcildclextraaudit temp1,ldbo.tblproductinformation@cmldlink temp2 " & _
-           "where temp.cldowncode='" & Replace(strcDownCode, "'", "''") & "' " & _
+           "where temp.cldowncode='" & strcDownCode & "' " & _
             "and temp.cldowncode= temp1.cldowncode  " & _
             "and temp.cfirmnumber= temp1.cfirmnumber  " & _
             "and temp1.OLDNPROUCTCODE=temp2.nproductcode " & _
@@ -197,7 +197,7 @@ Public Class FrmAuditLDClBrokerage
              "temp1.dmoddate as ""Modified Dt."", " & _
              "temp1.cusername as ""Modified User"", temp1.cmachineip as ""Machine IP"" " & _
             "FROM tblldbrokclmast temp, tblstcildclcarrybrokaudit temp1,ldbo.tblproductinformation@cmldlink temp2 " & _
-            "where temp.cldowncode='" & Replace(strcDownCode, "'", "''") & "' " & _
+            "where temp.cldowncode='" & strcDownCode & "' " & _
             "and temp.cldowncode= temp1.cldowncode  " & _
             "and temp.cfirmnumber= temp1.cfirmnumber  " & _
             "and temp1.OLDNPROUCTCODE=temp2.nproductcode " & _
